@@ -1,0 +1,15 @@
+Namespace UI.Controls
+
+    Public Interface IContainerInformation
+        Sub SetDefaults()
+    End Interface
+
+    ''' <summary>
+    ''' The New constraint lets code create a TDriveControlEntity to pass to
+    ''' FillDriveControlEntityInstance.
+    ''' </summary>
+    Public Interface IContainerInformation(Of TDriveControlEntity As New)
+        Inherits IContainerInformation
+        Sub FillDriveControlEntityInstance(driveControlEntityInstance As TDriveControlEntity)
+    End Interface
+End Namespace

@@ -1,0 +1,182 @@
+Imports NORROVIO.DriveControl.Einheiten
+Imports NORROVIO.DriveControl.Regelstrecke
+Imports NORROVIO.Extensions
+Imports NORROVIO.Lib.EventArgs
+Imports System.ComponentModel
+Imports Telerik.WinControls.UI
+Imports Telerik.WinControls
+
+Namespace UI.Getriebe
+Public Class Umgebungsbedingungen
+
+    ''' <summary>
+    ''' Limits in kelvin, matching the 273.15 offset below: 233.15 to 333.15 is -40 °C to 60 °C.
+    ''' </summary>
+    Private Const ThetaSMaxNeu As Double = 333.15
+    Private Const ThetaSMinNeu As Double = 233.15
+
+    Private Const HMaxNeu As Integer = 8000
+    Private Const HMinNeu As Integer = 0
+
+    Private Const ThetaUMaxNeu As Double = 333.15
+    Private Const ThetaUMinNeu As Double = 233.15
+
+    Private Const ThetaGUMaxNeu As Double = 393.15
+    Private Const ThetaGUMinNeu As Double = 233.15
+
+    Private _changeIntern As Boolean
+
+    Public Property bad As NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen
+    Public Property Kalkulation As Calc.Core.KalkulationsKern
+
+    Public Sub New()
+        InitializeComponent()
+        ' Zero width keeps these buttons from taking visible space in column 1.
+        LayoutRadButton.Width = 0
+        Layout1RadButton.Width = 0
+        Layout2RadButton.Width = 0
+    End Sub
+
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+        Cursor.Current = Cursors.WaitCursor
+        _changeIntern = True
+
+        ThermikiterationRadButton.Visible = (Kalkulation.Regelstrecke.Getriebe IsNot Nothing) AndAlso (Kalkulation.Ergebnisse.Werte.ErwarteteGetriebetemperatur IsNot Nothing) AndAlso
+                                            (Main.gApp.Environment.Config.Expertenmodus)
+
+        If ThermikiterationRadButton.Visible Then
+            Width = 360
+        Else
+            Width = 234
+        End If
+        Me.SetDefaultIcon()
+        SetTranslations()
+        ReadData()
+        SetMinMaxValues()
+        _changeIntern = False
+    End Sub
+
+    Private Sub ThetaU_TechnischerWert_ValueChanged(sender As Object, e As TechnischerWertValueChangedEventArgs) Handles ThetaU_TechnischerWert.ValueChanged
+        Cursor.Current = Cursors.WaitCursor
+        If ThetaS_TechnischerWert.Checked Then
+            ThetaS_TechnischerWert.KalkWert = ThetaU_TechnischerWert.KalkWert
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' While checked, the start temperature is read-only and copied from the ambient value. Nothing
+    ''' happens while ThetaU's MassID is still 0.
+    ''' </summary>
+    Private Sub ThetaS_TechnischerWert_CheckedChanged(sender As Object, e As CheckChangeEventArgs) Handles ThetaS_TechnischerWert.CheckedChanged
+        If ThetaU_TechnischerWert.MassID <> 0 Then
+            ThetaS_TechnischerWert.ReadOnly = ThetaS_TechnischerWert.Checked
+            If ThetaS_TechnischerWert.Checked Then
+                ThetaS_TechnischerWert.KalkWert = ThetaU_TechnischerWert.KalkWert
+            End If
+        End If
+    End Sub
+
+    Private Sub ÜbernehmenButton_Click(sender As Object, e As EventArgs) Handles ÜbernehmenButton.Click
+        Cursor.Current = Cursors.WaitCursor
+        WriteData()
+    End Sub
+
+    ''' <summary>
+    ''' Repeats the calculation, at most 10 passes, feeding each expected gearbox temperature back
+    ''' in as the next assumed gearbox temperature, until the two agree.
+    ''' </summary>
+    Private Sub ThermikiterationRadButton_Click(sender As Object, e As EventArgs) Handles ThermikiterationRadButton.Click
+        Cursor.Current = Cursors.WaitCursor
+        Dim Thetag As Double
+        Thetag = ThetaGU_TechnischerWert.KalkWert
+
+        For i As Integer = 1 To 10
+            Dim testBedingung As New NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen
+            ' The first pass takes the dialog values; later passes reuse what the previous pass
+            ' wrote into Umgebung.
+            If i = 1 Then
+                testBedingung.TemperaturGetriebe = Thetag
+                testBedingung.Aufstellhöhe = H_TechnischerWert.KalkWert
+                testBedingung.GetriebeStarttemperatur = ThetaS_TechnischerWert.KalkWert
+                testBedingung.TemperaturUmgebung = ThetaU_TechnischerWert.KalkWert
+            Else
+                testBedingung.TemperaturGetriebe = Kalkulation.Ergebnisse.Werte.ErwarteteGetriebetemperatur.Wert
+                testBedingung.Aufstellhöhe = Kalkulation.Regelstrecke.Umgebung.Aufstellhöhe
+                testBedingung.GetriebeStarttemperatur = Kalkulation.Regelstrecke.Umgebung.GetriebeStarttemperatur
+                testBedingung.TemperaturUmgebung = Kalkulation.Regelstrecke.Umgebung.TemperaturUmgebung
+            End If
+            ' bad and the calculation's Umgebung are replaced on every pass, before and whether or
+            ' not the dialog is accepted.
+            bad = testBedingung
+            Kalkulation.Regelstrecke.Umgebung = testBedingung
+            Kalkulation.Regelstrecke.Getriebe.ReadUmgebungsDefinitionen(testBedingung)
+            Kalkulation.DoNewCalculation(False)
+
+            ' Both temperatures are offset from 273.15, so the check compares them as Celsius
+            ' magnitudes. For example, assumed 343.15 and expected 343.5 give 70 / 70.35 ≈ 0.9950,
+            ' which just passes.
+            Dim deltaWerteSoll As Double = 273.15 - Kalkulation.Ergebnisse.Werte.ErwarteteGetriebetemperatur.Wert
+            Dim deltaWerteIst As Double = Math.Abs((273.15 - Kalkulation.Regelstrecke.Umgebung.TemperaturGetriebe) / deltaWerteSoll)
+
+            ' Stops once assumed and expected agree within 0.5 %.
+            If deltaWerteIst > 0.995 AndAlso deltaWerteIst < 1.005 Then
+                Exit For
+            End If
+
+        Next
+        ' Shows the last assumed temperature, not the last expected result.
+        ThetaGU_TechnischerWert.KalkWert = bad.TemperaturGetriebe
+
+    End Sub
+
+    Private Sub SetMinMaxValues()
+        ThetaS_TechnischerWert.Maximum = ThetaSMaxNeu
+        ThetaS_TechnischerWert.Minimum = ThetaSMinNeu
+
+        H_TechnischerWert.Maximum = HMaxNeu
+        H_TechnischerWert.Minimum = HMinNeu
+
+        ThetaU_TechnischerWert.Maximum = ThetaUMaxNeu
+        ThetaU_TechnischerWert.Minimum = ThetaUMinNeu
+
+        ThetaGU_TechnischerWert.Maximum = ThetaGUMaxNeu
+        ThetaGU_TechnischerWert.Minimum = ThetaUMinNeu
+    End Sub
+
+    Private Sub SetTranslations()
+        Text = Main.gApp.Language.Text("norrovio_UmgebungsBedingungen")
+        ÜbernehmenButton.Text = Main.gApp.Language.Text("NORROVIO_Übernehmen")
+        AbbrechenButton.Text = Main.gApp.Language.Text("NORROVIO_Abbrechen")
+        ThermikiterationRadButton.Text = Main.gApp.Language.Text("Umgebungsbedingungen_Thermikiteration")
+    End Sub
+
+    ''' <summary>
+    ''' bad must be assigned before the form loads.
+    ''' </summary>
+    Private Sub ReadData()
+
+        If bad Is Nothing Then
+            Throw New InvalidOperationException("Es wurden keine Umgebungsbedingungen zugewiesen.")
+        End If
+        ThetaGU_TechnischerWert.KalkWert = bad.TemperaturGetriebe
+        ThetaU_TechnischerWert.KalkWert = bad.TemperaturUmgebung
+        ThetaS_TechnischerWert.KalkWert = bad.GetriebeStarttemperatur
+        ' Start temperature counts as "same as ambient" only on exact equality.
+        ThetaS_TechnischerWert.Checked = bad.TemperaturUmgebung.Equals(bad.GetriebeStarttemperatur)
+        H_TechnischerWert.KalkWert = bad.Aufstellhöhe
+
+    End Sub
+
+    Private Sub WriteData()
+        EndEdit()
+        ' A new instance is built, so the object first assigned to bad is not modified.
+        Dim testBedingung As New NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen
+        testBedingung.TemperaturGetriebe = ThetaGU_TechnischerWert.KalkWert
+        testBedingung.TemperaturUmgebung = ThetaU_TechnischerWert.KalkWert
+        testBedingung.GetriebeStarttemperatur = ThetaS_TechnischerWert.KalkWert
+        testBedingung.Aufstellhöhe = H_TechnischerWert.KalkWert
+        bad = testBedingung
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,13 @@
+Namespace Rechner.Mtr.Enums
+''' <summary>
+''' Shapes are 1 to 5, and AllgemeineTraegheit is fixed at 99.
+''' </summary>
+Public Enum Koerperform
+    HorizontalerZylinder = 1
+    VertikalerZylinder
+    Quader
+    Kugel
+    Kegelstumpf
+    AllgemeineTraegheit = 99
+End Enum
+End Namespace

@@ -1,0 +1,10 @@
+Namespace Regelstrecke
+''' <summary>
+''' Hinzugefügt is zero, so an unset token reads as added.
+''' </summary>
+Public Enum MotorGetriebeChangeToken
+    Hinzugefügt
+    Bearbeitet
+    Gelöscht
+End Enum
+End Namespace

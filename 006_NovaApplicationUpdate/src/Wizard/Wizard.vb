@@ -1,0 +1,90 @@
+Namespace Wizard
+    ''' <summary>
+    ''' Step numbers start at 1. Zero means no step has been shown yet.
+    ''' </summary>
+    Public Class Wizard
+        Implements IDisposable
+
+        Private mintStep As Integer
+        Private mSteps As WizardStepCollection
+
+        Public Sub New()
+            Me.mSteps = New WizardStepCollection
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Me.mSteps = Nothing
+            GC.SuppressFinalize(Me)
+        End Sub
+
+        ''' <summary>
+        ''' Zero, or an empty slot, raises NotSupportedException. A number above Count throws from
+        ''' the collection indexer.
+        ''' </summary>
+        Public Sub GoToStep(ByVal pintStep As Integer)
+            Cursor.Current = Cursors.WaitCursor
+            Dim aoblaStepLast As WizardStep = Me.CurrentStep
+            Me.mintStep = pintStep
+            Dim aoblaStepCurrent As WizardStep = Me.CurrentStep
+            If aoblaStepCurrent Is Nothing Then
+                Throw New NotSupportedException("Den Schritt mit der Nummer [" & mintStep & "] existiert nicht!")
+            Else
+                If aoblaStepLast IsNot Nothing Then
+                    aoblaStepLast.Deactivate()
+                    ' The next window takes the previous one's position, so the wizard seems to
+                    ' stay in place. The previous window is only hidden, so going back can show it
+                    ' again.
+                    aoblaStepCurrent.Location = aoblaStepLast.Location
+                End If
+                aoblaStepCurrent.Activate()
+            End If
+        End Sub
+
+        Public Sub GoNext()
+            Me.GoToStep(Me.mintStep + 1)
+        End Sub
+
+        Public Sub GoPrevious()
+            Me.GoToStep(Me.mintStep - 1)
+        End Sub
+
+        Public Sub GoLast()
+            ' Count is the last step because numbering starts at 1.
+            Me.GoToStep(Me.mSteps.Count)
+        End Sub
+
+        Public Sub GoFirst()
+            Me.GoToStep(1)
+        End Sub
+
+        Public ReadOnly Property CurrentStep() As WizardStep
+            Get
+                If Me.mintStep = 0 Then
+                    Return Nothing
+                Else
+                    ' Step number n is stored at list index n - 1.
+                    Return Me.mSteps(Me.mintStep - 1)
+                End If
+            End Get
+        End Property
+
+        Public ReadOnly Property CurrentStepIndex() As Integer
+            Get
+                Return Me.mintStep
+            End Get
+        End Property
+
+        Public ReadOnly Property Steps() As WizardStepCollection
+            Get
+                Return Me.mSteps
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Definiert den Typ einer Wechselmethode
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Delegate Sub GoDelegate()
+
+    End Class
+End Namespace

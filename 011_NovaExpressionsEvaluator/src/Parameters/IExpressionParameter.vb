@@ -1,0 +1,12 @@
+Namespace Parameters
+
+    Public Interface IExpressionParameter
+
+        ''' <summary>
+        ''' NCalc formula text the parameter evaluates to.
+        ''' </summary>
+        Property Expression() As String
+
+    End Interface
+
+End Namespace

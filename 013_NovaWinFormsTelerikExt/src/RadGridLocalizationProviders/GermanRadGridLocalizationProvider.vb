@@ -1,0 +1,283 @@
+Imports Telerik.WinControls.UI.Localization
+
+Namespace RadGridLocalizationProviders
+    ''' <summary>
+    ''' Replaces the grid's built-in texts with German ones. Every text the grid asks for goes
+    ''' through the single override below, so a key that has no Case here shows as an empty string.
+    ''' </summary>
+    Public Class GermanRadGridLocalizationProvider
+        Inherits RadGridLocalizationProvider
+
+        Public Overrides Function GetLocalizedString(ByVal id As String) As String
+            ' Keys are compared as whole strings, in order. If a key is listed twice, only the
+            ' first matching Case is used and the later one can never be reached. With VB's
+            ' default Option Compare Binary the match is case-sensitive, so a key must be spelled
+            ' exactly as the grid requests it. A Nothing id compares equal to an empty string
+            ' here, and no Case lists an empty key, so it ends in Case Else.
+            Select Case id
+                ' The first block holds validation messages. The grid shows them when a cell value
+                ' or expression is not accepted.
+                Case "PleaseSelectValidCellValue"
+                    Return "Bitte selektieren Sie einen gültigen Zellenwert "
+                Case "PleaseSetValidCellValue"
+                    Return "Bitte setzen Sie einen gültigen Zellenwert"
+                Case "PleaseSetValidCellValues"
+                    Return "Bitte setzen Sie gültige Zellenwerte"
+                Case "PleaseSetValidExpression"
+                    Return "Bitte geben Sie einen gültigen Ausdruck ein"
+
+                Case "ConditionalFormattingItem"
+                    Return "Element"
+
+                Case "InvalidParameters"
+                    Return "Ungültiger Parameter"
+                ' The plural "Functions" in this key is part of the literal id. It must stay as
+                ' written to match, even though its neighbours use the singular.
+                Case "FilterFunctionsBetween"
+                    Return "Zwischen"
+                Case "FilterFunctionContains"
+                    Return "Enthält"
+                Case "FilterFunctionDoesNotContain"
+                    Return "Enthält nicht"
+                Case "FilterFunctionEndsWith"
+                    Return "Endet mit"
+                Case "FilterFunctionEqualTo"
+                    Return "Ist gleich"
+                Case "FilterFunctionGreaterThan"
+                    Return "Größer als"
+                Case "FilterFunctionGreaterThanOrEqualTo"
+                    Return "Größer als oder gleich"
+                Case "FilterFunctionIsEmpty"
+                    Return "Ist leer"
+                Case "FilterFunctionIsNull"
+                    Return "Ist null"
+                Case "FilterFunctionLessThan"
+                    Return "Kleiner als"
+                Case "FilterFunctionLessThanOrEqualTo"
+                    Return "Kleiner als oder gleich"
+                Case "FilterFunctionNoFilter"
+                    Return "Kein Filter"
+                Case "FilterFunctionNotBetween"
+                    Return "Nicht zwischen"
+                Case "FilterFunctionNotEqualTo"
+                    Return "Ungleich"
+                Case "FilterFunctionNotIsEmpty"
+                    Return "Ist nicht leer"
+                Case "FilterFunctionNotIsNull"
+                    Return "Ist nicht null"
+                Case "FilterFunctionStartsWith"
+                    Return "Beginnt mit"
+                ' Same plural "Functions" spelling as FilterFunctionsBetween; keep it unchanged.
+                Case "FilterFunctionsCustom"
+                    Return "Benutzer definiert"
+
+                ' The FilterOperator keys form a separate set from the FilterFunction keys above,
+                ' even where the German text is identical. Editing a text in one set does not
+                ' change the other.
+                Case "FilterOperatorBetween"
+                    Return "Zwischen"
+                Case "FilterOperatorContains"
+                    Return "Enthält"
+                Case "FilterOperatorDoesNotContain"
+                    Return "Enthält nicht"
+                Case "FilterOperatorEndsWith"
+                    Return "Endet mit"
+                Case "FilterOperatorEqualTo"
+                    Return "Ist gleich"
+                Case "FilterOperatorGreaterThan"
+                    Return "Größer als"
+                Case "FilterOperatorGreaterThanOrEqualTo"
+                    Return "Größer als oder gleich"
+                Case "FilterOperatorIsEmpty"
+                    Return "IsEmpty"
+                Case "FilterOperatorIsNull"
+                    Return "IsNull"
+                Case "FilterOperatorLessThan"
+                    Return "Kleiner als"
+                Case "FilterOperatorLessThanOrEqualTo"
+                    Return "Kleiner als oder gleich"
+                Case "FilterOperatorNoFilter"
+                    Return "Kein Filter"
+                Case "FilterOperatorNotBetween"
+                    Return "Nicht zwischen"
+                Case "FilterOperatorNotEqualTo"
+                    Return "Ungleich"
+                Case "FilterOperatorNotIsEmpty"
+                    Return "Nicht leer"
+                Case "FilterOperatorNotIsNull"
+                    Return "Nicht Null"
+                Case "FilterOperatorStartsWith"
+                    Return "Beginnt mit"
+                Case "FilterOperatorIsLike"
+                    Return "Wie (Teilzeichen)"
+                Case "FilterOperatorNotIsLike"
+                    Return "nicht wie (Teilzeichen)"
+                Case "FilterOperatorIsContainedIn"
+                    Return "ContainedIn"
+                Case "FilterOperatorNotIsContainedIn"
+                    Return "NotContainedIn"
+                Case "FilterOperatorCustom"
+                    Return "Benutzerdefiniert"
+
+                Case "CustomFilterMenuItem"
+                    Return "Benutzerdefiniert"
+                Case "CustomFilterDialogCaption"
+                    ' The {0} is a composite-format placeholder that is filled in with a value.
+                    ' Keep it in the translation or that value disappears from the caption.
+                    Return "Tabellenfilter Dialog [{0}]"
+                Case "CustomFilterDialogLabel"
+                    Return "Sätze anzeigen mit folgenden Bedingungen:"
+                Case "CustomFilterDialogRbAnd"
+                    Return "Und"
+                Case "CustomFilterDialogRbOr"
+                    Return "Oder"
+                Case "CustomFilterDialogBtnOk"
+                    Return "OK"
+                Case "CustomFilterDialogBtnCancel"
+                    Return "Abbrechen"
+                Case "CustomFilterDialogCheckBoxNot"
+                    Return "Nicht"
+                Case "CustomFilterDialogTrue"
+                    Return "Wahr"
+                Case "CustomFilterDialogFalse"
+                    Return "Falsch"
+                Case "FilterMenuAvailableFilters"
+                    Return "Verfügbare Filter"
+                Case "FilterMenuSearchBoxText"
+                    Return "Suchen..."
+                Case "FilterMenuClearFilters"
+                    Return "Filter löschen"
+                Case "FilterMenuButtonOK"
+                    Return "OK"
+                Case "FilterMenuButtonCancel"
+                    Return "Abbrechen"
+                Case "FilterMenuSelectionAll"
+                    Return "Alle"
+                Case "FilterMenuSelectionAllSearched"
+                    Return "Alle Suchergebnisse"
+                Case "FilterMenuSelectionNull"
+                    Return "Null"
+                Case "FilterMenuSelectionNotNull"
+                    Return "Not Null"
+
+                ' This key is a literal English phrase, including the trailing colon. Changing its
+                ' spelling, spacing or punctuation stops it from matching.
+                Case "Filter by specific dates:"
+                    Return "Filter auf spezielles Datum:"
+                Case "FilterFunctionToday"
+                    Return "Heute"
+                Case "FilterFunctionYesterday"
+                    Return "Gestern"
+                Case "FilterFunctionDuringLast7days"
+                    Return "Die letzten 7 Tage"
+                Case "FilterLogicalOperatorAnd"
+                    Return "AND"
+                Case "FilterLogicalOperatorOr"
+                    Return "OR"
+                Case "FilterCompositeNotOperator"
+                    Return "NOT"
+
+                Case "DeleteRowMenuItem"
+                    Return "Delete Row"
+                Case "SortAscendingMenuItem"
+                    Return "Aufsteigend sortieren"
+                Case "SortDescendingMenuItem"
+                    Return "Absteigend sortieren"
+                Case "ClearSortingMenuItem"
+                    Return "Sortierung löschen"
+                Case "GroupByThisColumnMenuItem"
+                    Return "Gruppiert nach dieser Spalte"
+                Case "UngroupThisColumn"
+                    Return "Gruppierung für diese Spalte aufheben"
+                Case "HideMenuItem"
+                    Return "Versteckte Spalte"
+                Case "HideGroupMenuItem"
+                    Return "Versteckte Gruppe"
+                Case "PasteMenuItem"
+                    Return "Einfügen"
+                Case "EditMenuItem"
+                    Return "Ändern"
+                Case "ClearValueMenuItem"
+                    Return "Werte löschen"
+                Case "CopyMenuItem"
+                    Return "Kopieren"
+                Case "CutMenuItem"
+                    Return "Ausschneiden"
+                Case "AddNewRowString"
+                    Return "Hier klicken, um eine neuen Zeile einzufügen."
+                ' This "von" is independent of the paging panel's "von" below. Both must be
+                ' changed if the wording should stay consistent.
+                Case "SearchRowResultsOfLabel"
+                    Return "von"
+
+                Case "ConditionalFormattingSortAlphabetically"
+                    Return "Spalte alphabetisch sortieren"
+                Case "ConditionalFormattingLblName"
+                    Return "Regel Name"
+                Case "ConditionalFormattingLblType"
+                    Return "Zellenwert"
+                Case "ConditionalFormattingLblValue1"
+                    Return "Wert 1"
+                Case "ConditionalFormattingLblValue2"
+                    Return "Wert 2"
+                Case "ConditionalFormattingGrpConditions"
+                    Return "Regel"
+                Case "ConditionalFormattingGrpProperties"
+                    Return "Regel Eigenschaften"
+                Case "ConditionalFormattingBtnAdd"
+                    Return "Neue Regel hinzufügen"
+                Case "ConditionalFormattingBtnRemove"
+                    Return "Entfernen"
+                Case "ConditionalFormattingBtnOK"
+                    Return "OK"
+                Case "ConditionalFormattingBtnCancel"
+                    Return "Abbrechen"
+                Case "ConditionalFormattingBtnApply"
+                    Return "Zuordnen"
+                ' As above, the key is the exact phrase with its colon and must not be reworded.
+                Case "Rule applies on:"
+                    Return "Regel zuordnen nach"
+                Case "Condition"
+                    Return "Bedingung"
+                Case "Expression"
+                    Return "Ausdruck"
+                Case "ConditionalFormattingLblFormat"
+                    Return "Format"
+                Case "ConditionalFormattingTextBoxExpression"
+                    Return "Ausdruck"
+                Case "ConditionalFormattingPropertyGridTextAlignment"
+                    Return "Textausrichtung"
+
+                Case "GroupingPanelDefaultMessage"
+                    Return "Ziehen Sie eine Spalte hierher, um nach ihr zu gruppieren."
+                Case "GroupingPanelHeader"
+                    Return "Gruppiert nach:"
+
+                Case "PagingPanelPagesLabel"
+                    Return "Seite"
+                Case "PagingPanelOfPagesLabel"
+                    Return "von"
+                Case "NoDataText"
+                    Return "Keine Daten zum Anzeigen"
+
+                ' The expression editor texts are separate from the conditional formatting
+                ' "Ausdruck" keys above, although they share the same word.
+                Case "ExpressionMenuItem"
+                    Return "Ausdruck"
+                Case "ExpressionFormFunctionsText"
+                    Return "Text"
+                Case "ExpressionFormOKButton"
+                    Return "OK"
+                Case "ExpressionFormCancelButton"
+                    Return "Abbrechen"
+
+                ' Returns an empty string rather than calling MyBase.GetLocalizedString. Any key
+                ' not listed therefore appears blank instead of falling back to the built-in
+                ' English text. Supporting a new grid text means adding a Case above.
+                Case Else
+                    Return String.Empty
+            End Select
+        End Function
+
+    End Class
+End Namespace

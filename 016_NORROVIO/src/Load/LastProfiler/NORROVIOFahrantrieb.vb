@@ -1,0 +1,179 @@
+Option Strict Off
+
+Imports NORROVIO.Load.Zeitverlauf
+Imports NORROVIO.DriveControl.Regelstrecke
+Imports NORROVIO.DriveControl.Regelstrecke.Last
+Imports NORROVIO.DriveControl.Regelstrecke.Meldungen
+Imports NORROVIO.DriveControl.Regelstrecke.LastAmpel
+Imports NORROVIO.DriveControl.Common.Mathe
+Imports NORROVIO.DriveControl.Fahrantrieb
+Imports NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps
+Imports NORROVIO.DriveControl.Parameter.PP095
+Imports NORROVIO.DriveControl.Parameter.PP007
+Imports NORROVIO.Load.Zeitverlauf.MapDataStruktur
+Imports NORROVIO.Load.Zeitverlauf.NORROVIOLastTypen
+Imports NORROVIO.DriveControl.Parameter.Appsettings
+Imports NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen
+
+Namespace Load.LastProfiler
+''' <summary>
+''' Load model for a travel drive. It gives the drive calculation the attack point, speed limits,
+''' position range and validation messages through the BasicAppLast overrides.
+''' </summary>
+Public Class NORROVIOFahrantrieb
+    Inherits NORROVIO.DriveControl.Regelstrecke.Last.BasicAppLast
+
+#Region "Fields"
+    Private Shared ReadOnly logger As NLog.Logger = NLog.LogManager.GetCurrentClassLogger()
+
+    Private m_Grenzwerte As Grenzwerte
+    Private m_Fahrwerte As Fahrwerte
+    Private m_Antriebsdaten As Antriebsdaten
+    Private m_Startwerte As Startwerte
+    Private m_Hilfswert As Double
+    Private m_RadKalkulation As NORROVIO.DriveControl.Fahrantrieb.RadKalkulation
+    Private m_IsBerechnet As Boolean
+#End Region
+
+#Region "Properties"
+    ''' <summary>
+    ''' Reads as 0 for every instance. The setter keeps nothing, so a value written here is not read
+    ''' back.
+    ''' </summary>
+    Public Overrides Property Angriffspunkt As Double
+        Get
+            Return 0
+        End Get
+        Set(value As Double)
+
+        End Set
+
+    End Property
+
+    ''' <summary>
+    ''' Always returns Nothing, whatever was assigned, so callers must handle the absent value. The
+    ''' m_RadKalkulation field is not returned through this property.
+    ''' </summary>
+    Public Property RadKalkulation As NORROVIO.DriveControl.Fahrantrieb.RadKalkulation
+        Get
+            Return Nothing
+        End Get
+        Set(value As NORROVIO.DriveControl.Fahrantrieb.RadKalkulation)
+
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Always reads True. An assignment does not change what is read.
+    ''' </summary>
+    Public Property FensaniaRadVerwenden As Boolean
+        Get
+            Return True
+        End Get
+        Set(value As Boolean)
+
+        End Set
+    End Property
+
+#Region "Sonstig"
+    ''' <summary>
+    ''' With no Return statement a Visual Basic function yields the Double default, so this returns
+    ''' 0.0.
+    ''' </summary>
+    Public Overloads Overrides Function Abs_n_max() As Double
+
+    End Function
+
+    ''' <summary>
+    ''' Returns 0.0 for the same reason as Abs_n_max.
+    ''' </summary>
+    Public Overloads Overrides Function Abs_nv_MU0_max() As Double
+
+    End Function
+#End Region
+#End Region
+
+#Region "Functions"
+
+    Private Function HilfswertBerechnen(wert As Double) As Double
+
+    End Function
+
+    Private Function WertPruefen(wert As Double) As Double
+
+    End Function
+
+    Private Sub VerlaufBerechnen(wert1 As Double, wert2 As Double, wert3 As Double, wert4 As Double, wert5 As Double)
+
+    End Sub
+
+    Private Sub VerlaufAnpassen(wert1 As Double, wert2 As Double, wert3 As Double, wert4 As Double, wert5 As Double)
+
+    End Sub
+
+    ''' <summary>
+    ''' Without a Return this yields Nothing, so callers must check the result before reading
+    ''' positions from it.
+    ''' </summary>
+    Public Overrides Function CalculatePositionInfos(intLastSeite As eLastDynamikSeiten) As LastPositionChecking
+
+    End Function
+#End Region
+
+#Region "Definition Solver"
+    ''' <summary>
+    ''' An iterator with no Yield produces an empty sequence rather than Nothing, so enumerating it
+    ''' is allowed and gives no messages.
+    ''' </summary>
+    Protected Overrides Iterator Function InnerMeldungenErmitteln() As IEnumerable(Of Meldung)
+
+    End Function
+#End Region
+
+#Region "Structures"
+    Private Structure Fahrwerte
+        Public Wert1 As Double
+        Public Wert2 As Double
+        Public Wert3 As Double
+        Public Wert4 As Double
+        Public Wert5 As Double
+        Public Wert6 As Double
+    End Structure
+
+    Private Structure Antriebsdaten
+        Public Wert1 As Double
+        Public Anzahl1 As Integer
+        Public Wert2 As Double
+        Public Wert3 As Double
+        Public Anzahl2 As Integer
+        Public Wert4 As Double
+        Public Wert5 As Double
+        Public Wert6 As Double
+        Public Wert7 As Double
+        Public Wert8 As Double
+        Public Wert9 As Double
+        Public Wert10 As Double
+        Public Typ As NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.FahrantriebTyp
+        Public Wert11 As Double
+    End Structure
+
+    Private Structure Startwerte
+        Public Wert As Double
+    End Structure
+
+    Private Structure Grenzwerte
+        Public Wert1 As Double
+        Public Wert2 As Double
+        Public Wert3 As Double
+        Public Wert4 As Double
+        ''' <summary>
+        ''' A Boolean field defaults to False, so a Grenzwerte that is never filled in counts as not
+        ''' valid.
+        ''' </summary>
+        Public IsGueltig As Boolean
+    End Structure
+#End Region
+
+End Class
+
+End Namespace

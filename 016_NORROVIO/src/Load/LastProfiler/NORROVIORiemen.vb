@@ -1,0 +1,160 @@
+Option Strict Off
+
+Imports NORROVIO.Load.Zeitverlauf
+Imports NORROVIO.DriveControl.Regelstrecke
+Imports NORROVIO.DriveControl.Regelstrecke.Last
+Imports NORROVIO.DriveControl.Regelstrecke.Meldungen
+Imports NORROVIO.DriveControl.Regelstrecke.LastAmpel
+Imports NORROVIO.DriveControl.Common.Mathe
+Imports NORROVIO.DriveControl.DatenTypen
+Imports NORROVIO.DriveControl.Parameter.PP095
+Imports NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps
+
+Namespace Load.LastProfiler
+''' <summary>
+''' Load model for a belt drive. It gives the attack point, speed limits, position range and
+''' messages to the drive calculation through BasicAppLast.
+''' </summary>
+Public Class NORROVIORiemen
+    Inherits NORROVIO.DriveControl.Regelstrecke.Last.BasicAppLast
+
+#Region "Fields"
+    Private Shared ReadOnly logger As NLog.Logger = NLog.LogManager.GetCurrentClassLogger()
+    Private m_Hilfswert As Double
+    Private m_Riementyp As NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Riementyp
+    Private m_Wert1 As Double
+    Private m_Wert2 As Double
+    Private m_Wert3 As Double
+    Private m_Wert4 As Double
+    Private m_Wert5 As Double
+    Private m_Wert6 As Double
+    Private m_Wert7 As Double
+    Private m_Wert8 As Double
+    Private m_Wert9 As Double
+    Private m_Wert10 As Double
+    Private m_Wert11 As Double
+    Private m_Wert12 As Double
+    Private m_IsBerechnet As Boolean
+    Private m_Wert13 As Double
+    Private m_Wert14 As Double
+
+#End Region
+
+#Region "Properties"
+
+    ''' <summary>
+    ''' Reads as 0 for every instance, and assigned values are discarded.
+    ''' </summary>
+    Public Overrides Property Angriffspunkt As Double
+        Get
+            Return 0
+        End Get
+        Set(value As Double)
+
+        End Set
+
+    End Property
+
+    ''' <summary>
+    ''' Reads as 0 regardless of what is assigned.
+    ''' </summary>
+    Public Property mTW_Tp As Double
+        Get
+            Return 0
+        End Get
+        Set(value As Double)
+
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Reads as 0 regardless of what is assigned.
+    ''' </summary>
+    Public Property mTW_JL As Double
+        Get
+            Return 0
+        End Get
+        Set(value As Double)
+
+        End Set
+    End Property
+
+#Region "Sonstig"
+    ''' <summary>
+    ''' No Return statement, so the Double default 0.0 is returned.
+    ''' </summary>
+    Public Overloads Overrides Function Abs_n_max() As Double
+
+    End Function
+    ''' <summary>
+    ''' Returns 0.0 for the same reason as Abs_n_max.
+    ''' </summary>
+    Public Overloads Overrides Function Abs_nv_MU0_max() As Double
+
+    End Function
+
+#End Region
+
+#End Region
+
+#Region "Functions"
+    Private Function WertBerechnen(wert1 As Double, wert2 As Double, wert3 As Double, wert4 As Double, wert5 As Double, wert6 As Double, wert7 As Double, wert8 As Double) As Double
+
+    End Function
+
+    Private Function HilfswertBerechnen(wert1 As Double, wert2 As Double) As Double
+
+    End Function
+
+    Private Function WertMitRichtungBerechnen(wert1 As Double, wert2 As Double, wert3 As Double, wert4 As Double, wert5 As Double, wert6 As Double, wert7 As Double, wert8 As Double, wert9 As Double, wert10 As Double, richtung As eMotorDrehRichtung, wert11 As Double) As Double
+
+    End Function
+
+    Private Function WertepaarBerechnen(wert1 As Double, wert2 As Double, wert3 As Double, wert4 As Double, wert5 As Double, wert6 As Double, wert7 As Double, wert8 As Double, wert9 As Double, wert10 As Double, richtung As eMotorDrehRichtung, wert11 As Double) As Wertepaar
+
+    End Function
+
+    Private Function TeilergebnisBerechnen(wert1 As Double, wert2 As Double, wert3 As Double, wert4 As Double, wert5 As Double, wert6 As Double) As Teilergebnis
+
+    End Function
+
+    ''' <summary>
+    ''' Returns Nothing, so callers must check before reading positions.
+    ''' </summary>
+    Public Overrides Function CalculatePositionInfos(intLastSeite As eLastDynamikSeiten) As LastPositionChecking
+
+    End Function
+
+#End Region
+
+#Region "Definition Solver"
+    ''' <summary>
+    ''' Iterator without Yield: it produces an empty message sequence, not Nothing.
+    ''' </summary>
+    Protected Overrides Iterator Function InnerMeldungenErmitteln() As IEnumerable(Of Meldung)
+
+    End Function
+#End Region
+
+#Region "Structures"
+    Private Structure Teilergebnis
+        Public Wert1 As Double
+        Public Wert2 As Double
+        ''' <summary>
+        ''' A Boolean defaults to False, so an unset Teilergebnis counts as not valid.
+        ''' </summary>
+        Public IsGueltig As Boolean
+    End Structure
+
+    ''' <summary>
+    ''' Both values come from one call, so they share the same inputs and rotation direction.
+    ''' </summary>
+    Private Structure Wertepaar
+        Public Wert1 As Double
+        Public Wert2 As Double
+    End Structure
+#End Region
+
+End Class
+
+End Namespace

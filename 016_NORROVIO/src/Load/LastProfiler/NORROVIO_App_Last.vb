@@ -1,0 +1,837 @@
+Option Explicit On
+Option Strict On
+
+Imports NORROVIO.DriveControl.Regelstrecke.Meldungen
+Imports NORROVIO.DriveControl.Regelstrecke.Last
+Imports NORROVIO.DriveControl.Regelstrecke.Automat
+Imports NORROVIO.DriveControl.Regelstrecke.Last.LastDaten
+Imports NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen
+Imports NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps
+Imports NORROVIO.DriveControl.Regelstrecke.RegelKopplung
+Imports NORROVIO.DriveControl.Ritzelzahnstange
+
+
+Namespace Load.LastProfiler
+#Region "Zahnstange"
+    ''' <summary>
+    ''' Rack-and-pinion load model. Fields declared with Dim are private exactly like those declared
+    ''' Private; the mixed keywords make no difference in access.
+    ''' </summary>
+    Public Class NORROVIORitzelZahnstange
+        Inherits BasicAppLast
+
+#Region "Member"
+        Dim m_Wert1 As Double
+        Private m_Wert2 As Double
+        Dim m_Wert3 As Double
+        Private m_Wert4 As Double
+        Private m_Wert5 As Double
+        Dim m_Wert6 As Double
+        Private m_Wert7 As Double
+        Private m_Wert8 As Double
+        Private m_Wert9 As Double
+        Dim m_Wert10 As Double
+        Dim m_RitzelKalkulation As RitzelKalkulation
+        Dim m_FensaniaRitzel As Boolean
+        Private m_Wert11 As Double
+        Private m_Wert12 As Double
+        Private m_Wert13 As Double
+#End Region
+
+        ''' <summary>
+        ''' Runs once per application domain, before the first instance or shared member is used. If
+        ''' the call throws, the type cannot be used and every access raises
+        ''' TypeInitializationException.
+        ''' </summary>
+        Shared Sub New()
+            NORROVIO.Load.Networking.LogicalServer.SendSeparatedWrapper()
+        End Sub
+
+#Region "Properties"
+        ''' <summary>
+        ''' Reads always return 0. An assigned value is not stored, so set followed by get does not
+        ''' round-trip.
+        ''' </summary>
+        Public Overrides Property Angriffspunkt As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Always reads 0, and the setter discards its value. mTW_d and mTW_Fp below behave the
+        ''' same way.
+        ''' </summary>
+        Public Property mTW_m As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        Public Property mTW_d As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        Public Property mTW_Fp As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Always returns Nothing, whatever was assigned. Callers must check for Nothing before
+        ''' using the calculation.
+        ''' </summary>
+        Public Property RitzelKalkulation As RitzelKalkulation
+            Get
+                Return Nothing
+            End Get
+            Set(value As RitzelKalkulation)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Always reads True. Assigning False has no effect on later reads.
+        ''' </summary>
+        Public Property FensaniaRitzelVerwenden As Boolean
+            Get
+                Return True
+            End Get
+            Set(value As Boolean)
+            End Set
+        End Property
+#End Region
+
+#Region "Methoden"
+
+
+        Public Overrides Function Abs_n_max() As Double
+
+        End Function
+
+        Public Overrides Function Abs_nv_MU0_max() As Double
+
+        End Function
+
+        ''' <summary>
+        ''' The body has no Return, so the call yields Nothing, not an empty array. Callers must
+        ''' check for Nothing before taking Length or iterating.
+        ''' </summary>
+        Public Overrides Function ZeitPunkteData() As AppLast.ZeitPunktDataStructure()
+
+        End Function
+
+#Region "Hilfsfunktionen"
+        ''' <summary>
+        ''' A private value type whose copies are independent. It shares its name with the
+        ''' structures in the other two classes, but all three are distinct types and are not
+        ''' interchangeable.
+        ''' </summary>
+        Private Structure MomentWerte
+            Public MomentA As Double
+            Public MomentB As Double
+        End Structure
+        ''' <summary>
+        ''' All eleven Double arguments and drehRichtung are ByVal. Nothing done here reaches the
+        ''' caller's variables; only the returned MomentWerte carries results.
+        ''' </summary>
+        Private Function BerechneMomente(ByVal drehRichtung As eMotorDrehRichtung,
+                                             ByVal wert1 As Double,
+                                             ByVal wert2 As Double,
+                                             ByVal wert3 As Double,
+                                             ByVal wert4 As Double,
+                                             ByVal wert5 As Double,
+                                             ByVal wert6 As Double,
+                                             ByVal wert7 As Double,
+                                             ByVal wert8 As Double,
+                                             ByVal wert9 As Double,
+                                             ByVal wert10 As Double,
+                                             ByVal wert11 As Double) As MomentWerte
+
+        End Function
+
+
+#End Region
+        ''' <summary>
+        ''' Three fields, unlike the two-field KinematikWerte of NORROVIOSpindel. A default instance
+        ''' holds 0 in each field.
+        ''' </summary>
+        Private Structure KinematikWerte
+            Public Weg As Double
+            Public Geschwindigkeit As Double
+            Public Beschleunigung As Double
+        End Structure
+        ''' <summary>
+        ''' wert2 and wert3 carry no modifier and are therefore ByVal, like wert1.
+        ''' </summary>
+        Private Function BerechneKinematik(ByVal wert1 As Double, wert2 As Double, wert3 As Double) As KinematikWerte
+
+        End Function
+        ''' <summary>
+        ''' The body has no Return, so the call yields Nothing for every load side. Callers must
+        ''' check before dereferencing.
+        ''' </summary>
+        Public Overrides Function CalculatePositionInfos(
+                                                        ByVal intLastSeite As eLastDynamikSeiten) _
+                As LastPositionChecking
+
+        End Function
+
+#End Region
+
+    End Class 'NORROVIORitzelZahnstange Ende
+
+#End Region
+
+
+#Region "Schubkurbel"
+    ''' <summary>
+    ''' Slider-crank load model. Fields declared with Dim are private, the same as those declared
+    ''' Private.
+    ''' </summary>
+    Public Class NORROVIOSchubkurbel
+        Inherits BasicAppLast
+        ''' <summary>
+        ''' Shared ReadOnly, so it can be assigned only in the shared constructor. All instances use
+        ''' the one logger, which GetCurrentClassLogger names after this class.
+        ''' </summary>
+        Shared ReadOnly m_Logger As NLog.Logger
+
+#Region "Member"
+        Dim m_Wert1 As Double
+        Dim m_Wert2 As Double
+        Dim m_Wert3 As Double
+        Dim m_Wert4 As Double
+        Dim m_Wert5 As Double
+        Dim m_Wert6 As Double
+        Dim m_Wert7 As Double
+        Dim m_Wert8 As Double
+        Dim m_Wert9 As Double
+        Dim m_Wert10 As Double
+        Dim m_Wert11 As Double
+        Dim m_Wert12 As Double
+        Dim m_Wert13 As Double
+        Dim m_Wert14 As Double
+        Private m_Wert15 As Double
+        Dim m_Wert16 As Double
+        Private m_BewegungsTyp As BewegungsTyp
+        Dim m_Position As SchubkurbelPosition
+        Dim m_Wert17 As Double
+        Dim m_Wert18 As Double
+        Dim m_Wert19 As Double
+        Dim m_Wert20 As Double
+        Dim m_Wert21 As Double
+        Dim m_Wert22 As Double
+        Private m_Wert23 As Double
+        Dim m_Wert24 As Double
+        Dim m_Wert25 As Double
+        Dim m_Wert26 As Double
+        ''' <summary>
+        ''' Starts as False until assigned.
+        ''' </summary>
+        Private m_IstBerechnet As Boolean
+#End Region
+
+        ''' <summary>
+        ''' Runs once per application domain, before first use of the type, in the order written. If
+        ''' either of the first two calls throws, m_Logger is never assigned and every later access
+        ''' to the class raises TypeInitializationException.
+        ''' </summary>
+        Shared Sub New()
+            NORROVIO.Load.Networking.LogicalServer.SendSeparatedWrapper()
+            NORROVIO.Networking.MixedGateway.UpdateActiveDefinition()
+            m_Logger = NLog.LogManager.GetCurrentClassLogger()
+        End Sub
+
+#Region "Properties"
+        ''' <summary>
+        ''' Always True, whatever the member values. No configuration makes this status report a
+        ''' fault.
+        ''' </summary>
+        Public Overrides ReadOnly Property AppStatusOK As Boolean
+            Get
+                Return True
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Always True, whatever the member values.
+        ''' </summary>
+        Public Overrides ReadOnly Property AppStatusForFall4CheckOK As Boolean
+            Get
+                Return True
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Beschreibt den Verstellbereich des Pendels
+        ''' </summary>
+        Public ReadOnly Property AlphaS As Double
+
+        ''' <summary>
+        ''' Länge des Pendels in [m]
+        ''' </summary>
+        Public ReadOnly Property Sl As Double
+
+        ''' <summary>
+        ''' ReadOnly auto-property, assignable only in an instance constructor of this class and
+        ''' reading 0 until assigned. The same rule holds for PosMax, AlphaS and Sl.
+        ''' </summary>
+        Public ReadOnly Property PosMin As Double
+
+        Public ReadOnly Property PosMax As Double
+
+        ''' <summary>
+        ''' Antriebspunkt der Schwinge mittels Ritzel
+        ''' </summary>
+        Public Overrides Property Angriffspunkt As Double
+            Get
+                ' Always reads 0, and the setter discards its value.
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Always reads 0, and the setter discards its value.
+        ''' </summary>
+        Public Property mTW_m As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' permanent wirkende Last aus Masse und Reibung auf die Führung
+        ''' </summary>
+        Public Property mTW_Fs As Double
+            Get
+                ' Always reads 0, and the setter discards its value.
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Always True, whatever the member values.
+        ''' </summary>
+        Public ReadOnly Property MechanikStatusOK As Boolean
+            Get
+                Return True
+            End Get
+        End Property
+
+#End Region
+
+#Region "Methoden"
+
+        Public Overrides Function Abs_n_max() As Double
+
+        End Function
+
+        Public Overrides Function Abs_nv_MU0_max() As Double
+
+        End Function
+
+        ''' <summary>
+        ''' The body has no Return, so the call yields Nothing rather than an empty array.
+        ''' </summary>
+        Public Overrides Function ZeitPunkteData() As AppLast.ZeitPunktDataStructure()
+
+        End Function
+
+#Region "Hilfsfunktionen"
+        Private Function BerechneWinkel(ByVal wert1 As Double,
+                                                  ByVal wert2 As Double,
+                                                  ByVal wert3 As Double,
+                                                  ByVal wert4 As Double,
+                                                  ByVal wert5 As Double,
+                                                  ByVal wert6 As Double,
+                                                  ByVal wert7 As Double) As Double
+
+        End Function
+        Private Structure MomentWerte
+            Public MomentAntrieb As Double
+            Public MomentLast As Double
+        End Structure
+
+        ''' <summary>
+        ''' wert4 has no modifier and so is ByVal like the rest. drehRichtung sits between wert7 and
+        ''' wert8, so positional calls must keep that place.
+        ''' </summary>
+        Private Function BerechneMoment(ByVal wert1 As Double, ByVal wert2 As Double, ByVal wert3 As Double, wert4 As Double, ByVal wert5 As Double, ByVal wert6 As Double, ByVal wert7 As Double, ByVal drehRichtung As eMotorDrehRichtung, ByVal wert8 As Double) As Double
+
+        End Function
+
+        ''' <summary>
+        ''' drehRichtung comes after wert10 and before wert11. Every argument is ByVal, so only the
+        ''' returned MomentWerte carries results.
+        ''' </summary>
+        Private Function BerechneMomentWerte(ByVal wert1 As Double,
+                                             ByVal wert2 As Double,
+                                             ByVal wert3 As Double,
+                                             ByVal wert4 As Double,
+                                             ByVal wert5 As Double,
+                                             ByVal wert6 As Double,
+                                             ByVal wert7 As Double,
+                                             ByVal wert8 As Double,
+                                             ByVal wert9 As Double,
+                                             ByVal wert10 As Double,
+                                             ByVal drehRichtung As eMotorDrehRichtung,
+                                             ByVal wert11 As Double) As MomentWerte
+
+        End Function
+
+        ''' <summary>
+        ''' A default LageWerte has Gueltig = False, Winkel = 0 and Weg = 0. A result counts as
+        ''' valid only where code sets Gueltig to True.
+        ''' </summary>
+        Private Structure LageWerte
+            Public Winkel As Double
+            Public Weg As Double
+            Public Gueltig As Boolean
+        End Structure
+        Private Function BerechneLage(ByVal wert1 As Double,
+                                             ByVal wert2 As Double,
+                                             ByVal wert3 As Double,
+                                             ByVal wert4 As Double,
+                                             ByVal wert5 As Double,
+                                             ByVal wert6 As Double) As LageWerte
+
+        End Function
+
+        ''' <summary>
+        ''' ergebnis is ByRef, so the method can write a second result into the caller's variable
+        ''' beside the return value.
+        ''' </summary>
+        Private Function BerechneGeschwindigkeit(ByVal wert1 As Double,
+                                                 ByVal wert2 As Double,
+                                                 ByVal wert3 As Double,
+                                                 ByVal wert4 As Double,
+                                                 ByVal wert5 As Double,
+                                                 ByRef ergebnis As Double) As Double
+
+        End Function
+
+        Private Function BerechneWeg(ByVal wert1 As Double,
+                                                 ByVal wert2 As Double,
+                                                 ByVal wert3 As Double,
+                                                 ByVal wert4 As Double) As Double
+
+        End Function
+
+        ''' <summary>
+        ''' ergebnis is ByRef, so the method can write a second result into the caller's variable
+        ''' beside the return value.
+        ''' </summary>
+        Private Function BerechneBeschleunigung(ByVal wert1 As Double,
+                                                  ByVal wert2 As Double,
+                                                  ByVal wert3 As Double,
+                                                  ByVal wert4 As Double,
+                                                  ByVal wert5 As Double,
+                                                  ByVal wert6 As Double,
+                                                  ByRef ergebnis As Double) As Double
+
+        End Function
+
+        ''' <summary>
+        ''' Rückdrehwinkel nach Sy-neu-Gleichung
+        ''' </summary>
+        ''' <param name="S_L">L</param>
+        ''' <param name="K_L">Schwingenlänge</param>
+        ''' <param name="omega">Pendelbewegung in M</param>
+        ''' <param name="alpha_b">bezogener Winkel</param>
+        ''' <param name="RL">bezogener Winkel A-C über A-B</param>
+        ''' <param name="psi">Winkel der Pendelbewegung in Punkt B</param>
+        ''' <param name="phi">Winkel der Pendelbewegung in Punkt A</param>
+        ''' <param name="psi_p">Drehwinkel auf den Antriebszahnradkranz</param>
+        Public Function Get_RuckRot(ByVal S_L As Double,
+                           ByVal K_L As Double,
+                           ByVal omega As Double,
+                           ByVal alpha_b As Double,
+                           ByVal RL As Double,
+                           ByVal psi As Double,
+                           ByVal phi As Double,
+                           ByVal psi_p As Double) As Double
+            ' Returns 0 for every input; none of the eight arguments is read.
+            Return 0
+
+        End Function
+
+        ''' <summary>
+        ''' ergebnis is ByRef, so the method can write a second result into the caller's variable
+        ''' beside the return value.
+        ''' </summary>
+        Private Function BerechneWinkelgeschwindigkeit(ByVal wert1 As Double, ByVal wert2 As Double, ByVal wert3 As Double, ByVal wert4 As Double, ByRef ergebnis As Double) As Double
+
+        End Function
+
+        ''' <summary>
+        ''' wert4 has no modifier and is ByVal. ergebnis1 and ergebnis2 are ByRef and can carry two
+        ''' results back besides the return value.
+        ''' </summary>
+        Private Function BerechneWinkelbeschleunigung(ByVal wert1 As Double, ByVal wert2 As Double, ByVal wert3 As Double, wert4 As Double, ByRef ergebnis1 As Double, ByRef ergebnis2 As Double) As Double
+
+        End Function
+
+        ''' <summary>
+        ''' öffentliche Verwendung!
+        ''' </summary>
+        Public Function Get_aLinear(ByVal S_L As Double,
+                           ByVal K_L As Double,
+                           ByVal alpha_b As Double,
+                           ByVal omega As Double,
+                           ByVal phi As Double,
+                           ByRef psi As Double,
+                           ByVal psi_p As Double,
+                           ByRef psi_pp As Double) As Double
+            ' Returns 0 for every input. psi and psi_pp are ByRef but never written here, so the
+            ' caller's variables keep the values they held.
+            Return 0
+
+        End Function
+
+        ''' <summary>
+        ''' SZ - Beschleunigung nach Sameinsatz
+        ''' </summary>
+        ''' <param name="S_L">L</param>
+        ''' <param name="K_L">Schwingenlänge</param>
+        ''' <param name="alpha_b">Verhältnis der Ritzelgeometrie</param>
+        ''' <param name="omega">Geschwindigkeit des Schwingenrades</param>
+        ''' <param name="Rr">Beschleunigung des Schwingenrades</param>
+        ''' <param name="phi">Geschwindigkeit der Schwinge</param>
+        ''' <param name="psi">Winkel der Pendelbewegung in Punkt B</param>
+        ''' <param name="psi_p">Beschleunigung des Pendels</param>
+        ''' <param name="psi_pp">Beschleunigung der Schwinge</param>
+        Public Function Get_rLinear(ByVal S_L As Double,
+                           ByVal K_L As Double,
+                           ByVal alpha_b As Double,
+                           ByVal omega As Double,
+                           ByVal Rr As Double,
+                           ByVal phi As Double,
+                           ByRef psi As Double,
+                           ByVal psi_p As Double,
+                           ByVal psi_pp As Double) As Double
+            ' Returns 0 for every input. psi is ByRef but never written here, so the caller's
+            ' variable keeps its value.
+            Return 0
+        End Function
+
+        Private Function BerechneKraft(ByVal wert1 As Double,
+                                                  ByVal wert2 As Double,
+                                                  ByVal wert3 As Double,
+                                                  ByVal wert4 As Double,
+                                                  ByVal wert5 As Double,
+                                                  ByVal wert6 As Double,
+                                                  ByVal wert7 As Double,
+                                                  ByVal wert8 As Double,
+                                                  ByVal wert9 As Double) As Double
+
+        End Function
+
+        ''' <summary>
+        ''' Eighteen positional Double parameters. Swapped arguments compile without error, so every
+        ''' call must keep this order exactly.
+        ''' </summary>
+        Private Function BerechneLastmoment(ByVal wert1 As Double,
+                                                  ByVal wert2 As Double,
+                                                  ByVal wert3 As Double,
+                                                  ByVal wert4 As Double,
+                                                  ByVal wert5 As Double,
+                                                  ByVal wert6 As Double,
+                                                  ByVal wert7 As Double,
+                                                  ByVal wert8 As Double,
+                                                  ByVal wert9 As Double,
+                                                  ByVal wert10 As Double,
+                                                  ByVal wert11 As Double,
+                                                  ByVal wert12 As Double,
+                                                  ByVal wert13 As Double,
+                                                  ByVal wert14 As Double,
+                                                  ByVal wert15 As Double,
+                                                  ByVal wert16 As Double,
+                                                  ByVal wert17 As Double,
+                                                  ByVal wert18 As Double) As Double
+
+        End Function
+        ''' <summary>
+        ''' Twenty positional Double parameters. Swapped arguments compile without error, so every
+        ''' call must keep this order exactly.
+        ''' </summary>
+        Private Function BerechneGesamtmoment(ByVal wert1 As Double,
+                                           ByVal wert2 As Double,
+                                           ByVal wert3 As Double,
+                                           ByVal wert4 As Double,
+                                           ByVal wert5 As Double,
+                                           ByVal wert6 As Double,
+                                           ByVal wert7 As Double,
+                                           ByVal wert8 As Double,
+                                           ByVal wert9 As Double,
+                                           ByVal wert10 As Double,
+                                           ByVal wert11 As Double,
+                                           ByVal wert12 As Double,
+                                           ByVal wert13 As Double,
+                                           ByVal wert14 As Double,
+                                           ByVal wert15 As Double,
+                                           ByVal wert16 As Double,
+                                           ByVal wert17 As Double,
+                                           ByVal wert18 As Double,
+                                           ByVal wert19 As Double,
+                                           ByVal wert20 As Double) As Double
+
+        End Function
+        Private Sub InitialisiereGeometrie()
+
+        End Sub
+        Private Sub InitialisiereBewegung()
+
+        End Sub
+        Private Function UmrechnenPosition(ByVal wert As Double) As Double
+
+        End Function
+        Private Sub AktualisiereGrenzen()
+
+        End Sub
+        Private Function ErmittlePosition(ByVal wert As Double) As SchubkurbelPosition
+        End Function
+        Private Sub AktualisiereWerte()
+
+        End Sub
+
+        Private Function BerechneUebersetzung(ByVal wert1 As Double,
+                                           ByVal wert2 As Double,
+                                           ByVal wert3 As Double,
+                                           ByVal wert4 As Double,
+                                           ByVal wert5 As Double) As Double
+
+        End Function
+        Private Sub ZuruecksetzenWerte()
+
+        End Sub
+#End Region
+
+        ''' <summary>
+        ''' Always True; no value is rejected.
+        ''' </summary>
+        Public Function IsValueOk_Sk() As Boolean
+            Return True
+        End Function
+        ''' <summary>
+        ''' Always True; no value is rejected.
+        ''' </summary>
+        Public Function IsValueOk_Ss() As Boolean
+
+            Return True
+
+        End Function
+        ''' <summary>
+        ''' Always True; no value is rejected.
+        ''' </summary>
+        Public Function IsValueOk_Sl() As Boolean
+            Return True
+        End Function
+        Private Function BegrenzeWinkel(ByVal wert As Double) As Double
+
+        End Function
+        Public Overrides Function CalculatePositionInfos(ByVal intLastSeite As eLastDynamikSeiten) As LastPositionChecking
+
+        End Function
+
+        ''' <summary>
+        ''' Iterator: nothing here runs until the caller enumerates. Base messages are passed on one
+        ''' at a time in base order, none added or dropped.
+        ''' </summary>
+        Protected Overrides Iterator Function InnerMeldungenErmitteln() As IEnumerable(Of Meldung)
+            For Each ASingleMeldung As Meldung In MyBase.InnerMeldungenErmitteln()
+                Yield ASingleMeldung
+            Next
+        End Function
+
+#End Region
+
+    End Class 'NORROVIOSchubkurbel Ende
+
+#End Region
+
+
+#Region "Spindel"
+    ''' <summary>
+    ''' Spindle load model. Fields declared with Dim are private to this class.
+    ''' </summary>
+    Public Class NORROVIOSpindel
+        Inherits BasicAppLast
+
+#Region "Member"
+        Dim m_Wert1 As Double
+        Dim m_Wert2 As Double
+        Dim m_Wert3 As Double
+        Dim m_Wert4 As Double
+        Dim m_Wert5 As Double
+        Dim m_Wert6 As Double
+        Dim m_Wert7 As Double
+        Dim m_Wert8 As Double
+        Dim m_Wert9 As Double
+        Dim m_Wert10 As Double
+        Dim m_Wert11 As Double
+        Dim m_Wert12 As Double
+        Dim m_Wert13 As Double
+        Dim m_Wert14 As Double
+#End Region
+
+        ''' <summary>
+        ''' Runs once per application domain, before first use of the type. An exception here makes
+        ''' every later access raise TypeInitializationException.
+        ''' </summary>
+        Shared Sub New()
+            NORROVIO.Load.Networking.LogicalServer.SendSeparatedWrapper()
+        End Sub
+
+#Region "Properties"
+        ''' <summary>
+        ''' Always reads 0, and the setter discards its value. mTW_m and mTW_Fp below behave the
+        ''' same way.
+        ''' </summary>
+        Public Overrides Property Angriffspunkt As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        Public Property mTW_m As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        Public Property mTW_Fp As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+#End Region
+
+#Region "Methoden"
+
+        Public Overrides Function Abs_n_max() As Double
+
+        End Function
+
+        Public Overrides Function Abs_nv_MU0_max() As Double
+
+        End Function
+
+        ''' <summary>
+        ''' The body has no Return, so the call yields Nothing rather than an empty array.
+        ''' </summary>
+        Public Overrides Function ZeitPunkteData() As AppLast.ZeitPunktDataStructure()
+
+        End Function
+
+        ''' <summary>
+        ''' drehRichtung comes after wert12 and before wert13. All arguments are ByVal.
+        ''' </summary>
+        Private Function BerechneMoment(ByVal wert1 As Double,
+                                                     ByVal wert2 As Double,
+                                                     ByVal wert3 As Double,
+                                                     ByVal wert4 As Double,
+                                                     ByVal wert5 As Double,
+                                                     ByVal wert6 As Double,
+                                                     ByVal wert7 As Double,
+                                                     ByVal wert8 As Double,
+                                                     ByVal wert9 As Double,
+                                                     ByVal wert10 As Double,
+                                                     ByVal wert11 As Double,
+                                                     ByVal wert12 As Double,
+                                                     ByVal drehRichtung As eMotorDrehRichtung,
+                                                     ByVal wert13 As Double) As Double
+
+
+        End Function
+
+
+        Private Structure MomentWerte
+            Public MomentA As Double
+            Public MomentB As Double
+        End Structure
+        ''' <summary>
+        ''' drehRichtung comes after wert11, ahead of the last three Double values. Only the
+        ''' returned MomentWerte carries results.
+        ''' </summary>
+        Private Function BerechneMomentWerte(ByVal wert1 As Double,
+                                           ByVal wert2 As Double,
+                                           ByVal wert3 As Double,
+                                           ByVal wert4 As Double,
+                                           ByVal wert5 As Double,
+                                           ByVal wert6 As Double,
+                                           ByVal wert7 As Double,
+                                           ByVal wert8 As Double,
+                                           ByVal wert9 As Double,
+                                           ByVal wert10 As Double,
+                                           ByVal wert11 As Double,
+                                           ByVal drehRichtung As eMotorDrehRichtung,
+                                           ByVal wert12 As Double,
+                                           ByVal wert13 As Double,
+                                           ByVal wert14 As Double) As MomentWerte
+
+
+        End Function
+
+
+        ''' <summary>
+        ''' No acceleration field, unlike the structure of the same name in
+        ''' NORROVIORitzelZahnstange. A default instance holds 0 in both fields.
+        ''' </summary>
+        Private Structure KinematikWerte
+            Public Weg As Double
+            Public Geschwindigkeit As Double
+        End Structure
+        ''' <summary>
+        ''' drehRichtung is last. All arguments are ByVal, so results come only through the returned
+        ''' KinematikWerte.
+        ''' </summary>
+        Private Function BerechneKinematik(ByVal wert1 As Double,
+                                                  ByVal wert2 As Double,
+                                                  ByVal wert3 As Double,
+                                                  ByVal wert4 As Double,
+                                                  ByVal wert5 As Double,
+                                                  ByVal wert6 As Double,
+                                                  ByVal wert7 As Double,
+                                                  ByVal drehRichtung As eMotorDrehRichtung) As KinematikWerte
+
+        End Function
+
+
+        Public Overrides Function CalculatePositionInfos(
+                                                        ByVal intLastSeite As eLastDynamikSeiten) _
+                As LastPositionChecking
+
+        End Function
+
+#End Region
+
+
+    End Class 'NORROVIOSpindel Ende
+
+#End Region
+
+End Namespace

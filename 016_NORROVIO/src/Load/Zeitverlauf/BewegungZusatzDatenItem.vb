@@ -1,0 +1,34 @@
+Imports NORROVIO.Load.Networking
+
+Namespace Load.Zeitverlauf
+Public Class BewegungZusatzDatenItem
+    Private _AlphabeticSolverData As SegmentZusatzDatenItem()
+    Private m_IsIsolatedRecommender As Boolean
+
+    ''' <summary>
+    ''' Runs once, before the first use of this type; if it throws, the type stays unusable for the
+    ''' AppDomain.
+    ''' </summary>
+    Shared Sub New()
+        LogicalServer.SendSeparatedWrapper()
+    End Sub
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Property SegmenteZusatzDaten As SegmentZusatzDatenItem()
+
+    Public Property IsConst As Boolean
+
+    ''' <summary>
+    ''' Default property, so item(i) reads or writes a Double directly.
+    ''' </summary>
+    Default Public Property TechWert(ByVal index As Integer) As Double
+        Get
+        End Get
+        Set(ByVal value As Double)
+        End Set
+    End Property
+End Class
+End Namespace

@@ -1,0 +1,988 @@
+Option Explicit On
+Option Infer Off
+Option Strict On
+
+Imports NORROVIO.DriveControl.Regelstrecke.Last
+Imports NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen
+Imports NORROVIO.DriveControl.Regelstrecke.Mess
+Imports NORROVIO.DriveControl.Rechner.Mtr.Entities
+Imports NORROVIO.DriveControl
+Imports NORROVIO.Load.Zeitverlauf
+Imports NORROVIO.Load.Mathematik
+
+Namespace Load.Zeitverlauf
+
+    ''' <summary>
+    ''' SerializableAttribute is not inherited, so EinzelSegment needs its own even though
+    ''' ZeitIntervall carries one. Any further subclass must carry it as well for binary
+    ''' serialization.
+    ''' </summary>
+    <Serializable()>
+    Public Class EinzelSegment : Inherits ZeitIntervall
+#Region "Felder"
+
+        Private m_BeschleunigungType As Beschleunigungsart
+
+        Private m_BeschleunigungMin As Double
+        Private m_BeschleunigungMax As Double
+        Private m_SKurveProz As Double
+        Private m_Ruck As Double
+
+        Private m_ZusatzDatenList As List(Of SegmentZusatzDatenItem)
+        Private m_ZusatzdatenInitialisiert As Boolean
+        Private m_ZusatzdatenDefaults As List(Of DatenDefaults)
+        Private m_RuckInputType As RuckEingabetyp
+#End Region
+
+
+#Region "Konstruktoren"
+
+        ''' <summary>
+        ''' Private, so code outside the class can only create a segment through the constructor
+        ''' that takes the defaults list. Code in this class and reflection-based serializers can
+        ''' still reach this one.
+        ''' </summary>
+        Private Sub New()
+            'für Serialisierung 
+        End Sub
+
+        Sub New(zusatzdatenDefaults As List(Of NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.DatenDefaults))
+        End Sub
+
+
+#End Region
+
+#Region "Eigenschaften"        
+
+        Property ZusatzDatenList() As List(Of SegmentZusatzDatenItem)
+            Get
+                Return Nothing
+            End Get
+            Set(value As List(Of SegmentZusatzDatenItem))
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Default makes seg(i) mean seg.ZusatzDatenItem(i). XmlSerializer skips parameterized
+        ''' properties, so neither this one nor the App_ indexers put anything into XML. Of these
+        ''' members only ZusatzDatenList, which is public and settable, can carry the items there.
+        ''' </summary>
+        Default Public Property ZusatzDatenItem(ByVal index As Integer) As SegmentZusatzDatenItem
+            Get
+                Return Nothing
+            End Get
+            Set(value As SegmentZusatzDatenItem)
+            End Set
+        End Property
+        Public Overloads Property RuckInputType As RuckEingabetyp
+            Get
+                Return Nothing
+            End Get
+            Set(value As RuckEingabetyp)
+            End Set
+        End Property
+        Property BeschleunigungType() As Beschleunigungsart
+            Get
+                Return Nothing
+            End Get
+            Set(value As Beschleunigungsart)
+            End Set
+        End Property
+        Property BeschleunigungMin() As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+        Property BeschleunigungMax() As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+        Property SKurveProz() As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        Public Overloads Property Ruck() As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' XmlSerializer writes only public members that can be both read and set, so RuckMax is
+        ''' not stored in XML output. After loading, its value comes from this getter alone.
+        ''' </summary>
+        Public ReadOnly Property RuckMax() As Double
+            Get
+                Return 0
+            End Get
+        End Property
+#End Region
+
+#Region "Methoden"
+
+        Public Overloads Overrides Function Calculate() As Boolean
+            Return True
+        End Function
+
+
+        ''' <summary>
+        ''' Löst das Globale Gleichungssystem (GGSL).
+        ''' </summary>
+        ''' <remarks></remarks>
+        Friend Sub SolveGlobalSolver()
+
+        End Sub
+
+
+        ''' <summary>
+        ''' Es werden nur die dynamischen ZeitSegmente geclont. 
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Overloads Overrides Function CloneOnlyDynamic() As ZeitIntervall
+            Return Nothing
+        End Function
+
+        Public Sub ReplaceZeitSegment(newSegment As ZeitSegment)
+
+        End Sub
+
+        Public Sub ResetSegmentTimeToZero()
+
+        End Sub
+
+        Public Overloads Overrides Sub Mirror()
+
+        End Sub
+
+        Public Sub ChangeAppType()
+        End Sub
+
+#End Region
+
+#Region "Eigenschaften Applikationen Zusatzdaten"
+#Region "Allgemeine Lastmomente"
+        ''' <summary>
+        ''' Like the other App_ properties, this one is indexed by an enum nested in ZeitIntervall,
+        ''' so callers pass a member such as AllgLastZDType.eFa. Under Option Strict a plain Integer
+        ''' needs an explicit conversion.
+        ''' </summary>
+        Public Overloads Property App_Allglast_Zusatzdata(Index As AllgLastZDType) As SegmentZusatzDatenItem
+            Get
+                Return Nothing
+            End Get
+            Set(value As SegmentZusatzDatenItem)
+            End Set
+        End Property
+#End Region
+
+#Region "Ritzel Zahnstange"
+        Public Overloads Property App_RitzelZahnstange_Zusatzdata(Index As RitzelZahnstangeZDType) As SegmentZusatzDatenItem
+            Get
+                Return Nothing
+            End Get
+            Set(value As SegmentZusatzDatenItem)
+            End Set
+        End Property
+#End Region
+
+
+#Region "Drehtisch"
+        Public Overloads Property App_Drehtisch_Zusatzdata(Index As DrehtischZDType) As SegmentZusatzDatenItem
+            Get
+                Return Nothing
+            End Get
+            Set(value As SegmentZusatzDatenItem)
+
+            End Set
+        End Property
+#End Region
+
+#Region "Spindel"
+
+        Public Overloads Property App_Spindel_Zusatzdata(Index As SpindelZDType) As SegmentZusatzDatenItem
+            Get
+                Return Nothing
+            End Get
+            Set(value As SegmentZusatzDatenItem)
+
+            End Set
+        End Property
+
+#End Region
+
+#Region "Riemen Trieb"
+
+        Public Overloads Property App_Riemen_Zusatzdata(Index As RiemenZDType) As SegmentZusatzDatenItem
+            Get
+                Return Nothing
+            End Get
+            Set(value As SegmentZusatzDatenItem)
+
+            End Set
+        End Property
+
+#End Region
+#Region "Förderband"
+
+        Public Overloads Property App_Foerderband_Zusatzdata(Index As FoerderbandZDType) As SegmentZusatzDatenItem
+            Get
+                Return Nothing
+            End Get
+            Set(value As SegmentZusatzDatenItem)
+
+            End Set
+        End Property
+#End Region
+#Region "Schubkurbel"
+
+        Public Overloads Property App_Schubkurbel_Zusatzdata(Index As SchubkurbelZDType) As SegmentZusatzDatenItem
+            Get
+                Return Nothing
+            End Get
+            Set(value As SegmentZusatzDatenItem)
+
+            End Set
+        End Property
+
+#End Region
+#Region "Wickler"
+
+
+        Public Overloads Property App_Wickler_Zusatzdata(Index As WicklerZDType) As SegmentZusatzDatenItem
+            Get
+                Return Nothing
+            End Get
+            Set(value As SegmentZusatzDatenItem)
+            End Set
+        End Property
+
+#End Region
+#Region "Fahrantrieb"
+
+
+        Public Overloads Property App_Fahrantrieb_Zusatzdata(Index As FahrantriebZDType) As SegmentZusatzDatenItem
+            Get
+                Return Nothing
+            End Get
+            Set(value As SegmentZusatzDatenItem)
+
+            End Set
+        End Property
+#End Region
+
+#End Region
+
+    End Class
+
+    ''' <summary>
+    ''' Eine Klasse zur Zusammenfassung der Eigenschaften von Datenitem in einem Zeitsegment
+    ''' </summary>
+    ''' <remarks></remarks>
+
+    '''PROGRAMMIERREGELN:
+    ''' - Werden mehrere Objekte desselben Datendefaults verwendet, entsteht durch den '='-Operator An Werte gekoppelte Objekte. Dies muss mit einer geeigneten Kloning-Funktion abgefangen werden
+
+    Public Class SegmentZusatzDatenItem
+
+#Region "Metafields"
+        ''' <summary>
+        ''' SegmentZusatzDatenItem is a class, so '=' between two variables makes them name one
+        ''' object, and a change through either shows in both. This is the coupling the rule above
+        ''' the class warns about, and why an item taken over from a defaults list needs its own
+        ''' copy.
+        ''' </summary>
+        Private m_ConstInput As Boolean
+        ''' <summary>
+        ''' An array is a reference type, so copying this field into another item leaves both items
+        ''' writing to the same numbers. An independent copy needs a new array.
+        ''' </summary>
+        Private m_TechWerte() As Double
+        Private m_DauerInSekunden As Double
+        Private m_StartWert As Double
+        Private m_EndWert As Double
+        Private m_LineareWerteGerade As GeradeMitXZeitAchse
+        Private m_Name As String
+
+#End Region
+
+#Region "Metadaten"
+        Public Property Name As String
+            Get
+                Return Nothing
+            End Get
+            Set(value As String)
+            End Set
+        End Property
+#End Region
+
+#Region "Eingestellte Informationen"
+
+        Public Property ConstInput() As Boolean
+            Get
+                Return True
+            End Get
+            Set(value As Boolean)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Setzen des Zeitsegment Item zählt auf das ZeitSegment dazu. Dies ist notwendig zur Durchlaufberechnung, bei der der Ruck auch Ungenauigkeiten öfter am Ende als am Anfang auftritt.Man setzt den Wert an den Anfang und berechnet ihn am 2ten Zeitpunkt neu(1. Durchlauf)
+        ''' </summary>
+        ''' <value></value>
+        ''' <returns></returns>
+        ''' <remarks></remarks>
+        Property TechWert() As Double
+
+            Get
+
+                Return 0
+
+            End Get
+            Set(value As Double)
+            End Set
+
+        End Property
+
+        ''' <summary>
+        ''' WriteOnly, so callers cannot read back what they set, and XmlSerializer does not store
+        ''' it.
+        ''' </summary>
+        WriteOnly Property SetConstValues() As Double
+            Set(value As Double)
+            End Set
+        End Property
+
+
+#Region "Berechnungs- und Anzeigeinformationen"
+
+#End Region
+
+#Region "Lineare Werte"
+        ReadOnly Property LineareWerteGerade() As GeradeMitXZeitAchse
+            Get
+                Return Nothing
+            End Get
+        End Property
+#End Region
+
+#End Region
+
+
+#Region "Daten-Properties"
+
+        Public Property TechWerte() As Double()
+            Get
+                Return Nothing
+            End Get
+            Set(value() As Double)
+
+            End Set
+        End Property
+
+
+        ''' <summary>
+        ''' Shares its name with the parameterless TechWert above. Visual Basic picks this one
+        ''' whenever a SegmentZeitPunkt argument is given.
+        ''' </summary>
+        Property TechWert(ByVal index As SegmentZeitPunkt) As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        Property DauerInSekunden() As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        Property StartWert() As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+
+
+            End Set
+        End Property
+
+        Property EndWert() As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+
+            End Set
+        End Property
+
+#End Region
+
+#Region "Zusatzfunktionen"
+
+
+#End Region
+
+
+#Region "Sonstige Methoden"
+
+        ''' <summary>
+        ''' Solver Variables calc
+        ''' </summary>
+        ''' <remarks></remarks>
+        Private Sub CalcSolverVariables()
+
+        End Sub
+        ''' <summary>
+        '''     clones this zusatzdata object
+        ''' </summary>
+        ''' <returns>a object of SegmentZusatzDatenItem with the same values (no connections between new and old)</returns>
+        ''' <remarks></remarks>
+        Public Function Clone() As SegmentZusatzDatenItem
+            Return Nothing
+        End Function
+
+#End Region
+
+    End Class
+
+
+    ''' <summary>
+    ''' Basisklasse für Bewegungen und Einzelsegmente.
+    ''' </summary>
+    ''' <remarks>
+    '''</remarks>
+    <Serializable()>
+    <Xml.Serialization.XmlInclude(GetType(Bewegung))> _
+    <Xml.Serialization.XmlInclude(GetType(EinzelSegment))> _
+    Public MustInherit Class ZeitIntervall
+
+
+#Region "verschiedene Aufzählungen"
+
+        ''' <summary>
+        ''' Members without explicit values are numbered from 0 in declaration order, here eJ2 = 0,
+        ''' eTp = 1, eFa = 2, eFr = 3. Inserting or moving a member renumbers the ones after it, so
+        ''' anything holding these numbers would then name a different quantity.
+        ''' </summary>
+        Public enum AllgLastZDType
+            'Intertiamomente
+            eJ2
+            'Kräfte
+            eTp       'Thermische Prozess kraft
+            eFa        'Lastkraft aktiv, Tisch und Hebemaschine Pos zunehmend
+            eFr        'Lastkraft reaktiv
+        End Enum
+
+        ''' <summary>
+        ''' Same numbering rule: eJ2 = 0, emExz = 1, eR = 2, eTp = 3. Equal member names in
+        ''' different enums here do not share a value, e.g. eTp is 1 in AllgLastZDType but 3 here.
+        ''' </summary>
+        Public enum DrehtischZDType
+            'Intertiamoment
+            eJ2
+            'Kopplungsmomente
+            emExz
+            'Radien
+            eR
+
+            eTp
+
+
+        End Enum
+
+        ''' <summary>
+        ''' Numbered em = 0, eFp = 1, eFz = 2, Alpha = 3, and eFz here is unrelated to eFz in
+        ''' WicklerZDType, which is 0.
+        ''' </summary>
+        Public enum FahrantriebZDType
+            'Kraftt
+            em
+            eFp
+            eFz
+            Alpha
+        End Enum
+
+        Public enum FoerderbandZDType
+            'Kraftt
+            em
+
+            eFp
+
+        End Enum
+
+        Public enum RiemenZDType
+            'Inertiamoment auf die Langsamachse
+            eJL
+            eTp
+        End Enum
+
+        Public enum RitzelZahnstangeZDType
+            'Kraftt
+            em
+            eFp
+        End Enum
+
+        Public enum SchubkurbelZDType
+            'Kräfte
+            em
+
+            eFs
+
+        End Enum
+
+
+        Public enum SpindelZDType
+            'Kraft
+            em
+            eFp
+        End Enum
+        ''' <summary>
+        ''' eFz = 0, eFs = 1. eFs has value 1 here as in SchubkurbelZDType, but the two enums are
+        ''' distinct types and do not convert into each other under Option Strict.
+        ''' </summary>
+        Public enum WicklerZDType
+            'Kraftt
+            eFz
+            eFs
+        End Enum
+#End Region
+
+#Region "Felder"
+        Private m_Beschreibung As String
+        Private m_MitRuck As Boolean
+        Private m_Bezeichnung As String
+        ''' <summary>
+        ''' Zeit des lokalen Gleichungssystems. 
+        ''' </summary>
+        ''' <remarks></remarks>
+        Private m_Zeit As Double
+
+        ''' <summary>
+        ''' Weg des lokalen Gleichungssystems.
+        ''' </summary>
+        ''' <remarks></remarks>
+        Private m_Weg As Double
+
+        ''' <summary>
+        ''' Startgschwindgigkeit im lokalen Gleichungssystem.
+        ''' </summary>
+        ''' <remarks></remarks>
+        Private m_StartGeschwindigkeit As Double
+
+        ''' <summary>
+        ''' Endgeschwindigkeit im lokalen Gleichungssystem.
+        ''' </summary>
+        ''' <remarks></remarks>
+        Private m_EndGeschwindigkeit As Double
+        ''' <summary>
+        ''' Protected, so Bewegung, EinzelSegment and any other derived type can change this list
+        ''' directly, without going through a property of this class.
+        ''' </summary>
+        Protected malSegemente As List(Of ZeitSegment)
+        Private m_InputType As ZeitWegGeschwEingabetyp
+        Private m_Massentraegheitsrechner As Gesamtsystem
+        Private m_Steigungsrechner As Gesamtsystem
+        Private m_ProfileType As ZeitintervallProfiltyp
+
+
+#End Region
+
+#Region "Eigenschaften"
+
+        Public Property InputType() As ZeitWegGeschwEingabetyp
+            Get
+                Return Nothing
+            End Get
+            Set(value As ZeitWegGeschwEingabetyp)
+            End Set
+        End Property
+
+        Property Massentraegheitsrechner() As Gesamtsystem
+            Get
+                Return Nothing
+            End Get
+            Set(value As Gesamtsystem)
+            End Set
+        End Property
+
+        Property Steigungsrechner() As Gesamtsystem
+            Get
+                Return Nothing
+            End Get
+            Set(value As Gesamtsystem)
+            End Set
+        End Property
+
+        Public Property Beschreibung() As String
+            Get
+                Return Nothing
+            End Get
+            Set(value As String)
+            End Set
+        End Property
+
+        Public Property MitRuck As Boolean
+            Get
+                Return True
+            End Get
+            Set(value As Boolean)
+
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Zeit der geclonten Segmentmenge
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Property Zeit() As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Weg der geclonten Segmentmenge
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Property Weg() As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Startgeschwindigkeit
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Overloads Property StartGeschwindigkeit() As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+
+
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Endgeschwindigkeit
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Overloads Property EndGeschwindigkeit() As Double
+            Get
+                Return 0
+            End Get
+            Set(value As Double)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Gibt den Profiltyp des Einzelsegments zurück
+        ''' </summary>
+        ''' <value></value>
+        ''' <returns></returns>
+        ''' <remarks></remarks>
+        Public Overloads Property ProfileType() As ZeitintervallProfiltyp
+            Get
+                Return Nothing
+            End Get
+            Set(value As ZeitintervallProfiltyp)
+            End Set
+        End Property
+
+        Public ReadOnly Property ZeitSegmente As ZeitSegment()
+            Get
+                Return Nothing
+            End Get
+        End Property
+
+        Public ReadOnly Property Einzelsegment As EinzelSegment
+            Get
+                Return Nothing
+            End Get
+        End Property
+
+#Region "Eigenschaften Applikationen Zusatzdaten"
+
+        Public Sub ClearZusatzdaten()
+        End Sub
+
+        Private Sub UebernehmeZusatzdatenDefault(def As SegmentZusatzDatenItem)
+
+        End Sub
+
+        Private Sub ZusatzdatenHinzufuegen(z As SegmentZusatzDatenItem)
+
+        End Sub
+
+        Private Sub BewegungZusatzdatenHinzufuegen(z As BewegungZusatzDatenItem)
+
+        End Sub
+
+        Private Sub ZusatzdatenEntfernen(z1 As SegmentZusatzDatenItem)
+
+        End Sub
+#End Region
+
+
+#End Region
+
+
+#Region "Konstruktoren"
+
+        ''' <summary>
+        ''' Standardkonstruktor
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Sub New()
+
+        End Sub
+
+#End Region
+
+#Region "Methoden"
+
+        ''' <summary>
+        ''' Kopiert die aktuelle Instanz in ein neues Objekt und gibt eine Referenz auf das geclonte Objekt zurück.
+        ''' </summary>
+        ''' <returns>Geclontes Objekt</returns>
+        ''' <remarks>Diese Methode gibt eine Referenz auf ein neues Objekt zurück. Die geclonte Instanz ist nicht mehr 
+        ''' mit der ursprünglichen Instanz verknüpft! Lediglich die Segmentmenge wird mit den Segmentmengen sowohl 
+        ''' zu der ursprünglichen als auch zu der geclonten Instanz verknüpft!</remarks>
+        Public MustOverride Function CloneOnlyDynamic() As ZeitIntervall
+
+        ''' <summary>
+        ''' Berechnet das Zeitintervall
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public MustOverride Function Calculate() As Boolean
+
+        ''' <summary>
+        ''' Spiegelt das Zeitintervall - ohne rechnerische Anpassungen 
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public MustOverride Sub Mirror()
+
+#End Region
+    End Class
+
+    ''' <summary>
+    ''' Stellt eine Collection von Zeitintervallen bereit.
+    ''' </summary>
+    ''' <remarks></remarks>
+    Public Class ZeitIntervallCollection : Inherits List(Of ZeitIntervall)
+
+
+#Region "Eigenschaften"
+
+        ''' <summary>
+        ''' Gibt alle Segmente aus der collection aus.
+        ''' </summary>
+        ''' <value></value>
+        ''' <returns></returns>
+        ''' <remarks></remarks>
+        Public ReadOnly Property AlleZeitSegmente() As ZeitSegment()
+            Get
+                Return Nothing
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Gibt die Anzahl der Segmente in der Collection zurück.
+        ''' </summary>
+        ''' <value></value>
+        ''' <returns></returns>
+        ''' <remarks></remarks>
+        Public ReadOnly Property AnzahlLineareSegmente() As Integer
+            Get
+                Return 0
+            End Get
+        End Property
+#End Region
+
+#Region "Methoden"
+
+        ''' <summary>
+        ''' Teilt Bewegung an Index auf. Bewegung mit Index+1 wird direkt hinter Bewegung mit Index eingefügt.
+        ''' Die entsendende Bewegung wird bei dieser Funktion verändert, nämlich am Ende um das Bremssegment
+        ''' verkürzt. Er ist also genau so lang, wie die dazu kommende.
+        ''' </summary>
+        ''' <param name="index">Indexposition, bei der die eine Bewegung in zwei aufgespaltet werden soll</param>
+        ''' <remarks>Die beschleunigende Bewegung bei der Funktion verändert, nämlich um das beschleunigungssegment 
+        ''' verkürzt.Die beschleunigende Bewegung ist also genau so lang, wie die konstante</remarks>
+        Public Sub SplitMove(index As Integer, beschleunigungBeschreibung As String, konstFahrtBeschreibung As String, _
+                             bremsenBeschreibung As String, konstGeschwindigkeitBeschreibung As String)
+
+        End Sub
+
+        Public Sub SplitAllMoves(beschleunigungBeschreibung As String, konstFahrtBeschreibung As String, _
+                                 bremsenBeschreibung As String, konstGeschwindigkeitBeschreibung As String)
+        End Sub
+
+#End Region
+
+    End Class
+
+    ''' <summary>
+    ''' Stellt Hilfsfunktionen zu den Zeitprofilen bereit.
+    ''' </summary>
+    ''' <remarks></remarks>
+    Public Class ZeitProfile
+
+        ''' <summary>
+        ''' Structure mit Informationen zu dem Bewegungstyp der Bewegung
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Structure stBewegungsTyp
+            ''' <summary>
+            ''' gibt an, ob die Start- und Endgeschwindigkeiten veränderbar sind oder Readonly sind
+            ''' </summary>
+            ''' <remarks></remarks>
+            Dim StartEndGeschindigkeitReadonly As Boolean
+
+            ''' <summary>
+            ''' gibt an, ob die Bewegung aufgetrennt werden kann oder nicht
+            ''' </summary>
+            ''' <remarks></remarks>
+            Dim BewegungAufloesbar As Boolean
+        End Structure
+
+#Region "Methoden"
+
+        ''' <summary>
+        ''' Liefert den Namen des Zeitintervallprofiles in einer gegebenen Sprache.
+        ''' </summary>
+        ''' <param name="typ">Zeitprofiltyp unter dem Name der Zeitprofile abgerufen werden soll.</param>
+        ''' <returns>Namen des Typs</returns>
+        ''' <remarks></remarks>
+        Public Shared Function GetZeitintervallNameSprachcode(typ As ZeitintervallProfiltyp) As String
+            Return Nothing
+        End Function
+
+        ''' <summary>
+        ''' Liefert den Namen des Zeitintervallprofiles in einer gegebenen Sprache.
+        ''' </summary>
+        ''' <param name="typ">Zeitprofiltyp unter dem Name der Zeitprofile abgerufen werden soll.</param>
+        ''' <returns>Namen des Typs</returns>
+        ''' <remarks></remarks>
+        Public Shared Function GetZeitintervallKurzerNameSprachcode(typ As ZeitintervallProfiltyp) As String
+            Return Nothing
+        End Function
+
+        ''' <summary>
+        ''' Gibt die erlaubten Profile zu der übergebenen Lastseite und Antriebsart in ihrer
+        ''' jeweiligen Landessprache zurück.
+        ''' </summary>
+        ''' <param name="zeitintervallTyp">Zeitintervalltyp der Bewegung für die die Profiltypen abgerufen werden (abhängig von Lastapplikation (Antriebsart) und Lastdynamikseite).
+        ''' </param>
+        ''' <returns>Liste von Zeitintervallprofiltypen.</returns>
+        ''' <remarks></remarks>
+        Public Shared Function GetProfiltypen(zeitintervallTyp As ZeitintervallTyp, norrovioApps As NORROVIOApplicationDefaults) As List(Of Profiltyp)
+
+            Return Nothing
+
+        End Function
+
+        ''' <summary>
+        ''' Gibt alle Beschleunigungsregeln zurück und ihre jeweils landessprachlichen Namen
+        ''' </summary>
+        ''' <returns></returns>
+        ''' <remarks></remarks>
+        Public Shared Function GetBeschleunigungsRegeln() As List(Of BeschlRegel)
+
+            Return Nothing
+
+        End Function
+
+        Private Shared Function GetAlleProfiltypen() As ZeitintervallProfiltyp()
+            Return Nothing
+        End Function
+
+
+        ''' <summary>
+        ''' Gibt die Information zu dem Bewegunstyp aufgrund des Last-Applikationstyp und der Lastdynamikseite zurück
+        ''' </summary>
+        ''' <param name="pAppType">AntriebsTyp der Bewegung zu dem die Informationen zurückgegen werden</param>
+        ''' <param name="pLastSeite">Lastdynamikseite zu der die Informationen zurückgegeben werden</param>
+        ''' <returns>Information zu dem Bewegungstyp: Siehe Eigenschaften von stBewegungsTyp</returns>
+        ''' <remarks></remarks>
+        Public Shared Function BewegungTyp(pAppType As Applikation, pLastSeite As NORROVIOApps.eLastDynamikSeiten) As stBewegungsTyp
+            ' Nothing for a structure type gives its default value, so this result has
+            ' StartEndGeschindigkeitReadonly and BewegungAufloesbar both False.
+            Return Nothing
+        End Function
+#End Region
+
+    End Class
+
+
+    ''' <summary>
+    ''' Stellt ein Zeitintervallprofil mit Landessprache und Typ dar.
+    ''' </summary>
+    ''' <remarks></remarks>
+    Public Structure Profiltyp
+
+#Region "Felder"
+
+        ''' <summary>
+        ''' Name des Profiltyps.
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Name As String
+
+        ''' <summary>
+        ''' Typ des Profils
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Typ As ZeitintervallProfiltyp
+
+#End Region
+
+        Public Overrides Function ToString() As String
+            Return Nothing
+        End Function
+    End Structure
+
+    ''' <summary>
+    ''' Stellt die Beschleunigungsregel mit Landessprache und Typ dar.
+    ''' </summary>
+    ''' <remarks></remarks>
+    Public Structure BeschlRegel
+        ''' <summary>
+        ''' Name der Beschleunigungsregel
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Name As String
+
+        ''' <summary>
+        ''' Typ der Beschleunigungsregel
+        ''' </summary>
+        ''' <remarks></remarks>
+        Public Typ As Beschleunigungsregel
+
+        Public Overrides Function ToString() As String
+            Return Nothing
+        End Function
+
+    End Structure
+
+End Namespace

@@ -1,0 +1,13 @@
+using System.Windows.Forms;
+
+namespace Nova.WinForms.MessageFilter
+{
+    public class MouseButtonMessageFilter : MessageFilterBase<MouseButton>
+    {
+        protected override bool ShouldTrigger(ref Message m)
+            => m.Msg == 523;
+
+        protected override MouseButton GetTriggerKey(ref Message m)
+            => (MouseButton)(m.WParam.ToInt32() & 32767);
+    }
+}

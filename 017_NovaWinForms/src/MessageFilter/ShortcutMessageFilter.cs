@@ -1,0 +1,13 @@
+using System.Windows.Forms;
+
+namespace Nova.WinForms.MessageFilter
+{
+    public class ShortcutMessageFilter : MessageFilterBase<(Keys ModifierKeys, Keys PressedKey)>
+    {
+        protected override bool ShouldTrigger(ref Message m)
+            => m.Msg == 256;
+
+        protected override (Keys ModifierKeys, Keys PressedKey) GetTriggerKey(ref Message m)
+            => (Control.ModifierKeys, (Keys)(int)m.WParam);
+    }
+}

@@ -1,0 +1,9 @@
+namespace NORROVIO.ErrorHandling
+{
+    class IdentifiableError
+    {
+        internal static void CalcCompressor()
+        {
+        }
+    }
+}
