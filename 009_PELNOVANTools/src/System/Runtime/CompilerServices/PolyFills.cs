@@ -134,3 +134,21 @@ namespace System.Diagnostics.CodeAnalysis
         }
     }
 }
+
+namespace System.Runtime.CompilerServices
+{
+    /// <summary>
+    /// Lets a parameter receive the source text of another argument (used by the argument checks).
+    /// </summary>
+    [ExcludeFromCodeCoverage]
+    [AttributeUsage(AttributeTargets.Parameter, AllowMultiple = false, Inherited = false)]
+    internal sealed class CallerArgumentExpressionAttribute : Attribute
+    {
+        public CallerArgumentExpressionAttribute(string parameterName)
+        {
+            ParameterName = parameterName;
+        }
+
+        public string ParameterName { get; }
+    }
+}
