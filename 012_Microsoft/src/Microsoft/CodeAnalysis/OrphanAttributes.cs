@@ -11,7 +11,7 @@ namespace Microsoft.CodeAnalysis
     /// directly from your code.
     /// </devdoc>
     [ExcludeFromCodeCoverage]
-    [System.AttributeUsage(AttributeTargets.Class | AttributeTargets.Delegate | AttributeTargets.Enum | AttributeTargets.Struct, AllowMultiple = false, Inherited = false)]
+    [System.AttributeUsage(AttributeTargets.Class | AttributeTargets.Delegate | AttributeTargets.Enum | AttributeTargets.Struct | AttributeTargets.Interface, AllowMultiple = false, Inherited = false)]
     internal sealed class EmbeddedAttribute : Attribute
     {
         /// <summary>

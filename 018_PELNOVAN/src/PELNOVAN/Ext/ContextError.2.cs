@@ -8,7 +8,7 @@ namespace PELNOVAN.Ext;
 /// Four named values attached to a wrapped error; built like the three-value form with a fourth
 /// pair, and never equal to it because EqualityContract differs.
 /// </summary>
-public class ContextError<A, B, C, D> : ContextError, IEquatable<ContextError<A, B, C, D>>
+public record ContextError<A, B, C, D> : ContextError, IEquatable<ContextError<A, B, C, D>>
 {
     public ContextError(
         Error Error,
@@ -92,13 +92,6 @@ public class ContextError<A, B, C, D> : ContextError, IEquatable<ContextError<A,
             + EqualityComparer<string>.Default.GetHashCode(KeyD)) * -1521134295
             + EqualityComparer<D>.Default.GetHashCode(ValueD);
 
-    public override bool Equals(object? obj) => Equals(obj as ContextError<A, B, C, D>);
-
-    /// <summary>
-    /// Sealed so a comparison made through ContextError still reaches the typed overload and
-    /// compares all eight members.
-    /// </summary>
-    public sealed override bool Equals(ContextError? other) => Equals((object)this, other);
     /// <summary>
     /// Types must match through EqualityContract in the base check before any pair is compared; a
     /// null other fails there.
@@ -114,12 +107,6 @@ public class ContextError<A, B, C, D> : ContextError, IEquatable<ContextError<A,
      && EqualityComparer<C>.Default.Equals(ValueC, other.ValueC)
      && EqualityComparer<string>.Default.Equals(KeyD, other.KeyD)
      && EqualityComparer<D>.Default.Equals(ValueD, other.ValueD);
-
-    public static bool operator ==(ContextError<A, B, C, D>? left, ContextError<A, B, C, D>? right) =>
-        ReferenceEquals(left, right) || left is not null && left.Equals(right);
-
-    public static bool operator !=(ContextError<A, B, C, D>? left, ContextError<A, B, C, D>? right) =>
-        !(left == right);
 
     /// <summary>
     /// cw copies every member through the protected copy constructor.

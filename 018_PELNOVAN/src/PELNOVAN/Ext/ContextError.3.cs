@@ -8,7 +8,7 @@ namespace PELNOVAN.Ext;
 /// Three named values attached to a wrapped error; key strings and values take part in equality,
 /// hashing and printed text.
 /// </summary>
-public class ContextError<A, B, C> : ContextError, IEquatable<ContextError<A, B, C>>
+public record ContextError<A, B, C> : ContextError, IEquatable<ContextError<A, B, C>>
 {
     public ContextError(Error Error, string KeyA, A ValueA, string KeyB, B ValueB, string KeyC, C ValueC)
         : base(Error)
@@ -82,13 +82,6 @@ public class ContextError<A, B, C> : ContextError, IEquatable<ContextError<A, B,
             + EqualityComparer<string>.Default.GetHashCode(KeyC)) * -1521134295
             + EqualityComparer<C>.Default.GetHashCode(ValueC);
 
-    public override bool Equals(object? obj) => Equals(obj as ContextError<A, B, C>);
-
-    /// <summary>
-    /// Sealed so that comparing through the base type routes to the typed overload and still checks
-    /// all six members.
-    /// </summary>
-    public sealed override bool Equals(ContextError? other) => Equals((object)this, other);
     public virtual bool Equals(ContextError<A, B, C>? other) =>
         ReferenceEquals(this, other)
      || base.Equals((ContextError?)other)
@@ -98,12 +91,6 @@ public class ContextError<A, B, C> : ContextError, IEquatable<ContextError<A, B,
      && EqualityComparer<B>.Default.Equals(ValueB, other.ValueB)
      && EqualityComparer<string>.Default.Equals(KeyC, other.KeyC)
      && EqualityComparer<C>.Default.Equals(ValueC, other.ValueC);
-
-    public static bool operator ==(ContextError<A, B, C>? left, ContextError<A, B, C>? right) =>
-        ReferenceEquals(left, right) || left is not null && left.Equals(right);
-
-    public static bool operator !=(ContextError<A, B, C>? left, ContextError<A, B, C>? right) =>
-        !(left == right);
 
     /// <summary>
     /// cw returns a new instance copied member by member; values are assigned, so reference-typed

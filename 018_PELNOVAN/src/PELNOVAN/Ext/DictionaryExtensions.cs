@@ -21,10 +21,10 @@ namespace PELNOVAN.Ext
         {
             // Null keys return None instead of reaching TryGetValue, which throws on null for
             // Dictionary.
-            if (key is null) return Option.None;
+            if (key is null) return Prelude.None;
             // A null dictionary is also treated as absent rather than throwing.
-            if (source is null || !source.TryGetValue(key, out var v)) return Option.None;
-            return Option.Some(v);
+            if (source is null || !source.TryGetValue(key, out var v)) return Prelude.None;
+            return Prelude.Some(v);
         }
 
         /// <summary>
@@ -35,9 +35,9 @@ namespace PELNOVAN.Ext
         /// <param name="key">the key to search for, which can contain a null value</param>
         public static Option<V> Get<K, V>(this IReadOnlyDictionary<K, V> source, K key)
         {
-            if (key is null) return Option.None;
-            if (source is null || !source.TryGetValue(key, out var v)) return Option.None;
-            return Option.Some(v);
+            if (key is null) return Prelude.None;
+            if (source is null || !source.TryGetValue(key, out var v)) return Prelude.None;
+            return Prelude.Some(v);
         }
 
         /// <summary>

@@ -8,7 +8,7 @@ namespace PELNOVAN.Ext;
 /// Error for a source that held two elements with the same key; item, key and source name all take
 /// part in equality.
 /// </summary>
-public class DuplicateKeyError<T, K> : Error, IEquatable<DuplicateKeyError<T, K>>
+public record DuplicateKeyError<T, K> : Error, IEquatable<DuplicateKeyError<T, K>>
 {
     public DuplicateKeyError(T Item, K Key, string SourceName)
     {
@@ -59,24 +59,12 @@ public class DuplicateKeyError<T, K> : Error, IEquatable<DuplicateKeyError<T, K>
             + EqualityComparer<K>.Default.GetHashCode(Key)) * -1521134295
             + EqualityComparer<string>.Default.GetHashCode(SourceName);
 
-    public override bool Equals(object? obj) => Equals(obj as DuplicateKeyError<T, K>);
-
-    /// <summary>
-    /// Sealed so a comparison through Error still checks Item, Key and SourceName.
-    /// </summary>
-    public sealed override bool Equals(Error? other) => Equals((object)this, other);
     public virtual bool Equals(DuplicateKeyError<T, K>? other) =>
         ReferenceEquals(this, other)
      || base.Equals((Error?)other)
      && EqualityComparer<T>.Default.Equals(Item, other.Item)
      && EqualityComparer<K>.Default.Equals(Key, other.Key)
      && EqualityComparer<string>.Default.Equals(SourceName, other.SourceName);
-
-    public static bool operator ==(DuplicateKeyError<T, K>? left, DuplicateKeyError<T, K>? right) =>
-        ReferenceEquals(left, right) || left is not null && left.Equals(right);
-
-    public static bool operator !=(DuplicateKeyError<T, K>? left, DuplicateKeyError<T, K>? right) =>
-        !(left == right);
 
     /// <summary>
     /// cw copies the three members; Item and Key are assigned, not cloned.

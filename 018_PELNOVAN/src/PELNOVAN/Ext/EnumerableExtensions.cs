@@ -2,8 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using System.Runtime.CompilerServices;
-using NV;
-using static NV.Prelude;
+using static PELNOVAN.Ext.Prelude;
 
 namespace PELNOVAN.Ext
 {
@@ -272,7 +271,7 @@ namespace PELNOVAN.Ext
 
             // Both accumulators are filled in one pass, so the source is enumerated once even when
             // it is lazy.
-            return Fail(ok.Take(), err.Take());
+            return Fail<IReadOnlyCollection<T>, E>(ok.Take(), err.Take());
         }
 
         /// <summary>

@@ -16,8 +16,8 @@ namespace PELNOVAN.Ext
         {
             // Consumes one element; calling again advances further rather than re-reading Current.
             if (!enumerator.MoveNext())
-                return Option.None;
-            return Option.Some(enumerator.Current);
+                return Prelude.None;
+            return Prelude.Some(enumerator.Current);
         }
 
         /// <summary>

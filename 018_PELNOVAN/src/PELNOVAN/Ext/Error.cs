@@ -7,7 +7,7 @@ namespace PELNOVAN.Ext;
 /// <summary>
 /// Root of all error values; equality is by runtime type here, and subclasses add their members.
 /// </summary>
-public abstract class Error : IEquatable<Error>
+public abstract record Error : IEquatable<Error>
 {
     public abstract void Format(TextWriter writer);
     /// <summary>
@@ -28,7 +28,7 @@ public abstract class Error : IEquatable<Error>
     /// </summary>
     public virtual IEnumerable<Error> EnumerateCauses() => [];
 
-    public abstract Error cw();
+    public virtual Error cw() => this with { };
 
     protected virtual Type EqualityContract => typeof(Error);
 
@@ -40,19 +40,11 @@ public abstract class Error : IEquatable<Error>
     /// </summary>
     public override int GetHashCode() => EqualityComparer<Type>.Default.GetHashCode(EqualityContract);
 
-    public override bool Equals(object? obj) => Equals(obj as Error);
-
     /// <summary>
     /// Two errors are equal here only when their EqualityContract types match; null never equals.
     /// </summary>
     public virtual bool Equals(Error? other) =>
         ReferenceEquals(this, other) || other is not null && EqualityContract == other.EqualityContract;
-
-    public static bool operator ==(Error? left, Error? right) =>
-        ReferenceEquals(left, right) || left is not null && left.Equals(right);
-
-    public static bool operator !=(Error? left, Error? right) =>
-        !(left == right);
 
     protected Error(Error original)
     {

@@ -1,6 +1,5 @@
 using System;
 using System.Collections.Generic;
-using PELNOVAN.Ext.Extensions;
 
 namespace PELNOVAN.Ext;
 

@@ -47,9 +47,9 @@ namespace PELNOVAN.Ext
         /// nullable analysis the result is non-null whenever the action is.
         /// </summary>
         [return: NotNullIfNotNull("action")]
-        public static IDisposable? Defer(Action? action) => action is null ? null : new Anonymous(action);
+        public static IDisposable? Defer(Action? action) => action is null ? null : new Finalizer(action);
 
-        public static IDisposable ComposeAll(params IDisposable[] disposables) => new Aggregate(disposables);
+        public static IDisposable ComposeAll(params IDisposable[] disposables) => new MultipleDisposable(disposables);
 
         public static T Identity<T>(T v) => v;
 
