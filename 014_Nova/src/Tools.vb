@@ -1512,8 +1512,8 @@ Public Class Tools
     End Function
 
     Public Shared Function GetExePath() As String
-        ' Normalised to backslashes so AddDirSep appends "\".
-        Return Tools.AddDirSep(AppDomain.CurrentDomain.BaseDirectory.Replace("/", "\"))
+        ' Normalised to the platform's separator, so AddDirSep appends the same one.
+        Return Tools.AddDirSep(AppDomain.CurrentDomain.BaseDirectory.Replace("/"c, System.IO.Path.DirectorySeparatorChar))
     End Function
 
 #End Region

@@ -19,6 +19,9 @@ Public Class Configuration
     ' ReSharper disable once FieldCanBeMadeReadOnly.Local
     Private mConfigurations As Dictionary(Of ConfigurationLevelID, System.Configuration.Configuration)
     Private Const AppAllUserSettingsName As String = "appAllUserSettings"
+    ' Levels written since the files were opened. Only these are saved: Mono's System.Configuration
+    ' empties a section that was read but not changed when it saves the file.
+    Private ReadOnly mChangedLevels As New HashSet(Of ConfigurationLevelID)
 
 #End Region
 
@@ -72,10 +75,10 @@ Public Class Configuration
         mConfigurationSection = pConfigurationSection
 
         Dim appConfig = ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None)
-        mstrExeName = IO.Path.GetFileNameWithoutExtension(appConfig.FilePath)
+        mstrExeName = Path.GetFileNameWithoutExtension(appConfig.FilePath)
         ' Rebuilds the name with a lower-case extension: a path ending in "Tool.EXE.config" gives
         ' "Tool.EXE" and then "Tool.exe". This name is used in the per-user and common file names.
-        mstrExeName = IO.Path.GetFileNameWithoutExtension(mstrExeName) & IO.Path.GetExtension(mstrExeName).ToLower()
+        mstrExeName = Path.GetFileNameWithoutExtension(mstrExeName) & Path.GetExtension(mstrExeName).ToLower()
         OpenConfiguration(autoCreateExternalConfigFiles)
     End Sub
 
@@ -130,7 +133,7 @@ Public Class Configuration
     ''' </summary>
     ''' <value></value>
     ''' <param name="pSetting">The setting.</param>
-    Default Private Property Setting(ByVal pSetting As ConfigurationSetting) As String
+    Default Friend Property Setting(ByVal pSetting As ConfigurationSetting) As String
         Get
             Dim cVal As String
             ' Returns current effective level.
@@ -296,6 +299,7 @@ Public Class Configuration
         If value IsNot Nothing Then
             css.ConnectionStrings.Add(value)
         End If
+        mChangedLevels.Add(ConfigurationLevelID.Application)
     End Sub
 
 #End Region
@@ -305,11 +309,11 @@ Public Class Configuration
     ''' inherited ones.
     ''' </summary>
     Public Sub SaveConfiguration()
-        mConfigurations(ConfigurationLevelID.AppAllUser).Save(ConfigurationSaveMode.Minimal)
-        mConfigurations(ConfigurationLevelID.UserLocal).Save(ConfigurationSaveMode.Minimal)
-        mConfigurations(ConfigurationLevelID.UserRoaming).Save(ConfigurationSaveMode.Minimal)
-        mConfigurations(ConfigurationLevelID.AllUser).Save(ConfigurationSaveMode.Minimal)
-        mConfigurations(ConfigurationLevelID.Application).Save(ConfigurationSaveMode.Minimal)
+        If mChangedLevels.Contains(ConfigurationLevelID.AppAllUser) Then mConfigurations(ConfigurationLevelID.AppAllUser).Save(ConfigurationSaveMode.Minimal)
+        If mChangedLevels.Contains(ConfigurationLevelID.UserLocal) Then mConfigurations(ConfigurationLevelID.UserLocal).Save(ConfigurationSaveMode.Minimal)
+        If mChangedLevels.Contains(ConfigurationLevelID.UserRoaming) Then mConfigurations(ConfigurationLevelID.UserRoaming).Save(ConfigurationSaveMode.Minimal)
+        If mChangedLevels.Contains(ConfigurationLevelID.AllUser) Then mConfigurations(ConfigurationLevelID.AllUser).Save(ConfigurationSaveMode.Minimal)
+        If mChangedLevels.Contains(ConfigurationLevelID.Application) Then mConfigurations(ConfigurationLevelID.Application).Save(ConfigurationSaveMode.Minimal)
         ' Reopening replaces every Configuration in the dictionary, so objects taken from
         ' Configurations before the save are no longer the ones this instance reads and writes.
         ' Passing False keeps templates from being written here.
@@ -434,6 +438,7 @@ Public Class Configuration
                ByVal penLevel As ConfigurationLevelID, ByVal pstrValue As String)
         Dim cSection As System.Configuration.ConfigurationSection
         cSection = GetSection(pSetting, penLevel)
+        mChangedLevels.Add(penLevel)
 
         ' Uses the same exact-type dispatch as reading; a section of another type is left
         ' unchanged.
@@ -483,7 +488,7 @@ Public Class Configuration
         ' ExeName without its extension, so "Tool.exe" gives "Tool".
         If mConfigurationSection.UseFixedUserFolder Then
             ' check file exists otherwise create (shared folder)
-            cFolderPath &= AddDirSep(IO.Path.GetFileNameWithoutExtension(mstrExeName))
+            cFolderPath &= AddDirSep(Path.GetFileNameWithoutExtension(mstrExeName))
             If Not String.IsNullOrEmpty(mConfigurationSection.ProductVersion) Then
                 ' attach product version
                 cFolderPath &= AddDirSep(mConfigurationSection.ProductVersion)
@@ -493,7 +498,7 @@ Public Class Configuration
                 ' attach product version
                 cFolderPath &= AddDirSep(mConfigurationSection.ProductVersion)
             End If
-            cFolderPath &= IO.Path.GetFileNameWithoutExtension(mstrExeName)
+            cFolderPath &= Path.GetFileNameWithoutExtension(mstrExeName)
         End If
 
         ' Templates must be written before the files are opened below, so that newly created files
@@ -501,6 +506,7 @@ Public Class Configuration
         If autoCreateExternalConfigFiles Then CreateCustomConfigurationsIfNotExists(strExeConfigFileName, cFolderPath)
 
         mConfigurations = New System.Collections.Generic.Dictionary(Of ConfigurationLevelID, System.Configuration.Configuration)
+        mChangedLevels.Clear()
 
         ' standardlevel
         cFileMap = New ExeConfigurationFileMap
@@ -567,9 +573,9 @@ Public Class Configuration
         ' An existing file is never overwritten, and the template is evaluated only when the file
         ' is created. CreateDirectory builds any missing parent folders and does nothing if they
         ' already exist.
-        If Not IO.File.Exists(configurationFilePath) Then
-            IO.Directory.CreateDirectory(Path.GetDirectoryName(configurationFilePath))
-            IO.File.WriteAllText(configurationFilePath, getTemplateContent.Invoke)
+        If Not File.Exists(configurationFilePath) Then
+            Directory.CreateDirectory(Path.GetDirectoryName(configurationFilePath))
+            File.WriteAllText(configurationFilePath, getTemplateContent.Invoke)
         End If
     End Sub
 

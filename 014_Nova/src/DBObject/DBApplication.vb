@@ -108,11 +108,11 @@ Public Class DBApplication
 	''' outside web requests when AsyncLocal is off.
 	''' </summary>
 	Public Shared Function GetObject() As Object
-		Return Context.GetData(Context.GetNamedDataSlot(mkstrKey))
+		Return Runtime.Remoting.Contexts.Context.GetData(Runtime.Remoting.Contexts.Context.GetNamedDataSlot(mkstrKey))
 	End Function
 
 	Public Shared Sub SetObject(ByVal pObject As Object)
-		Context.SetData(Context.GetNamedDataSlot(mkstrKey), pObject)
+		Runtime.Remoting.Contexts.Context.SetData(Runtime.Remoting.Contexts.Context.GetNamedDataSlot(mkstrKey), pObject)
 	End Sub
 	Private Const mkstrKey As String = "dbobject.dbapplication"
 

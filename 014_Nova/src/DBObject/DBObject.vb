@@ -146,9 +146,9 @@ Namespace DBObject
         End Function
 
         Public Shared Sub AddObjectInformationToException(ByVal ex As Exception, ByVal dbo As DBObject)
-            Check4ArgumentNull(ex, "ex", Nothing)
-            Check4ArgumentNull(dbo, "dbo", Nothing)
-            Check4ArgumentNull(dbo.Mapping, "dbo.Mapping", Nothing)
+            ex.Check4ArgumentNull("ex", Nothing)
+            dbo.Check4ArgumentNull("dbo", Nothing)
+            dbo.Mapping.Check4ArgumentNull("dbo.Mapping", Nothing)
 
             AddInformationToException(ex, dbo)
         End Sub
@@ -188,7 +188,7 @@ Namespace DBObject
                 dbFactory = DBDataFactory.GetDefaultDBDataFactory
             End If
 
-            Dim dataBase As DataFactory = DBApplication.Get.DataFactories(dbFactory.DataFactoryName)
+            Dim dataBase As DataFactory = DBApplication.Get.DataFactory(dbFactory.DataFactoryName)
             If dataBase Is Nothing Then
                 Throw New DBApplicationDataFactoryNotSet(dbFactory.DataFactoryName)
             End If
@@ -217,7 +217,7 @@ Namespace DBObject
             End If
 
             If pDBObjectArgs.DataFactory Is Nothing Then
-                pDataFactory = DBApplication.Get.DataFactories(pDBDataFactory.DataFactoryName)
+                pDataFactory = DBApplication.Get.DataFactory(pDBDataFactory.DataFactoryName)
                 If pDataFactory Is Nothing Then
                     Throw New DBApplicationDataFactoryNotSet(pDBDataFactory.DataFactoryName)
                 End If
@@ -355,7 +355,7 @@ Namespace DBObject
 
         Public ReadOnly Property TableSchema As TableSchema
             Get
-                Return DBApplication.Get.TableSchemas(Me.DataFactory, Me.Mapping.TableName)
+                Return DBApplication.Get.TableSchema(Me.DataFactory, Me.Mapping.TableName)
             End Get
         End Property
 
@@ -562,7 +562,7 @@ Namespace DBObject
         ''' erzeugt einen neuen Datensatz
         ''' </summary>
         Public Overridable Sub NewRow(ByVal pNewRowContext As INewRowContext)
-            Call Check4ArgumentNull(pNewRowContext, "pNewRowContext", Nothing)
+            Call pNewRowContext.Check4ArgumentNull("pNewRowContext", Nothing)
             ' Reset runs first, so a GUID taken from the context below is the only preserved GUID.
             Call Reset()
 
@@ -869,8 +869,8 @@ Namespace DBObject
         End Sub
 
         Protected Sub InnerCopyTo(ByVal row As DataRow, ByVal copyMapping As DBObjectCopyMapping)
-            Check4ArgumentNull(row, "row", Nothing)
-            Check4ArgumentNull(copyMapping, NameOf(copyMapping), Nothing)
+            row.Check4ArgumentNull("row", Nothing)
+            copyMapping.Check4ArgumentNull(NameOf(copyMapping), Nothing)
 
             ' The copy mapping is checked against the current table before any value is copied.
             ' Only columns flagged True are copied.
@@ -1206,7 +1206,7 @@ Namespace DBObject
             ' The table is placed in a DataSet because InnerUpdate and InnerDelete write through
             ' Row.Table.DataSet. For a new record no query runs and the table stays empty.
             Dim ds As New DataSet()
-            Dim dt As DataTable = DBApplication.Get.TableSchemas(Me.DataFactory, Me.Mapping.TableName).Schema
+            Dim dt As DataTable = DBApplication.Get.TableSchema(Me.DataFactory, Me.Mapping.TableName).Schema
 
 
             If Not pNewRecord Then

@@ -117,7 +117,7 @@ Namespace DBObject
             If Me.mDataFactory Is Nothing Then ' If custom data factory is not specified, use default
                 ' Relies on the lookups above having produced a DBDataFactory. If both returned
                 ' Nothing, this dereference throws.
-                lDataFactory = DBApplication.Get().Item(ldbDataFactory.DataFactoryName)
+                lDataFactory = DBApplication.Get().DataFactory(ldbDataFactory.DataFactoryName)
             Else
                 lDataFactory = Me.mDataFactory
             End If

@@ -87,7 +87,7 @@ Namespace DBObject
                 If ldbDataFactory Is Nothing Then
                     mDataFactory = DBApplication.Get.DataFactory
                 Else
-                    mDataFactory = DBApplication.Get()(ldbDataFactory.DataFactoryName)
+                    mDataFactory = DBApplication.Get().DataFactory(ldbDataFactory.DataFactoryName)
                 End If
             Else
                 mDataFactory = pDBObjectArgs.DataFactory

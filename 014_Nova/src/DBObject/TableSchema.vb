@@ -119,7 +119,7 @@ Namespace DBObject
       End If
 
       If mbHandledByNDM Then
-        mObjectTable = NDM.Environment.Get.Table(mstrTableName)
+        mObjectTable = NDM.Environment.Get.ObjectTable(mstrTableName)
         mColumnCaptions = NDM.ColumnCaption.GetColumnCaptions(pstrTableName)
       End If
 
@@ -460,8 +460,8 @@ Namespace DBObject
           Return mDefaultConstraintColumns
         End Using
       Else
-        ' Any factory that is not SQL Server must hold an OleDbConnection, or this cast throws.
-        Dim mDBConnection As OleDb.OleDbConnection = CType(pDataFactory.Connection, OleDb.OleDbConnection)
+        ' Any factory that is not SQL Server must hold a DbConnection, or this cast throws.
+        Dim mDBConnection As Common.DbConnection = CType(pDataFactory.Connection, Common.DbConnection)
         ' The third restriction of the OLE DB Columns schema is the table name; catalog, schema
         ' and column stay unrestricted.
         Dim mDefaults As DataTable = mDBConnection.GetSchema("Columns", New String() {Nothing, Nothing, mstrTableName, Nothing})

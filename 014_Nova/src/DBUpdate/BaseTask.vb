@@ -55,7 +55,7 @@ Public MustInherit Class BaseTask
   End Function
 
   Public Shared Function GetCreateUniqueIndexSQL(ByVal pstrTableName As String, _
-                                        ByVal pstrColumnName As String, ByVal pbIgnoreNULL As Boolean) As String
+                                        ByVal pstrColumnName As String, Optional ByVal pbIgnoreNULL As Boolean = False) As String
     Return GetCreateUniqueIndexSQL(pstrTableName, {pstrColumnName}, pbIgnoreNULL)
   End Function
 

@@ -11,7 +11,7 @@ Namespace IP
     ''' <summary>
     ''' Tests a single IPAddress against this entry.
     ''' </summary>
-    Function Fits(ByVal pIpAddress As IPAddress) As Boolean
+    Function Fits(ByVal pIpAddress As Net.IPAddress) As Boolean
 
     ReadOnly Property IsWildcard() As Boolean
 

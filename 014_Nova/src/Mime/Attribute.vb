@@ -4,7 +4,7 @@ Namespace Mime
 ''' A name and value kept as a child of an Element. Key is always ATTRIBUTE, which is how
 ''' GetAttribute tells it from a part, and Name is upper-cased so lookups ignore case.
 ''' </summary>
-Public Class Attribute : Inherits Element
+Public Class Attribute : Inherits Element : Implements DOM.IAttribute
 
     Private mstrName As String
     Private mstrValue As String
@@ -13,7 +13,7 @@ Public Class Attribute : Inherits Element
         MyBase.New()
     End Sub
 
-    Public ReadOnly Property Name() As String
+    Public ReadOnly Property Name() As String Implements DOM.IAttribute.Name
         Get
             Name = mstrName
         End Get

@@ -284,7 +284,7 @@ Public Class Element : Implements DOM.IElement
         IElement_New = New Element
     End Function
 
-    Private ReadOnly Property IElement_Item(ByVal pstrAttribute As String) As String Implements DOM.IElement.Item
+    Private ReadOnly Property IElement_Item(ByVal pstrAttribute As String) As String Implements DOM.IElement.Attributes
         Get
             Return Me(pstrAttribute)
         End Get

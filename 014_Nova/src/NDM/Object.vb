@@ -25,7 +25,7 @@ Public Class [Object]
     Dim ObjectTable As ObjectTable
 
     ' The table must be registered in ndmObjectTables. Otherwise nothing is inserted.
-    ObjectTable = Environment.Get.Item(pstrTableName)
+    ObjectTable = Environment.Get.ObjectTable(pstrTableName)
     If ObjectTable Is Nothing Then
       Throw New Exception("Unbekannte Tabelle [" & pstrTableName & "]; (ndmObjectTables)")
     End If

@@ -169,7 +169,13 @@ Namespace Utility
 
     Public Function CreateConnection() As IDbConnection
       Try
-        If Provider Is Nothing Then
+        Dim providerFactory = DataFactory.GetRegisteredProviderFactory(ToString)
+        If providerFactory IsNot Nothing Then
+          ' A provider registered in DbProviderFactories gets the string unchanged.
+          Dim connection As IDbConnection = providerFactory.CreateConnection()
+          connection.ConnectionString = ToString
+          Return connection
+        ElseIf Provider Is Nothing Then
           Return New System.Data.SqlClient.SqlConnection(ToString)
         ElseIf IsSql Then
           ' SqlClient does not accept the OLE DB Provider keyword, so its value is cleared on this

@@ -65,9 +65,8 @@ Namespace Utility
          Dim sqlParam As SqlClient.SqlParameter = TryCast(parameter, SqlClient.SqlParameter)
          If sqlParam IsNot Nothing Then
             sqlParam.Size = size
-         ElseIf TypeOf parameter Is OleDb.OleDbParameter Then
-            Dim oleDbParam As OleDb.OleDbParameter = TryCast(parameter, OleDb.OleDbParameter)
-            oleDbParam.Size = size
+         ElseIf TypeOf parameter Is Common.DbParameter Then
+            CType(parameter, Common.DbParameter).Size = size
          Else
             Throw New ArgumentException(paramName:="parameter", message:=String.Format("Unsupported Parametertype ""{0}""", parameter.GetType().FullName))
          End If
@@ -149,7 +148,11 @@ Namespace Utility
       End Sub
 
       Public Sub New(pConnectionStringBuilder As Common.DbConnectionStringBuilder)
-         If TypeOf pConnectionStringBuilder Is OleDb.OleDbConnectionStringBuilder Then
+         Dim providerFactory = GetRegisteredProviderFactory(pConnectionStringBuilder.ConnectionString)
+         If providerFactory IsNot Nothing Then
+            Connection = providerFactory.CreateConnection()
+            Connection.ConnectionString = pConnectionStringBuilder.ConnectionString
+         ElseIf TypeOf pConnectionStringBuilder Is OleDb.OleDbConnectionStringBuilder Then
             Dim strjetsysdb As String = Tools.AddDirSep(Environment.GetFolderPath(Environment.SpecialFolder.System)) & "system.mdw"
             ' The Jet engine type and system database are only filled in when the caller left them
             ' unset.
@@ -234,8 +237,8 @@ Namespace Utility
       Public ReadOnly Property Provider As String
          Get
             If IsSqlClient Then Return Nothing
-            ' Without SqlClient, the connection is taken to be an OleDbConnection.
-            Return CType(_connection, OleDb.OleDbConnection).Provider
+            ' Without SqlClient, the connection is an OleDbConnection or names its provider.
+            Return If(TryCast(_connection, OleDb.OleDbConnection)?.Provider, GetProviderName(_connection.ConnectionString))
          End Get
       End Property
 
@@ -244,7 +247,7 @@ Namespace Utility
             If IsSqlClient Then Return True
             ' An OLE DB connection through sqloledb also counts as SQL Server, so SQL Server
             ' syntax is chosen for it.
-            Return CType(_connection, OleDb.OleDbConnection).Provider.ToLower.Equals("sqloledb")
+            Return Provider.ToLower.Equals("sqloledb")
          End Get
       End Property
 
@@ -300,7 +303,7 @@ Namespace Utility
          Get
             If IsSqlClient Then Return False
             ' Only providers whose name starts with microsoft.jet.oledb count as Jet.
-            Return CType(_connection, OleDb.OleDbConnection).Provider.ToLower.StartsWith("microsoft.jet.oledb")
+            Return Provider.ToLower.StartsWith("microsoft.jet.oledb")
          End Get
       End Property
 
@@ -1646,11 +1649,36 @@ Namespace Utility
          Return Nothing
       End Function
 
+      ''' <summary>
+      ''' The value of the connection string's Provider keyword, or Nothing.
+      ''' </summary>
+      Friend Shared Function GetProviderName(pstrConnectionString As String) As String
+         Dim builder As New Common.DbConnectionStringBuilder()
+         Dim provider As Object = Nothing
+         builder.ConnectionString = pstrConnectionString
+         builder.TryGetValue("Provider", provider)
+         Return CStr(provider)
+      End Function
+
+      ''' <summary>
+      ''' The ADO.NET factory registered in DbProviderFactories under the invariant name that the
+      ''' connection string gives as Provider, or Nothing when it names none that is registered.
+      ''' </summary>
+      Friend Shared Function GetRegisteredProviderFactory(pstrConnectionString As String) As Common.DbProviderFactory
+         Dim provider As String = GetProviderName(pstrConnectionString)
+         If String.IsNullOrEmpty(provider) Then Return Nothing
+         Dim row As DataRow = Common.DbProviderFactories.GetFactoryClasses().Rows.Cast(Of DataRow)().FirstOrDefault(
+            Function(r) String.Equals(CStr(r("InvariantName")), provider, StringComparison.OrdinalIgnoreCase))
+         Return If(row Is Nothing, Nothing, Common.DbProviderFactories.GetFactory(row))
+      End Function
+
       Private Shared Function GetConnectionStringBuilderByString(pstrConnectionString As String) As Common.DbConnectionStringBuilder
          ' Any string that mentions the Jet provider, case-insensitively, goes to OleDb.
          ' Everything else is parsed as a SqlClient string and throws on keywords SqlClient does
-         ' not know.
-         If pstrConnectionString.ToLower.IndexOf("microsoft.jet.oledb") > -1 Then
+         ' not know. A provider registered in DbProviderFactories keeps the string as it is.
+         If GetRegisteredProviderFactory(pstrConnectionString) IsNot Nothing Then
+            Return New Common.DbConnectionStringBuilder() With {.ConnectionString = pstrConnectionString}
+         ElseIf pstrConnectionString.ToLower.IndexOf("microsoft.jet.oledb") > -1 Then
             Return New OleDb.OleDbConnectionStringBuilder(pstrConnectionString)
          Else
             Return New SqlClient.SqlConnectionStringBuilder(pstrConnectionString)

@@ -364,7 +364,7 @@ Public Class Serializer
                     Dim oParamList As Object() = CType(Array.CreateInstance(GetType(Object), oConstructor.GetParameters.Length - 1 + +1), Object())
 
                     Return CType(oConstructor.Invoke(oParamList), ISerializationSurrogate)
-                Case oTypeRef.ImplementsInterface(GetType(ISerializationSurrogate))
+                Case oTypeRef.Implements(GetType(ISerializationSurrogate))
                     '   Type implementiert ISerializationSurrogate
                     Return CType(System.Activator.CreateInstance(type), ISerializationSurrogate)
                 Case Else

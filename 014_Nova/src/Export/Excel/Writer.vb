@@ -311,7 +311,7 @@ Namespace Export.Excel
             ' True an empty name still removes the file.
             If (System.IO.File.Exists(pstrFileName)) Then
                 If Not (pbOverride = True) Then
-                    Throw New IO.IOException("Die Datei [" & pstrFileName & "] ist schon vorhanden.")
+                    Throw New System.IO.IOException("Die Datei [" & pstrFileName & "] ist schon vorhanden.")
                 Else
                     System.IO.File.Delete(pstrFileName)
                 End If
@@ -442,11 +442,11 @@ Namespace Export.Excel
                         ldt.Rows.Add(lrowNew)
                     Next
 
-                    Using lAdapterData As OleDbDataAdapter = CType(.GetDataAdapter(lstrSQL, False), OleDbDataAdapter)
+                    Using lAdapterData As DbDataAdapter = CType(.GetDataAdapter(lstrSQL, False), DbDataAdapter)
 
                         lAdapterData.TableMappings.Add("Table", pstrTableName & "$")
 
-                        With New OleDbCommandBuilder(lAdapterData)
+                        With CType(Activator.CreateInstance(.TypeCommandBuilder, lAdapterData), DbCommandBuilder)
                             ' Brackets quote the column names in the generated INSERT, which
                             ' captions with spaces need.
                             .QuotePrefix = "["

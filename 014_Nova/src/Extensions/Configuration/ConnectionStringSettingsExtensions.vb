@@ -20,10 +20,10 @@ Namespace Extensions.Configuration
             Dim providerName As String = source.ProviderName
 
             If Not String.IsNullOrEmpty(connectionString) Then
-                connectionString = Encryption.Encrypt(connectionString, encryptionKey)
+                connectionString = Utility.Encryption.Encrypt(connectionString, encryptionKey)
             End If
             If Not String.IsNullOrEmpty(providerName) Then
-                providerName = Encryption.Encrypt(providerName, encryptionKey)
+                providerName = Utility.Encryption.Encrypt(providerName, encryptionKey)
             End If
 
             Return New ConnectionStringSettings(source.Name, connectionString, providerName)
@@ -42,10 +42,10 @@ Namespace Extensions.Configuration
             Dim providerName As String = source.ProviderName
 
             If Not String.IsNullOrEmpty(connectionString) Then
-                connectionString = Encryption.Decrypt(connectionString, encryptionKey)
+                connectionString = Utility.Encryption.Decrypt(connectionString, encryptionKey)
             End If
             If Not String.IsNullOrEmpty(providerName) Then
-                providerName = Encryption.Decrypt(providerName, encryptionKey)
+                providerName = Utility.Encryption.Decrypt(providerName, encryptionKey)
             End If
 
             Return New ConnectionStringSettings(source.Name, connectionString, providerName)

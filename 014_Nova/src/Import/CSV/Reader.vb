@@ -260,7 +260,7 @@ Public Class Reader
 
         Select Case menSchema
 
-            Case ReaderSchema.DetectSchema, ReaderSchema.AllString
+            Case ReaderSchema.AutoDetect, ReaderSchema.AllString
                 ' GetSchema reads ahead and rewinds the stream, so the data loop below starts at
                 ' the first line again.
                 mSchema = GetSchema()

@@ -4,7 +4,7 @@ Namespace Todo.Dbo
 ''' <summary>
 ''' The mapping uses the constants, so the table and key names are defined in one place.
 ''' </summary>
-<DBMapping(DefaultTableName, DefaultPkName, DBMapping.MappingCheckID.Enabled)>
+<DBMapping(Todo.DefaultTableName, Todo.DefaultPkName, DBMapping.MappingCheckID.Enabled)>
 Public Class Todo
     Inherits Nova.DBObject.DBObject
 

@@ -1,0 +1,8 @@
+Namespace DBObject.Context
+
+  Public Interface INewRowContext
+    Inherits IContext
+
+  End Interface
+
+End Namespace

@@ -1,0 +1,59 @@
+Imports System.IO
+Imports Nova.IP
+
+Namespace Nova
+
+    Public Class ToolsTests
+
+        <Fact>
+        Public Sub NumberStringAndDateHelpersTreatNullAsEmpty()
+            Assert.Equal(0, Global.Nova.Tools.N2Int(DBNull.Value))
+            Assert.Equal(42, Global.Nova.Tools.N2Int("42abc"))
+            Assert.Equal("", Global.Nova.Tools.N2Str(Nothing))
+            Assert.Equal("", Global.Nova.Tools.N2Str(DBNull.Value))
+            Assert.Equal(1.5, Global.Nova.Tools.N2Dbl("1.5"))
+            Assert.True(Global.Nova.Tools.N2Bool("1"))
+            Assert.Equal(DBNull.Value, Global.Nova.Tools.Str2N(""))
+            Assert.Equal(DBNull.Value, Global.Nova.Tools.Date2N(Date.MinValue))
+#Disable Warning BC40000
+            Assert.Equal(Date.FromOADate(0), Global.Nova.Tools.N2Date(DBNull.Value))
+#Enable Warning BC40000
+            Assert.Null(Global.Nova.DBConvert.ToInt32(DBNull.Value))
+            Assert.Equal(7, Global.Nova.DBConvert.ToInt32(7L).Value)
+        End Sub
+
+        <Fact>
+        Public Sub PathHelpersGiveUsableFolders()
+            Assert.Equal("a/b/", Global.Nova.Tools.AddDirSep("a/b"))
+            Assert.Equal("a/b/", Global.Nova.Tools.AddDirSep("a/b/"))
+            Dim exePath = Global.Nova.Tools.GetExePath()
+            Assert.True(Directory.Exists(exePath), exePath)
+            Assert.Equal(Path.Combine(exePath, "data", "x.txt"), Global.Nova.Tools.ResolvePath("%APP%/data/x.txt"))
+        End Sub
+
+        <Fact>
+        Public Sub IpBlockMatchesAddressesWildcardsAndRanges()
+            Dim block As New IpBlock("10.0.0.1" & vbCrLf & "192.168.*.*" & vbCrLf & "172.16.0.10-172.16.0.20")
+            Assert.True(block.IsWildcard)
+            Assert.True(block.Fits(Net.IPAddress.Parse("10.0.0.1")))
+            Assert.False(block.Fits(Net.IPAddress.Parse("10.0.0.2")))
+            Assert.True(block.Fits(Net.IPAddress.Parse("192.168.5.77")))
+            Assert.True(block.Fits(Net.IPAddress.Parse("172.16.0.20")))
+            Assert.False(block.Fits(Net.IPAddress.Parse("172.16.0.21")))
+            Assert.Throws(Of FormatException)(Function() New IpRange("1.1.1.1-2.2.2.2-3.3.3.3"))
+            Assert.Throws(Of FormatException)(Function() New IpPart(""))
+        End Sub
+
+        <Fact>
+        Public Sub MimeTypesComeFromTheListWithOptionalDefault()
+            Dim list = Global.Nova.Tools.MIMETypeSourceID.NovaToolsList
+            Assert.Equal("application/pdf", Global.Nova.Tools.GetMIMEType(".pdf", list, False))
+            Assert.Equal("text/plain", Global.Nova.Tools.GetMIMEType("TXT", list, False))
+            Assert.Null(Global.Nova.Tools.GetMIMEType("unbekannt", list, False))
+            Assert.Equal("application/octet-stream", Global.Nova.Tools.GetMIMEType("unbekannt", list, True))
+            Assert.Throws(Of Exception)(Function() Global.Nova.Tools.GetMIMEType("pdf", CType(99, Global.Nova.Tools.MIMETypeSourceID), False))
+        End Sub
+
+    End Class
+
+End Namespace
