@@ -123,7 +123,7 @@ Public Class Tools
                 SHGFI_ICON Or Size)
             ' Returns IntPtr.Zero when the shell supplies no icon.
             Dim handle = shinfo.hIcon
-            If handle.ToInt32() <> 0 Then
+            If handle <> IntPtr.Zero Then
                 Return handle
             End If
         Catch ex As Exception
@@ -176,7 +176,7 @@ Public Class Tools
                 ByVal lpKeyName As String, _
                 ByVal lpDefault As String, _
                 ByVal lpReturnedString As String, _
-                ByRef nSize As Integer, _
+                ByVal nSize As Integer, _
                 ByVal lpFileName As String) As Integer
 #End Region
 
@@ -212,10 +212,10 @@ Public Class Tools
     End Function
 
     ''' <summary>
-    ''' A Nothing default makes the API fall back to an empty string when the key is missing.
+    ''' An empty default makes the API return an empty string when the key is missing.
     ''' </summary>
     Public Shared Function ReadIniFile(pstrIniFile As String, pstrSection As String, pstrKey As String) As String
-        Return ReadIniFile(pstrIniFile, pstrSection, pstrKey, Nothing)
+        Return ReadIniFile(pstrIniFile, pstrSection, pstrKey, "")
     End Function
 
     ''' <summary>

@@ -49,6 +49,8 @@ Namespace Configuration
 				Dim serverAddress = ""
 				' Admin mode switches to the test server.
 				If CommandLine.Adminmodus Then serverAddress = "http://test.norrovio-service.example" Else serverAddress = "https://www.norrovio-service.example"
+				' An appSettings key ServiceUrl (without trailing slash) points it elsewhere, e.g. at a local server.
+				serverAddress = If(System.Configuration.ConfigurationManager.AppSettings("ServiceUrl"), serverAddress)
 				' The trailing slash lets ServiceUrlWithLng append the language code directly.
 				Return $"{serverAddress}/"
 			End Get
@@ -542,6 +544,8 @@ Namespace Configuration
 				Dim url As String
 				' Admin mode selects the test app ID.
 				If CommandLine.Adminmodus Then url = "http://onlineupdate.vendor.example/norrovio4/update.aspx?app=YOUR_UPDATE_APP_ID_TEST" Else url = "http://onlineupdate.vendor.example/norrovio4/update.aspx?app=YOUR_UPDATE_APP_ID"
+				' An appSettings key UpdateUrl replaces the whole address, e.g. with a local server's.
+				url = If(System.Configuration.ConfigurationManager.AppSettings("UpdateUrl"), url)
 				Return url
 			End Get
 		End Property

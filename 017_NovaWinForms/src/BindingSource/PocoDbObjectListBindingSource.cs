@@ -55,7 +55,7 @@ namespace Nova.WinForms.BindingSource
             // to remove from the list.
             if (id != NewPocoObjectId)
             {
-                _dbObjectList.Remove(_dbObjectList.get_ItemByID(id));
+                _dbObjectList.Remove(_dbObjectList[id]);
             }
             
             return true;
@@ -78,7 +78,7 @@ namespace Nova.WinForms.BindingSource
                 }
                 else
                 {
-                    dbo = _dbObjectList.get_ItemByID(id);
+                    dbo = _dbObjectList[id];
                 }
 
                 SetDbObjectFromPocoObject(poco, dbo);

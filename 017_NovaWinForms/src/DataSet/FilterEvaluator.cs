@@ -217,7 +217,7 @@ namespace Nova.WinForms.DataSet
 			public static bool CollectionContainsOperator(string collection, object argument)
 			{
 				return collection
-					.Replace("(", "").Replace(")", "")
+					.Replace("(", "").Replace(")", "").Replace("'", "")
 					.Split(new[] { CollectionItemSeperator }, StringSplitOptions.RemoveEmptyEntries)
 					.Select(p => p.Trim())
 					.Contains(argument.ToString(), StringComparer.InvariantCultureIgnoreCase);

@@ -10,11 +10,11 @@ namespace Nova.WinForms.Extensions
 
         static FormExtensions()
         {
-            // This reads the non-public static Form.DefaultIcon by reflection; it throws at type
-            // initialisation if that property is absent.
-            DefaultIcon = (Icon)typeof(Form)
+            // This reads the non-public static Form.DefaultIcon by reflection; Mono's Form has no
+            // such property and keeps the shared icon in its static field default_icon instead.
+            DefaultIcon = (Icon)(typeof(Form)
                 .GetProperty("DefaultIcon", System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.NonPublic)
-                .GetValue(null);
+                ?.GetValue(null) ?? typeof(Form).GetField("default_icon", System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.NonPublic)?.GetValue(null));
         }
 
         public static bool HasDefaultIcon(this Form form)
