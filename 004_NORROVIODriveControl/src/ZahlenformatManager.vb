@@ -236,7 +236,7 @@ Public Class ZahlenformatManager
 
         Dim sZahl = Me.GetZahlFormatiert(wert.Wert)
 
-        Return String.Format("{0} {1}", sZahl, wert.Einheit.mm)
+        Return String.Format("{0} {1}", sZahl, wert.Einheit.Einheit)
     End Function
 
     Public Function GetEffektivesZahlenFormat() As NumberFormatInfo

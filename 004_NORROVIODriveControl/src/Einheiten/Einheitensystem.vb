@@ -120,7 +120,7 @@ Namespace Einheiten
             {New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Zusatzinformationen, "MittleresDrehmoment33"), Maß.Drehmoment},
             {New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Zusatzinformationen, "MittleresDrehmoment7"), Maß.Drehmoment},
             {New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Zusatzinformationen, "LastwechselProZyklus"), Maß.Dimensionslos},
-            {New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Zusatzinformationen, "Eigenfrequenz"), Maß.Frequenz},
+            {New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Zusatzinformationen, "Eigenfrequenz"), Maß.Eigenfrequenz},
             {New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.DynamischeWellensicherheit, "DynWellenauslastung1"), Maß.Wirkungsgrad},
             {New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.DynamischeWellensicherheit, "DynWellenauslastung2"), Maß.Wirkungsgrad},
             {New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.DynamischeWellensicherheit, "DynWellenauslastung3"), Maß.Wirkungsgrad},

@@ -34,6 +34,8 @@ Public Enum Maß As Short
     Lebensdauer = 27
     Drehmomentkonstante = 28
     Eigenfrequenz = 29
+    Dimensionslos = 30
+    Schleifenindex = 31
 
 End Enum
 End Namespace

@@ -8,15 +8,15 @@ Namespace Entities
         ''' All overloads end in the last constructor. Those taking gruppe and name build the
         ''' KalkulationsErgebnisKey from them.
         ''' </summary>
-        Public Sub New(wert As Double, auslastung As Double, sprachCode As String, kurzzeichen As String, sprachneutraleBezeichnung As String, massId As Maß, gruppe As KalkulationsErgebnisItemGruppe, name As String, Optional toolTipValue As Double = 0, Optional toolTipSprachCode As String = "")
+        Public Sub New(wert As Double, auslastung As Double, sprachCode As String, kurzzeichen As String, sprachneutraleBezeichnung As String, massId As Einheiten.Maß, gruppe As KalkulationsErgebnisItemGruppe, name As String, Optional toolTipValue As Double = 0, Optional toolTipSprachCode As String = "")
             Me.New(wert, auslastung, sprachCode, kurzzeichen, sprachneutraleBezeichnung, massId, New KalkulationsErgebnisKey(gruppe, name), toolTipValue, toolTipSprachCode)
         End Sub
-        Public Sub New(wert As Double, auslastung As Double, sprachCode As String, kurzzeichen As String, sprachneutraleBezeichnung As String, massId As Maß, kalkulationsErgebnisKey As KalkulationsErgebnisKey, Optional toolTipValue As Double = 0, Optional toolTipSprachCode As String = "")
+        Public Sub New(wert As Double, auslastung As Double, sprachCode As String, kurzzeichen As String, sprachneutraleBezeichnung As String, massId As Einheiten.Maß, kalkulationsErgebnisKey As KalkulationsErgebnisKey, Optional toolTipValue As Double = 0, Optional toolTipSprachCode As String = "")
             ' Without an explicit Einheit, the unit comes from the calculation unit that
             ' Einheitensystem maps to massId.
-            Me.New(wert, auslastung, sprachCode, kurzzeichen, sprachneutraleBezeichnung, Einheitensystem.Instance.GetKalkEinheit(massId), massId, kalkulationsErgebnisKey, toolTipValue, toolTipSprachCode)
+            Me.New(wert, auslastung, sprachCode, kurzzeichen, sprachneutraleBezeichnung, Einheiten.Einheitensystem.Instance.GetKalkEinheit(massId), massId, kalkulationsErgebnisKey, toolTipValue, toolTipSprachCode)
         End Sub
-        Public Sub New(wert As Double, auslastung As Double, sprachCode As String, kurzzeichen As String, sprachneutraleBezeichnung As String, einheit As Einheit, massId As Maß, gruppe As KalkulationsErgebnisItemGruppe, name As String, Optional toolTipValue As Double = 0, Optional toolTipSprachCode As String = "")
+        Public Sub New(wert As Double, auslastung As Double, sprachCode As String, kurzzeichen As String, sprachneutraleBezeichnung As String, einheit As Einheit, massId As Einheiten.Maß, gruppe As KalkulationsErgebnisItemGruppe, name As String, Optional toolTipValue As Double = 0, Optional toolTipSprachCode As String = "")
             Me.New(wert, auslastung, sprachCode, kurzzeichen, sprachneutraleBezeichnung, einheit, massId, New KalkulationsErgebnisKey(gruppe, name), toolTipValue, toolTipSprachCode)
         End Sub
         ''' <summary>
@@ -24,7 +24,7 @@ Namespace Entities
         ''' to 0 and an empty string. No argument is validated, so a negative or out-of-range
         ''' auslastung is stored as given.
         ''' </summary>
-        Public Sub New(wert As Double, auslastung As Double, sprachCode As String, kurzzeichen As String, sprachneutraleBezeichnung As String, einheit As Einheit, massId As Maß, kalkulationsErgebnisKey As KalkulationsErgebnisKey, Optional toolTipValue As Double = 0, Optional toolTipSprachCode As String = "")
+        Public Sub New(wert As Double, auslastung As Double, sprachCode As String, kurzzeichen As String, sprachneutraleBezeichnung As String, einheit As Einheit, massId As Einheiten.Maß, kalkulationsErgebnisKey As KalkulationsErgebnisKey, Optional toolTipValue As Double = 0, Optional toolTipSprachCode As String = "")
             MyBase.New(wert, einheit, massId)
             Me.Auslastung = auslastung
             Me.SprachCode = sprachCode

@@ -397,6 +397,21 @@ Public Class Motor
         End Get
     End Property
 
+    ''' <summary>
+    ''' The stored points of the continuous curve (Cont_0 to Cont_9) in order; points with n and T
+    ''' both 0 are not set and left out.
+    ''' </summary>
+    Public ReadOnly Property Kennlinie As MotorKennlinienpunkt()
+        Get
+            Dim punkte = {New MotorKennlinienpunkt(Cont_0n, Cont_0T), New MotorKennlinienpunkt(Cont_1n, Cont_1T),
+                          New MotorKennlinienpunkt(Cont_2n, Cont_2T), New MotorKennlinienpunkt(Cont_3n, Cont_3T),
+                          New MotorKennlinienpunkt(Cont_4n, Cont_4T), New MotorKennlinienpunkt(Cont_5n, Cont_5T),
+                          New MotorKennlinienpunkt(Cont_6n, Cont_6T), New MotorKennlinienpunkt(Cont_7n, Cont_7T),
+                          New MotorKennlinienpunkt(Cont_8n, Cont_8T), New MotorKennlinienpunkt(Cont_9n, Cont_9T)}
+            Return punkte.Where(Function(p) p.n <> 0 OrElse p.T <> 0).ToArray
+        End Get
+    End Property
+
     Public Function GetKey() As MotorKey
         ' The key is built only from these six fields. The ids, dimensions and flange data are not
         ' part of it, so two records that agree on these six values get keys with the same

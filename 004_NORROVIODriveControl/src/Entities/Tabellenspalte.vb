@@ -36,7 +36,7 @@ Public Class Tabellenspalte
     Public Property TechnCaption As String
     Public Property Ausblendbar As Boolean
     Public Property StandardAnzeige As Boolean
-    Public Property MassID As Maß
+    Public Property MassID As Einheiten.Maß
     Public Property Breite As Short
     Public Property Typ As TabellenspaltenTyp
     Public Property FeldnameSprachtext As String

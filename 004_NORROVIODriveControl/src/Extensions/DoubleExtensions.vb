@@ -11,9 +11,9 @@ Namespace Extensions
         ''' unit system holds for massID.
         ''' </summary>
         <Extension()>
-        Public Function ToTechnischerWert(wert As Double, massID As Maß) As TechnischerWert
+        Public Function ToTechnischerWert(wert As Double, massID As Einheiten.Maß) As TechnischerWert
 
-            Dim einheit As Einheit = Einheitensystem.Instance.GetKalkEinheit(massID)
+            Dim einheit As Einheit = Einheiten.Einheitensystem.Instance.GetKalkEinheit(massID)
             Return New TechnischerWert(wert, einheit, massID)
         End Function
 
@@ -23,7 +23,7 @@ Namespace Extensions
         ''' unchanged.
         ''' </summary>
         <Extension()>
-        Public Function ToTechnischerWert(wert As Double, einheit As Einheit, massId As Maß) As TechnischerWert
+        Public Function ToTechnischerWert(wert As Double, einheit As Einheit, massId As Einheiten.Maß) As TechnischerWert
 
             Return New TechnischerWert(wert, einheit, massId)
         End Function

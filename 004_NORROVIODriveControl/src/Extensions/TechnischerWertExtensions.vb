@@ -11,8 +11,8 @@ Namespace Extensions
 
             ' The target unit is taken from the value's own MassID, so the quantity stays the same
             ' and only its unit changes.
-            Dim kalkEinheit As Einheit = Einheitensystem.Instance.GetKalkEinheit(technischerWert.MassID)
-            Return Einheitensystem.Instance.Umrechnen(technischerWert, kalkEinheit, technischerWert.MassID)
+            Dim kalkEinheit As Einheit = Einheiten.Einheitensystem.Instance.GetKalkEinheit(technischerWert.MassID)
+            Return Einheiten.Einheitensystem.Instance.Umrechnen(technischerWert, kalkEinheit, technischerWert.MassID)
         End Function
 
     End Module

@@ -31,6 +31,11 @@ Namespace Regelstrecke
             End Get
         End Property
 
+        ''' <summary>An empty profile (ProfilID 0), as the first entry of a profile list.</summary>
+        Public Sub New()
+            Me.New(0, 0, 0, 0, Nothing, "", "", Nothing)
+        End Sub
+
         Public Sub New(ByVal profilID As Integer, ByVal messuhrNr As Integer, ByVal index As Integer, ByVal typ As Integer, ByVal parameter As Messuhren.Messuhrparameter, ByVal strSprachcode As String, ByVal legendeSpc As String, ByVal farbe As Color)
             mintProfilID = profilID
             mintMessuhrNr = messuhrNr

@@ -122,13 +122,13 @@ Namespace Regelstrecke
 
         ''' <summary>
         ''' Returns 1000 times the stored value. Shafts and belts use the load's Angriffspunkt;
-        ''' Range and Kupplung use the coupling's X2. Other types throw.
+        ''' gear stages and couplings use the coupling's X2. Other types throw.
         ''' </summary>
         Public Function GetLastAngriffspunkt() As Double
             Select Case VerbindungsElementGetriebeLast.Typ
-                Case VerbindungselementTyp.Welle, VerbindungselementTyp.Riemen
+                Case VerbindungselementTyp.DurchgehendeWelle, VerbindungselementTyp.Riemenstufe
                     Return _appLast.Angriffspunkt * 1000
-                Case VerbindungselementTyp.Range, VerbindungselementTyp.Kupplung
+                Case VerbindungselementTyp.Zahnradstufe, VerbindungselementTyp.Wellenkupplung
                     Return VerbindungsElementGetriebeLast.X2 * 1000
                 Case Else
                     Throw New PELNOVAN.Tools.UnhandledEnumValueException(VerbindungsElementGetriebeLast.Typ)

@@ -99,9 +99,9 @@ Namespace Repositories
       For Each branche As Entities.Branche In branchen
         Dim query = $"SELECT {SqlName(twoLetterIsoLanguageName)} FROM Translations
                             WHERE Translations.LanguageCode = '{SqlText(branche.BrancheLngCode)}';"
-        branche.SprachabhängigeBezeichnung = _dataFactory.Executer(query).ToString()
+        branche.Branche = _dataFactory.Executer(query).ToString()
       Next
-      Return branchen.OrderBy(Function(branche) branche.SprachabhängigeBezeichnung).ToList()
+      Return branchen.OrderBy(Function(branche) branche.Branche).ToList()
     End Function
 
     Public Function GetStaaten() As List(Of Entities.LandesStaat)

@@ -114,7 +114,7 @@ Public Class GetriebeRepository
     Public Sub GetriebeInitialisieren()
 
         If FensaniaGetriebeLaden Then
-            Dim lang = Language.Get("SPC")
+            Dim lang = Nova.Web.Language.V2.Language.Get("SPC")
             Parallel.ForEach(GetGetriebe(), Sub(g)
                                                 g.FensaniaGetriebe = New Regelstrecke.Getriebe.FensaniaGetriebe(g)
                                                 g.GeraeuschUebersetzt = GetGetriebeMitGeraeuschUebersetzung(g, lang)
@@ -203,7 +203,7 @@ Public Class GetriebeRepository
     End Function
 
     Public Function GetGetriebe(produktschlüssel As String) As Getriebe
-        Return GetGetriebe.FirstOrDefault(Function(g) g.Produktschluessel = produktschlüssel)
+        Return GetGetriebe().FirstOrDefault(Function(g) g.Produktschluessel = produktschlüssel)
     End Function
 
     ''' <summary>
@@ -449,7 +449,7 @@ Public Class GetriebeRepository
                                                                          End Function).ToList.AsReadOnly
     End Function
 
-    Private Function GetGetriebeMitGeraeuschUebersetzung(getriebe As Getriebe, language As Language) As String
+    Private Function GetGetriebeMitGeraeuschUebersetzung(getriebe As Getriebe, language As Nova.Web.Language.V2.Language) As String
         If getriebe.GeraeuschKuerzel IsNot Nothing Then
             Return MotorGetriebeHelper.GetGeraeuschTextMapping(language).Item(getriebe.GeraeuschKuerzel)
         Else

@@ -339,7 +339,7 @@ Namespace Repositories
             Dim newRow = ToCustomerMotorDataRow(table.NewRow, motor)
             table.Rows.Add(newRow)
 
-            Using dataAdapter As OleDbDataAdapter = _dataFactoryCustomer.GetDataAdapter("SELECT * FROM Motoren_Benutzer", True)
+            Using dataAdapter As Common.DbDataAdapter = _dataFactoryCustomer.GetDataAdapter("SELECT * FROM Motoren_Benutzer", True)
                 dataAdapter.Update(table)
             End Using
 
@@ -471,7 +471,7 @@ Namespace Repositories
 
             ToCustomerMotorDataRow(row, motor, split2:=False)
 
-            Using dataAdapter As OleDbDataAdapter = _dataFactoryCustomer.GetDataAdapter(query, True)
+            Using dataAdapter As Common.DbDataAdapter = _dataFactoryCustomer.GetDataAdapter(query, True)
                 dataAdapter.Update(table)
             End Using
         End Sub
@@ -582,7 +582,7 @@ Namespace Repositories
 
             ToCustomerMotorDataRow(row, motor, split1:=False)
 
-            Using dataAdapter As OleDbDataAdapter = _dataFactoryCustomer.GetDataAdapter(query, True)
+            Using dataAdapter As Common.DbDataAdapter = _dataFactoryCustomer.GetDataAdapter(query, True)
                 dataAdapter.Update(table)
             End Using
         End Sub

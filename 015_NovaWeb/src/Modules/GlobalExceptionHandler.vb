@@ -110,7 +110,7 @@ Namespace Modules
                 content.Append("-"c, 3)
                 content.AppendLine()
                 Dim serverVars = pContext.Request.ServerVariables
-                For Each str In serverVars.AllKeys
+                For Each str As String In serverVars.AllKeys
                     ' ALL_HTTP and ALL_RAW repeat every header, cookies and authorization
                     ' included. These variables and the credential ones are left out of the
                     ' report.

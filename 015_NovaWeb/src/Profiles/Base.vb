@@ -363,7 +363,7 @@ Namespace Profiles
                         End If
                     Else
                         If mbUseSalting Then
-                            SaltedID = Encryption.Decrypt(pstrID, Salt)
+                            SaltedID = Decrypt(pstrID, Salt)
                         End If
                     End If
                 Else

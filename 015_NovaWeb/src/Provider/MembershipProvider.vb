@@ -10,7 +10,7 @@ Imports System.Data
 Imports System.Collections.Specialized
 Imports PELNOVAN.Tools.Extensions
 Imports PELNOVAN.Tools
-Imports NV.Crypt
+Imports PELNOVAN.Tools.Encryption
 
 Namespace Provider
     Public Class MembershipProvider
@@ -75,7 +75,7 @@ Namespace Provider
         ''' <summary>
         ''' Initialisieren des Providers
         ''' </summary>
-        Public Overrides Sub Initialize(ByVal name As String, ByVal config As NameValueCollection)
+        Public Overrides Sub Initialize(ByVal name As String, ByVal config As Specialized.NameValueCollection)
             MyBase.Initialize(name, config)
 
             ' In Abstimmung mit der Microsoft-implementierung wird _
@@ -149,7 +149,7 @@ Namespace Provider
             CheckConfig(config)
         End Sub
 
-        Private Sub CheckConfig(ByVal config As NameValueCollection)
+        Private Sub CheckConfig(ByVal config As Specialized.NameValueCollection)
             Dim strUnkown As String
 
             If (config.Count <> 0) Then
@@ -383,7 +383,7 @@ Namespace Provider
                 Using cmd.Connection
 
                     If _passwordFormat = MembershipPasswordFormat.Hashed Then
-                        newpassword = PasswordHashing.Hash(newpassword)
+                        newpassword = PasswordHasher.Hash(newpassword)
                     End If
 
                     DataFactory.AddParameter(cmd, "@Username", username)
@@ -406,7 +406,7 @@ Namespace Provider
                     If String.IsNullOrEmpty(dbPassword) Then
                         Return False
                     End If
-                    Return PasswordHashing.Verify(dbPassword, password)
+                    Return PasswordHasher.VerifyHash(password, dbPassword)
                 End Using
             End Using
 
@@ -524,7 +524,7 @@ Namespace Provider
             If mConnectionString.IsJet Then
                 Return New OleDbCommand(pstrCommand, DirectCast(pConnection, OleDbConnection))
             Else
-                Return New SqlCommand(pstrCommand, DirectCast(pConnection, SqlConnection))
+                GetCommand = pConnection.CreateCommand() : GetCommand.CommandText = pstrCommand
             End If
         End Function
 

@@ -86,7 +86,7 @@ Namespace Regelstrecke.Getriebe
 
         Private ReadOnly Property CalcDichte As Double
             Get
-                Return Repositories.Current.GetriebeRepository.GetWerkstoffDichte(_abtriebCalc.Abtrieb_material)
+                Return Repositories.Repositories.Current.GetriebeRepository.GetWerkstoffDichte(_abtriebCalc.Abtrieb_material)
             End Get
         End Property
 
@@ -287,14 +287,14 @@ Namespace Regelstrecke.Getriebe
             Dim l4Calc As Double
 
             'Dichte ermitteln -> Db-Abfrage tbl_werkstoff
-            dichteDB = Repositories.Current.GetriebeRepository.GetWerkstoffDichte(_abtriebDB.Abtrieb_material)
+            dichteDB = Repositories.Repositories.Current.GetriebeRepository.GetWerkstoffDichte(_abtriebDB.Abtrieb_material)
 
             'Abtrieb Geometrie aus DB selber ermitteln
             d3DB = _abtriebDB.D3_OP8 / 1000
             l4DB = _abtriebDB.Abtrieb_l4 / 1000
 
             'Dichte ermitteln -> Db-Abfrage tbl_werkstoff
-            dichteCalc = Repositories.Current.GetriebeRepository.GetWerkstoffDichte(_abtriebCalc.Abtrieb_material)
+            dichteCalc = Repositories.Repositories.Current.GetriebeRepository.GetWerkstoffDichte(_abtriebCalc.Abtrieb_material)
 
             'Abtrieb Geometrie aus DB selber ermitteln
             d3Calc = _abtriebCalc.D3_OP8 / 1000
@@ -320,14 +320,14 @@ Namespace Regelstrecke.Getriebe
             Dim l4Calc As Double
 
             'Dichte ermitteln -> Db-Abfrage tbl_werkstoff
-            dichteDB = Repositories.Current.GetriebeRepository.GetWerkstoffDichte(_abtriebDB.Abtrieb_material)
+            dichteDB = Repositories.Repositories.Current.GetriebeRepository.GetWerkstoffDichte(_abtriebDB.Abtrieb_material)
 
             'Abtrieb Geometrie aus DB selber ermitteln
             d3DB = _abtriebDB.D3_OP8 / 1000
             l4DB = _abtriebDB.Abtrieb_l4 / 1000
 
             'Dichte ermitteln -> Db-Abfrage tbl_werkstoff
-            dichteCalc = Repositories.Current.GetriebeRepository.GetWerkstoffDichte(_abtriebCalc.Abtrieb_material)
+            dichteCalc = Repositories.Repositories.Current.GetriebeRepository.GetWerkstoffDichte(_abtriebCalc.Abtrieb_material)
 
             'Abtrieb Geometrie aus DB selber ermitteln
             d3Calc = _abtriebCalc.D3_OP8 / 1000
@@ -477,12 +477,12 @@ Namespace Regelstrecke.Getriebe
             Dim dreh As Double = _abtriebCalc.Abtrieb_dr
 
             'Ermittelung Werkstoff anhand der tbl_Getriebe.getriebeabtrieb.Abtrieb_material
-            Dim werkstoffDaten As Entities.GetriebeWerkstoff = Current.GetriebeRepository.GetGetriebeWerkstoff(tgw1Rm)
+            Dim werkstoffDaten As Entities.GetriebeWerkstoff = Repositories.Repositories.Current.GetriebeRepository.GetGetriebeWerkstoff(tgw1Rm)
             ' An unknown material is replaced by the first dropdown entry, which is written back
             ' to the calculation copy.
             If werkstoffDaten Is Nothing Then
                 'ansonsten default wert
-                werkstoffDaten = Current.GetriebeRepository.GetGetriebeWerkstoff(Current.GetriebeRepository.GetGetriebeWerkstoffeDropDownDataSource.First)
+                werkstoffDaten = Repositories.Repositories.Current.GetriebeRepository.GetGetriebeWerkstoff(Repositories.Repositories.Current.GetriebeRepository.GetGetriebeWerkstoffeDropDownDataSource.First)
                 _abtriebCalc.Abtrieb_material = werkstoffDaten.Werkstoff
             End If
 

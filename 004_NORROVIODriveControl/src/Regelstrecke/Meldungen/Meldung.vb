@@ -98,10 +98,10 @@ Public Class Meldung
 #End Region
 
 #Region "Public Methods"
-    Public Function GetMeldungsText(ByVal language As Language) As String
+    Public Function GetMeldungsText(ByVal language As Nova.Web.Language.V2.Language) As String
         Return GetMeldungsText(language, AddressOf ParameterFormatieren)
     End Function
-    Public Function GetMeldungsText(ByVal language As Language, ByVal parameterFormatierungsRegel As Func(Of Object, String)) As String
+    Public Function GetMeldungsText(ByVal language As Nova.Web.Language.V2.Language, ByVal parameterFormatierungsRegel As Func(Of Object, String)) As String
         Dim mainText As String = language.Text(_meldung.LanguageCodeMeldung)
         Return GetTextInklParameter(mainText, parameterFormatierungsRegel)
     End Function

@@ -179,7 +179,7 @@ Namespace Regelstrecke.Messuhren
                 Dim kalkEinheit As Entities.Einheit = Einheiten.Einheitensystem.Instance.GetKalkEinheit(_Nmax.MassID)
                 Dim wert As New Einheiten.TechnischerWert(EinheitsLessWert, kalkEinheit, _Nmax.MassID)
                 'Jetzt muss noch in die richtigen Einheit Umgerechnet werden
-                Dim gesuchteEinheit As Entities.Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16, 5)
+                Dim gesuchteEinheit As Entities.Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16S, 5S)
                 ' The conversion is always done as Drehzahl, which matches the MassID set for
                 ' _Nmax in the constructor.
                 WertKalkEinheit = Einheiten.Einheitensystem.Instance.Umrechnen(wert, gesuchteEinheit, Einheiten.Maß.Drehzahl).Wert
@@ -208,7 +208,7 @@ Namespace Regelstrecke.Messuhren
                 Dim kalkEinheit As Entities.Einheit = Einheiten.Einheitensystem.Instance.GetKalkEinheit(_Nm.MassID)
                 Dim wert As New Einheiten.TechnischerWert(EinheitsLessWert, kalkEinheit, _Nm.MassID)
                 'Jetzt muss noch in die richtigen Einheit Umgerechnet werden
-                Dim gesuchteEinheit As Entities.Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16, 5)
+                Dim gesuchteEinheit As Entities.Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16S, 5S)
                 WertKalkEinheit = Einheiten.Einheitensystem.Instance.Umrechnen(wert, gesuchteEinheit, Einheiten.Maß.Drehzahl).Wert
                 Return WertKalkEinheit
             End Get
@@ -324,7 +324,7 @@ Namespace Regelstrecke.Messuhren
               }
         End Function
 
-        Public Sub New(ByVal messParameter0 As Messparameter0, ByVal bewegungstyp As Regelstrecke.Last.Einstellungen.BewegungsTyp)
+        Public Sub New(ByVal messParameter0 As Messparameter0, ByVal bewegungstyp As Last.Einstellungen.BewegungsTyp)
 
 
             ' The index is fixed to AußerhalbDerLast and must be set before the labels below are
@@ -333,7 +333,7 @@ Namespace Regelstrecke.Messuhren
 
             ' The Maß for speed and acceleration comes from the motion type, so the same Vmax/Amax
             ' number can carry a different unit depending on bewegungstyp.
-            Dim bwt As New Regelstrecke.Last.BewegungstypManager(bewegungstyp)
+            Dim bwt As New Last.BewegungstypManager(bewegungstyp)
 
             _tcyc = New Messung
             _tcyc.Wert = messParameter0.Tcyc

@@ -417,7 +417,7 @@ No_Cache_Allowed:
             context.Response.OutputStream.Write(physikalFile, 0, physikalFile.Length)
           End If
           ' physFileTime wird im UTC-Format geholt und muss am Client als solches erkannt werden. (zu erkennen am GMT)
-          SetCacheHeader(context.Response.Cache, virtualDirectory, lastFileWriteTimeLocal.ToUniversalTime, etag)
+          If etag Is Nothing Then SetCacheHeader(context.Response.Cache, virtualDirectory, lastFileWriteTimeLocal.ToUniversalTime, etag)
 
         Case Else
           Throw New UnhandledEnumValueException(virtualDirectory.CachePolicy)

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports System.IO
 Imports System.Web.Hosting
-Imports ImageMagick
+Imports ImageMagick.SystemDrawingExtensions
 
 Namespace Handler.CacheControlled
 ''' ----------------------------------------------------------------------------------------------------
@@ -132,7 +132,7 @@ Public Class ImageHandler
         ' as a JPEG-encoded bitmap.
         Dim magickImage As New ImageMagick.MagickImage
         magickImage.Read(New Drawing.Bitmap(originalImage))
-        magickImage.Scale(targetWidth, targetHeight)
+        magickImage.Scale(CUInt(targetWidth), CUInt(targetHeight))
         Return magickImage.ToBitmap(Drawing.Imaging.ImageFormat.Jpeg)
     End Function
     ''' <summary>
@@ -206,7 +206,7 @@ Public Class ImageHandler
             If Not String.IsNullOrEmpty(e.Context.Request.QueryString("width")) Then lngWidth = Integer.Parse(e.Context.Request.QueryString("width"))
         Else
             ' When scalingName is present, the height and width parameters are ignored.
-            objScaling = ImageSection.Scalings.Item(e.Context.Request.QueryString("scalingName"))
+            objScaling = ImageSection.Scalings(e.Context.Request.QueryString("scalingName"))
         End If
 
         ' Without any requested size, e keeps pointing at the original file.

@@ -72,7 +72,7 @@ Namespace Language.V2
       mSetting = sec.Settings(pstrName)
       sec = Nothing
 
-      If mSetting Is Nothing Then Throw New Configuration.ConfigurationErrorsException("Es konnte kein Language-Setting unter dem Namen [" & pstrName & "] ermittelt werden")
+      If mSetting Is Nothing Then Throw New System.Configuration.ConfigurationErrorsException("Es konnte kein Language-Setting unter dem Namen [" & pstrName & "] ermittelt werden")
 
       SetConnectionString()
     End Sub
@@ -409,7 +409,7 @@ Namespace Language.V2
       If String.IsNullOrEmpty(mSetting.ConnectionString) Then
         ' An inline connection string takes precedence. Otherwise the named entry from
         ' connectionStrings is used.
-        mConnectionString = New Utility.ConnectionString(Configuration.ConfigurationManager.ConnectionStrings(mSetting.ConnectionStringName).ConnectionString)
+        mConnectionString = New Utility.ConnectionString(System.Configuration.ConfigurationManager.ConnectionStrings(mSetting.ConnectionStringName).ConnectionString)
       Else
         mConnectionString = New Utility.ConnectionString(mSetting.ConnectionString)
       End If
@@ -474,7 +474,7 @@ Namespace Language.V2
       If mbIsSQLServer Then
         Return New SqlClient.SqlCommand(pstrCommand, DirectCast(pConnection, SqlClient.SqlConnection))
       Else
-        Return New OleDb.OleDbCommand(pstrCommand, DirectCast(pConnection, OleDb.OleDbConnection))
+        GetCommand = pConnection.CreateCommand() : GetCommand.CommandText = pstrCommand
       End If
     End Function
 
@@ -672,10 +672,10 @@ Namespace Language.V2
 
 
   Public Class LanguageSection
-    Inherits Configuration.ConfigurationSection
+    Inherits System.Configuration.ConfigurationSection
 
     Public Shared Function GetLanguageSection() As LanguageSection
-      Dim section As LanguageSection = DirectCast(Configuration.ConfigurationManager.GetSection("nova.tools/language"), LanguageSection)
+      Dim section As LanguageSection = DirectCast(System.Configuration.ConfigurationManager.GetSection("nova.tools/language"), LanguageSection)
 
       If section Is Nothing Then
         Return New LanguageSection
@@ -688,7 +688,7 @@ Namespace Language.V2
       SectionInformation.Type = Me.GetType.FullName & ", " & Me.GetType.Assembly.GetName.Name
     End Sub
 
-    <Configuration.ConfigurationProperty("settings")>
+    <System.Configuration.ConfigurationProperty("settings")>
     Public Property Settings() As SettingElementCollection
       Get
         Return DirectCast(Me("settings"), SettingElementCollection)
@@ -704,11 +704,11 @@ Namespace Language.V2
   ''' The collection is keyed by the Name of each setting, and that name is what Language.New looks
   ''' up.
   ''' </summary>
-  <Configuration.ConfigurationCollection(GetType(Setting), CollectionType:=Configuration.ConfigurationElementCollectionType.AddRemoveClearMap)>
+  <System.Configuration.ConfigurationCollection(GetType(Setting), CollectionType:=System.Configuration.ConfigurationElementCollectionType.AddRemoveClearMap)>
   Public Class SettingElementCollection
-    Inherits Configuration.ConfigurationElementCollection
+    Inherits System.Configuration.ConfigurationElementCollection
 
-    Private mProperties As New Configuration.ConfigurationPropertyCollection
+    Private mProperties As New System.Configuration.ConfigurationPropertyCollection
 
     Protected Overrides ReadOnly Property Properties As System.Configuration.ConfigurationPropertyCollection
       Get
@@ -718,7 +718,7 @@ Namespace Language.V2
 
     Public Overrides ReadOnly Property CollectionType As System.Configuration.ConfigurationElementCollectionType
       Get
-        Return Configuration.ConfigurationElementCollectionType.AddRemoveClearMap
+        Return System.Configuration.ConfigurationElementCollectionType.AddRemoveClearMap
       End Get
     End Property
 
@@ -740,11 +740,11 @@ Namespace Language.V2
       End Get
     End Property
 
-    Protected Overrides Function CreateNewElement() As Configuration.ConfigurationElement
+    Protected Overrides Function CreateNewElement() As System.Configuration.ConfigurationElement
       Return New Setting
     End Function
 
-    Protected Overrides Function GetElementKey(element As Configuration.ConfigurationElement) As Object
+    Protected Overrides Function GetElementKey(element As System.Configuration.ConfigurationElement) As Object
       Return DirectCast(element, Setting).Name
     End Function
 

@@ -29,14 +29,14 @@ Namespace Regelstrecke.Last.AppLast
         Public Property AnwendungsFaktorKa() As Double
 
 
-        Public Property RitzelKalkulation() As Ritzelzahnstange.RitzelKalkulation
+        Public Property RitzelKalkulation() As DriveControl.Ritzelzahnstange.RitzelKalkulation
 
         Public Property FensaniaRitzelVerwenden() As Boolean
 
 
         Public Property RitzelZahnstanged0() As Double
 
-        Public Property RadKalkulation() As Fahrantrieb.RadKalkulation
+        Public Property RadKalkulation() As DriveControl.Fahrantrieb.RadKalkulation
 
 
         Public Property FensaniaRadVerwenden() As Boolean

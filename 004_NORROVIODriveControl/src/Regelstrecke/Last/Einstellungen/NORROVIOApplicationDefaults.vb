@@ -149,7 +149,7 @@ Public Class NORROVIOApplicationDefaults
     ''' the extra fields as they stand when enumerated. BasisDatenDefaults is not included.
     ''' </summary>
     Public Iterator Function GetDatenDefaults() As IEnumerable(Of DatenDefaults)
-        If Bewegungstyp = BewegungsTyp.Drehbewegung Then
+        If Bewegungstyp = BewegungsTyp.Rotation Then
             Yield New DatenDefaults("n", "n", Einheiten.Maß.Drehzahl, "")
         Else
             Yield New DatenDefaults("v", "v", Einheiten.Maß.Geschwindigkeit, "")

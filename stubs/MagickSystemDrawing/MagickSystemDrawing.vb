@@ -1,0 +1,28 @@
+' Stand-in for the NuGet package Magick.NET.SystemDrawing (not served here): the two System.Drawing
+' bridges that ImageHandler calls on a MagickImage, Read(Bitmap) and ToBitmap(ImageFormat).
+' They pass the picture through an encoded stream (PNG in, the named format out).
+Imports System.Drawing
+Imports System.Drawing.Imaging
+Imports System.IO
+Imports System.Runtime.CompilerServices
+
+Namespace Global.ImageMagick
+    Public Module SystemDrawingExtensions
+        <Extension>
+        Public Sub Read(image As MagickImage, bitmap As Bitmap)
+            Using stream As New MemoryStream
+                bitmap.Save(stream, ImageFormat.Png)
+                stream.Position = 0
+                image.Read(stream)
+            End Using
+        End Sub
+
+        <Extension>
+        Public Function ToBitmap(image As MagickImage, format As ImageFormat) As Bitmap
+            Dim stream As New MemoryStream
+            image.Write(stream, If(format.Equals(ImageFormat.Jpeg), MagickFormat.Jpeg, If(format.Equals(ImageFormat.Gif), MagickFormat.Gif, If(format.Equals(ImageFormat.Bmp), MagickFormat.Bmp, MagickFormat.Png))))
+            stream.Position = 0
+            Return New Bitmap(stream)
+        End Function
+    End Module
+End Namespace

@@ -1,0 +1,49 @@
+Imports System.IO
+
+Namespace NovaWeb
+    Public Class NovaWebTests
+        Implements IClassFixture(Of WebDomain)
+
+        Private ReadOnly _web As WebDomain
+
+        Public Sub New(web As WebDomain)
+            _web = web
+        End Sub
+
+        <Theory>
+        <InlineData(False)>
+        <InlineData(True)>
+        Public Sub LanguageReadsTextByKeyAndLanguageAndFallsBack(caching As Boolean)
+            Assert.Equal("Notice", _web.Remote.LanguageText("Notice.Caption", {"en", "de"}, Nothing, caching))
+            Assert.Equal("Hinweis", _web.Remote.LanguageText("Notice.Caption", {"de", "en"}, Nothing, caching))
+            ' No English text: the next language of the list answers.
+            Assert.Equal("Speichern", _web.Remote.LanguageText("Button.Save", {"en", "de"}, Nothing, caching))
+            ' Unknown key: the caller's default text, or "#" and the key.
+            Assert.Equal("Fallback", _web.Remote.LanguageText("No.Such.Key", {"de"}, "Fallback", caching))
+            Assert.Equal("#No.Such.Key", _web.Remote.LanguageText("No.Such.Key", {"de"}, Nothing, caching))
+        End Sub
+
+        <Fact>
+        Public Sub MembershipProviderValidatesHashedPassword()
+            Assert.True(_web.Remote.ValidateUser("demo@example.org", "demo!pass1"))
+            Assert.False(_web.Remote.ValidateUser("demo@example.org", "wrong!pass1"))
+            Assert.False(_web.Remote.ValidateUser("nobody@example.org", "demo!pass1"))
+        End Sub
+
+        <Fact>
+        Public Sub FileHandlerSendsCacheHeadersAnd304OnMatchingETag()
+            Dim first = _web.Remote.Request("file", "files/readme.txt", "", Nothing)
+            Assert.Equal("200", first(0))
+            Assert.False(String.IsNullOrEmpty(first(1)))
+            Assert.Contains("public", first(2))
+            Assert.Equal("304", _web.Remote.Request("file", "files/readme.txt", "", first(1))(0))
+            Assert.Equal("200", _web.Remote.Request("file", "files/readme.txt", "", """other""")(0))
+        End Sub
+
+        <Fact>
+        Public Sub ExceptionModuleReportsError()
+            Dim log = _web.Remote.ReportError("Testfehler 4711", Path.Combine(_web.Root, "eventlog"))
+            Assert.Contains("Testfehler 4711", log)
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,107 @@
+Imports System.Configuration
+Imports System.IO
+Imports System.Web
+Imports System.Web.Hosting
+Imports System.Web.Security
+Imports System.Web.Configuration
+Imports Nova.Web.Handler.CacheControlled
+Imports Nova.Web.Language.V2
+
+Namespace NovaWeb
+    ''' <summary>Runs the jobs inside the WebDomain and hands plain values back.</summary>
+    Public Class WebRemote
+        Inherits MarshalByRefObject
+
+        Private Shared ReadOnly Property ConnectionString As String
+            Get
+                Return ConfigurationManager.ConnectionStrings("NovaWeb").ConnectionString
+            End Get
+        End Property
+
+        Public Function LanguageText(key As String, languages As String(), defaultText As String, caching As Boolean) As String
+            ' As the desktop program creates it (002 Application.Init).
+            Dim lng = Language.Create(New Setting With {.ConnectionString = ConnectionString, .Name = "SPC" & caching, .AutoAddMissingSPC = False, .CachingEnabled = caching, .TableName = "Translations", .PrimaryField = "LanguageCode"})
+            lng.TwoLetterIsoLanguageNames = languages
+            Return lng.Text(key, defaultText)
+        End Function
+
+        Public Function ValidateUser(user As String, password As String) As Boolean
+            Return Membership.Provider.ValidateUser(user, password)
+        End Function
+
+        ''' <summary>Answers a GET through the handler; gives status, ETag and Cache-Control.</summary>
+        Public Function Request(handler As String, page As String, query As String, ifNoneMatch As String) As String()
+            Dim wr As New TestRequest(page, query, ifNoneMatch)
+            Dim context As New HttpContext(wr)
+            HttpContext.Current = context
+            Try
+                Dim h As IHttpHandler = If(handler = "image", New ImageHandler, New FileHandler)
+                h.ProcessRequest(context)
+                context.Response.Flush()
+            Finally
+                HttpContext.Current = Nothing
+            End Try
+            Return {CStr(wr.Status), wr.Header("ETag"), wr.Header("Cache-Control")}
+        End Function
+
+        Public Function ReportError(message As String, logFolder As String) As String
+            Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & logFolder)
+            Dim handler As New Global.Nova.Web.Modules.GlobalExceptionHandler
+            handler.Init(New HttpApplication)
+            handler.LogException(New InvalidOperationException(message))
+            Return String.Join(vbLf, Directory.GetFiles(logFolder, "*", SearchOption.AllDirectories).Select(Function(f) File.ReadAllText(f)))
+        End Function
+
+        Private Class TestRequest
+            Inherits SimpleWorkerRequest
+            Private ReadOnly _ifNoneMatch As String
+            Private ReadOnly _path As String
+            Public Status As Integer
+            Private ReadOnly _headers As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+
+            Public Sub New(page As String, query As String, ifNoneMatch As String)
+                MyBase.New(page, query, New StringWriter)
+                _ifNoneMatch = ifNoneMatch
+                _path = "/" & page
+            End Sub
+
+            Public Overrides Function GetUriPath() As String
+                Return _path
+            End Function
+
+            Public Overrides Function GetFilePath() As String
+                Return _path
+            End Function
+
+            Public Overrides Function GetPathInfo() As String
+                Return ""
+            End Function
+
+            Public Function Header(name As String) As String
+                Dim value As String = Nothing
+                _headers.TryGetValue(name, value)
+                Return value
+            End Function
+
+            Public Overrides Function GetKnownRequestHeader(index As Integer) As String
+                Return If(index = HeaderIfNoneMatch, _ifNoneMatch, MyBase.GetKnownRequestHeader(index))
+            End Function
+
+            Public Overrides Sub SendStatus(statusCode As Integer, statusDescription As String)
+                Status = statusCode
+            End Sub
+
+            Public Overrides Sub SendKnownResponseHeader(index As Integer, value As String)
+                _headers(GetKnownResponseHeaderName(index)) = value
+            End Sub
+
+            Public Overrides Sub SendUnknownResponseHeader(name As String, value As String)
+                _headers(name) = value
+            End Sub
+
+            Public Overrides Sub SendResponseFromFile(filename As String, offset As Long, length As Long)
+                _headers("X-File") = filename
+            End Sub
+        End Class
+    End Class
+End Namespace
