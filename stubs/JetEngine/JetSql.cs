@@ -2,7 +2,8 @@
 // reads the same way. Only what SQLite reads differently is changed: TOP n, #date# and
 // True/False literals, DELETE * FROM, SELECT ... INTO, @@IDENTITY, a bare Index column, Jet's
 // DDL forms (AUTOINCREMENT/COUNTER columns, per-table index names, WITH PRIMARY, several columns
-// in one ALTER TABLE ADD/DROP, ADD PRIMARY KEY) and the INFORMATION_SCHEMA views.
+// in one ALTER TABLE ADD/DROP, ADD PRIMARY KEY), the INFORMATION_SCHEMA views and the system table
+// MSysRelationships.
 // Placeholders ('?' by position, '@name' by name) are bound to the command's parameters here.
 using System;
 using System.Collections.Generic;
@@ -250,6 +251,11 @@ namespace JetEngine
                     Token previous = Previous(statement, i);
                     if (previous == null || !(previous.Is("CREATE") || previous.Is("UNIQUE") || previous.Is("DROP")))
                         statement[i] = new Token(Kind.Quoted, "[" + t.Text + "]");
+                }
+                else if (t.Is("MSysRelationships"))
+                {
+                    // Jet's system table of relations, from SQLite's foreign keys.
+                    statement[i] = new Token(Kind.Word, "(SELECT m.name AS szObject, f.[from] AS szColumn, f.[table] AS szReferencedObject, f.[to] AS szReferencedColumn, m.name || '_' || f.id AS szRelationship FROM sqlite_master AS m JOIN pragma_foreign_key_list(m.name) AS f WHERE m.type = 'table')");
                 }
                 else if (t.Is("INFORMATION_SCHEMA") && i + 2 < statement.Count && statement[i + 1].IsSymbol("."))
                 {

@@ -32,7 +32,7 @@ INSERT INTO [Getriebe_Baureihen] ([Serie], [Link], [Getriebetyp_PF], [Sortierung
     ('NP', 'https://www.norrovio.example/getriebe/np', 'KA', 1, 1, 'Economy', 'Fett', 'ISO VG 220', 'S;1', 'np.png', 'Baureihe_NP_Beschreibung', 'l', 20000, 30000, '1', 'F', 'A', '1', 1, 'SK'),
     ('NW', 'https://www.norrovio.example/getriebe/nw', 'W', 2, 1, 'Precision', 'Oel', 'ISO VG 150', 'S;1', 'nw.png', 'Baureihe_NW_Beschreibung', 'sl', 20000, 30000, '1', 'O', 'A', '1', 1, 'SK');
 
--- Getriebe: 004 Entities/Getriebe.vb (Dapper) and the identical structure of Getriebe_Benutzer in 002 DBUpdate/Update_1_01_GetriebeBenutzerAnlegen.vb; Kennung filters the edition (A = customer)
+-- Getriebe: 004 Entities/Getriebe.vb (Dapper) and the identical structure of Getriebe_Benutzer in 002 DBUpdate/Update_1_01_GetriebeBenutzerAnlegen.vb; Kennung filters the edition (GetriebeRepository.GetGültigeGetriebekennungen: A customer, V sales agent, I internal, S internal in expert mode)
 CREATE TABLE [Getriebe] (
     [Produktschluessel] TEXT(30) NOT NULL,
     [Serie] TEXT(10),
@@ -114,7 +114,10 @@ INSERT INTO [Getriebe] ([Produktschluessel], [Serie], [Baugroesse], [Uebersetzun
     ('NW060-5-2A', 'NW', 60, 5.0, '1', 'S', '1', 'A', '1', '1', '1', 'A', 2, '14', 14, 'A', 5, 1, 1, 'NW', 'NW', 'NW', 60, 2, 'D14', 1, 5.0, 0.33, 0.33, 30.0, 48.0, 75.0, 4500.0, 3150, 2250, 10.0, 2.2, 2.8, 2.8, 0.05, 94.0, 2400.0, 2100.0, 6.0, 14.0, 30.0, 60.0, 20.0, 10.0, 14, 20, 'nw60.png', 'IP54', 1.0, 0.01, 90.0, 4500.0, 1, 50.0, 30.0, 40.0, 4.0, 75.0, 30.0, NULL, 600, 1, 1.87, 1, 0),
     ('NW060-10-2B', 'NW', 60, 10.0, '1', 'S', '1', 'B', '1', '1', '1', 'A', 2, '14', 14, 'A', 5, 1, 1, 'NW', 'NW', 'NW', 60, 2, 'D14', 0, 5.0, 0.25, 0.25, 30.0, 48.0, 75.0, 4500.0, 3150, 2250, 10.0, 2.2, 2.8, 2.8, 0.05, 94.0, 2400.0, 2100.0, 6.0, 14.0, 30.0, 60.0, 20.0, 10.0, 14, 20, 'nw60.png', 'IP54', 1.0, 0.01, 90.0, 4500.0, 1, 50.0, 30.0, 40.0, 4.0, 75.0, 30.0, NULL, 600, 1, 1.87, 1, 0),
     ('NW090-5-2A', 'NW', 90, 5.0, '1', 'S', '1', 'A', '1', '1', '1', 'A', 2, '19', 19, 'A', 5, 1, 1, 'NW', 'NW', 'NW', 90, 2, 'D19', 1, 5.0, 1.1, 1.1, 85.0, 136.0, 212.5, 4000.0, 2800, 2000, 8.0, 5.1, 9.5, 9.5, 0.05, 94.0, 3600.0, 3150.0, 6.0, 19.0, 30.0, 90.0, 20.0, 15.0, 19, 30, 'nw90.png', 'IP65', 1.0, 0.015, 135.0, 4000.0, 1, 80.0, 45.0, 55.0, 4.0, 105.0, 30.0, NULL, 900, 1, 4.33, 1, 0),
-    ('NW090-10-2A', 'NW', 90, 10.0, '1', 'S', '1', 'A', '1', '1', '1', 'A', 2, '19', 19, 'A', 5, 1, 1, 'NW', 'NW', 'NW', 90, 2, 'D19', 0, 5.0, 0.82, 0.82, 85.0, 136.0, 212.5, 4000.0, 2800, 2000, 8.0, 5.1, 9.5, 9.5, 0.05, 94.0, 3600.0, 3150.0, 6.0, 19.0, 30.0, 90.0, 20.0, 15.0, 19, 30, 'nw90.png', 'IP65', 1.0, 0.015, 135.0, 4000.0, 1, 80.0, 45.0, 55.0, 4.0, 105.0, 30.0, NULL, 900, 1, 4.33, 1, 0);
+    ('NW090-10-2A', 'NW', 90, 10.0, '1', 'S', '1', 'A', '1', '1', '1', 'A', 2, '19', 19, 'A', 5, 1, 1, 'NW', 'NW', 'NW', 90, 2, 'D19', 0, 5.0, 0.82, 0.82, 85.0, 136.0, 212.5, 4000.0, 2800, 2000, 8.0, 5.1, 9.5, 9.5, 0.05, 94.0, 3600.0, 3150.0, 6.0, 19.0, 30.0, 90.0, 20.0, 15.0, 19, 30, 'nw90.png', 'IP65', 1.0, 0.015, 135.0, 4000.0, 1, 80.0, 45.0, 55.0, 4.0, 105.0, 30.0, NULL, 900, 1, 4.33, 1, 0),
+    ('NP060-5-1K', 'NP', 60, 5.0, '1', 'S', '1', 'K', '1', '1', '1', 'A', 1, '14', 14, 'V', 5, 0, 1, 'NP', 'NP', 'NP', 60, 1, 'D14', 1, 5.0, 0.16, 0.16, 32.0, 51.2, 80.0, 6000.0, 4200, 3000, 8.0, 1.4, 3.2, 3.2, 0.05, 97.0, 2400.0, 2100.0, 6.0, 14.0, 30.0, 60.0, 20.0, 10.0, 14, 20, 'np60.png', 'IP54', 1.0, 0.01, 90.0, 6000.0, 1, 50.0, 30.0, 40.0, 4.0, 75.0, 30.0, NULL, 600, 1, 1.19, 1, 0),
+    ('NP090-5-1M', 'NP', 90, 5.0, '1', 'S', '1', 'M', '1', '1', '1', 'A', 1, '19', 19, 'I', 5, 0, 1, 'NP', 'NP', 'NP', 90, 1, 'D19', 1, 5.0, 0.61, 0.61, 90.0, 144.0, 225.0, 5000.0, 3500, 2500, 6.0, 3.6, 11.0, 11.0, 0.05, 97.0, 3600.0, 3150.0, 6.0, 19.0, 30.0, 90.0, 20.0, 15.0, 19, 30, 'np90.png', 'IP65', 1.0, 0.015, 135.0, 5000.0, 1, 80.0, 45.0, 55.0, 4.0, 105.0, 30.0, NULL, 900, 1, 3.06, 1, 0),
+    ('NW090-5-2B', 'NW', 90, 5.0, '1', 'S', '1', 'B', '1', '1', '1', 'A', 2, '19', 19, 'S', 5, 1, 1, 'NW', 'NW', 'NW', 90, 2, 'D19', 1, 5.0, 1.1, 1.1, 85.0, 136.0, 212.5, 4000.0, 2800, 2000, 8.0, 5.1, 9.5, 9.5, 0.05, 94.0, 3600.0, 3150.0, 6.0, 19.0, 30.0, 90.0, 20.0, 15.0, 19, 30, 'nw90.png', 'IP65', 1.0, 0.015, 135.0, 4000.0, 1, 80.0, 45.0, 55.0, 4.0, 105.0, 30.0, NULL, 900, 1, 4.33, 1, 0);
 
 -- Getriebe_Optionen: 004 Entities/GetriebeOption.vb; GetriebeRepository.InitGetriebeOptionPrioRegel (Feldname, PrioRegel)
 CREATE TABLE [Getriebe_Optionen] (
@@ -127,7 +130,7 @@ CREATE TABLE [Getriebe_Optionen] (
     PRIMARY KEY ([OptionID])
 );
 INSERT INTO [Getriebe_Optionen] ([OptionID], [Sort], [Feldname], [SprachCode], [PrioRegel], [Kommentar]) VALUES
-    (1, 1, 'OP_AbW', 'Option_Abtriebswelle', 'A;B;C', NULL),
+    (1, 1, 'OP_AbW', 'Option_Abtriebswelle', 'A;B;C;K;M', NULL),
     (2, 2, 'OP_Spa', 'Option_Spannsystem', '1;2', NULL),
     (3, 3, 'OP_An', 'Option_Antrieb', 'A;B', NULL);
 
@@ -869,7 +872,7 @@ INSERT INTO [Motoranpassung_Quadratmaßgrenzen] ([Serie], [Baugroesse], [Stufen]
     ('NW', 90, 1, 120),
     ('NW', 90, 2, 120);
 
--- Ritzel: 004 Entities/Ritzel.vb (RitzelRepository is not in the tree yet; table name chosen here)
+-- Ritzel: 004 Entities/Ritzel.vb, Repositories/RitzelRepository.vb; Ritzel_Typ as 002 DokumentationRegelstrecke.4.vb prints it (PK1, PM1, PM2)
 CREATE TABLE [Ritzel] (
     [Ritzel_Typ] TEXT(10),
     [mn] TEXT(10),
@@ -890,10 +893,10 @@ CREATE TABLE [Ritzel] (
     [AnbaubarAn] TEXT(50)
 );
 INSERT INTO [Ritzel] ([Ritzel_Typ], [mn], [Schnittstelle_Getriebe], [Schnittstelle_Ritzel], [Schnittstelle_Norm], [Modul], [Zaehnezahl], [Schraegungswinkel], [Profilverschiebung], [Waelzkreisdurchmesser], [Lastangriffspunkt_A], [Gesamtbreite], [Verzahnungsbreite], [J_Ritzel], [Tmax_Ritzel], [Tmax_Schnittstelle], [AnbaubarAn]) VALUES
-    ('RZ', '2', 'NP060-A', 'R16', 'DIN 5480', 2.0, 20, 19.5283, 0.0, 42.441, 25.0, 30.0, 24.0, 4e-05, 60.0, 70.0, 'NP060'),
-    ('RZ', '3', 'NP090-A', 'R22', 'DIN 5480', 3.0, 20, 19.5283, 0.0, 63.662, 32.0, 40.0, 31.0, 0.00019, 180.0, 200.0, 'NP090');
+    ('PK1', '2', 'NP060-A', 'R16', 'DIN 5480', 2.0, 20, 19.5283, 0.0, 42.441, 25.0, 30.0, 24.0, 4e-05, 60.0, 70.0, 'NP060'),
+    ('PM1', '3', 'NP090-A', 'R22', 'DIN 5480', 3.0, 20, 19.5283, 0.0, 63.662, 32.0, 40.0, 31.0, 0.00019, 180.0, 200.0, 'NP090');
 
--- Ritzel_Schnittstellen: 004 Entities/RitzelzahnstangeSchnittstelle.vb (table name chosen here)
+-- Ritzel_Schnittstellen: 004 Entities/RitzelzahnstangeSchnittstelle.vb, RitzelRepository (ORDER BY Sortierung)
 CREATE TABLE [Ritzel_Schnittstellen] (
     [Serie] TEXT(10),
     [Baugroesse] LONG,
@@ -905,7 +908,17 @@ INSERT INTO [Ritzel_Schnittstellen] ([Serie], [Baugroesse], [Schnittstelle_Getri
     ('NP', 60, 'NP060-A', 1, 1),
     ('NP', 90, 'NP090-A', 1, 2);
 
--- Rad: 004 Entities/Rad.vb (RadRepository is not in the tree yet; table name chosen here)
+-- Ritzel_Abtriebswellen: 004 RitzelRepository (which output shaft, as OP_AbW of Getriebe, takes which pinion type)
+CREATE TABLE [Ritzel_Abtriebswellen] (
+    [Abtriebswelle] TEXT(1),
+    [Ritzel_Typ] TEXT(10)
+);
+INSERT INTO [Ritzel_Abtriebswellen] ([Abtriebswelle], [Ritzel_Typ]) VALUES
+    ('K', 'PK1'),
+    ('M', 'PM1'),
+    ('M', 'PM2');
+
+-- Rad: 004 Entities/Rad.vb, Repositories/RadRepository.vb (ORDER BY Durchmesser)
 CREATE TABLE [Rad] (
     [Benennung] TEXT(50),
     [Schnittstelle_Getriebe] TEXT(20),
@@ -920,7 +933,7 @@ INSERT INTO [Rad] ([Benennung], [Schnittstelle_Getriebe], [Durchmesser], [Lastan
     ('Laufrad 125', 'NP060-A', 125.0, 30.0, 0.0012, 2.1, 0.1, 0.5),
     ('Laufrad 200', 'NP090-A', 200.0, 40.0, 0.0085, 5.3, 0.1, 0.6);
 
--- Rad_Schnittstellen: 004 Entities/RadSchnittstelle.vb (table name chosen here)
+-- Rad_Schnittstellen: 004 Entities/RadSchnittstelle.vb, RadRepository
 CREATE TABLE [Rad_Schnittstellen] (
     [Serie] TEXT(10),
     [Baugroesse] LONG,
@@ -930,7 +943,7 @@ INSERT INTO [Rad_Schnittstellen] ([Serie], [Baugroesse], [Schnittstelle_Getriebe
     ('NP', 60, 'NP060-A'),
     ('NP', 90, 'NP090-A');
 
--- PhysikalischeGroessen: 004 Entities/PhysikalischeGroesse.vb
+-- PhysikalischeGroessen: 004 Entities/PhysikalischeGroesse.vb; the IDs the code names itself: 16 rotational speed (004 Messuhr GetEinheit(16, 5) = 1/min, 005 CsvImportManager 16/1, 16/9), 10 mass inertia (005 CsvImportManager 10/1 = kgm², 10/2)
 CREATE TABLE [PhysikalischeGroessen] (
     [PhysikalischeGroessenID] SHORT,
     [PhysikalischerTyp] TEXT(50),
@@ -949,13 +962,13 @@ INSERT INTO [PhysikalischeGroessen] ([PhysikalischeGroessenID], [PhysikalischerT
     (7, 'Leistung', 'Leistung', 'PG_Leistung', 1),
     (8, 'Masse', 'Masse', 'PG_Masse', 1),
     (9, 'Kraft', 'Kraft', 'PG_Kraft', 1),
-    (10, 'LineareSteifigkeit', 'Lineare Steifigkeit', 'PG_LineareSteifigkeit', 1),
+    (10, 'Traegheit', 'Massenträgheit', 'PG_Traegheit', 1),
     (11, 'Verdrehspiel', 'Verdrehspiel', 'PG_Verdrehspiel', 1),
     (12, 'Temperatur', 'Temperatur', 'PG_Temperatur', 1),
-    (13, 'Winkelgeschwindigkeit', 'Drehzahl', 'PG_Winkelgeschwindigkeit', 1),
+    (13, 'Drehmoment', 'Drehmoment', 'PG_Drehmoment', 1),
     (14, 'Dichte', 'Dichte', 'PG_Dichte', 1),
-    (15, 'Traegheit', 'Massenträgheit', 'PG_Traegheit', 1),
-    (16, 'Drehmoment', 'Drehmoment', 'PG_Drehmoment', 1),
+    (15, 'LineareSteifigkeit', 'Lineare Steifigkeit', 'PG_LineareSteifigkeit', 1),
+    (16, 'Winkelgeschwindigkeit', 'Drehzahl', 'PG_Winkelgeschwindigkeit', 1),
     (17, 'Drehsteifigkeit', 'Verdrehsteifigkeit', 'PG_Drehsteifigkeit', 1),
     (18, 'ElektrischeSpannung', 'Spannung', 'PG_ElektrischeSpannung', 1),
     (19, 'Winkelbeschleunigung', 'Winkelbeschleunigung', 'PG_Winkelbeschleunigung', 1),
@@ -1009,26 +1022,26 @@ INSERT INTO [Einheiten] ([PhysikalischeGroessenID], [EinheitenID], [Einheit], [S
     (9, 1, 'N', 1, 1, 0.0, 1.0),
     (9, 2, 'kN', 0, 0, 0.0, 1000.0),
     (9, 3, 'lbf', 0, 0, 0.0, 4.448221615),
-    (10, 1, 'N/m', 1, 0, 0.0, 1.0),
-    (10, 2, 'N/µm', 0, 1, 0.0, 1000000.0),
+    (10, 1, 'kgm²', 1, 0, 0.0, 1.0),
+    (10, 2, 'kgcm²', 0, 1, 0.0, 0.0001),
+    (10, 3, 'kgmm²', 0, 0, 0.0, 1e-06),
     (11, 1, 'arcmin', 1, 1, 0.0, 1.0),
     (11, 2, 'arcsec', 0, 0, 0.0, 0.0166666667),
     (12, 1, 'K', 1, 0, 0.0, 1.0),
     (12, 2, '°C', 0, 1, 273.15, 1.0),
     (12, 3, '°F', 0, 0, 255.3722222, 0.5555555556),
-    (13, 1, 'rad/s', 1, 0, 0.0, 1.0),
-    (13, 5, '1/min', 0, 1, 0.0, 0.1047197551),
-    (13, 7, 'Hz', 0, 0, 0.0, 6.2831853072),
-    (13, 9, '°/s', 0, 0, 0.0, 0.0174532925),
+    (13, 1, 'Nm', 1, 1, 0.0, 1.0),
+    (13, 2, 'kNm', 0, 0, 0.0, 1000.0),
+    (13, 3, 'Nmm', 0, 0, 0.0, 0.001),
+    (13, 4, 'lbf in', 0, 0, 0.0, 0.112984829),
     (14, 1, 'kg/m³', 1, 1, 0.0, 1.0),
     (14, 2, 'g/cm³', 0, 0, 0.0, 1000.0),
-    (15, 1, 'kgm²', 1, 0, 0.0, 1.0),
-    (15, 2, 'kgcm²', 0, 1, 0.0, 0.0001),
-    (15, 3, 'kgmm²', 0, 0, 0.0, 1e-06),
-    (16, 1, 'Nm', 1, 1, 0.0, 1.0),
-    (16, 2, 'kNm', 0, 0, 0.0, 1000.0),
-    (16, 3, 'Nmm', 0, 0, 0.0, 0.001),
-    (16, 4, 'lbf in', 0, 0, 0.0, 0.112984829),
+    (15, 1, 'N/m', 1, 0, 0.0, 1.0),
+    (15, 2, 'N/µm', 0, 1, 0.0, 1000000.0),
+    (16, 1, 'rad/s', 1, 0, 0.0, 1.0),
+    (16, 5, '1/min', 0, 1, 0.0, 0.1047197551),
+    (16, 7, 'Hz', 0, 0, 0.0, 6.2831853072),
+    (16, 9, '°/s', 0, 0, 0.0, 0.0174532925),
     (17, 1, 'Nm/rad', 1, 0, 0.0, 1.0),
     (17, 2, 'Nm/arcmin', 0, 1, 0.0, 3437.7467708),
     (18, 1, 'V', 1, 1, 0.0, 1.0),
@@ -1068,14 +1081,14 @@ INSERT INTO [Masse] ([MassID], [MassBezeichnung], [LanguageCode], [Physikalische
     (8, 'Leistung', 'Mass_8', 7, 2, 3),
     (9, 'Masse', 'Mass_9', 8, 1, 4),
     (10, 'Kraft', 'Mass_10', 9, 1, 3),
-    (11, 'LineareSteifigkeit', 'Mass_11', 10, 2, 2),
+    (11, 'LineareSteifigkeit', 'Mass_11', 15, 2, 2),
     (12, 'Verdrehspiel', 'Mass_12', 11, 1, 1),
     (13, 'Temperatur', 'Mass_13', 12, 2, 3),
-    (14, 'Drehzahl', 'Mass_14', 13, 5, 5),
+    (14, 'Drehzahl', 'Mass_14', 16, 5, 5),
     (15, 'Länge', 'Mass_15', 1, 3, 6),
     (16, 'Dichte', 'Mass_16', 14, 1, 1),
-    (17, 'Trägheit', 'Mass_17', 15, 2, 2),
-    (18, 'Drehmoment', 'Mass_18', 16, 1, 4),
+    (17, 'Trägheit', 'Mass_17', 10, 2, 2),
+    (18, 'Drehmoment', 'Mass_18', 13, 1, 4),
     (19, 'Drehsteifigkeit', 'Mass_19', 17, 2, 2),
     (20, 'Spannung', 'Mass_20', 18, 1, 1),
     (21, 'Winkelbeschleunigung', 'Mass_21', 19, 1, 1),
@@ -1086,7 +1099,9 @@ INSERT INTO [Masse] ([MassID], [MassBezeichnung], [LanguageCode], [Physikalische
     (26, 'SteigungProUmdrehung', 'Mass_26', 24, 2, 2),
     (27, 'Lebensdauer', 'Mass_27', 5, 4, 4),
     (28, 'Drehmomentkonstante', 'Mass_28', 25, 1, 1),
-    (29, 'Eigenfrequenz', 'Mass_29', 13, 7, 7);
+    (29, 'Eigenfrequenz', 'Mass_29', 16, 7, 7),
+    (30, 'Dimensionslos', 'Mass_30', 6, 1, 1),
+    (31, 'Schleifenindex', 'Mass_31', 21, 1, 1);
 
 -- TabellenSpalten: 004 Entities/Tabellenspalte.vb; TabellenspaltenRepository (TabellenName Getriebe/Motoren/Ritzel/Rad, ORDER BY Seq); 002 MotorBearbeiten.7.vb (SpcCaption by TabellenName and FeldnameDB)
 CREATE TABLE [TabellenSpalten] (

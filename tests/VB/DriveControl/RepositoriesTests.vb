@@ -19,16 +19,17 @@ Namespace DriveControl
 
         Public Sub New()
             Directory.CreateDirectory(_ordner)
-            _katalog = New DataFactory(New JetEngine.JetConnection($"Provider=Microsoft.Jet.OLEDB.4.0;Data Source={Datenbank("NORROVIO.dat")};Mode=Read"))
-            _kunde = New DataFactory(New JetEngine.JetConnection($"Provider=Microsoft.Jet.OLEDB.4.0;Data Source={Datenbank("NORROVIOCustomer.mdb")}"))
+            _katalog = New DataFactory(New JetEngine.JetConnection($"Provider=Microsoft.Jet.OLEDB.4.0;Data Source={Datenbank(_ordner, "NORROVIO.dat")};Mode=Read"))
+            _kunde = New DataFactory(New JetEngine.JetConnection($"Provider=Microsoft.Jet.OLEDB.4.0;Data Source={Datenbank(_ordner, "NORROVIOCustomer.mdb")}"))
             _kunde.Connection.Open()
             Repositories.UserVersion = New BenutzerversionMitProdukteinsatz(Benutzerversion.Kunde, False)
             Repositories.Current = New Repositories(_katalog, _kunde)
         End Sub
 
-        Private Function Datenbank(name As String) As String
+        ''' <summary>Builds the database <paramref name="name"/> from its SQL text into <paramref name="ordner"/>; also used by the tests under Database/.</summary>
+        Friend Shared Function Datenbank(ordner As String, name As String) As String
             Dim sql = Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "002_NORROVIO", "src", "Database", name & ".sql")
-            Dim ziel = Path.Combine(_ordner, name)
+            Dim ziel = Path.Combine(ordner, name)
             Dim info As New ProcessStartInfo("sqlite3", $"-bail ""{ziel}"" "".read '{Path.GetFullPath(sql)}'""") With {.UseShellExecute = False}
             Using p = Process.Start(info)
                 p.WaitForExit()

@@ -1,0 +1,141 @@
+Imports System.Data.Common
+Imports System.IO
+Imports Nova.DBObject
+Imports Nova.Utility
+Imports SqlKata
+
+Namespace Database
+
+    ''' <summary>
+    ''' Nova's data access on the Jet engine stand-in, reached as the program reaches it: the
+    ''' connection string names the Jet provider, which the test config (App.config beside this
+    ''' file) registers in DbProviderFactories. The databases are built from 002's SQL text.
+    ''' </summary>
+    Public Class DatabaseTests
+        Implements IDisposable
+
+        Private ReadOnly _ordner As String = Path.Combine(Path.GetTempPath(), "norrovioDb_" & Guid.NewGuid().ToString("N"))
+        Private ReadOnly _kunde As DataFactory
+
+        ''' <summary>An own motor of the customer database (Motoren_Benutzer, key MotorenNr).</summary>
+        <DBMapping("Motoren_Benutzer", "MotorenNr", False)>
+        Private NotInheritable Class EigenerMotor
+            Inherits DBObject
+
+            Public Sub New(args As DBObjectArgs)
+                MyBase.New(args)
+            End Sub
+        End Class
+
+        Private NotInheritable Class Aktualisierung
+            Inherits Global.Nova.DBUpdate.Process
+
+            Public Sub New(factory As DataFactory)
+                MyBase.New(factory, New Dictionary(Of String, String))
+            End Sub
+
+            Protected Overrides Sub SetDBTasks()
+            End Sub
+
+            Protected Overrides Sub OnDBUpdateSimpleTask(e As Global.Nova.DBUpdate.UpdateArgs)
+            End Sub
+
+            Protected Overrides Sub Init()
+            End Sub
+        End Class
+
+        Public Sub New()
+            Directory.CreateDirectory(_ordner)
+            Dim datei = DriveControl.RepositoriesTests.Datenbank(_ordner, "NORROVIOCustomer.mdb")
+            _kunde = New DataFactory(New ConnectionString($"Provider=Microsoft.Jet.OLEDB.4.0; Data Source={datei}; Jet OLEDB:Database Password=pw; Mode=ReadWrite;").CreateConnection)
+            _kunde.Connection.Open()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _kunde.Connection.Close()
+            Directory.Delete(_ordner, True)
+        End Sub
+
+        <Fact>
+        Public Sub DataFactory_UpdatesAndQueriesTheCustomerDatabase()
+            Const auswahl = "SELECT MotorenNr, Hersteller, Max_Drehmoment FROM Motoren_Benutzer"
+            Dim tabelle = _kunde.GetDataTable(auswahl)
+            tabelle.Rows.Add(1, "Eigen", 5.0)
+            tabelle.Rows.Add(2, "Fremd", 9.0)
+            _kunde.Update(auswahl, tabelle)
+            tabelle.Rows(0)("Max_Drehmoment") = 7.0
+            _kunde.Update(auswahl, tabelle)
+
+            Dim gefiltert = _kunde.GetDataTable("SELECT Hersteller FROM Motoren_Benutzer WHERE Max_Drehmoment > @Min ORDER BY MotorenNr", New With {.Min = 6.0})
+            Dim kata = _kunde.GetSingleDataRow(New Query("Motoren_Benutzer").Where("Hersteller", "Eigen").Select("Max_Drehmoment"))
+
+            Assert.Equal({"Eigen", "Fremd"}, gefiltert.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Hersteller"))))
+            Assert.Equal(7.0, CDbl(kata("Max_Drehmoment")))
+            Assert.Throws(Of InvalidOperationException)(Sub() _kunde.GetSingleOrDefaultDataRow(New Query("Motoren_Benutzer")))
+        End Sub
+
+        <Fact>
+        Public Sub DBObject_InsertsLoadsUpdatesAndDeletesAnOwnMotor()
+            Dim neu As New EigenerMotor(_kunde)
+            neu.NewRow()
+            neu.SetStringValue("Hersteller", "Eigen")
+            neu.Update()
+
+            Dim geladen As New EigenerMotor(_kunde) With {.ID = neu.ID}
+            Assert.Equal("Eigen", geladen.GetStringValue("Hersteller"))
+            geladen.SetStringValue("Hersteller", "Geändert")
+            geladen.Update()
+            Assert.Equal("Geändert", New EigenerMotor(_kunde) With {.ID = neu.ID}.GetStringValue("Hersteller"))
+
+            geladen.Delete()
+            Assert.False(New EigenerMotor(_kunde) With {.ID = neu.ID}.Exists)
+        End Sub
+
+        <Fact>
+        Public Sub DBObject_RejectsAnIdentityMappingOnAKeyThatIsNoAutoincrement()
+            Dim motor As New EigenerMotor(New DBObjectArgs(_kunde, New DBMapping("Motoren_Benutzer", "MotorenNr")))
+            motor.NewRow()
+
+            Assert.Throws(Of IdentityPKException)(Sub() motor.Update())
+        End Sub
+
+        ''' <summary>Nova's DB update process builds its log connection as an SqlConnection and refuses any other.</summary>
+        <Fact>
+        Public Sub DBUpdateProcess_RefusesAJetDataFactory()
+            Assert.Throws(Of ArgumentException)(Function() New Aktualisierung(_kunde))
+        End Sub
+
+        ''' <summary>
+        ''' As 002 Main.ConnectToDatabase: the open fails while the first 159 bytes are scrambled,
+        ''' succeeds on the restored ones, and the open connection keeps working after the header
+        ''' is scrambled again.
+        ''' </summary>
+        <Fact>
+        Public Sub Open_FailsOnAScrambledHeaderAndWorksOnTheRestoredOne()
+            Dim datei = DriveControl.RepositoriesTests.Datenbank(_ordner, "NORROVIO.dat")
+            Dim katalog As New DataFactory(New ConnectionString($"Provider=Microsoft.Jet.OLEDB.4.0; Data Source={datei}; Jet OLEDB:Database Password=pw; Jet OLEDB:System Database={_ordner}/NORROVIO.mdw; User ID=user; Password=pw; Mode=Read;").CreateConnection)
+            Dim kopf(158) As Byte
+            Using datenStrom As New FileStream(datei, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
+                datenStrom.Read(kopf, 0, 159)
+                Dim verwuerfelt = kopf.Select(Function(b) CByte(b Xor &HA5)).ToArray()
+                Schreiben(datenStrom, verwuerfelt)
+                Assert.ThrowsAny(Of DbException)(Sub() katalog.Connection.Open())
+
+                Schreiben(datenStrom, kopf)
+                katalog.Connection.Open()
+                Schreiben(datenStrom, verwuerfelt)
+            End Using
+
+            Assert.Equal(8, katalog.Executer("SELECT COUNT(*) FROM Getriebe WHERE Kennung = @Kennung", New With {.Kennung = "A"}).ToInteger)
+            katalog.Connection.Close()
+        End Sub
+
+        Private Shared Sub Schreiben(datenStrom As FileStream, kopf As Byte())
+            datenStrom.Position = 0
+            datenStrom.Write(kopf, 0, kopf.Length)
+            datenStrom.Flush()
+        End Sub
+
+    End Class
+
+End Namespace
