@@ -130,7 +130,7 @@ Public Module Main
             System.IO.Directory.GetDirectoryRoot(anwendungsPfad)
             Dim InstallType As NORROVIO.DriveControl.InstallType = Tools.GetInstallType()
             ' Only installed copies are checked for the virtual store.
-            If InstallType = NORROVIO.DriveControl.InstallType.Installed Then
+            If InstallType = NORROVIO.DriveControl.InstallType.ProgrammeOrdner Then
                 ShowVirtualStoreInfo(anwendungsPfad)
             End If
 
@@ -202,7 +202,7 @@ Public Module Main
                     ' Without a file path a new project starts with the chosen application, or
                     ' Hebezeug when none was chosen.
                     If String.IsNullOrEmpty(frm.DateiPfad) Then
-                        initialApplikation = frm.GewaehlteApplikation.GetValueOrDefault(NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Hebezeug)
+                        initialApplikation = frm.GewaehlteApplikation.GetValueOrDefault(NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein)
                     Else
                         initialeRegelstreckendatei = frm.DateiPfad
                     End If
@@ -362,7 +362,7 @@ Public Module Main
         Dim ins As NORROVIO.DriveControl.InstallType = Tools.GetInstallType()
         ' Only portable installs keep these files next to the program, and the newer copy there
         ' goes to the user folder.
-        If ins = NORROVIO.DriveControl.InstallType.PortableInstalled OrElse ins = NORROVIO.DriveControl.InstallType.PortableVirtual Then
+        If ins = NORROVIO.DriveControl.InstallType.ProgrammeOrdner OrElse ins = NORROVIO.DriveControl.InstallType.NetzwerkOrdner Then
             Dim NORROVIODataPath As String = IO.Path.Combine(Nova.Tools.GetExePath(), "NORROVIO.Dat")
             Dim NORROVIOMdwPath As String = IO.Path.Combine(Nova.Tools.GetExePath(), "NORROVIO.mdw")
             Dim NORROVIODataMasterPath As String = IO.Path.Combine(Tools.GetUserPath(), "NORROVIO.Dat")

@@ -270,15 +270,15 @@ Public Class Tools
 
     Public Shared Function GetUserPath() As String
         Select Case GetInstallType()
-            Case InstallType.Einzelplatz
+            Case InstallType.FreiWaehlbarerOrdner
                 Return Nova.Tools.GetExePath()
-            Case InstallType.ServerLokalesNetzwerk
+            Case InstallType.ProgrammeOrdner
                 Dim localPath = Main.gApp.Environment.Config.UserLocalFilePath
                 ' CreateDirectory does nothing if the folder exists. The returned path always ends
                 ' with a separator.
                 Directory.CreateDirectory(localPath)
                 Return Nova.Tools.AddDirSep(localPath)
-            Case InstallType.ServerRoaming
+            Case InstallType.NetzwerkOrdner
                 Dim roamingPath = Main.gApp.Environment.Config.UserRoamingFilePath
                 Directory.CreateDirectory(roamingPath)
                 Return Nova.Tools.AddDirSep(roamingPath)
@@ -304,9 +304,9 @@ Public Class Tools
         ' With no stored type, an executable under Program Files (x86) is treated as a network
         ' server install.
         If Nova.Tools.GetExePath.Contains(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)) Then
-            Return InstallType.ServerLokalesNetzwerk
+            Return InstallType.ProgrammeOrdner
         Else
-            Return InstallType.Einzelplatz
+            Return InstallType.FreiWaehlbarerOrdner
         End If
     End Function
 End Class

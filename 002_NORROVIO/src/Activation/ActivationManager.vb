@@ -377,7 +377,7 @@ Public Class ActivationManager
 
         strGenPidUser = strPWRInf & strGenProd
 
-        If Tools.GetInstallType() = DriveControl.InstallType.Network Then
+        If Tools.GetInstallType() = DriveControl.InstallType.NetzwerkOrdner Then
             strComputerName = "Network"
         Else
             strComputerName = strCpuInf & strVolumeSerialNo

@@ -19,7 +19,7 @@ Public Class License
     End Function
 
     Public Shared Sub CopyLocalLicenseFileTo(ByVal targetFile As String)
-        If Tools.GetInstallType() <> DriveControl.InstallType.Network OrElse File.Exists(targetFile) Then Return
+        If Tools.GetInstallType() <> DriveControl.InstallType.NetzwerkOrdner OrElse File.Exists(targetFile) Then Return
         Dim dateiname = System.IO.Path.Combine(Main.gApp.Environment.Config.UserLocalFilePath, LizenzdateiName)
         If File.Exists(dateiname) Then
             File.Copy(dateiname, targetFile)

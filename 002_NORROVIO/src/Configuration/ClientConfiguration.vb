@@ -825,7 +825,7 @@ Namespace Configuration
 				' Always read from the Machine level, whatever level GetConfigurationLevelId
 				' picks. A missing or unparsable value gives Nothing, and Enum.TryParse also
 				' accepts numeric text.
-				Dim enumString = GetSetting(Key, ConfigurationLevelID.Machine)
+				Dim enumString = GetSetting(Key, ConfigurationLevelID.AppAllUser)
 				Dim inst As NORROVIO.DriveControl.InstallType
 				If [Enum].TryParse(enumString, inst) Then
 					Return inst
@@ -846,9 +846,9 @@ Namespace Configuration
 		''' </summary>
 		Private Function GetConfigurationLevelId() As ConfigurationLevelID
 			Select Case Tools.GetInstallType()
-				Case NORROVIO.DriveControl.InstallType.User
-					Return ConfigurationLevelID.Machine
-				Case NORROVIO.DriveControl.InstallType.Mandant, NORROVIO.DriveControl.InstallType.Kunde
+				Case NORROVIO.DriveControl.InstallType.FreiWaehlbarerOrdner
+					Return ConfigurationLevelID.AppAllUser
+				Case NORROVIO.DriveControl.InstallType.ProgrammeOrdner, NORROVIO.DriveControl.InstallType.NetzwerkOrdner
 					Return ConfigurationLevelID.UserLocal
 				Case Else
 					Throw New PELNOVAN.Tools.UnhandledEnumValueException(Tools.GetInstallType())

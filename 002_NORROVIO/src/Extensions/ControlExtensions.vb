@@ -21,7 +21,7 @@ Namespace Extensions
 			Dim result = New List(Of Control)
 			If item.HasChildren Then
 				For Each child As Control In item.Controls
-					Dim lastSteuerelement = TryCast(child, ILastSteuerelement)
+					Dim lastSteuerelement = TryCast(child, UI.Last.Controls.ILastSteuerelement)
 					If lastSteuerelement IsNot Nothing AndAlso
 						lastSteuerelement.ZugeordneteApplikationen.Contains(applikation) AndAlso
 						lastSteuerelement.ZugeordneteLastfälle.Contains(lastfall) Then
@@ -52,7 +52,7 @@ Namespace Extensions
 				For Each child As Control In item.Controls
 					' Control.Visible is False when any parent is hidden, so controls inside
 					' hidden containers are skipped as well.
-					If TypeOf child Is IDruckSteuerelement AndAlso child.Visible Then
+					If TypeOf child Is UI.IDruckSteuerelement AndAlso child.Visible Then
 						items.Add(child)
 					End If
 

@@ -210,7 +210,7 @@ Public Class CadDatenForm
         Dim fileString As String = CreateCadFile(_creationDate)
         ' Built from _cadFileName, so this must come after the name is created above.
         pfad = CreateCadFilePath()
-        Dim CheckSum As [Lib].CheckSum.TextCheckSum = [Lib].CheckSum.TextCheckSum.FromText(fileString)
+        Dim CheckSum As Nova.Utility.CheckSum.TextCheckSum = Nova.Utility.CheckSum.TextCheckSum.FromText(fileString)
 
         CheckSum.SaltedCheckSum = True
         ' The salt is the bare file name without the folder. _cadFileName must not change between

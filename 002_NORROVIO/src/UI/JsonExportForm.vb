@@ -128,10 +128,10 @@ Public Class JsonExportForm
             Return Nothing
         End If
 
-        ' CType converts Motortyp to MotorTyp by numeric value, so both enums must share their
-        ' numbering for the name lookup to pick the right member.
+        ' Motortyp is converted to the contract's MotorTyp by member name, because the two enums
+        ' number their members differently (Servomotor is 1 in the database, 2 in the contract).
         Return New MotorRequest() With {
-                .Typ = GetJsonStringEnumMemberName(CType(_regelstrecke.Motor.Motortyp, MotorTyp)),
+                .Typ = GetJsonStringEnumMemberName(CType([Enum].Parse(GetType(ApiContracts.Models.RegelstreckenKalkulation.MotorTyp), CType(_regelstrecke.Motor.Motortyp, DriveControl.Motortyp).ToString()), ApiContracts.Models.RegelstreckenKalkulation.MotorTyp)),
                 .Hersteller = _regelstrecke.Motor.Hersteller,
                 .Baureihe = _regelstrecke.Motor.Baureihe,
                 .GrundTyp = _regelstrecke.Motor.GrundTyp,

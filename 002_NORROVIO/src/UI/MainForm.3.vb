@@ -31,10 +31,6 @@ Namespace UI
                              SystemCommand.Restore
                          }
 
-        Private Property MeldungenGridView As Controls.MeldungenGridView
-        Private Property ExpertenErgebnisse As Controls.ExpertenErgebnisse
-        Private Property Ergebnisse As Controls.Ergebnisse
-
         Public Sub New(Optional startApplikation As NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation? = Nothing, Optional dateiPfad As String = Nothing)
             ' The factor is read before InitializeComponent builds the controls; Me_DpiChanged
             ' updates it later.
@@ -161,7 +157,7 @@ Namespace UI
 
             ' At 10 open designs the click does nothing.
             If GetAnzahlOffeneRegelstrecken() < MaximaleAnzahlRegelstrecken Then
-                NeueAuslegung(NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Standard)
+                NeueAuslegung(NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein)
             End If
         End Sub
 

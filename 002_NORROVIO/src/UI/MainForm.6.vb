@@ -71,7 +71,7 @@ Partial Public Class MainForm
 
     Private Sub NeuButton_Click(sender As Object, e As EventArgs) Handles NeuButton.Click
         Cursor.Current = Cursors.WaitCursor
-        NeueAuslegung(Applikation.AllgemeinerLastfall)
+        NeueAuslegung(Applikation.Allgemein)
     End Sub
 #End Region
 
@@ -86,7 +86,7 @@ Partial Public Class MainForm
         ' SetApplikation, or it throws.
         Select Case True
             Case lastfallToggleButton Is ApplikationAllgemeinerLastfallToggleButton
-                Return Applikation.AllgemeinerLastfall
+                Return Applikation.Allgemein
             Case lastfallToggleButton Is ApplikationDrehtischToggleButton
                 Return Applikation.Drehtisch
             Case lastfallToggleButton Is ApplikationSpindelToggleButton
@@ -121,7 +121,7 @@ Partial Public Class MainForm
             ResetApplikationToggleButtons()
 
             Select Case gewaehlteApplikation
-                Case Applikation.AllgemeinerLastfall
+                Case Applikation.Allgemein
                     ApplikationAllgemeinerLastfallToggleButton.ToggleState = ToggleState.On
                 Case Applikation.Drehtisch
                     ApplikationDrehtischToggleButton.ToggleState = ToggleState.On
@@ -498,10 +498,10 @@ Partial Public Class MainForm
         If regelstrecke?.Motor Is Nothing Then
             Ergebnisse.MotorLabel.Text = Main.gApp.Language.Text("Regelstrecke_Motor")
 
-        ElseIf regelstrecke.Motor.Motorauslegung = NennbetriebspunktKennlinieAuslegung.Nenndatenauslegung Then
+        ElseIf regelstrecke.Motor.Motorauslegung = DriveControl.Motorauslegung.Nenndatenauslegung Then
             Ergebnisse.MotorLabel.Text = Main.gApp.Language.Text("Regelstrecke_Motor") & vbNewLine & Main.gApp.Language.Text("norrovio_Nenndatenauslegung")
 
-        ElseIf regelstrecke.Motor.Motorauslegung = NennbetriebspunktKennlinieAuslegung.Kennlinienauslegung Then
+        ElseIf regelstrecke.Motor.Motorauslegung = DriveControl.Motorauslegung.Kennlinienauslegung Then
             Ergebnisse.MotorLabel.Text = Main.gApp.Language.Text("Regelstrecke_Motor") & vbNewLine & Main.gApp.Language.Text("norrovio_Kennlinienauslegung")
 
         Else
@@ -552,7 +552,7 @@ Partial Public Class MainForm
             Return
         End If
 
-        NeueAuslegung(Applikation.AllgemeinerLastfall)
+        NeueAuslegung(Applikation.Allgemein)
     End Sub
 
 #End Region

@@ -36,8 +36,6 @@ Namespace UI
 
 #Region "Variablen"
 
-        Public Property Dateiname As String
-
 #End Region
 
 #Region "Loaded Form"

@@ -58,7 +58,7 @@ Namespace UI
         ''' </summary>
         Private Sub StartBildschirm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
             If Not _applikation.HasValue Then
-                _applikation = Einstellungen.Applikation.DynaAC
+                _applikation = Einstellungen.Applikation.Allgemein
             End If
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End Sub
@@ -242,16 +242,16 @@ Namespace UI
         End Sub
 
         Private Sub InitButtonTags()
-            AllgemeineLastRadButton.Tag = Einstellungen.Applikation.DynaAC
-            DrehtischRadButton.Tag = Einstellungen.Applikation.DrehModul
+            AllgemeineLastRadButton.Tag = Einstellungen.Applikation.Allgemein
+            DrehtischRadButton.Tag = Einstellungen.Applikation.Drehtisch
             FahrantriebRadButton.Tag = Einstellungen.Applikation.Fahrantrieb
-            FoerderbandRadButton.Tag = Einstellungen.Applikation.Foerderband
-            KontaktwicklerRadButton.Tag = Einstellungen.Applikation.OWickler
+            FoerderbandRadButton.Tag = Einstellungen.Applikation.Förderband
+            KontaktwicklerRadButton.Tag = Einstellungen.Applikation.Kontaktwickler
             RiemenRadButton.Tag = Einstellungen.Applikation.Riemen
             RitzelZahnstangeRadButton.Tag = Einstellungen.Applikation.RitzelZahnstange
             SchubkurbelRadButton.Tag = Einstellungen.Applikation.Schubkurbel
             SpindelRadButton.Tag = Einstellungen.Applikation.Spindel
-            ZentrumswicklerRadButton.Tag = Einstellungen.Applikation.ZWickler
+            ZentrumswicklerRadButton.Tag = Einstellungen.Applikation.Zentrumswickler
         End Sub
     End Class
 End Namespace

@@ -52,7 +52,7 @@ Public Class ErgebnisseComparer
             Using rManager As New RegelstreckenManager(Main.gApp.Language)
                 ' the rstr can be static because it is not registered in the GUI
                 Using rstr = New Global.NORROVIO.UI.Controls.Regelstrecke
-                    rManager.RegelstreckeRegistrieren(rstr, source, True, Global.NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Standard, True)
+                    rManager.RegelstreckeRegistrieren(rstr, source, True, Global.NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein, True)
 
                     Dim data = rManager.NORROVIODataErmitteln(FileLoader.RegelstreckenTestLoader.Instance)
                     ' this returns a RegelstreckenTest (instead of Regelstrecke) so all the Ergebnisse are serialized  (which isn't always the case when you call the Regelstrecke Constructor directly or via rManager.Regelstrecke

@@ -2,6 +2,7 @@ Namespace UI.Controls
 
     Public Interface IContainerInformation
         Sub SetDefaults()
+        ReadOnly Property BezeichnungSprachcode As String
     End Interface
 
     ''' <summary>

@@ -115,7 +115,7 @@ Partial Public Class Regelstrecke
     ''' Tritt ein, wenn der Messuhr-Dialog geöffnet werden soll.
     ''' </summary>
     <ComponentModel.Description("Tritt ein, wenn eine Berechnung der Ergebniswerte erfolgt ist.")>
-    Public Event MessuhrOeffnen(sender As Object, e As MotorParameterMessuhrEventArgs)
+    Public Event MessuhrOeffnen As MessuhrOeffnenEventHandler
 
 #End Region
 

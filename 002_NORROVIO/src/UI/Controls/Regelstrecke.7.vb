@@ -68,8 +68,6 @@ Namespace UI.Controls
 
 #Region "Felder"
 
-        Private ReadOnly Property GetriebeOptionenFilter As GetriebeOptionenFilterManager
-        Private Property GetriebeColorManager As GetriebefeldColorManager
 
 #End Region
 

@@ -164,7 +164,7 @@ Namespace UI.Manager
             End If
         End Sub
 
-        Public Sub RegelstreckeRegistrieren(regelstrecke As IRegelstrecke, Optional serializationObject As Serialization.V5.Regelstrecke.Regelstrecke = Nothing, Optional alsAenderungVermerken As Boolean = True, Optional applikation As DriveControl.Regelstrecke.Last.Einstellungen.Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Seilantrieb, Optional aktuelleRegelstrecke As Boolean = True)
+        Public Sub RegelstreckeRegistrieren(regelstrecke As IRegelstrecke, Optional serializationObject As Serialization.V5.Regelstrecke.Regelstrecke = Nothing, Optional alsAenderungVermerken As Boolean = True, Optional applikation As DriveControl.Regelstrecke.Last.Einstellungen.Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein, Optional aktuelleRegelstrecke As Boolean = True)
             regelstrecke.LastControlsWerdenAktualisiert = True
             ' The application stored in the serialisation object wins. The applikation parameter,
             ' Seilantrieb by default, is only used for new drive trains.

@@ -90,7 +90,7 @@ Public Class RadAuswahl
     Public ReadOnly Property RadfilterManager As RadFilterManager
     Public Property RadSchluesselFilter As RadSchluesselFilterManager
 
-    Public ReadOnly Property AusgewaehltesRad As Entities.Rad Implements IZubehoer(Of Fahrantrieb).AusgewaehltesZubehoer
+    Public ReadOnly Property AusgewaehltesRad As Entities.Rad
         Get
             Return RadSchluesselFilter?.AusgewaehltesRad
         End Get
@@ -103,13 +103,13 @@ Public Class RadAuswahl
         End Get
     End Property
 
-    Public ReadOnly Property BezeichnungSprachcode As String Implements Manager.IRegelstreckenZubehoerPosition.BezeichnungSprachcode
+    Public ReadOnly Property BezeichnungSprachcode As String Implements IZubehoer(Of Fahrantrieb).BezeichnungSprachcode
         Get
             Return "Regelstrecke_Rad"
         End Get
     End Property
 
-    Public Property RegelstreckenGuid As Guid implements Manager.IRegelstreckenZubehoerPosition.RegelstreckenGuid
+    Public Property RegelstreckenGuid As Guid implements IZubehoer(Of Fahrantrieb).RegelstreckenGuid
 
     Public Property Getriebe As Entities.Getriebe Implements IZubehoer(Of Fahrantrieb).Getriebe
         Get
@@ -123,16 +123,16 @@ Public Class RadAuswahl
         End Set
     End Property
 
-    Public Property Umgebungsbedingungen As Umgebungsbedingungen Implements Manager.IRegelstreckenZubehoerPosition.Umgebungsbedingung
-    Public Property Motor As Entities.Motor implements Manager.IRegelstreckenZubehoerPosition.Motor
+    Public Property Umgebungsbedingungen As Umgebungsbedingungen Implements IZubehoer(Of Fahrantrieb).Umgebungsbedingungen
+    Public Property Motor As Entities.Motor implements IZubehoer(Of Fahrantrieb).Motor
 
-    Public ReadOnly Property UnterstuetzerZubehoerTyp As Type implements Manager.IRegelstreckenZubehoerPosition.UnterstuetzerZubehoerTyp
+    Public ReadOnly Property UnterstuetzerZubehoerTyp As Type implements IZubehoer(Of Fahrantrieb).UnterstuetzerZubehoerTyp
         Get
             Return GetType(Serialization.V5.Regelstrecke.Zubehoer.Rad.RadAuswahl)
         End Get
     End Property
 
-    Public Property LetzteKalkulation As Manager.RegelstreckeKalkuliertEventArgs Implements Manager.IRegelstreckenZubehoerPosition.LetzteKalkulation
+    Public Property LetzteKalkulation As Manager.RegelstreckeKalkuliertEventArgs Implements IZubehoer(Of Fahrantrieb).LetzteKalkulation
 
     Private Sub SetTranslations(sender As Object, e As EventArgs)
         SetTranslations()
@@ -366,7 +366,7 @@ Public Class RadAuswahl
                                       $"Filterung der Baureihen auf [{String.Join(" / ", erlaubteBaureihen)}].")
     End Function
 
-    Public Sub FillDriveControlEntityInstance(driveControlEntityInstance As Fahrantrieb) Implements Manager.IRegelstreckenZubehoerPosition.FillDriveControlEntityInstance
+    Public Sub FillDriveControlEntityInstance(driveControlEntityInstance As Fahrantrieb) Implements IZubehoer(Of Fahrantrieb).FillDriveControlEntityInstance
         ' Wheel values are written only when a wheel is in use and selected; otherwise those
         ' fields keep what they held. FensaniaRadVerwenden is always written.
         If RadSchluesselFilter.RadVerwenden AndAlso RadSchluesselFilter.AusgewaehltesRad IsNot Nothing Then

@@ -28,8 +28,6 @@ Partial Public Class MassentraegheitsRechner
 
     #Region "Eigene Properties"
 
-    Private Property Einzelkoerper As Einzelkoerper
-    Public Property GesamtSystem As NORROVIO.Lib.Rechner.Mtr.Gesamtsystem
 
     #End Region
 

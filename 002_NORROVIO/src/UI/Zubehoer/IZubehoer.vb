@@ -26,5 +26,17 @@ Namespace UI.Zubehoer
     Sub SetZubehoer(ByVal zubehoerEntity As Serialization.V5.Regelstrecke.Zubehoer.Zubehoer)
     Function GetZubehoer() As Serialization.V5.Regelstrecke.Zubehoer.Zubehoer
 
+    ''' <summary>
+    ''' The design's state that ApplikationsManagerBase hands to every accessory, and the accessory
+    ''' type it serialises (matched against the Zubehoer entity's type).
+    ''' </summary>
+    Event ValueChanged As EventHandler
+    Property RegelstreckenGuid As Guid
+    Property Getriebe As DriveControl.Entities.Getriebe
+    Property Motor As DriveControl.Entities.Motor
+    Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen
+    Property LetzteKalkulation As Manager.RegelstreckeKalkuliertEventArgs
+    ReadOnly Property UnterstuetzerZubehoerTyp As Type
+
   End Interface
 End Namespace

@@ -4,7 +4,7 @@ Imports NORROVIO.UI.Controls
 
 Namespace UI.Last.Controls
 Public Interface ILastControl
-  Inherits IContainerInformation
+  Inherits ILastSteuerelement
   Sub Reset()
 
   ''' <summary>

@@ -6,6 +6,7 @@ Public Interface ILastFallInfo
 	''' Receives the new load case after the load case has changed.
 	''' </summary>
 	Sub LastFallAktualisieren(neuerLastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall)
+	ReadOnly Property Lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall
 
 
 End Interface

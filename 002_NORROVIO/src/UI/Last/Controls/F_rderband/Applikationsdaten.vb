@@ -58,7 +58,7 @@ Namespace UI.Last.Controls.Förderband
             Linearsteifigkeit_TechnischerWert.LabelWidth = LabelWidth
         End Sub
 
-        Public ReadOnly Property Riementyp As DriveControl.Regelstrecke.Last.Einstellungen.Riementyp Implements NORROVIO.UI.Controls.ILastSteuerelement.Riementyp
+        Public ReadOnly Property Riementyp As DriveControl.Regelstrecke.Last.Einstellungen.Riementyp Implements NORROVIO.UI.Last.Controls.ILastSteuerelement.Riementyp
             Get
                 Return RiementypControl.AusgewählterRiementyp
             End Get

@@ -15,7 +15,7 @@ Public Class FoerderbandEntity
     ''' </summary>
     Public Overrides ReadOnly Property Applikation As Applikation
         Get
-            Return Global.NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Foerderband
+            Return Global.NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Förderband
         End Get
     End Property
 

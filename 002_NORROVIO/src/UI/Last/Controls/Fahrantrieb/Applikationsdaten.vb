@@ -621,20 +621,20 @@ Public Class Applikationsdaten
         _massenTraegheitGesamtsystemMf = New [Lib].Rechner.Mtr.Gesamtsystem(last.MassentraegheitGesamtsystemMF?.InEntitaetLaden())
     End Sub
 
-    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Regelstrecke.Last.Einstellungen.Applikation) Implements Last.ILastSteuerelement.ZugeordneteApplikationen
+    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
             Return {Regelstrecke.Last.Einstellungen.Applikation.Laufkatze}
         End Get
     End Property
 
-    Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of Regelstrecke.Last.Einstellungen.Lastfall) Implements Last.ILastSteuerelement.ZugeordneteLastfälle
+    Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
         Get
             ' The panel applies to every load case.
             Return Tools.GetEnumValues(Of Regelstrecke.Last.Einstellungen.Lastfall)()
         End Get
     End Property
 
-    Public ReadOnly Property DruckObjekte As List(Of DruckElement) Implements Drucken.IDruckSteuerelement.DruckObjekte
+    Public ReadOnly Property DruckObjekte As List(Of DruckElement) Implements IDruckSteuerelement.DruckObjekte
         Get
             Dim printList As New List(Of DruckElement)
 

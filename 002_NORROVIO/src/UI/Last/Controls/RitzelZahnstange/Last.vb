@@ -21,7 +21,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
     Public Class Last
         Inherits NORROVIO.UI.Common.NorrovioControl
         Implements ILastSteuerelement, IDruckSteuerelement
-        Implements DriveControl.Interfaces.ILastControl(Of DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange)
+        Implements ILastControl(Of DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange)
 
         Private Const LabelWidth As Integer = 25
 
@@ -161,10 +161,10 @@ Namespace UI.Last.Controls.RitzelZahnstange
         ''' <summary>
         ''' Leaves both fields as they are.
         ''' </summary>
-        Public Sub SetDefaults() Implements DriveControl.Interfaces.ILastControl(Of DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange).SetDefaults
+        Public Sub SetDefaults() Implements ILastControl(Of DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange).SetDefaults
         End Sub
 
-        Public Sub FillDriveControlEntityInstance(ByVal driveControlEntityInstance As DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange) Implements DriveControl.Interfaces.ILastControl(Of DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange).FillDriveControlEntityInstance
+        Public Sub FillDriveControlEntityInstance(ByVal driveControlEntityInstance As DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange) Implements ILastControl(Of DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange).FillDriveControlEntityInstance
 
             ' Only the mass and the process force are copied. Getriebe, Motor and the other
             ' properties are not written into the entity.

@@ -16,8 +16,8 @@ Namespace UI.Last.Controls.Wickler
 Partial Public Class EnddurchmesserRolle
     Inherits NORROVIO.UI.Common.NorrovioControl
     Implements NORROVIO.UI.Last.Controls.ILastSteuerelement
-    Implements NORROVIO.UI.Drucken.IDruckSteuerelement
-    Implements NORROVIO.UI.ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler)
+    Implements NORROVIO.UI.IDruckSteuerelement
+    Implements NORROVIO.UI.Last.Controls.ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler)
 
     Private Const LabelWidth As Integer = 40
 
@@ -334,7 +334,7 @@ Partial Public Class EnddurchmesserRolle
         End Get
     End Property
 
-    Public ReadOnly Property DruckObjekte As List(Of Drucken.DruckElement) Implements Drucken.IDruckSteuerelement.DruckObjekte
+    Public ReadOnly Property DruckObjekte As List(Of Drucken.DruckElement) Implements IDruckSteuerelement.DruckObjekte
         Get
             Dim Result As New List(Of Drucken.DruckElement)
             ' Values are printed in display units. The text codes and labels match the screen tip
@@ -352,13 +352,13 @@ Partial Public Class EnddurchmesserRolle
         End Get
     End Property
 
-    Public ReadOnly Property HeaderInfo As String Implements Drucken.IDruckSteuerelement.HeaderInfo
+    Public ReadOnly Property HeaderInfo As String Implements IDruckSteuerelement.HeaderInfo
         Get
             Return Nothing
         End Get
     End Property
 
-    Public ReadOnly Property BezeichnungSprachcode As String Implements Drucken.IDruckSteuerelement.BezeichnungSprachcode
+    Public ReadOnly Property BezeichnungSprachcode As String Implements IDruckSteuerelement.BezeichnungSprachcode
         Get
             Return "Regelstrecke_EnddurchmesserRolle"
         End Get
