@@ -24,7 +24,7 @@ Public Class Application
     Private Shared ReadOnly Logger As NLog.Logger = NLog.LogManager.GetCurrentClassLogger()
     Private _dataFactory As DataFactory
     Private _dataFactoryCustomer As DataFactory
-    Private _language As Language
+    Private _language As Nova.Web.Language.V2.Language
     Private _activationManager As ActivationManager
     Private _disposedValue As Boolean
 
@@ -154,7 +154,7 @@ Public Class Application
         End Get
     End Property
 
-    Public ReadOnly Property Language As Language
+    Public ReadOnly Property Language As Nova.Web.Language.V2.Language
         Get
             If _language Is Nothing Then
                 _language = Language.Get("SPC")
@@ -368,7 +368,7 @@ Public Class Application
     ''' Only controls registered in AddHelpMenuStrip carry this handler, so their ContextMenuStrip
     ''' is the menu created there.
     ''' </summary>
-    Private Sub Control_Disposed(sender As Object, e As EventArgs)
+    Private Sub Control_Disposed(sender As Object, e As System.EventArgs)
         Dim control As Control = DirectCast(sender, Control)
         RemoveHandler control.Disposed, AddressOf Control_Disposed
         RemoveHandler control.ContextMenuStrip.ItemClicked, AddressOf HilfeNavigationContextMenuStrip_ItemClicked

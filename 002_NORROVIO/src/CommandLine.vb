@@ -53,11 +53,11 @@ Public Class CommandLine
     End Property
 
     Private Shared Function OptionSpecified(argument As String) As Boolean
-        Return Environment.CommandLine.IndexOf($"/{argument}", StringComparison.OrdinalIgnoreCase) >= 0
+        Return System.Environment.CommandLine.IndexOf($"/{argument}", StringComparison.OrdinalIgnoreCase) >= 0
     End Function
 
     Private Shared Function GetRegelstreckenDatei() As String
-        Dim dateiPfad = Environment.GetCommandLineArgs.ElementAtOrDefault(1)
+        Dim dateiPfad = System.Environment.GetCommandLineArgs.ElementAtOrDefault(1)
 
         If File.Exists(dateiPfad) Then
             Return dateiPfad

@@ -462,7 +462,7 @@ Public Module Main
         Return Nova.Tools.AddDirSep(Nova.Tools.GetExePath())
     End Function
 
-    Private Sub OnAnwendungHochgefahren(sender As Object, e As EventArgs)
+    Private Sub OnAnwendungHochgefahren(sender As Object, e As System.EventArgs)
         RadSplashScreenManager.Close()
         ' SplashInstance can be Nothing, hence the null-conditional call.
         RadSplashScreenManager.SplashInstance?.Dispose()

@@ -303,7 +303,7 @@ Public Class Tools
 
         ' With no stored type, an executable under Program Files (x86) is treated as a network
         ' server install.
-        If Nova.Tools.GetExePath.Contains(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)) Then
+        If Nova.Tools.GetExePath.Contains(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ProgramFilesX86)) Then
             Return InstallType.ProgrammeOrdner
         Else
             Return InstallType.FreiWaehlbarerOrdner

@@ -16,7 +16,7 @@ Public Class Application
   Private mContext As Context
   Private mFileList As Model.FileList
   Private mWizard As Wizard.Wizard
-  Private mEnv As New Environment
+  Private mEnv As New UpdateEnvironment
   Private mCustomization As Customization.CustomizationManager
 
   ''' <summary>
@@ -73,7 +73,7 @@ Public Class Application
   ''' <summary>
   ''' Betriebssystem und Applikationsspezifische Pfade.
   ''' </summary>
-  Public ReadOnly Property Environment() As Environment
+  Public ReadOnly Property Environment() As UpdateEnvironment
     Get
       Return mEnv
     End Get
@@ -129,6 +129,7 @@ Public Class Application
         If httpresponse.StatusCode <> HttpStatusCode.OK Then
           Throw New WebException("StatusCode: " & httpresponse.StatusCode & vbNewLine & "StatusDescription: " & httpresponse.StatusDescription)
         End If
+        httpresponse.Close() ' gives the connection back: Mono keeps it (two per server) until the answer is closed, and the downloads then wait for ever
       End With
     Catch ex As Exception
       Throw
@@ -148,6 +149,7 @@ Public Class Application
         If httpresponse.StatusCode <> HttpStatusCode.OK Then
           Throw New WebException("StatusCode: " & httpresponse.StatusCode & vbNewLine & "StatusDescription: " & httpresponse.StatusDescription)
         End If
+        httpresponse.Close() ' gives the connection back: Mono keeps it (two per server) until the answer is closed, and the downloads then wait for ever
       End With
     Catch ex As Exception
       Throw

@@ -38,7 +38,8 @@ Public Class BaseDialog
             Dim fileVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(entryAssembly.Location)
 
             Me.Text = fileVersionInfo.FileDescription
-            Me.Icon = Tools.GetAssocIcon(fileVersionInfo.FileName, Tools.IconSize.Small)
+            ' The framework's call for the file's icon (as Context.ApplicationIcon): the shell32 call behind Tools.GetAssocIcon exists on Windows only.
+            Me.Icon = Drawing.Icon.ExtractAssociatedIcon(fileVersionInfo.FileName)
 
             fileVersionInfo = Nothing
 

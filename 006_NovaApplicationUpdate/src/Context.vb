@@ -145,8 +145,8 @@ Public Class Context
             ' The trailing backslash lets ApplicationPath join directory and name by plain
             ' concatenation, e.g. "C:\App" and "x.exe" give "C:\App\x.exe". The value must not
             ' be Nothing, since EndsWith is called on it.
-            If Not mstrApplicationDirectory.EndsWith("\") Then
-                mstrApplicationDirectory &= "\"
+            If Not mstrApplicationDirectory.EndsWith(Path.DirectorySeparatorChar) Then
+                mstrApplicationDirectory &= Path.DirectorySeparatorChar
             End If
         End Set
     End Property
@@ -172,8 +172,8 @@ Public Class Context
             mstrUpdateDirectory = value
             ' Same rule as ApplicationDirectory: "C:\Upd" is stored as "C:\Upd\", and Nothing
             ' is not accepted.
-            If Not mstrUpdateDirectory.EndsWith("\") Then
-                mstrUpdateDirectory &= "\"
+            If Not mstrUpdateDirectory.EndsWith(Path.DirectorySeparatorChar) Then
+                mstrUpdateDirectory &= Path.DirectorySeparatorChar
             End If
         End Set
     End Property

@@ -1,4 +1,4 @@
-Public Class Environment
+Public Class UpdateEnvironment
     Private mAssembly As Reflection.Assembly
     Private mVersion As Diagnostics.FileVersionInfo
     ''' <summary>
@@ -42,7 +42,7 @@ Public Class Environment
     Public Sub InitTempFolder(ByVal applicationName As String)
         ' Temp path definition
         ' Kopie der ausführbaren Datei
-        Me.mstrTempLocation = System.IO.Path.GetTempPath & mVersion.ProductName & "\" & System.IO.Path.GetFileName(mstrLocation) & "\" & applicationName & "\"
+        Me.mstrTempLocation = System.IO.Path.GetTempPath & mVersion.ProductName & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(mstrLocation) & System.IO.Path.DirectorySeparatorChar & applicationName & System.IO.Path.DirectorySeparatorChar
     End Sub
 
     Public ReadOnly Property HelpFile As String

@@ -10,7 +10,7 @@ Friend Module Main
 	Public gApp As Nova.ApplicationUpdate.Application
 
 	<STAThread()>
-	Public Sub f()
+	Public Sub Main()
 		Dim startContext As Context
 		Dim InvalidParameters As InvalidParameterCollection
 		Dim targetFilesStr As String
@@ -22,7 +22,8 @@ Friend Module Main
 			' Must run before any form or control is created, otherwise WinForms throws.
 			System.Windows.Forms.Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
 
-			startContext = Context.FromString(Environment.CommandLine)
+			' Mono hands the arguments over without their quotes (Environment.CommandLine then splits a value at "="), so each KEY=value is quoted again.
+			startContext = Context.FromString(String.Join(" ", Environment.GetCommandLineArgs().Skip(1).Select(Function(arg) If(arg.Contains("="), arg.Substring(0, arg.IndexOf("="c)) & "='" & arg.Substring(arg.IndexOf("="c) + 1).Trim("'"c) & "'", arg))))
 			' Set before any dialog is built so resource lookups use the requested language.
 			Thread.CurrentThread.CurrentUICulture = New CultureInfo(startContext.LCID)
 

@@ -7,7 +7,7 @@ Public Class SelfCopy
     ''' </summary>
     Public Shared Function Execute(ByVal updateContext As Context, ByVal pstrAddFiles As String) As Boolean
 
-        Dim objResolver As New Environment()
+        Dim objResolver As New UpdateEnvironment()
 
         ' The context is turned into a string first, so the restarted copy gets the same
         ' settings as its command-line arguments.

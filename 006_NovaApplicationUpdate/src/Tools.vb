@@ -494,7 +494,7 @@ Public Class Tools
     End Function
 
     Public Shared Function GetPlaceholders(ByVal pstrCompleteString As String, Optional ByVal pstrBegin As String = "(", Optional ByVal pstrEnd As String = ")") As String()
-        Dim lregMatch As Text.RegularExpressions.Match
+        Dim lregMatch As System.Text.RegularExpressions.Match
         Dim larrStrings As String()
 
         ' Each marker is escaped with a single backslash, so it must be one non-alphanumeric

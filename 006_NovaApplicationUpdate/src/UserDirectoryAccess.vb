@@ -81,7 +81,15 @@ Public Class UserDirectoryAccess
     If (mFS.Exists) Then
       ' Explicit and inherited rules are both read. Identities come back as SIDs so Initialize can
       ' compare them with SecurityIdentifier.Equals; as NTAccount they would never match.
-      mACL = mFS.GetAccessControl.GetAccessRules(True, True, GetType(SecurityIdentifier))
+      Try
+        mACL = mFS.GetAccessControl.GetAccessRules(True, True, GetType(SecurityIdentifier))
+      Catch ex As PlatformNotSupportedException
+        ' Mono on Unix has no Windows ACL: the folder's owner, group or other write bit that applies to this account decides.
+        Dim xUnix As New Mono.Unix.UnixDirectoryInfo(mFS.FullName)
+        Dim xBit As Mono.Unix.FileAccessPermissions = If(xUnix.OwnerUserId = Mono.Unix.Native.Syscall.geteuid(), Mono.Unix.FileAccessPermissions.UserWrite, If(xUnix.OwnerGroupId = Mono.Unix.Native.Syscall.getegid(), Mono.Unix.FileAccessPermissions.GroupWrite, Mono.Unix.FileAccessPermissions.OtherWrite))
+        mbAllowWrite = (xUnix.FileAccessPermissions And xBit) = xBit : mbAllowCreateFiles = mbAllowWrite : mbAllowCreateDirectories = mbAllowWrite : mbAllowDelete = mbAllowWrite : mbAllowDeleteSubdirectoriesAndFiles = mbAllowWrite
+        Return
+      End Try
       Initialize(pPrincipal)
     End If
   End Sub

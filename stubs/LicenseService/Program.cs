@@ -21,7 +21,7 @@ namespace LicenseService
 {
     internal static class Program
     {
-        // LicenseState.Unregistered and ActivationResult.GenerierungNichtErfolgreich (005 KeyGeneration).
+        // LicenseState.NotRegistered and ActivationResult.GenerierungNichtErfolgreich (005 KeyGeneration).
         private const int Unregistered = 1;
         private const int GenerierungNichtErfolgreich = 7;
 

@@ -1,5 +1,6 @@
 // Stands in for Telerik UI for WinForms (Telerik.WinControls core): the element tree (RadElement, RadItem,
-// VisualElement, RootRadElement), element properties, shapes and the theme service as the callers use them.
+// VisualElement, RootRadElement), element properties, shapes, the theme service and repository as the callers
+// use them.
 // Own code written from the callers in this tree; elements keep their settings and tell their control to redraw.
 using System;
 using System.Collections.Generic;
@@ -548,6 +549,21 @@ namespace Telerik.WinControls
         public virtual void Load() { ThemeResolutionService.Register(ThemeName); }
         public string ThemeLocation { get; set; }
         public bool IsDesignMode { get; set; }
+
+        /// <summary>Registers the theme when the assembly holds the theme package under that name.</summary>
+        protected bool LoadResource(System.Reflection.Assembly assembly, string resourcePath)
+        {
+            using (var stream = assembly?.GetManifestResourceStream(resourcePath))
+                if (stream == null) return false;
+            ThemeResolutionService.Register(ThemeName);
+            return true;
+        }
+    }
+
+    /// <summary>Makes the theme components of the application known by their theme names.</summary>
+    public static class ThemeRepository
+    {
+        public static void RegisterTheme(RadThemeComponentBase theme) { ThemeResolutionService.Register(theme.ThemeName); }
     }
 
     /// <summary>Stand-in for the display DPI queries; reads the DPI from a screen-sized graphics.</summary>

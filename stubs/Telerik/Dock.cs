@@ -1,7 +1,7 @@
 // Stands in for Telerik UI for WinForms (Telerik.WinControls.UI.Docking: RadDock, DockWindow, ToolWindow,
-// DocumentWindow, HostWindow, tab strips, DocumentContainer and their events). Own code written from the
-// callers in this tree: tool windows are docked to a side of the dock with a splitter, document windows are
-// tabs of the document strip in the middle; windows can be hidden, shown, activated and closed, and the
+// DocumentWindow, HostWindow, tab strips, DocumentContainer, the context menu service and their events). Own
+// code written from the callers in this tree: tool windows are docked to a side of the dock with a splitter,
+// document windows are tabs of the document strip in the middle; windows can be hidden, shown, activated and closed, and the
 // layout (window names, states and sides) is saved to and loaded from XML.
 using System;
 using System.Collections;
@@ -65,6 +65,33 @@ namespace Telerik.WinControls.UI.Docking
     }
 
     public delegate void DockTabStripNeededEventHandler(object sender, DockTabStripNeededEventArgs e);
+
+    public enum ContextMenuType { DockWindow, ActiveWindowList }
+
+    public class ContextMenuDisplayingEventArgs : CancelEventArgs
+    {
+        public ContextMenuDisplayingEventArgs(ContextMenuType menuType, DockWindow dockWindow) { MenuType = menuType; DockWindow = dockWindow; }
+        public ContextMenuType MenuType { get; private set; }
+        public DockWindow DockWindow { get; private set; }
+    }
+
+    public delegate void ContextMenuDisplayingEventHandler(object sender, ContextMenuDisplayingEventArgs e);
+
+    /// <summary>Shows the context menu of a dock window's tab unless a ContextMenuDisplaying handler cancels it.</summary>
+    public class ContextMenuService
+    {
+        public event ContextMenuDisplayingEventHandler ContextMenuDisplaying;
+
+        internal void DisplayMenu(DockWindow window, Control owner, Point location)
+        {
+            var e = new ContextMenuDisplayingEventArgs(ContextMenuType.DockWindow, window);
+            ContextMenuDisplaying?.Invoke(this, e);
+            if (e.Cancel) return;
+            var menu = new ContextMenuStrip();
+            menu.Items.Add("Close", null, (s, a) => window.Close());
+            menu.Show(owner, location);
+        }
+    }
 
     public class TabStripItem : LightVisualElement
     {
@@ -252,6 +279,7 @@ namespace Telerik.WinControls.UI.Docking
                     var b = new RadioButton { Appearance = Appearance.Button, Text = w.Text, AutoSize = true, Checked = w == active, FlatStyle = FlatStyle.Flat, Margin = new Padding(0, 0, 2, 0) };
                     DockWindow captured = w;
                     b.Click += (s, e) => { if (DockManager != null) DockManager.ActiveWindow = captured; else ActiveWindow = captured; };
+                    b.MouseUp += (s, e) => { if (e.Button == MouseButtons.Right && DockManager != null) DockManager.GetService<ContextMenuService>().DisplayMenu(captured, b, e.Location); };
                     _tabs.Controls.Add(b);
                     if (w == active && (w.ToolCaptionButtons & ToolStripCaptionButtons.Close) != 0 && w.DockType == DockType.ToolWindow)
                     {
@@ -311,11 +339,15 @@ namespace Telerik.WinControls.UI.Docking
         private DockWindow _active;
         private int _transactions;
 
+        private readonly ContextMenuService _contextMenuService = new ContextMenuService();
+
         public RadDock()
         {
             _windows = new DockWindowCollection(this);
             Size = new Size(400, 300);
         }
+
+        public T GetService<T>() where T : class { return _contextMenuService as T; }
 
         public event DockWindowCancelEventHandler ActiveWindowChanging;
         public event DockWindowEventHandler ActiveWindowChanged;

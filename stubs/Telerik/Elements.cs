@@ -406,11 +406,13 @@ namespace Telerik.WinControls.UI
         public int SweepAngle { get; set; }
     }
 
-    public class WaitingBarIndicatorElement : LightVisualElement { }
+    public class WaitingBarIndicatorElement : LightVisualElement
+    {
+        public Color ElementColor { get; set; } = Color.SteelBlue;
+    }
 
     public class DotsRingWaitingBarIndicatorElement : WaitingBarIndicatorElement
     {
-        public Color ElementColor { get; set; } = Color.SteelBlue;
         public Color ElementColor2 { get; set; }
         public Color ElementColor3 { get; set; }
         public Color ElementColor4 { get; set; }
@@ -433,6 +435,7 @@ namespace Telerik.WinControls.UI
     public class WaitingBarIndicatorCollection : RadElementCollection
     {
         public WaitingBarIndicatorCollection(RadElement owner) : base(owner) { }
+        public new WaitingBarIndicatorElement this[int index] { get { return (WaitingBarIndicatorElement)base[index]; } }
     }
 
     public class RadWaitingBarElement : LightVisualElement
@@ -561,6 +564,7 @@ namespace Telerik.WinControls
         public static RadSvgImage FromFile(string path) { return new RadSvgImage(File.ReadAllText(path)); }
         public Image Render() { return Render(Size); }
         public Image Render(Size size) { return new Bitmap(Math.Max(1, size.Width), Math.Max(1, size.Height)); }
+        public Bitmap GetRasterImage(int width, int height, bool keepAspectRatio) { return (Bitmap)Render(new Size(width, height)); }
     }
 
 }

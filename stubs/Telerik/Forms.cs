@@ -1,6 +1,7 @@
 // Stands in for Telerik UI for WinForms (RadForm, RadRibbonForm, ShapedForm, form behaviors, the title bar
-// element, RadMessageBox, RadDesktopAlert and the splash screen manager). Own code written from the callers
-// in this tree: forms are Windows Forms forms; message boxes and alerts show their text in plain forms.
+// element, RadMessageBox, RadDesktopAlert, the splash screen manager and the overlay screen). Own code
+// written from the callers in this tree: forms are Windows Forms forms; message boxes and alerts show their
+// text in plain forms.
 using System;
 using System.ComponentModel;
 using System.Drawing;
@@ -262,6 +263,70 @@ namespace Telerik.WinControls.UI
     }
 
     public delegate void SplashFormEventHandler(object sender, SplashFormEventArgs e);
+}
+
+namespace Telerik.WinControls.UI.SplashScreen
+{
+    /// <summary>Tells when a splash or overlay form has been shown.</summary>
+    public static class BaseSplashManager
+    {
+        public static event Action<SplashFormEventArgs> FormShown;
+
+        internal static void OnFormShown(Form form) { FormShown?.Invoke(new SplashFormEventArgs(form)); }
+    }
+
+    /// <summary>A borderless, half transparent form with a turning waiting bar in its middle.</summary>
+    public class RadOverlayForm : Form
+    {
+        public RadOverlayForm()
+        {
+            FormBorderStyle = FormBorderStyle.None;
+            ShowInTaskbar = false;
+            StartPosition = FormStartPosition.Manual;
+            Opacity = 0.5;
+            WaitingBar = new RadWaitingBar { Size = new Size(60, 60), WaitingStyle = Telerik.WinControls.Enumerations.WaitingBarStyles.DotsRing };
+            WaitingBar.WaitingIndicators.Add(new DotsRingWaitingBarIndicatorElement());
+            Controls.Add(WaitingBar);
+        }
+
+        public RadWaitingBar WaitingBar { get; private set; }
+
+        protected override void OnLayout(LayoutEventArgs levent)
+        {
+            base.OnLayout(levent);
+            WaitingBar.Location = new Point((ClientSize.Width - WaitingBar.Width) / 2, (ClientSize.Height - WaitingBar.Height) / 2);
+        }
+
+        protected override void OnShown(EventArgs e)
+        {
+            base.OnShown(e);
+            WaitingBar.StartWaiting();
+        }
+    }
+}
+
+namespace Telerik.WinControls.UI
+{
+    using Telerik.WinControls.UI.SplashScreen;
+
+    /// <summary>Lays an overlay form over a control until Close is called.</summary>
+    public class OverlayScreen
+    {
+        private RadOverlayForm _form;
+
+        public void Show(Control control)
+        {
+            _form = new RadOverlayForm { Bounds = control.RectangleToScreen(control.ClientRectangle) };
+            _form.Show(control.FindForm());
+            BaseSplashManager.OnFormShown(_form);
+        }
+
+        public void Close()
+        {
+            if (_form != null && !_form.IsDisposed) _form.Close();
+            _form = null;
+        }
+    }
 }
 
 namespace Telerik.WinControls.UI.SplashScreen

@@ -316,6 +316,9 @@ namespace Telerik.WinControls.UI
             box.Controls.Add(caption, 0, 1);
             box.Paint += (s, e) => e.Graphics.DrawLine(Pens.LightGray, box.Width - 1, 2, box.Width - 1, box.Height - 2);
             _itemControls[group] = caption;
+            // Mono's flow layout widens an auto-sized table to the whole row, so the group keeps its preferred size.
+            box.AutoSize = false;
+            box.Size = box.GetPreferredSize(Size.Empty);
             return box;
         }
 

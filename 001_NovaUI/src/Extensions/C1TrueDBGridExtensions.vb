@@ -240,7 +240,7 @@ Public Module C1TrueDBGridExtensions
                 ' Only String columns get replacements. This includes translated columns and
                 ' columns without DataField, which ToDataTable types as String.
                 If col.DataType Is GetType(String) Then
-                    strNewValue = Tools.N2Str(row(col))
+                    strNewValue = Nova.Tools.N2Str(row(col))
                     ' Replacements run in dictionary order, each on the result of the previous
                     ' one. An empty key makes String.Replace throw.
                     For Each oKey As KeyValuePair(Of String, String) In pdictReplaceStringValues

@@ -297,7 +297,7 @@ Namespace Printing
          ' Nothing is inserted when a row already exists or the report name is empty. The unique
          ' index on Report and ComputerName would reject a second row anyway.
          If Exists() Then Exit Sub
-         If Tools.N2Str(Me.Report).Length = 0 Then Exit Sub
+         If Nova.Tools.N2Str(Me.Report).Length = 0 Then Exit Sub
 
          Try
             lstrSQL = "INSERT INTO ReportPrinterMapping (Report, ComputerName, PrinterName, PaperSource) VALUES (@Report, @ComputerName, @PrinterName, @PaperSource)"
@@ -345,7 +345,7 @@ Namespace Printing
          ' by reference; in the Else branch it is replaced with the default printer.
          mRow = GetDataRow()
          If Exists() AndAlso IsValid(lPrinterSettings) Then
-            lintPaperSource = Tools.N2Int(mRow("PaperSource"))
+            lintPaperSource = Nova.Tools.N2Int(mRow("PaperSource"))
             _defaultPrinterSettingsUsed = False
          Else
             lPrinterSettings = New PrinterSettings
@@ -366,9 +366,11 @@ Namespace Printing
          If mRow("PrinterName") Is DBNull.Value Then Return False
          If mRow("PaperSource") Is DBNull.Value Then Return False
          printer = New PrinterSettings
-         printer.PrinterName = Tools.N2Str(mRow("PrinterName"))
+         ' Mono's PrinterName setter throws for a printer that is not installed, where .NET leaves IsValid False.
+         If Not Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String)().Contains(Nova.Tools.N2Str(mRow("PrinterName"))) Then Return False
+         printer.PrinterName = Nova.Tools.N2Str(mRow("PrinterName"))
          If Not printer.IsValid Then Return False
-         If Me.GetPaperSource(Me.GetPaperSources(printer), Tools.N2Int(mRow("PaperSource"))) Is Nothing Then Return False
+         If Me.GetPaperSource(Me.GetPaperSources(printer), Nova.Tools.N2Int(mRow("PaperSource"))) Is Nothing Then Return False
          Return True
       End Function
 

@@ -369,10 +369,10 @@ Public Class ActivationManager
         Dim strCpuInf As String = "Unknown"
         Dim strComputerName As String
         Dim strGenProd As String = strGenProdID
-        Dim strPWRInf As String = Environment.UserName
+        Dim strPWRInf As String = System.Environment.UserName
         Dim strGenPidUser As String
 
-        strCpuInf = Environment.MachineName
+        strCpuInf = System.Environment.MachineName
         Dim strVolumeSerialNo As String = GetVolSerialNo("C")
 
         strGenPidUser = strPWRInf & strGenProd

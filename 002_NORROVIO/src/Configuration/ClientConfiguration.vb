@@ -560,7 +560,7 @@ Namespace Configuration
 				Dim erg As String = GetSetting("CadFilePath")
 				If String.IsNullOrEmpty(erg) Then
 					' Defaults to the user's documents folder.
-					res = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+					res = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments)
 				Else
 					res = erg
 				End If

@@ -1251,7 +1251,18 @@ INSERT INTO [Meldungen] ([Meldungscode], [LanguageCodeMeldung], [Seite], [Meldun
     ('Last_Reversierbetrieb', 'Meldung_Last_Reversierbetrieb', 27, 1),
     ('Produkt_Abgekuendigt', 'Meldung_Produkt_Abgekuendigt', 28, 2),
     ('Produkt_ServicePhase', 'Meldung_Produkt_ServicePhase', 29, 2),
-    ('Wickler_ZugkraftreduzierungGroesserZugkraft', 'Meldung_Wickler_ZugkraftreduzierungGroesserZugkraft', 30, 3);
+    ('Wickler_ZugkraftreduzierungGroesserZugkraft', 'Meldung_Wickler_ZugkraftreduzierungGroesserZugkraft', 30, 3),
+    ('Getriebe_KeinGetriebe', 'Meldung_Getriebe_KeinGetriebe', 31, 1),
+    ('Getriebe_MaxAbtriebsdrehmomentUeberschritten', 'Meldung_Getriebe_MaxAbtriebsdrehmomentUeberschritten', 32, 3),
+    ('Getriebe_MaxAntriebsdrehzahlUeberschritten', 'Meldung_Getriebe_MaxAntriebsdrehzahlUeberschritten', 33, 3),
+    ('Getriebe_MittlereAntriebsdrehzahlUeberschritten', 'Meldung_Getriebe_MittlereAntriebsdrehzahlUeberschritten', 34, 2),
+    ('Getriebe_RadialkraftUeberschritten', 'Meldung_Getriebe_RadialkraftUeberschritten', 35, 3),
+    ('Getriebe_AxialkraftUeberschritten', 'Meldung_Getriebe_AxialkraftUeberschritten', 36, 3),
+    ('Getriebe_LebensdauerUnterschritten', 'Meldung_Getriebe_LebensdauerUnterschritten', 37, 2),
+    ('Motor_MaxDrehmomentUeberschritten', 'Meldung_Motor_MaxDrehmomentUeberschritten', 38, 3),
+    ('Motor_MaxDrehzahlUeberschritten', 'Meldung_Motor_MaxDrehzahlUeberschritten', 39, 3),
+    ('Motor_EffektivesDrehmomentUeberschritten', 'Meldung_Motor_EffektivesDrehmomentUeberschritten', 40, 2),
+    ('Motor_LambdaUeberschritten', 'Meldung_Motor_LambdaUeberschritten', 41, 2);
 
 -- HelpNavi: 004 Entities/HelpNaviEintrag.vb; 002 Application.GetHelpNaviEintrag (FormID is a control path like \MainFormNORROVIO\Name) and MainForm.7 GetHilfeSeite (FormID, Page)
 CREATE TABLE [HelpNavi] (

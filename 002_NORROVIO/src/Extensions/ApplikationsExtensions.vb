@@ -12,21 +12,21 @@ Namespace Extensions
 		Public Function GetBezeichnung(applikation As Applikation) As String
 			Dim bezeichnung = ""
 			Select Case applikation
-				Case Applikation.AllgemeineLast
+				Case Applikation.Allgemein
 					bezeichnung = Main.gApp.Language.Text("norrovio_tstcmdAllgLast")
 				Case Applikation.Drehtisch
 					bezeichnung = Main.gApp.Language.Text("norrovio_mnuDrehtisch")
-				Case Applikation.Foerderband
+				Case Applikation.Förderband
 					bezeichnung = Main.gApp.Language.Text("norrovio_mnuFoerderband")
-				Case Applikation.Oberflaechenwickler
+				Case Applikation.Kontaktwickler
 					bezeichnung = Main.gApp.Language.Text("norrovio_mnuOWickler")
-				Case Applikation.Riementrieb
+				Case Applikation.Riemen
 					bezeichnung = Main.gApp.Language.Text("norrovio_mnuRiemen")
-				Case Applikation.Ritzel_Zahnstange
+				Case Applikation.RitzelZahnstange
 					bezeichnung = Main.gApp.Language.Text("norrovio_mnuRitzelZahnstangen")
 				Case Applikation.Schubkurbel
 					bezeichnung = Main.gApp.Language.Text("norrovio_mnuSchubkurbel")
-				Case Applikation.Spindeltrieb
+				Case Applikation.Spindel
 					bezeichnung = Main.gApp.Language.Text("norrovio_mnuSpindel")
 				Case Applikation.Zentrumswickler
 					bezeichnung = Main.gApp.Language.Text("norrovio_mnuZWickler")

@@ -25,47 +25,47 @@ Public Class XYChartKomplexeLastHelper
             Dim Namen As New Dictionary(Of String, String)(5)
 
             Select Case applikation
-                Case Applikation.Antriebsachse
+                Case Applikation.Allgemein
                     Namen.Add("J", gApp.Language.Text("norrovio_Massentraegheit"))
                     Namen.Add("T", gApp.Language.Text("norrovio_Prozessmoment"))
                     Namen.Add("Fa", gApp.Language.Text("norrovio_Axialkraft"))
                     Namen.Add("Fr", gApp.Language.Text("norrovio_Radialkraft"))
                     Namen.Add("I", gApp.Language.Text("norrovio_Stromstaerke"))
-                Case Applikation.Schraubspindelachse
+                Case Applikation.Drehtisch
                     Namen.Add("m", gApp.Language.Text("Maß_Masse"))
                     Namen.Add("Tp", gApp.Language.Text("norrovio_Prozessmoment"))
                     Namen.Add("R", gApp.Language.Text("norrovio_Ersatzradius"))
                     Namen.Add("J", gApp.Language.Text("norrovio_Massentraegheit"))
                     Namen.Add("I", gApp.Language.Text("norrovio_Stromstaerke"))
-                Case Applikation.Zahnriemenachse
+                Case Applikation.RitzelZahnstange
                     Namen.Add("m", gApp.Language.Text("Maß_Masse"))
                     Namen.Add("Fp", gApp.Language.Text("norrovio_RZS_Fp"))
                     Namen.Add("I", gApp.Language.Text("norrovio_Stromstaerke"))
-                Case Applikation.WZM_Feedaxis
+                Case Applikation.Zentrumswickler
                     Namen.Add("Fz", gApp.Language.Text("norrovio_lblWFz"))
                     Namen.Add("Fs", gApp.Language.Text("norrovio_lblWFs"))
                     Namen.Add("I", gApp.Language.Text("norrovio_Stromstaerke"))
-                Case Applikation.Torsionsstab
+                Case Applikation.Riemen
                     Namen.Add("JL", gApp.Language.Text("norrovio_lblMTLast"))
                     Namen.Add("Tp", gApp.Language.Text("norrovio_Prozessmoment"))
                     Namen.Add("I", gApp.Language.Text("norrovio_Stromstaerke"))
-                Case Applikation.Translationstransport_Schraubspindel
+                Case Applikation.Spindel
                     Namen.Add("m", gApp.Language.Text("norrovio_TTLastmasse"))
                     Namen.Add("Fp", gApp.Language.Text("norrovio_RZS_Fp"))
                     Namen.Add("I", gApp.Language.Text("norrovio_Stromstaerke"))
-                Case Applikation.Translationstransport_Seil
+                Case Applikation.Schubkurbel
                     Namen.Add("m", gApp.Language.Text("norrovio_TTLastmasse"))
                     Namen.Add("Fs", gApp.Language.Text("norrovio_SK_Fs"))
                     Namen.Add("I", gApp.Language.Text("norrovio_Stromstaerke"))
-                Case Applikation.Translationstransport_Zahnriemen
+                Case Applikation.Förderband
                     Namen.Add("m", gApp.Language.Text("norrovio_TTLastmasse"))
                     Namen.Add("Fp", gApp.Language.Text("norrovio_RZS_Fp"))
                     Namen.Add("I", gApp.Language.Text("norrovio_Stromstaerke"))
-                Case Applikation.WZM_Spindelachse
+                Case Applikation.Kontaktwickler
                     Namen.Add("Fz", gApp.Language.Text("norrovio_lblWFz"))
                     Namen.Add("Fs", gApp.Language.Text("norrovio_lblWFs"))
                     Namen.Add("I", gApp.Language.Text("norrovio_Stromstaerke"))
-                Case Applikation.Wickelachse
+                Case Applikation.Fahrantrieb
                     Namen.Add("m", gApp.Language.Text("Maß_Masse"))
                     Namen.Add("Fp", gApp.Language.Text("norrovio_RZS_Fp"))
                     Namen.Add("Fz", gApp.Language.Text("norrovio_RZS_Fz"))

@@ -26,8 +26,8 @@ Public Class CadDatenForm
     Private _creationDate As Date
     Private _deutscheCultureInfo As CultureInfo
     Private _produktschluessel As String
-    Private _Motor As Motor
-    Private _Getriebe As Getriebe
+    Private _Motor As DriveControl.Entities.Motor
+    Private _Getriebe As DriveControl.Entities.Getriebe
     Private _Zubehoer As IEnumerable(Of Zubehoer.IZubehoer)
 
 #End Region
@@ -49,20 +49,20 @@ Public Class CadDatenForm
         End Set
     End Property
 
-    Public Property Motor As Motor
+    Public Property Motor As DriveControl.Entities.Motor
         Get
             Return _Motor
         End Get
-        Set(value As Motor)
+        Set(value As DriveControl.Entities.Motor)
             _Motor = value
         End Set
     End Property
 
-    Public Property Getriebe As Getriebe
+    Public Property Getriebe As DriveControl.Entities.Getriebe
         Get
             Return _Getriebe
         End Get
-        Set(value As Getriebe)
+        Set(value As DriveControl.Entities.Getriebe)
             _Getriebe = value
         End Set
     End Property
@@ -137,7 +137,7 @@ Public Class CadDatenForm
 
         ' An empty configured folder falls back to My Documents.
         If _cadFilePath.Length = 0 Then
-            _cadFilePath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+            _cadFilePath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments)
         End If
 
     End Sub
@@ -230,7 +230,7 @@ Public Class CadDatenForm
     Private Sub OrdnerAuswahlButton_Click(sender As Object, e As EventArgs) Handles OrdnerAuswahlButton.Click
         Cursor.Current = Cursors.WaitCursor
         Using fbdSuche
-            fbdSuche.RootFolder = Environment.SpecialFolder.Desktop
+            fbdSuche.RootFolder = System.Environment.SpecialFolder.Desktop
             fbdSuche.SelectedPath = _cadFilePath
             If fbdSuche.ShowDialog(Me) = DialogResult.OK Then
                 _cadFilePath = fbdSuche.SelectedPath

@@ -447,7 +447,7 @@ Public Class JsonExportForm
     ''' Trapez and the three Dreieck variants all collapse into EigenesDreieckProfil. The remaining
     ''' values map one to one, and an unlisted value throws.
     ''' </summary>
-    Private Function GetNeuenProfilTyp(profiltypAlt As ZeitintervallProfiltyp) As Profiltyp
+    Private Function GetNeuenProfilTyp(profiltypAlt As ZeitintervallProfiltyp) As ApiContracts.Models.RegelstreckenKalkulation.Applikationen.Profiltyp
         Select Case profiltypAlt
             Case ZeitintervallProfiltyp.Trapez, ZeitintervallProfiltyp.Dreieck,
                 ZeitintervallProfiltyp.Dreieck_konst_Jerk, ZeitintervallProfiltyp.Dreieck_Sprung_AB
@@ -545,7 +545,7 @@ Public Class JsonExportForm
         ''' Properties without JsonPropertyNameAttribute keep the name that DefaultContractResolver
         ''' gives them.
         ''' </summary>
-        Protected Overrides Function CreateProperty(member As System.Reflection.MemberInfo, memberSerialization As MemberSerialization) As JsonProperty
+        Protected Overrides Function CreateProperty(member As System.Reflection.MemberInfo, memberSerialization As MemberSerialization) As Newtonsoft.Json.Serialization.JsonProperty
             Dim jsonProperty = MyBase.CreateProperty(member, memberSerialization)
 
             ' Apply custom names from System.Text.Json.Serialization.JsonPropertyNameAttribute if present

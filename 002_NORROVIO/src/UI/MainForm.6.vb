@@ -254,7 +254,7 @@ Partial Public Class MainForm
         GetDockWindowByRegelstrecke(_regelstreckenManager.AktuelleRegelstrecke).Text = GetDocumentWindowTitle(_regelstreckenManager.AktuelleRegelstrecke.Titel)
     End Sub
 
-    Private Sub SetErgebnisControl(progressBar As DynamicProgressBar, ergebnis As ErgebnisItem)
+    Private Sub SetErgebnisControl(progressBar As DynamicProgressBar, ergebnis As Calc.Ergebnisse.ErgebnisItem)
         progressBar.ErgebnisItem = ergebnis?.ToDriveControl
     End Sub
 

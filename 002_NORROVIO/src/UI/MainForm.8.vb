@@ -35,7 +35,7 @@ Partial Public Class MainForm
         Cursor.Current = Cursors.WaitCursor
 
         ' Prüfen ob wir ggf. den MotorTraceBtn auszuschalten haben
-        If MotorTraceImportToggleButton.IsChecked AndAlso Not e.NeueApplikation = Einstellungen.Applikation.Allgemein Then
+        If MotorTraceImportToggleButton.IsChecked AndAlso Not e.NeueApplikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein Then
             ' _changeIntern is what the change-status and expected-results handlers test to exit
             ' early. The Using scope ties its value to this unchecking, so switching away from
             ' Motor with trace import on does not go through those handlers.

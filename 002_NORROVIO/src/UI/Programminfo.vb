@@ -43,13 +43,13 @@ Public Class Programminfo
         ' culture's general format.
         VersionsdatumLabel.Text = IO.File.GetLastWriteTime(Reflection.Assembly.GetEntryAssembly().Location).ToString("G", aktuelleKultur)
 
-        If String.IsNullOrEmpty(Environment.UserDomainName) Then
-            BenutzerLabel.Text = Environment.UserName
+        If String.IsNullOrEmpty(System.Environment.UserDomainName) Then
+            BenutzerLabel.Text = System.Environment.UserName
         Else
-            BenutzerLabel.Text = $"{Environment.UserDomainName}\{Environment.UserName}"
+            BenutzerLabel.Text = $"{System.Environment.UserDomainName}\{System.Environment.UserName}"
         End If
 
-        RechnerLabel.Text = Environment.MachineName
+        RechnerLabel.Text = System.Environment.MachineName
 
         SearchUpdatesBackgroundWorker.RunWorkerAsync()
     End Sub

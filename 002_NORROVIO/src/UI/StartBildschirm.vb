@@ -8,7 +8,7 @@ Imports Telerik.WinControls.UI
 Namespace UI
     Partial Public Class StartBildschirm
         Inherits NorrovioForm
-        Private _applikation As Einstellungen.Applikation?
+        Private _applikation As DriveControl.Regelstrecke.Last.Einstellungen.Applikation?
         Private _dateiPfad As String
 
         Public Sub New()
@@ -58,7 +58,7 @@ Namespace UI
         ''' </summary>
         Private Sub StartBildschirm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
             If Not _applikation.HasValue Then
-                _applikation = Einstellungen.Applikation.Allgemein
+                _applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein
             End If
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End Sub
@@ -131,7 +131,7 @@ Namespace UI
         ''' Nothing until a case button is clicked. FormClosing guarantees a value once the form has
         ''' closed.
         ''' </summary>
-        Public ReadOnly Property GewaehlteApplikation As Einstellungen.Applikation?
+        Public ReadOnly Property GewaehlteApplikation As DriveControl.Regelstrecke.Last.Einstellungen.Applikation?
             Get
                 Return _applikation
             End Get
@@ -242,16 +242,16 @@ Namespace UI
         End Sub
 
         Private Sub InitButtonTags()
-            AllgemeineLastRadButton.Tag = Einstellungen.Applikation.Allgemein
-            DrehtischRadButton.Tag = Einstellungen.Applikation.Drehtisch
-            FahrantriebRadButton.Tag = Einstellungen.Applikation.Fahrantrieb
-            FoerderbandRadButton.Tag = Einstellungen.Applikation.Förderband
-            KontaktwicklerRadButton.Tag = Einstellungen.Applikation.Kontaktwickler
-            RiemenRadButton.Tag = Einstellungen.Applikation.Riemen
-            RitzelZahnstangeRadButton.Tag = Einstellungen.Applikation.RitzelZahnstange
-            SchubkurbelRadButton.Tag = Einstellungen.Applikation.Schubkurbel
-            SpindelRadButton.Tag = Einstellungen.Applikation.Spindel
-            ZentrumswicklerRadButton.Tag = Einstellungen.Applikation.Zentrumswickler
+            AllgemeineLastRadButton.Tag = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein
+            DrehtischRadButton.Tag = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Drehtisch
+            FahrantriebRadButton.Tag = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Fahrantrieb
+            FoerderbandRadButton.Tag = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Förderband
+            KontaktwicklerRadButton.Tag = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Kontaktwickler
+            RiemenRadButton.Tag = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Riemen
+            RitzelZahnstangeRadButton.Tag = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.RitzelZahnstange
+            SchubkurbelRadButton.Tag = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Schubkurbel
+            SpindelRadButton.Tag = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Spindel
+            ZentrumswicklerRadButton.Tag = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Zentrumswickler
         End Sub
     End Class
 End Namespace

@@ -28,8 +28,8 @@ Namespace Actions
         strSourceFileName = File.TemporaryCopyName
 
         strDestDir = System.IO.Path.GetDirectoryName(strSourceFileName)
-        If Not strDestDir.EndsWith("\") Then
-          strDestDir = strDestDir & "\"
+        If Not strDestDir.EndsWith(IO.Path.DirectorySeparatorChar) Then
+          strDestDir = strDestDir & IO.Path.DirectorySeparatorChar
         End If
 
         Using lZip = New C1ZipFile
@@ -41,8 +41,8 @@ Namespace Actions
 
           If lZip.Entries.Count > 0 Then
             Dim strDestRoot As String = System.IO.Path.GetFullPath(strDestDir)
-            If Not strDestRoot.EndsWith("\") Then
-              strDestRoot = strDestRoot & "\"
+            If Not strDestRoot.EndsWith(IO.Path.DirectorySeparatorChar) Then
+              strDestRoot = strDestRoot & IO.Path.DirectorySeparatorChar
             End If
             For Each entry As C1ZipEntry In lZip.Entries
               strDestFileName = System.IO.Path.GetFullPath(strDestDir & entry.FileName)

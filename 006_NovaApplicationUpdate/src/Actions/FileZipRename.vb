@@ -7,7 +7,7 @@ Namespace Actions
     End Sub
 
     Public Overrides Sub Execute()
-      File.TemporaryCopyName = System.IO.Path.ChangeExtension(File.TemporaryCopyName, "")
+      File.TemporaryCopyName = System.IO.Path.ChangeExtension(File.TemporaryCopyName, Nothing)
       Me.Finish()
     End Sub
 

@@ -48,7 +48,7 @@ Namespace Customization
             ' Wenn das Programm nun kopiert wird, 
             ' und wenn neben dem Updateprogramm auch 
             ' eine spezifische Updatesprache erwünscht ist. 
-            Dim ctx As New Environment
+            Dim ctx As New UpdateEnvironment
             ' Location must be set before Name, because the Name setter looks up the file table
             ' that only the Location setter creates.
             Location = Path.GetDirectoryName(ctx.Location)
@@ -112,7 +112,7 @@ Namespace Customization
                 ' For each installed culture the first file found wins, in this order:
                 ' Update.<NAME>.resx, Update.<two-letter>.resx, Update.resx. For example, en-GB
                 ' checks Update.EN-GB.resx, then Update.EN.resx.
-                For Each Culture In CultureInfo.GetCultures(CultureTypes.InstalledWin32Cultures)
+                For Each Culture In CultureInfo.GetCultures(CultureTypes.SpecificCultures)
                     ' The invariant culture has an empty name and gets no entry.
                     If Not String.IsNullOrEmpty(Culture.Name) Then
                         LocalFileName = Tools.AddDirSep(_location) & "Update." & Culture.Name.ToUpper & ".resx"

@@ -131,9 +131,9 @@ Namespace Model
             lFile.Size = Me.Size
             lFile.Version = Me.Version
             lFile.LastWrite = Me.LastWrite
-            lFile.FullName = pContext.ApplicationDirectory & Me.Name.Replace("/", "\")
-            lFile.TemporaryCopyName = pContext.UpdateDirectory & "Temp\" & Me.Name.Replace("/", "\")
-            lFile.SecurityCopyName = pContext.UpdateDirectory & "OLD_VERSION\" & Me.Name.Replace("/", "\")
+            lFile.FullName = pContext.ApplicationDirectory & Me.Name.Replace("/", Path.DirectorySeparatorChar)
+            lFile.TemporaryCopyName = pContext.UpdateDirectory & "Temp" & Path.DirectorySeparatorChar & Me.Name.Replace("/", Path.DirectorySeparatorChar)
+            lFile.SecurityCopyName = pContext.UpdateDirectory & "OLD_VERSION" & Path.DirectorySeparatorChar & Me.Name.Replace("/", Path.DirectorySeparatorChar)
             lFile.Url = GetDownloadURL(Me, pContext)
 
             If pContext.FileResponseAsZip Then

@@ -34,7 +34,8 @@ Namespace Utility
         Public Sub Publish()
             ' The form is shown only when a user can see it. A service or other non-interactive
             ' process gets NotImplementedException instead.
-            If Environment.UserInteractive = True Then
+            ' Mono answers UserInteractive with False on Unix, also for a desktop program.
+            If Environment.UserInteractive = True OrElse Environment.OSVersion.Platform = PlatformID.Unix Then
                 Dim objExFormConstructor As ConstructorInfo = GetExceptionFormTypeConstructor()
                 Dim objExForm As Object
 

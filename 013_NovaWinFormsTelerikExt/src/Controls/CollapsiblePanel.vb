@@ -8,7 +8,7 @@ Namespace Controls
 
 
 <Designer(GetType(Designers.CollapsiblePanelDesigner))>
-<DefaultEvent(NameOf(Expanded))>
+<DefaultEvent(NameOf(CollapsiblePanel.Expanded))>
 Partial Public Class CollapsiblePanel
     Inherits UserControl
 
@@ -237,7 +237,7 @@ Partial Public Class CollapsiblePanel
     ''' Suspend layout for controls used inside the panel container.
     ''' </summary>
     Private Sub SuspendPanelContainerLayout()
-        For Each ctrl As Control In FindControls(PanelContainer)
+        For Each ctrl As Control In PanelContainer.FindControls()
             ctrl.SuspendLayout()
         Next
     End Sub
@@ -246,7 +246,7 @@ Partial Public Class CollapsiblePanel
     ''' Resumes layout for controls used inside the panel container.
     ''' </summary>
     Private Sub ResumePanelContainerLayout(performLayout As Boolean)
-        For Each ctrl As Control In FindControls(PanelContainer)
+        For Each ctrl As Control In PanelContainer.FindControls()
             ctrl.ResumeLayout(performLayout)
         Next
     End Sub

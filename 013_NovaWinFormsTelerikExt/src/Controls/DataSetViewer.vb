@@ -1,12 +1,12 @@
 Namespace Controls
 Public Class DataSetViewer
-    Private _dataSet As DataSet
+    Private _dataSet As Data.DataSet
 
-    Public Property DataSet As DataSet
+    Public Property DataSet As Data.DataSet
         Get
             Return _dataSet
         End Get
-        Set(value As DataSet)
+        Set(value As Data.DataSet)
             _dataSet = value
             ' A null data set empties the list.
             DataTablesRadDropDownList.DataSource = value?.Tables

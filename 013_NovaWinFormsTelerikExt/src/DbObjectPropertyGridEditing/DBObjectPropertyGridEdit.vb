@@ -94,7 +94,7 @@ Public Class DBObjectPropertyGridEdit
                     .DbObjectBindingSource.Init(._dbObject.GetType(), ._dataViewWithSqlSelect, CType(._dbObject.DataFactory, DBObjectArgs))
                     ' Moves the list to the record this form was opened with, so navigation starts
                     ' there.
-                    .DbObjectBindingSource.PositionByPK(._dbObject.ID)
+                    .DbObjectBindingSource.PositionByPK(._dbObjectPropertyGridBindingItem.DbObject.ID)
                 End If
             Finally
                 ._changeIntern = changeIntern
@@ -380,7 +380,7 @@ Public Class DBObjectPropertyGridEdit
             Return SaveResult.DataUnchanged
         End If
 
-        Dim msgBoxResult As MsgBoxResult = Tools.MsgBoxQuestion(GetTextResource("Save changes?"), Tools.MsgBoxQuestionID.YesNoCancel)
+        Dim msgBoxResult As MsgBoxResult = UI.Tools.MsgBoxQuestion(GetTextResource("Save changes?"), UI.Tools.MsgBoxQuestionID.YesNoCancel)
         Select Case msgBoxResult
             Case MsgBoxResult.Yes
                 Cursor.Current = Cursors.WaitCursor
@@ -440,7 +440,7 @@ Public Class DBObjectPropertyGridEdit
 
     Private Sub NewRadButtonElement_Click(sender As Object, e As EventArgs) Handles FileNewRadButtonElement.Click
         If (_changed OrElse _newRecord) Then
-            Select Case Tools.MsgBoxQuestion(GetTextResource("Save changes?"), Tools.MsgBoxQuestionID.YesNoCancel)
+            Select Case UI.Tools.MsgBoxQuestion(GetTextResource("Save changes?"), UI.Tools.MsgBoxQuestionID.YesNoCancel)
                 Case MsgBoxResult.Yes
                     If (Not Me.CheckData()) Then
                         Return
@@ -484,7 +484,7 @@ Public Class DBObjectPropertyGridEdit
         If (Not _dbObject.DeleteableInfo.IsDeletable) Then
             MsgBox(_dbObject.DeleteableInfo.Reason, MsgBoxStyle.Exclamation)
         Else
-            If (Tools.MsgBoxQuestion(GetTextResource("Delete record?")) = MsgBoxResult.Yes) Then
+            If (UI.Tools.MsgBoxQuestion(GetTextResource("Delete record?")) = MsgBoxResult.Yes) Then
                 Cursor.Current = Cursors.WaitCursor
                 If (_dbObjectPropertyGridBindingItem.DeleteContext Is Nothing) Then
                     Me.DbObjectBindingSource.Delete()

@@ -25,8 +25,7 @@ Public Class KomplexeLastFall
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function GetGridColName(ByVal zusatzdaten As Einstellungen.DatenDefaults, ByVal zeitpunkt As Zeitverlauf.Zeitpunkt) As String
-        ' Always returns Nothing, so a caller using the result as a column name gets no name.
-        Return Nothing
+        Return zusatzdaten.Name & "_" & zeitpunkt.ToString()
     End Function
 
 
@@ -39,8 +38,19 @@ Public Class KomplexeLastFall
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function UmrechnenNachGetriebeÜbersetzung(ByVal wert As Double, ByVal massID As Einheiten.Maß, ByVal getriebe As Entities.Getriebe) As Double
-        ' Returns 0 for any value, unit and gearbox, including a gearbox of Nothing.
-        Return 0
+        ' Speeds grow with the ratio on the way to the motor, torques shrink; other measures and a
+        ' missing gearbox leave the value unchanged.
+        If getriebe Is Nothing OrElse getriebe.Uebersetzung = 0 Then Return wert
+        Select Case massID
+            Case Einheiten.Maß.Drehzahl, Einheiten.Maß.Winkelbeschleunigung, Einheiten.Maß.Winkelruck, Einheiten.Maß.Winkel
+                Return wert * getriebe.Uebersetzung
+            Case Einheiten.Maß.Drehmoment
+                Return wert / getriebe.Uebersetzung
+            Case Einheiten.Maß.Trägheit
+                Return wert / getriebe.Uebersetzung ^ 2
+            Case Else
+                Return wert
+        End Select
     End Function
 
 #Region "Eigenschaften"
@@ -53,8 +63,8 @@ Public Class KomplexeLastFall
     ''' <remarks></remarks>
     Public Property BewegungAuflösbar() As Boolean
     ''' <summary>
-    ''' The constructor sets nothing, so these auto-properties start as False or Nothing.
-    ''' ZeitIntervalle stays Nothing until assigned.
+    ''' The constructor creates an empty ZeitIntervalle; the other auto-properties start as False
+    ''' or Nothing.
     ''' </summary>
     Public Property BewegungsStartEndGeschwindigkeitReadOnly() As Boolean
     Public Property MitPosInfos() As Boolean
@@ -93,16 +103,16 @@ Public Class KomplexeLastFall
     ''' <remarks></remarks>
     ReadOnly Property CalcCycleCount() As Integer
         Get
-            Return 0
+            Return Math.Max(1, AnzahlLastZyklen)
         End Get
     End Property
 
     ''' <summary>
-    ''' Always 0, just as GesamtZeit is, regardless of ZeitIntervalle.
+    ''' Time of all calculated cycles: GesamtZeit times CalcCycleCount.
     ''' </summary>
     ReadOnly Property TotalZeit() As Double
         Get
-            Return 0
+            Return GesamtZeit() * CalcCycleCount
         End Get
     End Property
 #End Region
@@ -110,7 +120,7 @@ Public Class KomplexeLastFall
 #Region "Konstruktor"
 
     Public Sub New()
-
+        ZeitIntervalle = New Zeitverlauf.ZeitIntervallCollection
     End Sub
 
 #End Region
@@ -118,22 +128,30 @@ Public Class KomplexeLastFall
 #Region "Hilfe Methoden zu erstellen von Segmenten"
 
     ''' <summary>
-    ''' index is nullable. No segment is added here and the result is always Nothing, whatever the
-    ''' index.
+    ''' index is nullable: Nothing appends the new segment, a value inserts it there. The segment
+    ''' gets the value slots of the current application's defaults.
     ''' </summary>
     Public Function AddNewSegment(ByVal norrovioApps As Einstellungen.NORROVIOApps, ByVal beschreibung As String, ByVal index As Integer?) As Zeitverlauf.EinzelSegment
-        Return Nothing
+        Dim segment As New Zeitverlauf.EinzelSegment(norrovioApps.CurrentAppDefaults.ZusatzDatenDefaults) With {.Beschreibung = beschreibung}
+        AddZeitintervall(segment, index)
+        Return segment
     End Function
 
     Public Function AddNewBewegung(ByVal norrovioApps As Einstellungen.NORROVIOApps, ByVal beschreibung As String, ByVal index As Integer?) As Zeitverlauf.Bewegung
-        Return Nothing
+        Dim bewegung As New Zeitverlauf.Bewegung(norrovioApps.CurrentAppDefaults.ZusatzDatenDefaults) With {.Beschreibung = beschreibung}
+        AddZeitintervall(bewegung, index)
+        Return bewegung
     End Function
 
     ''' <summary>
-    ''' The body is empty: ZeitIntervalle is not changed, whatever index is.
+    ''' Nothing appends, a value inserts at that index.
     ''' </summary>
     Public Sub AddZeitintervall(ByVal zeitIntervall As Zeitverlauf.ZeitIntervall, ByVal index As Integer?)
-
+        If index.HasValue Then
+            ZeitIntervalle.Insert(index.Value, zeitIntervall)
+        Else
+            ZeitIntervalle.Add(zeitIntervall)
+        End If
     End Sub
 
 #End Region
@@ -185,38 +203,64 @@ Public Class KomplexeLastFall
 #End Region
 
 
+    ''' <summary>
+    ''' The largest absolute speed at the start or end of any segment (the segments run with
+    ''' constant acceleration, so the extremes lie there).
+    ''' </summary>
     Function Abs_n_Max() As Double
-        Return 0.0
+        Return ZeitIntervalle.AlleZeitSegmente.SelectMany(Function(z) {Math.Abs(z.vA), Math.Abs(z.Calc_v(z.tG))}).DefaultIfEmpty(0.0).Max()
     End Function
 
     Function BewegungsStartEndgeschwindigkeitStetig() As Boolean
+        Dim segmente = ZeitIntervalle.AlleZeitSegmente
+        For i = 1 To segmente.Length - 1
+            If Math.Abs(segmente(i - 1).Calc_v(segmente(i - 1).tG) - segmente(i).vA) > 0.000001 Then Return False
+        Next
         Return True
     End Function
 
     ''' <summary>
-    ''' These three return Nothing rather than arrays, so Length cannot be read without a check.
+    ''' One entry per segment of ZeitIntervalle.AlleZeitSegmente, from the start of the cycle.
     ''' </summary>
     Function SegmentStartZeiten() As Double()
-        Return Nothing
+        Dim t As Double = 0
+        Return ZeitIntervalle.AlleZeitSegmente.Select(Function(z)
+                                                           Dim start = t
+                                                           t += z.tG
+                                                           Return start
+                                                       End Function).ToArray()
     End Function
 
     Function SegmentEndZeiten() As Double()
-        Return Nothing
+        Dim t As Double = 0
+        Return ZeitIntervalle.AlleZeitSegmente.Select(Function(z)
+                                                           t += z.tG
+                                                           Return t
+                                                       End Function).ToArray()
     End Function
 
     Function SegmentStartWege() As Double()
-        Return Nothing
+        Dim s As Double = 0
+        Return ZeitIntervalle.AlleZeitSegmente.Select(Function(z)
+                                                           Dim start = s
+                                                           s += z.Calc_s(z.tG)
+                                                           Return start
+                                                       End Function).ToArray()
     End Function
 
     Function GesamtZeit() As Double
-        Return 0
+        Return ZeitIntervalle.AlleZeitSegmente.Sum(Function(z) z.tG)
     End Function
 
     ''' <summary>
-    ''' Returns Nothing, not a copy of this load case.
+    ''' A copy of this load case whose intervals are copies (CloneOnlyDynamic), for calculating
+    ''' without touching the input.
     ''' </summary>
     Public Function CreateCalculationLast() As KomplexeLastFall
-        Return Nothing
+        Dim kopie = DirectCast(MemberwiseClone(), KomplexeLastFall)
+        kopie.ZeitIntervalle = New Zeitverlauf.ZeitIntervallCollection
+        kopie.ZeitIntervalle.AddRange(ZeitIntervalle.Select(Function(z) z.CloneOnlyDynamic()))
+        Return kopie
     End Function
 
     ''' <summary>

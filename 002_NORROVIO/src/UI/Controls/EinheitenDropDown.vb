@@ -32,7 +32,7 @@ Public Class EinheitenDropDown
             Me.DesignMode
     End Sub
 
-    Private _massID As Maß
+    Private _massID As DriveControl.Einheiten.Maß
     Private _standardEinheitMetrisch As Einheit
     Private _standardEinheitAmerikanisch As Einheit
 
@@ -51,11 +51,11 @@ Public Class EinheitenDropDown
     ''' <summary>
     ''' der Typ einer Einheit (Zeit, Arbeit, Drehmoment etc.)
     ''' </summary>
-    Public Property MassID As Maß
+    Public Property MassID As DriveControl.Einheiten.Maß
         Get
             Return Me._massID
         End Get
-        Set(value As Maß)
+        Set(value As DriveControl.Einheiten.Maß)
 
             Me._massID = value
 

@@ -8,12 +8,12 @@ Public Class GetriebeAuswahlGeaendertEventArgs
     ''' <summary>
     ''' If omitted, ResetRedoStack defaults to True.
     ''' </summary>
-    Public Sub New(getriebe As Getriebe, Optional resetRedoStack As Boolean = True)
+    Public Sub New(getriebe As DriveControl.Entities.Getriebe, Optional resetRedoStack As Boolean = True)
         _Getriebe = getriebe
         _ResetRedoStack = resetRedoStack
     End Sub
 
-    Public ReadOnly Property Getriebe As Getriebe
+    Public ReadOnly Property Getriebe As DriveControl.Entities.Getriebe
 
     Public ReadOnly Property ResetRedoStack As Boolean
 

@@ -142,7 +142,7 @@ Public Class GetriebeEigenschaft
         e.SetCellFormatting()
     End Sub
 
-    Private Sub WertDropDown_DataBindingComplete(sender As Object, e As EventArgs) Handles WertDropDown.DataBindingComplete
+    Private Sub WertDropDown_DataBindingComplete(sender As Object, e As System.EventArgs) Handles WertDropDown.DataBindingComplete
         ' Column widths are refitted to each new data source, replacing the fixed widths from the
         ' designer.
         WertDropDown.EditorControl.BestFitColumns()
@@ -152,7 +152,7 @@ Public Class GetriebeEigenschaft
     ''' This handler does not check IsChanging, so the event also fires for changes made from code;
     ''' subscribers use IsChanging to tell them apart.
     ''' </summary>
-    Private Sub WertDropDown_SelectedValueChanged(sender As Object, e As EventArgs) Handles WertDropDown.SelectedValueChanged
+    Private Sub WertDropDown_SelectedValueChanged(sender As Object, e As System.EventArgs) Handles WertDropDown.SelectedValueChanged
         'Wurde bereits ein Wert eingegeben?
         If SelectedValue Is Nothing Then Exit Sub
         RaiseEvent SelectedValueChanged(Me, e)

@@ -23,8 +23,8 @@ Public Class LastdefinitionToggleButtons
   ''' are ignored.
   ''' </summary>
   Private ReadOnly _controlInitialized As Boolean
-  Private _erlaubteLastfaelle As Regelstrecke.Last.Einstellungen.Lastfall()
-  Private _lastfallControlMapping As Dictionary(Of Regelstrecke.Last.Einstellungen.Lastfall, RadToggleButton)
+  Private _erlaubteLastfaelle As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall()
+  Private _lastfallControlMapping As Dictionary(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall, RadToggleButton)
 
   Public Sub New()
     ' Dieser Aufruf ist für den Designer erforderlich.
@@ -43,7 +43,7 @@ Public Class LastdefinitionToggleButtons
 
   <[ReadOnly](True)>
   <Browsable(True)>
-  Public Property LasteingabeModus As Regelstrecke.Last.Einstellungen.Lastfall
+  Public Property LasteingabeModus As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall
     Get
       ' Throws InvalidOperationException if no button is checked.
       Return GetAktuellenLasteingabeModus().Value
@@ -53,7 +53,7 @@ Public Class LastdefinitionToggleButtons
     End Set
   End Property
 
-  Private Function GetAktuellenLasteingabeModus() As Regelstrecke.Last.Einstellungen.Lastfall?
+  Private Function GetAktuellenLasteingabeModus() As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall?
 
     Dim predicate As Func(Of KeyValuePair(Of Regelstrecke.Last.Einstellungen.Lastfall, RadToggleButton), Boolean) = Function(mapping) mapping.Value.IsChecked
 
@@ -113,7 +113,7 @@ Public Class LastdefinitionToggleButtons
     End If
   End Sub
 
-  Public Sub LastfaelleAktualisieren(erlaubteLastfaelle As IEnumerable(Of Regelstrecke.Last.Einstellungen.Lastfall))
+  Public Sub LastfaelleAktualisieren(erlaubteLastfaelle As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall))
 
     _erlaubteLastfaelle = erlaubteLastfaelle.ToArray
 
@@ -132,7 +132,7 @@ Public Class LastdefinitionToggleButtons
     End If
   End Sub
 
-  Private Function GetLastfall(toggleButton As RadToggleButton) As Regelstrecke.Last.Einstellungen.Lastfall
+  Private Function GetLastfall(toggleButton As RadToggleButton) As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall
 
     Return _lastfallControlMapping.Single(Function(button) button.Value.Equals(toggleButton)).Key
   End Function

@@ -8,9 +8,9 @@ Namespace UI.Controls
 Public Class MotorAuswahlGeaendertEventArgs
     Inherits EventArgs
 
-    Public ReadOnly Property Motor As Motor
+    Public ReadOnly Property Motor As DriveControl.Entities.Motor
 
-    Public Sub New(motor As Motor)
+    Public Sub New(motor As DriveControl.Entities.Motor)
         _Motor = motor
     End Sub
 

@@ -126,22 +126,22 @@ Partial Public Class Regelstrecke
     Private Property MotorColorManager As MotorfeldColorManager
 
 
-    Public Property Guid As Guid
+    Public Property Guid As Guid Implements IRegelstrecke.Guid
 
-    Public Property GetriebefilterManager As GetriebefilterManager
+    Public Property GetriebefilterManager As GetriebefilterManager Implements IRegelstrecke.GetriebefilterManager
 
-    Public Property Kommentar As String
+    Public Property Kommentar As String Implements IRegelstrecke.Kommentar
 
 
     Public Property SchrittmotorSchrittzahl As Double?
 
-    Public Property SonderAbtriebswelle As SonderAbtriebswelle
+    Public Property SonderAbtriebswelle As SonderAbtriebswelle Implements IRegelstrecke.SonderAbtriebswelle
 
     ''' <summary>
     ''' The state is derived from whether an overlay exists. Assigning the current value does
     ''' nothing, so an overlay is never shown twice or disposed while Nothing.
     ''' </summary>
-    Public Property LastControlsWerdenAktualisiert As Boolean
+    Public Property LastControlsWerdenAktualisiert As Boolean Implements IRegelstrecke.LastControlsWerdenAktualisiert
         Get
             Return _lastOverlay IsNot Nothing
         End Get
@@ -157,19 +157,19 @@ Partial Public Class Regelstrecke
         End Set
     End Property
 
-    Public ReadOnly Property Verbindungselemente As RegelstreckeVerbindungselemente
+    Public ReadOnly Property Verbindungselemente As RegelstreckeVerbindungselemente Implements IRegelstrecke.Verbindungselemente
         Get
             Return _verbindungselemente
         End Get
     End Property
 
-    Public ReadOnly Property Umgebungsbedingungen As Umgebungsbedingungen
+    Public ReadOnly Property Umgebungsbedingungen As Umgebungsbedingungen Implements IRegelstrecke.Umgebungsbedingungen
         Get
             Return _umgebungsbedingungen
         End Get
     End Property
 
-    Public Property Titel As String
+    Public Property Titel As String Implements IRegelstrecke.Titel
         Get
             Return _titel
         End Get
@@ -198,14 +198,14 @@ Partial Public Class Regelstrecke
     End Property
 
 
-    Public Property Getriebe As DriveControl.Entities.Getriebe
+    Public Property Getriebe As DriveControl.Entities.Getriebe Implements IRegelstrecke.Getriebe
 
         Set(Value As DriveControl.Entities.Getriebe)
             ' An unchanged gearbox is ignored, except when a calculation exists and the
             ' application is Sonderanwendung; then the event is raised again. Because of AndAlso,
             ' Applikation is read only when LetzteKalkulation is set.
             If EqualityComparer(Of DriveControl.Entities.Getriebe).Default.Equals(_getriebe, Value) AndAlso Not (Me.LetzteKalkulation IsNot Nothing AndAlso
-                Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Sonderanwendung) Then Return
+                Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein) Then Return
             ' Despite its name, this flag compares gearboxes by default equality. It is False on
             ' the Sonderanwendung re-raise path, so handlers can tell a real change from a repeat.
             Dim motorWurdeGewechselt As Boolean = Not EqualityComparer(Of DriveControl.Entities.Getriebe).Default.Equals(_getriebe, Value)
@@ -222,9 +222,9 @@ Partial Public Class Regelstrecke
     End Property
 
 
-    Public Property Motor As Motor
+    Public Property Motor As DriveControl.Entities.Motor Implements IRegelstrecke.Motor
 
-        Set(Value As Motor)
+        Set(Value As DriveControl.Entities.Motor)
             ' Unlike Getriebe, this uses reference identity, so an equal but different Motor
             ' instance still counts as a change.
             If ReferenceEquals(Value, _motor) Then Exit Property
@@ -249,13 +249,13 @@ Partial Public Class Regelstrecke
         End Get
     End Property
 
-    Public ReadOnly Property Calc As KalkulationsKern
+    Public ReadOnly Property Calc As KalkulationsKern Implements IRegelstrecke.Calc
         Get
             Return Me.LetzteKalkulation?.KalkulationsKern
         End Get
     End Property
 
-    Public Property Kalkuliert As Boolean
+    Public Property Kalkuliert As Boolean Implements IRegelstrecke.Kalkuliert
 
     Public ReadOnly Property Ergebnisse As NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse
         Get
@@ -301,7 +301,7 @@ Partial Public Class Regelstrecke
         End Get
     End Property
 
-    Public Property AktuelleMessuhr As MessuhrGrafikAufrufsort?
+    Public Property AktuelleMessuhr As MessuhrGrafikAufrufsort? Implements IRegelstrecke.AktuelleMessuhr
 
     Private Sub Me_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'FavoritGetriebeAktivieren nur bei vorhandener Favoritenliste in norrovio.ini

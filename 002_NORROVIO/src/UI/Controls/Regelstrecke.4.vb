@@ -611,7 +611,7 @@ Namespace UI.Controls
             RaiseEvent ValueChanged(Me, New EventArgs)
         End Sub
 
-        Private Function GetGetriebeLifecycleStatusMeldung() As Meldung
+        Private Function GetGetriebeLifecycleStatusMeldung() As DriveControl.Regelstrecke.Meldungen.Meldung
             ' No gearbox selected means no lifecycle message.
             If Getriebe Is Nothing Then
                 Return Nothing

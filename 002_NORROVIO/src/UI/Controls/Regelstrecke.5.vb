@@ -407,7 +407,7 @@ Partial Public Class Regelstrecke
 
     End Sub
 
-    Private Sub SetGetriebeEigenschaftenDropDownsValue(getriebe As Getriebe)
+    Private Sub SetGetriebeEigenschaftenDropDownsValue(getriebe As DriveControl.Entities.Getriebe)
 
         ' The values are set under a temporary _changeIntern value. Disposing it restores the
         ' previous flag when the loop ends.

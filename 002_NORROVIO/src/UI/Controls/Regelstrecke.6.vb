@@ -272,7 +272,7 @@ Partial Public Class Regelstrecke
     End Function
 #End Region
 
-    Private Function GetMeldungstext(meldung As Meldung) As String
+    Private Function GetMeldungstext(meldung As DriveControl.Regelstrecke.Meldungen.Meldung) As String
         ' A Nothing message gives a Nothing tooltip.
         Return meldung?.GetMeldungsText(Main.gApp.Language)
     End Function
@@ -383,7 +383,7 @@ Partial Public Class Regelstrecke
         LastPictureBox.Image = lastImage
     End Sub
 
-    Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs
+    Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs Implements IRegelstrecke.LetzteKalkulation
         Get
             Return _letzteKalkulation
         End Get
@@ -439,7 +439,7 @@ Partial Public Class Regelstrecke
         Next
     End Sub
 
-    Public Function MeldungenErmitteln() As IEnumerable(Of Meldung) Implements IRegelstrecke.MeldungenErmitteln
+    Public Function MeldungenErmitteln() As IEnumerable(Of DriveControl.Regelstrecke.Meldungen.Meldung) Implements IRegelstrecke.MeldungenErmitteln
         Dim getriebeLifecycleMeldung = GetGetriebeLifecycleStatusMeldung()
 
         If getriebeLifecycleMeldung Is Nothing Then
@@ -450,7 +450,7 @@ Partial Public Class Regelstrecke
         Return GeometrieabgleichDurchführen().Concat({getriebeLifecycleMeldung})
     End Function
 
-    Public Sub MeldungenVerarbeiten(meldungen() As Meldung) Implements IRegelstrecke.MeldungenVerarbeiten
+    Public Sub MeldungenVerarbeiten(meldungen() As DriveControl.Regelstrecke.Meldungen.Meldung) Implements IRegelstrecke.MeldungenVerarbeiten
         Dim meldungscodeControlsMapping = GetMeldungscodeHighlighedControlsMapping()
         For Each kvp In meldungscodeControlsMapping
             ' SingleOrDefault throws if two messages share a code. A Nothing array clears every

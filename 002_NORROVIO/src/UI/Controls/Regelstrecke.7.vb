@@ -81,7 +81,7 @@ Namespace UI.Controls
             Return m.Dw = Motor.DMotorwelle AndAlso m.D30 = Getriebe.D30 AndAlso m.OP_Spa = Getriebe.OP_Spa
         End Function
 
-        Private Iterator Function GeometrieabgleichDurchführen() As IEnumerable(Of Meldung)
+        Private Iterator Function GeometrieabgleichDurchführen() As IEnumerable(Of DriveControl.Regelstrecke.Meldungen.Meldung)
             ' ToArray runs the installation check once, so the Contains tests below do not repeat
             ' it. Being an iterator, nothing runs until the caller enumerates.
             Dim result = GetriebeGeometrieabgleich.MotorEinbauPrüfen(Motor, Getriebe).ToArray

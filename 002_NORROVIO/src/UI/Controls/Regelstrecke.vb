@@ -33,18 +33,18 @@ Partial Public Class Regelstrecke
     ''' RaiseEvent on any of these events does nothing when no handler is attached, so raising them
     ''' needs no check for subscribers.
     ''' </summary>
-    Public Event GetriebeAuswahlGeaendert As EventHandler(Of GetriebeAuswahlGeaendertEventArgs)
-    Public Event MotorAuswahlGeaendert As EventHandler(Of MotorAuswahlGeaendertEventArgs)
+    Public Event GetriebeAuswahlGeaendert As EventHandler(Of GetriebeAuswahlGeaendertEventArgs) Implements IRegelstrecke.GetriebeAuswahlGeaendert
+    Public Event MotorAuswahlGeaendert As EventHandler(Of MotorAuswahlGeaendertEventArgs) Implements IRegelstrecke.MotorAuswahlGeaendert
     ''' <summary>
     ''' Unlike the events around it, this one passes no typed event data, only the sender and a
     ''' plain EventArgs.
     ''' </summary>
-    Public Event ValueChanged As EventHandler
-    Public Event LastfallGeaendert As EventHandler(Of NORROVIO.Lib.EventArgs.LasteingabeGeändertEventArgs)
-    Public Event LastZuruecksetzenErforderlich As EventHandler
-    Public Event MotorTraceModusChanged As EventHandler(Of NORROVIO.Lib.EventArgs.MotorTraceModusEventArgs)
+    Public Event ValueChanged As EventHandler Implements IRegelstrecke.ValueChanged
+    Public Event LastfallGeaendert As EventHandler(Of NORROVIO.Lib.EventArgs.LasteingabeGeändertEventArgs) Implements IRegelstrecke.LastfallGeaendert
+    Public Event LastZuruecksetzenErforderlich As EventHandler Implements IRegelstrecke.LastZuruecksetzenErforderlich
+    Public Event MotorTraceModusChanged As EventHandler(Of NORROVIO.Lib.EventArgs.MotorTraceModusEventArgs) Implements IRegelstrecke.MotorTraceModusChanged
 
-    Public Event UmgebungsbedingungenChanged As EventHandler(Of NORROVIO.Lib.EventArgs.UmgebungsbedingungenChangedEventArgs)
+    Public Event UmgebungsbedingungenChanged As EventHandler(Of NORROVIO.Lib.EventArgs.UmgebungsbedingungenChangedEventArgs) Implements IRegelstrecke.UmgebungsbedingungenChanged
 
     ''' <summary>
     ''' Because the field is WithEvents, assigning a new instance moves any handlers bound with

@@ -39,7 +39,7 @@ Partial Public Class DokumentationRegelstrecke
                    ByVal komplexeLast As KomplexeLastFall,
                    ByVal expertenModus As Boolean,
                    ByVal druckType As DruckType,
-                   ByVal meldungen As IEnumerable(Of Meldung),
+                   ByVal meldungen As IEnumerable(Of DriveControl.Regelstrecke.Meldungen.Meldung),
                    ByVal ausloeserControl As Control)
         ' kalkulationsKern must not be Nothing, because its Regelstrecke is read here and its
         ' AppLast further down.
@@ -124,7 +124,7 @@ Partial Public Class DokumentationRegelstrecke
     ''' ergebnisItem leaves the row untouched. With Maß.Undefiniert no value is written, yet an
     ''' explicit einheit is still appended.
     ''' </summary>
-    Private Sub FillErgebnis(ByVal table As RenderTable, ByVal row As Integer, ByVal zeichenParagraph As RenderObject, ByVal ergebnisItem As KalkulationsErgebnis, ByVal maßId As Maß, Optional ByVal einheit As String = "")
+    Private Sub FillErgebnis(ByVal table As RenderTable, ByVal row As Integer, ByVal zeichenParagraph As RenderObject, ByVal ergebnisItem As KalkulationsErgebnis, ByVal maßId As DriveControl.Einheiten.Maß, Optional ByVal einheit As String = "")
         Dim anzeigeWert As TechnischerWert = Nothing
         If ergebnisItem IsNot Nothing Then
             With table
@@ -444,7 +444,7 @@ Partial Public Class DokumentationRegelstrecke
             table.Cells(3, 1).Text = _regelstrecke.AppLast.RitzelKalkulation?.Ritzel?.Ritzel
         End If
         ' The wheel line appears only for the driven-axle application.
-        If _norrovioApps.AppType = Applikation.AngetriebeneAchse AndAlso _regelstrecke.AppLast.FensaniaRadVerwenden Then
+        If _norrovioApps.AppType = Applikation.Fahrantrieb AndAlso _regelstrecke.AppLast.FensaniaRadVerwenden Then
             table.Cells(4, 0).Text = Main.gApp.Language.Text("NORROVIO_Druck_Zubehor") & ":"
             table.Cells(4, 1).Text = GetRadBenennung()
         End If

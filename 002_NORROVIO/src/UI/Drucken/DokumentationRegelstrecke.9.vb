@@ -87,7 +87,7 @@ Namespace UI.Drucken
             FillMessuhr(table, tableRowIndex, _kalkulationsKern.Ergebnisse.Messuhr0.Amax, bewegungstypManager.GetMaßIDBeschleunigung(), "")
 
             ' Only rack and pinion applications get the extra force row.
-            If _norrovioApps.AppType = Einstellungen.Applikation.RackAndPinion Then
+            If _norrovioApps.AppType = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.RitzelZahnstange Then
                 Dim messung As Messung
                 tableRowIndex += 1
                 ' Converts torque into pinion force with F = 2·T / d0, since torque is force times

@@ -16,7 +16,7 @@ Namespace UI.Drucken
 
 #Region "Fields and Properties"
 
-        Private ReadOnly _regelstrecke As Regelstrecke.Regelstrecke
+        Private ReadOnly _regelstrecke As DriveControl.Regelstrecke.Regelstrecke
         Private ReadOnly _anfrageBezeichnung As String
         Private ReadOnly _motorBezeichnung As String
         Private ReadOnly _getriebeBezeichnung As String

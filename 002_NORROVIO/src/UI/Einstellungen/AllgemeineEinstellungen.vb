@@ -61,7 +61,7 @@ Namespace UI.Einstellungen
 
 		Private _changeIntern As Boolean
 
-		Private Sub Me_Load(sender As Object, e As EventArgs) Handles Me.Load
+		Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			' The previous flag is restored in Finally rather than cleared, so an exception during
 			' loading cannot leave change handlers switched off.
@@ -88,7 +88,7 @@ Namespace UI.Einstellungen
 			End Try
 		End Sub
 
-		Private Sub TrennzeichenVomBetriebssystemUebernehmenRadCheckBox_CheckStateChanged(sender As Object, e As EventArgs) Handles TrennzeichenVomBetriebssystemUebernehmenRadCheckBox.CheckStateChanged
+		Private Sub TrennzeichenVomBetriebssystemUebernehmenRadCheckBox_CheckStateChanged(sender As Object, e As System.EventArgs) Handles TrennzeichenVomBetriebssystemUebernehmenRadCheckBox.CheckStateChanged
 			If Me.IsDesignTime(Me.DesignMode) Then Return
 			' Ignores state changes made by the form itself while it loads data.
 			If _changeIntern Then Return
@@ -105,7 +105,7 @@ Namespace UI.Einstellungen
 			End If
 		End Sub
 
-		Private Sub ÜbernehmenButton_Click(sender As Object, e As EventArgs) Handles ÜbernehmenButton.Click
+		Private Sub ÜbernehmenButton_Click(sender As Object, e As System.EventArgs) Handles ÜbernehmenButton.Click
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			' A failed check leaves the dialog open and writes nothing.
 			If CheckData() Then
@@ -118,54 +118,54 @@ Namespace UI.Einstellungen
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 		End Sub
 
-		Private Sub LambdaGelbTextBox_TextChanged(sender As Object, e As EventArgs) Handles LambdaGelbTextBox.ValueChanged
+		Private Sub LambdaGelbTextBox_TextChanged(sender As Object, e As System.EventArgs) Handles LambdaGelbTextBox.ValueChanged
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			' The translated text holds a "{val}" placeholder. The red range starts where the
 			' yellow limit ends, so the red label shows the yellow value.
 			LambdaRotLabel.Text = _übersetzungstextLambdaGrößerAls.Replace("{val}", LambdaGelbTextBox.Value.ToString)
 		End Sub
 
-		Private Sub MotorenspaltenAlleButton_Click(sender As Object, e As EventArgs) Handles MotorenspaltenAlleButton.Click
+		Private Sub MotorenspaltenAlleButton_Click(sender As Object, e As System.EventArgs) Handles MotorenspaltenAlleButton.Click
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			SetMotorRadGridView(True)
 		End Sub
 
-		Private Sub MotorenspaltenKeineButton_Click(sender As Object, e As EventArgs) Handles MotorenspaltenKeineButton.Click
+		Private Sub MotorenspaltenKeineButton_Click(sender As Object, e As System.EventArgs) Handles MotorenspaltenKeineButton.Click
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			SetMotorRadGridView(False)
 		End Sub
 
-		Private Sub MotorenspaltenStandardButton_Click(sender As Object, e As EventArgs) Handles MotorenspaltenStandardButton.Click
+		Private Sub MotorenspaltenStandardButton_Click(sender As Object, e As System.EventArgs) Handles MotorenspaltenStandardButton.Click
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			SetMotorRadGridView(Nothing)
 		End Sub
 
-		Private Sub GetriebespaltenAlleButton_Click(sender As Object, e As EventArgs) Handles GetriebespaltenAlleButton.Click
+		Private Sub GetriebespaltenAlleButton_Click(sender As Object, e As System.EventArgs) Handles GetriebespaltenAlleButton.Click
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			SetGetriebeRadGridView(True)
 		End Sub
 
-		Private Sub GetriebespaltenKeineButton_Click(sender As Object, e As EventArgs) Handles GetriebespaltenKeineButton.Click
+		Private Sub GetriebespaltenKeineButton_Click(sender As Object, e As System.EventArgs) Handles GetriebespaltenKeineButton.Click
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			SetGetriebeRadGridView(False)
 		End Sub
 
-		Private Sub GetriebespaltenStandardButton_Click(sender As Object, e As EventArgs) Handles GetriebespaltenStandardButton.Click
+		Private Sub GetriebespaltenStandardButton_Click(sender As Object, e As System.EventArgs) Handles GetriebespaltenStandardButton.Click
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			SetGetriebeRadGridView(Nothing)
 		End Sub
 
-		Private Sub RitzelspaltenAlleRadButton_Click(sender As Object, e As EventArgs) Handles RitzelspaltenAlleRadButton.Click
+		Private Sub RitzelspaltenAlleRadButton_Click(sender As Object, e As System.EventArgs) Handles RitzelspaltenAlleRadButton.Click
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			SetRitzelRadGridView(True)
 		End Sub
 
-		Private Sub RitzelspaltenKeineRadButton_Click(sender As Object, e As EventArgs) Handles RitzelspaltenKeineRadButton.Click
+		Private Sub RitzelspaltenKeineRadButton_Click(sender As Object, e As System.EventArgs) Handles RitzelspaltenKeineRadButton.Click
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			SetRitzelRadGridView(False)
 		End Sub
 
-		Private Sub RitzelspaltenStandardRadButton_Click(sender As Object, e As EventArgs) Handles RitzelspaltenStandardRadButton.Click
+		Private Sub RitzelspaltenStandardRadButton_Click(sender As Object, e As System.EventArgs) Handles RitzelspaltenStandardRadButton.Click
 			System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 			SetRitzelRadGridView(Nothing)
 		End Sub

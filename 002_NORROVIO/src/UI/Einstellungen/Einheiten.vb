@@ -169,7 +169,7 @@ Public Class Einheiten
         Return Me.EinheitenGroupBox.Controls.OfType(Of EinheitenDropDown)().ToList()
     End Function
 
-    Private Function GetEinheitensystemNachRadioButton() As Einheitensystem
+    Private Function GetEinheitensystemNachRadioButton() As DriveControl.Entities.Einheitensystem
         Select Case True
             Case MetrischRadioButton.IsChecked : Return Einheitensystem.Metrisch
             Case USRadioButton.IsChecked : Return Einheitensystem.US

@@ -189,7 +189,7 @@ Namespace UI.Last
 
             ' In the Lades application with position-based acceleration, the dialog opens with
             ' both flags set.
-            If NorrovioApps.AppType = Einstellungen.Applikation.Lades AndAlso NorrovioApps.CurrentAppDefaults.Bewegungstyp = Einstellungen.BewegungsTyp.PosBeschleunigung Then
+            If NorrovioApps.AppType = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Fahrantrieb AndAlso NorrovioApps.CurrentAppDefaults.Bewegungstyp = DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Linear Then
                 bFahrprogrammSchleuse = True
                 bSetzbewegung0_0 = True
             End If

@@ -19,22 +19,22 @@ Partial Class LastSegment
     Friend WithEvents BewegungStartLabel As Telerik.WinControls.UI.RadLabel
     Friend WithEvents BewegungMaximumLabel As Telerik.WinControls.UI.RadLabel
     Friend WithEvents BewegungEndeLabel As Telerik.WinControls.UI.RadLabel
-    Friend WithEvents GeschwindkeitStartBewegung_TechnischerWert As Controls.TechnischerWert
-    Friend WithEvents GeschwindigkeitMaxBewegung_TechnischerWert As Controls.TechnischerWert
-    Friend WithEvents GeschwindigkeitEndeBewegung_TechnischerWert As Controls.TechnischerWert
+    Friend WithEvents GeschwindkeitStartBewegung_TechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents GeschwindigkeitMaxBewegung_TechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents GeschwindigkeitEndeBewegung_TechnischerWert As UI.Controls.TechnischerWert
     Friend WithEvents BewegungBeschleunigungCheckBox As Telerik.WinControls.UI.RadCheckBox
     Friend WithEvents BewegungBeschleunigungBeschlLabel As Telerik.WinControls.UI.RadLabel
     Friend WithEvents BewegungBeschleunigungBremsenLabel As Telerik.WinControls.UI.RadLabel
-    Friend WithEvents BeschleunigungBewegungAbsolut_TechnischerWert As Controls.TechnischerWert
-    Friend WithEvents BeschleunigungBewegungUeberZeit_TechnischerWert As Controls.TechnischerWert
-    Friend WithEvents BremsenBewegungAbsolut_TechnischerWert As Controls.TechnischerWert
-    Friend WithEvents BremsenBewegungUeberZeit_TechnischerWert As Controls.TechnischerWert
+    Friend WithEvents BeschleunigungBewegungAbsolut_TechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents BeschleunigungBewegungUeberZeit_TechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents BremsenBewegungAbsolut_TechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents BremsenBewegungUeberZeit_TechnischerWert As UI.Controls.TechnischerWert
     Friend WithEvents RuckBewegungCheckBox As Telerik.WinControls.UI.RadCheckBox
     Friend WithEvents lblStartRuck As Telerik.WinControls.UI.RadLabel
     Friend WithEvents lblEndRuck As Telerik.WinControls.UI.RadLabel
-    Friend WithEvents RuckStartProzentual_TechnischerWert As Controls.TechnischerWert
-    Friend WithEvents RuckStartAbsolut_TechnischerWert As Controls.TechnischerWert
-    Friend WithEvents RuckEndeProzentual_TechnischerWert As Controls.TechnischerWert
-    Friend WithEvents RuckEndeAbsolut_TechnischerWert As Controls.TechnischerWert
+    Friend WithEvents RuckStartProzentual_TechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents RuckStartAbsolut_TechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents RuckEndeProzentual_TechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents RuckEndeAbsolut_TechnischerWert As UI.Controls.TechnischerWert
 End Class
 End Namespace

@@ -136,10 +136,10 @@ Partial Class LastSegment
         _changeIntern = True
 		Try
 			Select Case Me.ZeitintervallTyp
-				Case Einstellungen.ZeitintervallTyp.Segment
+				Case DriveControl.Regelstrecke.Last.Einstellungen.ZeitintervallTyp.Segment
 					Me.ReadDataSegment()
 
-				Case Einstellungen.ZeitintervallTyp.Bewegung
+				Case DriveControl.Regelstrecke.Last.Einstellungen.ZeitintervallTyp.Bewegung
 					Me.ReadDataBewegung(selektierteEinheitBeibehalten)
 
 				Case Else
@@ -254,7 +254,7 @@ Partial Class LastSegment
 #Region "Status"
 
 	Private Sub CheckStatus()
-		If Me.ZeitintervallTyp = Einstellungen.ZeitintervallTyp.Bewegung Then
+		If Me.ZeitintervallTyp = DriveControl.Regelstrecke.Last.Einstellungen.ZeitintervallTyp.Bewegung Then
 			CheckBewegungStatus()
 		Else
 			CheckSegmentStatus()
@@ -264,7 +264,7 @@ Partial Class LastSegment
 	Private Sub SetStatusInfoLabel()
 
 		Dim lbl As RadLabel
-		If Me.ZeitintervallTyp = Einstellungen.ZeitintervallTyp.Bewegung Then
+		If Me.ZeitintervallTyp = DriveControl.Regelstrecke.Last.Einstellungen.ZeitintervallTyp.Bewegung Then
 			lbl = lblBewStatus
 		Else
 			lbl = lblStatus
@@ -323,18 +323,18 @@ Partial Class LastSegment
 				SetSegmentLinearEingabetyp()
 
 				Select Case _linearInputType
-					Case Einstellungen.LinearInputType.nichtlösbar
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.nichtlösbar
 						' Assignment rather than append is safe here because nothing has been
 						' written to s yet in this branch.
 						s = Main.gApp.Language.Text("norrovio_Status_Zu_weing_Param", "Aufgabe nicht lösbar! Zu wenig Eingangsinformationen.")
 
-					Case Einstellungen.LinearInputType.mit_Zeit
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_Zeit
 						' Zeit ist Null
 						If SegmentZeit_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
 							s = Main.gApp.Language.Text("norrovio_Status_Zeit_gr_Null", "Zeit darf nicht gleich 0 sein!")
 						End If
 
-					Case Einstellungen.LinearInputType.mit_Weg_und_1_Geschwindigkeit
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_Weg_und_1_Geschwindigkeit
 						' Weg ist Null
 						If SegmentWeg_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
 							s = Main.gApp.Language.Text("norrovio_Status_Weg_gr_Null", "Weg darf nicht gleich 0 sein")
@@ -349,7 +349,7 @@ Partial Class LastSegment
 							s &= Main.gApp.Language.Text("norrovio_Status_WegGeschw_gl_Richtung", "Weg und Geschwindigkeiten müssen gleiche Richtung haben!")
 						End If
 
-					Case Einstellungen.LinearInputType.mit_2_Geschwindigkeiten
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_2_Geschwindigkeiten
 						' Zeit ist Null
 						If SegmentZeit_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
 							s = Main.gApp.Language.Text("norrovio_Status_Zeit_gr_Null", "Zeit darf nicht gleich 0 sein!")
@@ -434,13 +434,13 @@ Partial Class LastSegment
 				Select Case _linearInputType
 					' For these profile types an unsolvable input combination adds no message, and
 					' the status ends up "OK".
-					Case Einstellungen.LinearInputType.nichtlösbar
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.nichtlösbar
 
-					Case Einstellungen.LinearInputType.mit_Zeit
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_Zeit
 						' Zeit ist Null
 						s = CheckIfZeitNull()
 
-					Case Einstellungen.LinearInputType.mit_2_Geschwindigkeiten
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_2_Geschwindigkeiten
 						' Zeit ist Null
 						s = CheckIfZeitNull()
 						' Weg is checked only when Zeit passed, so this branch shows at most one
@@ -449,7 +449,7 @@ Partial Class LastSegment
 							s = CheckIfWegNull()
 						End If
 
-					Case Einstellungen.LinearInputType.mit_Weg_und_1_Geschwindigkeit
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_Weg_und_1_Geschwindigkeit
 						' Weg ist Null
 						s = CheckIfWegNull()
 

@@ -35,7 +35,7 @@ Public Class MessuhrenGrafikExcelExport
     Public Property NORROVIOApps As NORROVIOApps
 
 #Region "Button"
-    Private Sub ExportButton_Click(sender As Object, e As EventArgs) Handles ExportButton.Click
+    Private Sub ExportButton_Click(sender As Object, e As System.EventArgs) Handles ExportButton.Click
 
         Cursor.Current = Cursors.WaitCursor
         Using dlgSave As New SaveFileDialog
@@ -71,21 +71,21 @@ Public Class MessuhrenGrafikExcelExport
         End Using
     End Sub
 
-    Private Sub AbbrechenButton_Click(sender As Object, e As EventArgs) Handles AbbrechenButton.Click
+    Private Sub AbbrechenButton_Click(sender As Object, e As System.EventArgs) Handles AbbrechenButton.Click
         Cursor.Current = Cursors.WaitCursor
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 #End Region
 
 #Region "TechnischerWert Zeitintervall"
-    Private Sub Zeitintervall_TechnischerWert_ValueChanged(sender As Object, e As EventArgs) Handles Zeitintervall_TechnischerWert.ValueChanged
+    Private Sub Zeitintervall_TechnischerWert_ValueChanged(sender As Object, e As System.EventArgs) Handles Zeitintervall_TechnischerWert.ValueChanged
         Cursor.Current = Cursors.WaitCursor
         ReadData()
     End Sub
 #End Region
 
 #Region "Form- Eventhandlers"
-    Private Sub Me_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
 
         'Comboboxes bereitstellen

@@ -27,7 +27,7 @@ Public Class SegmenteZeitpunkteExport
     Public Property KomplexeLast As KomplexeLastFall
     Public Property NORROVIOApps As Regelstrecke.Last.Einstellungen.NORROVIOApps
 
-    Private Sub RadioButtons_CheckStateChanged(sender As Object, e As EventArgs) _
+    Private Sub RadioButtons_CheckStateChanged(sender As Object, e As System.EventArgs) _
         Handles ZeitsegmenteRadioButton.CheckStateChanged, ZeitpunkteRadioButton.CheckStateChanged,
                 LineareSegmentierungRadioButton.CheckStateChanged
 
@@ -51,12 +51,12 @@ Public Class SegmenteZeitpunkteExport
         ReadData()
     End Sub
 
-    Private Sub ExportierenButton_Click(sender As Object, e As EventArgs) Handles ExportierenButton.Click
+    Private Sub ExportierenButton_Click(sender As Object, e As System.EventArgs) Handles ExportierenButton.Click
         Cursor.Current = Cursors.WaitCursor
         Export()
     End Sub
 
-    Private Sub Me_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
         Me.SetDefaultIcon()
         Me.LastRadGridView.MasterTemplate.ShowFilterCellOperatorText = False

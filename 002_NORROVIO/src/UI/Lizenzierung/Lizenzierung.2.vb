@@ -63,7 +63,7 @@ Partial Public Class Lizenzierung
 
 #Region "Formularereignisse"
 
-    Private Sub Me_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
         Me.SetDefaultIcon()
 
@@ -72,7 +72,7 @@ Partial Public Class Lizenzierung
         ReadData()
     End Sub
 
-    Private Sub Me_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub Me_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         ' The status query starts only after the form is shown, so the dialog appears before any
         ' network call.
         StatusWorker.RunWorkerAsync()
@@ -137,7 +137,7 @@ Partial Public Class Lizenzierung
     ''' <summary>
     ''' Runs on the UI thread, so the form waits until the service answers.
     ''' </summary>
-    Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
+    Private Sub Timer_Tick(sender As Object, e As System.EventArgs) Handles Timer.Tick
         SetStatus(NORROVIO.Lib.Lizenzierung.GetAktivierungsStatus(Main.gApp.Environment.Config.ServiceUrlWithLng, Main.ActivationManager.ProductID, _proxyCredentials))
     End Sub
 
@@ -145,7 +145,7 @@ Partial Public Class Lizenzierung
 
 #Region "Buttons"
 
-    Private Sub ErneutButton_Click(sender As Object, e As EventArgs) Handles ErneutButton.Click
+    Private Sub ErneutButton_Click(sender As Object, e As System.EventArgs) Handles ErneutButton.Click
         Cursor.Current = Cursors.WaitCursor
         ErneutButton.Enabled = False
 
@@ -168,7 +168,7 @@ Partial Public Class Lizenzierung
         End Select
     End Sub
 
-    Private Sub SpracheDropDown_SelectedValueChanged(sender As Object, e As EventArgs) Handles SpracheDropDown.SelectedValueChanged
+    Private Sub SpracheDropDown_SelectedValueChanged(sender As Object, e As System.EventArgs) Handles SpracheDropDown.SelectedValueChanged
         Cursor.Current = Cursors.WaitCursor
         ' _formInitialized becomes True only after InitializeComponent, so list setup in the
         ' designer code does not run this. _changeIntern blocks changes made by code.
@@ -184,20 +184,20 @@ Partial Public Class Lizenzierung
         End If
     End Sub
 
-    Private Sub SchließenButton_Click(sender As Object, e As EventArgs) Handles SchließenButton.Click
+    Private Sub SchließenButton_Click(sender As Object, e As System.EventArgs) Handles SchließenButton.Click
         Cursor.Current = Cursors.WaitCursor
         Close()
         ' Closing alone is not relied on to release the form, so it is disposed explicitly.
         Dispose()
     End Sub
 
-    Private Sub RegistrierenButton_Click(sender As Object, e As EventArgs) Handles RegistrierenButton.Click
+    Private Sub RegistrierenButton_Click(sender As Object, e As System.EventArgs) Handles RegistrierenButton.Click
         Cursor.Current = Cursors.WaitCursor
         RegistrierenButton.Enabled = False
         RegistrierungsWorker.RunWorkerAsync()
     End Sub
 
-    Private Sub OfflineAktivierungButton_Click(sender As Object, e As EventArgs) Handles OfflineAktivierungButton.Click
+    Private Sub OfflineAktivierungButton_Click(sender As Object, e As System.EventArgs) Handles OfflineAktivierungButton.Click
         Cursor.Current = Cursors.WaitCursor
         SignupOffline()
     End Sub
@@ -206,7 +206,7 @@ Partial Public Class Lizenzierung
 
 #Region "TextBoxes"
 
-    Private Sub EMailTextBox_TextChanged(sender As Object, e As EventArgs) Handles EMailTextBox.TextChanged
+    Private Sub EMailTextBox_TextChanged(sender As Object, e As System.EventArgs) Handles EMailTextBox.TextChanged
         ' If the typed address equals the stored one, the repeat field is filled in. Any other
         ' address clears it, so it has to be typed again.
         Dim license As New NORROVIO.Activation.License
@@ -219,7 +219,7 @@ Partial Public Class Lizenzierung
 
 #End Region 'TextBoxes
 
-    Private Sub DetailsLabel_Click(sender As Object, e As EventArgs) Handles DetailsLabel.Click
+    Private Sub DetailsLabel_Click(sender As Object, e As System.EventArgs) Handles DetailsLabel.Click
         If _verbindungsfehler IsNot Nothing Then
             Cursor.Current = Cursors.WaitCursor
 

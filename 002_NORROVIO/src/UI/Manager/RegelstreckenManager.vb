@@ -84,7 +84,7 @@ Namespace UI.Manager
             End Get
         End Property
 
-        Public Sub New(language As Language)
+        Public Sub New(language As Nova.Web.Language.V2.Language)
             Check4ArgumentNull(language, NameOf(language))
             _language = language
             AddHandler Application.AktuelleAuslegungGeaendert, AddressOf Application_AktuelleAuslegungGeaendert
@@ -277,7 +277,7 @@ Namespace UI.Manager
         ''' Translations change for all managers, but only the current drive train's messages are
         ''' refreshed.
         ''' </summary>
-        Public Sub SpracheWechseln(language As Language)
+        Public Sub SpracheWechseln(language As Nova.Web.Language.V2.Language)
             _language = language
             For Each manager In _registrierteRegelstrecken.Values
                 manager.SetTranslations(language)
@@ -300,11 +300,11 @@ Namespace UI.Manager
             SetSerializationObject(_regelstreckenChangeManager(AktuelleRegelstrecke).Redo)
         End Sub
 
-        Public Function MeldungenErmitteln() As IEnumerable(Of Meldung) Implements IMeldungenProvider.MeldungenErmitteln
+        Public Function MeldungenErmitteln() As IEnumerable(Of DriveControl.Regelstrecke.Meldungen.Meldung) Implements IMeldungenProvider.MeldungenErmitteln
             Return MeldungenErmitteln(AktuelleRegelstrecke)
         End Function
 
-        Public Sub MeldungenVerarbeiten(meldungen() As Meldung) Implements IMeldungenVerarbeitung.MeldungenVerarbeiten
+        Public Sub MeldungenVerarbeiten(meldungen() As DriveControl.Regelstrecke.Meldungen.Meldung) Implements IMeldungenVerarbeitung.MeldungenVerarbeiten
             MeldungenAktualisieren(AktuelleRegelstrecke)
         End Sub
 
@@ -629,7 +629,7 @@ Namespace UI.Manager
             Throw New InvalidOperationException($"Unknown file writer type [{fileWriter.GetType()}].")
         End Function
 
-        Private _language As Language
+        Private _language As Nova.Web.Language.V2.Language
         Private _changeIntern As Boolean
         Private _aktuelleRegelstrecke As IRegelstrecke
 
@@ -706,7 +706,7 @@ Namespace UI.Manager
         ''' Yields nothing for an unregistered drive train. Calculation messages come before manager
         ''' messages.
         ''' </summary>
-        Private Iterator Function MeldungenErmitteln(regelstrecke As IRegelstrecke) As IEnumerable(Of Meldung)
+        Private Iterator Function MeldungenErmitteln(regelstrecke As IRegelstrecke) As IEnumerable(Of DriveControl.Regelstrecke.Meldungen.Meldung)
             Dim kalkulation As RegelstreckeKalkuliertEventArgs = Nothing
             If _regelstreckenKalkulationen.TryGetValue(regelstrecke, kalkulation) Then
                 For Each meldung In kalkulation.MeldungenErmitteln()

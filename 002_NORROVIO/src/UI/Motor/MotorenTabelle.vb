@@ -235,7 +235,7 @@ Public Class MotorenTabelle
 
 #Region "Allgemein"
 
-    Private Sub ProduktfilterToggleButton_ToggleStateChanged(sender As Object, e As EventArgs) Handles ProduktfilterToggleButton.ToggleStateChanged
+    Private Sub ProduktfilterToggleButton_ToggleStateChanged(sender As Object, e As System.EventArgs) Handles ProduktfilterToggleButton.ToggleStateChanged
         Cursor.Current = Cursors.WaitCursor
         If _formInitialized Then
             If ProduktfilterToggleButton.IsToggled Then
@@ -253,7 +253,7 @@ Public Class MotorenTabelle
         End If
     End Sub
 
-    Private Sub ProduktfilterToggleButton_OnUserAction(sender As Object, e As EventArgs) Handles ProduktfilterToggleButton.OnUserAction
+    Private Sub ProduktfilterToggleButton_OnUserAction(sender As Object, e As System.EventArgs) Handles ProduktfilterToggleButton.OnUserAction
         Cursor.Current = Cursors.WaitCursor
         ProduktfilterToggleButton.IsToggled = True
         _filterChanged = True
@@ -267,12 +267,12 @@ Public Class MotorenTabelle
         End Using
     End Sub
 
-    Private Sub DetailsAnzeigenRadButton_Click(sender As Object, e As EventArgs) Handles DetailsAnzeigenRadButton.Click
+    Private Sub DetailsAnzeigenRadButton_Click(sender As Object, e As System.EventArgs) Handles DetailsAnzeigenRadButton.Click
         Cursor.Current = Cursors.WaitCursor
         MotorDetailsAnzeigen()
     End Sub
 
-    Private Sub AuslastungsfilterToggleButton_ToggleStateChanged(sender As Object, e As EventArgs) Handles AuslastungsfilterToggleButton.ToggleStateChanged
+    Private Sub AuslastungsfilterToggleButton_ToggleStateChanged(sender As Object, e As System.EventArgs) Handles AuslastungsfilterToggleButton.ToggleStateChanged
         Cursor.Current = Cursors.WaitCursor
         If _formInitialized Then
             If AuslastungsfilterToggleButton.IsToggled Then
@@ -287,7 +287,7 @@ Public Class MotorenTabelle
             End If
         End If
     End Sub
-    Private Sub AuslastungsfilterToggleButton_OnUserAction(sender As Object, e As EventArgs) Handles AuslastungsfilterToggleButton.OnUserAction
+    Private Sub AuslastungsfilterToggleButton_OnUserAction(sender As Object, e As System.EventArgs) Handles AuslastungsfilterToggleButton.OnUserAction
         Cursor.Current = Cursors.WaitCursor
         ' The load filter needs application data. Without it the button stays in its old state and
         ' no dialog opens.
@@ -306,7 +306,7 @@ Public Class MotorenTabelle
         End Using
     End Sub
 
-    Private Sub GeometrieabgleichToggleButton_ToggleStateChanged(sender As Object, e As EventArgs) Handles GeometrieabgleichToggleButton.ToggleStateChanged
+    Private Sub GeometrieabgleichToggleButton_ToggleStateChanged(sender As Object, e As System.EventArgs) Handles GeometrieabgleichToggleButton.ToggleStateChanged
         Cursor.Current = Cursors.WaitCursor
         If _formInitialized Then
             If GeometrieabgleichToggleButton.IsToggled Then
@@ -324,7 +324,7 @@ Public Class MotorenTabelle
 
 #Region "Eigene Motoren"
 
-    Private Sub NeuerMotorButton_Click(sender As Object, e As EventArgs) Handles NeuerMotorButton.Click
+    Private Sub NeuerMotorButton_Click(sender As Object, e As System.EventArgs) Handles NeuerMotorButton.Click
         Cursor.Current = Cursors.WaitCursor
 
         Using auswahl As New MotortypAuswahl()
@@ -334,17 +334,17 @@ Public Class MotorenTabelle
         End Using
     End Sub
 
-    Private Sub MotorBearbeitenButton_Click(sender As Object, e As EventArgs) Handles MotorBearbeitenButton.Click
+    Private Sub MotorBearbeitenButton_Click(sender As Object, e As System.EventArgs) Handles MotorBearbeitenButton.Click
         Cursor.Current = Cursors.WaitCursor
         MotorBearbeiten(False)
     End Sub
 
-    Private Sub MotorKopierenButton_Click(sender As Object, e As EventArgs) Handles MotorKopierenButton.Click
+    Private Sub MotorKopierenButton_Click(sender As Object, e As System.EventArgs) Handles MotorKopierenButton.Click
         Cursor.Current = Cursors.WaitCursor
         MotorBearbeiten(True)
     End Sub
 
-    Private Sub MotorLöschenButton_Click(sender As Object, e As EventArgs) Handles MotorLöschenButton.Click
+    Private Sub MotorLöschenButton_Click(sender As Object, e As System.EventArgs) Handles MotorLöschenButton.Click
         Cursor.Current = Cursors.WaitCursor
         ' Assumes a current row; the button is only enabled when the current motor is an own
         ' motor.
@@ -360,7 +360,7 @@ Public Class MotorenTabelle
 
     End Sub
 
-    Private Sub MotorenExportierenButton_Click(sender As Object, e As EventArgs) Handles MotorenExportierenButton.Click
+    Private Sub MotorenExportierenButton_Click(sender As Object, e As System.EventArgs) Handles MotorenExportierenButton.Click
         Cursor.Current = Cursors.WaitCursor
         Using dialog As New SaveFileDialog()
             dialog.Filter = EigeneMotorenLoader.Instance.GetDateiSpeichernDialogFilter()
@@ -376,7 +376,7 @@ Public Class MotorenTabelle
         End Using
     End Sub
 
-    Private Sub MotorenImportierenButton_Click(sender As Object, e As EventArgs) Handles MotorenImportierenButton.Click
+    Private Sub MotorenImportierenButton_Click(sender As Object, e As System.EventArgs) Handles MotorenImportierenButton.Click
         Cursor.Current = Cursors.WaitCursor
         Using dialog As New OpenFileDialog()
             dialog.Filter = EigeneMotorenLoader.Instance.GetDateiOeffnenDialogFilter()
@@ -413,7 +413,7 @@ Public Class MotorenTabelle
 
 #Region "Spaltenfilter"
 
-    Private Sub SpaltenfilterZuruecksetzenButton_Click(sender As Object, e As EventArgs) Handles SpaltenfilterZuruecksetzenButton.Click
+    Private Sub SpaltenfilterZuruecksetzenButton_Click(sender As Object, e As System.EventArgs) Handles SpaltenfilterZuruecksetzenButton.Click
         Cursor.Current = Cursors.WaitCursor
         MotorenRadGridView.FilterDescriptors.Clear()
     End Sub
@@ -422,7 +422,7 @@ Public Class MotorenTabelle
 
 #Region "Sortierung"
 
-    Private Sub StandardsortierungButton_Click(sender As Object, e As EventArgs) Handles StandardsortierungButton.Click, StandardsortierungButtonAlt.Click
+    Private Sub StandardsortierungButton_Click(sender As Object, e As System.EventArgs) Handles StandardsortierungButton.Click, StandardsortierungButtonAlt.Click
         Cursor.Current = Cursors.WaitCursor
         ' SortChanged then stores the empty sort in FilterManager, and rows fall back to the order
         ' from SetFilter.
@@ -438,19 +438,19 @@ Public Class MotorenTabelle
     ''' Visibility is set afterwards, and the stored sort is cleared last. Clearing it raises
     ''' SortChanged, which stores an empty sort in FilterManager.
     ''' </summary>
-    Private Sub StandardSpaltenreihenfolgeButton_Click(sender As Object, e As EventArgs) Handles StandardSpaltenreihenfolgeButton.Click, StandardSpaltenreihenfolgeButtonAlt.Click
+    Private Sub StandardSpaltenreihenfolgeButton_Click(sender As Object, e As System.EventArgs) Handles StandardSpaltenreihenfolgeButton.Click, StandardSpaltenreihenfolgeButtonAlt.Click
         Cursor.Current = Cursors.WaitCursor
         SetNewColumns()
         SetColumns()
         MotorenRadGridView.SortDescriptors.Clear()
     End Sub
 
-    Private Sub MotorÜbernehmenButton_Click(sender As Object, e As EventArgs) Handles MotorÜbernehmenButton.Click
+    Private Sub MotorÜbernehmenButton_Click(sender As Object, e As System.EventArgs) Handles MotorÜbernehmenButton.Click
         Cursor.Current = Cursors.WaitCursor
         SetGewählterMotor(MotorenRadGridView.CurrentRow)
     End Sub
 
-    Private Sub FilterZurücksetzenButton_Click(sender As Object, e As EventArgs) Handles FilterZurücksetzenButton.Click
+    Private Sub FilterZurücksetzenButton_Click(sender As Object, e As System.EventArgs) Handles FilterZurücksetzenButton.Click
         'Hinweis: ab NORROVIO 4.5 sind die Daten im Grid bereits gefiltert
         'Die Spalten des GridView müssen dazu nicht mehr gefiltert werden
         Cursor.Current = Cursors.WaitCursor
@@ -473,7 +473,7 @@ Public Class MotorenTabelle
         _changeIntern = False
     End Sub
 
-    Private Sub FilterÜbernehmenButton_Click(sender As Object, e As EventArgs) Handles FilterÜbernehmenButton.Click
+    Private Sub FilterÜbernehmenButton_Click(sender As Object, e As System.EventArgs) Handles FilterÜbernehmenButton.Click
         Cursor.Current = Cursors.WaitCursor
         ' The dialog closes with Cancel, so no motor is chosen, but the flag keeps the changed
         ' filters from being restored in FormClosing.
@@ -497,7 +497,7 @@ Public Class MotorenTabelle
         End If
     End Sub
 
-    Private Sub Me_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
         ' _changeIntern suppresses the filtering and change marking that the toggle and grid
         ' events below would trigger. SetFilter runs once instead, and _filterChanged stays False.
@@ -523,7 +523,7 @@ Public Class MotorenTabelle
         _changeIntern = False
     End Sub
 
-    Private Sub Me_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub Me_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         Cursor.Current = Cursors.WaitCursor
         SetInitialMotor()
     End Sub
@@ -583,7 +583,7 @@ Public Class MotorenTabelle
         SetEigeneMotorenButtons()
     End Sub
 
-    Private Sub MotorenRadGridView_SelectionChanged(sender As Object, e As EventArgs) Handles MotorenRadGridView.SelectionChanged
+    Private Sub MotorenRadGridView_SelectionChanged(sender As Object, e As System.EventArgs) Handles MotorenRadGridView.SelectionChanged
         Dim selectedMotoren As NORROVIO.DriveControl.Entities.Motor() = GetAusgewählteMotoren()
         ' Export is only possible when at least one row is selected and every selected motor is an
         ' own motor.
@@ -596,7 +596,7 @@ Public Class MotorenTabelle
     ''' _gridViewFilterChanged tells SetFilter not to recompute the load filter for a change that
     ''' only affects columns.
     ''' </summary>
-    Private Sub MotorenRadGridView_FilterChanged(sender As Object, e As EventArgs) Handles MotorenRadGridView.FilterChanged
+    Private Sub MotorenRadGridView_FilterChanged(sender As Object, e As System.EventArgs) Handles MotorenRadGridView.FilterChanged
         Cursor.Current = Cursors.WaitCursor
         'Da in der Methode "SetFilter()" ebenfalls Filter gesetzt werden
         'und die Spaltenfilter erneut umgesetzt.
@@ -977,7 +977,7 @@ Public Class MotorenTabelle
         Return _gridContextMenu
     End Function
 
-    Private Sub DetailsAnzeigen(sender As Object, e As EventArgs)
+    Private Sub DetailsAnzeigen(sender As Object, e As System.EventArgs)
         Cursor.Current = Cursors.WaitCursor
         MotorDetailsAnzeigen()
     End Sub

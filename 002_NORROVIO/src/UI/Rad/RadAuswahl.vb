@@ -27,7 +27,7 @@ Public Class RadAuswahl
     Private _changeIntern As Boolean
     Private _getriebeInitialization As Boolean
     Private _radBeibehalten As Boolean
-    Public Event ValueChanged As EventHandler
+    Public Event ValueChanged As EventHandler Implements IZubehoer(Of Fahrantrieb).ValueChanged
 
     Public Sub New()
         ' Dieser Aufruf ist für den Designer erforderlich.

@@ -239,13 +239,13 @@ Partial Class KraftzerlegungsRechner
         ResumeLayout(False)
         PerformLayout()
     End Sub
-    Friend WithEvents ScreenTipExtender As Controls.ScreenTipExtender
+    Friend WithEvents ScreenTipExtender As UI.Controls.ScreenTipExtender
     Friend WithEvents SkizzePictureBox As Common.NorrovioPictureBox
     Friend WithEvents TableLayoutPanel1 As Telerik.WinControls.UI.DoubleBufferedTableLayoutPanel
-    Friend WithEvents KraftTechnischerWert As Controls.TechnischerWert
-    Friend WithEvents WinkelTechnischerWert As Controls.TechnischerWert
-    Friend WithEvents RadialKraftTechnischerWert As Controls.TechnischerWert
-    Friend WithEvents AxialKraftTechnischerWert As Controls.TechnischerWert
+    Friend WithEvents KraftTechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents WinkelTechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents RadialKraftTechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents AxialKraftTechnischerWert As UI.Controls.TechnischerWert
     Friend WithEvents TableLayoutPanel2 As Telerik.WinControls.UI.DoubleBufferedTableLayoutPanel
     Friend WithEvents AbbrechenRadButton As Telerik.WinControls.UI.RadButton
     Friend WithEvents UebernehmenRadButton As Telerik.WinControls.UI.RadButton

@@ -13,7 +13,7 @@ Public Class KraftzerlegungsRechner
     ''' </summary>
     Private Shared _gemerkteEingabe() As Double
 
-    Public Sub New(getriebe As Getriebe)
+    Public Sub New(getriebe As DriveControl.Entities.Getriebe)
         MyBase.New()
         InitializeComponent()
         SetTranslations()

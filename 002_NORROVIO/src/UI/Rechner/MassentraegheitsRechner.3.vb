@@ -438,7 +438,7 @@ Namespace UI.Rechner
 
 #Region "Control-Events"
 
-        Private Sub MasssentraegheitsRechner_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Private Sub MasssentraegheitsRechner_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
             Cursor.Current = Cursors.WaitCursor
 
             Try
@@ -458,7 +458,7 @@ Namespace UI.Rechner
             SetWinkelverteilungsControlsUndBerechneNeu()
         End Sub
 
-        Private Sub AenderungFuehrtNurZuNeuberechnungHandler(ByVal sender As Object, ByVal e As EventArgs) _
+        Private Sub AenderungFuehrtNurZuNeuberechnungHandler(ByVal sender As Object, ByVal e As System.EventArgs) _
             Handles _
             AchsenAbstandTechnischerWert.ValueChanged,
             DichteTechnischerWert.ValueChanged,
@@ -486,7 +486,7 @@ Namespace UI.Rechner
 
 #Region "Form-Events"
 
-        Private Sub KoerperHinzufuegenButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles KoerperHinzufuegenButton.Click
+        Private Sub KoerperHinzufuegenButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles KoerperHinzufuegenButton.Click
             Cursor.Current = Cursors.WaitCursor
 
             SynchronisiereEinzelkoerper()
@@ -511,7 +511,7 @@ Namespace UI.Rechner
             End If
         End Sub
 
-        Private Sub KoerperUeberschreibenButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles KoerperUeberschreibenButton.Click
+        Private Sub KoerperUeberschreibenButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles KoerperUeberschreibenButton.Click
             Cursor.Current = Cursors.WaitCursor
 
             ' Unlike adding, this also refreshes the mass and inertia display before the check.
@@ -534,7 +534,7 @@ Namespace UI.Rechner
 
         End Sub
 
-        Private Sub KoerperLoeschenButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles KoerperLoeschenButton.Click
+        Private Sub KoerperLoeschenButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles KoerperLoeschenButton.Click
             ' Pinned rows are skipped, and only bound bodies are removed.
             If GesamtSystemGrid.CurrentRow IsNot Nothing AndAlso _
                Not GesamtSystemGrid.CurrentRow.IsPinned Then
@@ -545,7 +545,7 @@ Namespace UI.Rechner
             End If
         End Sub
 
-        Private Sub AlleLoeschenButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AlleLoeschenButton.Click
+        Private Sub AlleLoeschenButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AlleLoeschenButton.Click
             Cursor.Current = Cursors.WaitCursor
 
             ' Answering No leaves the system untouched.
@@ -559,7 +559,7 @@ Namespace UI.Rechner
 
 #Region "Tabcontrol"
 
-        Private Sub NeuesTraegheitssystemButtonItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NeuesSystemRadButton.Click
+        Private Sub NeuesTraegheitssystemButtonItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NeuesSystemRadButton.Click
             Cursor.Current = Cursors.WaitCursor
             GesamtSystem = Nothing
             Einzelkoerper = Nothing
@@ -567,7 +567,7 @@ Namespace UI.Rechner
             InitialisiereGesamtsystemGridDataSource()
         End Sub
 
-        Private Sub TraegheitssystemLadenButtonItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SystemOeffnenRadButton.Click
+        Private Sub TraegheitssystemLadenButtonItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SystemOeffnenRadButton.Click
             Cursor.Current = Cursors.WaitCursor
 
             Using openFileDialog As New OpenFileDialog

@@ -187,7 +187,7 @@ Partial Class SteigungsRechner
     Friend WithEvents TableLayoutPanel2 As Telerik.WinControls.UI.DoubleBufferedTableLayoutPanel
     Friend WithEvents UebernehmenRadButton As Telerik.WinControls.UI.RadButton
     Friend WithEvents AbbrechenRadButton As Telerik.WinControls.UI.RadButton
-    Friend WithEvents ScreenTipExtender As Controls.ScreenTipExtender
+    Friend WithEvents ScreenTipExtender As UI.Controls.ScreenTipExtender
     Friend WithEvents NorrovioPictureBox1 As Common.NorrovioPictureBox
 End Class
 End Namespace

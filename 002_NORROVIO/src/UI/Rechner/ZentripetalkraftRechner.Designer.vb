@@ -196,12 +196,12 @@ Partial Class ZentripetalkraftRechner
     End Sub
 
     Friend WithEvents TableLayoutPanel1 As Telerik.WinControls.UI.DoubleBufferedTableLayoutPanel
-    Friend WithEvents ScreenTipExtender As Controls.ScreenTipExtender
-    Friend WithEvents MasseLastTechnischerWert As Controls.TechnischerWert
-    Friend WithEvents GeschwindigkeitTechnischerWert As Controls.TechnischerWert
-    Friend WithEvents MasseFahrzeugTechnischerWert As Controls.TechnischerWert
-    Friend WithEvents KurvenradiusTechnischerWert As Controls.TechnischerWert
-    Friend WithEvents ZentripetalkraftTechnischerWert As Controls.TechnischerWert
+    Friend WithEvents ScreenTipExtender As UI.Controls.ScreenTipExtender
+    Friend WithEvents MasseLastTechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents GeschwindigkeitTechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents MasseFahrzeugTechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents KurvenradiusTechnischerWert As UI.Controls.TechnischerWert
+    Friend WithEvents ZentripetalkraftTechnischerWert As UI.Controls.TechnischerWert
     Friend WithEvents TableLayoutPanel2 As Telerik.WinControls.UI.DoubleBufferedTableLayoutPanel
     Friend WithEvents AbbrechenRadButton As Telerik.WinControls.UI.RadButton
     Friend WithEvents UebernehmenRadButton As Telerik.WinControls.UI.RadButton

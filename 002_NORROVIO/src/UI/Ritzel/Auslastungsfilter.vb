@@ -112,7 +112,7 @@ Public Partial Class Auslastungsfilter
     ''' Range correction runs when the field is left rather than per keystroke, so intermediate
     ''' input can be typed.
     ''' </summary>
-    Private Sub EingabeTextBoxen_LostFocus(sender As Object, e As EventArgs) Handles _
+    Private Sub EingabeTextBoxen_LostFocus(sender As Object, e As System.EventArgs) Handles _
             AuslastungMaxDrehmomentSchnittstelleTextBox.LostFocus,
             AuslastungMaxDrehmomentRitzelTextBox.LostFocus
 
@@ -128,7 +128,7 @@ Public Partial Class Auslastungsfilter
 
     End Sub
 
-    Private Sub AuslastungMaxDrehmomentTextBox_TextChanged(sender As Object, e As EventArgs) Handles _
+    Private Sub AuslastungMaxDrehmomentTextBox_TextChanged(sender As Object, e As System.EventArgs) Handles _
             AuslastungMaxDrehmomentSchnittstelleTextBox.TextChanged,
             AuslastungMaxDrehmomentRitzelTextBox.TextChanged
 
@@ -153,7 +153,7 @@ Public Partial Class Auslastungsfilter
     ''' Dragging only mirrors the value into the text box. The filter itself is re-run on MouseUp in
     ''' FilterChanged, not on every value step.
     ''' </summary>
-    Private Sub AuslastungMaxDrehmomentTrackBar_ValueChanged(sender As Object, e As EventArgs) _
+    Private Sub AuslastungMaxDrehmomentTrackBar_ValueChanged(sender As Object, e As System.EventArgs) _
         Handles AuslastungMaxDrehmomentRitzelTrackBar.ValueChanged
 
         ' Den Einstellungswert in das passende Eingabefens eintragen, wenn der Schieberegler verändert wird.
@@ -166,7 +166,7 @@ Public Partial Class Auslastungsfilter
 
     End Sub
 
-    Private Sub AuslastungNenndrehmomentTrackBar_ValueChanged(sender As Object, e As EventArgs) _
+    Private Sub AuslastungNenndrehmomentTrackBar_ValueChanged(sender As Object, e As System.EventArgs) _
         Handles AuslastungMaxDrehmomentSchnittstelleTrackBar.ValueChanged
 
         ' Den Einstellungswert in das passende Eingabefens eintragen, wenn der Schieberegler verändert wird.
@@ -183,7 +183,7 @@ Public Partial Class Auslastungsfilter
     ''' SetControls dereferences FilterArgs right after this assignment, so the manager must not
     ''' return Nothing once it has been set to Nothing.
     ''' </summary>
-    Private Sub StandardButton_Click(sender As Object, e As EventArgs) Handles StandardButton.Click
+    Private Sub StandardButton_Click(sender As Object, e As System.EventArgs) Handles StandardButton.Click
 
         ' Wartecursor einschalten
         Cursor.Current = Cursors.WaitCursor
@@ -196,7 +196,7 @@ Public Partial Class Auslastungsfilter
 
     End Sub
 
-    Private Sub ÜbernehmenButton_Click(sender As Object, e As EventArgs) Handles ÜbernehmenButton.Click
+    Private Sub ÜbernehmenButton_Click(sender As Object, e As System.EventArgs) Handles ÜbernehmenButton.Click
 
         ' Wartecursor einschalten
         Cursor.Current = Cursors.WaitCursor
@@ -209,7 +209,7 @@ Public Partial Class Auslastungsfilter
 
     End Sub
 
-    Private Sub AbbrechenButton_Click(sender As Object, e As EventArgs) Handles AbbrechenButton.Click
+    Private Sub AbbrechenButton_Click(sender As Object, e As System.EventArgs) Handles AbbrechenButton.Click
 
         ' Wartecursor einschalten
         Cursor.Current = Cursors.WaitCursor
@@ -223,7 +223,7 @@ Public Partial Class Auslastungsfilter
     ''' Filter changes are applied to the manager immediately so the match count stays current. The
     ''' dialog's result decides later whether they are kept or reverted.
     ''' </summary>
-    Private Sub FilterChanged(sender As Object, args As EventArgs) Handles AuslastungMaxDrehmomentSchnittstelleTrackBar.MouseUp,
+    Private Sub FilterChanged(sender As Object, args As System.EventArgs) Handles AuslastungMaxDrehmomentSchnittstelleTrackBar.MouseUp,
                                                                            AuslastungMaxDrehmomentRitzelTrackBar.MouseUp,
                                                                            AuslastungMaxDrehmomentSchnittstelleCheckBox.CheckStateChanged,
                                                                            AuslastungMaxDrehmomentRitzelCheckBox.CheckStateChanged
@@ -246,7 +246,7 @@ Public Partial Class Auslastungsfilter
     ''' Load runs after the constructor, so the input handlers are already active when SetControls
     ''' fills the fields.
     ''' </summary>
-    Private Sub Me_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         ' Wartecursor einschalten
         Cursor.Current = Cursors.WaitCursor

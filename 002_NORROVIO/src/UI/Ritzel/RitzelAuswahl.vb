@@ -21,7 +21,7 @@ Public Class RitzelAuswahl
 
     Private Shared ReadOnly Logger As Logger = LogManager.GetCurrentClassLogger()
 
-    Public Event ValueChanged As EventHandler
+    Public Event ValueChanged As EventHandler Implements IZubehoer(Of RitzelZahnstange).ValueChanged
 
 #Region "Member"
 
@@ -269,11 +269,11 @@ Public Class RitzelAuswahl
 
     Public Property RegelstreckenGuid As Guid Implements IZubehoer(Of RitzelZahnstange).RegelstreckenGuid
 
-    Public Property Getriebe As Getriebe Implements IZubehoer(Of RitzelZahnstange).Getriebe
+    Public Property Getriebe As DriveControl.Entities.Getriebe Implements IZubehoer(Of RitzelZahnstange).Getriebe
         Get
             Return RitzelfilterManager.Geometrieabgleich.Getriebe
         End Get
-        Set(value As Getriebe)
+        Set(value As DriveControl.Entities.Getriebe)
             ' The gearbox is not stored here; it goes to the filter manager, which the getter
             ' reads. Unlike GetriebeAuswahlGeaendert, this does not choose a pinion.
             RefreshRitzelFilterAndSetVerwendenCheckBox(value)
@@ -288,7 +288,7 @@ Public Class RitzelAuswahl
     ''' </remarks>
     Public Property Umgebungsbedingungen As Umgebungsbedingungen Implements IZubehoer(Of RitzelZahnstange).Umgebungsbedingungen
 
-    Public Property Motor As Motor Implements IZubehoer(Of RitzelZahnstange).Motor
+    Public Property Motor As DriveControl.Entities.Motor Implements IZubehoer(Of RitzelZahnstange).Motor
 
     Public ReadOnly Property UnterstuetzerZubehoerTyp As Type Implements IZubehoer(Of RitzelZahnstange).UnterstuetzerZubehoerTyp
         Get
@@ -366,7 +366,7 @@ Public Class RitzelAuswahl
     ''' before RefreshRitzelAfterFilter, which reads VerfuegbareRitzel. The key filter factory is
     ''' replaced on every call.
     ''' </summary>
-    Private Sub RefreshRitzelFilterAndSetVerwendenCheckBox(ByVal gewaehltesGetriebe As Getriebe)
+    Private Sub RefreshRitzelFilterAndSetVerwendenCheckBox(ByVal gewaehltesGetriebe As DriveControl.Entities.Getriebe)
         RitzelfilterManager.AktualisiereRitzelFeldFilterFactory(New RitzelFeldFilterFactory(gewaehltesGetriebe, RitzelfilterManager.Geometrieabgleich.FilterAktiv), gewaehltesGetriebe)
         _ritzelSchluesselFilterFactory = New RitzelSchluesselFilterManagerFactory(NoFeldFilterFactory(Of RitzelFeld, NORROVIO.DriveControl.Entities.Ritzel).Instance)
         RefreshRitzelAfterFilter()
@@ -928,8 +928,8 @@ Public Class RitzelAuswahl
     ''' unless a pinion is selected and geometry matching is active. The repository is queried and
     ''' AusgewaehltesRitzel is read each time a gearbox is tested.
     ''' </summary>
-    Public Iterator Function Create(getriebeFeld As GetriebeFeld, ausgewaehlterWertErmitteln As Func(Of GetriebeFeld, String)) As IEnumerable(Of IFeldFilter(Of GetriebeFeld, Getriebe)) _
-        Implements IFeldFilterFactory(Of GetriebeFeld, Getriebe).Create
+    Public Iterator Function Create(getriebeFeld As GetriebeFeld, ausgewaehlterWertErmitteln As Func(Of GetriebeFeld, String)) As IEnumerable(Of IFeldFilter(Of GetriebeFeld, DriveControl.Entities.Getriebe)) _
+        Implements IFeldFilterFactory(Of GetriebeFeld, DriveControl.Entities.Getriebe).Create
 
         Dim abtriebswellen = Repositories.Current.RitzelRepository.GetRitzelAbtriebswellen
 

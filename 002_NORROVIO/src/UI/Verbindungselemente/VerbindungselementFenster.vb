@@ -16,14 +16,14 @@ Public Class VerbindungselementFenster
 
 #Region "Fields"
 
-    Private ReadOnly _getriebe As Getriebe
+    Private ReadOnly _getriebe As DriveControl.Entities.Getriebe
     Private _changeIntern As Boolean
     Private _verbindungselemente As List(Of Verbindungselement)
     Private _aktuellesVerbindungselement As Verbindungselement
 
 #End Region
 
-    Public Sub New(getriebe As Getriebe)
+    Public Sub New(getriebe As DriveControl.Entities.Getriebe)
         _getriebe = getriebe
         InitializeComponent()
     End Sub

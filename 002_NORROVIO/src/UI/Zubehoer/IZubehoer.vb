@@ -12,7 +12,7 @@ Namespace UI.Zubehoer
   ''' </summary>
   Public Interface IZubehoer
     Inherits IContainerInformation
-    Inherits IFeldFilterFactory(Of GetriebeFeld, Getriebe)
+    Inherits IFeldFilterFactory(Of GetriebeFeld, DriveControl.Entities.Getriebe)
     ''' <summary>
     ''' The signature has the shape of an event handler, so it can be attached directly to a gearbox
     ''' selection change event.

@@ -25,7 +25,7 @@ Public Class FileActionList
       ' Waits while an action is still active, pumping messages so its events can be handled.
       ' Adding or removing items during this loop breaks the enumeration.
       While _aktiveDateien > 0
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
         RaiseEvent PercentageChanged(action, New EventArgs)
       End While
       ' The counter is raised before Execute because an action that finishes synchronously lowers

@@ -35,6 +35,10 @@ Public Class LastPositionChecking
 
 #Region "Public Methods"
     Public Sub SetData2Check(ByVal pPosMin As Double, ByVal pPosMax As Double, ByVal pPosStart As Double)
+        m_PosMin = pPosMin
+        m_PosMax = pPosMax
+        m_PosStart = pPosStart
+        m_IsGeprueft = False
     End Sub
 
     Public ReadOnly Property PosMin() As Double

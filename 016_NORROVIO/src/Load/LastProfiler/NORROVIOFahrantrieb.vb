@@ -35,6 +35,43 @@ Public Class NORROVIOFahrantrieb
     Private m_IsBerechnet As Boolean
 #End Region
 
+    ''' <summary>
+    ''' Called through Activator.CreateInstance with the settings, the filled application entity
+    ''' and the operating data.
+    ''' </summary>
+    Public Sub New(norrovioApps As Einstellungen.NORROVIOApps, applikationsdatenInput As Object, betriebsdaten As AppLast.Betriebsdaten)
+        MyBase.New(norrovioApps, applikationsdatenInput, betriebsdaten)
+        m_Angriffspunkt = Entitaet.A / 1000
+    End Sub
+
+    Private ReadOnly Property Entitaet As Global.NORROVIO.DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb
+        Get
+            Return If(TryCast(ApplikationsdatenInput, Global.NORROVIO.DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb), New Global.NORROVIO.DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Fahrantrieb (Raddrehzahl) mit Rad d_r (mm) und n_r angetriebenen Rädern, die sich die Last
+    ''' teilen: F = m·g·(sin α + mi_R·cos α) + Fp + F_f, Tp = F·r/(η·n_r),
+    ''' J = m·r²/(η·n_r) + J_r; die Radlast m·g·cos α/(n_r + n_rg) belastet die Welle radial.
+    ''' </summary>
+    Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As EinzelSegment, t As Double, v As Double, a As Double, s As Double)
+        Dim e = Entitaet
+        Dim eta = Wirkungsgrad(e.Eta)
+        Dim r = e.d_r / 2000
+        Dim antriebe = Math.Max(1, e.n_r)
+        Dim m = Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.em, t)
+        Dim neigung = Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.Alpha, t) * Math.PI / 180
+        Dim f = m * g * (Math.Sin(neigung) + e.mi_R * Math.Cos(neigung)) + Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.eFp, t) + e.F_f
+        punkt.n = v
+        punkt.alpha = a * 2 * Math.PI / 60
+        punkt.Tp = f * r / (eta * antriebe)
+        punkt.J = m * r ^ 2 / (eta * antriebe) + e.J_r / 10000
+        punkt.Fr = m * g * Math.Cos(neigung) / Math.Max(1, e.n_r + e.n_rg)
+        punkt.Fa = Math.Abs(Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.eFz, t)) / antriebe
+        punkt.vL = v * 2 * Math.PI / 60 * r : punkt.aL = punkt.alpha * r : punkt.sL = s * 2 * Math.PI / 60 * r : punkt.Radius = r
+    End Sub
+
 #Region "Properties"
     ''' <summary>
     ''' Reads as 0 for every instance. The setter keeps nothing, so a value written here is not read
@@ -42,9 +79,10 @@ Public Class NORROVIOFahrantrieb
     ''' </summary>
     Public Overrides Property Angriffspunkt As Double
         Get
-            Return 0
+            Return m_Angriffspunkt
         End Get
         Set(value As Double)
+            m_Angriffspunkt = value
 
         End Set
 
@@ -81,14 +119,14 @@ Public Class NORROVIOFahrantrieb
     ''' 0.0.
     ''' </summary>
     Public Overloads Overrides Function Abs_n_max() As Double
-
+            Return MaxDrehzahl()
     End Function
 
     ''' <summary>
     ''' Returns 0.0 for the same reason as Abs_n_max.
     ''' </summary>
     Public Overloads Overrides Function Abs_nv_MU0_max() As Double
-
+            Return CalcLastFall.Abs_n_Max()
     End Function
 #End Region
 #End Region
@@ -116,7 +154,7 @@ Public Class NORROVIOFahrantrieb
     ''' positions from it.
     ''' </summary>
     Public Overrides Function CalculatePositionInfos(intLastSeite As eLastDynamikSeiten) As LastPositionChecking
-
+            Return PositionInfos()
     End Function
 #End Region
 

@@ -39,6 +39,40 @@ Public Class NORROVIOFoerderband
 
 #End Region
 
+    ''' <summary>
+    ''' Called through Activator.CreateInstance with the settings, the filled application entity
+    ''' and the operating data.
+    ''' </summary>
+    Public Sub New(norrovioApps As Einstellungen.NORROVIOApps, applikationsdatenInput As Object, betriebsdaten As AppLast.Betriebsdaten)
+        MyBase.New(norrovioApps, applikationsdatenInput, betriebsdaten)
+        m_Angriffspunkt = Entitaet.A / 1000
+    End Sub
+
+    Private ReadOnly Property Entitaet As Global.NORROVIO.DriveControl.Regelstrecke.Last.Foerderband.Foerderband
+        Get
+            Return If(TryCast(ApplikationsdatenInput, Global.NORROVIO.DriveControl.Regelstrecke.Last.Foerderband.Foerderband), New Global.NORROVIO.DriveControl.Regelstrecke.Last.Foerderband.Foerderband)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Förderband (Bandgeschwindigkeit v) über die Trommel d (mm) mit Reibwert Mi des Bandes:
+    ''' F = m·g·Mi + Fp, Tp = F·d/2/η, J = JT + JA + m·(d/2)²/η; die Vorspannkraft FV belastet die
+    ''' Welle radial.
+    ''' </summary>
+    Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As EinzelSegment, t As Double, v As Double, a As Double, s As Double)
+        Dim e = Entitaet
+        Dim eta = Wirkungsgrad(e.Eta)
+        Dim r = e.d / 2000
+        Dim m = Zusatzwert(segment, ZeitIntervall.FoerderbandZDType.em, t)
+        Dim f = m * g * e.Mi + Zusatzwert(segment, ZeitIntervall.FoerderbandZDType.eFp, t)
+        punkt.n = v * 60 / (2 * Math.PI * r)
+        punkt.alpha = a / r
+        punkt.Tp = f * r / eta
+        punkt.J = (e.JT + e.JA) / 10000 + m * r ^ 2 / eta
+        punkt.Fr = e.FV
+        punkt.sL = s : punkt.vL = v : punkt.aL = a : punkt.Radius = r
+    End Sub
+
 #Region "Properties"
 
     ''' <summary>
@@ -46,9 +80,10 @@ Public Class NORROVIOFoerderband
     ''' </summary>
     Public Overrides Property Angriffspunkt As Double
         Get
-            Return 0
+            Return m_Angriffspunkt
         End Get
         Set(value As Double)
+            m_Angriffspunkt = value
 
         End Set
 
@@ -83,10 +118,10 @@ Public Class NORROVIOFoerderband
     ''' No Return statement, so the Double default 0.0 is returned.
     ''' </summary>
     Public Overloads Overrides Function Abs_n_max() As Double
-
+            Return MaxDrehzahl()
     End Function
     Public Overloads Overrides Function Abs_nv_MU0_max() As Double
-
+            Return CalcLastFall.Abs_n_Max()
     End Function
 #End Region
 
@@ -114,8 +149,7 @@ Public Class NORROVIOFoerderband
     ''' Returns Nothing, so callers must test the result before use.
     ''' </summary>
     Public Overrides Function CalculatePositionInfos(intLastSeite As eLastDynamikSeiten) As LastPositionChecking
-
-
+            Return PositionInfos()
     End Function
 
 #End Region

@@ -40,39 +40,64 @@ Public Class NORROVIORiemen
 
 #End Region
 
+    ''' <summary>
+    ''' Called through Activator.CreateInstance with the settings, the filled application entity
+    ''' and the operating data.
+    ''' </summary>
+    Public Sub New(norrovioApps As Einstellungen.NORROVIOApps, applikationsdatenInput As Object, betriebsdaten As AppLast.Betriebsdaten)
+        MyBase.New(norrovioApps, applikationsdatenInput, betriebsdaten)
+        m_Angriffspunkt = Entitaet.A / 1000
+    End Sub
+
+    Private ReadOnly Property Entitaet As Global.NORROVIO.DriveControl.Regelstrecke.Last.Riemen.Riemen
+        Get
+            Return If(TryCast(ApplikationsdatenInput, Global.NORROVIO.DriveControl.Regelstrecke.Last.Riemen.Riemen), New Global.NORROVIO.DriveControl.Regelstrecke.Last.Riemen.Riemen)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Riementrieb (Riemengeschwindigkeit v) von der Antriebsscheibe d1 auf die Lastscheibe d2
+    ''' (mm): n = v·60/(π·d1); mit k = d1/d2 ist Tp = Tp,Last·k/η und
+    ''' J = J1 + (J2 + JL)·k²/η + mR·(d1/2)²; die Vorspannkraft Fv belastet die Welle radial.
+    ''' </summary>
+    Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As EinzelSegment, t As Double, v As Double, a As Double, s As Double)
+        Dim e = Entitaet
+        Dim eta = Wirkungsgrad(e.Eta)
+        Dim r1 = e.d1 / 2000
+        Dim k = e.d1 / e.d2
+        punkt.n = v * 60 / (2 * Math.PI * r1)
+        punkt.alpha = a / r1
+        punkt.Tp = Zusatzwert(segment, ZeitIntervall.RiemenZDType.eTp, t) * k / eta
+        punkt.J = e.J1 / 10000 + (e.J2 + Zusatzwert(segment, ZeitIntervall.RiemenZDType.eJL, t)) / 10000 * k ^ 2 / eta + e.mR * r1 ^ 2
+        punkt.Fr = e.Fv
+        punkt.sL = s : punkt.vL = v : punkt.aL = a : punkt.Radius = r1
+    End Sub
+
 #Region "Properties"
 
-    ''' <summary>
-    ''' Reads as 0 for every instance, and assigned values are discarded.
-    ''' </summary>
     Public Overrides Property Angriffspunkt As Double
         Get
-            Return 0
+            Return m_Angriffspunkt
         End Get
         Set(value As Double)
+            m_Angriffspunkt = value
 
         End Set
 
     End Property
 
-    ''' <summary>
-    ''' Reads as 0 regardless of what is assigned.
-    ''' </summary>
     Public Property mTW_Tp As Double
         Get
-            Return 0
+            Return Entitaet.Tp
         End Get
         Set(value As Double)
 
         End Set
     End Property
 
-    ''' <summary>
-    ''' Reads as 0 regardless of what is assigned.
-    ''' </summary>
     Public Property mTW_JL As Double
         Get
-            Return 0
+            Return Entitaet.JL
         End Get
         Set(value As Double)
 
@@ -84,13 +109,13 @@ Public Class NORROVIORiemen
     ''' No Return statement, so the Double default 0.0 is returned.
     ''' </summary>
     Public Overloads Overrides Function Abs_n_max() As Double
-
+            Return MaxDrehzahl()
     End Function
     ''' <summary>
     ''' Returns 0.0 for the same reason as Abs_n_max.
     ''' </summary>
     Public Overloads Overrides Function Abs_nv_MU0_max() As Double
-
+            Return CalcLastFall.Abs_n_Max()
     End Function
 
 #End Region
@@ -122,7 +147,7 @@ Public Class NORROVIORiemen
     ''' Returns Nothing, so callers must check before reading positions.
     ''' </summary>
     Public Overrides Function CalculatePositionInfos(intLastSeite As eLastDynamikSeiten) As LastPositionChecking
-
+            Return PositionInfos()
     End Function
 
 #End Region

@@ -64,6 +64,58 @@ Public Class NORROVIOWickler
     Private mz_Lagen As Integer
 #End Region
 
+    ''' <summary>
+    ''' Called through Activator.CreateInstance with the settings, the filled application entity
+    ''' and the operating data.
+    ''' </summary>
+    Public Sub New(norrovioApps As Einstellungen.NORROVIOApps, applikationsdatenInput As Object, betriebsdaten As AppLast.Betriebsdaten)
+        MyBase.New(norrovioApps, applikationsdatenInput, betriebsdaten)
+        m_Angriffspunkt = Entitaet.A / 1000
+    End Sub
+
+    Private ReadOnly Property Entitaet As Global.NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler
+        Get
+            Return If(TryCast(ApplikationsdatenInput, Global.NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler), New Global.NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler)
+        End Get
+    End Property
+
+    Protected Overrides ReadOnly Property PunkteProSegment As Integer
+        Get
+            Return 10
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Wickler (Materialgeschwindigkeit v bei Linearbewegung, sonst Drehzahl der Rolle): die Rolle
+    ''' wächst beim Aufwickeln vom Kern Dwk, beim Abwickeln schrumpft sie von Dend, mit der
+    ''' Materialstärke s (mm) über die gewickelte Länge L: D² = D0² ± 4·s·L/π. Die Rolle der Breite b
+    ''' und Dichte Roh hat J = Jwk + π·Roh·b·(D⁴ − Dwk⁴)/32. Zentrumswickler: Tp = (Fz − Fs)·D/2/η,
+    ''' J = J_Rolle/η; Kontaktwickler über die Kontaktwalze DT: Tp = (Fz − Fs)·DT/2/η,
+    ''' J = JT + J_Rolle·(DT/D)²/η. Die Zugkraft belastet die Welle radial.
+    ''' </summary>
+    Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As Zeitverlauf.EinzelSegment, t As Double, v As Double, a As Double, s As Double)
+        Dim e = Entitaet
+        Dim eta = Wirkungsgrad(e.Eta)
+        Dim kern = e.Dwk / 1000
+        Dim staerke = e.s / 1000
+        Dim ende = If(e.Dend > 0, e.Dend / 1000, kern)
+        Dim laenge = If(e.Bewegung = BewegungsTyp.Linear, s, s / 60 * Math.PI * kern)
+        Dim d = If(e.Richtung = Global.NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelRichtung.eAufwickeln,
+                   Math.Sqrt(kern ^ 2 + 4 * staerke * Math.Abs(laenge) / Math.PI),
+                   Math.Sqrt(Math.Max(ende ^ 2 - 4 * staerke * Math.Abs(laenge) / Math.PI, kern ^ 2)))
+        Dim jRolle = e.Jwk / 10000 + Math.PI * e.Roh * e.b / 1000 * (d ^ 4 - kern ^ 4) / 32
+        Dim zug = Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.WicklerZDType.eFz), t) - Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.WicklerZDType.eFs), t)
+        Dim antrieb = If(e.WicklerBau = Global.NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWicklerBauType.eKontaktwickler AndAlso e.DT > 0, e.DT / 1000, d)
+        Dim vMaterial = If(e.Bewegung = BewegungsTyp.Linear, v, v / 60 * Math.PI * kern)
+        Dim aMaterial = If(e.Bewegung = BewegungsTyp.Linear, a, a / 60 * Math.PI * kern)
+        punkt.n = vMaterial * 60 / (Math.PI * antrieb)
+        punkt.alpha = 2 * aMaterial / antrieb
+        punkt.Tp = zug * antrieb / 2 / eta
+        punkt.J = If(antrieb = d, jRolle / eta, e.JT / 10000 + jRolle * (antrieb / d) ^ 2 / eta)
+        punkt.Fr = Math.Abs(zug)
+        punkt.sL = laenge : punkt.vL = vMaterial : punkt.aL = aMaterial : punkt.Radius = d / 2
+    End Sub
+
 #Region "Lastprofiler Steuervertorlen"
 
     ''' <summary>
@@ -71,15 +123,12 @@ Public Class NORROVIOWickler
     ''' </summary>
     Dim m_StopZyklusTyp As AppLast.StopZyklusTyp
 
-    ''' <summary>
-    ''' The setter discards the value and the getter always returns 0, so an assigned value is never
-    ''' read back.
-    ''' </summary>
     Overrides Property Angriffspunkt() As Double
         Set(ByVal Value As Double)
+            m_Angriffspunkt = Value
         End Set
         Get
-            Return 0
+            Return m_Angriffspunkt
         End Get
     End Property
 
@@ -124,29 +173,22 @@ Public Class NORROVIOWickler
 
     ReadOnly Property AnzahlLastZyklen() As Integer
         Get
-            Return 0
+            Return Entitaet.AnzahlLastzyklen
         End Get
     End Property
 
-    ''' <summary>
-    ''' Nothing becomes the type's default value if StopZyklusTyp is a value type, otherwise a null
-    ''' reference.
-    ''' </summary>
     ReadOnly Property StopZyklusTyp() As AppLast.StopZyklusTyp
         Get
-            Return Nothing
+            Return Entitaet.StopZyklusTyp
         End Get
     End Property
 
-    ''' <summary>
-    ''' Writes are ignored and reads always return True.
-    ''' </summary>
     Property KeepCalcCycleCount() As Boolean
         Set(ByVal Value As Boolean)
-
+            Entitaet.KeepCalcCycleCount = Value
         End Set
         Get
-            Return True
+            Return Entitaet.KeepCalcCycleCount
         End Get
     End Property
 
@@ -163,13 +205,13 @@ Public Class NORROVIOWickler
     End Property
 
     Overrides Function Abs_n_max() As Double
-        Return 0.0
+        Return MaxDrehzahl()
     End Function
 
 #End Region
 
     Overrides Function Abs_nv_MU0_max() As Double
-        Return 0.0
+        Return CalcLastFall.Abs_n_Max()
     End Function
 
     ''' <summary>
@@ -177,10 +219,7 @@ Public Class NORROVIOWickler
     ''' Length.
     ''' </summary>
     Overrides Function ZeitPunkteData() As AppLast.ZeitPunktDataStructure()
-
-
-        Return Nothing
-
+        Return MyBase.ZeitPunkteData()
     End Function
 
     ''' <summary>
@@ -323,11 +362,8 @@ Public Class NORROVIOWickler
 
 #End Region
 
-    ''' <summary>
-    ''' Returns Nothing, so callers get no LastPositionChecking object from this load.
-    ''' </summary>
     Overrides Function CalculatePositionInfos(ByVal intLastSeite As NORROVIOApps.eLastDynamikSeiten) As LastPositionChecking
-        Return Nothing
+        Return PositionInfos()
     End Function
 
     ''' <summary>

@@ -47,26 +47,58 @@ Namespace Load.LastProfiler
             NORROVIO.Load.Networking.LogicalServer.SendSeparatedWrapper()
         End Sub
 
-#Region "Properties"
         ''' <summary>
-        ''' Reads always return 0. An assigned value is not stored, so set followed by get does not
-        ''' round-trip.
+        ''' Called through Activator.CreateInstance with the settings, the filled application entity
+        ''' and the operating data.
         ''' </summary>
-        Public Overrides Property Angriffspunkt As Double
+        Public Sub New(norrovioApps As Einstellungen.NORROVIOApps, applikationsdatenInput As Object, betriebsdaten As AppLast.Betriebsdaten)
+            MyBase.New(norrovioApps, applikationsdatenInput, betriebsdaten)
+            m_Angriffspunkt = Entitaet.A / 1000
+        End Sub
+
+        Private ReadOnly Property Entitaet As Global.NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange
             Get
-                Return 0
+                Return If(TryCast(ApplikationsdatenInput, Global.NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange), New Global.NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange)
             End Get
-            Set(value As Double)
-            End Set
         End Property
 
         ''' <summary>
-        ''' Always reads 0, and the setter discards its value. mTW_d and mTW_Fp below behave the
-        ''' same way.
+        ''' Ritzel mit Teilkreisdurchmesser d (mm) auf der Zahnstange, Neigung Alpha (°), Reibwert Mi:
+        ''' F = (m + mC)·g·sin α + m·g·Mi·cos α + Fp (mC gleicht als Gegengewicht aus, mit negativem
+        ''' Vorzeichen), Tp = F·d/2/η, J = (m + mC)·(d/2)²/η + Jr; n = v·60/(π·d), α = a/(d/2).
+        ''' Radialkraft auf die Welle die Zahnkraft Ft/cos 20°, Axialkraft Ft·tan β.
         ''' </summary>
+        Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As Zeitverlauf.EinzelSegment, t As Double, v As Double, a As Double, s As Double)
+            Dim e = Entitaet
+            Dim r = e.d / 2000
+            Dim eta = Wirkungsgrad(e.Eta)
+            Dim m = Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.RitzelZahnstangeZDType.em), t)
+            Dim fp = Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.RitzelZahnstangeZDType.eFp), t)
+            Dim alpha = e.Alpha * Math.PI / 180
+            Dim f = (m - e.mC) * g * Math.Sin(alpha) + m * g * e.Mi * Math.Cos(alpha) + fp
+            punkt.n = v * 60 / (2 * Math.PI * r)
+            punkt.alpha = a / r
+            punkt.Tp = f * r / eta
+            punkt.J = (m + e.mC) * r ^ 2 / eta + e.Jr / 10000
+            Dim ft = Math.Abs(f + (m + e.mC) * a) / eta
+            punkt.Fr = ft / Math.Cos(20 * Math.PI / 180)
+            punkt.Fa = ft * Math.Tan(e.Beta * Math.PI / 180)
+            punkt.sL = s : punkt.vL = v : punkt.aL = a : punkt.Radius = r
+        End Sub
+
+#Region "Properties"
+        Public Overrides Property Angriffspunkt As Double
+            Get
+                Return m_Angriffspunkt
+            End Get
+            Set(value As Double)
+                m_Angriffspunkt = value
+            End Set
+        End Property
+
         Public Property mTW_m As Double
             Get
-                Return 0
+                Return Entitaet.m
             End Get
             Set(value As Double)
             End Set
@@ -74,7 +106,7 @@ Namespace Load.LastProfiler
 
         Public Property mTW_d As Double
             Get
-                Return 0
+                Return Entitaet.d
             End Get
             Set(value As Double)
             End Set
@@ -82,7 +114,7 @@ Namespace Load.LastProfiler
 
         Public Property mTW_Fp As Double
             Get
-                Return 0
+                Return Entitaet.Fp
             End Get
             Set(value As Double)
             End Set
@@ -116,19 +148,15 @@ Namespace Load.LastProfiler
 
 
         Public Overrides Function Abs_n_max() As Double
-
+            Return MaxDrehzahl()
         End Function
 
         Public Overrides Function Abs_nv_MU0_max() As Double
-
+            Return CalcLastFall.Abs_n_Max()
         End Function
 
-        ''' <summary>
-        ''' The body has no Return, so the call yields Nothing, not an empty array. Callers must
-        ''' check for Nothing before taking Length or iterating.
-        ''' </summary>
         Public Overrides Function ZeitPunkteData() As AppLast.ZeitPunktDataStructure()
-
+            Return MyBase.ZeitPunkteData()
         End Function
 
 #Region "Hilfsfunktionen"
@@ -177,14 +205,10 @@ Namespace Load.LastProfiler
         Private Function BerechneKinematik(ByVal wert1 As Double, wert2 As Double, wert3 As Double) As KinematikWerte
 
         End Function
-        ''' <summary>
-        ''' The body has no Return, so the call yields Nothing for every load side. Callers must
-        ''' check before dereferencing.
-        ''' </summary>
         Public Overrides Function CalculatePositionInfos(
                                                         ByVal intLastSeite As eLastDynamikSeiten) _
                 As LastPositionChecking
-
+            Return PositionInfos()
         End Function
 
 #End Region
@@ -253,6 +277,60 @@ Namespace Load.LastProfiler
             m_Logger = NLog.LogManager.GetCurrentClassLogger()
         End Sub
 
+        ''' <summary>
+        ''' Called through Activator.CreateInstance with the settings, the filled application entity
+        ''' and the operating data.
+        ''' </summary>
+        Public Sub New(norrovioApps As Einstellungen.NORROVIOApps, applikationsdatenInput As Object, betriebsdaten As AppLast.Betriebsdaten)
+            MyBase.New(norrovioApps, applikationsdatenInput, betriebsdaten)
+            m_Angriffspunkt = Entitaet.A / 1000
+        End Sub
+
+        Private ReadOnly Property Entitaet As Global.NORROVIO.DriveControl.Regelstrecke.Last.Schubkurbel.Schubkurbel
+            Get
+                Return If(TryCast(ApplikationsdatenInput, Global.NORROVIO.DriveControl.Regelstrecke.Last.Schubkurbel.Schubkurbel), New Global.NORROVIO.DriveControl.Regelstrecke.Last.Schubkurbel.Schubkurbel)
+            End Get
+        End Property
+
+        Protected Overrides ReadOnly Property PunkteProSegment As Integer
+            Get
+                Return 24
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Weg des Schiebers über dem Kurbelwinkel φ bei Kurbelradius r = lk und Schubstangenlänge
+        ''' L = Ls (mm): x = r·cos φ + √(L² − r²·sin² φ), in m.
+        ''' </summary>
+        Private Function SchieberWeg(phi As Double) As Double
+            Dim r = Entitaet.lk / 1000
+            Dim l = Entitaet.Ls / 1000
+            Return r * Math.Cos(phi) + Math.Sqrt(Math.Max(l ^ 2 - (r * Math.Sin(phi)) ^ 2, 0))
+        End Function
+
+        ''' <summary>
+        ''' Kurbel (Drehzahl der Kurbel, Startwinkel AlphaS in °) mit Schieber der Masse m + ms, Last
+        ''' F = (m + ms)·g·sin α + Fs längs der Schubrichtung. Mit x' = dx/dφ und x'' = d²x/dφ²:
+        ''' Tp = (F·x' + (m + ms)·x'·x''·ω²)/η und J = Jk + (m + ms)·x'²/η, so dass Tp + J·α dem
+        ''' Moment an der Kurbel entspricht.
+        ''' </summary>
+        Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As Zeitverlauf.EinzelSegment, t As Double, v As Double, a As Double, s As Double)
+            Dim e = Entitaet
+            Dim eta = Wirkungsgrad(e.Eta)
+            Dim phi = (e.AlphaS + s * 6) * Math.PI / 180
+            Dim h = 0.0001
+            Dim x1 = (SchieberWeg(phi + h) - SchieberWeg(phi - h)) / (2 * h)
+            Dim x2 = (SchieberWeg(phi + h) - 2 * SchieberWeg(phi) + SchieberWeg(phi - h)) / h ^ 2
+            Dim m = Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SchubkurbelZDType.em), t) + e.ms
+            Dim f = m * g * Math.Sin(e.Alpha * Math.PI / 180) + Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SchubkurbelZDType.eFs), t)
+            Dim omega = v * 2 * Math.PI / 60
+            punkt.n = v
+            punkt.alpha = a * 2 * Math.PI / 60
+            punkt.Tp = (f * x1 + m * x1 * x2 * omega ^ 2) / eta
+            punkt.J = e.Jk / 10000 + m * x1 ^ 2 / eta
+            punkt.sL = SchieberWeg(phi) : punkt.vL = x1 * omega : punkt.aL = x2 * omega ^ 2 + x1 * punkt.alpha
+        End Sub
+
 #Region "Properties"
         ''' <summary>
         ''' Always True, whatever the member values. No configuration makes this status report a
@@ -296,19 +374,16 @@ Namespace Load.LastProfiler
         ''' </summary>
         Public Overrides Property Angriffspunkt As Double
             Get
-                ' Always reads 0, and the setter discards its value.
-                Return 0
+                Return m_Angriffspunkt
             End Get
             Set(value As Double)
+                m_Angriffspunkt = value
             End Set
         End Property
 
-        ''' <summary>
-        ''' Always reads 0, and the setter discards its value.
-        ''' </summary>
         Public Property mTW_m As Double
             Get
-                Return 0
+                Return Entitaet.m
             End Get
             Set(value As Double)
             End Set
@@ -319,8 +394,7 @@ Namespace Load.LastProfiler
         ''' </summary>
         Public Property mTW_Fs As Double
             Get
-                ' Always reads 0, and the setter discards its value.
-                Return 0
+                Return Entitaet.Fs
             End Get
             Set(value As Double)
             End Set
@@ -340,18 +414,15 @@ Namespace Load.LastProfiler
 #Region "Methoden"
 
         Public Overrides Function Abs_n_max() As Double
-
+            Return MaxDrehzahl()
         End Function
 
         Public Overrides Function Abs_nv_MU0_max() As Double
-
+            Return CalcLastFall.Abs_n_Max()
         End Function
 
-        ''' <summary>
-        ''' The body has no Return, so the call yields Nothing rather than an empty array.
-        ''' </summary>
         Public Overrides Function ZeitPunkteData() As AppLast.ZeitPunktDataStructure()
-
+            Return MyBase.ZeitPunkteData()
         End Function
 
 #Region "Hilfsfunktionen"
@@ -647,7 +718,7 @@ Namespace Load.LastProfiler
 
         End Function
         Public Overrides Function CalculatePositionInfos(ByVal intLastSeite As eLastDynamikSeiten) As LastPositionChecking
-
+            Return PositionInfos()
         End Function
 
         ''' <summary>
@@ -699,22 +770,52 @@ Namespace Load.LastProfiler
             NORROVIO.Load.Networking.LogicalServer.SendSeparatedWrapper()
         End Sub
 
-#Region "Properties"
         ''' <summary>
-        ''' Always reads 0, and the setter discards its value. mTW_m and mTW_Fp below behave the
-        ''' same way.
+        ''' Called through Activator.CreateInstance with the settings, the filled application entity
+        ''' and the operating data.
         ''' </summary>
+        Public Sub New(norrovioApps As Einstellungen.NORROVIOApps, applikationsdatenInput As Object, betriebsdaten As AppLast.Betriebsdaten)
+            MyBase.New(norrovioApps, applikationsdatenInput, betriebsdaten)
+        End Sub
+
+        Private ReadOnly Property Entitaet As Global.NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel
+            Get
+                Return If(TryCast(ApplikationsdatenInput, Global.NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel), New Global.NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel)
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Spindel (Drehzahl der Spindel) mit Steigung P (mm/U), Tisch mT und Last m, Neigung Alpha
+        ''' (°), Führungsreibwert Mi: F = (m + mT)·g·(sin α + Mi·cos α) + Fp, mit h = P/(2π):
+        ''' Tp = F·h/η, J = Js + (m + mT)·h²/η.
+        ''' </summary>
+        Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As Zeitverlauf.EinzelSegment, t As Double, v As Double, a As Double, s As Double)
+            Dim e = Entitaet
+            Dim eta = Wirkungsgrad(e.Eta)
+            Dim h = e.P / 1000 / (2 * Math.PI)
+            Dim m = Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SpindelZDType.em), t) + e.mT
+            Dim alpha = e.Alpha * Math.PI / 180
+            Dim f = m * g * (Math.Sin(alpha) + e.Mi * Math.Cos(alpha)) + Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SpindelZDType.eFp), t)
+            punkt.n = v
+            punkt.alpha = a * 2 * Math.PI / 60
+            punkt.Tp = f * h / eta
+            punkt.J = e.Js / 10000 + m * h ^ 2 / eta
+            punkt.vL = v * 2 * Math.PI / 60 * h : punkt.aL = punkt.alpha * h : punkt.sL = s * 2 * Math.PI / 60 * h : punkt.Radius = h
+        End Sub
+
+#Region "Properties"
         Public Overrides Property Angriffspunkt As Double
             Get
-                Return 0
+                Return m_Angriffspunkt
             End Get
             Set(value As Double)
+                m_Angriffspunkt = value
             End Set
         End Property
 
         Public Property mTW_m As Double
             Get
-                Return 0
+                Return Entitaet.m
             End Get
             Set(value As Double)
             End Set
@@ -722,7 +823,7 @@ Namespace Load.LastProfiler
 
         Public Property mTW_Fp As Double
             Get
-                Return 0
+                Return Entitaet.Fp
             End Get
             Set(value As Double)
             End Set
@@ -733,18 +834,15 @@ Namespace Load.LastProfiler
 #Region "Methoden"
 
         Public Overrides Function Abs_n_max() As Double
-
+            Return MaxDrehzahl()
         End Function
 
         Public Overrides Function Abs_nv_MU0_max() As Double
-
+            Return CalcLastFall.Abs_n_Max()
         End Function
 
-        ''' <summary>
-        ''' The body has no Return, so the call yields Nothing rather than an empty array.
-        ''' </summary>
         Public Overrides Function ZeitPunkteData() As AppLast.ZeitPunktDataStructure()
-
+            Return MyBase.ZeitPunkteData()
         End Function
 
         ''' <summary>
@@ -824,7 +922,7 @@ Namespace Load.LastProfiler
         Public Overrides Function CalculatePositionInfos(
                                                         ByVal intLastSeite As eLastDynamikSeiten) _
                 As LastPositionChecking
-
+            Return PositionInfos()
         End Function
 
 #End Region

@@ -28,10 +28,15 @@ Public Class GeradeMitXZeitAchse
 
 
     Public Sub New(ByVal t1 As Double, ByVal t2 As Double, ByVal y1 As Double, ByVal y2 As Double)
-
+        AnfangsZeit = t1
+        EndZeit = t2
+        Dauer = t2 - t1
+        AnfangsWert = y1
+        EndWert = y2
     End Sub
 
     Public Sub New(ByVal t2 As Double, ByVal y1 As Double, ByVal y2 As Double)
+        Me.New(0, t2, y1, y2)
     End Sub
 
 
@@ -48,7 +53,8 @@ Public Class GeradeMitXZeitAchse
 
 
     Public Function GetWert(ByVal zeit As Double) As Double
-
+        If Dauer = 0 Then Return AnfangsWert
+        Return AnfangsWert + (EndWert - AnfangsWert) * (zeit - AnfangsZeit) / Dauer
     End Function
 
 End Class

@@ -36,12 +36,18 @@ Public Class Bewegung
     ''' Runs once per AppDomain before the first use of Bewegung; an exception here turns every
     ''' later access to the type into a TypeInitializationException.
     ''' </summary>
+    ''' <summary>
+    ''' Eine Bewegung hat vier Phasen: Beschleunigen, konstante Fahrt, Bremsen, Pause.
+    ''' </summary>
+    Public Const AnzahlIntervalle As Integer = 4
+
     Shared Sub New()
         LogicalServer.SendSeparatedWrapper()
     End Sub
 
     'alle Beschleunigungsregeln
     Public Shared Function GetBeschleunigungsregeln() As Beschleunigungsregel()
+        Return CType([Enum].GetValues(GetType(Beschleunigungsregel)), Beschleunigungsregel())
     End Function
 
     Public Shared Function GetBeschleunigungsregelNameSprachcode(ByVal typ As Beschleunigungsregel) As String
@@ -59,13 +65,13 @@ Public Class Bewegung
 
     End Sub
     Public Sub New(ByVal zusatzdatenDefaults As List(Of DatenDefaults))
-        MyBase.New()
-
+        Me.New(zusatzdatenDefaults, If(zusatzdatenDefaults, New List(Of DatenDefaults)).Select(Function(d) New BewegungZusatzDatenItem).ToList())
     End Sub
 
     Public Sub New(ByVal zusatzdatenDefaults As List(Of DatenDefaults), ByVal zusatzdatenListe As List(Of BewegungZusatzDatenItem))
         MyBase.New()
-
+        m_HiddenSolvers = zusatzdatenDefaults
+        ZusatzDatenList = zusatzdatenListe
     End Sub
 
     Public Property ZusatzDatenList As List(Of BewegungZusatzDatenItem)
@@ -75,8 +81,15 @@ Public Class Bewegung
     ''' </summary>
     Default Public Property ZusatzDatenItem(ByVal Index As Integer) As BewegungZusatzDatenItem
         Get
+            If ZusatzDatenList Is Nothing Then ZusatzDatenList = New List(Of BewegungZusatzDatenItem)
+            While ZusatzDatenList.Count <= Index
+                ZusatzDatenList.Add(New BewegungZusatzDatenItem)
+            End While
+            Return ZusatzDatenList(Index)
         End Get
         Set(ByVal value As BewegungZusatzDatenItem)
+            Dim unused = ZusatzDatenItem(Index)
+            ZusatzDatenList(Index) = value
         End Set
     End Property
 
@@ -118,12 +131,103 @@ Public Class Bewegung
 
 
     Public Overrides Function CloneOnlyDynamic() As ZeitIntervall
+        Dim kopie = DirectCast(MemberwiseClone(), Bewegung)
+        kopie.malSegemente = New List(Of ZeitSegment)(ZeitSegmente)
+        kopie.ZusatzDatenList = If(ZusatzDatenList, New List(Of BewegungZusatzDatenItem)).Select(
+            Function(z) New BewegungZusatzDatenItem With {.IsConst = z.IsConst, .SegmenteZusatzDaten = z.SegmenteZusatzDaten.Select(Function(s) s.Clone()).ToArray()}).ToList()
+        Return kopie
     End Function
 
+    ''' <summary>
+    ''' Die vier Phasen als Einzelsegmente (Beschleunigen, konstante Fahrt, Bremsen, Pause), jede mit
+    ''' den Zusatzdaten ihrer Phase.
+    ''' </summary>
     Public Function GetEinzelSegmente(ByVal beschleunigungBeschreibung As String, ByVal konstFahrtBeschreibung As String, ByVal bremsenBeschreibung As String, ByVal konstGeschwindigkeitBeschreibung As String) As EinzelSegment()
+        Dim beschreibungen = {beschleunigungBeschreibung, konstFahrtBeschreibung, bremsenBeschreibung, konstGeschwindigkeitBeschreibung}
+        Dim segmente = ZeitSegmente
+        Dim result As New List(Of EinzelSegment)
+        For phase As Integer = 0 To AnzahlIntervalle - 1
+            Dim zs As ZeitSegment = If(phase < segmente.Length, segmente(phase), New ZeitSegment)
+            Dim einzel As New EinzelSegment(m_HiddenSolvers) With {
+                .Beschreibung = beschreibungen(phase),
+                .ProfileType = If(phase = AnzahlIntervalle - 1, ZeitintervallProfiltyp.Pause, ZeitintervallProfiltyp.Linear),
+                .InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit,
+                .Zeit = zs.tG, .StartGeschwindigkeit = zs.vA, .EndGeschwindigkeit = zs.vE}
+            For index As Integer = 0 To If(ZusatzDatenList, New List(Of BewegungZusatzDatenItem)).Count - 1
+                einzel(index) = ZusatzDatenList(index).SegmenteZusatzDaten(phase).Clone()
+            Next
+            einzel.Calculate()
+            result.Add(einzel)
+        Next
+        Return result.ToArray()
     End Function
 
+    Friend Overrides Function AlsEinzelsegmente() As IEnumerable(Of EinzelSegment)
+        Return GetEinzelSegmente(Beschreibung, Beschreibung, Beschreibung, Beschreibung)
+    End Function
+
+    ''' <summary>
+    ''' Ergänzt aus zwei der Größen Zeit, Weg und MaxGeschwindigkeit (nach InputType) die dritte und
+    ''' teilt die Bewegung in Beschleunigen, konstante Fahrt und Bremsen: nach Regel_1_3 je ein
+    ''' Drittel der Zeit, nach Regel_1_2 je die Hälfte (Dreieck), von Hand (Manuell oder ohne Regel)
+    ''' mit AnfangsBeschleinigung und EndBeschleinigung. Danach folgt die Pause. Der Weg einer
+    ''' Bewegung ist v·(tb/2 + tc + tv/2).
+    ''' </summary>
     Public Overrides Function Calculate() As Boolean
+        Dim v As Double = MaxGeschwindigkeit
+        Dim ta, tc, td As Double
+        Dim regel = If(MitBeschlRegel, BeschlRegel, Beschleunigungsregel.Manuell)
+        If regel = Beschleunigungsregel.Manuell Then
+            If AnfangsBeschleinigung <= 0 OrElse EndBeschleinigung <= 0 Then Return False
+            Dim c As Double = 1 / AnfangsBeschleinigung + 1 / EndBeschleinigung
+            Select Case InputType
+                Case ZeitWegGeschwEingabetyp.ZeitWeg
+                    Dim diskriminante = Zeit ^ 2 - 2 * c * Math.Abs(Weg)
+                    If diskriminante < 0 Then Return False
+                    v = Math.Sign(Weg) * (Zeit - Math.Sqrt(diskriminante)) / c
+                    MaxGeschwindigkeit = v
+                Case ZeitWegGeschwEingabetyp.WegGeschwindigkeit
+                    If v = 0 Then Return False
+                    Zeit = Math.Abs(Weg / v) + Math.Abs(v) * c / 2
+            End Select
+            ta = Math.Abs(v) / AnfangsBeschleinigung
+            td = Math.Abs(v) / EndBeschleinigung
+            tc = Zeit - ta - td
+        Else
+            Dim anteil As Double = If(regel = Beschleunigungsregel.Regel_1_2, 1 / 2, 1 / 3)
+            Dim k As Double = 1 - anteil
+            Select Case InputType
+                Case ZeitWegGeschwEingabetyp.ZeitWeg
+                    If Zeit <= 0 Then Return False
+                    v = Weg / (Zeit * k)
+                    MaxGeschwindigkeit = v
+                Case ZeitWegGeschwEingabetyp.WegGeschwindigkeit
+                    If v = 0 Then Return False
+                    Zeit = Weg / (v * k)
+            End Select
+            ta = Zeit * anteil
+            td = ta
+            tc = Zeit - ta - td
+        End If
+        If Zeit < 0 OrElse tc < -0.000000001 OrElse Pause < 0 Then Return False
+        tc = Math.Max(tc, 0)
+        Weg = v * (ta / 2 + tc + td / 2)
+        DtA = ta
+        DtC = tc
+        StartGeschwindigkeit = 0
+        EndGeschwindigkeit = 0
+        malSegemente = New List(Of ZeitSegment) From {
+            New ZeitSegment With {.tG = ta, .vA = 0, .vE = v, .aA = If(ta > 0, v / ta, 0), .aE = If(ta > 0, v / ta, 0), .s = v * ta / 2},
+            New ZeitSegment With {.tG = tc, .vA = v, .vE = v, .s = v * tc},
+            New ZeitSegment With {.tG = td, .vA = v, .vE = 0, .aA = If(td > 0, -v / td, 0), .aE = If(td > 0, -v / td, 0), .s = v * td / 2},
+            New ZeitSegment With {.tG = Pause}}
+        Dim dauern = {ta, tc, td, Pause}
+        For Each item In If(ZusatzDatenList, New List(Of BewegungZusatzDatenItem))
+            For phase As Integer = 0 To AnzahlIntervalle - 1
+                item.SegmenteZusatzDaten(phase).DauerInSekunden = dauern(phase)
+            Next
+        Next
+        Return True
     End Function
 
 
@@ -165,7 +269,9 @@ Public Class Bewegung
 
 
     Public Overrides Sub Mirror()
-
+        MaxGeschwindigkeit = -MaxGeschwindigkeit
+        Weg = -Weg
+        Calculate()
     End Sub
 
 
@@ -175,58 +281,76 @@ Public Class Bewegung
 
     Public Property App_Allglast_Zusatzdata(ByVal Index As AllgLastZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
         End Set
     End Property
 
     Public Property App_RitzelZahnstange_Zusatzdata(ByVal Index As RitzelZahnstangeZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
         End Set
     End Property
     Public Property App_Drehtisch_Zusatzdata(ByVal Index As DrehtischZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
         End Set
     End Property
 
     Public Property App_Spindel_Zusatzdata(ByVal Index As SpindelZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
         End Set
     End Property
     Public Property App_Riemen_Zusatzdata(ByVal Index As RiemenZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
         End Set
     End Property
     Public Property App_Foerderband_Zusatzdata(ByVal Index As FoerderbandZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
         End Set
     End Property
     Public Property App_Schubkurbel_Zusatzdata(ByVal Index As SchubkurbelZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
         End Set
     End Property
     Public Property App_Wickler_Zusatzdata(ByVal Index As WicklerZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
         End Set
     End Property
     Public Property App_Fahrantrieb_Zusatzdata(ByVal Index As FahrantriebZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
         End Set
     End Property
 End Class

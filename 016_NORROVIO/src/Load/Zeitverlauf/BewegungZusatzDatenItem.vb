@@ -15,6 +15,7 @@ Public Class BewegungZusatzDatenItem
 
     Public Sub New()
         MyBase.New()
+        SegmenteZusatzDaten = Enumerable.Range(0, Bewegung.AnzahlIntervalle).Select(Function(i) New SegmentZusatzDatenItem).ToArray()
     End Sub
 
     Public Property SegmenteZusatzDaten As SegmentZusatzDatenItem()
@@ -26,8 +27,10 @@ Public Class BewegungZusatzDatenItem
     ''' </summary>
     Default Public Property TechWert(ByVal index As Integer) As Double
         Get
+            Return SegmenteZusatzDaten(index).TechWert
         End Get
         Set(ByVal value As Double)
+            SegmenteZusatzDaten(index).TechWert = value
         End Set
     End Property
 End Class

@@ -47,6 +47,14 @@ Namespace Load.Zeitverlauf
         End Sub
 
         Sub New(zusatzdatenDefaults As List(Of NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.DatenDefaults))
+            m_ZusatzdatenDefaults = zusatzdatenDefaults
+            m_ZusatzDatenList = New List(Of SegmentZusatzDatenItem)
+            For Each datenDefault As DatenDefaults In If(zusatzdatenDefaults, New List(Of DatenDefaults))
+                m_ZusatzDatenList.Add(New SegmentZusatzDatenItem With {.Name = datenDefault.Name})
+            Next
+            m_ZusatzdatenInitialisiert = True
+            ' Ein neues Segment ist eine Rampe; Pause (0) muss ausdrücklich gesetzt werden.
+            ProfileType = ZeitintervallProfiltyp.Linear
         End Sub
 
 
@@ -56,9 +64,11 @@ Namespace Load.Zeitverlauf
 
         Property ZusatzDatenList() As List(Of SegmentZusatzDatenItem)
             Get
-                Return Nothing
+                If m_ZusatzDatenList Is Nothing Then m_ZusatzDatenList = New List(Of SegmentZusatzDatenItem)
+                Return m_ZusatzDatenList
             End Get
             Set(value As List(Of SegmentZusatzDatenItem))
+                m_ZusatzDatenList = value
             End Set
         End Property
 
@@ -69,52 +79,64 @@ Namespace Load.Zeitverlauf
         ''' </summary>
         Default Public Property ZusatzDatenItem(ByVal index As Integer) As SegmentZusatzDatenItem
             Get
-                Return Nothing
+                ' A value slot that the defaults did not create yet is added on first use.
+                While ZusatzDatenList.Count <= index
+                    ZusatzDatenList.Add(New SegmentZusatzDatenItem With {.DauerInSekunden = Zeit})
+                End While
+                Return ZusatzDatenList(index)
             End Get
             Set(value As SegmentZusatzDatenItem)
+                Dim unused As SegmentZusatzDatenItem = ZusatzDatenItem(index)
+                ZusatzDatenList(index) = value
             End Set
         End Property
         Public Overloads Property RuckInputType As RuckEingabetyp
             Get
-                Return Nothing
+                Return m_RuckInputType
             End Get
             Set(value As RuckEingabetyp)
+                m_RuckInputType = value
             End Set
         End Property
         Property BeschleunigungType() As Beschleunigungsart
             Get
-                Return Nothing
+                Return m_BeschleunigungType
             End Get
             Set(value As Beschleunigungsart)
+                m_BeschleunigungType = value
             End Set
         End Property
         Property BeschleunigungMin() As Double
             Get
-                Return 0
+                Return m_BeschleunigungMin
             End Get
             Set(value As Double)
+                m_BeschleunigungMin = value
             End Set
         End Property
         Property BeschleunigungMax() As Double
             Get
-                Return 0
+                Return m_BeschleunigungMax
             End Get
             Set(value As Double)
+                m_BeschleunigungMax = value
             End Set
         End Property
         Property SKurveProz() As Double
             Get
-                Return 0
+                Return m_SKurveProz
             End Get
             Set(value As Double)
+                m_SKurveProz = value
             End Set
         End Property
 
         Public Overloads Property Ruck() As Double
             Get
-                Return 0
+                Return m_Ruck
             End Get
             Set(value As Double)
+                m_Ruck = value
             End Set
         End Property
 
@@ -124,14 +146,37 @@ Namespace Load.Zeitverlauf
         ''' </summary>
         Public ReadOnly Property RuckMax() As Double
             Get
-                Return 0
+                Return ZeitSegmente.Select(Function(z As ZeitSegment) Math.Abs(z.r)).DefaultIfEmpty(0).Max()
             End Get
         End Property
 #End Region
 
 #Region "Methoden"
 
+        ''' <summary>
+        ''' Ergänzt aus zwei der drei Größen Zeit, Weg und Geschwindigkeit (nach InputType) die
+        ''' dritte für eine Rampe mit konstanter Beschleunigung von StartGeschwindigkeit auf
+        ''' EndGeschwindigkeit; eine Pause steht still. False, wenn die Eingaben keine Rampe ergeben.
+        ''' </summary>
         Public Overloads Overrides Function Calculate() As Boolean
+            If ProfileType = ZeitintervallProfiltyp.Pause Then
+                StartGeschwindigkeit = 0
+                EndGeschwindigkeit = 0
+                Weg = 0
+            Else
+                Select Case InputType
+                    Case ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
+                        Weg = (StartGeschwindigkeit + EndGeschwindigkeit) / 2 * Zeit
+                    Case ZeitWegGeschwEingabetyp.WegGeschwindigkeit
+                        If StartGeschwindigkeit + EndGeschwindigkeit = 0 Then Return False
+                        Zeit = 2 * Weg / (StartGeschwindigkeit + EndGeschwindigkeit)
+                    Case ZeitWegGeschwEingabetyp.ZeitWeg
+                        If Zeit <= 0 Then Return False
+                        EndGeschwindigkeit = 2 * Weg / Zeit - StartGeschwindigkeit
+                End Select
+            End If
+            If Zeit < 0 OrElse Double.IsNaN(Zeit) OrElse Double.IsInfinity(Zeit) Then Return False
+            SolveGlobalSolver()
             Return True
         End Function
 
@@ -141,7 +186,12 @@ Namespace Load.Zeitverlauf
         ''' </summary>
         ''' <remarks></remarks>
         Friend Sub SolveGlobalSolver()
-
+            Dim a As Double = If(Zeit > 0, (EndGeschwindigkeit - StartGeschwindigkeit) / Zeit, 0)
+            malSegemente = New List(Of ZeitSegment) From {
+                New ZeitSegment With {.tG = Zeit, .s = Weg, .vA = StartGeschwindigkeit, .vE = EndGeschwindigkeit, .aA = a, .aE = a, .r = 0}}
+            For Each item As SegmentZusatzDatenItem In ZusatzDatenList
+                item.DauerInSekunden = Zeit
+            Next
         End Sub
 
 
@@ -150,23 +200,39 @@ Namespace Load.Zeitverlauf
         ''' </summary>
         ''' <remarks></remarks>
         Public Overloads Overrides Function CloneOnlyDynamic() As ZeitIntervall
-            Return Nothing
+            Dim kopie As EinzelSegment = DirectCast(MemberwiseClone(), EinzelSegment)
+            kopie.malSegemente = New List(Of ZeitSegment)(ZeitSegmente)
+            kopie.m_ZusatzDatenList = ZusatzDatenList.Select(Function(z As SegmentZusatzDatenItem) z.Clone()).ToList()
+            Return kopie
         End Function
 
         Public Sub ReplaceZeitSegment(newSegment As ZeitSegment)
-
+            malSegemente = New List(Of ZeitSegment) From {newSegment}
+            Zeit = newSegment.tG
+            Weg = newSegment.Calc_s(newSegment.tG)
+            StartGeschwindigkeit = newSegment.vA
+            EndGeschwindigkeit = newSegment.Calc_v(newSegment.tG)
         End Sub
 
         Public Sub ResetSegmentTimeToZero()
-
+            Zeit = 0
+            Weg = 0
+            SolveGlobalSolver()
         End Sub
 
         Public Overloads Overrides Sub Mirror()
-
+            StartGeschwindigkeit = -StartGeschwindigkeit
+            EndGeschwindigkeit = -EndGeschwindigkeit
+            Weg = -Weg
+            SolveGlobalSolver()
         End Sub
 
         Public Sub ChangeAppType()
         End Sub
+
+        Friend Overrides Iterator Function AlsEinzelsegmente() As IEnumerable(Of EinzelSegment)
+            Yield Me
+        End Function
 
 #End Region
 
@@ -179,9 +245,10 @@ Namespace Load.Zeitverlauf
         ''' </summary>
         Public Overloads Property App_Allglast_Zusatzdata(Index As AllgLastZDType) As SegmentZusatzDatenItem
             Get
-                Return Nothing
+                Return ZusatzDatenItem(CInt(Index))
             End Get
             Set(value As SegmentZusatzDatenItem)
+                ZusatzDatenItem(CInt(Index)) = value
             End Set
         End Property
 #End Region
@@ -189,9 +256,10 @@ Namespace Load.Zeitverlauf
 #Region "Ritzel Zahnstange"
         Public Overloads Property App_RitzelZahnstange_Zusatzdata(Index As RitzelZahnstangeZDType) As SegmentZusatzDatenItem
             Get
-                Return Nothing
+                Return ZusatzDatenItem(CInt(Index))
             End Get
             Set(value As SegmentZusatzDatenItem)
+                ZusatzDatenItem(CInt(Index)) = value
             End Set
         End Property
 #End Region
@@ -200,10 +268,10 @@ Namespace Load.Zeitverlauf
 #Region "Drehtisch"
         Public Overloads Property App_Drehtisch_Zusatzdata(Index As DrehtischZDType) As SegmentZusatzDatenItem
             Get
-                Return Nothing
+                Return ZusatzDatenItem(CInt(Index))
             End Get
             Set(value As SegmentZusatzDatenItem)
-
+                ZusatzDatenItem(CInt(Index)) = value
             End Set
         End Property
 #End Region
@@ -212,10 +280,10 @@ Namespace Load.Zeitverlauf
 
         Public Overloads Property App_Spindel_Zusatzdata(Index As SpindelZDType) As SegmentZusatzDatenItem
             Get
-                Return Nothing
+                Return ZusatzDatenItem(CInt(Index))
             End Get
             Set(value As SegmentZusatzDatenItem)
-
+                ZusatzDatenItem(CInt(Index)) = value
             End Set
         End Property
 
@@ -225,10 +293,10 @@ Namespace Load.Zeitverlauf
 
         Public Overloads Property App_Riemen_Zusatzdata(Index As RiemenZDType) As SegmentZusatzDatenItem
             Get
-                Return Nothing
+                Return ZusatzDatenItem(CInt(Index))
             End Get
             Set(value As SegmentZusatzDatenItem)
-
+                ZusatzDatenItem(CInt(Index)) = value
             End Set
         End Property
 
@@ -237,10 +305,10 @@ Namespace Load.Zeitverlauf
 
         Public Overloads Property App_Foerderband_Zusatzdata(Index As FoerderbandZDType) As SegmentZusatzDatenItem
             Get
-                Return Nothing
+                Return ZusatzDatenItem(CInt(Index))
             End Get
             Set(value As SegmentZusatzDatenItem)
-
+                ZusatzDatenItem(CInt(Index)) = value
             End Set
         End Property
 #End Region
@@ -248,10 +316,10 @@ Namespace Load.Zeitverlauf
 
         Public Overloads Property App_Schubkurbel_Zusatzdata(Index As SchubkurbelZDType) As SegmentZusatzDatenItem
             Get
-                Return Nothing
+                Return ZusatzDatenItem(CInt(Index))
             End Get
             Set(value As SegmentZusatzDatenItem)
-
+                ZusatzDatenItem(CInt(Index)) = value
             End Set
         End Property
 
@@ -261,9 +329,10 @@ Namespace Load.Zeitverlauf
 
         Public Overloads Property App_Wickler_Zusatzdata(Index As WicklerZDType) As SegmentZusatzDatenItem
             Get
-                Return Nothing
+                Return ZusatzDatenItem(CInt(Index))
             End Get
             Set(value As SegmentZusatzDatenItem)
+                ZusatzDatenItem(CInt(Index)) = value
             End Set
         End Property
 
@@ -273,10 +342,10 @@ Namespace Load.Zeitverlauf
 
         Public Overloads Property App_Fahrantrieb_Zusatzdata(Index As FahrantriebZDType) As SegmentZusatzDatenItem
             Get
-                Return Nothing
+                Return ZusatzDatenItem(CInt(Index))
             End Get
             Set(value As SegmentZusatzDatenItem)
-
+                ZusatzDatenItem(CInt(Index)) = value
             End Set
         End Property
 #End Region
@@ -307,7 +376,7 @@ Namespace Load.Zeitverlauf
         ''' An array is a reference type, so copying this field into another item leaves both items
         ''' writing to the same numbers. An independent copy needs a new array.
         ''' </summary>
-        Private m_TechWerte() As Double
+        Private m_TechWerte() As Double = New Double(1) {}
         Private m_DauerInSekunden As Double
         Private m_StartWert As Double
         Private m_EndWert As Double
@@ -319,9 +388,10 @@ Namespace Load.Zeitverlauf
 #Region "Metadaten"
         Public Property Name As String
             Get
-                Return Nothing
+                Return m_Name
             End Get
             Set(value As String)
+                m_Name = value
             End Set
         End Property
 #End Region
@@ -330,9 +400,10 @@ Namespace Load.Zeitverlauf
 
         Public Property ConstInput() As Boolean
             Get
-                Return True
+                Return m_ConstInput
             End Get
             Set(value As Boolean)
+                m_ConstInput = value
             End Set
         End Property
 
@@ -346,10 +417,12 @@ Namespace Load.Zeitverlauf
 
             Get
 
-                Return 0
+                Return StartWert
 
             End Get
             Set(value As Double)
+                StartWert = value
+                If ConstInput Then EndWert = value
             End Set
 
         End Property
@@ -360,6 +433,9 @@ Namespace Load.Zeitverlauf
         ''' </summary>
         WriteOnly Property SetConstValues() As Double
             Set(value As Double)
+                m_ConstInput = True
+                StartWert = value
+                EndWert = value
             End Set
         End Property
 
@@ -371,7 +447,8 @@ Namespace Load.Zeitverlauf
 #Region "Lineare Werte"
         ReadOnly Property LineareWerteGerade() As GeradeMitXZeitAchse
             Get
-                Return Nothing
+                m_LineareWerteGerade = New GeradeMitXZeitAchse(DauerInSekunden, StartWert, EndWert)
+                Return m_LineareWerteGerade
             End Get
         End Property
 #End Region
@@ -383,10 +460,10 @@ Namespace Load.Zeitverlauf
 
         Public Property TechWerte() As Double()
             Get
-                Return Nothing
+                Return m_TechWerte
             End Get
             Set(value() As Double)
-
+                m_TechWerte = value
             End Set
         End Property
 
@@ -397,38 +474,50 @@ Namespace Load.Zeitverlauf
         ''' </summary>
         Property TechWert(ByVal index As SegmentZeitPunkt) As Double
             Get
-                Return 0
+                Return m_TechWerte(CInt(index))
             End Get
             Set(value As Double)
+                m_TechWerte(CInt(index)) = value
             End Set
         End Property
 
         Property DauerInSekunden() As Double
             Get
-                Return 0
+                Return m_DauerInSekunden
             End Get
             Set(value As Double)
+                m_DauerInSekunden = value
             End Set
         End Property
 
         Property StartWert() As Double
             Get
-                Return 0
+                Return m_TechWerte(SegmentZeitPunkt.Start)
             End Get
             Set(value As Double)
-
+                m_StartWert = value
+                m_TechWerte(SegmentZeitPunkt.Start) = value
 
             End Set
         End Property
 
         Property EndWert() As Double
             Get
-                Return 0
+                Return m_TechWerte(SegmentZeitPunkt.Ende)
             End Get
             Set(value As Double)
-
+                m_EndWert = value
+                m_TechWerte(SegmentZeitPunkt.Ende) = value
             End Set
         End Property
+
+        ''' <summary>
+        ''' Der Wert nach t Sekunden im Segment, linear zwischen StartWert und EndWert.
+        ''' </summary>
+        Friend Function WertBei(t As Double) As Double
+            If DauerInSekunden <= 0 Then Return StartWert
+            Return StartWert + (EndWert - StartWert) * t / DauerInSekunden
+        End Function
 
 #End Region
 
@@ -453,7 +542,9 @@ Namespace Load.Zeitverlauf
         ''' <returns>a object of SegmentZusatzDatenItem with the same values (no connections between new and old)</returns>
         ''' <remarks></remarks>
         Public Function Clone() As SegmentZusatzDatenItem
-            Return Nothing
+            Dim kopie As SegmentZusatzDatenItem = DirectCast(MemberwiseClone(), SegmentZusatzDatenItem)
+            kopie.m_TechWerte = DirectCast(m_TechWerte.Clone(), Double())
+            Return kopie
         End Function
 
 #End Region
@@ -606,42 +697,46 @@ Namespace Load.Zeitverlauf
 
         Public Property InputType() As ZeitWegGeschwEingabetyp
             Get
-                Return Nothing
+                Return m_InputType
             End Get
             Set(value As ZeitWegGeschwEingabetyp)
+                m_InputType = value
             End Set
         End Property
 
         Property Massentraegheitsrechner() As Gesamtsystem
             Get
-                Return Nothing
+                Return m_Massentraegheitsrechner
             End Get
             Set(value As Gesamtsystem)
+                m_Massentraegheitsrechner = value
             End Set
         End Property
 
         Property Steigungsrechner() As Gesamtsystem
             Get
-                Return Nothing
+                Return m_Steigungsrechner
             End Get
             Set(value As Gesamtsystem)
+                m_Steigungsrechner = value
             End Set
         End Property
 
         Public Property Beschreibung() As String
             Get
-                Return Nothing
+                Return m_Beschreibung
             End Get
             Set(value As String)
+                m_Beschreibung = value
             End Set
         End Property
 
         Public Property MitRuck As Boolean
             Get
-                Return True
+                Return m_MitRuck
             End Get
             Set(value As Boolean)
-
+                m_MitRuck = value
             End Set
         End Property
 
@@ -651,9 +746,10 @@ Namespace Load.Zeitverlauf
         ''' <remarks></remarks>
         Public Property Zeit() As Double
             Get
-                Return 0
+                Return m_Zeit
             End Get
             Set(value As Double)
+                m_Zeit = value
             End Set
         End Property
 
@@ -663,9 +759,10 @@ Namespace Load.Zeitverlauf
         ''' <remarks></remarks>
         Public Property Weg() As Double
             Get
-                Return 0
+                Return m_Weg
             End Get
             Set(value As Double)
+                m_Weg = value
             End Set
         End Property
 
@@ -675,10 +772,10 @@ Namespace Load.Zeitverlauf
         ''' <remarks></remarks>
         Public Overloads Property StartGeschwindigkeit() As Double
             Get
-                Return 0
+                Return m_StartGeschwindigkeit
             End Get
             Set(value As Double)
-
+                m_StartGeschwindigkeit = value
 
             End Set
         End Property
@@ -689,9 +786,10 @@ Namespace Load.Zeitverlauf
         ''' <remarks></remarks>
         Public Overloads Property EndGeschwindigkeit() As Double
             Get
-                Return 0
+                Return m_EndGeschwindigkeit
             End Get
             Set(value As Double)
+                m_EndGeschwindigkeit = value
             End Set
         End Property
 
@@ -703,23 +801,34 @@ Namespace Load.Zeitverlauf
         ''' <remarks></remarks>
         Public Overloads Property ProfileType() As ZeitintervallProfiltyp
             Get
-                Return Nothing
+                Return m_ProfileType
             End Get
             Set(value As ZeitintervallProfiltyp)
+                m_ProfileType = value
             End Set
         End Property
 
+        ''' <summary>
+        ''' Die Abschnitte des zuletzt berechneten Intervalls; leer vor Calculate.
+        ''' </summary>
         Public ReadOnly Property ZeitSegmente As ZeitSegment()
             Get
-                Return Nothing
+                If malSegemente Is Nothing Then Return New ZeitSegment() {}
+                Return malSegemente.ToArray()
             End Get
         End Property
 
         Public ReadOnly Property Einzelsegment As EinzelSegment
             Get
-                Return Nothing
+                Return TryCast(Me, EinzelSegment)
             End Get
         End Property
+
+        ''' <summary>
+        ''' Das Intervall als Folge von Einzelsegmenten, jedes mit seinen Zusatzdaten: ein
+        ''' Einzelsegment ist es selbst, eine Bewegung gibt ihre Phasen.
+        ''' </summary>
+        Friend MustOverride Function AlsEinzelsegmente() As IEnumerable(Of EinzelSegment)
 
 #Region "Eigenschaften Applikationen Zusatzdaten"
 
@@ -754,7 +863,7 @@ Namespace Load.Zeitverlauf
         ''' </summary>
         ''' <remarks></remarks>
         Public Sub New()
-
+            m_MitRuck = True
         End Sub
 
 #End Region
@@ -802,7 +911,7 @@ Namespace Load.Zeitverlauf
         ''' <remarks></remarks>
         Public ReadOnly Property AlleZeitSegmente() As ZeitSegment()
             Get
-                Return Nothing
+                Return Me.SelectMany(Function(z As ZeitIntervall) z.ZeitSegmente).ToArray()
             End Get
         End Property
 
@@ -814,7 +923,7 @@ Namespace Load.Zeitverlauf
         ''' <remarks></remarks>
         Public ReadOnly Property AnzahlLineareSegmente() As Integer
             Get
-                Return 0
+                Return AlleZeitSegmente.Length
             End Get
         End Property
 #End Region

@@ -93,18 +93,16 @@ Namespace NORROVIO.Calc.Core
             ' The logger must be created first because the adapter is handed s_Logger; swapping
             ' the two lines would pass it Nothing.
             s_RoundingLog = New RoundingLogAdapter(s_Logger)
-            ' Only these eight shaft kinds are members of the set. Any other GetriebeAbtriebswelle
-            ' value fails a Contains check, and listing a value twice would have no effect.
-            s_UnterstuetzteAbtriebswellen = New HashSet(Of GetriebeAbtriebswelle) From {
-                GetriebeAbtriebswelle.Glattwelle,
-                GetriebeAbtriebswelle.Passfederwelle,
-                GetriebeAbtriebswelle.Flansch,
-                GetriebeAbtriebswelle.Hohlwelle,
-                GetriebeAbtriebswelle.HohlwelleSchrumpfscheibe,
-                GetriebeAbtriebswelle.Evolventenverzahnung,
-                GetriebeAbtriebswelle.Klemmnabe,
-                GetriebeAbtriebswelle.HohlwellePassfeder
-            }
+            ' The supported shaft kinds (smooth, keyed, flange, hollow incl. shrink disc, involute
+            ' spline, hollow with pin hole) as the code groups of GetriebeRepository. Any other
+            ' GetriebeAbtriebswelle value fails a Contains check.
+            s_UnterstuetzteAbtriebswellen = New HashSet(Of GetriebeAbtriebswelle)(
+                NORROVIO.DriveControl.Repositories.GetriebeRepository.GetGlatteAbtriebswellen().
+                Concat(NORROVIO.DriveControl.Repositories.GetriebeRepository.GetAbtriebswellenMitPassfeder()).
+                Concat(NORROVIO.DriveControl.Repositories.GetriebeRepository.GetFlanschWellen()).
+                Concat(NORROVIO.DriveControl.Repositories.GetriebeRepository.GetHohlwellen()).
+                Concat(NORROVIO.DriveControl.Repositories.GetriebeRepository.GetVerzahnteAbtriebswellen()).
+                Concat(NORROVIO.DriveControl.Repositories.GetriebeRepository.GetFlanschAbtriebshohlwellenMitPassstiftbohrung()))
         End Sub
 
         ''' <summary>
@@ -112,10 +110,10 @@ Namespace NORROVIO.Calc.Core
         ''' </summary>
         Public Sub New(regelstrecke As NORROVIO.DriveControl.Regelstrecke.Regelstrecke)
 
-            ' With a null service provider and null argument types and arguments,
-            ' TypeDescriptor.CreateInstance uses the parameterless constructor, so FensaniaGetriebe
-            ' must keep a public one.
-            Me.Getriebe = System.ComponentModel.TypeDescriptor.CreateInstance(GetType(FensaniaGetriebe), Nothing, Nothing, Nothing)
+            ' The calculator starts on the gearbox of the Regelstrecke; the utilisation filter assigns
+            ' others to clones.
+            Me.Getriebe = regelstrecke.Getriebe
+            m_Regelstrecke = regelstrecke
 
         End Sub
 
@@ -133,9 +131,10 @@ Namespace NORROVIO.Calc.Core
 
         Public Property Getriebe As FensaniaGetriebe
             Get
-                Return Nothing
+                Return m_Getriebe
             End Get
             Set(value As FensaniaGetriebe)
+                m_Getriebe = value
             End Set
         End Property
 
@@ -454,8 +453,11 @@ Namespace NORROVIO.Calc.Core
             Return Nothing
         End Function
 
+        ''' <summary>
+        ''' A shallow copy: assigning another Getriebe to it leaves this instance unchanged.
+        ''' </summary>
         Public Function Clone() As Object Implements ICloneable.Clone
-            Return Nothing
+            Return MemberwiseClone()
         End Function
 
 #End Region

@@ -40,7 +40,7 @@ Namespace NORROVIO.Calc.Core
                                                                      New Lager(Lagerort.WinkellagerAntriebB), New Lager(Lagerort.WinkellagerAbtriebA), New Lager(Lagerort.WinkellagerAbtriebB)}
 
         Private Shared Function KopiereLagerVorlagen() As Lager()
-            Return Nothing
+            Return m_LagerVorlagen.Select(Function(l) New Lager(l.Lagerort)).ToArray()
         End Function
 
         Private m_Regelstrecke As NORROVIO.DriveControl.Regelstrecke.Regelstrecke
@@ -53,9 +53,10 @@ Namespace NORROVIO.Calc.Core
         ''' <remarks></remarks>
         Public Property _Regelstrecke() As NORROVIO.DriveControl.Regelstrecke.Regelstrecke
             Get
-                Return Nothing
+                Return m_Regelstrecke
             End Get
             Set(ByVal value As NORROVIO.DriveControl.Regelstrecke.Regelstrecke)
+                m_Regelstrecke = value
             End Set
         End Property
 
@@ -71,9 +72,10 @@ Namespace NORROVIO.Calc.Core
         ''' <remarks></remarks>
         Public Property Getriebe() As FensaniaGetriebe
             Get
-                Return Nothing
+                Return m_Getriebe
             End Get
             Set(ByVal value As FensaniaGetriebe)
+                m_Getriebe = value
             End Set
         End Property
 
@@ -303,11 +305,16 @@ Namespace NORROVIO.Calc.Core
             ' Regelstrecke passed in.
             ResetValues()
             Me.m_Regelstrecke = regelstrecke
+            SonderabtriebswellenRechnen = True
 
         End Sub
 
         Public Sub ResetValues()
-
+            For Each feld In GetType(LagerLebensdauerRechner).GetFields().Where(Function(f) f.FieldType Is GetType(Double) AndAlso f.Name.StartsWith("mL10h"))
+                feld.SetValue(Me, 0.0)
+            Next
+            mSL = 0
+            ClearErrors()
         End Sub
 
 #End Region
@@ -335,7 +342,10 @@ Namespace NORROVIO.Calc.Core
         ''' <param name="MW_nMessuhr3"></param>
         ''' <remarks></remarks>
         Public Sub InputLastprofilerData(ByVal segmentenMittelWerte() As KalkulationsKern.sSegmentMittelWerte, ByVal MW_nMessuhr2 As Double, ByVal MW_nMessuhr3 As Double, ByVal dynamikFaktor As Double)
-
+            m_SegmentMittelWerte = segmentenMittelWerte
+            m_Zwischenwert1 = MW_nMessuhr2
+            m_Zwischenwert2 = MW_nMessuhr3
+            m_Zwischenwert3 = If(dynamikFaktor > 0, dynamikFaktor, 1)
         End Sub
 
 
@@ -348,8 +358,22 @@ Namespace NORROVIO.Calc.Core
         ''' Lebensdauer der Getriebelager, Lagerlebensdauer berechnet aus gemessenem Harmonischem
         ''' </summary>
         ''' <remarks></remarks>
+        ''' Die Abtriebslager A und B nach ISO 281: je Segment P = X·Fr + Y·Fa (X, Y nach Fa/Fr
+        ''' gegen e), P_m = (Σ P^p·n·t / Σ n·t)^(1/p), n_m das Zeitmittel der Drehzahl,
+        ''' L10h = a·(C/P_m)^p·10^6/(60·n_m), höchstens GetMaxLebensdauer; S0 = C0/P0 mit
+        ''' P0 = Max(Fr, X0·Fr + Y0·Fa) aus den größten Segmentkräften mal Dynamikfaktor.
         Public Sub BerechneLebensdauer()
-
+            ClearErrors()
+            LadeLagerdaten()
+            If m_SegmentLager Is Nothing OrElse m_SegmentLager.Count = 0 Then
+                mL10h = GetMaxLebensdauer()
+                Return
+            End If
+            subAuslegungAbtrieb(m_SegmentLager(0))
+            For Each lager In m_SegmentLager(0).Take(2)
+                LebensdauerWarnmeldungen(lager)
+            Next
+            SpeichereLebensdauern()
         End Sub
 
         ''' <summary>
@@ -375,7 +399,15 @@ Namespace NORROVIO.Calc.Core
         End Sub
 
         Private Sub LadeLagerdaten()
-
+            m_SegmentLager = New List(Of Lager())
+            Dim abtrieb = m_Getriebe?.GetriebeAbtrieb
+            If abtrieb Is Nothing OrElse DriveControl.Repositories.Repositories.Current Is Nothing Then Return
+            Dim lager = KopiereLagerVorlagen()
+            lager(Lagerort.LagerA).Daten = DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebeLager(abtrieb.Abtrieb_lager_a)
+            lager(Lagerort.LagerA).Korrektur = If(abtrieb.Lager_a_korrektur > 0, abtrieb.Lager_a_korrektur, 1)
+            lager(Lagerort.LagerB).Daten = DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebeLager(abtrieb.Abtrieb_lager_b)
+            lager(Lagerort.LagerB).Korrektur = If(abtrieb.Lager_b_korrektur > 0, abtrieb.Lager_b_korrektur, 1)
+            m_SegmentLager.Add(lager)
         End Sub
 
         ''' <summary>
@@ -383,7 +415,9 @@ Namespace NORROVIO.Calc.Core
         ''' </summary>
         ''' <remarks></remarks>
         Public Sub LebensdauerWarnmeldungen(ByVal objLager As Lager)
-
+            Dim erforderlich = If(m_Regelstrecke?.AppLast Is Nothing, 0, m_Regelstrecke.AppLast.Betriebsdauer / 3600)
+            If objLager.L10h < erforderlich Then mbError_LebensdauerUnterschritten = True
+            If objLager.Daten IsNot Nothing AndAlso objLager.S0 > 0 AndAlso objLager.S0 < objLager.Daten.Lager_S0_grenz Then mbError_S0Unterschritten = True
         End Sub
 
         ''' <summary>
@@ -396,7 +430,13 @@ Namespace NORROVIO.Calc.Core
         End Function
 
         Private Sub SpeichereLebensdauern()
-
+            Dim a = m_SegmentLager(0)(Lagerort.LagerA), b = m_SegmentLager(0)(Lagerort.LagerB)
+            mL10hA = a.L10h : mL10hA_MittlereDrehzahl = a.MittlereDrehzahl : mL10hA_MittlereRadialkraft = a.MittlereRadialkraft
+            mL10hA_MittlereAxialkraft = a.MittlereAxialkraft : mL10hA_S0 = a.S0 : mL10hA_S0grenz = If(a.Daten?.Lager_S0_grenz, 0)
+            mL10hB = b.L10h : mL10hB_MittlereDrehzahl = b.MittlereDrehzahl : mL10hB_MittlereRadialkraft = b.MittlereRadialkraft
+            mL10hB_MittlereAxialkraft = b.MittlereAxialkraft : mL10hB_S0 = b.S0 : mL10hB_S0grenz = If(b.Daten?.Lager_S0_grenz, 0)
+            mL10h = Math.Min(mL10hA, mL10hB)
+            mSL = Math.Min(mL10hA_S0, mL10hB_S0)
         End Sub
 
         ''' <summary>
@@ -404,7 +444,11 @@ Namespace NORROVIO.Calc.Core
         ''' </summary>
         ''' <remarks></remarks>
         Public Sub ClearErrors()
-
+            mbError_LebensdauerUnterschritten = False
+            mbError_S0Unterschritten = False
+            mbError_PmaxPlanetUnterschritten = False
+            mbError_S0AUnterschritten = False
+            mbError_MaxAbtriebslastUeberschritten = False
         End Sub
 
         ''' <summary>
@@ -413,7 +457,7 @@ Namespace NORROVIO.Calc.Core
         ''' <returns></returns>
         ''' <remarks></remarks>
         Public Function GetMaxLebensdauer() As Double
-            Return 0
+            Return KalkulationsKern.MaxLebensdauer
         End Function
 
 
@@ -422,7 +466,49 @@ Namespace NORROVIO.Calc.Core
 #Region "Auslegung Abtrieb"
 
         Public Sub subAuslegungAbtrieb(ByVal colGetriebeLager() As Lager)
-
+            Dim abtrieb = m_Getriebe.GetriebeAbtrieb
+            ' Lastangriffspunkt vor dem Abtriebsflansch, Lager A bei la, Lager B bei lb dahinter (mm).
+            Dim x = If(m_Regelstrecke Is Nothing, 0, If(m_Regelstrecke.VerbindungsElementGetriebeLast Is Nothing, m_Regelstrecke.AppLast.Angriffspunkt * 1000, m_Regelstrecke.GetLastAngriffspunkt()))
+            Dim stuetzweite = abtrieb.Abtrieb_lb - abtrieb.Abtrieb_la
+            Dim anteilA = If(stuetzweite > 0, (x + abtrieb.Abtrieb_lb) / stuetzweite, 1)
+            Dim anteilB = If(stuetzweite > 0, (x + abtrieb.Abtrieb_la) / stuetzweite, 0)
+            Dim segmente = If(m_SegmentMittelWerte, New KalkulationsKern.sSegmentMittelWerte() {})
+            For Each lager In {colGetriebeLager(Lagerort.LagerA), colGetriebeLager(Lagerort.LagerB)}
+                Dim d = lager.Daten
+                If d Is Nothing Then
+                    lager.L10h = GetMaxLebensdauer()
+                    Continue For
+                End If
+                Dim radial = If(lager.Lagerort = Lagerort.LagerA, anteilA, anteilB)
+                Dim axial = If(lager.Lagerort = Lagerort.LagerB, 1.0, 0.0)
+                Dim p = If(d.P > 0, d.P, 3)
+                Dim summeP, summeFr, summeFa, summeNT, summeT, frMax, faMax As Double
+                For Each s In segmente
+                    Dim fr = s.MittlereRadialkraft * radial
+                    Dim fa = s.MittlereAxialkraft * axial
+                    Dim gross = fr = 0 AndAlso fa > 0 OrElse fr > 0 AndAlso fa / fr > d.Lager_e
+                    Dim pAequivalent = If(gross, d.Lager_x2 * fr + d.Lager_y2 * fa, d.Lager_x1 * fr + d.Lager_y1 * fa)
+                    Dim nt = s.MittlereDrehzahl * s.Zeit
+                    summeP += pAequivalent ^ p * nt
+                    summeFr += fr ^ p * nt
+                    summeFa += fa ^ p * nt
+                    summeNT += nt
+                    summeT += s.Zeit
+                    frMax = Math.Max(frMax, fr)
+                    faMax = Math.Max(faMax, fa)
+                Next
+                Dim pm = If(summeNT > 0, (summeP / summeNT) ^ (1 / p), 0)
+                lager.MittlereDrehzahl = If(summeT > 0, summeNT / summeT, 0)
+                lager.MittlereRadialkraft = If(summeNT > 0, (summeFr / summeNT) ^ (1 / p), 0)
+                lager.MittlereAxialkraft = If(summeNT > 0, (summeFa / summeNT) ^ (1 / p), 0)
+                If pm <= 0 OrElse lager.MittlereDrehzahl <= 0 Then
+                    lager.L10h = GetMaxLebensdauer()
+                Else
+                    lager.L10h = Math.Min(GetMaxLebensdauer(), lager.Korrektur * (d.Lager_cdyn / pm) ^ p * 1000000.0 / (60 * lager.MittlereDrehzahl))
+                End If
+                Dim p0 = Math.Max(frMax, d.Lager_Faktor_X0 * frMax + d.Lager_Faktor_Y0 * faMax) * m_Zwischenwert3
+                lager.S0 = If(p0 > 0, d.Lager_cstat / p0, 0)
+            Next
         End Sub
 
 #End Region
@@ -545,7 +631,7 @@ Namespace NORROVIO.Calc.Core
         ''' </summary>
         Public Function Clone() As Object Implements System.ICloneable.Clone
 
-            Return Nothing
+            Return MemberwiseClone()
 
         End Function
 
@@ -574,7 +660,18 @@ Namespace NORROVIO.Calc.Core
         ''' <returns></returns>
         ''' <remarks></remarks>
         Public Shared Function Encrypt(ByVal secret As Byte(), ByVal passwort As String) As Byte()
-            Return Nothing
+            ' XOR with a key stream of SHA-256 blocks over the key and a block counter. A second call
+            ' with the same key gives the original bytes back, so this both encodes and decodes.
+            Dim ergebnis(secret.Length - 1) As Byte
+            Dim schluessel As Byte() = System.Text.Encoding.UTF8.GetBytes(passwort)
+            Dim block As Byte() = Nothing
+            Using sha As SHA256 = SHA256.Create()
+                For i As Integer = 0 To secret.Length - 1
+                    If i Mod 32 = 0 Then block = sha.ComputeHash(schluessel.Concat(BitConverter.GetBytes(i \ 32)).ToArray())
+                    ergebnis(i) = secret(i) Xor block(i Mod 32)
+                Next
+            End Using
+            Return ergebnis
         End Function
 
 

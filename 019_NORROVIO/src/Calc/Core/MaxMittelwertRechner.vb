@@ -40,8 +40,16 @@ Namespace NORROVIO.Calc.Core
 
         Private ReadOnly m_Zustand As Zustand
 
+        ''' <summary>
+        ''' anzahlWerte Werte gleichen Abstands über gesamtBereich (z. B. Zeit); MaxMittelWert ist das
+        ''' größte Mittel über ein Fenster der Breite intervallBereich, oder das Mittel über alle,
+        ''' wenn das Fenster den ganzen Bereich deckt.
+        ''' </summary>
         Public Sub New(ByVal anzahlWerte As Integer, ByVal gesamtBereich As Double, ByVal intervallBereich As Double)
-
+            ReDim m_Werte(Math.Max(anzahlWerte, 1) - 1)
+            m_GesamtBereich = gesamtBereich
+            m_IntervallBereich = intervallBereich
+            m_IntervallAnzahl = If(gesamtBereich > 0, CInt(Math.Max(1, Math.Min(m_Werte.Length, Math.Round(intervallBereich / gesamtBereich * m_Werte.Length)))), m_Werte.Length)
         End Sub
 
         ''' <summary>
@@ -49,9 +57,11 @@ Namespace NORROVIO.Calc.Core
         ''' </summary>
         Default Public Property Wert(ByVal pIndex As Integer) As Double
             Get
-                Return 0
+                Return m_Werte(pIndex)
             End Get
             Set(ByVal value As Double)
+                m_Werte(pIndex) = value
+                m_MaxMittelWert = Nothing
             End Set
         End Property
 
@@ -61,7 +71,8 @@ Namespace NORROVIO.Calc.Core
         ''' </summary>
         Public ReadOnly Property MaxMittelWert() As Double
             Get
-                Return 0
+                If Not m_MaxMittelWert.HasValue Then m_MaxMittelWert = BerechneMaximum()
+                Return m_MaxMittelWert.Value
             End Get
         End Property
 
@@ -69,15 +80,22 @@ Namespace NORROVIO.Calc.Core
 #Region "Private Methoden"
 
         Private Function BerechneMaximum() As Double
-            Return 0
+            If m_IntervallBereich >= m_GesamtBereich OrElse m_IntervallAnzahl >= m_Werte.Length Then Return BerechneGesamtwert()
+            Return BerechneIntervallMittelwert()
         End Function
 
         Private Function BerechneIntervallMittelwert() As Double
-            Return 0
+            Dim summe = m_Werte.Take(m_IntervallAnzahl).Sum()
+            Dim maximum = summe
+            For i = m_IntervallAnzahl To m_Werte.Length - 1
+                summe += m_Werte(i) - m_Werte(i - m_IntervallAnzahl)
+                maximum = Math.Max(maximum, summe)
+            Next
+            Return maximum / m_IntervallAnzahl
         End Function
 
         Private Function BerechneGesamtwert() As Double
-            Return 0
+            Return m_Werte.Average()
         End Function
 
 #End Region

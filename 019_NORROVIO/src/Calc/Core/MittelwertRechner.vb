@@ -27,7 +27,8 @@ Namespace NORROVIO.Calc.Core
         ''' <param name="nennerBruchFactor">Standardisierter Nenner</param>
         ''' <remarks></remarks>
         Public Sub New(Optional ByVal potenz As Double = 1, Optional ByVal nennerBruchFactor As Double = 1)
-
+            m_Potenz = potenz
+            m_NennerBruchFaktor = nennerBruchFactor
         End Sub
 
         ''' <summary>
@@ -35,12 +36,16 @@ Namespace NORROVIO.Calc.Core
         ''' </summary>
         ''' <remarks></remarks>
         Public Sub Add(ByVal summandWert As Double, Optional ByVal nennerWert As Double = 1)
-
+            ' Der Betrag des Summanden geht mit der Potenz ein, gewichtet mit dem Nennerwert (z. B.
+            ' Dauer oder Dauer mal Drehzahl): Mittelwert = (Σ |x|^p·w / (Σ w · Nennerfaktor))^(1/p).
+            m_Summe += Math.Abs(summandWert) ^ m_Potenz * nennerWert
+            m_NennerSumme += nennerWert
+            m_Merker1 = True
         End Sub
 
         Public ReadOnly Property NennerSummeWert() As Double
             Get
-                Return 0
+                Return m_NennerSumme
             End Get
         End Property
 
@@ -49,19 +54,23 @@ Namespace NORROVIO.Calc.Core
         ''' </summary>
         ''' <remarks></remarks>
         Public Sub ResetSumme()
-
+            m_Summe = 0
+            m_NennerSumme = 0
+            m_Merker1 = False
         End Sub
 
         Public ReadOnly Property Mittelwert() As Double
             Get
-                Return 0
+                Dim nenner = m_NennerSumme * m_NennerBruchFaktor
+                If Not m_Merker1 OrElse nenner = 0 Then Return 0
+                Return (m_Summe / nenner) ^ (1 / m_Potenz)
             End Get
         End Property
 
 #Region "Private Methoden"
 
         Private Function GetAnzahl() As Integer
-            Return 0
+            Return If(m_Merker1, 1, 0)
         End Function
 
 #End Region

@@ -52,15 +52,12 @@ Namespace NORROVIO.Calc.Ergebnisse
     End Function
 
     ''' <summary>
-    ''' Only the key's MesswertID and Index, plus Wert, go to the drive-control layer. Unit,
-    ''' utilisation, language codes, short symbol and tooltip values are not carried over.
+    ''' Carries value, utilisation, language codes, short symbol, unit, key and tooltip values
+    ''' over to the drive-control layer; the unit is the calculation unit of MassID.
     ''' </summary>
     Public Function ToDriveControl() As DriveControl.Entities.KalkulationsErgebnis
-      Return New DriveControl.Entities.KalkulationsErgebnis() With {
-        .MesswertId = KalkulationsErgebnisKey.MesswertID,
-        .Index = KalkulationsErgebnisKey.Index,
-        .Wert = Wert
-      }
+      Return New DriveControl.Entities.KalkulationsErgebnis(Wert, Auslastung, SprachCode, Kurzzeichen,
+        SprachneutraleBezeichnung, MassID, KalkulationsErgebnisKey, ProgressBarToolTipValue, ProgressBarToolTipSprachCode)
     End Function
   End Class
 End Namespace

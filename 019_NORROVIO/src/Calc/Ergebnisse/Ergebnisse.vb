@@ -16,10 +16,10 @@ Namespace NORROVIO.Calc.Ergebnisse
     ''' Jedem KalkParam ist ein Richtwert zugeordnet 
     ''' </remarks>
     ''' <summary>
-    ''' Berechnungsergebnisse, NORROVIO.DriveControl.Regelstrecke.Berechnungsergebnisse
+    ''' Berechnungsergebnisse, NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse
     ''' </summary>
     ''' <returns>Berechnungsergebnisse</returns>
-    Public Property Werte As DriveControl.Regelstrecke.Berechnungsergebnisse
+    Public Property Werte As Berechnungsergebnisse
     ''' <summary>
     ''' NORROVIO.DriveControl.Regelstrecke.Messuhren.Messuhr0
     ''' </summary>

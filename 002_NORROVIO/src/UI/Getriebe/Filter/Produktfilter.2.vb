@@ -29,7 +29,7 @@ Partial Public Class Produktfilter
         Next
     End Sub
 
-    Private Sub Me_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
 
         ' The series check boxes must exist first, because the favourites button colour and the

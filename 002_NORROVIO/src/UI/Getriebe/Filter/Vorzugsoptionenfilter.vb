@@ -60,7 +60,7 @@ Public Class Vorzugsoptionenfilter
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub UebernehmenButton_Click(sender As Object, e As EventArgs) Handles UebernehmenButton.Click
+    Private Sub UebernehmenButton_Click(sender As Object, e As System.EventArgs) Handles UebernehmenButton.Click
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor                  'ADirRef 17855 (7842)
 
         FilterManager.StandardgetriebeFilter.FilterArgs = GetFilterArgs()
@@ -76,13 +76,13 @@ Public Class Vorzugsoptionenfilter
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub AbbrechenButton_Click(sender As Object, e As EventArgs) Handles AbbrechenButton.Click
+    Private Sub AbbrechenButton_Click(sender As Object, e As System.EventArgs) Handles AbbrechenButton.Click
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor                  'ADirRef 17855 (7842)
         DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
 
-    Private Sub FilterChanged(sender As Object, e As EventArgs) Handles _
+    Private Sub FilterChanged(sender As Object, e As System.EventArgs) Handles _
         VerdrehspielCheckBox.CheckStateChanged,
         SchmierungCheckBox.CheckStateChanged,
         AbtriebswelleRadCheckBox.CheckStateChanged,
@@ -103,7 +103,7 @@ Public Class Vorzugsoptionenfilter
         AnzahlGetriebeLabel.Text = FilterManager.VerfügbareGetriebe.Count.ToString(AnzahlGetriebeNumberFormat)
     End Sub
 
-    Private Sub Me_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor                  'ADirRef 17855 (7842)
         SetTranslations()
         SetControls()

@@ -424,9 +424,9 @@ Public Class Dynamik
 #Region "Interface-Methoden"
 
     Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastControl(Of DriveControl.Regelstrecke.Last.Dynamik.Dynamik).ValueChanged
-    Public Property Getriebe As Getriebe Implements ILastControl(Of DriveControl.Regelstrecke.Last.Dynamik.Dynamik).Getriebe
+    Public Property Getriebe As DriveControl.Entities.Getriebe Implements ILastControl(Of DriveControl.Regelstrecke.Last.Dynamik.Dynamik).Getriebe
     Public Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastControl(Of DriveControl.Regelstrecke.Last.Dynamik.Dynamik).Umgebungsbedingungen
-    Public Property Motor As Motor Implements ILastControl(Of DriveControl.Regelstrecke.Last.Dynamik.Dynamik).Motor
+    Public Property Motor As DriveControl.Entities.Motor Implements ILastControl(Of DriveControl.Regelstrecke.Last.Dynamik.Dynamik).Motor
     Public Property RegelstreckenGuid As Guid Implements ILastControl(Of DriveControl.Regelstrecke.Last.Dynamik.Dynamik).RegelstreckenGuid
 
     Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) _
@@ -581,7 +581,7 @@ Public Class Dynamik
         End Get
     End Property
     Public ReadOnly Property HeaderInfo As String Implements ILastControl(Of DriveControl.Regelstrecke.Last.Dynamik.Dynamik).HeaderInfo
-    Public ReadOnly Property Lastfall As Lastfall Implements ILastControl(Of DriveControl.Regelstrecke.Last.Dynamik.Dynamik).Lastfall
+    Public ReadOnly Property Lastfall As Lastfall Implements ILastFallInfo.Lastfall
         Get
             Return _lastFall
         End Get

@@ -27,6 +27,29 @@ Namespace UI.Controls
   Public Interface IRegelstrecke
     Inherits IMeldungenVerarbeitung
     Inherits DriveControl.IMeldungenProvider
+    Event ValueChanged As EventHandler
+    Event GetriebeAuswahlGeaendert As EventHandler(Of GetriebeAuswahlGeaendertEventArgs)
+    Event MotorAuswahlGeaendert As EventHandler(Of MotorAuswahlGeaendertEventArgs)
+    Event LastfallGeaendert As EventHandler(Of [Lib].EventArgs.LasteingabeGeändertEventArgs)
+    Event LastZuruecksetzenErforderlich As EventHandler
+    Event MotorTraceModusChanged As EventHandler(Of [Lib].EventArgs.MotorTraceModusEventArgs)
+    Event UmgebungsbedingungenChanged As EventHandler(Of [Lib].EventArgs.UmgebungsbedingungenChangedEventArgs)
+
+    Property Guid As Guid
+    Property Titel As String
+    Property Kommentar As String
+    Property Getriebe As DriveControl.Entities.Getriebe
+    Property Motor As DriveControl.Entities.Motor
+    Property SonderAbtriebswelle As DriveControl.Regelstrecke.Getriebe.SonderAbtriebswelle
+    ReadOnly Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen
+    ReadOnly Property Verbindungselemente As DriveControl.Regelstrecke.RegelstreckeVerbindungselemente
+    Property LetzteKalkulation As Manager.RegelstreckeKalkuliertEventArgs
+    ReadOnly Property Calc As Calc.Core.KalkulationsKern
+    Property Kalkuliert As Boolean
+    Property LastControlsWerdenAktualisiert As Boolean
+    Property GetriebefilterManager As [Lib].Filter.Getriebefilter.GetriebefilterManager
+    Property AktuelleMessuhr As DriveControl.Regelstrecke.Messuhren.MessuhrGrafikAufrufsort?
+
     Sub LastControlsAktualisieren(lastControls As IEnumerable(Of Windows.Forms.Control))
 
     Sub SetMotorTraceModus(motorTraceModusAktiv As Boolean)

@@ -121,9 +121,9 @@ Namespace UI.Last.Controls
         Private Sub BewegungstypabhängigeWerteSpeichern(ByVal neuerBewegungstyp As BewegungsTyp)
             If Me.GetNorrovioApps IsNot Nothing AndAlso BewegungstypGeändert(neuerBewegungstyp) Then
                 Select Case neuerBewegungstyp
-                    Case BewegungsTyp.TranslatorischeBewegung
+                    Case BewegungsTyp.Linear
                         Me._komplexeLastLinear = GetLast()
-                    Case BewegungsTyp.RotatorischeBewegung
+                    Case BewegungsTyp.Rotation
                         Me._komplexeLastRotation = GetLast()
                     Case Else
                         Throw New PELNOVAN.Tools.UnhandledEnumValueException(Me.GetNorrovioApps.CurrentAppDefaults.Bewegungstyp)
@@ -137,11 +137,11 @@ Namespace UI.Last.Controls
         Private Sub BewegungstypUmschalten(ByVal neuerBewegungstyp As BewegungsTyp, ByVal neueNORROVIOApps As NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps)
             If Me.GetNorrovioApps IsNot Nothing AndAlso BewegungstypGeändert(neuerBewegungstyp) Then
                 Select Case neuerBewegungstyp
-                    Case BewegungsTyp.TranslatorischeBewegung
+                    Case BewegungsTyp.Linear
                         If Me._komplexeLastRotation IsNot Nothing Then
                             Me.SetLast(Me._komplexeLastRotation, neueNORROVIOApps)
                         End If
-                    Case BewegungsTyp.RotatorischeBewegung
+                    Case BewegungsTyp.Rotation
                         If Me._komplexeLastLinear IsNot Nothing Then
                             Me.SetLast(Me._komplexeLastLinear, neueNORROVIOApps)
                         End If
@@ -185,9 +185,9 @@ Namespace UI.Last.Controls
 
         Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastSteuerelement.ValueChanged
 
-        Public Property Getriebe As Getriebe Implements ILastControl.Getriebe
+        Public Property Getriebe As DriveControl.Entities.Getriebe Implements ILastControl.Getriebe
         Public Property Umgebungsbedingungen As Umgebungsbedingungen Implements ILastControl.Umgebungsbedingungen
-        Public Property Motor As Motor Implements ILastControl.Motor
+        Public Property Motor As DriveControl.Entities.Motor Implements ILastControl.Motor
         Public Property RegelstreckenGuid As Guid Implements ILastControl.RegelstreckenGuid
 
         ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) Implements ILastSteuerelement.TechnischerWertKalkulationsErgebnisKeysMapping
@@ -205,7 +205,7 @@ Namespace UI.Last.Controls
 
                 ' For the Schubkurbel application, the position limits (Posmin, Posmax, SL) are
                 ' taken from the last calculation. The dialog uses them for its position checks.
-                If (Me.GetNorrovioApps.AppType = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.SchubkurbelApplikation) Then
+                If (Me.GetNorrovioApps.AppType = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Schubkurbel) Then
                     Dim schubkurbelDaten As NORROVIO.DriveControl.Regelstrecke.Last.Schubkurbel.Schubkurbel = LetzteKalkulation?.LastBerechnungsErgebnis.BasicAppLast.ApplikationsdatenInput
                     Me.PositionCheckingTool = New LastPositionChecking(schubkurbelDaten.Posmin, schubkurbelDaten.Posmax, schubkurbelDaten.SL)
                 End If
@@ -258,13 +258,13 @@ Namespace UI.Last.Controls
         ''' must be set before enumerating. Being an iterator, it touches _letzteKalkulation only
         ''' when enumerated.
         ''' </summary>
-        Public Iterator Function MeldungenErmitteln() As IEnumerable(Of Meldung) Implements DriveControl.IMeldungenProvider.MeldungenErmitteln
+        Public Iterator Function MeldungenErmitteln() As IEnumerable(Of DriveControl.Regelstrecke.Meldungen.Meldung) Implements DriveControl.IMeldungenProvider.MeldungenErmitteln
             Dim schwungradLast = _letzteKalkulation.LastBerechnungsErgebnis.BasicAppLast.CalcLastFall
 
             If (schwungradLast.ZeitIntervalle.Count > 0) Then
                 ' The tension check applies only to the two winder applications and only when
                 ' intervals exist.
-                If (Me.GetNorrovioApps.AppType = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.WickelApplikation) OrElse Me.GetNorrovioApps.AppType = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.AufweichwickelApplikation Then
+                If (Me.GetNorrovioApps.AppType = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Zentrumswickler) OrElse Me.GetNorrovioApps.AppType = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Kontaktwickler Then
                     If (Not schwungradLast.KraefteFzFsOK) Then
                         Yield New Meldung("Wickler_ZugkraftreduzierungGroesserZugkraft")
                     End If

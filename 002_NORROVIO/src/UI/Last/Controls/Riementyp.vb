@@ -26,22 +26,22 @@ Public Class Riementyp
     ''' <summary>
     ''' Repräsentiert den aktuell ausgewählten Riementyp.
     ''' </summary>
-    Public Property AusgewählterRiementyp As Einstellungen.Riementyp
+    Public Property AusgewählterRiementyp As DriveControl.Regelstrecke.Last.Einstellungen.Riementyp
         Get
 
             If GlatterRiemenRadioButton.IsChecked Then
-                Return Einstellungen.Riementyp.Riemen_ohne_Profil
+                Return DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Riemen_ohne_Profil
             ElseIf ZahnriemenRadioButton.IsChecked Then
-                Return Einstellungen.Riementyp.Zahnriemen
+                Return DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Zahnriemen
             ElseIf KeilriemenRadioButton.IsChecked Then
-                Return Einstellungen.Riementyp.Keilriemen
+                Return DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Keilriemen
             Else
                 ' Only reached if no button is checked. The designer starts with the flat belt
                 ' checked.
                 Throw New UnknownControlStateException("Ungültige Auswahl des Riementyps!")
             End If
         End Get
-        Set(ByVal value As Einstellungen.Riementyp)
+        Set(ByVal value As DriveControl.Regelstrecke.Last.Einstellungen.Riementyp)
 
             ' Keep the earlier flag and restore it rather than clearing it, so a nested internal
             ' set cannot end suppression too early.
@@ -51,11 +51,11 @@ Public Class Riementyp
             Try
 
                 Select Case value
-                Case Einstellungen.Riementyp.Riemen_ohne_Profil
+                Case DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Riemen_ohne_Profil
                     GlatterRiemenRadioButton.IsChecked = True
-                Case Einstellungen.Riementyp.Zahnriemen
+                Case DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Zahnriemen
                     ZahnriemenRadioButton.IsChecked = True
-                Case Einstellungen.Riementyp.Keilriemen
+                Case DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Keilriemen
                     KeilriemenRadioButton.IsChecked = True
 
                 Case Else

@@ -100,7 +100,7 @@ Partial Public Class WertUndEinheitDropDown
         End If
     End Sub
 
-    Private Sub WerteRadMultiColumnComboBox_SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles WerteRadMultiColumnComboBox.SelectedValueChanged
+    Private Sub WerteRadMultiColumnComboBox_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles WerteRadMultiColumnComboBox.SelectedValueChanged
         If Not Me.IsDesignTime(DesignMode) Then
             RaiseEvent ValueChanged(sender, e)
         End If

@@ -104,9 +104,9 @@ Namespace UI.Manager.Applikation
         Private Shared Function CreateInstanceForControlType(Of T As IContainerInformation)(
                                 type As Type,
                                 regelstreckenGuid As Guid,
-                                getriebe As Getriebe,
+                                getriebe As DriveControl.Entities.Getriebe,
                                 umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen,
-                                motor As Motor) _
+                                motor As DriveControl.Entities.Motor) _
                                 As ControlCreationInfo(Of T)
             ' The type must derive from Control and implement T. The same instance is used as
             ' both, and a mismatch fails with an invalid cast.
@@ -125,11 +125,11 @@ Namespace UI.Manager.Applikation
 
         Private Shared Function GetEffektiveControls(Of T As IContainerInformation)(
                                 lastfallWechselEinstellungen As LastfallWechselEinstellungen(Of T),
-                                language As Language,
+                                language As Nova.Web.Language.V2.Language,
                                 regelstreckenGuid As Guid,
-                                getriebe As Getriebe,
+                                getriebe As DriveControl.Entities.Getriebe,
                                 umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen,
-                                Motor As Motor) _
+                                Motor As DriveControl.Entities.Motor) _
                                 As IEnumerable(Of ControlContainerMappingElementBase(Of T))
 
             ' Retained and newly created controls are interleaved in the order of
@@ -142,11 +142,11 @@ Namespace UI.Manager.Applikation
         End Function
 
         Private Shared Function ControlInstanzenErstellen(Of T As IContainerInformation)(
-                                lastControlTypen As IEnumerable(Of Type), language As Language,
+                                lastControlTypen As IEnumerable(Of Type), language As Nova.Web.Language.V2.Language,
                                 regelstreckenGuid As Guid,
-                                getriebe As Getriebe,
+                                getriebe As DriveControl.Entities.Getriebe,
                                 umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen,
-                                motor As Motor) _
+                                motor As DriveControl.Entities.Motor) _
                                 As IEnumerable(Of ControlContainerMappingElementBase(Of T))
             Return lastControlTypen _
                     .Select(Function(lastControlType) CreateInstanceForControlType(Of T)(lastControlType, regelstreckenGuid, getriebe, umgebungsbedingungen, motor)) _
@@ -154,7 +154,7 @@ Namespace UI.Manager.Applikation
 
         End Function
 
-        Private Shared Function CreateNewContainer(Of T As IContainerInformation)(ctrl As ControlCreationInfo(Of T), language As Language) As ControlContainerMappingElementBase(Of T)
+        Private Shared Function CreateNewContainer(Of T As IContainerInformation)(ctrl As ControlCreationInfo(Of T), language As Nova.Web.Language.V2.Language) As ControlContainerMappingElementBase(Of T)
             ' Each control gets its own panel. Disposing the panel also disposes the control it
             ' contains.
             Dim container As New CollapsiblePanel With {.AutoSize = True,
@@ -295,7 +295,7 @@ Namespace UI.Manager.Applikation
             _isDisabled = True
         End Sub
 
-        Public Sub Init(ByVal regelstreckeEntity As Serialization.V5.Regelstrecke.Regelstrecke, language As Language, regelstreckenGuid As Guid, getriebe As Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As Motor)
+        Public Sub Init(ByVal regelstreckeEntity As Serialization.V5.Regelstrecke.Regelstrecke, language As Nova.Web.Language.V2.Language, regelstreckenGuid As Guid, getriebe As DriveControl.Entities.Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As DriveControl.Entities.Motor)
             Init(regelstreckeEntity?.Lastfall, regelstreckeEntity?.Last, language, regelstreckenGuid, getriebe, umgebungsbedingungen, motor)
         End Sub
 
@@ -315,12 +315,12 @@ Namespace UI.Manager.Applikation
                 Next
             End If
         End Sub
-        Private Sub Init(ByVal lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall, ByVal last As IEnumerable(Of LastObjekt), language As Language, regelstreckenGuid As Guid, getriebe As Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As Motor)
+        Private Sub Init(ByVal lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall, ByVal last As IEnumerable(Of LastObjekt), language As Nova.Web.Language.V2.Language, regelstreckenGuid As Guid, getriebe As DriveControl.Entities.Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As DriveControl.Entities.Motor)
             ' On the first call _lastControls is Nothing, which makes every required control type
             ' be created.
             Init(New LastfallWechselEinstellungen(Of ILastControl)(lastfall, AddressOf GetLastControlTypes, _lastControls?.ToArray), New LastfallWechselEinstellungen(Of IZubehoer)(lastfall, AddressOf GetZubehoerControlTypes, _zubehoerControls?.ToArray), last, language, regelstreckenGuid, getriebe, umgebungsbedingungen, motor)
         End Sub
-        Private Sub Init(lastfallWechselEinstellungen As LastfallWechselEinstellungen(Of ILastControl), zubehoerWechselEinstellungen As LastfallWechselEinstellungen(Of IZubehoer), last As IEnumerable(Of LastObjekt), language As Language, regelstreckenGuid As Guid, getriebe As Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As Motor)
+        Private Sub Init(lastfallWechselEinstellungen As LastfallWechselEinstellungen(Of ILastControl), zubehoerWechselEinstellungen As LastfallWechselEinstellungen(Of IZubehoer), last As IEnumerable(Of LastObjekt), language As Nova.Web.Language.V2.Language, regelstreckenGuid As Guid, getriebe As DriveControl.Entities.Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As DriveControl.Entities.Motor)
             Init(lastfallWechselEinstellungen, zubehoerWechselEinstellungen, language, regelstreckenGuid, getriebe, umgebungsbedingungen, motor)
 
             If last IsNot Nothing Then
@@ -352,10 +352,10 @@ Namespace UI.Manager.Applikation
                 Next
             End If
         End Sub
-        Public Sub Init(ByVal lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall, language As Language, regelstreckenGuid As Guid, getriebe As Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As Motor)
+        Public Sub Init(ByVal lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall, language As Nova.Web.Language.V2.Language, regelstreckenGuid As Guid, getriebe As DriveControl.Entities.Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As DriveControl.Entities.Motor)
             Init(New LastfallWechselEinstellungen(Of ILastControl)(lastfall, AddressOf GetLastControlTypes, _lastControls?.ToArray), New LastfallWechselEinstellungen(Of IZubehoer)(lastfall, AddressOf GetZubehoerControlTypes, _zubehoerControls?.ToArray), language, regelstreckenGuid, getriebe, umgebungsbedingungen, motor)
         End Sub
-        Private Sub Init(lastfallWechselEinstellungen As LastfallWechselEinstellungen(Of ILastControl), zubehoerWechselEinstellungen As LastfallWechselEinstellungen(Of IZubehoer), language As Language, regelstreckenGuid As Guid, getriebe As Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As Motor)
+        Private Sub Init(lastfallWechselEinstellungen As LastfallWechselEinstellungen(Of ILastControl), zubehoerWechselEinstellungen As LastfallWechselEinstellungen(Of IZubehoer), language As Nova.Web.Language.V2.Language, regelstreckenGuid As Guid, getriebe As DriveControl.Entities.Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As DriveControl.Entities.Motor)
             _lastControls = GetEffektiveControls(lastfallWechselEinstellungen, language, regelstreckenGuid, getriebe, umgebungsbedingungen, motor).ToList.AsReadOnly()
 
             _zubehoerControls = GetEffektiveControls(zubehoerWechselEinstellungen, language, regelstreckenGuid, getriebe, umgebungsbedingungen, motor).ToList.AsReadOnly()
@@ -405,7 +405,7 @@ Namespace UI.Manager.Applikation
             Next
         End Sub
 
-        Public Overridable Sub SetTranslations(language As Language)
+        Public Overridable Sub SetTranslations(language As Nova.Web.Language.V2.Language)
 
             For Each lastControl In _lastControls
                 lastControl.SetTranslations(language)
@@ -466,7 +466,7 @@ Namespace UI.Manager.Applikation
 
 
         End Function
-        Public Sub LastfallWechseln(neuerLastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall, language As Language, regelstreckenGuid As Guid, getriebe As Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As Motor)
+        Public Sub LastfallWechseln(neuerLastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall, language As Nova.Web.Language.V2.Language, regelstreckenGuid As Guid, getriebe As DriveControl.Entities.Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As DriveControl.Entities.Motor)
             ' Stores the entered loads of the case being left, so switching back later restores
             ' them through Init. Every Lastfall key exists from the constructor on, so this
             ' indexer and the read below never throw. A case never visited yields Nothing, and
@@ -486,7 +486,7 @@ Namespace UI.Manager.Applikation
                  _letzteLastfallStatus(neuerLastfall), language, regelstreckenGuid, getriebe, umgebungsbedingungen, motor)
         End Sub
 
-        Public Sub ToggleMotorTraceModus(motorTraceModusAktiv As Boolean, language As Language, regelstreckenGuid As Guid, getriebe As Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As Motor)
+        Public Sub ToggleMotorTraceModus(motorTraceModusAktiv As Boolean, language As Nova.Web.Language.V2.Language, regelstreckenGuid As Guid, getriebe As DriveControl.Entities.Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As DriveControl.Entities.Motor)
             ' Must be set before the switch, because GetLastControlTypes hands the flag to the
             ' handler while LastfallWechselEinstellungen computes the required types.
             _motorTraceModusAktiv = motorTraceModusAktiv
@@ -495,7 +495,7 @@ Namespace UI.Manager.Applikation
 
         End Sub
 
-        Public Sub MeldungenVerarbeiten(meldungen As Meldung()) Implements IMeldungenVerarbeitung.MeldungenVerarbeiten
+        Public Sub MeldungenVerarbeiten(meldungen As DriveControl.Regelstrecke.Meldungen.Meldung()) Implements IMeldungenVerarbeitung.MeldungenVerarbeiten
             For Each meldungenVerarbeitung In _lastControls.Select(Function(ctrl) ctrl.Control).OfType(Of IMeldungenVerarbeitung)
                 meldungenVerarbeitung.MeldungenVerarbeiten(meldungen)
             Next
@@ -550,17 +550,17 @@ Namespace UI.Manager.Applikation
         End Class
 
         Private Class GetriebeFeldFilterFactory
-            Implements IFeldFilterFactory(Of GetriebeFeld, Getriebe)
+            Implements IFeldFilterFactory(Of GetriebeFeld, DriveControl.Entities.Getriebe)
 
             Private ReadOnly _applikation As DriveControl.Regelstrecke.Last.Einstellungen.Applikation
-            Private ReadOnly _getriebeFeldFilterFactories As IFeldFilterFactory(Of GetriebeFeld, Getriebe)()
+            Private ReadOnly _getriebeFeldFilterFactories As IFeldFilterFactory(Of GetriebeFeld, DriveControl.Entities.Getriebe)()
 
-            Public Sub New(applikation As DriveControl.Regelstrecke.Last.Einstellungen.Applikation, getriebeFeldFilterFactories As IEnumerable(Of IFeldFilterFactory(Of GetriebeFeld, Getriebe)))
+            Public Sub New(applikation As DriveControl.Regelstrecke.Last.Einstellungen.Applikation, getriebeFeldFilterFactories As IEnumerable(Of IFeldFilterFactory(Of GetriebeFeld, DriveControl.Entities.Getriebe)))
                 _applikation = applikation
                 _getriebeFeldFilterFactories = getriebeFeldFilterFactories?.ToArray
             End Sub
 
-            Public Function Create(feld As GetriebeFeld, ausgewaehlterWertErmitteln As Func(Of GetriebeFeld, String)) As IEnumerable(Of IFeldFilter(Of GetriebeFeld, Getriebe)) Implements IFeldFilterFactory(Of GetriebeFeld, Getriebe).Create
+            Public Function Create(feld As GetriebeFeld, ausgewaehlterWertErmitteln As Func(Of GetriebeFeld, String)) As IEnumerable(Of IFeldFilter(Of GetriebeFeld, DriveControl.Entities.Getriebe)) Implements IFeldFilterFactory(Of GetriebeFeld, DriveControl.Entities.Getriebe).Create
                 Return GetAusfuehrungAbtriebswellePrioRegelFilterMitExklusivRegelBeruecksichtigung(feld).
                        Concat(_getriebeFeldFilterFactories.SelectMany(Function(factory) factory.Create(feld, ausgewaehlterWertErmitteln)))
 
@@ -570,7 +570,7 @@ Namespace UI.Manager.Applikation
             ''' Only the Ausfuehrung field gets this filter. Other fields yield nothing here. The
             ''' repository is queried on every Create for that field.
             ''' </summary>
-            Private Iterator Function GetAusfuehrungAbtriebswellePrioRegelFilterMitExklusivRegelBeruecksichtigung(getriebeFeld As GetriebeFeld) As IEnumerable(Of IFeldFilter(Of GetriebeFeld, Getriebe))
+            Private Iterator Function GetAusfuehrungAbtriebswellePrioRegelFilterMitExklusivRegelBeruecksichtigung(getriebeFeld As GetriebeFeld) As IEnumerable(Of IFeldFilter(Of GetriebeFeld, DriveControl.Entities.Getriebe))
                 Select Case getriebeFeld
                     Case GetriebeFeld.Ausfuehrung
                         Dim exklusiveRegeln = Repositories.Repositories.Current.GetriebeRepository.GetExklusiveGetriebeBaureihePrioRegeln()
@@ -587,7 +587,7 @@ Namespace UI.Manager.Applikation
         End Class
 
 #Region "IMeldungenProvider"
-        Public Iterator Function MeldungenErmitteln() As IEnumerable(Of Meldung) Implements IMeldungenProvider.MeldungenErmitteln
+        Public Iterator Function MeldungenErmitteln() As IEnumerable(Of DriveControl.Regelstrecke.Meldungen.Meldung) Implements IMeldungenProvider.MeldungenErmitteln
             For Each meldung In _lastControls.SelectMany(Function(ctrl) ctrl.MeldungenErmitteln)
                 Yield meldung
             Next
@@ -613,7 +613,7 @@ Namespace UI.Manager.Applikation
             Return GetLastControlTypes(LastfallHandler)
         End Function
 
-        Public Function GetGetriebeFeldFilterFactory() As IFeldFilterFactory(Of GetriebeFeld, Getriebe)
+        Public Function GetGetriebeFeldFilterFactory() As IFeldFilterFactory(Of GetriebeFeld, DriveControl.Entities.Getriebe)
 
 
             ' The accessory controls themselves serve as gearbox filter factories, so each one can

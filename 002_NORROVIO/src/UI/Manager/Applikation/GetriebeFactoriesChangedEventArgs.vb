@@ -10,12 +10,12 @@ Namespace UI.Manager.Applikation
     Public Class GetriebeFactoriesChangedEventArgs
         Inherits EventArgs
         Public Sub New(
-            getriebeFeldFilterFactory As IFeldFilterFactory(Of GetriebeFeld, Getriebe))
+            getriebeFeldFilterFactory As IFeldFilterFactory(Of GetriebeFeld, DriveControl.Entities.Getriebe))
             _GetriebeFeldFilterFactory = getriebeFeldFilterFactory
         End Sub
-        Private _GetriebeFeldFilterFactory As IFeldFilterFactory(Of GetriebeFeld, Getriebe)
+        Private _GetriebeFeldFilterFactory As IFeldFilterFactory(Of GetriebeFeld, DriveControl.Entities.Getriebe)
 
-        Public ReadOnly Property GetriebeFeldFilterFactory() As IFeldFilterFactory(Of GetriebeFeld, Getriebe)
+        Public ReadOnly Property GetriebeFeldFilterFactory() As IFeldFilterFactory(Of GetriebeFeld, DriveControl.Entities.Getriebe)
             Get
                 Return _GetriebeFeldFilterFactory
             End Get

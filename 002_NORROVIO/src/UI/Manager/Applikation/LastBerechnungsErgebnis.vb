@@ -12,11 +12,11 @@ Namespace UI.Manager.Applikation
     ''' </summary>
     Public Class LastBerechnungsErgebnis
         Implements IMeldungenProvider
-        Private _NorrovioApps As Einstellungen.NORROVIOApps
+        Private _NorrovioApps As DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps
         Private _BasicAppLast As BasicAppLast
         Private _AppLast As NORROVIO.DriveControl.Regelstrecke.Last.AppLast.AppLast
 
-        Public Sub New(norrovioApps As Einstellungen.NORROVIOApps, basicAppLast As BasicAppLast, appLast As NORROVIO.DriveControl.Regelstrecke.Last.AppLast.AppLast)
+        Public Sub New(norrovioApps As DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps, basicAppLast As BasicAppLast, appLast As NORROVIO.DriveControl.Regelstrecke.Last.AppLast.AppLast)
             _NorrovioApps = norrovioApps
             _AppLast = appLast
             ' Rack-and-pinion and travel-drive values are copied only for loads of that type, and
@@ -35,7 +35,7 @@ Namespace UI.Manager.Applikation
             _BasicAppLast = basicAppLast
         End Sub
 
-        Public ReadOnly Property NorrovioApps() As Einstellungen.NORROVIOApps
+        Public ReadOnly Property NorrovioApps() As DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps
             Get
                 Return _NorrovioApps
             End Get

@@ -191,7 +191,7 @@ Partial Public Class MotorBearbeiten
 	''' <summary>
 	''' Only an exact 0 is treated as not entered. A Wert of 0 with valueIfZero 5 returns 5.
 	''' </summary>
-	Private Function GetWertIfValueIsNotZero(ByVal technischerWert As TechnischerWert, ByVal valueIfZero As Double) As Double
+	Private Function GetWertIfValueIsNotZero(ByVal technischerWert As Controls.TechnischerWert, ByVal valueIfZero As Double) As Double
 		If technischerWert.Wert = 0 Then
 			Return valueIfZero
 		End If
@@ -230,7 +230,7 @@ Partial Public Class MotorBearbeiten
 	''' Writes the pair into row xValue whatever its value. Only GetLastValue decides whether it
 	''' becomes the fill point.
 	''' </summary>
-	Private Function DrawPointAndGetLastValue(ByVal drawingPoints As Double(,), ByVal technischerWertX As TechnischerWert, ByVal technischerWertY As TechnischerWert, ByVal lastValue As Double(), ByVal xValue As Integer) As Double()
+	Private Function DrawPointAndGetLastValue(ByVal drawingPoints As Double(,), ByVal technischerWertX As Controls.TechnischerWert, ByVal technischerWertY As Controls.TechnischerWert, ByVal lastValue As Double(), ByVal xValue As Integer) As Double()
 		drawingPoints(xValue, 0) = technischerWertX.Wert
 		drawingPoints(xValue, 1) = technischerWertY.Wert
 		Return GetLastValue(technischerWertX, technischerWertY, lastValue)
@@ -284,7 +284,7 @@ Partial Public Class MotorBearbeiten
 	''' A point counts if either coordinate is above 0. (0, 2.5) counts, (-10, 1.0) counts, and
 	''' (-10, 0) keeps the previous point.
 	''' </summary>
-	Private Function GetLastValue(ByVal technischerWertX As TechnischerWert, ByVal technischerWertY As TechnischerWert, ByVal lastValue As Double()) As Double()
+	Private Function GetLastValue(ByVal technischerWertX As Controls.TechnischerWert, ByVal technischerWertY As Controls.TechnischerWert, ByVal lastValue As Double()) As Double()
 		If technischerWertX.Wert > 0 OrElse technischerWertY.Wert > 0 Then
 			Return {technischerWertX.Wert, technischerWertY.Wert}
 		Else
@@ -412,7 +412,7 @@ Partial Public Class MotorBearbeiten
 	''' <summary>
 	''' Prüft, ob alle Nachfolger des Startwertes noch größer gleich dem vorherigen Wert sind
 	''' </summary>
-	Private Sub CheckAlleNachfolger(ByVal pruefWert As Double, ByVal pruefListe As List(Of TechnischerWert), ByVal fehlerListe As ICollection(Of TechnischerWert), ByVal pruefTyp As PruefTyp)
+	Private Sub CheckAlleNachfolger(ByVal pruefWert As Double, ByVal pruefListe As List(Of Controls.TechnischerWert), ByVal fehlerListe As ICollection(Of Controls.TechnischerWert), ByVal pruefTyp As PruefTyp)
 		' A group with every value at 0 counts as not entered. All its borders are reset and it
 		' leaves the error list, whatever pruefWert is.
 		If pruefListe.All(Function(p) p.Wert = 0) Then

@@ -120,7 +120,7 @@ Namespace UI.Motor.EigeneMotoren
             NichtErfolgreich
         End Enum
 
-        Protected Overrides Sub OnSizeChanged(e As EventArgs)
+        Protected Overrides Sub OnSizeChanged(e As System.EventArgs)
             MyBase.OnSizeChanged(e)
             ' Nested SizeChanged calls caused by the Width change below skip the resize while the
             ' flag is True.

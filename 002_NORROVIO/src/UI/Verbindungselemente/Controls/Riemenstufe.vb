@@ -17,7 +17,7 @@ Partial Public Class Riemenstufe
     Private _ChangeIntern As Boolean
     Private _MassenTraegheitGesamtsystemJM4 As NORROVIO.Lib.Rechner.Mtr.Gesamtsystem
     Private _MassenTraegheitGesamtsystemJM3 As NORROVIO.Lib.Rechner.Mtr.Gesamtsystem
-    Private _Getriebe As Getriebe
+    Private _Getriebe As DriveControl.Entities.Getriebe
 
 #Region "Konstruktor"
     Public Sub New()
@@ -391,11 +391,11 @@ Partial Public Class Riemenstufe
     End Property
 
 
-    Public Property Getriebe As Getriebe
+    Public Property Getriebe As DriveControl.Entities.Getriebe
         Get
             Return _Getriebe
         End Get
-        Set(value As Getriebe)
+        Set(value As DriveControl.Entities.Getriebe)
             _Getriebe = value
         End Set
     End Property

@@ -11,11 +11,11 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
 Public Class AllgemeinerLastfallEntity
     Inherits ApplikationsManagerBase(Of DriveControl.Regelstrecke.Last.AllgemeineLast.AllgemeineLast, Load.LastProfiler.NORROVIOAllgemeineLast)
 
-    Private Const BewegungsTyp As BewegungsTyp = Einstellungen.BewegungsTyp.AllgemeineLast
+    Private Const BewegungsTyp As BewegungsTyp = DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Rotation
 
-    Public Overrides ReadOnly Property Applikation As Einstellungen.Applikation
+    Public Overrides ReadOnly Property Applikation As DriveControl.Regelstrecke.Last.Einstellungen.Applikation
         Get
-            Return Einstellungen.Applikation.AllgemeineLast
+            Return DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein
         End Get
     End Property
 
@@ -64,12 +64,12 @@ Public Class AllgemeinerLastfallEntity
     Protected Overrides Function GetNORROVIOApplicationDefaults() As NORROVIOApplicationDefaults
         ' The same Applikation and BewegungsTyp are also returned by the Applikation property and
         ' GetBewegungsTyp, so keep them in step.
-        Dim returnVal As New NORROVIOApplicationDefaults() With {.Applikation = Einstellungen.Applikation.AllgemeineLast,
+        Dim returnVal As New NORROVIOApplicationDefaults() With {.Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein,
                                                             .Name = "Allgemeine Last",
                                                             .KurzerName = "AllgLast",
                                                             .NameSprachcode = "norrovio_tstcmdAllgLast",
                                                             .Icon = "IconAllgLast",
-                                                            .Bewegungstyp = BewegungsTyp.AllgemeineLast}
+                                                            .Bewegungstyp = BewegungsTyp.Rotation}
 
         ' Only T, Fa and Fr get MinusByMirror, so inertia J keeps its sign under mirroring.
         Dim zusatzDatenDefaults As DatenDefaults = New DatenDefaults("J", "J", Einheiten.Maß.MMA, "norrovio_lblMassentraegheit", My.Resources.Res_ScreenTips.AllgemeinerLastfall_Massentraegheitsmoment)
@@ -87,13 +87,13 @@ Public Class AllgemeinerLastfallEntity
         zusatzDatenDefaults.MinusByMirror = True
         returnVal.ZusatzDatenDefaults.Add(zusatzDatenDefaults)
 
-        returnVal.LastDynamikSeite = Einstellungen.NORROVIOApps.eLastDynamikSeiten.DynamikSeiteAllgemeineLast
+        returnVal.LastDynamikSeite = DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.eLastDynamikSeiten.DynamikSeiteAllgemeineLast
 
         Return returnVal
     End Function
 
     Protected Overrides Function GetBewegungsTyp() As BewegungsTyp
-        Return BewegungsTyp.AllgemeineLast
+        Return BewegungsTyp.Rotation
     End Function
 
     ''' <summary>

@@ -39,7 +39,7 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
 
         <ComponentModel.Browsable(False)>
         <ComponentModel.ReadOnly(True)>
-        Public ReadOnly Property A As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.A
+        Public ReadOnly Property A As DriveControl.Einheiten.TechnischerWert
             Get
                 Return A_TechnischerWert.bac
             End Get
@@ -47,7 +47,7 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
 
         <ComponentModel.Browsable(False)>
         <ComponentModel.ReadOnly(True)>
-        Public ReadOnly Property R As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.R
+        Public ReadOnly Property R As DriveControl.Einheiten.TechnischerWert
             Get
                 Return R_TechnischerWert.bac
             End Get
@@ -55,7 +55,7 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
 
         <ComponentModel.Browsable(False)>
         <ComponentModel.ReadOnly(True)>
-        Public ReadOnly Property Torsionssteifigkeit As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.TorsionsSteifigkeit
+        Public ReadOnly Property Torsionssteifigkeit As DriveControl.Einheiten.TechnischerWert
             Get
                 Return Torsionssteifigkeit_TechnischerWert.bac
             End Get
@@ -160,9 +160,9 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
         Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastControl(Of AllgemeineLast).ValueChanged
 
         Public Property RegelstreckenGuid As Guid Implements ILastControl(Of AllgemeineLast).RegelstreckenGuid
-        Public Property Getriebe As Getriebe Implements ILastControl(Of AllgemeineLast).Getriebe
+        Public Property Getriebe As DriveControl.Entities.Getriebe Implements ILastControl(Of AllgemeineLast).Getriebe
         Public Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastControl(Of AllgemeineLast).Umgebungsbedingungen
-        Public Property Motor As Motor Implements ILastControl(Of AllgemeineLast).Motor
+        Public Property Motor As DriveControl.Entities.Motor Implements ILastControl(Of AllgemeineLast).Motor
         Public Property LetzteKalkulation As Manager.RegelstreckeKalkuliertEventArgs Implements ILastControl(Of AllgemeineLast).LetzteKalkulation
             Get
                 Return _letzteKalkulation
@@ -249,8 +249,8 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
 
         Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastControl(Of AllgemeineLast).ZugeordneteApplikationen
             Get
-                ' The control is offered for the LinearE application only.
-                Return New DriveControl.Regelstrecke.Last.Einstellungen.Applikation() {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.LinearE}
+                ' The control is offered for the Allgemein application only.
+                Return New DriveControl.Regelstrecke.Last.Einstellungen.Applikation() {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein}
             End Get
         End Property
 

@@ -195,9 +195,9 @@ Public Class Applikationsdaten
     ''' <summary>
     ''' Kept for the interface; this class takes the gearbox from LetzteKalkulation instead.
     ''' </summary>
-    Public Property Getriebe As Getriebe Implements ITechnischerWertSteuerelement.Getriebe
+    Public Property Getriebe As DriveControl.Entities.Getriebe Implements ITechnischerWertSteuerelement.Getriebe
     Public Property Umgebungsbedingungen As NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ITechnischerWertSteuerelement.Umgebungsbedingungen
-    Public Property Motor As Motor Implements ITechnischerWertSteuerelement.Motor
+    Public Property Motor As DriveControl.Entities.Motor Implements ITechnischerWertSteuerelement.Motor
     Public Property RegelstreckenGuid As Guid Implements ITechnischerWertSteuerelement.RegelstreckenGuid
 
     Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs Implements ITechnischerWertSteuerelement.LetzteKalkulation
@@ -282,7 +282,7 @@ Public Class Applikationsdaten
     Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
             ' The panel serves only the Synchronlauf application.
-            Return {NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Synchronlauf}
+            Return {NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Drehtisch}
         End Get
     End Property
 

@@ -13,9 +13,9 @@ Imports NORROVIO.DriveControl.Regelstrecke.Last.Drehtisch
 
 Namespace UI.Last.Controls.Drehtisch
     Public Class DrehtischEntity
-        Inherits ApplikationsManagerBase(Of Drehtisch, NORROVIODrehtisch)
+        Inherits ApplikationsManagerBase(Of DriveControl.Regelstrecke.Last.Drehtisch.Drehtisch, NORROVIODrehtisch)
 
-        Private Const BewegungsTyp As BewegungsTyp = BewegungsTyp.Drehbewegung
+        Private Const BewegungsTyp As BewegungsTyp = BewegungsTyp.Rotation
 
         Public Overrides ReadOnly Property Applikation As Applikation
             Get
@@ -23,7 +23,7 @@ Namespace UI.Last.Controls.Drehtisch
             End Get
         End Property
 
-        Public Overrides Sub SetZusatzdaten(driveControlEntity As Drehtisch, neuEinseg As EinzelSegment, pause As Boolean, neuBewegung As Bewegung)
+        Public Overrides Sub SetZusatzdaten(driveControlEntity As DriveControl.Regelstrecke.Last.Drehtisch.Drehtisch, neuEinseg As EinzelSegment, pause As Boolean, neuBewegung As Bewegung)
 
             ' A given segment takes precedence, and neuBewegung is then left untouched.
             If neuEinseg IsNot Nothing Then
@@ -73,12 +73,12 @@ Namespace UI.Last.Controls.Drehtisch
         End Sub
 
         Protected Overrides Function GetBewegungsTyp() As BewegungsTyp
-            Return BewegungsTyp.Drehbewegung
+            Return BewegungsTyp.Rotation
         End Function
 
         Protected Overrides Function GetNORROVIOApplicationDefaults() As NORROVIOApplicationDefaults
 
-            Dim NORROVIOApplicationDefaults As New NORROVIOApplicationDefaults With {.Applikation = Einstellungen.Applikation.Drehtisch, .Name = "Drehtisch", .KurzerName = "Drehtisch", .NameSprachcode = "norrovio_mnuDrehtisch",
+            Dim NORROVIOApplicationDefaults As New NORROVIOApplicationDefaults With {.Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Drehtisch, .Name = "Drehtisch", .KurzerName = "Drehtisch", .NameSprachcode = "norrovio_mnuDrehtisch",
                                                                            .Icon = "IconDrehtisch", .Bewegungstyp = BewegungsTyp}
 
             Dim ZDD As New DatenDefaults("J", "J", Maß.kgm2, "norrovio_lblMassentraegheit", My.Resources.Res_ScreenTips.Drehtisch_Massentraegheit_Gesamtsystem) With {.MtrModeWithA = True}

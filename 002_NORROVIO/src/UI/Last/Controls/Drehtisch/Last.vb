@@ -209,7 +209,7 @@ Partial Public Class Last
     ''' </summary>
     Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
-            Return {Applikation.G_Roboter}
+            Return {Applikation.Drehtisch}
         End Get
     End Property
 

@@ -58,7 +58,7 @@ Namespace UI.Last.Controls.Förderband
             Linearsteifigkeit_TechnischerWert.LabelWidth = LabelWidth
         End Sub
 
-        Public ReadOnly Property Riementyp As DriveControl.Regelstrecke.Last.Einstellungen.Riementyp Implements NORROVIO.UI.Last.Controls.ILastSteuerelement.Riementyp
+        Public ReadOnly Property Riementyp As DriveControl.Regelstrecke.Last.Einstellungen.Riementyp
             Get
                 Return RiementypControl.AusgewählterRiementyp
             End Get
@@ -356,10 +356,10 @@ Namespace UI.Last.Controls.Förderband
 #Region " Interface ILastSteuerelement"
         Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastSteuerelement.ValueChanged
 
-        Public Property Getriebe As Getriebe Implements ILastSteuerelement.Getriebe
+        Public Property Getriebe As DriveControl.Entities.Getriebe Implements ILastSteuerelement.Getriebe
 
         Public Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastSteuerelement.Umgebungsbedingungen
-        Public Property Motor As Motor Implements ILastSteuerelement.Motor
+        Public Property Motor As DriveControl.Entities.Motor Implements ILastSteuerelement.Motor
         Public Property RegelstreckenGuid As Guid Implements ILastSteuerelement.RegelstreckenGuid
 
         Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of NORROVIO.UI.Controls.IHighlightErgebnisHover))) Implements ILastSteuerelement.TechnischerWertKalkulationsErgebnisKeysMapping
@@ -505,7 +505,7 @@ Namespace UI.Last.Controls.Förderband
 
         Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
             Get
-                Return {Applikation.AntiblockiersystemHinterachse}
+                Return {Applikation.Förderband}
             End Get
         End Property
 

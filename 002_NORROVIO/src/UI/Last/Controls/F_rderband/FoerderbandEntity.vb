@@ -9,7 +9,7 @@ Namespace UI.Last.Controls.Förderband
 Public Class FoerderbandEntity
     Inherits ApplikationsManagerBase(Of Foerderband, NORROVIOFoerderband)
 
-    Const BewegungsTyp As BewegungsTyp = BewegungsTyp.Foerderband
+    Const BewegungsTyp As BewegungsTyp = BewegungsTyp.Linear
     ''' <summary>
     ''' die Applikation
     ''' </summary>
@@ -47,7 +47,7 @@ Public Class FoerderbandEntity
     End Sub
 
     Protected Overrides Function GetBewegungsTyp() As BewegungsTyp
-        Return BewegungsTyp.Foerderband
+        Return BewegungsTyp.Linear
     End Function
 
 
@@ -58,7 +58,7 @@ Public Class FoerderbandEntity
             .KurzerName = "Fband",
             .NameSprachcode = "norrovio_mnuFoerderband",
             .Icon = "IconFoerderband",
-            .Bewegungstyp = BewegungsTyp.Foerderband}
+            .Bewegungstyp = BewegungsTyp.Linear}
 
         Dim dataDefaults As New DatenDefaults("m", "m", Maß.Masse, "norrovio_TTLastmasse", My.Resources.Res_ScreenTips.Förderband_Masse_der_Last)
         r.ZusatzDatenDefaults.Add(dataDefaults)

@@ -99,11 +99,11 @@ Public Class Last
     End Function
 
 #Region "ILastSteuerelement"
-    Public Property Getriebe As Getriebe Implements ILastSteuerelement.Getriebe
+    Public Property Getriebe As DriveControl.Entities.Getriebe Implements ILastSteuerelement.Getriebe
 
     Public Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastSteuerelement.Umgebungsbedingungen
 
-    Public Property Motor As Motor Implements ILastSteuerelement.Motor
+    Public Property Motor As DriveControl.Entities.Motor Implements ILastSteuerelement.Motor
 
     Public Property RegelstreckenGuid As Guid Implements ILastSteuerelement.RegelstreckenGuid
 
@@ -154,7 +154,7 @@ Public Class Last
         Return lastObjekt
     End Function
 
-    Public Sub SetLast(lastEntity As Serialization.V5.Regelstrecke.LastObjekt, norrovioApps As Einstellungen.NORROVIOApps) Implements ILastControl.SetLast
+    Public Sub SetLast(lastEntity As Serialization.V5.Regelstrecke.LastObjekt, norrovioApps As DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps) Implements ILastControl.SetLast
         ' Throws InvalidCastException unless the caller passes a Förderband.Last, the type
         ' matching UnterstuetzerLastTyp.
         Dim lastObjekt = CType(lastEntity, Serialization.V5.Regelstrecke.LastObjekte.Förderband.Last)
@@ -169,17 +169,17 @@ Public Class Last
         Me._massenTraegheitGesamtsystem = New Gesamtsystem(lastObjekt.MassentraegheitGesamtsystem?.InEntitaetLaden())
     End Sub
 
-    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
+    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
-            Return {Einstellungen.Applikation.Förderband}
+            Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Förderband}
         End Get
     End Property
 
-    Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
+    Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
         Get
-            Return {Einstellungen.Lastfall.BeschleunigenLasthaltung,
-                    Einstellungen.Lastfall.GleichfoermigLasthaltung,
-                    Einstellungen.Lastfall.VerzoegernLasthaltung}
+            Return {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.BeschleunigenLasthaltung,
+                    DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.GleichfoermigLasthaltung,
+                    DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.VerzoegernLasthaltung}
         End Get
     End Property
 

@@ -62,15 +62,15 @@ Public Class Lastausgleich
 
 #Region "IContainerInformation"
 
-    Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs Implements IContainerInformation.LetzteKalkulation
+    Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs Implements ILastSteuerelement.LetzteKalkulation
 
-    Public Property Getriebe As DriveControl.Entities.Getriebe Implements IContainerInformation.Getriebe
+    Public Property Getriebe As DriveControl.Entities.Getriebe Implements ILastSteuerelement.Getriebe
 
-    Public Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements IContainerInformation.Umgebungsbedingungen
+    Public Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastSteuerelement.Umgebungsbedingungen
 
-    Public Property Motor As DriveControl.Entities.Motor Implements IContainerInformation.Motor
+    Public Property Motor As DriveControl.Entities.Motor Implements ILastSteuerelement.Motor
 
-    Public Property RegelstreckenGuid As Guid Implements IContainerInformation.RegelstreckenGuid
+    Public Property RegelstreckenGuid As Guid Implements ILastSteuerelement.RegelstreckenGuid
 
 #End Region
 
@@ -206,7 +206,7 @@ Public Class Lastausgleich
 
         Get
             ' The panel belongs only to the conveyor application.
-            Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Foerderbandanlage}
+            Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Förderband}
         End Get
     End Property
 

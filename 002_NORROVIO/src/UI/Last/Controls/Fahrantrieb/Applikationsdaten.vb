@@ -19,7 +19,7 @@ Public Class Applikationsdaten
     Inherits Common.NorrovioControl
     Implements ILastSteuerelement
     Implements IDruckSteuerelement
-    Implements ILastControl(Of Regelstrecke.Last.Fahrantrieb.Fahrantrieb)
+    Implements ILastControl(Of DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb)
     Implements IKraftangriffspunktSupport
 
     ''' <summary>
@@ -37,7 +37,7 @@ Public Class Applikationsdaten
     Private _massenTraegheitGesamtsystemJr, _massenTraegheitGesamtsystemJrg, _massenTraegheitGesamtsystemMf As [Lib].Rechner.Mtr.Gesamtsystem
     Private _letzteKalkulation As RegelstreckeKalkuliertEventArgs
 
-    Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastSteuerelement.ValueChanged, ILastControl(Of Regelstrecke.Last.Fahrantrieb.Fahrantrieb).ValueChanged
+    Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastSteuerelement.ValueChanged
 
     ''' <summary>
     ''' Runtime setup is skipped in the designer, where the language event and data sources are
@@ -81,7 +81,7 @@ Public Class Applikationsdaten
     ''' <exclude />
     <Browsable(False)>
     <[ReadOnly](True)>
-    Public ReadOnly Property Nr As Integer Implements ILastSteuerelement.Nr
+    Public ReadOnly Property Nr As Integer
         Get
             ' SelectedValue is an Object. If nothing is selected, as right after
             ' SetDropDownDataSource, Nothing converts to 0.
@@ -92,7 +92,7 @@ Public Class Applikationsdaten
     ''' <exclude />
     <Browsable(False)>
     <[ReadOnly](True)>
-    Public ReadOnly Property Dr As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.Dr
+    Public ReadOnly Property Dr As DriveControl.Einheiten.TechnischerWert
         Get
             Return DR_TechnischerWert.bac
         End Get
@@ -101,7 +101,7 @@ Public Class Applikationsdaten
     ''' <exclude />
     <Browsable(False)>
     <[ReadOnly](True)>
-    Public ReadOnly Property Jr As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.Jr
+    Public ReadOnly Property Jr As DriveControl.Einheiten.TechnischerWert
         Get
             Return JR_TechnischerWert.bac
         End Get
@@ -110,7 +110,7 @@ Public Class Applikationsdaten
     ''' <exclude />
     <Browsable(False)>
     <[ReadOnly](True)>
-    Public ReadOnly Property Nrg As Integer Implements ILastSteuerelement.Nrg
+    Public ReadOnly Property Nrg As Integer
         Get
             Return NRG_UpDownListMitLabel.SelectedValue
         End Get
@@ -119,7 +119,7 @@ Public Class Applikationsdaten
     ''' <exclude />
     <Browsable(False)>
     <[ReadOnly](True)>
-    Public ReadOnly Property Drg As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.Drg
+    Public ReadOnly Property Drg As DriveControl.Einheiten.TechnischerWert
         Get
             Return DRG_TechnischerWert.bac
         End Get
@@ -128,7 +128,7 @@ Public Class Applikationsdaten
     ''' <exclude />
     <Browsable(False)>
     <[ReadOnly](True)>
-    Public ReadOnly Property Jrg As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.Jrg
+    Public ReadOnly Property Jrg As DriveControl.Einheiten.TechnischerWert
         Get
             Return JRG_TechnischerWert.bac
         End Get
@@ -137,7 +137,7 @@ Public Class Applikationsdaten
     ''' <exclude />
     <Browsable(False)>
     <[ReadOnly](True)>
-    Public ReadOnly Property Mf As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.Mf
+    Public ReadOnly Property Mf As DriveControl.Einheiten.TechnischerWert
         Get
             Return MF_TechnischerWert.bac
         End Get
@@ -146,7 +146,7 @@ Public Class Applikationsdaten
     ''' <exclude />
     <Browsable(False)>
     <[ReadOnly](True)>
-    Public ReadOnly Property MiR As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.MiR
+    Public ReadOnly Property MiR As DriveControl.Einheiten.TechnischerWert
         Get
             Return MIR_TechnischerWert.bac
         End Get
@@ -155,7 +155,7 @@ Public Class Applikationsdaten
     ''' <exclude />
     <Browsable(False)>
     <[ReadOnly](True)>
-    Public ReadOnly Property Cr As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.Cr
+    Public ReadOnly Property Cr As DriveControl.Einheiten.TechnischerWert
         Get
             Return Cr_TechnischerWert.bac
         End Get
@@ -173,7 +173,7 @@ Public Class Applikationsdaten
     ''' <exclude />
     <Browsable(False)>
     <[ReadOnly](True)>
-    Public ReadOnly Property Typ As Regelstrecke.Last.Einstellungen.FahrantriebTyp Implements ILastSteuerelement.Typ
+    Public ReadOnly Property Typ As DriveControl.Regelstrecke.Last.Einstellungen.FahrantriebTyp
         Get
             ' The Integer value of the list item is converted to the enum. With no selection this
             ' gives the enum's 0 value.
@@ -362,7 +362,7 @@ Public Class Applikationsdaten
     ''' True only when the given entity uses FensaniaRad, a current entity exists, and the two
     ''' entities' Rad differ.
     ''' </summary>
-    Private Function FensaniaRadChanged(vergleichsFahrantrieb As Regelstrecke.Last.Fahrantrieb.Fahrantrieb) As Boolean
+    Private Function FensaniaRadChanged(vergleichsFahrantrieb As DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb) As Boolean
         Dim entity = GetDriveControlEntity()
         Return vergleichsFahrantrieb.FensaniaRadVerwenden AndAlso entity IsNot Nothing AndAlso Not vergleichsFahrantrieb.Rad.Equals(entity.Rad)
     End Function
@@ -456,15 +456,15 @@ Public Class Applikationsdaten
 #End Region
 
 #Region "ILastControl"
-    Public Property Getriebe As Entities.Getriebe Implements ILastControl(Of Regelstrecke.Last.Fahrantrieb.Fahrantrieb).Getriebe
-    Public Property Umgebungsbedingungen As Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastControl(Of Regelstrecke.Last.Fahrantrieb.Fahrantrieb).Umgebungsbedingungen
-    Public Property Motor As Entities.Motor Implements ILastControl(Of Regelstrecke.Last.Fahrantrieb.Fahrantrieb).Motor
-    Public Property RegelstreckenGuid As Guid Implements ILastControl(Of Regelstrecke.Last.Fahrantrieb.Fahrantrieb).RegelstreckenGuid
+    Public Property Getriebe As Entities.Getriebe Implements ILastControl(Of DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb).Getriebe
+    Public Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastControl(Of DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb).Umgebungsbedingungen
+    Public Property Motor As Entities.Motor Implements ILastControl(Of DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb).Motor
+    Public Property RegelstreckenGuid As Guid Implements ILastControl(Of DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb).RegelstreckenGuid
     ''' <summary>
     ''' Every new calculation re-applies the FensaniaRad read-only state and, under NORROVIO45, the type
     ''' list.
     ''' </summary>
-    Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs Implements ILastControl(Of Regelstrecke.Last.Fahrantrieb.Fahrantrieb).LetzteKalkulation
+    Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs Implements ILastControl(Of DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb).LetzteKalkulation
         Set(Value As RegelstreckeKalkuliertEventArgs)
             _letzteKalkulation = Value
             SetFensaniaRadReadOnly()
@@ -486,13 +486,13 @@ Public Class Applikationsdaten
     Private _TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) = New Lazy(Of IDictionary(Of Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) _
         (AddressOf GetTechnischerWertKalkulationsErgebnisKeysMapping)
 
-    Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) Implements ILastControl(Of Regelstrecke.Last.Fahrantrieb.Fahrantrieb).TechnischerWertKalkulationsErgebnisKeysMapping
+    Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) Implements ILastControl(Of DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb).TechnischerWertKalkulationsErgebnisKeysMapping
         Get
             Return _TechnischerWertKalkulationsErgebnisKeysMapping
         End Get
     End Property
 
-    Public Sub FillDriveControlEntityInstance(driveControlEntityInstance As Regelstrecke.Last.Fahrantrieb.Fahrantrieb) Implements ILastControl(Of Regelstrecke.Last.Fahrantrieb.Fahrantrieb).FillDriveControlEntityInstance
+    Public Sub FillDriveControlEntityInstance(driveControlEntityInstance As DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb) Implements ILastControl(Of DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb).FillDriveControlEntityInstance
         ' Must run before the values are written back below. Otherwise the panel's old values
         ' would overwrite the wheel-table values.
         If FensaniaRadChanged(driveControlEntityInstance) Then
@@ -594,7 +594,7 @@ Public Class Applikationsdaten
         Return last
     End Function
 
-    Public Sub SetLast(lastEntity As Serialization.V5.Regelstrecke.LastObjekt, norrovioApps As Regelstrecke.Last.Einstellungen.NORROVIOApps) Implements ILastControl.SetLast
+    Public Sub SetLast(lastEntity As Serialization.V5.Regelstrecke.LastObjekt, norrovioApps As DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps) Implements ILastControl.SetLast
         ' lastEntity must be a Fahrantrieb.Applikation; any other type fails with an
         ' InvalidCastException here.
         Dim last As Serialization.V5.Regelstrecke.LastObjekte.Fahrantrieb.Applikation = lastEntity
@@ -621,13 +621,13 @@ Public Class Applikationsdaten
         _massenTraegheitGesamtsystemMf = New [Lib].Rechner.Mtr.Gesamtsystem(last.MassentraegheitGesamtsystemMF?.InEntitaetLaden())
     End Sub
 
-    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
+    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
             Return {Regelstrecke.Last.Einstellungen.Applikation.Laufkatze}
         End Get
     End Property
 
-    Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
+    Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
         Get
             ' The panel applies to every load case.
             Return Tools.GetEnumValues(Of Regelstrecke.Last.Einstellungen.Lastfall)()

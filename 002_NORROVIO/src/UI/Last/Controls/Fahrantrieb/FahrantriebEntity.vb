@@ -12,14 +12,14 @@ Namespace UI.Last.Controls.Fahrantrieb
         ''' GetBewegungsTyp returns this value, while the defaults below set DrehbewegungM directly,
         ''' so both must be kept in agreement.
         ''' </summary>
-        Const BewegungsTyp As BewegungsTyp = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.DrehbewegungM
+        Const BewegungsTyp As BewegungsTyp = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Rotation
 
         Public Sub New()
         End Sub
 
         Public Overrides ReadOnly Property Applikation As Applikation
             Get
-                Return Einstellungen.Applikation.Fahrantrieb
+                Return DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Fahrantrieb
             End Get
         End Property
         ''' <summary>
@@ -91,15 +91,15 @@ Namespace UI.Last.Controls.Fahrantrieb
             Return BewegungsTyp
         End Function
 
-        Protected Overrides Function GetNORROVIOApplicationDefaults() As Einstellungen.NORROVIOApplicationDefaults
+        Protected Overrides Function GetNORROVIOApplicationDefaults() As DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApplicationDefaults
 
             Dim dd As New Einstellungen.NORROVIOApplicationDefaults With {
-                .Applikation = Einstellungen.Applikation.Fahrantrieb,
+                .Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Fahrantrieb,
                 .Name = "Fahrantrieb",
                 .KurzerName = "FAntrieb",
                 .NameSprachcode = "norrovio_mnuFahrantrieb",
                 .Icon = "IconFahrantrieb",
-                .Bewegungstyp = BewegungsTyp.DrehbewegungM
+                .Bewegungstyp = BewegungsTyp.Rotation
             }
 
             Dim sd As New Einstellungen.DatenDefaults("m",
@@ -156,7 +156,7 @@ Namespace UI.Last.Controls.Fahrantrieb
         ''' <summary>
         ''' The load case is not used, so RadAuswahl is always the only accessory panel.
         ''' </summary>
-        Protected Overrides Iterator Function GetApplikationsAbhaengigeZubehoerControlTypen(lastfall As Einstellungen.Lastfall) As IEnumerable(Of Type)
+        Protected Overrides Iterator Function GetApplikationsAbhaengigeZubehoerControlTypen(lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) As IEnumerable(Of Type)
 
             Yield GetType(RadAuswahl)
         End Function
@@ -165,7 +165,7 @@ Namespace UI.Last.Controls.Fahrantrieb
         ''' Applikationsdaten and Lastausgleich are always listed. The Last panel is listed only for
         ''' load cases 1 to 3, between those two.
         ''' </summary>
-        Protected Overrides Iterator Function GetApplikationsAbhaengigeLastControlTypen(lastfall As Einstellungen.Lastfall) As IEnumerable(Of Type)
+        Protected Overrides Iterator Function GetApplikationsAbhaengigeLastControlTypen(lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) As IEnumerable(Of Type)
             Yield GetType(Applikationsdaten)
 
             If IstLastfall123(lastfall) Then Yield GetType(Last)

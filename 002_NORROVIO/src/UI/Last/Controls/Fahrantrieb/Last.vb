@@ -47,28 +47,28 @@ Public Class Last
     ''' the input fields.
     ''' </summary>
     <Browsable(False), [ReadOnly](True)>
-    Public ReadOnly Property Alpha As NORROVIO.DriveControl.Einheiten.TechnischerWert Implements IDruckSteuerelement.Alpha
+    Public ReadOnly Property Alpha As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
             Return Alpha_TechnischerWert.bac
         End Get
     End Property
 
     <Browsable(False), [ReadOnly](True)>
-    Public ReadOnly Property M As NORROVIO.DriveControl.Einheiten.TechnischerWert Implements IDruckSteuerelement.M
+    Public ReadOnly Property M As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
             Return M_TechnischerWert.bac
         End Get
     End Property
 
     <Browsable(False), [ReadOnly](True)>
-    Public ReadOnly Property Fp As NORROVIO.DriveControl.Einheiten.TechnischerWert Implements IDruckSteuerelement.Fp
+    Public ReadOnly Property Fp As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
             Return FP_TechnischerWert.bac
         End Get
     End Property
 
     <Browsable(False), [ReadOnly](True)>
-    Public ReadOnly Property Fz As NORROVIO.DriveControl.Einheiten.TechnischerWert Implements IDruckSteuerelement.Fz
+    Public ReadOnly Property Fz As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
             Return FZ_TechnischerWert.bac
         End Get

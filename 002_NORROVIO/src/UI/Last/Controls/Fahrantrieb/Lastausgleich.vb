@@ -102,11 +102,11 @@ Public Class Lastausgleich
         Return mapping
     End Function
 
-    Public Property Getriebe As NORROVIO.DriveControl.Entities.Getriebe Implements NORROVIO.UI.Controls.IContainerInformation.Getriebe
+    Public Property Getriebe As NORROVIO.DriveControl.Entities.Getriebe Implements ILastSteuerelement.Getriebe
 
-    Public Property Umgebungsbedingungen As NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements NORROVIO.UI.Controls.IContainerInformation.Umgebungsbedingungen
+    Public Property Umgebungsbedingungen As NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastSteuerelement.Umgebungsbedingungen
 
-    Public Property Motor As NORROVIO.DriveControl.Entities.Motor Implements NORROVIO.UI.Controls.IContainerInformation.Motor
+    Public Property Motor As NORROVIO.DriveControl.Entities.Motor Implements ILastSteuerelement.Motor
 
     Public Property RegelstreckenGuid As Guid Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb).RegelstreckenGuid
 
@@ -156,7 +156,7 @@ Public Class Lastausgleich
 
     ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
-            Return {Applikation.Lastausgleich}
+            Return {Applikation.Fahrantrieb}
         End Get
     End Property
 

@@ -94,7 +94,7 @@ Public Class Applikationsdaten
     ''' <summary>
     ''' Riementyp
     ''' </summary>
-    Public ReadOnly Property Riementyp As Einstellungen.Riementyp
+    Public ReadOnly Property Riementyp As DriveControl.Regelstrecke.Last.Einstellungen.Riementyp
         Get
             Return RiementypControl.AusgewählterRiementyp
         End Get
@@ -105,13 +105,13 @@ Public Class Applikationsdaten
     ''' </summary>
     Private ReadOnly Property IstKeilriemen As Boolean
         Get
-            Return RiementypControl.AusgewählterRiementyp = Einstellungen.Riementyp.Keilriemen
+            Return RiementypControl.AusgewählterRiementyp = DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Keilriemen
         End Get
     End Property
 
     Private ReadOnly Property IstZahnriemen As Boolean
         Get
-            Return RiementypControl.AusgewählterRiementyp = Einstellungen.Riementyp.Zahnriemen
+            Return RiementypControl.AusgewählterRiementyp = DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Zahnriemen
         End Get
     End Property
 
@@ -546,7 +546,7 @@ Public Class Applikationsdaten
         DS_TechnischerWert.KalkWert = 0.1
         Mi_TechnischerWertTextBox.Wert = 0.5
         Torsionssteifigkeit_TechnischerWert.KalkWert = 3437746.77
-        RiementypControl.AusgewählterRiementyp = Einstellungen.Riementyp.GlatterRiemen
+        RiementypControl.AusgewählterRiementyp = DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.GlatterRiemen
         SetStandardGammaWert(Gamma_TechnischerWert, IstKeilriemen)
     End Sub
 
@@ -571,7 +571,7 @@ Public Class Applikationsdaten
         SetDefaults()
     End Sub
 
-    Public Sub FillDriveControlEntityInstance(driveControlEntityInstance As DriveControl.Regelstrecke.Last.Riemen.Riemen) Implements ILastSteuerelement.FillDriveControlEntityInstance
+    Public Sub FillDriveControlEntityInstance(driveControlEntityInstance As DriveControl.Regelstrecke.Last.Riemen.Riemen) Implements ILastControl(Of DriveControl.Regelstrecke.Last.Riemen.Riemen).FillDriveControlEntityInstance
         'Alle Werte in die Regelstreckenklasse Riemen schreiben
         driveControlEntityInstance.Riementyp = Riementyp
         driveControlEntityInstance.A = AKalkWert
@@ -653,13 +653,13 @@ Public Class Applikationsdaten
         _massenTraegheitGesamtsystemJS = New NORROVIO.Lib.Rechner.Mtr.Gesamtsystem(riemenLastEntity.MassentraegheitGesamtsystemJS?.InEntitaetLaden)
     End Sub
 
-    Public ReadOnly Property ZugeordneteApplikationen As System.Collections.Generic.IEnumerable(Of Einstellungen.Applikation) Implements Common.ISerialisierungsSteuerelement.ZugeordneteApplikationen
+    Public ReadOnly Property ZugeordneteApplikationen As System.Collections.Generic.IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements Common.ISerialisierungsSteuerelement.ZugeordneteApplikationen
         Get
-            Return New Einstellungen.Applikation() {Einstellungen.Applikation.Riemen}
+            Return New Einstellungen.Applikation() {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Riemen}
         End Get
     End Property
 
-    Public ReadOnly Property ZugeordneteLastfälle As System.Collections.Generic.IEnumerable(Of Einstellungen.Lastfall) Implements Common.ISerialisierungsSteuerelement.ZugeordneteLastfälle
+    Public ReadOnly Property ZugeordneteLastfälle As System.Collections.Generic.IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements Common.ISerialisierungsSteuerelement.ZugeordneteLastfälle
         Get
             ' The panel is offered for every load case.
             Return Tools.GetEnumValues(Of Einstellungen.Lastfall)()
@@ -693,11 +693,11 @@ Public Class Applikationsdaten
             ' comes from the matching radio button's screen tip code, so the printout uses the
             ' same wording as the selector.
             Select Case Riementyp
-                Case Einstellungen.Riementyp.GlatterRiemen
+                Case DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.GlatterRiemen
                     RiementypText = Main.gApp.Language.Text(RiementypControl.ScreenTipExtender.GetScreenTipTextCode(RiementypControl.GlatterRiemenRadioButton))
-                Case Einstellungen.Riementyp.Keilriemen
+                Case DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Keilriemen
                     RiementypText = Main.gApp.Language.Text(RiementypControl.ScreenTipExtender.GetScreenTipTextCode(RiementypControl.KeilriemenRadioButton))
-                Case Einstellungen.Riementyp.Zahnriemen
+                Case DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Zahnriemen
                     RiementypText = Main.gApp.Language.Text(RiementypControl.ScreenTipExtender.GetScreenTipTextCode(RiementypControl.ZahnriemenRadioButton))
                 Case Else
                     Throw New PELNOVAN.Tools.UnhandledEnumValueException(Riementyp)

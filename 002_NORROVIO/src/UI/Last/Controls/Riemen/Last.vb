@@ -158,7 +158,7 @@ Public Class Last
     ''' Only the two input fields are reset; the calculator state is kept, so the calculator still
     ''' opens with its earlier inputs.
     ''' </summary>
-    Public Sub Reset() Implements ILastControl.Reset, IDruckSteuerelement.Reset
+    Public Sub Reset() Implements ILastControl.Reset
         'Einfach alles auf die default Werte zurücksetzen
         TP_TechnischerWert.ResetValue()
         JL_TechnischerWert.ResetValue()
@@ -201,7 +201,7 @@ Public Class Last
     Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
             ' Only the belt conveyor application is returned.
-            Return {Applikation.FördeAnlageRiemen}
+            Return {Applikation.Riemen}
         End Get
     End Property
 

@@ -3,7 +3,7 @@ Namespace UI.Last.Controls.Riemen
     Public Class RiemenEntity
         Inherits NORROVIO.UI.Manager.Applikation.ApplikationsManagerBase(Of NORROVIO.DriveControl.Regelstrecke.Last.Riemen.Riemen, NORROVIO.Load.LastProfiler.NORROVIORiemen)
 
-        Private Const BewegungsTyp As DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp = DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Positionfahrt
+        Private Const BewegungsTyp As DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp = DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Linear
 
         Public Overrides ReadOnly Property Applikation As NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation
             Get
@@ -45,7 +45,7 @@ Namespace UI.Last.Controls.Riemen
         Protected Overrides Function GetBewegungsTyp() As NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp
             ' This returns the same motion type as the Bewegungstyp in the defaults below, so the
             ' two should be changed together.
-            Return NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Positionfahrt
+            Return NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Linear
         End Function
 
         Protected Overrides Function GetNORROVIOApplicationDefaults() As NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApplicationDefaults
@@ -55,7 +55,7 @@ Namespace UI.Last.Controls.Riemen
                 .KurzerName = "Riemen",
                 .NameSprachcode = "norrovio_mnuRiemen",
                 .Icon = "IconRiemen",
-                .Bewegungstyp = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Positionfahrt
+                .Bewegungstyp = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Linear
             }
 
             'Default-Zusatzdaten hinzufügen

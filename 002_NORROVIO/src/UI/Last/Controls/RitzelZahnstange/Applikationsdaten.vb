@@ -447,7 +447,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
 
 		Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
 			Get
-				Return {NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Applikationsdaten}
+				Return {NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.RitzelZahnstange}
 			End Get
 		End Property
 

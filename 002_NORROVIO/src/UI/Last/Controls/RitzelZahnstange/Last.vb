@@ -70,7 +70,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
             RaiseEvent ValueChanged(Me, LastControlValueChangedEventArgs.Empty)
         End Sub
 
-        Private Sub BerechneMButton_Click(sender As Object, e As EventArgs) Handles BerechneMButton.Click
+        Private Sub BerechneMButton_Click(sender As Object, e As System.EventArgs) Handles BerechneMButton.Click
             System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor  ' Setzt optisches Signal
             ' GesamtSystem must be read before End Using disposes the calculator.
             Using gesamtMaschineMTRRechner As New UI.Rechner.MassentraegheitsRechner(False, True)
@@ -207,7 +207,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
         ILastSteuerelement.ZugeordneteApplikationen
             Get
                 ' This panel is offered only for the travel axis application.
-                Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Fahrachs}
+                Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.RitzelZahnstange}
             End Get
 
         End Property

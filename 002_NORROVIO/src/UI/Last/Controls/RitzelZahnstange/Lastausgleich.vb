@@ -119,9 +119,9 @@ Partial Public Class Lastausgleich
 
 #Region "Interfacemethoden"
 
-    Public Property Getriebe As Getriebe Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange).Getriebe
+    Public Property Getriebe As DriveControl.Entities.Getriebe Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange).Getriebe
     Public Property Umgebungsbedingungen As NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange).Umgebungsbedingungen
-    Public Property Motor As Motor Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange).Motor
+    Public Property Motor As DriveControl.Entities.Motor Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange).Motor
     Public Property RegelstreckenGuid As Guid Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange).RegelstreckenGuid
     Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange).LetzteKalkulation
 

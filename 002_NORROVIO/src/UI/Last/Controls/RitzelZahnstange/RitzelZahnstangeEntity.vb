@@ -13,11 +13,11 @@ Namespace UI.Last.Controls.RitzelZahnstange
         ''' <summary>
         ''' Shared by GetBewegungsTyp and the defaults, so both report the same motion type.
         ''' </summary>
-        Const BewegungsTyp As Einstellungen.BewegungsTyp = Einstellungen.BewegungsTyp.LinearBewegung
+        Const BewegungsTyp As DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp = DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Linear
 
-        Overloads Overrides ReadOnly Property Applikation As Einstellungen.Applikation
+        Overloads Overrides ReadOnly Property Applikation As DriveControl.Regelstrecke.Last.Einstellungen.Applikation
             Get
-                Return Einstellungen.Applikation.RitzelZahnstange
+                Return DriveControl.Regelstrecke.Last.Einstellungen.Applikation.RitzelZahnstange
             End Get
         End Property
 
@@ -48,14 +48,14 @@ Namespace UI.Last.Controls.RitzelZahnstange
             End If
         End Sub
 
-        Protected Overrides Function GetBewegungsTyp() As Einstellungen.BewegungsTyp
+        Protected Overrides Function GetBewegungsTyp() As DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp
             Return BewegungsTyp
         End Function
 
         Protected Overrides Function GetNORROVIOApplicationDefaults() As NORROVIOApplicationDefaults
             Dim result As New NORROVIOApplicationDefaults
             With result
-                .Applikation = Einstellungen.Applikation.RitzelZahnstange
+                .Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.RitzelZahnstange
                 .Name = "Ritzel Zahnstange"
                 .KurzerName = "RZS"
                 .NameSprachcode = "norrovio_mnuRitzelZahnstangen"
@@ -79,11 +79,11 @@ Namespace UI.Last.Controls.RitzelZahnstange
             Return My.Resources.Res_Regelstrecke.Last_RitzelZahnstange
         End Function
 
-        Protected Overrides Iterator Function GetApplikationsAbhaengigeZubehoerControlTypen(lastfall As Einstellungen.Lastfall) As IEnumerable(Of Type)
+        Protected Overrides Iterator Function GetApplikationsAbhaengigeZubehoerControlTypen(lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) As IEnumerable(Of Type)
             Yield GetType(UI.Ritzel.RitzelAuswahl)
         End Function
 
-        Protected Overrides Iterator Function GetApplikationsAbhaengigeLastControlTypen(lastfall As Einstellungen.Lastfall) As IEnumerable(Of Type)
+        Protected Overrides Iterator Function GetApplikationsAbhaengigeLastControlTypen(lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) As IEnumerable(Of Type)
             Yield GetType(UI.ApplikationsCalcs.Applikationsdaten)
             ' The load panel is offered only for load cases where IstLastfall123 is true. The
             ' other two panels are always shown.

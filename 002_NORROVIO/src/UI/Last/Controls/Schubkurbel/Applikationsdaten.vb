@@ -670,7 +670,7 @@ Public Class Applikationsdaten
         End Get
     End Property
 
-    ReadOnly Property BezeichnungSprachcode As String Implements ILastSteuerelement.BezeichnungSprachcode, IDruckSteuerelement.BezeichnungSprachcode
+    ReadOnly Property BezeichnungSprachcode As String Implements ILastSteuerelement.BezeichnungSprachcode
         Get
             Return "Regelstrecke_Applikationsdaten"
         End Get

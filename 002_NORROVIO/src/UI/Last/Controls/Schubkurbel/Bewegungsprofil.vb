@@ -40,7 +40,7 @@ Namespace UI.Last.Controls.Schubkurbel
         ''' Raised on every field or switch change, always with empty args, so listeners must
         ''' re-read the values.
         ''' </summary>
-        Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastSteuerelement.ValueChanged, IDruckSteuerelement.ValueChanged
+        Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastSteuerelement.ValueChanged
 
         Public Sub New()
 
@@ -126,19 +126,19 @@ Namespace UI.Last.Controls.Schubkurbel
         <Browsable(False), [ReadOnly](True)>
         Public Property Bewegung As BewegungsTyp
             Get
-                ' Switch on means HeberMotorGtr, and off means Pumpwerk.
+                ' Switch on means Rotation, and off means Linear.
                 If BewegungSwitch.Value Then
 
-                    Return BewegungsTyp.HeberMotorGtr
+                    Return BewegungsTyp.Rotation
                 Else
-                    Return BewegungsTyp.Pumpwerk
+                    Return BewegungsTyp.Linear
                 End If
             End Get
             Set(value As BewegungsTyp)
 
-                ' The first = assigns and the second compares. Only HeberMotorGtr turns the switch
-                ' on; every other value, including an undefined one, reads back as Pumpwerk.
-                BewegungSwitch.Value = value = BewegungsTyp.HeberMotorGtr
+                ' The first = assigns and the second compares. Only Rotation turns the switch
+                ' on; every other value, including an undefined one, reads back as Linear.
+                BewegungSwitch.Value = value = BewegungsTyp.Rotation
 
             End Set
         End Property
@@ -162,7 +162,7 @@ Namespace UI.Last.Controls.Schubkurbel
             End Set
         End Property
 
-        Private Sub Bewegungsprofil_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        Private Sub Bewegungsprofil_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
 
             ' Pairs with the AddHandler in the constructor. Without it the language event keeps
             ' calling SetTranslations on this control after disposal.
@@ -170,18 +170,18 @@ Namespace UI.Last.Controls.Schubkurbel
 
         End Sub
 
-        Private Sub BewegungSwitch_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles BewegungSwitch.ValueChanged
+        Private Sub BewegungSwitch_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BewegungSwitch.ValueChanged
 
             With Cursor
                 .Current = Cursors.WaitCursor
 
-                Dim istStatischeBewegung = Bewegung = BewegungsTyp.HeberMotorGtr
+                Dim istStatischeBewegung = Bewegung = BewegungsTyp.Rotation
 
                 KurbelObenPictureBox.Enabled = istStatischeBewegung
                 KurbelUntenPictureBox.Enabled = istStatischeBewegung
                 PositionSwitch.Enabled = istStatischeBewegung
 
-                ' Under Pumpwerk the position is held at unten, with the switch turned off and
+                ' Under Linear the position is held at unten, with the switch turned off and
                 ' disabled. This assignment also fires PositionSwitch.ValueChanged, so
                 ' ValueChanged is raised twice in this case.
                 If PositionSwitch.Value AndAlso Not istStatischeBewegung Then
@@ -198,7 +198,7 @@ Namespace UI.Last.Controls.Schubkurbel
         ''' PositionSwitch only needs to notify. BewegungSwitch has its own handler because it also
         ''' changes which fields are editable.
         ''' </summary>
-        Private Sub TechnischeWerte_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _
+        Private Sub TechnischeWerte_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
             AlphaS_TechnischerWert.ValueChanged, SL_TechnischerWert.ValueChanged, PosMin_TechnischerWert.ValueChanged, PosMax_TechnischerWert.ValueChanged, PositionSwitch.ValueChanged
 
             RaiseEvent ValueChanged(Me, LastControlValueChangedEventArgs.Empty)
@@ -209,7 +209,7 @@ Namespace UI.Last.Controls.Schubkurbel
         ''' Overload with the event signature, so SetTranslations can be attached to
         ''' Application.SpracheGeändert.
         ''' </summary>
-        Private Sub SetTranslations(sender As Object, e As EventArgs)
+        Private Sub SetTranslations(sender As Object, e As System.EventArgs)
             SetTranslations()
         End Sub
 
@@ -225,8 +225,8 @@ Namespace UI.Last.Controls.Schubkurbel
         End Sub
 
         ''' <summary>
-        ''' Exactly one of the two start values is editable: AlphaS under Pumpwerk (switch off), SL
-        ''' under HeberMotorGtr (switch on).
+        ''' Exactly one of the two start values is editable: AlphaS under Linear (switch off), SL
+        ''' under Rotation (switch on).
         ''' </summary>
         Private Sub SetStartwinkelUndStartpositionAktivierung()
             AlphaS_TechnischerWert.ReadOnly = BewegungSwitch.Value
@@ -303,7 +303,7 @@ Namespace UI.Last.Controls.Schubkurbel
         End Sub
 
         ''' <summary>
-        ''' Defaults are Pumpwerk, crank unten and SL 0.3 in calculation form.
+        ''' Defaults are Linear, crank unten and SL 0.3 in calculation form.
         ''' </summary>
         Private Sub SetDefaults() Implements IContainerInformation.SetDefaults
             Me.BewegungSwitch.Value = False
@@ -318,7 +318,7 @@ Namespace UI.Last.Controls.Schubkurbel
             Me.PosMin_TechnischerWert.ResetValue()
             Me.PosMax_TechnischerWert.ResetValue()
             ' SetDefaults runs after the resets, so SL ends at 0.3 and both switches end off
-            ' (Pumpwerk, unten), whatever ResetValue left.
+            ' (Linear, unten), whatever ResetValue left.
             SetDefaults()
         End Sub
 
@@ -343,7 +343,7 @@ Namespace UI.Last.Controls.Schubkurbel
             ' LastObjekt type makes DirectCast throw.
             Dim customLast = DirectCast(lastEntity, NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.Schubkurbel.Bewegungsprofil)
 
-            ' Bewegung is set before Position because changing Bewegung to Pumpwerk forces
+            ' Bewegung is set before Position because changing Bewegung to Linear forces
             ' PositionSwitch off in BewegungSwitch_ValueChanged. In this order the loaded Position
             ' is applied last and kept.
             Me.Bewegung = customLast.Bewegung
@@ -399,12 +399,12 @@ Namespace UI.Last.Controls.Schubkurbel
         Public ReadOnly Property HeaderInfo As String Implements IDruckSteuerelement.HeaderInfo
             Get
                 Select Case Bewegung
-                    Case BewegungsTyp.Pumpwerk
+                    Case BewegungsTyp.Linear
                         Return Main.gApp.Language.Text("NORROVIO_Druck_ProfilKomplexeBewegung")
-                    Case BewegungsTyp.HeberMotorGtr
+                    Case BewegungsTyp.Rotation
                         Return Main.gApp.Language.Text("NORROVIO_Druck_ProfilKonstanteDrehzahl")
                     Case Else
-                        ' The Bewegung getter only returns Pumpwerk or HeberMotorGtr, so this
+                        ' The Bewegung getter only returns Linear or Rotation, so this
                         ' branch is reached only if that mapping gains another value.
                         Throw New UnhandledEnumValueException(Bewegung)
                 End Select

@@ -27,7 +27,7 @@ Public Class Last
     ''' <summary>
     ''' Occurs when [value changed].
     ''' </summary>
-	Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastSteuerelement.ValueChanged, ILastControl(Of DriveControl.Regelstrecke.Last.Schubkurbel.Schubkurbel).ValueChanged
+	Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastSteuerelement.ValueChanged
 
 
 	Public Sub New()
@@ -176,7 +176,7 @@ Public Class Last
 
 	Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
 		Get
-			Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Hoehenverstellung}
+			Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Schubkurbel}
 		End Get
 	End Property
 

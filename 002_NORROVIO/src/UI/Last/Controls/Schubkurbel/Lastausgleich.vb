@@ -158,7 +158,7 @@ Public Class Lastausgleich
         Return lastausgleichObjekt
     End Function
 
-    Public Sub SetLast(lastEntity As LastObjekt, norrovioApps As Einstellungen.NORROVIOApps) Implements ILastControl.SetLast
+    Public Sub SetLast(lastEntity As LastObjekt, norrovioApps As DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps) Implements ILastControl.SetLast
         ' This is an implicit narrowing cast. The caller must pass a Schubkurbel Lastausgleich, or
         ' the assignment throws InvalidCastException.
         Dim lastausgleichObjekt As LastObjekte.Schubkurbel.Lastausgleich = lastEntity
@@ -176,7 +176,7 @@ Public Class Lastausgleich
 
     Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
-            Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.L50_65}
+            Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Schubkurbel}
         End Get
     End Property
 

@@ -74,7 +74,7 @@ Namespace UI.Last.Controls.Schubkurbel
         End Sub
 
         Protected Overrides Function GetNORROVIOApplicationDefaults() As NORROVIOApplicationDefaults
-            Dim ret = New NORROVIOApplicationDefaults() With {.Applikation = Applikation.Schubkurbel, .Name = "Schubkurbel", .KurzerName = "SKurbel", .NameSprachcode = "norrovio_mnuSchubkurbel", .Icon = "IconSchubkurbel", .Bewegungstyp = Einstellungen.BewegungsTyp.Bogenbewegung}
+            Dim ret = New NORROVIOApplicationDefaults() With {.Applikation = Applikation.Schubkurbel, .Name = "Schubkurbel", .KurzerName = "SKurbel", .NameSprachcode = "norrovio_mnuSchubkurbel", .Icon = "IconSchubkurbel", .Bewegungstyp = DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Rotation}
             Dim ZusatzDefault = New NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.DatenDefaults("m", "m", NORROVIO.DriveControl.Einheiten.Maß.Masse, "norrovio_TTLastmasse", My.Resources.Res_ScreenTips.Schubkurbel_Masse_der_Last_Schubkurbel)
             ret.ZusatzDatenDefaults.Add(ZusatzDefault)
 
@@ -103,7 +103,7 @@ Namespace UI.Last.Controls.Schubkurbel
         Public Overrides Iterator Function GetErlaubteLastfaelle() As IEnumerable(Of Lastfall)
             ' Linear motion allows only load case Var1. Return ends the sequence so none of the
             ' base class's cases follow.
-            If GetBewegungsTyp() = BewegungsTyp.Linearbewegung Then
+            If GetBewegungsTyp() = BewegungsTyp.Linear Then
                 Yield Lastfall.Var1
                 Return
             End If

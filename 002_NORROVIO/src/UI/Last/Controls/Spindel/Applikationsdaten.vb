@@ -253,7 +253,7 @@ Namespace UI.Last.Controls.Spindel
     Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel).ValueChanged
     Public Property Getriebe As Entities.Getriebe Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel).Getriebe
     Public Property Umgebungsbedingungen As NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel).Umgebungsbedingungen
-    Public Property Motor As Motor Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel).Motor
+    Public Property Motor As DriveControl.Entities.Motor Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel).Motor
     Public Property RegelstreckenGuid As Guid Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel).RegelstreckenGuid
     Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel).LetzteKalkulation
 
@@ -261,7 +261,7 @@ Namespace UI.Last.Controls.Spindel
     ''' Maps a calculation result (group and name) to the input fields that are highlighted when
     ''' that result is hovered. Results not in the dictionary highlight nothing.
     ''' </summary>
-    Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel).KalkErgebnisKeyMapping
+    Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Spindel.Spindel).TechnischerWertKalkulationsErgebnisKeysMapping
 
     ''' <summary>
     ''' Keys must be unique, because Dictionary.Add throws on a duplicate group and name pair.

@@ -39,7 +39,7 @@ Public Class Last
 
     <ComponentModel.Browsable(False)>
     <ComponentModel.ReadOnly(True)>
-    Public ReadOnly Property FP As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.FP
+    Public ReadOnly Property FP As DriveControl.Einheiten.TechnischerWert
         Get
             Return FP_TechnischerWert.bac
         End Get
@@ -47,7 +47,7 @@ Public Class Last
 
     <ComponentModel.Browsable(False)>
     <ComponentModel.ReadOnly(True)>
-    Public ReadOnly Property M As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.M
+    Public ReadOnly Property M As DriveControl.Einheiten.TechnischerWert
         Get
             Return M_TechnischerWert.bac
         End Get
@@ -83,13 +83,13 @@ Public Class Last
         RaiseEvent ValueChanged(Me, LastControlValueChangedEventArgs.Empty)
     End Sub
 
-    Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastSteuerelement.UnterstuetzerLastTyp, ILastControl.UnterstuetzerLastTyp
+    Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
             Return Serialization.LastTyp.Spindel
         End Get
     End Property
 
-    Public Sub FillDriveControlEntityInstance(ByVal driveControlEntityInstance As DriveControl.Regelstrecke.Last.Spindel.Spindel) Implements ILastSteuerelement.FillDriveControlEntityInstance
+    Public Sub FillDriveControlEntityInstance(ByVal driveControlEntityInstance As DriveControl.Regelstrecke.Last.Spindel.Spindel) Implements ILastControl(Of DriveControl.Regelstrecke.Last.Spindel.Spindel).FillDriveControlEntityInstance
         ' The entity takes the calculation value, not the displayed one.
         driveControlEntityInstance.m = M.GetKalkWert()
         driveControlEntityInstance.Fp = FP.GetKalkWert()
@@ -151,7 +151,7 @@ Public Class Last
 
     Public Property Getriebe As Entities.Getriebe Implements ILastControl.Getriebe
     Public Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastControl.Umgebungsbedingungen
-    Public Property Motor As Motor Implements ILastControl.Motor
+    Public Property Motor As DriveControl.Entities.Motor Implements ILastControl.Motor
     Public Property RegelstreckenGuid As Guid Implements ILastControl.RegelstreckenGuid
     Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs Implements ILastControl.LetzteKalkulation
     Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) Implements ILastControl.TechnischerWertKalkulationsErgebnisKeysMapping

@@ -109,7 +109,7 @@ Public Class Antriebswalze
             ' than the two named below.
             If Not _letzteKalkulation?.Regelstrecke Is Nothing Then
                 Select Case Me.GetNorrovioApps().AppType
-                    Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.MaschinenhauptantriebKontakt, DriveControl.Regelstrecke.Last.Einstellungen.Applikation.MaschinenhauptantriebPlattenketten
+                    Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Kontaktwickler
                         Select Case Me.GetDriveControlEntity(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler).WickelArt
                             Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
                                 ScreenTipExtender1.SetScreenTipImage(DA_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Durchmesser_Antriebswalze)
@@ -202,7 +202,7 @@ Public Class Antriebswalze
 
     Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
-            Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.MaschinenhauptantriebKontakt}
+            Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Kontaktwickler}
         End Get
     End Property
 

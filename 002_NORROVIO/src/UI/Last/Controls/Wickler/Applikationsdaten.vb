@@ -101,10 +101,10 @@ Namespace UI.Last.Controls.Wickler
             Get
                 ' Switch on means linear, off means rotierend. Any other value written here reads
                 ' back as rotierend.
-                Return If(BewegungSwitch.Value, DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.linear, DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.rotierend)
+                Return If(BewegungSwitch.Value, DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Linear, DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Rotation)
             End Get
             Set(ByVal value As DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp)
-                BewegungSwitch.Value = value = DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.linear
+                BewegungSwitch.Value = value = DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Linear
             End Set
         End Property
 
@@ -318,7 +318,7 @@ Namespace UI.Last.Controls.Wickler
         Private Sub SetScreenTips(hatFlanschWelle As Boolean)
             Dim applikationsTyp = Me.GetNorrovioApps.AppType
             Select Case applikationsTyp
-                Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.KontaktwicklerBand
+                Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Kontaktwickler
                     ' Wickelart is read at call time. Toggling the switch changes the pictures
                     ' only after the next LetzteKalkulation assignment.
                     Select Case Wickelart
@@ -350,7 +350,7 @@ Namespace UI.Last.Controls.Wickler
                             Throw New PELNOVAN.Tools.UnhandledEnumValueException(Me.Wickelart)
                     End Select
 
-                Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.ZentrumswicklerBand
+                Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Zentrumswickler
                     Select Case Wickelart
                         Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
                             If hatFlanschWelle Then
@@ -518,8 +518,8 @@ Namespace UI.Last.Controls.Wickler
             Get
                 ' Exactly the two application types that SetScreenTips handles.
                 Return {
-                    DriveControl.Regelstrecke.Last.Einstellungen.Applikation.ZentrumswicklerBand,
-                    DriveControl.Regelstrecke.Last.Einstellungen.Applikation.KontaktwicklerBand
+                    DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Zentrumswickler,
+                    DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Kontaktwickler
                 }
             End Get
         End Property

@@ -109,22 +109,22 @@ Partial Public Class EnddurchmesserRolle
         End Set
     End Property
 
-    <Browsable(False), [ReadOnly](True)> Public Property DAuswahl As Einstellungen.WicklerEnddurchmesserAuswahl
+    <Browsable(False), [ReadOnly](True)> Public Property DAuswahl As DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl
         Get
             Dim value As Einstellungen.WicklerEnddurchmesserAuswahl
             ' Dn1 is tested first, so it wins if both buttons are checked. If neither is checked,
             ' this getter throws.
             Select Case True
-                Case Dn1_TechnischerWert.RadioButtonChecked : value = Einstellungen.WicklerEnddurchmesserAuswahl.Dn1
-                Case Dn_TechnischerWert.RadioButtonChecked : value = Einstellungen.WicklerEnddurchmesserAuswahl.Dn
+                Case Dn1_TechnischerWert.RadioButtonChecked : value = DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl.Dn1
+                Case Dn_TechnischerWert.RadioButtonChecked : value = DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl.Dn
                 Case Else : Throw New InvalidOperationException("Nicht unterstützte RadioButton-Auswahl beim Enddurchmesser!")
             End Select
             Return value
         End Get
-        Set(value As Einstellungen.WicklerEnddurchmesserAuswahl)
+        Set(value As DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl)
             ' Any value other than Dn1 or Dn unchecks both buttons, and the getter then throws.
-            Dn1_TechnischerWert.RadioButtonChecked = (value = Einstellungen.WicklerEnddurchmesserAuswahl.Dn1)
-            Dn_TechnischerWert.RadioButtonChecked = (value = Einstellungen.WicklerEnddurchmesserAuswahl.Dn)
+            Dn1_TechnischerWert.RadioButtonChecked = (value = DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl.Dn1)
+            Dn_TechnischerWert.RadioButtonChecked = (value = DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl.Dn)
         End Set
     End Property
 
@@ -148,8 +148,8 @@ Partial Public Class EnddurchmesserRolle
             Try
                 _changeIntern = True
                 Select Case value
-                    Case AppLast.StopZyklusTyp.Zyklus_n : Me.DAuswahl = Einstellungen.WicklerEnddurchmesserAuswahl.Dn
-                    Case AppLast.StopZyklusTyp.Zyklus_n_1 : Me.DAuswahl = Einstellungen.WicklerEnddurchmesserAuswahl.Dn1
+                    Case AppLast.StopZyklusTyp.Zyklus_n : Me.DAuswahl = DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl.Dn
+                    Case AppLast.StopZyklusTyp.Zyklus_n_1 : Me.DAuswahl = DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl.Dn1
                     Case Else : Throw New UnhandledEnumValueException(value)
                 End Select
             Finally
@@ -208,7 +208,7 @@ Partial Public Class EnddurchmesserRolle
 
     Public Property Getriebe As DriveControl.Entities.Getriebe Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler).Getriebe
 
-    Public Property Umgebungsbedingungen As Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler).Umgebungsbedingungen
+    Public Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler).Umgebungsbedingungen
     Public Property Motor As Entities.Motor Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler).Motor
     Public Property RegelstreckenGuid As Guid Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler).RegelstreckenGuid
 
@@ -321,7 +321,7 @@ Partial Public Class EnddurchmesserRolle
         End Try
     End Sub
 
-    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Einstellungen.Applikation) Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler).ZugeordneteApplikationen
+    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler).ZugeordneteApplikationen
         Get
             Return {Applikation.Zentrumswickler, Applikation.Kontaktwickler}
         End Get

@@ -7,7 +7,7 @@ Namespace UI.Last.Controls.Wickler
 
         Public Overrides ReadOnly Property Applikation As Applikation
             Get
-                Return Applikation.OberflaechenWickler
+                Return Applikation.Kontaktwickler
             End Get
         End Property
 
@@ -15,12 +15,12 @@ Namespace UI.Last.Controls.Wickler
             ' Keep Applikation equal to the Applikation property so the defaults and the entity
             ' describe the same winder.
             Return New NORROVIOApplicationDefaults() With {
-                .Applikation = Applikation.OberflaechenWickler,
+                .Applikation = Applikation.Kontaktwickler,
                 .Name = "OberflaechenWickler",
                 .KurzerName = "OWickler",
                 .NameSprachcode = "norrovio_mnuOWickler",
                 .Icon = "IconOWickler",
-                .Bewegungstyp = BewegungsTyp.Wickler,
+                .Bewegungstyp = BewegungsTyp.Linear,
                 .ZusatzDatenDefaults = GetZusatzDatenDefaults(),
                 .LastDynamikSeite = NORROVIOApps.eLastDynamikSeiten.StandardBandwurm
                 }

@@ -24,18 +24,18 @@ Public Class Material
     ''' </summary>
     Private Const LabelWidth As Integer = 25
 
-    Public ReadOnly Property B As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.B
+    Public ReadOnly Property B As DriveControl.Einheiten.TechnischerWert
         Get
             Return Me.B_TechnischerWert.bac
         End Get
     End Property
-    Public ReadOnly Property S As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.S
+    Public ReadOnly Property S As DriveControl.Einheiten.TechnischerWert
         Get
             Return Me.S_TechnischerWert.bac
         End Get
     End Property
 
-    Public ReadOnly Property Roh As DriveControl.Einheiten.TechnischerWert Implements ILastSteuerelement.Roh
+    Public ReadOnly Property Roh As DriveControl.Einheiten.TechnischerWert
         Get
             Return Me.Roh_TechnischerWert.bac
         End Get

@@ -97,9 +97,9 @@ Namespace UI.Last.Controls.Wickler
     Public Class ZentrumswicklerEntity
         Inherits WicklerBaseEntity
 
-        Public Overrides ReadOnly Property Applikation As Einstellungen.Applikation
+        Public Overrides ReadOnly Property Applikation As DriveControl.Regelstrecke.Last.Einstellungen.Applikation
             Get
-                Return Einstellungen.Applikation.Zentrumswickler
+                Return DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Zentrumswickler
             End Get
         End Property
 
@@ -108,12 +108,12 @@ Namespace UI.Last.Controls.Wickler
         ''' </summary>
         Protected Overrides Function GetNORROVIOApplicationDefaults() As NORROVIOApplicationDefaults
             Return New NORROVIOApplicationDefaults() With {
-                            .Applikation = Einstellungen.Applikation.Zentrumswickler,
+                            .Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Zentrumswickler,
                             .Name = "ZentrumsWickler",
                             .KurzerName = "ZWickler",
                             .NameSprachcode = "norrovio_mnuZWickler",
                             .Icon = "IconZWickler",
-                            .Bewegungstyp = BewegungsTyp.Zentrumswickler,
+                            .Bewegungstyp = BewegungsTyp.Linear,
                             .ZusatzDatenDefaults = GetZusatzDatenDefaults(),
                             .LastDynamikSeite = eLastDynamikSeiten.Frei
                         }

@@ -1,0 +1,173 @@
+Imports System.ComponentModel
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Nova.DBObject
+Imports Nova.Utility
+Imports Nova.WinForms.TelerikExt.Controls
+Imports Nova.WinForms.TelerikExt.DbObjectPropertyGridEditing
+Imports Nova.WinForms.TelerikExt.RadGridLocalizationProviders
+Imports Telerik.WinControls.Localization
+Imports Telerik.WinControls.UI
+Imports Telerik.WinControls.UI.Localization
+
+Namespace TelerikExt
+
+    ''' <summary>
+    ''' The record editor works on a database of the Jet engine stand-in (registered in the test
+    ''' config), holding three articles; it opens on the second one.
+    ''' </summary>
+    Public Class TelerikExtTests
+        Implements IDisposable
+
+        Private ReadOnly _datei As String = Path.Combine(Path.GetTempPath(), "TelerikExt-" & Guid.NewGuid().ToString("N") & ".db")
+        Private ReadOnly _factory As DataFactory
+
+        <DBMapping("Artikel", "ArtikelID")>
+        Private NotInheritable Class Artikel
+            Inherits Global.Nova.DBObject.DBObject
+
+            Public Sub New(args As DBObjectArgs)
+                MyBase.New(args)
+            End Sub
+        End Class
+
+        Public Sub New()
+            Dim sqlite As New DataFactory("Provider=Mono.Data.Sqlite;Data Source=" & _datei)
+            sqlite.Connection.Open()
+            sqlite.Executer("CREATE TABLE Artikel (ArtikelID INTEGER PRIMARY KEY AUTOINCREMENT, Bezeichnung NVARCHAR(50) NOT NULL, Preis DOUBLE)").NonQuery()
+            sqlite.Executer("INSERT INTO Artikel (Bezeichnung, Preis) VALUES ('Schraube', 0.12), ('Mutter', 0.05), ('Scheibe', 0.02)").NonQuery()
+            sqlite.Connection.Close()
+            _factory = New DataFactory("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _datei)
+            _factory.Connection.Open()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _factory.Connection.Close()
+            File.Delete(_datei)
+        End Sub
+
+        Private Function OpenEditor() As DBObjectPropertyGridEdit
+            Dim artikel = DBObject.GetDBObject(Of Artikel)(2, New DBObjectArgs(_factory))
+            Dim view As New DataViewWithSQLSelect(_factory, "SELECT ArtikelID FROM Artikel ORDER BY ArtikelID")
+            Dim editor As New DBObjectPropertyGridEdit(New DbObjectPropertyGridBindingItem(artikel, view) With {.DbObjectTypeTitle = "Artikel"}, Nothing)
+            editor.Show()
+            editor.EditLockRadButtonElement.PerformClick()
+            Return editor
+        End Function
+
+        ''' <summary>Sets a value in the grid as the user does: the grid reports the changed item.</summary>
+        Private Shared Sub Edit(editor As DBObjectPropertyGridEdit, name As String, value As Object)
+            Dim grid = editor.RadPropertyGrid.Controls.OfType(Of PropertyGrid)().Single()
+            Dim root = grid.SelectedGridItem
+            While root.Parent IsNot Nothing
+                root = root.Parent
+            End While
+            Dim item = root.GridItems.Cast(Of GridItem)().Single(Function(i) i.Label = name)
+            Dim old = item.Value
+            editor.PropertyStore(name).Value = value
+            GetType(PropertyGrid).GetMethod("OnPropertyValueChanged", BindingFlags.NonPublic Or BindingFlags.Instance).
+                Invoke(grid, {New PropertyValueChangedEventArgs(item, old)})
+        End Sub
+
+        ''' <summary>Closes the next message box the editor shows.</summary>
+        Private Shared Function CloseNextMessageBox() As Timer
+            Dim timer As New Timer With {.Interval = 200}
+            AddHandler timer.Tick, Sub()
+                                       Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name.Contains("MessageBox"))
+                                       If box IsNot Nothing Then
+                                           timer.Stop()
+                                           box.Close()
+                                       End If
+                                   End Sub
+            timer.Start()
+            Return timer
+        End Function
+
+        Private Function StoredValue(column As String) As Object
+            Return _factory.GetFirstDataRow("SELECT " & column & " FROM Artikel WHERE ArtikelID = 2")(column)
+        End Function
+
+        <Fact>
+        Public Sub EditorSavesAnEditedRecordAndUndoesAnotherEdit()
+            Using editor = OpenEditor()
+                Assert.Equal("Mutter", editor.PropertyStore("Bezeichnung").Value)
+                Assert.True(editor.NavigationNextRadButtonElement.Enabled)
+                Assert.True(editor.PropertyStore("ArtikelID").ReadOnly)
+
+                Edit(editor, "Bezeichnung", "Mutter M8")
+                Assert.True(editor.EditSaveRadButtonElement.Enabled)
+                editor.EditSaveRadButtonElement.PerformClick()
+                Assert.Equal("Mutter M8", StoredValue("Bezeichnung"))
+                Assert.False(editor.EditSaveRadButtonElement.Enabled)
+
+                Edit(editor, "Preis", 9.99)
+                editor.EditUndoRadButtonElement.PerformClick()
+                Assert.Equal(0.05, CDbl(editor.PropertyStore("Preis").Value))
+                Assert.Equal(0.05, CDbl(StoredValue("Preis")))
+                editor.Close()
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub EditorRefusesAnEmptyRequiredValueAndRereadsAfterAConcurrentChange()
+            Using editor = OpenEditor()
+                Edit(editor, "Bezeichnung", Nothing)
+                Using CloseNextMessageBox()
+                    editor.EditSaveRadButtonElement.PerformClick()
+                End Using
+                Assert.Equal("Mutter", StoredValue("Bezeichnung"))
+                Assert.True(editor.EditSaveRadButtonElement.Enabled)
+
+                Edit(editor, "Bezeichnung", "Mutter M8")
+                _factory.Executer("UPDATE Artikel SET Preis = 0.07 WHERE ArtikelID = 2").NonQuery()
+                Using CloseNextMessageBox()
+                    editor.EditSaveRadButtonElement.PerformClick()
+                End Using
+                Assert.Equal("Mutter", StoredValue("Bezeichnung"))
+                Assert.Equal(0.07, CDbl(editor.PropertyStore("Preis").Value))
+                Assert.Equal("Mutter", editor.PropertyStore("Bezeichnung").Value)
+                editor.Close()
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub GridProvidersGiveTheirLanguagesTexts()
+            LocalizationProvider(Of RadGridLocalizationProvider).CurrentProvider = New ItalianRadGridLocalizationProvider
+            Assert.Equal("Contiene", LocalizationProvider(Of RadGridLocalizationProvider).CurrentProvider.GetLocalizedString(RadGridStringId.FilterFunctionContains))
+            For Each provider As RadGridLocalizationProvider In {New GermanRadGridLocalizationProvider, New ItalianRadGridLocalizationProvider,
+                    New FrenchRadGridLocalizationProvider, New SpanishRadGridLocalizationProvider, New TurkishRadGridLocalizationProvider}
+                Assert.Contains("[{0}]", provider.GetLocalizedString("CustomFilterDialogCaption"))
+                Assert.NotEqual(RadGridStringId.CopyMenuItem, provider.GetLocalizedString(RadGridStringId.CopyMenuItem))
+                Assert.Equal("", provider.GetLocalizedString("UnknownKey"))
+            Next
+            LocalizationProvider(Of RadGridLocalizationProvider).CurrentProvider = Nothing
+        End Sub
+
+        <Fact>
+        Public Sub CollapsiblePanelCollapsesToItsHeaderAndExpandsToItsHeight()
+            Using form As New Form, panel As New CollapsiblePanel With {.Height = 150}
+                form.Controls.Add(panel)
+                form.Show()
+                Dim events As New List(Of String)
+                AddHandler panel.Collapsing, Sub(s, e) events.Add("Collapsing")
+                AddHandler panel.Collapsed, Sub(s, e) events.Add("Collapsed")
+                AddHandler panel.Expanded, Sub(s, e) events.Add("Expanded")
+
+                panel.HeaderButton.PerformClick()
+                Assert.False(panel.IsExpanded)
+                Assert.True(panel.Height < 40)
+                panel.IsExpanded = True
+                Assert.Equal(150, panel.Height)
+                Assert.Equal({"Collapsing", "Collapsed", "Expanded"}, events)
+
+                AddHandler panel.Collapsing, Sub(s, e) e.Cancel = True
+                panel.IsExpanded = False
+                Assert.True(panel.IsExpanded)
+                Assert.Equal(150, panel.Height)
+            End Using
+        End Sub
+
+    End Class
+
+End Namespace
