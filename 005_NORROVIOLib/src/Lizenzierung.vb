@@ -20,13 +20,13 @@ Public Class Lizenzierung
   End Function
 
   ''' <summary>
-  ''' Same request shape as above, returning the aae field of the answer.
+  ''' Same request shape as above, returning the ActivationKey field of the answer.
   ''' </summary>
   Public Shared Function GetAktivierungsSchlüssel(serviceUrl As String, produktcode As String,
                                                   proxyCredentials As NetworkCredential) As String
     Dim resp As HttpWebResponse = ExecuteWebRequest(serviceUrl, $"activationKey?productCode={produktcode}", "GET", Nothing, Nothing, proxyCredentials)
     Using reader As StreamReader = New StreamReader(resp.GetResponseStream(), Encoding.UTF8)
-      Return JsonConvert.DeserializeObject(Of ActivationKey)(reader.ReadToEnd()).aae
+      Return JsonConvert.DeserializeObject(Of ActivationKey)(reader.ReadToEnd()).ActivationKey
     End Using
   End Function
 

@@ -13,7 +13,7 @@ Public Class ReflectionHelper
         ' An empty propertyName splits into one empty segment, which matches no property.
         Dim s() As String = propertyName.Split(New Char() {"."c}) 'für propertyName="Material.AppMaterial.Rohdichte"
 
-        For Each str In s
+        For Each str As String In s
             ' The lookup is case-sensitive and finds public properties only; an unknown
             ' segment gives Nothing, and the next call then throws.
             result = obj.GetType().GetProperty(str)
@@ -32,7 +32,7 @@ Public Class ReflectionHelper
         Dim count As Integer = 0
         Dim s() As String = propertyName.Split(New Char() {"."c}) 'für propertyName="Material.AppMaterial.Rohdichte"
 
-        For Each str In s
+        For Each str As String In s
             count += 1
             result = obj.GetType().GetProperty(str)
             ' The last segment returns at once, with its value cast to T.
@@ -53,7 +53,7 @@ Public Class ReflectionHelper
         Dim s() As String = propertyName.Split(New Char() {"."c}) 'für propertyName="Material.AppMaterial.Rohdichte"
 
         ' A Nothing value before the last segment makes the next GetType call throw.
-        For Each str In s
+        For Each str As String In s
             result = obj.GetType().GetProperty(str)
             t = result.GetValue(obj, BindingFlags.GetProperty, Nothing, Nothing, Nothing)
             obj = t

@@ -37,11 +37,11 @@ Public Class RitzelRepository
     End Function
 
     ''' <summary>
-    ''' The same pinions as new objects whose AnbaubarAn lists the gearboxes they fit.
+    ''' The same pinion objects, their AnbaubarAn listing the gearboxes they fit.
     ''' </summary>
     Public Function GetRitzelzahnstangenListeMitSchnittstellen() As ReadOnlyCollection(Of Ritzel)
         If _ritzelMitSchnittstellen Is Nothing Then
-            Dim liste = _dataFactory.Connection.Query(Of Ritzel)("SELECT * FROM Ritzel ORDER BY Ritzel_Typ, Modul, Zaehnezahl").ToList
+            Dim liste = GetRitzelzahnstangenListe().ToList
             For Each ritzel In liste
                 ritzel.AnbaubarAn = GetRitzelZahnstangenSchnittstelleFormatiert(ritzel)
             Next

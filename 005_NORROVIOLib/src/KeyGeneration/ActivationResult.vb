@@ -11,5 +11,10 @@ Namespace KeyGeneration
         UngueltigeEMailAdresseWettbewerb = 5
         UnsupportedVersion = 6
         GenerierungNichtErfolgreich = 7
+        AlreadyActivated = 8
+        DifferentDrive = 9
+        UpdateLicense = 10
+        LicenseExpired = 11
+        DifferentEmail = 12
     End Enum
 End Namespace

@@ -24,18 +24,18 @@ Public Class FahrantriebAnzahlAntriebsRaeder
         Return New FahrantriebAnzahlAntriebsRaeder(2,
                                                    1,
                                                    Einstellungen.FahrantriebTyp.Direkt,
-                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Anzahl_21
+                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Direkt21
                                                    )
     End Function
     Private Shared Function GetDirekt22() As FahrantriebAnzahlAntriebsRaeder
         Return New FahrantriebAnzahlAntriebsRaeder(2,
                                                    2,
                                                    Einstellungen.FahrantriebTyp.Direkt,
-                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Anzahl_22
+                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Direkt22
                                                    )
     End Function
     ''' <summary>
-    ''' Same counts and drive type as GetDirekt22. Only the setting Anzahl_22b tells these two
+    ''' Same counts and drive type as GetDirekt22. Only the setting Direkt22B tells these two
     ''' entries apart, so anything that must distinguish them has to use that setting, not the
     ''' counts.
     ''' </summary>
@@ -43,25 +43,25 @@ Public Class FahrantriebAnzahlAntriebsRaeder
         Return New FahrantriebAnzahlAntriebsRaeder(2,
                                                    2,
                                                    Einstellungen.FahrantriebTyp.Direkt,
-                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Anzahl_22b
+                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Direkt22B
                                                    )
     End Function
     Private Shared Function GetDirekt24() As FahrantriebAnzahlAntriebsRaeder
         Return New FahrantriebAnzahlAntriebsRaeder(2,
                                                    4,
                                                    Einstellungen.FahrantriebTyp.Direkt,
-                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Anzahl_24
+                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Direkt24
                                                    )
     End Function
     ''' <summary>
-    ''' Same counts as GetDirekt24; only the drive type Gefedert and the setting Anzahl_24g set this
+    ''' Same counts as GetDirekt24; only the drive type Gefedert and the setting Gefedert24 set this
     ''' entry apart.
     ''' </summary>
     Private Shared Function GetGefedert24() As FahrantriebAnzahlAntriebsRaeder
         Return New FahrantriebAnzahlAntriebsRaeder(2,
                                                    4,
                                                    Einstellungen.FahrantriebTyp.Gefedert,
-                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Anzahl_24g
+                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Gefedert24
                                                    )
     End Function
     ''' <summary>
@@ -71,15 +71,15 @@ Public Class FahrantriebAnzahlAntriebsRaeder
     Private Shared Function GetMecanumLinks40() As FahrantriebAnzahlAntriebsRaeder
         Return New FahrantriebAnzahlAntriebsRaeder(4,
                                                    0,
-                                                   Einstellungen.FahrantriebTyp.MECANUM_links,
-                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Anzahl_40
+                                                   Einstellungen.FahrantriebTyp.MecanumLinks,
+                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.MecanumLinks40
                                                    )
     End Function
     Private Shared Function GetMecanumRechts40() As FahrantriebAnzahlAntriebsRaeder
         Return New FahrantriebAnzahlAntriebsRaeder(4,
                                                    0,
-                                                   Einstellungen.FahrantriebTyp.MECANUM_rechts,
-                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.Anzahl_40b
+                                                   Einstellungen.FahrantriebTyp.MecanumRechts,
+                                                   Einstellungen.FahrantriebAnzahlAntriebsraederTyp.MecanumRechts40
                                                    )
     End Function
 

@@ -83,7 +83,7 @@ Namespace FileLoader
 
         Protected Function FromXMLString(Of T As {New, NorrovioFileBase})(xml As String, Optional enumsAsStrings As Boolean = False) As T
             Dim XMLSerializing As New NovaXMLSerializer(Of T)(enumsAsStrings)
-            Using ms As New IO.MemoryStream(System.Text.Encoding.UTF8.GetBytes(xml))
+            Using ms As New System.IO.MemoryStream(System.Text.Encoding.UTF8.GetBytes(xml))
                 Return XMLSerializing.Deserialize(ms)
             End Using
         End Function
@@ -97,12 +97,12 @@ Namespace FileLoader
 
         Protected Function ToXMLString(Of T As NorrovioFileBase)(norrovioData As T) As String
             Dim XMLSerializing As New NovaXMLSerializer(Of T)
-            Using ms As New IO.MemoryStream
+            Using ms As New System.IO.MemoryStream
                 XMLSerializing.Serialize(ms, norrovioData)
                 ' Serialize leaves the stream at its end. Without rewinding, ReadToEnd would
                 ' return an empty string.
                 ms.Position = 0
-                Using SR As New IO.StreamReader(ms, System.Text.Encoding.UTF8)
+                Using SR As New System.IO.StreamReader(ms, System.Text.Encoding.UTF8)
                     Return SR.ReadToEnd
                 End Using
             End Using

@@ -8,7 +8,7 @@ Namespace V4_2
     ''' from any of them.
     ''' </summary>
     Public MustInherit Class UpgradableEntity
-        Inherits V1_0.UpgradableEntityBase
+        Inherits UpgradableEntityBase
 
         Public Overrides ReadOnly Property ModelVersion As Double
             Get
@@ -21,8 +21,8 @@ Namespace V4_2
     ''' TPreviousEntity needs a parameterless constructor so that an instance of the earlier version
     ''' can be created.
     ''' </summary>
-    Public MustInherit Class UpgradableEntity(Of TPreviousEntity As {New, V1_0.IUpgradeInfo})
-        Inherits V1_0.UpgradableEntityBase(Of TPreviousEntity)
+    Public MustInherit Class UpgradableEntity(Of TPreviousEntity As {New, IUpgradeInfo})
+        Inherits UpgradableEntityBase(Of TPreviousEntity)
 
         Public Overrides ReadOnly Property ModelVersion As Double
             Get
@@ -31,8 +31,8 @@ Namespace V4_2
         End Property
     End Class
 
-    Public MustInherit Class UpgradableNorrovioFile(Of TPreviousEntity As {New, V1_0.NorrovioFileBase})
-        Inherits V1_0.UpgradableNorrovioFileBase(Of TPreviousEntity)
+    Public MustInherit Class UpgradableNorrovioFile(Of TPreviousEntity As {New, NorrovioFileBase})
+        Inherits UpgradableNorrovioFileBase(Of TPreviousEntity)
 
         Public Overrides ReadOnly Property ModelVersion As Double
             Get

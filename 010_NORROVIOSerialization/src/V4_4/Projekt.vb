@@ -4,7 +4,7 @@ Namespace V4_4
 ''' V4_3.Projekt uses the inherited FillFromPreviousVersion.
 ''' </summary>
 Public Class Projekt
-    Inherits NORROVIO.Serialization.UpgradableEntity
+    Inherits UpgradableEntity
 
 
     '---------- Controls + Properties ----------

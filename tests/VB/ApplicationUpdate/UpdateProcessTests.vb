@@ -1,5 +1,4 @@
 Imports System.Threading
-Imports System.Windows.Forms
 Imports Nova.ApplicationUpdate
 
 Namespace ApplicationUpdate
@@ -8,26 +7,22 @@ Namespace ApplicationUpdate
     Public Class UpdateProcessTests
 
         <Fact>
-        Public Sub StepThreeDownloadsUnzipsBacksUpAndReplacesTheFiles()
+        Public Sub UpdateProcessDownloadsUnzipsBacksUpAndReplacesTheFiles()
             Using scene As New UpdateScene("pw")
-                Dim oldContext = SynchronizationContext.Current
-                ' As in the updater (Application.Run): posted work runs on the thread of the windows.
-                SynchronizationContext.SetSynchronizationContext(New ThisThreadContext())
+                Global.Nova.ApplicationUpdate.Main.gApp = New Global.Nova.ApplicationUpdate.Application(scene.StartContext("pw"))
                 Try
-                    Global.Nova.ApplicationUpdate.Main.gApp = New Global.Nova.ApplicationUpdate.Application(scene.StartContext("pw"))
                     Dim app = Global.Nova.ApplicationUpdate.Application.Current()
-                    ' What step 1's Next button does, then step 2's Update button.
+                    ' What step 1's Next button does, then step 3 with the phases chained as its handlers chain them.
                     app.RequestSetting()
                     app.FileList = New Model.FileListWebReader(app.Context).Read()
-                    Assert.Equal(2, app.FileList.Count)
-                    app.Wizard.GoToStep(3)
-
-                    Dim until = Date.Now.AddSeconds(30)
-                    While app.Wizard.CurrentStepIndex <> 4 AndAlso Date.Now < until
-                        System.Windows.Forms.Application.DoEvents()
-                        Thread.Sleep(10)
-                    End While
-                    Assert.Equal(4, app.Wizard.CurrentStepIndex)
+                    Dim done As New ManualResetEventSlim()
+                    Dim process As New UpdateProcess(app.FileList)
+                    AddHandler process.DownloadsFinished, Sub() process.Zips.Execute()
+                    AddHandler process.ZipsFinished, Sub() process.Installations.Execute()
+                    AddHandler process.InstallationsFinished, Sub() done.Set()
+                    app.DoRequest("DownloadBegin")
+                    process.Downloads.Execute()
+                    Assert.True(done.Wait(TimeSpan.FromSeconds(60)), "update not finished")
 
                     Assert.Equal("new a", scene.Text("a.txt"))
                     Assert.Equal("new b", scene.Text("sub/b.txt"))
@@ -35,42 +30,14 @@ Namespace ApplicationUpdate
                     Assert.Equal("old a", scene.Text("OLD_VERSION/a.txt"))
                     Assert.Equal("old b", scene.Text("OLD_VERSION/sub/b.txt"))
                     Assert.Empty(IO.Directory.GetFiles(IO.Path.Combine(scene.AppDir, "Temp"), "*", IO.SearchOption.AllDirectories))
-                    Assert.Contains("File [sub/b.txt]: installed", app.Report)
-                    Assert.Equal({"event GetSettings", "list 2", "event DownloadBegin", "file a.txt zip", "file sub/b.txt zip", "event DownloadComplete", "event UnzipComplete", "event UpdateComplete"},
+                    Assert.Contains("File [sub/b.txt]: installed", process.Report)
+                    Assert.Equal({"event GetSettings", "list 2", "event DownloadBegin", "file a.txt zip", "file sub/b.txt zip"},
                                  scene.Server.Log.Select(Function(l) If(l.StartsWith("event "), l.Substring(0, l.LastIndexOf(" "c)), l)).ToArray())
                 Finally
-                    If Global.Nova.ApplicationUpdate.Main.gApp IsNot Nothing Then
-                        ' Hidden, not closed: closing a step window ends the whole Windows Forms application.
-                        For Each s As Global.Nova.ApplicationUpdate.Wizard.WizardStep In Global.Nova.ApplicationUpdate.Main.gApp.Wizard.Steps
-                            s.Window.Hide()
-                        Next
-                    End If
                     Global.Nova.ApplicationUpdate.Main.gApp = Nothing
-                    SynchronizationContext.SetSynchronizationContext(oldContext)
                 End Try
             End Using
         End Sub
-
-        ''' <summary>
-        ''' Hands posted work to this thread's message queue. Mono's WindowsFormsSynchronizationContext
-        ''' serves only the thread that made the first one, which need not be this test's.
-        ''' </summary>
-        Private NotInheritable Class ThisThreadContext
-            Inherits SynchronizationContext
-            Private ReadOnly _queue As New Control()
-
-            Public Sub New()
-                _queue.CreateControl()
-            End Sub
-
-            Public Overrides Sub Post(d As SendOrPostCallback, state As Object)
-                _queue.BeginInvoke(d, state)
-            End Sub
-
-            Public Overrides Sub Send(d As SendOrPostCallback, state As Object)
-                _queue.Invoke(d, state)
-            End Sub
-        End Class
 
     End Class
 

@@ -5,6 +5,14 @@ Imports Nova.ApplicationUpdate
 Namespace ApplicationUpdate
 
     ''' <summary>
+    ''' The updater's tests run alone: under Mono, work posted to the wizard's thread is not delivered
+    ''' while other tests use Windows Forms on other threads.
+    ''' </summary>
+    <CollectionDefinition("ApplicationUpdate", DisableParallelization:=True)>
+    Public Class ApplicationUpdateCollection
+    End Class
+
+    ''' <summary>
     ''' A temporary application folder (App.exe, a.txt, sub/b.txt written at OldTime) and the update
     ''' service stand-in on a free loopback port, serving application "demo" with newer a.txt and
     ''' sub/b.txt (NewTime).

@@ -20,20 +20,20 @@ Public Class GetriebeFeldEinstellungen
     Public Sub New()
 
         ' Each display key is a fixed string and need not match the enum name, for example "OPOb"
-        ' for OpObf. Non-string values are turned into text here so that every reader returns a
+        ' for Oberfläche. Non-string values are turned into text here so that every reader returns a
         ' String.
         Dim result = New Dictionary(Of GetriebeFeld, GetriebeFeldEinstellung) From {
-            {GetriebeFeld.Serie, New GetriebeFeldEinstellung("Serie", Function(g) g.Serie)},
-            {GetriebeFeld.Baugroesse, New GetriebeFeldEinstellung("Baugroesse", Function(g) g.Baugroesse.ToString())},
-            {GetriebeFeld.Uebersetzung, New GetriebeFeldEinstellung("Uebersetzung", Function(g) g.Uebersetzung.ToString())},
-            {GetriebeFeld.OpVer, New GetriebeFeldEinstellung("OPVer", Function(g) g.OP_Ver)},
-            {GetriebeFeld.OpS, New GetriebeFeldEinstellung("OPS", Function(g) g.OP_S)},
-            {GetriebeFeld.OpObf, New GetriebeFeldEinstellung("OPOb", Function(g) g.OP_Obf)},
-            {GetriebeFeld.OpAbW, New GetriebeFeldEinstellung("OPAbW", Function(g) g.OP_AbW.ToStringFast())},
-            {GetriebeFeld.OpAbF, New GetriebeFeldEinstellung("OPAbF", Function(g) g.OP_AbF)},
-            {GetriebeFeld.OpAntrSys, New GetriebeFeldEinstellung("OPAntrSys", Function(g) g.OP_AntrSys)},
-            {GetriebeFeld.OpSpann, New GetriebeFeldEinstellung("OPSpann", Function(g) g.OP_Spa)},
-            {GetriebeFeld.OpAn, New GetriebeFeldEinstellung("OPAn", Function(g) g.OP_An)}
+            {GetriebeFeld.Baureihe, New GetriebeFeldEinstellung("Serie", Function(g) g.Serie)},
+            {GetriebeFeld.Baugröße, New GetriebeFeldEinstellung("Baugroesse", Function(g) g.Baugroesse.ToString())},
+            {GetriebeFeld.Übersetzung, New GetriebeFeldEinstellung("Uebersetzung", Function(g) g.Uebersetzung.ToString())},
+            {GetriebeFeld.Verdrehspiel, New GetriebeFeldEinstellung("OPVer", Function(g) g.OP_Ver)},
+            {GetriebeFeld.Schmierung, New GetriebeFeldEinstellung("OPS", Function(g) g.OP_S)},
+            {GetriebeFeld.Oberfläche, New GetriebeFeldEinstellung("OPOb", Function(g) g.OP_Obf)},
+            {GetriebeFeld.AusführungAbtriebswelle, New GetriebeFeldEinstellung("OPAbW", Function(g) g.OP_AbW.ToStringFast())},
+            {GetriebeFeld.AusführungAbtriebsflansch, New GetriebeFeldEinstellung("OPAbF", Function(g) g.OP_AbF)},
+            {GetriebeFeld.Antriebssystem, New GetriebeFeldEinstellung("OPAntrSys", Function(g) g.OP_AntrSys)},
+            {GetriebeFeld.DurchmesserSpannsystem, New GetriebeFeldEinstellung("OPSpann", Function(g) g.OP_Spa)},
+            {GetriebeFeld.AusführungAntrieb, New GetriebeFeldEinstellung("OPAn", Function(g) g.OP_An)}
         }
 
         _getriebeFeldEinstellungen = result

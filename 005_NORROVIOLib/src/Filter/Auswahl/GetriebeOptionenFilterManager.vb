@@ -113,7 +113,7 @@ Namespace Filter.Auswahl
         ''' Values come out in priority order, and values absent from the priority rule are not
         ''' offered. The result is Nothing when SchlüsselfilterÜbersetzungGewählt is False.
         ''' </summary>
-        Public ReadOnly Property VerfuegbareGetriebeOptionen(getriebeFeld As GetriebeFeld, language As Language) As List(Of WertMitBezeichnung)
+        Public ReadOnly Property VerfuegbareGetriebeOptionen(getriebeFeld As GetriebeFeld, language As Nova.Web.Language.V2.Language) As List(Of WertMitBezeichnung)
             Get
                 Dim gefilterteGetriebe = _feldFilterHelper.FeldFilterAnwenden(AlleGetriebe, getriebeFeld)
                 Dim verdrehspielPrioListe = GetPrioritäten(getriebeFeld, gefilterteGetriebe)
@@ -247,7 +247,7 @@ Namespace Filter.Auswahl
             Return resultWerteListe
         End Function
 
-        Private Function GetWertMitBezeichnungListe(feldname As String, wertListe As List(Of String), language As Language) As List(Of WertMitBezeichnung)
+        Private Function GetWertMitBezeichnungListe(feldname As String, wertListe As List(Of String), language As Nova.Web.Language.V2.Language) As List(Of WertMitBezeichnung)
             Dim wertMitBezliste As List(Of WertMitBezeichnung) = New List(Of WertMitBezeichnung)
 
             ' Wenn übersetzt werden soll wird die Liste mit übersetzungen erstellt
@@ -263,7 +263,7 @@ Namespace Filter.Auswahl
             Return wertMitBezliste
         End Function
 
-        Private Function GetBezeichnung(feldname As String, wert As String, language As Language) As String
+        Private Function GetBezeichnung(feldname As String, wert As String, language As Nova.Web.Language.V2.Language) As String
             Dim pKey As String = GetSprachCode(feldname, wert)
 
             Return language.Text(pKey)
@@ -395,7 +395,7 @@ Namespace Filter.Auswahl
             Return verdrehspielParameter.ToArray
         End Function
 
-        Private Function GetVerfuegbareGetriebeOptionen(getriebeFeld As GetriebeFeld, feldName As String, language As Language) As List(Of WertMitBezeichnung)
+        Private Function GetVerfuegbareGetriebeOptionen(getriebeFeld As GetriebeFeld, feldName As String, language As Nova.Web.Language.V2.Language) As List(Of WertMitBezeichnung)
             Dim verdrehspielPrioListe = GetPrioritäten(getriebeFeld, AlleGetriebe)
             Dim verfügbareWerteListeSpanndurchmesser = AlleGetriebe.Select(Function(g) g.OP_Spa).Distinct.ToList
 

@@ -340,7 +340,7 @@ Public Class GetriebeSchlüsselFilterManager
         ' field. It is copied into a list so later resets don't alter it.
         Dim result = GetGetriebeMitAuswahlFilter(_verfuegbareGetriebeFuerUebersetzungenAuswahl.Value, GetriebeFeld.Übersetzung)
 
-        result = _feldFilterHelper.FeldFilterAnwenden(result, Enums.Tools.GetEnumValuesExcept({GetriebeFeld.Baureihe, GetriebeFeld.Baugröße, GetriebeFeld.Übersetzung}))
+        result = _feldFilterHelper.FeldFilterAnwenden(result, PELNOVAN.Tools.Enums.Tools.GetEnumValuesExcept({GetriebeFeld.Baureihe, GetriebeFeld.Baugröße, GetriebeFeld.Übersetzung}))
 
         Return result.ToList().AsReadOnly()
     End Function

@@ -77,13 +77,13 @@ Namespace Filter.Getriebefilter
             ' Added and Removed change the master list before refiltering; Property only
             ' refilters. Unknown tokens throw.
             Select Case e.Token
-                Case MotorGetriebeChangeToken.Added
+                Case MotorGetriebeChangeToken.Hinzugefügt
                     _alleGetriebe.Add(e.Getriebe)
                     GetriebeEinschraenken()
-                Case MotorGetriebeChangeToken.Removed
+                Case MotorGetriebeChangeToken.Gelöscht
                     _alleGetriebe.Remove(e.Getriebe)
                     GetriebeEinschraenken()
-                Case MotorGetriebeChangeToken.Property
+                Case MotorGetriebeChangeToken.Bearbeitet
                     GetriebeEinschraenken()
                 Case Else
                     Throw New UnhandledEnumValueException(e.Token)

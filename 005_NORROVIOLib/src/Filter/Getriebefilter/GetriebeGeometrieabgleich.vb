@@ -59,11 +59,11 @@ Public Class GetriebeGeometrieabgleich
         Select Case e.Token
             Case MotorGetriebeChangeToken.Hinzugefügt
                 _alleGetriebe.Add(e.Getriebe)
-            Case MotorGetriebeChangeToken.Entfernt
+            Case MotorGetriebeChangeToken.Gelöscht
                 _alleGetriebe.Remove(e.Getriebe)
             ' No list change is needed, but the recalculation below still runs because mounting
             ' values may have changed.
-            Case MotorGetriebeChangeToken.PropertyChanged
+            Case MotorGetriebeChangeToken.Bearbeitet
             Case Else
                 Throw New UnhandledEnumValueException(e.Token)
         End Select

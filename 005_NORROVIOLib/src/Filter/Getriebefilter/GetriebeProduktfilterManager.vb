@@ -163,15 +163,15 @@ Namespace Filter.Getriebefilter
         ''' </summary>
         Private Sub GetriebeGeändert(sender As Object, e As MotorGetriebeChangedEventArgs)
             Select Case e.Token
-                Case MotorGetriebeChangeToken.Add
+                Case MotorGetriebeChangeToken.Hinzugefügt
                     _alleGetriebe.Add(e.Getriebe)
 
-                Case MotorGetriebeChangeToken.Remove
+                Case MotorGetriebeChangeToken.Gelöscht
                     _alleGetriebe.Remove(e.Getriebe)
 
                 ' No list change, but the lifecycle filter depends on the status, so the
                 ' restriction below still has to run.
-                Case MotorGetriebeChangeToken.LifecycleStatus ' OK
+                Case MotorGetriebeChangeToken.Bearbeitet ' OK
 
                 Case Else
                     ' Any token added later must be handled here, or this handler throws.
@@ -216,7 +216,7 @@ Namespace Filter.Getriebefilter
             End If
 
             ' Grid field filters apply whether or not FilterAktiv is set.
-            gefiltert = _feldFilterHelper.FeldFilterAnwenden(gefiltert, Enums.Tools.GetEnumValues(Of Auswahl.GetriebeFeld)())
+            gefiltert = _feldFilterHelper.FeldFilterAnwenden(gefiltert, PELNOVAN.Tools.Enums.Tools.GetEnumValues(Of Auswahl.GetriebeFeld)())
             ' Materialised once, so the lazy query is not re-run on every access to
             ' VerfügbareGetriebe.
             _verfügbareGetriebe = gefiltert.ToList.AsReadOnly
@@ -234,12 +234,12 @@ Namespace Filter.Getriebefilter
                     Return True
 
                 Case GetriebeLifecycleFilter.Aktuell
-                    Return getriebe.Lifecycle_Status = NORROVIO.DriveControl.GetriebeLifecycleStatus.Aktuell
+                    Return getriebe.Lifecycle_Status = NORROVIO.DriveControl.GetriebeLifecycleStatus.Aktiv
 
                 ' This setting also keeps gearboxes with status Auslauf.
                 Case GetriebeLifecycleFilter.Abgekuendigt
                     Return getriebe.Lifecycle_Status = NORROVIO.DriveControl.GetriebeLifecycleStatus.Abgekuendigt _
-                        OrElse getriebe.Lifecycle_Status = NORROVIO.DriveControl.GetriebeLifecycleStatus.Auslauf
+                        OrElse getriebe.Lifecycle_Status = NORROVIO.DriveControl.GetriebeLifecycleStatus.AbgekuendigtServicePhase
 
                 Case Else
                     Throw New UnhandledEnumValueException(_args.LifecycleFilter)

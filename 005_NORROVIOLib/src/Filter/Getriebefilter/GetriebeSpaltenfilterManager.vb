@@ -69,13 +69,13 @@ Namespace Filter.Getriebefilter
                 ' A new dictionary is built on every access, so changes made to the returned
                 ' instance are not kept.
                 Return New Dictionary(Of String, String) From {
-                    {NameOf(VerfügbaresGetriebe.AuslastungT2N), "T2N"},
-                    {NameOf(VerfügbaresGetriebe.AuslastungT2max), " DrehmomentGetriebeErgebnis.T2Max"},
-                    {NameOf(VerfügbaresGetriebe.Auslastungn1Max), "DrehmomentGetriebeErgebnis.n1Max"},
-                    {NameOf(VerfügbaresGetriebe.AuslastungT2Z), "DrehmomentGetriebeErgebnis.T2Z"},
-                    {NameOf(VerfügbaresGetriebe.AuslastungLebensdauer), "DrehmomentGetriebeErgebnis.Lebensdauer"},
-                    {NameOf(VerfügbaresGetriebe.n1D), "DrehmomentGetriebeErgebnis.n1D"},
-                    {NameOf(VerfügbaresGetriebe.T2D), "DrehmomentGetriebeErgebnis.T2D"}
+                    {"AuslastungT2N", "T2N"},
+                    {"AuslastungT2max", "DrehmomentGetriebeErgebnis.T2Max"},
+                    {"Auslastungn1Max", "DrehmomentGetriebeErgebnis.n1Max"},
+                    {"AuslastungT2Z", "DrehmomentGetriebeErgebnis.T2Z"},
+                    {"AuslastungLebensdauer", "DrehmomentGetriebeErgebnis.Lebensdauer"},
+                    {"n1D", "DrehmomentGetriebeErgebnis.n1D"},
+                    {"T2D", "DrehmomentGetriebeErgebnis.T2D"}
                 }
             End Get
         End Property
@@ -87,13 +87,13 @@ Namespace Filter.Getriebefilter
         ''' </summary>
         Private Sub GetriebeGeändert(sender As Object, e As MotorGetriebeChangedEventArgs)
             Select Case e.Token
-                Case MotorGetriebeChangeToken.Add
+                Case MotorGetriebeChangeToken.Hinzugefügt
                     _alleGetriebe.Add(e.Getriebe)
 
-                Case MotorGetriebeChangeToken.Remove
+                Case MotorGetriebeChangeToken.Gelöscht
                     _alleGetriebe.Remove(e.Getriebe)
 
-                Case MotorGetriebeChangeToken.LifecycleStatus ' OK
+                Case MotorGetriebeChangeToken.Bearbeitet ' OK
 
                 Case Else
                     Throw New UnhandledEnumValueException(e.Token)

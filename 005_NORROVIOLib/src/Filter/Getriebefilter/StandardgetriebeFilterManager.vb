@@ -80,13 +80,13 @@ Namespace Filter.Getriebefilter
         ''' </summary>
         Private Sub GetriebeGeändert(sender As Object, e As MotorGetriebeChangedEventArgs)
             Select Case e.Token
-                Case MotorGetriebeChangeToken.Created
+                Case MotorGetriebeChangeToken.Hinzugefügt
                     _alleGetriebe.Add(e.Getriebe)
                     GoTo case_Change
-                Case MotorGetriebeChangeToken.Deleted
+                Case MotorGetriebeChangeToken.Gelöscht
                     _alleGetriebe.Remove(e.Getriebe)
                     GoTo case_Change
-                Case MotorGetriebeChangeToken.Changed
+                Case MotorGetriebeChangeToken.Bearbeitet
 case_Change:        GetriebeEinschraenken()
                 Case Else
                     Throw New UnhandledEnumValueException(e.Token)

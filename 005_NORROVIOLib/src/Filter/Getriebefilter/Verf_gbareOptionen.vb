@@ -11,8 +11,8 @@ Namespace Filter.Getriebefilter
             ' An empty list takes the branch below, so the Min/Max ranges are only computed over
             ' at least one gearbox.
             If (verfügbareGetriebe.Any()) Then
-                _Koaxialgetriebe = verfügbareGetriebe.Any(Function(g) g.Getriebetyp = Getriebetyp.Koaxialgetriebe)
-                _Winkelgetriebe = verfügbareGetriebe.Any(Function(g) g.Getriebetyp = Getriebetyp.Winkelgetriebe)
+                _Koaxialgetriebe = verfügbareGetriebe.Any(Function(g) g.Getriebetyp = Getriebetyp.KA)
+                _Winkelgetriebe = verfügbareGetriebe.Any(Function(g) g.Getriebetyp = Getriebetyp.W)
 
                 _SchutzartIP54 = verfügbareGetriebe.Any(Function(g) g.Schutzart = GetriebeSchutzart.IP54)
                 _SchutzartIP65 = verfügbareGetriebe.Any(Function(g) g.Schutzart = GetriebeSchutzart.IP65)
@@ -66,26 +66,26 @@ Namespace Filter.Getriebefilter
         ''' Here a flag means the option is selected in the filter, not that some gearbox has it.
         ''' </summary>
         Public Sub New(ByVal filterArgs As GetriebeProduktfilterArgs)
-            _Koaxialgetriebe = filterArgs.Getriebetypen.Contains(Getriebetyp.Koaxialgetriebe)
-            _Winkelgetriebe = filterArgs.Getriebetypen.Contains(Getriebetyp.Winkelgetriebe)
+            _Koaxialgetriebe = filterArgs.Getriebetypen.Contains(Getriebetyp.KA)
+            _Winkelgetriebe = filterArgs.Getriebetypen.Contains(Getriebetyp.W)
 
             _SchutzartIP54 = filterArgs.Schutzarten.Contains(DriveControl.Entities.GetriebeSchutzart.IP54)
             _SchutzartIP65 = filterArgs.Schutzarten.Contains(DriveControl.Entities.GetriebeSchutzart.IP65)
             _SchutzartIP69K = filterArgs.Schutzarten.Contains(DriveControl.Entities.GetriebeSchutzart.IP69K)
 
-            _GlatteAbtriebswelle = filterArgs.AbtriebswellenAusführungen.Contains(GetriebeAbtriebswelle.AW_Glatt)
-            _Flanschwelle = filterArgs.AbtriebswellenAusführungen.Contains(GetriebeAbtriebswelle.AW_Flansch_ohne_Fuehrung)
+            _GlatteAbtriebswelle = filterArgs.AbtriebswellenAusführungen.Intersect(DriveControl.Repositories.GetriebeRepository.GetGlatteAbtriebswellen()).Any()
+            _Flanschwelle = filterArgs.AbtriebswellenAusführungen.Intersect(DriveControl.Repositories.GetriebeRepository.GetFlanschWellen()).Any()
             ' Flanschwelle counts flanges both with and without guide.
-            _Flanschwelle = _Flanschwelle OrElse filterArgs.AbtriebswellenAusführungen.Contains(GetriebeAbtriebswelle.AW_Flansch_mit_Fuehrung)
+            _Flanschwelle = _Flanschwelle OrElse filterArgs.AbtriebswellenAusführungen.Intersect(DriveControl.Repositories.GetriebeRepository.GetFlanschWellen()).Any()
 
-            _AbtriebswelleMitPassfeder = filterArgs.AbtriebswellenAusführungen.Contains(GetriebeAbtriebswelle.AW_mit_Passfeder)
+            _AbtriebswelleMitPassfeder = filterArgs.AbtriebswellenAusführungen.Intersect(DriveControl.Repositories.GetriebeRepository.GetAbtriebswellenMitPassfeder()).Any()
 
-            _Hohlwelle = filterArgs.AbtriebswellenAusführungen.Contains(GetriebeAbtriebswelle.AW_Hohlwelle)
+            _Hohlwelle = filterArgs.AbtriebswellenAusführungen.Intersect(DriveControl.Repositories.GetriebeRepository.GetHohlwellen()).Any()
             ' Hohlwelle covers plain hollow shafts and those with shrink disc.
-            _Hohlwelle = _Hohlwelle OrElse filterArgs.AbtriebswellenAusführungen.Contains(GetriebeAbtriebswelle.AW_Hohlwelle_mit_Schrumpfscheibe)
+            _Hohlwelle = _Hohlwelle OrElse filterArgs.AbtriebswellenAusführungen.Intersect(DriveControl.Repositories.GetriebeRepository.GetHohlwellen()).Any()
 
-            _VerzahnteAbtriebswelle = filterArgs.AbtriebswellenAusführungen.Contains(GetriebeAbtriebswelle.AW_verzahnt)
-            _FlanschAbtriebshohlwelleMitPassstiftbohrung = filterArgs.AbtriebswellenAusführungen.Contains(GetriebeAbtriebswelle.Flansch_AW_Hohlwelle_mit_Passstift)
+            _VerzahnteAbtriebswelle = filterArgs.AbtriebswellenAusführungen.Intersect(DriveControl.Repositories.GetriebeRepository.GetVerzahnteAbtriebswellen()).Any()
+            _FlanschAbtriebshohlwelleMitPassstiftbohrung = filterArgs.AbtriebswellenAusführungen.Intersect(DriveControl.Repositories.GetriebeRepository.GetFlanschAbtriebshohlwellenMitPassstiftbohrung()).Any()
 
             _VerdrehspielMin = filterArgs.VerdrehspielMin
             _VerdrehspielMax = filterArgs.VerdrehspielMax

@@ -304,11 +304,11 @@ Namespace Filter.Motorenfilter
 
         Private Sub MotorGeändert(sender As Object, e As MotorGetriebeChangedEventArgs)
             Select Case e.Token
-                Case MotorGetriebeChangeToken.Add
+                Case MotorGetriebeChangeToken.Hinzugefügt
                     _alleMotoren.Add(e.Motor)
-                Case MotorGetriebeChangeToken.DeleteMotor
+                Case MotorGetriebeChangeToken.Gelöscht
                     _alleMotoren.Remove(e.Motor)
-                Case MotorGetriebeChangeToken.Update
+                Case MotorGetriebeChangeToken.Bearbeitet
                     'macht nix
                 Case Else
                     ' Any token other than add, delete or update is treated as an error rather

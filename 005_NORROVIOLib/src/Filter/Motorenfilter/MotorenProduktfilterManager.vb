@@ -113,7 +113,7 @@ Namespace Filter.Motorenfilter
 
 		Private Sub MotorGeändert(sender As Object, e As MotorGetriebeChangedEventArgs)
 			Select Case e.Token
-				Case MotorGetriebeChangeToken.Hinzugefuegt
+				Case MotorGetriebeChangeToken.Hinzugefügt
 					_alleMotoren.Add(e.Motor)
 
 					' A new manufacturer is added to the filter so the added motor is not hidden
@@ -128,7 +128,7 @@ Namespace Filter.Motorenfilter
 					FilterArgs.Hersteller = argsHersteller.ToArray()
 
 				' The list is unchanged. Only the re-filter below runs.
-				Case MotorGetriebeChangeToken.Geändert
+				Case MotorGetriebeChangeToken.Bearbeitet
 
 				Case MotorGetriebeChangeToken.Gelöscht
 					_alleMotoren.Remove(e.Motor)
@@ -211,11 +211,11 @@ Namespace Filter.Motorenfilter
 		Public Overrides ReadOnly Property NameOverrides As Dictionary(Of String, String)
 			Get
 				Return New Dictionary(Of String, String) From {
-					{NameOf(Motor.AuslastungT1max), "Max_Drehmoment"},
-					{NameOf(Motor.AuslastungT1m2), "Nenndrehmoment"},
-					{NameOf(Motor.AuslastungN1Max), "Max_Drehzahl"},
-					{NameOf(Motor.AuslastungN1m), "Nenndrehzahl"},
-					{NameOf(Motor.Gewindegroesse), NameOf(Motor.GewindeMotormontageText)}
+					{"AuslastungT1max", "Max_Drehmoment"},
+					{"AuslastungT1m2", "Nenndrehmoment"},
+					{"AuslastungN1Max", "Max_Drehzahl"},
+					{"AuslastungN1m", "Nenndrehzahl"},
+					{"Gewindegroesse", NameOf(Motor.GewindeMotormontageText)}
 				}
 			End Get
 		End Property
@@ -225,10 +225,10 @@ Namespace Filter.Motorenfilter
 
 		Private Sub MotorGeändert(sender As Object, e As MotorGetriebeChangedEventArgs)
 			Select Case e.Token
-				Case MotorGetriebeChangeToken.Hinzugefuegt
+				Case MotorGetriebeChangeToken.Hinzugefügt
 					_alleMotoren.Add(e.Motor)
 
-				Case MotorGetriebeChangeToken.Geändert
+				Case MotorGetriebeChangeToken.Bearbeitet
 
 				Case MotorGetriebeChangeToken.Gelöscht
 					_alleMotoren.Remove(e.Motor)

@@ -58,24 +58,24 @@ Namespace Filter.Motorenfilter
         ' Motortyp
         ' Heterogener Katalog:
         ' Wahrheit existiert hier, wenn mindestens ein Servomotor und ein Schrittmotor vorliegt.
-        _MotortypAlle = verfügbareMotoren.Any(Function(m) m.Motortyp = Motortyp.Servo) AndAlso verfügbareMotoren.Any(Function(m) m.Motortyp = Motortyp.Schritt)
+        _MotortypAlle = verfügbareMotoren.Any(Function(m) m.Motortyp = Motortyp.Servomotor) AndAlso verfügbareMotoren.Any(Function(m) m.Motortyp = Motortyp.Schrittmotor)
         ' Nur Servomotoren:
         ' Wahrheit existiert hier, wenn nur Servomotoren vorliegen.
-        _MotortypServomotoren = verfügbareMotoren.All(Function(m) m.Motortyp = Motortyp.Servo)
+        _MotortypServomotoren = verfügbareMotoren.All(Function(m) m.Motortyp = Motortyp.Servomotor)
         ' Nur Schrittmotoren:
         ' Wahrheit existiert hier, wenn nur Schrittmotoren vorliegen.
-        _MotortypSchrittmotoren = verfügbareMotoren.All(Function(m) m.Motortyp = Motortyp.Schritt)
+        _MotortypSchrittmotoren = verfügbareMotoren.All(Function(m) m.Motortyp = Motortyp.Schrittmotor)
 
         ' Motorauslegung
         ' Heterogene Auslegung:
         ' Wahrheit existiert hier, wenn Motoren mit Kennlinie und Motoren mit Nenndaten vorliegen.
-        _MotorauslegungAlle = verfügbareMotoren.Any(Function(m) m.Motorauslegung = Motorauslegung.Kennlinie) AndAlso verfügbareMotoren.Any(Function(m) m.Motorauslegung = Motorauslegung.Nenndaten)
+        _MotorauslegungAlle = verfügbareMotoren.Any(Function(m) m.Motorauslegung = Motorauslegung.Kennlinienauslegung) AndAlso verfügbareMotoren.Any(Function(m) m.Motorauslegung = Motorauslegung.Nenndatenauslegung)
         ' Nur Motoren mit Kennlinie:
         ' Wahrheit existiert hier, wenn nur Motoren mit Kennlinie vorliegen.
-        _MotorauslegungKennlinie = verfügbareMotoren.All(Function(m) m.Motorauslegung = Motorauslegung.Kennlinie)
+        _MotorauslegungKennlinie = verfügbareMotoren.All(Function(m) m.Motorauslegung = Motorauslegung.Kennlinienauslegung)
         ' Nur Motoren mit Nenndaten:
         ' Wahrheit existiert hier, wenn nur Motoren mit Nenndaten vorliegen.
-        _MotorauslegungNenndaten = verfügbareMotoren.All(Function(m) m.Motorauslegung = Motorauslegung.Nenndaten)
+        _MotorauslegungNenndaten = verfügbareMotoren.All(Function(m) m.Motorauslegung = Motorauslegung.Nenndatenauslegung)
 
         ' One name per motor in list order, duplicates included.
         _hersteller = (From m As Motor In verfügbareMotoren
@@ -141,24 +141,24 @@ Namespace Filter.Motorenfilter
       ' Motortyp
       ' Motortyp Alle:
       ' Wahrheit existiert hier, wenn heterogener Katalog angezeigt werden soll.
-      _MotortypAlle = filterArgs.Motortypen.Contains(Motortyp.Servo) AndAlso filterArgs.Motortypen.Contains(Motortyp.Schritt)
+      _MotortypAlle = filterArgs.Motortypen.Contains(Motortyp.Servomotor) AndAlso filterArgs.Motortypen.Contains(Motortyp.Schrittmotor)
       ' Nur Servomotoren:
       ' Wahrheit existiert hier, wenn nur Servomotoren angezeigt werden sollen.
-      _MotortypServomotoren = filterArgs.Motortypen.Length = 1 AndAlso filterArgs.Motortypen.Contains(Motortyp.Servo)
+      _MotortypServomotoren = filterArgs.Motortypen.Length = 1 AndAlso filterArgs.Motortypen.Contains(Motortyp.Servomotor)
       ' Nur Schrittmotoren:
       ' Wahrheit existiert hier, wenn nur Schrittmotoren angezeigt werden sollen.
-      _MotortypSchrittmotoren = filterArgs.Motortypen.Length = 1 AndAlso filterArgs.Motortypen.Contains(Motortyp.Schritt)
+      _MotortypSchrittmotoren = filterArgs.Motortypen.Length = 1 AndAlso filterArgs.Motortypen.Contains(Motortyp.Schrittmotor)
 
       ' Motorauslegung
       ' Auslegung Alle:
       ' Wahrheit existiert hier, wenn heterogener Katalog angezeigt werden soll.
-      _MotorauslegungAlle = filterArgs.Motorauslegungen.Contains(Motorauslegung.Kennlinie) AndAlso filterArgs.Motorauslegungen.Contains(Motorauslegung.Nenndaten)
+      _MotorauslegungAlle = filterArgs.Motorauslegungen.Contains(Motorauslegung.Kennlinienauslegung) AndAlso filterArgs.Motorauslegungen.Contains(Motorauslegung.Nenndatenauslegung)
       ' Nur Motoren mit Kennlinie:
       ' Wahrheit existiert hier, wenn nur Motoren mit Kennlinie angezeigt werden sollen.
-      _MotorauslegungKennlinie = filterArgs.Motorauslegungen.Length = 1 AndAlso filterArgs.Motorauslegungen.Contains(Motorauslegung.Kennlinie)
+      _MotorauslegungKennlinie = filterArgs.Motorauslegungen.Length = 1 AndAlso filterArgs.Motorauslegungen.Contains(Motorauslegung.Kennlinienauslegung)
       ' Nur Motoren mit Nenndaten:
       ' Wahrheit existiert hier, wenn nur Motoren mit Nenndaten angezeigt werden sollen.
-      _MotorauslegungNenndaten = filterArgs.Motorauslegungen.Length = 1 AndAlso filterArgs.Motorauslegungen.Contains(Motorauslegung.Nenndaten)
+      _MotorauslegungNenndaten = filterArgs.Motorauslegungen.Length = 1 AndAlso filterArgs.Motorauslegungen.Contains(Motorauslegung.Nenndatenauslegung)
 
       ' ToList copies the names, so later changes to filterArgs.Hersteller do not reach this
       ' object.

@@ -85,17 +85,17 @@ Namespace Rechner.Mtr
     Public Sub NeueKoerperInstanz(formTyp As NORROVIO.DriveControl.Rechner.Mtr.Enums.Koerperform)
       Dim detailsKoerper As NORROVIO.DriveControl.Rechner.Mtr.Entities.KoerperForm
       Select Case formTyp
-        Case Enums.Koerperform.HorinzontalerZylinder
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.HorizontalerZylinder
           detailsKoerper = New NORROVIO.DriveControl.Rechner.Mtr.Entities.HorizontalerZylinder()
-        Case Enums.Koerperform.VertikalerZylinder
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.VertikalerZylinder
           detailsKoerper = New NORROVIO.DriveControl.Rechner.Mtr.Entities.VertikalerZylinder()
-        Case Enums.Koerperform.Kegelstumpf
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.Kegelstumpf
           detailsKoerper = New NORROVIO.DriveControl.Rechner.Mtr.Entities.Kegelstumpf()
-        Case Enums.Koerperform.Kugel
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.Kugel
           detailsKoerper = New NORROVIO.DriveControl.Rechner.Mtr.Entities.Kugel()
-        Case Enums.Koerperform.Quader
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.Quader
           detailsKoerper = New NORROVIO.DriveControl.Rechner.Mtr.Entities.Quader()
-        Case Enums.Koerperform.AllgemeineKoerperform
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit
           detailsKoerper = New NORROVIO.DriveControl.Rechner.Mtr.Entities.AllgemeineKoerperForm()
         Case Else : Throw New UnhandledEnumValueException(formTyp)
       End Select
@@ -109,7 +109,7 @@ Namespace Rechner.Mtr
       ' Must run first: Volumen and RadialFaktorFuerTraegheit are read below.
       Me.Koerper.Berechne()
       Dim masseEinzeln As Double
-      If Me.Entity.Koerperform = NORROVIO.DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineKoerperform Then
+      If Me.Entity.Koerperform = NORROVIO.DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit Then
         ' The general shape takes mass and inertia as entered per body and adds the parallel-axis
         ' term m·a². Example: m 2, J 0.1, Anzahl 3, AchsenAbstand 0.5 gives Masse 6 and Traegheit
         ' 0.3 + 6·0.25 = 1.8.
@@ -161,17 +161,17 @@ Namespace Rechner.Mtr
     ''' </summary>
     Private Sub SetKoerper(formEntity As NORROVIO.DriveControl.Rechner.Mtr.Entities.KoerperForm)
       Select Case formEntity.FormTyp
-        Case Enums.Koerperform.AllgemeineKoerperform
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit
           Me.Koerper = New AllgemeineKoerperForm(CType(formEntity, NORROVIO.DriveControl.Rechner.Mtr.Entities.AllgemeineKoerperForm))
-        Case Enums.Koerperform.HorinzontalerZylinder
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.HorizontalerZylinder
           Me.Koerper = New HorizontalerZylinder(CType(formEntity, NORROVIO.DriveControl.Rechner.Mtr.Entities.HorizontalerZylinder))
-        Case Enums.Koerperform.VertikalerZylinder
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.VertikalerZylinder
           Me.Koerper = New VertikalerZylinder(CType(formEntity, NORROVIO.DriveControl.Rechner.Mtr.Entities.VertikalerZylinder))
-        Case Enums.Koerperform.Kegelstumpf
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.Kegelstumpf
           Me.Koerper = New Kegelstumpf(CType(formEntity, NORROVIO.DriveControl.Rechner.Mtr.Entities.Kegelstumpf))
-        Case Enums.Koerperform.Kugel
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.Kugel
           Me.Koerper = New Kugel(CType(formEntity, NORROVIO.DriveControl.Rechner.Mtr.Entities.Kugel))
-        Case Enums.Koerperform.Quader
+        Case DriveControl.Rechner.Mtr.Enums.Koerperform.Quader
           Me.Koerper = New Quader(CType(formEntity, NORROVIO.DriveControl.Rechner.Mtr.Entities.Quader))
         Case Else : Throw New PELNOVAN.Tools.UnhandledEnumValueException(formEntity.FormTyp)
       End Select
@@ -204,12 +204,12 @@ Namespace Rechner.Mtr
       YRes = 0
 
       Select Case Me.Entity.RaeumlicheVerteilung
-        Case Enums.RaeumlicheVerteilung.Winkeldelta0
+        Case DriveControl.Rechner.Mtr.Enums.RaeumlicheVerteilung.AufEinemPunkt
           AlphaK = 0
-        Case Enums.RaeumlicheVerteilung.WinkeldeltaGleichverteilt
+        Case DriveControl.Rechner.Mtr.Enums.RaeumlicheVerteilung.GleichverteilungAufKreis
           ' Example: Anzahl 4 gives steps of 90 degrees.
           AlphaK = 360 / Me.Entity.Anzahl
-        Case Enums.RaeumlicheVerteilung.WinkeldeltaFrei
+        Case DriveControl.Rechner.Mtr.Enums.RaeumlicheVerteilung.WinkelverteilungSpeziell
           AlphaK = Me.Entity.VerteilungsWinkelDelta
         Case Else
           Throw New PELNOVAN.Tools.UnhandledEnumValueException(Me.Entity.RaeumlicheVerteilung)

@@ -41,7 +41,7 @@ Namespace Rechner.Mtr
             ' Densities are in kg/m³. Sonstiges carries 0, so it provides no density of its own.
             _cachedDefinitionen = New List(Of Material) From
             {
-              New Material() With {.MaterialID = DriveControl.Rechner.Mtr.Enums.Material.Alu, .Bezeichnung = "Aluminium", .SprachCode = "norrovio_Aluminium", .Dichte = 2700D},
+              New Material() With {.MaterialID = DriveControl.Rechner.Mtr.Enums.Material.Aluminium, .Bezeichnung = "Aluminium", .SprachCode = "norrovio_Aluminium", .Dichte = 2700D},
               New Material() With {.MaterialID = DriveControl.Rechner.Mtr.Enums.Material.Guss, .Bezeichnung = "Guß", .SprachCode = "norrovio_Guss", .Dichte = 7400D},
               New Material() With {.MaterialID = DriveControl.Rechner.Mtr.Enums.Material.Stahl, .Bezeichnung = "Stahl", .SprachCode = "norrovio_Stahl", .Dichte = 7850D},
               New Material() With {.MaterialID = DriveControl.Rechner.Mtr.Enums.Material.Sonstiges, .Bezeichnung = "Sonstiges", .SprachCode = "norrovio_Sonstiges", .Dichte = 0D}

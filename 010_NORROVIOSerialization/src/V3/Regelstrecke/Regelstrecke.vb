@@ -90,7 +90,7 @@ Namespace V3.Regelstrecke
 
             ' Antrieb as the dynamic side selects the drive-side load mode. Every other side
             ' selects the output-side mode.
-            If Me.BauTeile.clsRegelstreckeElemente.AppLast.AppLastFall123.LastDynamikSeite = eNORROVIOLastfall_DynamikSeite.Antrieb Then
+            If Me.BauTeile.clsRegelstreckeElemente.AppLast.AppLastFall123.LastDynamikSeite = Mappings.eLastDynamikSeiten.eAntrieb_Seite Then
                 regelstrecke.Lastfall = Me.BauTeile.clsRegelstreckeElemente.AppLast.LastFallMode_Antrieb
             Else
                 regelstrecke.Lastfall = Me.BauTeile.clsRegelstreckeElemente.AppLast.LastFallMode_Abtrieb

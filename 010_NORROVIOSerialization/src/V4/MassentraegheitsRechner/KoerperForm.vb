@@ -36,7 +36,7 @@ Namespace V4.MassentraegheitsRechner
 					Return New Formen.Kugel(entitaet)
 				Case DriveControl.Rechner.Mtr.Enums.Koerperform.Kegelstumpf
 					Return New Formen.Kegelstumpf(entitaet)
-				Case DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineKoerperTraegheit
+				Case DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit
 					Return New Formen.AllgemeineTraegheit(entitaet)
 				Case Else
 					' Any other enum value stops the conversion with an exception.

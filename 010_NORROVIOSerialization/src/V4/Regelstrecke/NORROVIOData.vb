@@ -4,7 +4,7 @@ Imports NORROVIO.Serialization.V3.Regelstrecke
 
 Namespace V4.Regelstrecke
   Public Class NORROVIOData
-    Inherits NORROVIO.Serialization.UpgradableNorrovioFile(Of NORROVIO.Serialization.V3.Regelstrecke.Regelstrecke)
+    Inherits UpgradableNorrovioFile(Of NORROVIO.Serialization.V3.Regelstrecke.Regelstrecke)
 
     ''' <summary>
     ''' The parameterless constructor starts with an empty list, so Regelstrecken is not Nothing

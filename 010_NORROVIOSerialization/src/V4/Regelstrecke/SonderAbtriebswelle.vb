@@ -6,7 +6,7 @@ Imports NORROVIO.DriveControl.Regelstrecke.Getriebe
 Namespace V4.Regelstrecke
 ''' <summary>
 ''' Serializable form of the custom output shaft. Every length and diameter is stored as a technical
-''' value tied to the Abmessung measure.
+''' value tied to the Länge measure.
 ''' </summary>
 Public Class SonderAbtriebswelle
 
@@ -14,7 +14,7 @@ Public Class SonderAbtriebswelle
     ''' Reading and writing must use this same measure, because unit IDs are resolved within a
     ''' measure.
     ''' </summary>
-    Private Const LängenMaß As Einheiten.Maß = Einheiten.Maß.Abmessung
+    Private Const LängenMaß As Einheiten.Maß = Einheiten.Maß.Länge
 
     Public Sub New()
 
@@ -47,7 +47,7 @@ Public Class SonderAbtriebswelle
     ''' Attaches the millimetre unit without converting, so 25 stays 25 mm.
     ''' </summary>
     Private Shared Function ToMillimeter(wert As Double) As Einheiten.TechnischerWert
-        Dim millimeter As Einheit = Einheitensystem.Instance.LaengeMM
+        Dim millimeter As Einheit = Einheiten.Einheitensystem.Instance.LaengeMM
         Return New Einheiten.TechnischerWert(wert, millimeter, LängenMaß)
     End Function
 
@@ -56,8 +56,8 @@ Public Class SonderAbtriebswelle
     ''' yields millimetre doubles.
     ''' </summary>
     Private Shared Function UmrechnenInMillimeter(technischerWert As Einheiten.TechnischerWert) As Einheiten.TechnischerWert
-        Dim millimeter As Einheit = Einheitensystem.Instance.LaengeMM
-        Return Einheitensystem.Instance.Umrechnen(technischerWert, millimeter, LängenMaß)
+        Dim millimeter As Einheit = Einheiten.Einheitensystem.Instance.LaengeMM
+        Return Einheiten.Einheitensystem.Instance.Umrechnen(technischerWert, millimeter, LängenMaß)
     End Function
 
     Public Property Aktiv As Boolean

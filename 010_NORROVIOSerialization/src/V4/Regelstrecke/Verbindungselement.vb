@@ -96,14 +96,14 @@ Public MustInherit Class Verbindungselement
     End Function
 
     ''' <summary>
-    ''' Inertia is read with the Massenträgheit measure and stiffness with Federkonstante. These
+    ''' Inertia is read with the Trägheit measure and stiffness with Drehsteifigkeit. These
     ''' must match the measures used when the file was written.
     ''' </summary>
     Private Function GetDurchgehendeWelle() As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement
         Dim durchgehendeWelle As V4.Regelstrecke.VerbindungselementTypen.DurchgehendeWelle = Me
         Dim durchgehendeWellePlus As New DriveControl.Regelstrecke.Verbindungselemente.DurchgehendeWelle With {
-             .Jk = durchgehendeWelle.MassenträgheitGesamtsystem.ToDriveControl(Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-             .C = durchgehendeWelle.Verdrehsteifigkeit.ToDriveControl(Einheiten.Maß.Federkonstante).ToKalkWert().Wert
+             .Jk = durchgehendeWelle.MassenträgheitGesamtsystem.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+             .C = durchgehendeWelle.Verdrehsteifigkeit.ToDriveControl(Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert
              }
         Return durchgehendeWellePlus
     End Function
@@ -114,8 +114,8 @@ Public MustInherit Class Verbindungselement
     Private Function GetWellenkupplung() As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement
         Dim wellenkupplung As V4.Regelstrecke.VerbindungselementTypen.Wellenkupplung = Me
         Dim wellenkupplungPlus As New DriveControl.Regelstrecke.Verbindungselemente.Wellenkupplung With {
-            .Jk = wellenkupplung.MassenträgheitGesamtsystem.ToDriveControl(Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-            .C = wellenkupplung.Verdrehsteifigkeit.ToDriveControl(Einheiten.Maß.Federkonstante).ToKalkWert().Wert,
+            .Jk = wellenkupplung.MassenträgheitGesamtsystem.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+            .C = wellenkupplung.Verdrehsteifigkeit.ToDriveControl(Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert,
             .S = wellenkupplung.Verdrehspiel.ToDriveControl(Einheiten.Maß.Winkel).ToKalkWert().Wert
         }
         Return wellenkupplungPlus
@@ -132,14 +132,14 @@ Public MustInherit Class Verbindungselement
         Dim stirnradstufePlus As New DriveControl.Regelstrecke.Verbindungselemente.Zahnradstufe With {
             .d01 = strinradstufe.TeilkreisZahnrad1.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert,
             .d02 = strinradstufe.TeilkreisZahnrad2.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert,
-            .J1 = strinradstufe.MassenträgheitZahnrad1.ToDriveControl(Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-            .J2 = strinradstufe.MassenträgheitZahnrad2.ToDriveControl(Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-            .c2 = strinradstufe.Torsionssteifigkeit.ToDriveControl(Einheiten.Maß.Federkonstante).ToKalkWert().Wert,
-            .Beta = strinradstufe.SchrägungswinkelVerzahnung.ToDriveControl(Einheiten.Maß.WinkelGrad).ToKalkWert().Wert,
+            .J1 = strinradstufe.MassenträgheitZahnrad1.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+            .J2 = strinradstufe.MassenträgheitZahnrad2.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+            .c2 = strinradstufe.Torsionssteifigkeit.ToDriveControl(Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert,
+            .Beta = strinradstufe.SchrägungswinkelVerzahnung.ToDriveControl(Einheiten.Maß.Winkel).ToKalkWert().Wert,
             .Tr = strinradstufe.Reibmoment.ToDriveControl(Einheiten.Maß.Kraft).ToKalkWert().Wert,
-            .ni = Einheitensystem.Instance.Umrechnen(strinradstufe.Wirkungsgrad.ToDriveControl(Einheiten.Maß.Prozent),
+            .ni = Einheitensystem.Instance.Umrechnen(strinradstufe.Wirkungsgrad.ToDriveControl(Einheiten.Maß.Wirkungsgrad),
                 Einheitensystem.Instance.WirkungsgradProzent,
-                Einheiten.Maß.Prozent).Wert,
+                Einheiten.Maß.Wirkungsgrad).Wert,
             .s2 = strinradstufe.Verdrehspiel.ToDriveControl(Einheiten.Maß.Winkel).ToKalkWert().Wert,
             .X2 = strinradstufe.AxialerLastangriffspunkt.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert
         }
@@ -147,8 +147,8 @@ Public MustInherit Class Verbindungselement
     End Function
 
     ''' <summary>
-    ''' Unlike the gear stage, backlash is read with WinkelGrad. Shaft load and strand force both
-    ''' use the Fliehkraft measure, and efficiency again goes to WirkungsgradProzent.
+    ''' As at the gear stage, backlash is read with Winkel. Shaft load and strand force both
+    ''' use the Kraft measure, and efficiency again goes to WirkungsgradProzent.
     ''' </summary>
     Private Function GetRiemenstufe() As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement
         Dim riemenstufe As V4.Regelstrecke.VerbindungselementTypen.Riemenstufe = Me
@@ -156,15 +156,15 @@ Public MustInherit Class Verbindungselement
         Dim riemenstufePlus As New DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe With {
             .d01 = riemenstufe.TeilkreisRiemenrad1.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert,
             .d02 = riemenstufe.TeilkreisRiemenrad2.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert,
-            .J1 = riemenstufe.MassenträgheitRiemenrad1.ToDriveControl(Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-            .J2 = riemenstufe.MassenträgheitRiemenrad2.ToDriveControl(Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-            .c2 = riemenstufe.Torsionssteifigkeit.ToDriveControl(Einheiten.Maß.Federkonstante).ToKalkWert().Wert,
+            .J1 = riemenstufe.MassenträgheitRiemenrad1.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+            .J2 = riemenstufe.MassenträgheitRiemenrad2.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+            .c2 = riemenstufe.Torsionssteifigkeit.ToDriveControl(Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert,
             .InputFvMode = riemenstufe.WellenbelastungsAuswahl,
-            .Fv = riemenstufe.Wellenbelastung.ToDriveControl(Einheiten.Maß.Fliehkraft).ToKalkWert().Wert,
-            .FT = riemenstufe.Trumkraft.ToDriveControl(Einheiten.Maß.Fliehkraft).ToKalkWert().Wert,
+            .Fv = riemenstufe.Wellenbelastung.ToDriveControl(Einheiten.Maß.Kraft).ToKalkWert().Wert,
+            .FT = riemenstufe.Trumkraft.ToDriveControl(Einheiten.Maß.Kraft).ToKalkWert().Wert,
             .Tr = riemenstufe.Reibmoment.ToDriveControl(Einheiten.Maß.Kraft).ToKalkWert().Wert,
-            .ni = Einheitensystem.Instance.Umrechnen(riemenstufe.Wirkungsgrad.ToDriveControl(Einheiten.Maß.Prozent), Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Prozent).Wert,
-            .s2 = riemenstufe.Verdrehspiel.ToDriveControl(Einheiten.Maß.WinkelGrad).ToKalkWert().Wert,
+            .ni = Einheitensystem.Instance.Umrechnen(riemenstufe.Wirkungsgrad.ToDriveControl(Einheiten.Maß.Wirkungsgrad), Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad).Wert,
+            .s2 = riemenstufe.Verdrehspiel.ToDriveControl(Einheiten.Maß.Winkel).ToKalkWert().Wert,
             .X2 = riemenstufe.AxialerLastangriffspunkt.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert
         }
         Return riemenstufePlus

@@ -32,7 +32,7 @@ Namespace V4_1.Regelstrecke
 <XmlInclude(GetType(Wickler.Transportrollen))>
 <XmlInclude(GetType(Wickler.EnddurchmesserRolle))>
 <XmlInclude(GetType(Wickler.Antriebswalze))>
-<XmlInclude(GetType(KomplexeLast.KomplexeLast))>
+<XmlInclude(GetType(LastObjekte.KomplexeLast.KomplexeLast))>
 Public MustInherit Class LastObjekt
     Inherits EntityBase
 

@@ -49,16 +49,16 @@ Namespace V4_1.Regelstrecke
             ' actual class disagree.
             Dim derNorrovio As NORROVIO.Serialization.V4_1.Regelstrecke.VerbindungselementTypen.DurchgehendeWelle = Me
             Return New NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.DurchgehendeWelle With {
-                .Jk = derNorrovio.MassenträgheitGesamtsystem.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-                .C = derNorrovio.Verdrehsteifigkeit.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Torsionssteifigkeit).ToKalkWert().Wert
+                .Jk = derNorrovio.MassenträgheitGesamtsystem.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+                .C = derNorrovio.Verdrehsteifigkeit.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert
             }
         End Function
 
         Private Function GetWellenkupplung() As NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement
             Dim derNorrovio As NORROVIO.Serialization.V4_1.Regelstrecke.VerbindungselementTypen.Wellenkupplung = Me
             Return New NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.Wellenkupplung With {
-                .Jk = derNorrovio.MassenträgheitGesamtsystem.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-                .C = derNorrovio.Verdrehsteifigkeit.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Torsionssteifigkeit).ToKalkWert().Wert,
+                .Jk = derNorrovio.MassenträgheitGesamtsystem.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+                .C = derNorrovio.Verdrehsteifigkeit.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert,
                 .S = derNorrovio.Verdrehspiel.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Verdrehspiel).ToKalkWert().Wert
             }
         End Function
@@ -73,9 +73,9 @@ Namespace V4_1.Regelstrecke
             Return New NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.Zahnradstufe With {
                 .d01 = derNorrovio.TeilkreisZahnrad1.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Länge).ToKalkWert().Wert,
                 .d02 = derNorrovio.TeilkreisZahnrad2.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Länge).ToKalkWert().Wert,
-                .J1 = derNorrovio.MassenträgheitZahnrad1.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-                .J2 = derNorrovio.MassenträgheitZahnrad2.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-                .c2 = derNorrovio.Torsionssteifigkeit.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Torsionssteifigkeit).ToKalkWert().Wert,
+                .J1 = derNorrovio.MassenträgheitZahnrad1.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+                .J2 = derNorrovio.MassenträgheitZahnrad2.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+                .c2 = derNorrovio.Torsionssteifigkeit.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert,
                 .Beta = derNorrovio.SchrägungswinkelVerzahnung.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Winkel).ToKalkWert().Wert,
                 .Tr = derNorrovio.Reibmoment.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Drehmoment).ToKalkWert().Wert,
                 .ni = NORROVIO.DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(derNorrovio.Wirkungsgrad.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Wirkungsgrad), NORROVIO.DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, NORROVIO.DriveControl.Einheiten.Maß.Wirkungsgrad).Wert,
@@ -93,9 +93,9 @@ Namespace V4_1.Regelstrecke
             Return New NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe With {
                 .d01 = derNorrovio.TeilkreisRiemenrad1.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Länge).ToKalkWert().Wert,
                 .d02 = derNorrovio.TeilkreisRiemenrad2.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Länge).ToKalkWert().Wert,
-                .J1 = derNorrovio.MassenträgheitRiemenrad1.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-                .J2 = derNorrovio.MassenträgheitRiemenrad2.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Massenträgheit).ToKalkWert().Wert,
-                .c2 = derNorrovio.Torsionssteifigkeit.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Torsionssteifigkeit).ToKalkWert().Wert,
+                .J1 = derNorrovio.MassenträgheitRiemenrad1.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+                .J2 = derNorrovio.MassenträgheitRiemenrad2.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Trägheit).ToKalkWert().Wert,
+                .c2 = derNorrovio.Torsionssteifigkeit.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert,
                 .InputFvMode = derNorrovio.WellenbelastungsAuswahl,
                 .Fv = derNorrovio.Wellenbelastung.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Kraft).ToKalkWert().Wert,
                 .FT = derNorrovio.Trumkraft.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Kraft).ToKalkWert().Wert,

@@ -46,10 +46,10 @@ Namespace V4_2.MassentraegheitsRechner
 
             Select Case entitaet.FormTyp
 
-                Case DriveControl.Rechner.Mtr.Enums.Koerperform.USER_DEFINED
+                Case DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit
                     Return New Formen.AllgemeineTraegheit(entitaet)
 
-                Case DriveControl.Rechner.Mtr.Enums.Koerperform.ZYLINDER_HORIZONTAL
+                Case DriveControl.Rechner.Mtr.Enums.Koerperform.HorizontalerZylinder
                     Return New Formen.HorizontalerZylinder(entitaet)
 
                 Case DriveControl.Rechner.Mtr.Enums.Koerperform.KEGELSTUMPF
@@ -61,7 +61,7 @@ Namespace V4_2.MassentraegheitsRechner
                 Case DriveControl.Rechner.Mtr.Enums.Koerperform.QUADER
                     Return New Formen.Quader(entitaet)
 
-                Case DriveControl.Rechner.Mtr.Enums.Koerperform.ZYLINDER_VERTIKAL
+                Case DriveControl.Rechner.Mtr.Enums.Koerperform.VertikalerZylinder
                     Return New Formen.VertikalerZylinder(entitaet)
 
                 Case Else

@@ -44,7 +44,7 @@ Namespace V4_2.Regelstrecke
 
         ''' <summary>
         ''' After the base copy, Applikation and Lastfall are set from the V4_1 entity, where both
-        ''' are nullable. Missing values become Antrieb and Bewegen, so an upgraded entity always
+        ''' are nullable. Missing values become Allgemein and Trapezbetrieb, so an upgraded entity always
         ''' has both set.
         ''' </summary>
         Public Overrides Sub FillFromPreviousVersion(previousVersion As Object)
@@ -53,8 +53,8 @@ Namespace V4_2.Regelstrecke
             ' DirectCast throws InvalidCastException if the object passed in is not a V4_1
             ' Regelstrecke.
             With DirectCast(previousVersion, V4_1.Regelstrecke.Regelstrecke)
-                Applikation = .Applikation.GetValueOrDefault(NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Antrieb)
-                Lastfall = .Lastfall.GetValueOrDefault(NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Bewegen)
+                Applikation = .Applikation.GetValueOrDefault(NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein)
+                Lastfall = .Lastfall.GetValueOrDefault(NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Trapezbetrieb)
             End With
         End Sub
     End Class

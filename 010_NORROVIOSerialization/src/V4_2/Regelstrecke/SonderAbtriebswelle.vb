@@ -16,7 +16,7 @@ Namespace V4_2.Regelstrecke
         ''' Must stay the Maß used in ToMillimeter, or the stored unit ID is looked up under a
         ''' different measure on reading.
         ''' </summary>
-        Private Const LängenMaß = Maß.Abmessung
+        Private Const LängenMaß = Maß.Länge
 
 #End Region 'Fields
 
@@ -54,7 +54,7 @@ Namespace V4_2.Regelstrecke
         ''' </summary>
         Private Shared Function ToMillimeter(wert As Double) As DriveControl.Einheiten.TechnischerWert
             Dim millimeter = Einheitensystem.Instance.LaengeMM
-            Return New DriveControl.Einheiten.TechnischerWert(wert, millimeter, Maß.Abmessung)
+            Return New DriveControl.Einheiten.TechnischerWert(wert, millimeter, Maß.Länge)
         End Function
 
         ''' <summary>
@@ -63,7 +63,7 @@ Namespace V4_2.Regelstrecke
         ''' </summary>
         Private Shared Function UmrechnenInMillimeter(quellWert As DriveControl.Einheiten.TechnischerWert) As DriveControl.Einheiten.TechnischerWert
             Dim millimeter = Einheitensystem.Instance.LaengeMM
-            Dim neueWert = Einheitensystem.Instance.Umrechnen(quellWert, millimeter, Maß.Abmessung)
+            Dim neueWert = Einheitensystem.Instance.Umrechnen(quellWert, millimeter, Maß.Länge)
             Return neueWert
         End Function
 

@@ -43,7 +43,7 @@ Namespace V4_2.Regelstrecke
                 .TemperaturUmgebung = TemperaturUmgebung.ToDriveControl(Maß.Temperatur).ToKalkWert.Wert,
                 .TemperaturGetriebe = TemperaturGetriebe.ToDriveControl(Maß.Temperatur).ToKalkWert.Wert,
                 .GetriebeStarttemperatur = GetriebeStarttemperatur.ToDriveControl(Maß.Temperatur).ToKalkWert.Wert,
-                .Aufstellhöhe = Aufstellhöhe.ToDriveControl(Maß.Laenge).ToKalkWert.Wert
+                .Aufstellhöhe = Aufstellhöhe.ToDriveControl(Maß.Länge).ToKalkWert.Wert
             }
         End Function
 
@@ -56,7 +56,7 @@ Namespace V4_2.Regelstrecke
             TemperaturUmgebung = TechnischerWert.FromDriveControl(quelle.TemperaturUmgebung.ToTechnischerWert(Maß.Temperatur).ToKalkWert)
             TemperaturGetriebe = TechnischerWert.FromDriveControl(quelle.TemperaturGetriebe.ToTechnischerWert(Maß.Temperatur).ToKalkWert)
             GetriebeStarttemperatur = TechnischerWert.FromDriveControl(quelle.GetriebeStarttemperatur.ToTechnischerWert(Maß.Temperatur).ToKalkWert)
-            Aufstellhöhe = TechnischerWert.FromDriveControl(quelle.Aufstellhöhe.ToTechnischerWert(Maß.Laenge).ToKalkWert)
+            Aufstellhöhe = TechnischerWert.FromDriveControl(quelle.Aufstellhöhe.ToTechnischerWert(Maß.Länge).ToKalkWert)
         End Sub
 
 #End Region 'Methods

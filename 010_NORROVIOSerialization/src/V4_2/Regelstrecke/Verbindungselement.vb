@@ -49,8 +49,8 @@ Namespace V4_2.Regelstrecke
         Private Function GetDurchgehendeWelle() As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement
             Dim welle = CType(Me, VerbindungselementTypen.DurchgehendeWelle)
             Dim tra As New DriveControl.Regelstrecke.Verbindungselemente.DurchgehendeWelle() With {
-                                      .Jk = welle.MassenträgheitGesamtsystem.ToDriveControl(Maß.Traegheit).ToKalkWert.Wert,
-                                      .C = welle.Verdrehsteifigkeit.ToDriveControl(Maß.Verdrehsteifigkeit).ToKalkWert.Wert
+                                      .Jk = welle.MassenträgheitGesamtsystem.ToDriveControl(Maß.Trägheit).ToKalkWert.Wert,
+                                      .C = welle.Verdrehsteifigkeit.ToDriveControl(Maß.Drehsteifigkeit).ToKalkWert.Wert
                                   }
             ' This is distinct from MassenträgheitGesamtsystem, which feeds Jk. It is carried
             ' across only when present and stays Nothing otherwise.
@@ -63,8 +63,8 @@ Namespace V4_2.Regelstrecke
         Private Function GetWellenkupplung() As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement
             Dim kupplung = CType(Me, VerbindungselementTypen.Wellenkupplung)
             Dim tra As New DriveControl.Regelstrecke.Verbindungselemente.Wellenkupplung() With {
-                                     .Jk = kupplung.MassenträgheitGesamtsystem.ToDriveControl(Maß.Traegheit).ToKalkWert.Wert,
-                                     .C = kupplung.Verdrehsteifigkeit.ToDriveControl(Maß.Verdrehsteifigkeit).ToKalkWert.Wert,
+                                     .Jk = kupplung.MassenträgheitGesamtsystem.ToDriveControl(Maß.Trägheit).ToKalkWert.Wert,
+                                     .C = kupplung.Verdrehsteifigkeit.ToDriveControl(Maß.Drehsteifigkeit).ToKalkWert.Wert,
                                      .S = kupplung.Verdrehspiel.ToDriveControl(Maß.Verdrehspiel).ToKalkWert.Wert
                                  }
             tra.MassentraegheitGesamtsystem = kupplung.MassentraegheitGesamtsystem?.InEntitaetLaden()
@@ -77,16 +77,16 @@ Namespace V4_2.Regelstrecke
             ' Efficiency is converted to WirkungsgradProzent instead of going through ToKalkWert,
             ' so the model always gets percent. A value stored as the fraction 0.95 arrives as 95.
             Dim zahnrad As New DriveControl.Regelstrecke.Verbindungselemente.Zahnradstufe() With {
-                                      .d01 = stufe.TeilkreisZahnrad1.ToDriveControl(Maß.Laenge).ToKalkWert.Wert,
-                                     .d02 = stufe.TeilkreisZahnrad2.ToDriveControl(Maß.Laenge).ToKalkWert.Wert,
-                                     .J1 = stufe.MassenträgheitZahnrad1.ToDriveControl(Maß.Traegheit).ToKalkWert.Wert,
-                                     .J2 = stufe.MassenträgheitZahnrad2.ToDriveControl(Maß.Traegheit).ToKalkWert.Wert,
-                                     .c2 = stufe.Torsionssteifigkeit.ToDriveControl(Maß.Verdrehsteifigkeit).ToKalkWert.Wert,
+                                      .d01 = stufe.TeilkreisZahnrad1.ToDriveControl(Maß.Länge).ToKalkWert.Wert,
+                                     .d02 = stufe.TeilkreisZahnrad2.ToDriveControl(Maß.Länge).ToKalkWert.Wert,
+                                     .J1 = stufe.MassenträgheitZahnrad1.ToDriveControl(Maß.Trägheit).ToKalkWert.Wert,
+                                     .J2 = stufe.MassenträgheitZahnrad2.ToDriveControl(Maß.Trägheit).ToKalkWert.Wert,
+                                     .c2 = stufe.Torsionssteifigkeit.ToDriveControl(Maß.Drehsteifigkeit).ToKalkWert.Wert,
                                      .Beta = stufe.SchrägungswinkelVerzahnung.ToDriveControl(Maß.Winkel).ToKalkWert.Wert,
                                      .Tr = stufe.Reibmoment.ToDriveControl(Maß.Drehmoment).ToKalkWert.Wert,
                                      .ni = Einheitensystem.Instance.Umrechnen(stufe.Wirkungsgrad.ToDriveControl(Maß.Wirkungsgrad), Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert,
                                      .s2 = stufe.Verdrehspiel.ToDriveControl(Maß.Verdrehspiel).ToKalkWert.Wert,
-                                     .X2 = stufe.AxialerLastangriffspunkt.ToDriveControl(Maß.Laenge).ToKalkWert.Wert
+                                     .X2 = stufe.AxialerLastangriffspunkt.ToDriveControl(Maß.Länge).ToKalkWert.Wert
                                   }
             ' JM3 and JM4 are both optional and copied independently.
             zahnrad.MassentraegheitGesamtsystemJM3 = stufe.MassentraegheitGesamtsystemJM3?.InEntitaetLaden()
@@ -101,18 +101,18 @@ Namespace V4_2.Regelstrecke
             ' Fv and FT are both converted whatever WellenbelastungsAuswahl holds, so both must be
             ' present in the file. Efficiency goes to percent as in the gear stage.
             Dim riemen As New DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe() With {
-                                                                  .d01 = stufe.TeilkreisRiemenrad1.ToDriveControl(Maß.Laenge).ToKalkWert.Wert,
-                                                                  .d02 = stufe.TeilkreisRiemenrad2.ToDriveControl(Maß.Laenge).ToKalkWert.Wert,
-                                                                  .J1 = stufe.MassenträgheitRiemenrad1.ToDriveControl(Maß.Traegheit).ToKalkWert.Wert,
-                                                                  .J2 = stufe.MassenträgheitRiemenrad2.ToDriveControl(Maß.Traegheit).ToKalkWert.Wert,
-                                                                  .c2 = stufe.Torsionssteifigkeit.ToDriveControl(Maß.Verdrehsteifigkeit).ToKalkWert.Wert,
+                                                                  .d01 = stufe.TeilkreisRiemenrad1.ToDriveControl(Maß.Länge).ToKalkWert.Wert,
+                                                                  .d02 = stufe.TeilkreisRiemenrad2.ToDriveControl(Maß.Länge).ToKalkWert.Wert,
+                                                                  .J1 = stufe.MassenträgheitRiemenrad1.ToDriveControl(Maß.Trägheit).ToKalkWert.Wert,
+                                                                  .J2 = stufe.MassenträgheitRiemenrad2.ToDriveControl(Maß.Trägheit).ToKalkWert.Wert,
+                                                                  .c2 = stufe.Torsionssteifigkeit.ToDriveControl(Maß.Drehsteifigkeit).ToKalkWert.Wert,
                                                                   .InputFvMode = stufe.WellenbelastungsAuswahl,
                                                                   .Fv = stufe.Wellenbelastung.ToDriveControl(Maß.Kraft).ToKalkWert.Wert,
                                                                   .FT = stufe.Trumkraft.ToDriveControl(Maß.Kraft).ToKalkWert.Wert,
                                                                   .Tr = stufe.Reibmoment.ToDriveControl(Maß.Drehmoment).ToKalkWert.Wert,
                                                                   .ni = Einheitensystem.Instance.Umrechnen(stufe.Wirkungsgrad.ToDriveControl(Maß.Wirkungsgrad), Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert,
                                                                   .s2 = stufe.Verdrehspiel.ToDriveControl(Maß.Winkel).ToKalkWert.Wert,
-                                                                  .X2 = stufe.AxialerLastangriffspunkt.ToDriveControl(Maß.Laenge).ToKalkWert.Wert
+                                                                  .X2 = stufe.AxialerLastangriffspunkt.ToDriveControl(Maß.Länge).ToKalkWert.Wert
                                                               }
             riemen.MassentraegheitGesamtsystemJM3 = stufe.MassentraegheitGesamtsystemJM3?.InEntitaetLaden()
             riemen.MassentraegheitGesamtsystemJM4 = stufe.MassentraegheitGesamtsystemJM4?.InEntitaetLaden()

@@ -4,7 +4,7 @@ Imports NORROVIO.Serialization.V4_2.Regelstrecke
 
 Namespace V4_2.RegelstreckenTest
     Public Class Ergebnis
-        Inherits TechnischerWert
+        Inherits Regelstrecke.TechnischerWert
 
         Public Property Gruppe As String
         Public Property Name As String
@@ -28,7 +28,7 @@ Namespace V4_2.RegelstreckenTest
             ' Enum.Parse is case-sensitive. It throws if Gruppe is Nothing or names no
             ' KalkulationsErgebnisItemGruppe member.
             Dim gruppe As KalkulationsErgebnisItemGruppe = CType([Enum].Parse(GetType(KalkulationsErgebnisItemGruppe), Me.Gruppe), KalkulationsErgebnisItemGruppe)
-            Dim maß = Einheitensystem.Instance.GetMaß(gruppe, Me.Name)
+            Dim maß = DriveControl.Einheiten.Einheitensystem.Instance.GetMaß(gruppe, Me.Name)
             ' Only value, unit, group and name are restored. The other arguments are reset to
             ' zero, Nothing or empty.
             Return New KalkulationsErgebnis(

@@ -7,8 +7,8 @@ Namespace V4_3.Regelstrecke
     ''' upgraded from.
     ''' </summary>
     Public Class NORROVIOData
-        Inherits NORROVIO.Serialization.UpgradableNorrovioFile(Of V4_2.Regelstrecke.NORROVIOData)
-        Implements NORROVIO.Serialization.IRegelstreckenNorrovioData
+        Inherits UpgradableNorrovioFile(Of V4_2.Regelstrecke.NORROVIOData)
+        Implements IRegelstreckenNorrovioData
 
         ''' <summary>
         ''' Returned without a leading dot.

@@ -47,7 +47,7 @@ Namespace V4_3.Regelstrecke
         ''' Wraps the number without converting it, so wert must already be in millimetres.
         ''' </summary>
         Private Shared Function ToMillimeter(wert As Double) As NORROVIO.DriveControl.Einheiten.TechnischerWert
-            Dim millimeter As NORROVIO.DriveControl.Entities.Einheit = Einheitensystem.Instance.LaengeMM
+            Dim millimeter As NORROVIO.DriveControl.Entities.Einheit = DriveControl.Einheiten.Einheitensystem.Instance.LaengeMM
             Return New NORROVIO.DriveControl.Einheiten.TechnischerWert(wert, millimeter, LängenMaß)
         End Function
 
@@ -57,8 +57,8 @@ Namespace V4_3.Regelstrecke
         Private Shared Function UmrechnenInMillimeter(quellWert As NORROVIO.DriveControl.Einheiten.TechnischerWert) As NORROVIO.DriveControl.Einheiten.TechnischerWert
             ' Scales a length from whatever unit the file names into millimetres before its number
             ' is taken.
-            Dim einheitMillimeter As NORROVIO.DriveControl.Entities.Einheit = Einheitensystem.Instance.LaengeMM
-            Return Einheitensystem.Instance.Umrechnen(quellWert, einheitMillimeter, LängenMaß)
+            Dim einheitMillimeter As NORROVIO.DriveControl.Entities.Einheit = DriveControl.Einheiten.Einheitensystem.Instance.LaengeMM
+            Return DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(quellWert, einheitMillimeter, LängenMaß)
         End Function
 
 #Region "Properties"

@@ -55,8 +55,8 @@ Namespace V4_3.Regelstrecke
             ' Two separate properties are read here. The scalar Jk comes from
             ' MassenträgheitGesamtsystem, which must be present, and the entity below comes from
             ' MassentraegheitGesamtsystem.
-            result.Jk = self.MassenträgheitGesamtsystem.ToDriveControl(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
-            result.C = self.Verdrehsteifigkeit.ToDriveControl(DriveControl.Einheiten.Maß.Dehnsteifigkeit).ToKalkWert().Wert
+            result.Jk = self.MassenträgheitGesamtsystem.ToDriveControl(DriveControl.Einheiten.Maß.Trägheit).GetKalkWert()
+            result.C = self.Verdrehsteifigkeit.ToDriveControl(DriveControl.Einheiten.Maß.Drehsteifigkeit).GetKalkWert()
             ' The ?. leaves the model field Nothing when the file holds no entity. The scalar
             ' conversions above have no such guard.
             result.MassentraegheitGesamtsystem = self.MassentraegheitGesamtsystem?.InEntitaetLaden()
@@ -66,11 +66,11 @@ Namespace V4_3.Regelstrecke
         Private Function GetWellenkupplung() As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement
             Dim self = DirectCast(Me, NORROVIO.Serialization.V4_3.Regelstrecke.VerbindungselementTypen.Wellenkupplung)
             Dim result As New DriveControl.Regelstrecke.Verbindungselemente.Wellenkupplung()
-            result.Jk = self.MassenträgheitGesamtsystem.ToDriveControl(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
-            result.C = self.Verdrehsteifigkeit.ToDriveControl(DriveControl.Einheiten.Maß.Dehnsteifigkeit).ToKalkWert().Wert
+            result.Jk = self.MassenträgheitGesamtsystem.ToDriveControl(DriveControl.Einheiten.Maß.Trägheit).GetKalkWert()
+            result.C = self.Verdrehsteifigkeit.ToDriveControl(DriveControl.Einheiten.Maß.Drehsteifigkeit).GetKalkWert()
             ' Same fields as the continuous shaft, plus the backlash S converted as
-            ' Maß.Verdrehwinkel.
-            result.S = self.Verdrehspiel.ToDriveControl(DriveControl.Einheiten.Maß.Verdrehwinkel).ToKalkWert().Wert
+            ' Maß.Verdrehspiel.
+            result.S = self.Verdrehspiel.ToDriveControl(DriveControl.Einheiten.Maß.Verdrehspiel).GetKalkWert()
             result.MassentraegheitGesamtsystem = self.MassentraegheitGesamtsystem?.InEntitaetLaden()
             Return result
         End Function
@@ -78,19 +78,19 @@ Namespace V4_3.Regelstrecke
         Private Function GetStirnradstufe() As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement
             Dim self = DirectCast(Me, NORROVIO.Serialization.V4_3.Regelstrecke.VerbindungselementTypen.Stirnradstufe)
             Dim result As New DriveControl.Regelstrecke.Verbindungselemente.Zahnradstufe()
-            result.d01 = self.TeilkreisZahnrad1.ToDriveControl(DriveControl.Einheiten.Maß.Länge).ToKalkWert().Wert
-            result.d02 = self.TeilkreisZahnrad2.ToDriveControl(DriveControl.Einheiten.Maß.Länge).ToKalkWert().Wert
-            result.J1 = self.MassenträgheitZahnrad1.ToDriveControl(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
-            result.J2 = self.MassenträgheitZahnrad2.ToDriveControl(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
-            result.c2 = self.Torsionssteifigkeit.ToDriveControl(DriveControl.Einheiten.Maß.Dehnsteifigkeit).ToKalkWert().Wert
-            result.Beta = self.SchrägungswinkelVerzahnung.ToDriveControl(DriveControl.Einheiten.Maß.Betrag).ToKalkWert().Wert
-            result.Tr = self.Reibmoment.ToDriveControl(DriveControl.Einheiten.Maß.Reibmoment).ToKalkWert().Wert
+            result.d01 = self.TeilkreisZahnrad1.ToDriveControl(DriveControl.Einheiten.Maß.Länge).GetKalkWert()
+            result.d02 = self.TeilkreisZahnrad2.ToDriveControl(DriveControl.Einheiten.Maß.Länge).GetKalkWert()
+            result.J1 = self.MassenträgheitZahnrad1.ToDriveControl(DriveControl.Einheiten.Maß.Trägheit).GetKalkWert()
+            result.J2 = self.MassenträgheitZahnrad2.ToDriveControl(DriveControl.Einheiten.Maß.Trägheit).GetKalkWert()
+            result.c2 = self.Torsionssteifigkeit.ToDriveControl(DriveControl.Einheiten.Maß.Drehsteifigkeit).GetKalkWert()
+            result.Beta = self.SchrägungswinkelVerzahnung.ToDriveControl(DriveControl.Einheiten.Maß.Winkel).GetKalkWert()
+            result.Tr = self.Reibmoment.ToDriveControl(DriveControl.Einheiten.Maß.Drehmoment).GetKalkWert()
             ' Efficiency goes explicitly into the percent unit, not through ToKalkWert, so ni
             ' receives a percentage. A value stored as a fraction, such as 0.95, would arrive as
             ' 95.
             result.ni = DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(self.Wirkungsgrad.ToDriveControl(DriveControl.Einheiten.Maß.Wirkungsgrad), DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, DriveControl.Einheiten.Maß.Wirkungsgrad).Wert
-            result.s2 = self.Verdrehspiel.ToDriveControl(DriveControl.Einheiten.Maß.Verdrehwinkel).ToKalkWert().Wert
-            result.X2 = self.AxialerLastangriffspunkt.ToDriveControl(DriveControl.Einheiten.Maß.Länge).ToKalkWert().Wert
+            result.s2 = self.Verdrehspiel.ToDriveControl(DriveControl.Einheiten.Maß.Verdrehspiel).GetKalkWert()
+            result.X2 = self.AxialerLastangriffspunkt.ToDriveControl(DriveControl.Einheiten.Maß.Länge).GetKalkWert()
             ' Both optional inertia entities stay Nothing when absent from the file.
             result.MassentraegheitGesamtsystemJM3 = self.MassentraegheitGesamtsystemJM3?.InEntitaetLaden()
             result.MassentraegheitGesamtsystemJM4 = self.MassentraegheitGesamtsystemJM4?.InEntitaetLaden()
@@ -100,21 +100,21 @@ Namespace V4_3.Regelstrecke
         Private Function GetRiemenstufe() As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement
             Dim self = DirectCast(Me, NORROVIO.Serialization.V4_3.Regelstrecke.VerbindungselementTypen.Riemenstufe)
             Dim result As New DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe()
-            result.d01 = self.TeilkreisRiemenrad1.ToDriveControl(DriveControl.Einheiten.Maß.Länge).ToKalkWert().Wert
-            result.d02 = self.TeilkreisRiemenrad2.ToDriveControl(DriveControl.Einheiten.Maß.Länge).ToKalkWert().Wert
-            result.J1 = self.MassenträgheitRiemenrad1.ToDriveControl(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
-            result.J2 = self.MassenträgheitRiemenrad2.ToDriveControl(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
-            result.c2 = self.Torsionssteifigkeit.ToDriveControl(DriveControl.Einheiten.Maß.Dehnsteifigkeit).ToKalkWert().Wert
+            result.d01 = self.TeilkreisRiemenrad1.ToDriveControl(DriveControl.Einheiten.Maß.Länge).GetKalkWert()
+            result.d02 = self.TeilkreisRiemenrad2.ToDriveControl(DriveControl.Einheiten.Maß.Länge).GetKalkWert()
+            result.J1 = self.MassenträgheitRiemenrad1.ToDriveControl(DriveControl.Einheiten.Maß.Trägheit).GetKalkWert()
+            result.J2 = self.MassenträgheitRiemenrad2.ToDriveControl(DriveControl.Einheiten.Maß.Trägheit).GetKalkWert()
+            result.c2 = self.Torsionssteifigkeit.ToDriveControl(DriveControl.Einheiten.Maß.Drehsteifigkeit).GetKalkWert()
             ' WellenbelastungsAuswahl is copied as is. Fv and FT are both converted regardless of
             ' it, so both must be present.
             result.InputFvMode = self.WellenbelastungsAuswahl
-            result.Fv = self.Wellenbelastung.ToDriveControl(DriveControl.Einheiten.Maß.Kraft).ToKalkWert().Wert
-            result.FT = self.Trumkraft.ToDriveControl(DriveControl.Einheiten.Maß.Kraft).ToKalkWert().Wert
-            result.Tr = self.Reibmoment.ToDriveControl(DriveControl.Einheiten.Maß.Reibmoment).ToKalkWert().Wert
+            result.Fv = self.Wellenbelastung.ToDriveControl(DriveControl.Einheiten.Maß.Kraft).GetKalkWert()
+            result.FT = self.Trumkraft.ToDriveControl(DriveControl.Einheiten.Maß.Kraft).GetKalkWert()
+            result.Tr = self.Reibmoment.ToDriveControl(DriveControl.Einheiten.Maß.Drehmoment).GetKalkWert()
             ' As for the spur stage, ni is handed over in percent.
             result.ni = DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(self.Wirkungsgrad.ToDriveControl(DriveControl.Einheiten.Maß.Wirkungsgrad), DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, DriveControl.Einheiten.Maß.Wirkungsgrad).Wert
-            result.s2 = self.Verdrehspiel.ToDriveControl(DriveControl.Einheiten.Maß.Betrag).ToKalkWert().Wert
-            result.X2 = self.AxialerLastangriffspunkt.ToDriveControl(DriveControl.Einheiten.Maß.Länge).ToKalkWert().Wert
+            result.s2 = self.Verdrehspiel.ToDriveControl(DriveControl.Einheiten.Maß.Winkel).GetKalkWert()
+            result.X2 = self.AxialerLastangriffspunkt.ToDriveControl(DriveControl.Einheiten.Maß.Länge).GetKalkWert()
             result.MassentraegheitGesamtsystemJM3 = self.MassentraegheitGesamtsystemJM3?.InEntitaetLaden()
             result.MassentraegheitGesamtsystemJM4 = self.MassentraegheitGesamtsystemJM4?.InEntitaetLaden()
             Return result

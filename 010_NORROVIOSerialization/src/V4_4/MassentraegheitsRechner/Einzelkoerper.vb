@@ -10,7 +10,7 @@ Namespace V4_4.MassentraegheitsRechner
   ''' </summary>
   Public Class Einzelkoerper
     Public Property Koerper As KoerperForm
-    Public Property MaterialID As Material
+    Public Property MaterialID As Enums.Material
     Public Property Beschreibung As String
     Public Property Achsenabstand As Double
     Public Property Dichte As Double

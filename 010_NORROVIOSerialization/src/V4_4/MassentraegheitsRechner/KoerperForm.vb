@@ -39,7 +39,7 @@ Public MustInherit Class KoerperForm
     Public Shared Function AusEntitaetEinlesen(ByVal entitaet As NORROVIO.DriveControl.Rechner.Mtr.Entities.KoerperForm) As KoerperForm
 
         Select Case entitaet.FormTyp
-            Case MtrEnums.Koerperform.Allgemein
+            Case MtrEnums.Koerperform.AllgemeineTraegheit
                 Return New Formen.AllgemeineTraegheit(entitaet)
             Case MtrEnums.Koerperform.HorizontalerZylinder
                 Return New Formen.HorizontalerZylinder(entitaet)

@@ -62,7 +62,7 @@ Namespace V4_4.Regelstrecke
 
         End Function
 
-        Public Function GetRegelstrecken() As IEnumerable(Of Regelstrecke) Implements Serialization.IRegelstreckenNorrovioData.GetRegelstrecken
+        Public Function GetRegelstrecken() As IEnumerable(Of Regelstrecke) Implements IRegelstreckenNorrovioData.GetRegelstrecken
             ' This returns the stored list itself, not a copy.
             Return Me.Regelstrecken
         End Function

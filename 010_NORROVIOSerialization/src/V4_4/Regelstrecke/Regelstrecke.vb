@@ -274,7 +274,7 @@ Namespace V4_4.Regelstrecke
        .TemperaturUmgebung = TemperaturUmgebung.ToDriveControl(Einheiten.Maß.Temperatur).ToKalkWert.Wert,
        .TemperaturGetriebe = TemperaturGetriebe.ToDriveControl(Einheiten.Maß.Temperatur).ToKalkWert.Wert,
        .GetriebeStarttemperatur = GetriebeStarttemperatur.ToDriveControl(Einheiten.Maß.Temperatur).ToKalkWert.Wert,
-       .Aufstellhöhe = Aufstellhöhe.ToDriveControl(Einheiten.Maß.Durchmesser).ToKalkWert.Wert
+       .Aufstellhöhe = Aufstellhöhe.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert.Wert
       }
     End Function
 
@@ -286,7 +286,7 @@ Namespace V4_4.Regelstrecke
       TemperaturUmgebung = TechnischerWert.FromDriveControl(umgebungsbedingungen.TemperaturUmgebung.ToTechnischerWert(Einheiten.Maß.Temperatur).ToKalkWert)
       TemperaturGetriebe = TechnischerWert.FromDriveControl(umgebungsbedingungen.TemperaturGetriebe.ToTechnischerWert(Einheiten.Maß.Temperatur).ToKalkWert)
       GetriebeStarttemperatur = TechnischerWert.FromDriveControl(umgebungsbedingungen.GetriebeStarttemperatur.ToTechnischerWert(Einheiten.Maß.Temperatur).ToKalkWert)
-      Aufstellhöhe = TechnischerWert.FromDriveControl(umgebungsbedingungen.Aufstellhöhe.ToTechnischerWert(Einheiten.Maß.Durchmesser).ToKalkWert)
+      Aufstellhöhe = TechnischerWert.FromDriveControl(umgebungsbedingungen.Aufstellhöhe.ToTechnischerWert(Einheiten.Maß.Länge).ToKalkWert)
     End Sub
 
   End Class

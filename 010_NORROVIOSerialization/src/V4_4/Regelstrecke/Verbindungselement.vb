@@ -47,8 +47,8 @@ Namespace V4_4.Regelstrecke
 			Dim lVerbindungselementDc = New DC.DurchgehendeWelle()
 			' Each value is turned into its measure and then into the calculation unit. Only the
 			' resulting number is kept.
-			lVerbindungselementDc.Jk = lVerbindungselement.MassenträgheitGesamtsystem.ToDriveControl(Maß.Massentraegheitsmoment).ToKalkWert().Wert
-			lVerbindungselementDc.C = lVerbindungselement.Verdrehsteifigkeit.ToDriveControl(Maß.TorsionSteifigkeit).ToKalkWert().Wert
+			lVerbindungselementDc.Jk = lVerbindungselement.MassenträgheitGesamtsystem.ToDriveControl(Maß.Trägheit).ToKalkWert().Wert
+			lVerbindungselementDc.C = lVerbindungselement.Verdrehsteifigkeit.ToDriveControl(Maß.Drehsteifigkeit).ToKalkWert().Wert
 			' The null-conditional keeps a missing inertia calculator as Nothing instead of
 			' throwing.
 			lVerbindungselementDc.MassentraegheitGesamtsystem = lVerbindungselement.MassentraegheitGesamtsystem?.InEntitaetLaden()
@@ -58,8 +58,8 @@ Namespace V4_4.Regelstrecke
 		Private Function GetWellenkupplung() As DC.Verbindungselement
 			Dim lVerbindungselement = CType(Me, VerbindungselementTypen.Wellenkupplung)
 			Dim lVerbindungselementDc = New DC.Wellenkupplung()
-			lVerbindungselementDc.Jk = lVerbindungselement.MassenträgheitGesamtsystem.ToDriveControl(Maß.Massentraegheitsmoment).ToKalkWert().Wert
-			lVerbindungselementDc.C = lVerbindungselement.Verdrehsteifigkeit.ToDriveControl(Maß.TorsionSteifigkeit).ToKalkWert().Wert
+			lVerbindungselementDc.Jk = lVerbindungselement.MassenträgheitGesamtsystem.ToDriveControl(Maß.Trägheit).ToKalkWert().Wert
+			lVerbindungselementDc.C = lVerbindungselement.Verdrehsteifigkeit.ToDriveControl(Maß.Drehsteifigkeit).ToKalkWert().Wert
 			lVerbindungselementDc.S = lVerbindungselement.Verdrehspiel.ToDriveControl(Maß.Verdrehspiel).ToKalkWert().Wert
 			lVerbindungselementDc.MassentraegheitGesamtsystem = lVerbindungselement.MassentraegheitGesamtsystem?.InEntitaetLaden()
 			Return lVerbindungselementDc
@@ -68,18 +68,18 @@ Namespace V4_4.Regelstrecke
 		Private Function GetStirnradstufe() As DC.Verbindungselement
 			Dim lVerbindungselement = CType(Me, VerbindungselementTypen.Stirnradstufe)
 			Dim lVerbindungselementDc = New DC.Zahnradstufe()
-			lVerbindungselementDc.d01 = lVerbindungselement.TeilkreisZahnrad1.ToDriveControl(Maß.Wellendurchmesser).ToKalkWert().Wert
-			lVerbindungselementDc.d02 = lVerbindungselement.TeilkreisZahnrad2.ToDriveControl(Maß.Wellendurchmesser).ToKalkWert().Wert
-			lVerbindungselementDc.J1 = lVerbindungselement.MassenträgheitZahnrad1.ToDriveControl(Maß.Massentraegheitsmoment).ToKalkWert().Wert
-			lVerbindungselementDc.J2 = lVerbindungselement.MassenträgheitZahnrad2.ToDriveControl(Maß.Massentraegheitsmoment).ToKalkWert().Wert
-			lVerbindungselementDc.c2 = lVerbindungselement.Torsionssteifigkeit.ToDriveControl(Maß.TorsionSteifigkeit).ToKalkWert().Wert
+			lVerbindungselementDc.d01 = lVerbindungselement.TeilkreisZahnrad1.ToDriveControl(Maß.Länge).ToKalkWert().Wert
+			lVerbindungselementDc.d02 = lVerbindungselement.TeilkreisZahnrad2.ToDriveControl(Maß.Länge).ToKalkWert().Wert
+			lVerbindungselementDc.J1 = lVerbindungselement.MassenträgheitZahnrad1.ToDriveControl(Maß.Trägheit).ToKalkWert().Wert
+			lVerbindungselementDc.J2 = lVerbindungselement.MassenträgheitZahnrad2.ToDriveControl(Maß.Trägheit).ToKalkWert().Wert
+			lVerbindungselementDc.c2 = lVerbindungselement.Torsionssteifigkeit.ToDriveControl(Maß.Drehsteifigkeit).ToKalkWert().Wert
 			lVerbindungselementDc.Beta = lVerbindungselement.SchrägungswinkelVerzahnung.ToDriveControl(Maß.Winkel).ToKalkWert().Wert
-			lVerbindungselementDc.Tr = lVerbindungselement.Reibmoment.ToDriveControl(Maß.Torsionsmoment).ToKalkWert().Wert
+			lVerbindungselementDc.Tr = lVerbindungselement.Reibmoment.ToDriveControl(Maß.Drehmoment).ToKalkWert().Wert
 			' Efficiency is converted from percent into the Wirkungsgrad measure rather than going
 			' through ToKalkWert. This means the stored value is read as a percentage.
 			lVerbindungselementDc.ni = Einheitensystem.Instance.Umrechnen(lVerbindungselement.Wirkungsgrad.ToDriveControl(Maß.Wirkungsgrad), Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
 			lVerbindungselementDc.s2 = lVerbindungselement.Verdrehspiel.ToDriveControl(Maß.Verdrehspiel).ToKalkWert().Wert
-			lVerbindungselementDc.X2 = lVerbindungselement.AxialerLastangriffspunkt.ToDriveControl(Maß.Wellendurchmesser).ToKalkWert().Wert
+			lVerbindungselementDc.X2 = lVerbindungselement.AxialerLastangriffspunkt.ToDriveControl(Maß.Länge).ToKalkWert().Wert
 			lVerbindungselementDc.MassentraegheitGesamtsystemJM3 = lVerbindungselement.MassentraegheitGesamtsystemJM3?.InEntitaetLaden()
 			lVerbindungselementDc.MassentraegheitGesamtsystemJM4 = lVerbindungselement.MassentraegheitGesamtsystemJM4?.InEntitaetLaden()
 			Return lVerbindungselementDc
@@ -88,20 +88,20 @@ Namespace V4_4.Regelstrecke
 		Private Function GetRiemenstufe() As DC.Verbindungselement
 			Dim lVerbindungselement = CType(Me, VerbindungselementTypen.Riemenstufe)
 			Dim lVerbindungselementDc = New DC.Riemenstufe()
-			lVerbindungselementDc.d01 = lVerbindungselement.TeilkreisRiemenrad1.ToDriveControl(Maß.Wellendurchmesser).ToKalkWert().Wert
-			lVerbindungselementDc.d02 = lVerbindungselement.TeilkreisRiemenrad2.ToDriveControl(Maß.Wellendurchmesser).ToKalkWert().Wert
-			lVerbindungselementDc.J1 = lVerbindungselement.MassenträgheitRiemenrad1.ToDriveControl(Maß.Massentraegheitsmoment).ToKalkWert().Wert
-			lVerbindungselementDc.J2 = lVerbindungselement.MassenträgheitRiemenrad2.ToDriveControl(Maß.Massentraegheitsmoment).ToKalkWert().Wert
-			lVerbindungselementDc.c2 = lVerbindungselement.Torsionssteifigkeit.ToDriveControl(Maß.TorsionSteifigkeit).ToKalkWert().Wert
+			lVerbindungselementDc.d01 = lVerbindungselement.TeilkreisRiemenrad1.ToDriveControl(Maß.Länge).ToKalkWert().Wert
+			lVerbindungselementDc.d02 = lVerbindungselement.TeilkreisRiemenrad2.ToDriveControl(Maß.Länge).ToKalkWert().Wert
+			lVerbindungselementDc.J1 = lVerbindungselement.MassenträgheitRiemenrad1.ToDriveControl(Maß.Trägheit).ToKalkWert().Wert
+			lVerbindungselementDc.J2 = lVerbindungselement.MassenträgheitRiemenrad2.ToDriveControl(Maß.Trägheit).ToKalkWert().Wert
+			lVerbindungselementDc.c2 = lVerbindungselement.Torsionssteifigkeit.ToDriveControl(Maß.Drehsteifigkeit).ToKalkWert().Wert
 			' Fv and FT are both always filled, whatever WellenbelastungsAuswahl holds. The flag
 			' is passed on unchanged as InputFvMode.
 			lVerbindungselementDc.InputFvMode = lVerbindungselement.WellenbelastungsAuswahl
 			lVerbindungselementDc.Fv = lVerbindungselement.Wellenbelastung.ToDriveControl(Maß.Kraft).ToKalkWert().Wert
 			lVerbindungselementDc.FT = lVerbindungselement.Trumkraft.ToDriveControl(Maß.Kraft).ToKalkWert().Wert
-			lVerbindungselementDc.Tr = lVerbindungselement.Reibmoment.ToDriveControl(Maß.Torsionsmoment).ToKalkWert().Wert
+			lVerbindungselementDc.Tr = lVerbindungselement.Reibmoment.ToDriveControl(Maß.Drehmoment).ToKalkWert().Wert
 			lVerbindungselementDc.ni = Einheitensystem.Instance.Umrechnen(lVerbindungselement.Wirkungsgrad.ToDriveControl(Maß.Wirkungsgrad), Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
 			lVerbindungselementDc.s2 = lVerbindungselement.Verdrehspiel.ToDriveControl(Maß.Winkel).ToKalkWert().Wert
-			lVerbindungselementDc.X2 = lVerbindungselement.AxialerLastangriffspunkt.ToDriveControl(Maß.Wellendurchmesser).ToKalkWert().Wert
+			lVerbindungselementDc.X2 = lVerbindungselement.AxialerLastangriffspunkt.ToDriveControl(Maß.Länge).ToKalkWert().Wert
 			' JM3 and JM4 are passed on only when present. Absent calculators stay Nothing.
 			lVerbindungselementDc.MassentraegheitGesamtsystemJM3 = lVerbindungselement.MassentraegheitGesamtsystemJM3?.InEntitaetLaden()
 			lVerbindungselementDc.MassentraegheitGesamtsystemJM4 = lVerbindungselement.MassentraegheitGesamtsystemJM4?.InEntitaetLaden()

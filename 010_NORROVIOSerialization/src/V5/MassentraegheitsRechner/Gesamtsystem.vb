@@ -11,7 +11,7 @@ Namespace V5.MassentraegheitsRechner
     ''' from the 4.4 GesamtSystem.
     ''' </summary>
     Public Class GesamtSystem
-        Inherits UpgradableEntity(Of V4_4.MassentraegheitsRechner.GesamtSystem)
+        Inherits UpgradableEntity
 
 
         ''' <summary>

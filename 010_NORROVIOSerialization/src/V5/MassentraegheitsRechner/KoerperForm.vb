@@ -15,7 +15,7 @@ Namespace V5.MassentraegheitsRechner
     <System.Xml.Serialization.XmlInclude(GetType(HorizontalerZylinder))>
     <System.Xml.Serialization.XmlInclude(GetType(VertikalerZylinder))>
     Public MustInherit Class KoerperForm
-        Inherits UpgradableEntity(Of V4_4.MassentraegheitsRechner.KoerperForm)
+        Inherits UpgradableEntity
 
         Public MustOverride ReadOnly Property FormTyp() As Z.Koerperform
         Public MustOverride Function InEntitaetLaden() As G.KoerperForm

@@ -36,7 +36,7 @@ Namespace V5.Regelstrecke
     <XmlInclude(GetType(LastObjekte.Fahrantrieb.Applikation))>
     <XmlInclude(GetType(LastObjekte.Fahrantrieb.Last))>
     <XmlInclude(GetType(LastObjekte.Fahrantrieb.Lastausgleich))>
-    <XmlInclude(GetType(KomplexeLast))>
+    <XmlInclude(GetType(LastObjekte.KomplexeLast.KomplexeLast))>
     Public MustInherit Class LastObjekt : Inherits UpgradableEntity
 
         ''' <summary>

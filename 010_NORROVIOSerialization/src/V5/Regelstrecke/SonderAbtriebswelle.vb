@@ -14,7 +14,7 @@ Public Class SonderAbtriebswelle
 	''' Both directions use this Maß, so the unit ID written on saving and the one looked up on
 	''' loading belong to the same Maß.
 	''' </summary>
-	Private Const LängenMaß As Maß = Maß.Abmessung
+	Private Const LängenMaß As Maß = Maß.Länge
 
 #End Region
 

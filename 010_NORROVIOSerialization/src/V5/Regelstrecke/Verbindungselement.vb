@@ -45,7 +45,7 @@ Public MustInherit Class Verbindungselement
 		Dim dcDurchgehendeWelle = New DriveControl.Regelstrecke.Verbindungselemente.DurchgehendeWelle()
 		' Inertia and stiffness are required here. A missing value throws a
 		' NullReferenceException.
-		dcDurchgehendeWelle.Jk = dWelle.MassenträgheitGesamtsystem.ToDriveControl(Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
+		dcDurchgehendeWelle.Jk = dWelle.MassenträgheitGesamtsystem.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert
 		dcDurchgehendeWelle.C = dWelle.Verdrehsteifigkeit.ToDriveControl(Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert
 		' The optional whole-system inertia entity stays Nothing when absent, unlike the required
 		' values above.
@@ -57,9 +57,9 @@ Public MustInherit Class Verbindungselement
 	Private Function GetWellenkupplung() As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement
 		Dim kupplung = DirectCast(Me, Wellenkupplung)
 		Dim dcWellenkupplung = New DriveControl.Regelstrecke.Verbindungselemente.Wellenkupplung()
-		dcWellenkupplung.Jk = kupplung.MassenträgheitGesamtsystem.ToDriveControl(Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
+		dcWellenkupplung.Jk = kupplung.MassenträgheitGesamtsystem.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert
 		dcWellenkupplung.C = kupplung.Verdrehsteifigkeit.ToDriveControl(Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert
-		dcWellenkupplung.S = kupplung.Verdrehspiel.ToDriveControl(Einheiten.Maß.Verdrehwinkel).ToKalkWert().Wert
+		dcWellenkupplung.S = kupplung.Verdrehspiel.ToDriveControl(Einheiten.Maß.Verdrehspiel).ToKalkWert().Wert
 		dcWellenkupplung.MassentraegheitGesamtsystem = kupplung.MassentraegheitGesamtsystem?.InEntitaetLaden()
 
 		Return dcWellenkupplung
@@ -74,16 +74,16 @@ Public MustInherit Class Verbindungselement
 		Dim dcZahnradstufe = New DriveControl.Regelstrecke.Verbindungselemente.Zahnradstufe()
 		dcZahnradstufe.d01 = zRadStufe.TeilkreisZahnrad1.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert
 		dcZahnradstufe.d02 = zRadStufe.TeilkreisZahnrad2.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert
-		dcZahnradstufe.J1 = zRadStufe.MassenträgheitZahnrad1.ToDriveControl(Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
-		dcZahnradstufe.J2 = zRadStufe.MassenträgheitZahnrad2.ToDriveControl(Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
+		dcZahnradstufe.J1 = zRadStufe.MassenträgheitZahnrad1.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert
+		dcZahnradstufe.J2 = zRadStufe.MassenträgheitZahnrad2.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert
 		dcZahnradstufe.c2 = zRadStufe.Torsionssteifigkeit.ToDriveControl(Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert
 		dcZahnradstufe.Beta = zRadStufe.SchrägungswinkelVerzahnung.ToDriveControl(Einheiten.Maß.Winkel).ToKalkWert().Wert
-		dcZahnradstufe.Tr = zRadStufe.Reibmoment.ToDriveControl(Einheiten.Maß.Moment).ToKalkWert().Wert
+		dcZahnradstufe.Tr = zRadStufe.Reibmoment.ToDriveControl(Einheiten.Maß.Drehmoment).ToKalkWert().Wert
 		' The efficiency is converted to percent rather than to the calculation unit, so ni holds
 		' a percentage.
 		dcZahnradstufe.ni = Einheiten.Einheitensystem.Instance.Umrechnen(zRadStufe.Wirkungsgrad.ToDriveControl(Einheiten.Maß.Wirkungsgrad),
 			Einheiten.Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad).Wert
-		dcZahnradstufe.s2 = zRadStufe.Verdrehspiel.ToDriveControl(Einheiten.Maß.Verdrehwinkel).ToKalkWert().Wert
+		dcZahnradstufe.s2 = zRadStufe.Verdrehspiel.ToDriveControl(Einheiten.Maß.Verdrehspiel).ToKalkWert().Wert
 		dcZahnradstufe.X2 = zRadStufe.AxialerLastangriffspunkt.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert
 		' Both inertia entities are optional and independent of each other. Either may be Nothing.
 		dcZahnradstufe.MassentraegheitGesamtsystemJM3 = zRadStufe.MassentraegheitGesamtsystemJM3?.InEntitaetLaden()
@@ -96,15 +96,15 @@ Public MustInherit Class Verbindungselement
 		Dim dcRiemenStufe = New DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe()
 		dcRiemenStufe.d01 = stufe.TeilkreisRiemenrad1.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert
 		dcRiemenStufe.d02 = stufe.TeilkreisRiemenrad2.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert
-		dcRiemenStufe.J1 = stufe.MassenträgheitRiemenrad1.ToDriveControl(Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
-		dcRiemenStufe.J2 = stufe.MassenträgheitRiemenrad2.ToDriveControl(Einheiten.Maß.Massenträgheitsmoment).ToKalkWert().Wert
+		dcRiemenStufe.J1 = stufe.MassenträgheitRiemenrad1.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert
+		dcRiemenStufe.J2 = stufe.MassenträgheitRiemenrad2.ToDriveControl(Einheiten.Maß.Trägheit).ToKalkWert().Wert
 		dcRiemenStufe.c2 = stufe.Torsionssteifigkeit.ToDriveControl(Einheiten.Maß.Drehsteifigkeit).ToKalkWert().Wert
 		' The selection is passed on unchanged. Fv and FT are both converted and must both be
 		' present, whatever the selection says.
 		dcRiemenStufe.InputFvMode = stufe.WellenbelastungsAuswahl
 		dcRiemenStufe.Fv = stufe.Wellenbelastung.ToDriveControl(Einheiten.Maß.Kraft).ToKalkWert().Wert
 		dcRiemenStufe.FT = stufe.Trumkraft.ToDriveControl(Einheiten.Maß.Kraft).ToKalkWert().Wert
-		dcRiemenStufe.Tr = stufe.Reibmoment.ToDriveControl(Einheiten.Maß.Moment).ToKalkWert().Wert
+		dcRiemenStufe.Tr = stufe.Reibmoment.ToDriveControl(Einheiten.Maß.Drehmoment).ToKalkWert().Wert
 		dcRiemenStufe.ni = Einheiten.Einheitensystem.Instance.Umrechnen(stufe.Wirkungsgrad.ToDriveControl(Einheiten.Maß.Wirkungsgrad),
 			Einheiten.Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad).Wert
 		dcRiemenStufe.s2 = stufe.Verdrehspiel.ToDriveControl(Einheiten.Maß.Winkel).ToKalkWert().Wert

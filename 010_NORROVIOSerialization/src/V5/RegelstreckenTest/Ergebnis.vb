@@ -6,7 +6,7 @@ Imports NORROVIO.Serialization.V5.Regelstrecke
 
 Namespace V5.RegelstreckenTest
     Public Class Ergebnis
-        Inherits TechnischerWert
+        Inherits Regelstrecke.TechnischerWert
 
 
         Public Property Gruppe As String
@@ -28,7 +28,7 @@ Namespace V5.RegelstreckenTest
             ' Enum.Parse is case-sensitive and throws if Gruppe is Nothing or not a
             ' KalkulationsErgebnisItemGruppe name.
             Dim l_gruppe = CType([Enum].Parse(GetType(KalkulationsErgebnisItemGruppe), Gruppe), KalkulationsErgebnisItemGruppe)
-            Dim lMaß = Einheitensystem.Instance.GetMaß(l_gruppe, Name)
+            Dim lMaß = DriveControl.Einheiten.Einheitensystem.Instance.GetMaß(l_gruppe, Name)
             ' Only value, unit, group and name are carried back; the other arguments get zero,
             ' Nothing or an empty string.
             Return New KalkulationsErgebnis(Wert, 0, Nothing, Nothing, Nothing, lMaß, l_gruppe, Name, 0, "")

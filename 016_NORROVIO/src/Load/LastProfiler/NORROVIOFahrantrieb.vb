@@ -73,10 +73,6 @@ Public Class NORROVIOFahrantrieb
     End Sub
 
 #Region "Properties"
-    ''' <summary>
-    ''' Reads as 0 for every instance. The setter keeps nothing, so a value written here is not read
-    ''' back.
-    ''' </summary>
     Public Overrides Property Angriffspunkt As Double
         Get
             Return m_Angriffspunkt
@@ -88,43 +84,31 @@ Public Class NORROVIOFahrantrieb
 
     End Property
 
-    ''' <summary>
-    ''' Always returns Nothing, whatever was assigned, so callers must handle the absent value. The
-    ''' m_RadKalkulation field is not returned through this property.
-    ''' </summary>
     Public Property RadKalkulation As NORROVIO.DriveControl.Fahrantrieb.RadKalkulation
         Get
-            Return Nothing
+            Return m_RadKalkulation
         End Get
         Set(value As NORROVIO.DriveControl.Fahrantrieb.RadKalkulation)
+            m_RadKalkulation = value
 
         End Set
     End Property
 
-    ''' <summary>
-    ''' Always reads True. An assignment does not change what is read.
-    ''' </summary>
     Public Property FensaniaRadVerwenden As Boolean
         Get
-            Return True
+            Return Entitaet.FensaniaRadVerwenden
         End Get
         Set(value As Boolean)
+            Entitaet.FensaniaRadVerwenden = value
 
         End Set
     End Property
 
 #Region "Sonstig"
-    ''' <summary>
-    ''' With no Return statement a Visual Basic function yields the Double default, so this returns
-    ''' 0.0.
-    ''' </summary>
     Public Overloads Overrides Function Abs_n_max() As Double
             Return MaxDrehzahl()
     End Function
 
-    ''' <summary>
-    ''' Returns 0.0 for the same reason as Abs_n_max.
-    ''' </summary>
     Public Overloads Overrides Function Abs_nv_MU0_max() As Double
             Return CalcLastFall.Abs_n_Max()
     End Function

@@ -75,9 +75,6 @@ Public Class NORROVIOFoerderband
 
 #Region "Properties"
 
-    ''' <summary>
-    ''' Reads as 0 for every instance, and assigned values are not kept.
-    ''' </summary>
     Public Overrides Property Angriffspunkt As Double
         Get
             Return m_Angriffspunkt
@@ -89,24 +86,18 @@ Public Class NORROVIOFoerderband
 
     End Property
 
-    ''' <summary>
-    ''' Reads as 0 regardless of any assignment.
-    ''' </summary>
     Public Property mTW_m As Double
         Get
-            Return 0
+            Return Entitaet.m
         End Get
         Set(value As Double)
 
         End Set
     End Property
 
-    ''' <summary>
-    ''' Reads as 0 regardless of any assignment.
-    ''' </summary>
     Public Property mTW_Fp As Double
         Get
-            Return 0
+            Return Entitaet.Fp
         End Get
         Set(value As Double)
 
@@ -114,9 +105,6 @@ Public Class NORROVIOFoerderband
     End Property
 
 #Region "Sonstig"
-    ''' <summary>
-    ''' No Return statement, so the Double default 0.0 is returned.
-    ''' </summary>
     Public Overloads Overrides Function Abs_n_max() As Double
             Return MaxDrehzahl()
     End Function

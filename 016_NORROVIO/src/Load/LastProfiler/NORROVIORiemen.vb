@@ -105,15 +105,9 @@ Public Class NORROVIORiemen
     End Property
 
 #Region "Sonstig"
-    ''' <summary>
-    ''' No Return statement, so the Double default 0.0 is returned.
-    ''' </summary>
     Public Overloads Overrides Function Abs_n_max() As Double
             Return MaxDrehzahl()
     End Function
-    ''' <summary>
-    ''' Returns 0.0 for the same reason as Abs_n_max.
-    ''' </summary>
     Public Overloads Overrides Function Abs_nv_MU0_max() As Double
             Return CalcLastFall.Abs_n_Max()
     End Function

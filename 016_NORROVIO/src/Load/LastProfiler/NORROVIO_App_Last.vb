@@ -120,26 +120,21 @@ Namespace Load.LastProfiler
             End Set
         End Property
 
-        ''' <summary>
-        ''' Always returns Nothing, whatever was assigned. Callers must check for Nothing before
-        ''' using the calculation.
-        ''' </summary>
         Public Property RitzelKalkulation As RitzelKalkulation
             Get
-                Return Nothing
+                Return m_RitzelKalkulation
             End Get
             Set(value As RitzelKalkulation)
+                m_RitzelKalkulation = value
             End Set
         End Property
 
-        ''' <summary>
-        ''' Always reads True. Assigning False has no effect on later reads.
-        ''' </summary>
         Public Property FensaniaRitzelVerwenden As Boolean
             Get
-                Return True
+                Return Entitaet.FensaniaRitzelVerwenden
             End Get
             Set(value As Boolean)
+                Entitaet.FensaniaRitzelVerwenden = value
             End Set
         End Property
 #End Region

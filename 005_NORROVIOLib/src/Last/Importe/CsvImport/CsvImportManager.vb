@@ -151,20 +151,20 @@ Namespace Last.Importe.CsvImport
             ByVal row As DataRow, ByVal getriebe As Getriebe, ByVal umgebungsrechner As UmgebungsRechner,
             ByVal motor As Motor, ByVal verbindungsElementMotorGetriebe As Verbindungselemente.Verbindungselement,
             ByVal verbindungsElementGetriebeLast As Verbindungselemente.Verbindungselement, ByVal lastprofiler As KomplexeLastFall)
-            Dim drehzahlEinheit As Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16, 1)
-            Dim geschwindigkeitsEinheit As Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16, 9)
+            Dim drehzahlEinheit As Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16S, 1S)
+            Dim geschwindigkeitsEinheit As Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16S, 9S)
 
             Dim startGeschwindigkeit As Double
             Dim endGeschwindigkeit As Double
 
             ' Rotary profiles read the n columns, all others the v columns; both are converted
             ' with the same pair of units.
-            If lastprofiler.NORROVIOApps.CurrentAppDefaults.Bewegungstyp = BewegungsTyp.Rotativ Then
-                startGeschwindigkeit = New TechnischerWert(row.Field(Of Double?)("n_a").GetValueOrDefault(), geschwindigkeitsEinheit, Maß.Geschwindigkeit).GetKalkWert(drehzahlEinheit)
-                endGeschwindigkeit = New TechnischerWert(row.Field(Of Double?)("n_e").GetValueOrDefault(), geschwindigkeitsEinheit, Maß.Geschwindigkeit).GetKalkWert(drehzahlEinheit)
+            If lastprofiler.NORROVIOApps.CurrentAppDefaults.Bewegungstyp = BewegungsTyp.Rotation Then
+                startGeschwindigkeit = New TechnischerWert(row.Field(Of Double?)("n_a").GetValueOrDefault(), geschwindigkeitsEinheit, Einheiten.Maß.Geschwindigkeit).GetKalkWert(drehzahlEinheit)
+                endGeschwindigkeit = New TechnischerWert(row.Field(Of Double?)("n_e").GetValueOrDefault(), geschwindigkeitsEinheit, Einheiten.Maß.Geschwindigkeit).GetKalkWert(drehzahlEinheit)
             Else
-                startGeschwindigkeit = New TechnischerWert(row.Field(Of Double?)("v_a").GetValueOrDefault(), geschwindigkeitsEinheit, Maß.Geschwindigkeit).GetKalkWert(drehzahlEinheit)
-                endGeschwindigkeit = New TechnischerWert(row.Field(Of Double?)("v_e").GetValueOrDefault(), geschwindigkeitsEinheit, Maß.Geschwindigkeit).GetKalkWert(drehzahlEinheit)
+                startGeschwindigkeit = New TechnischerWert(row.Field(Of Double?)("v_a").GetValueOrDefault(), geschwindigkeitsEinheit, Einheiten.Maß.Geschwindigkeit).GetKalkWert(drehzahlEinheit)
+                endGeschwindigkeit = New TechnischerWert(row.Field(Of Double?)("v_e").GetValueOrDefault(), geschwindigkeitsEinheit, Einheiten.Maß.Geschwindigkeit).GetKalkWert(drehzahlEinheit)
             End If
 
             Dim zeit = row.Field(Of Double)("t")
@@ -370,7 +370,7 @@ Namespace Last.Importe.CsvImport
                 einzelSegment.Beschreibung = zeitIntervallBeschreibung
                 einzelSegment.Zeit = row.Field(Of Double)("t")
 
-                If lastprofiler.NORROVIOApps.CurrentAppDefaults.Bewegungstyp = BewegungsTyp.Rotativ Then
+                If lastprofiler.NORROVIOApps.CurrentAppDefaults.Bewegungstyp = BewegungsTyp.Rotation Then
                     einzelSegment.StartGeschwindigkeit = row.Field(Of Double)("n_a")
                     einzelSegment.EndGeschwindigkeit = row.Field(Of Double)("n_e")
                 Else
@@ -479,10 +479,10 @@ Namespace Last.Importe.CsvImport
 
 
         Private Function GetKgm2Massentraegheit(ByVal wert As Double) As Double
-            Dim einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(10, 2)
-            Dim kgm2 As Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(10, 1)
+            Dim einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(10S, 2S)
+            Dim kgm2 As Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(10S, 1S)
 
-            Return New TechnischerWert(wert, einheit, Maß.Massentraegheit).GetKalkWert(kgm2)
+            Return New TechnischerWert(wert, einheit, Einheiten.Maß.Trägheit).GetKalkWert(kgm2)
         End Function
 
         Private Function MotorUmrechnung(
@@ -522,12 +522,12 @@ Namespace Last.Importe.CsvImport
             Dim verlustmomentNeu As Double
 
             If getriebe IsNot Nothing Then
-                Dim drehzahlEinheit As Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16, 5)
-                Dim umdrehungenEinheit As Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16, 1)
+                Dim drehzahlEinheit As Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16S, 5S)
+                Dim umdrehungenEinheit As Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16S, 1S)
 
                 ' The speed is converted for the loss lookup only when a gearbox is given;
                 ' otherwise it is passed on unchanged.
-                drehzahlBetrag = New TechnischerWert(drehzahlBetrag, umdrehungenEinheit, Maß.Geschwindigkeit).GetKalkWert(drehzahlEinheit)
+                drehzahlBetrag = New TechnischerWert(drehzahlBetrag, umdrehungenEinheit, Einheiten.Maß.Geschwindigkeit).GetKalkWert(drehzahlEinheit)
 
                 Dim count = 0
 

@@ -9,7 +9,7 @@ Namespace Last.Importe.CsvImport
   Public Class CsvSpalteMitEinheit
 
     Public Sub New(name As String, Optional einheit As Einheit = Nothing,
-                   Optional mass As Maß = 0, Optional columnIndex As Integer = -1)
+                   Optional mass As DriveControl.Einheiten.Maß = 0, Optional columnIndex As Integer = -1)
       Me.Name = name
       Me.Einheit = einheit
       Me.Mass = mass
@@ -19,7 +19,7 @@ Namespace Last.Importe.CsvImport
     Public Property Name As String
     Public Property Einheit As Einheit
     Public Property ColumnIndex As Integer
-    Public Property Mass As Maß
+    Public Property Mass As DriveControl.Einheiten.Maß
   End Class
 
   Public Class DataTableMitEinheit
@@ -84,7 +84,7 @@ Namespace Last.Importe.CsvImport
 
   Public Class EinheitUndMaß
 
-    Public Sub New(columnIndex As Integer, maß As Maß, einheit As Einheit, name As String)
+    Public Sub New(columnIndex As Integer, maß As DriveControl.Einheiten.Maß, einheit As Einheit, name As String)
       Me.ColumnIndex = columnIndex
       _Maß = maß
       _Einheit = einheit
@@ -93,9 +93,9 @@ Namespace Last.Importe.CsvImport
 
     Public Property ColumnIndex As Integer
 
-    Private ReadOnly _Maß As Maß
+    Private ReadOnly _Maß As DriveControl.Einheiten.Maß
 
-    Public ReadOnly Property Maß As Maß
+    Public ReadOnly Property Maß As DriveControl.Einheiten.Maß
       Get
         Return _Maß
       End Get

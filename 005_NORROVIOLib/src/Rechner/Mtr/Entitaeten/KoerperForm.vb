@@ -43,17 +43,17 @@ Namespace Rechner.Mtr.Entitaeten
 		''' </summary>
 		Public Shared Function GetSprachCode(formTyp As Rec.Enums.Koerperform) As String
 			Select Case formTyp
-				Case Rec.Enums.Koerperform.ZylHor
+				Case Rec.Enums.Koerperform.HorizontalerZylinder
 					Return SprachCodeZylHor
-				Case Rec.Enums.Koerperform.Kegel
+				Case Rec.Enums.Koerperform.Kegelstumpf
 					Return SprachCodeKegel
 				Case Rec.Enums.Koerperform.Kugel
 					Return SprachCodeKugel
 				Case Rec.Enums.Koerperform.Quader
 					Return SprachCodeQuader
-				Case Rec.Enums.Koerperform.ZylVer
+				Case Rec.Enums.Koerperform.VertikalerZylinder
 					Return SprachCodeZylVer
-				Case Rec.Enums.Koerperform.Allgemein
+				Case Rec.Enums.Koerperform.AllgemeineTraegheit
 					Return SprachCodeAllgemein
 				Case Else
 					Throw New UnhandledEnumValueException(formTyp)
@@ -67,12 +67,12 @@ Namespace Rechner.Mtr.Entitaeten
 		Public Shared Function GetMtrComboBoxItems() As KoerperformComboBoxItem()
 			Dim items As New List(Of KoerperformComboBoxItem)
 
-			items.Add(New KoerperformComboBoxItem(DriveControl.Rechner.Mtr.Enums.Koerperform.Allgemein, SprachCodeAllgemein, 1))
-			items.Add(New KoerperformComboBoxItem(DriveControl.Rechner.Mtr.Enums.Koerperform.ZylHor, SprachCodeZylHor, 2))
-			items.Add(New KoerperformComboBoxItem(DriveControl.Rechner.Mtr.Enums.Koerperform.ZylVer, SprachCodeZylVer, 3))
+			items.Add(New KoerperformComboBoxItem(DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit, SprachCodeAllgemein, 1))
+			items.Add(New KoerperformComboBoxItem(DriveControl.Rechner.Mtr.Enums.Koerperform.HorizontalerZylinder, SprachCodeZylHor, 2))
+			items.Add(New KoerperformComboBoxItem(DriveControl.Rechner.Mtr.Enums.Koerperform.VertikalerZylinder, SprachCodeZylVer, 3))
 			items.Add(New KoerperformComboBoxItem(DriveControl.Rechner.Mtr.Enums.Koerperform.Quader, SprachCodeQuader, 4))
 			items.Add(New KoerperformComboBoxItem(DriveControl.Rechner.Mtr.Enums.Koerperform.Kugel, SprachCodeKugel, 5))
-			items.Add(New KoerperformComboBoxItem(DriveControl.Rechner.Mtr.Enums.Koerperform.Kegel, SprachCodeKegel, 6))
+			items.Add(New KoerperformComboBoxItem(DriveControl.Rechner.Mtr.Enums.Koerperform.Kegelstumpf, SprachCodeKegel, 6))
 
 			Return items.OrderBy(Function(kf)
 									 Return kf.Sortierung

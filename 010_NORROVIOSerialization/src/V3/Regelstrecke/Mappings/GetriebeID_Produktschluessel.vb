@@ -14,7 +14,7 @@ Namespace V3.Regelstrecke.Mappings
         ''' </summary>
         Shared Sub New()
 
-            Dim reader As New Reader(ReaderSchema.Horizontal)
+            Dim reader As New Reader(ReaderSchema.AllString)
 
             ' The resource is a string, so it is encoded as UTF-8 to give the CSV reader a stream.
             Using stream = New MemoryStream(Encoding.UTF8.GetBytes(My.Resources.GetriebeID_Produktschluessel))

@@ -72,14 +72,14 @@ Public Class TechnischerWert
     End Sub
 
     ''' <summary>
-    ''' If Einheit is Nothing, EinheitenID becomes Nothing and the number is kept without a unit.
+    ''' If Einheit is Nothing, EinheitenID becomes 0 and the number is kept without a unit.
     ''' Every ToV4 mapping here calls this on each property without a null check, so a missing
     ''' TechnischerWert throws NullReferenceException.
     ''' </summary>
     Public Function ToV4() As Serialization.V4.Regelstrecke.TechnischerWert
         Return New NORROVIO.Serialization.V4.Regelstrecke.TechnischerWert With {
             .Wert = Me.Wert,
-            .EinheitenID = Me.Einheit?.EinheitenID
+            .EinheitenID = If(Me.Einheit?.EinheitenID, 0S)
             }
     End Function
 
@@ -90,7 +90,7 @@ Public Class TechnischerWert
     Public Function ToV4WithCheckState(checked As Boolean) As Serialization.V4.Regelstrecke.TechnischerWertMitCheckstate
         Return New NORROVIO.Serialization.V4.Regelstrecke.TechnischerWertMitCheckstate With {
             .Wert = Me.Wert,
-            .EinheitenID = Me.Einheit?.EinheitenID,
+            .EinheitenID = If(Me.Einheit?.EinheitenID, 0S),
             .Checked = checked
             }
     End Function

@@ -35,7 +35,7 @@ Namespace V4.MassentraegheitsRechner.Formen
 
 		Public Overrides ReadOnly Property FormTyp As DriveControl.Rechner.Mtr.Enums.Koerperform
 			Get
-				Return DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineKoerperTraegheit
+				Return DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit
 			End Get
 
 		End Property

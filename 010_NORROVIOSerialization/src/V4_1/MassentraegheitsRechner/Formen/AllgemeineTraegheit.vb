@@ -40,7 +40,7 @@ Namespace V4_1.MassentraegheitsRechner.Formen
         ''' </summary>
         Public Overrides ReadOnly Property FormTyp As Enums.Koerperform
             Get
-                Return Enums.Koerperform.ALLGEMEIN
+                Return Enums.Koerperform.AllgemeineTraegheit
             End Get
         End Property
 
@@ -65,7 +65,7 @@ Namespace V4_1.MassentraegheitsRechner.Formen
 
         Public Overrides ReadOnly Property FormTyp As Enums.Koerperform
             Get
-                Return Enums.Koerperform.HORIZONTALZYLINDER
+                Return Enums.Koerperform.HorizontalerZylinder
             End Get
         End Property
 

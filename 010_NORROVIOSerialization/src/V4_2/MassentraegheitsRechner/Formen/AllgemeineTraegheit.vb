@@ -4,7 +4,7 @@ Imports NORROVIO.DriveControl.Rechner.Mtr.Enums
 Namespace V4_2.MassentraegheitsRechner.Formen
     ''' <summary>
     ''' Shape given directly by moment of inertia and mass instead of by geometry. It is saved as
-    ''' USER_DEFINED.
+    ''' AllgemeineTraegheit.
     ''' </summary>
     Public Class AllgemeineTraegheit
         Inherits KoerperForm
@@ -41,7 +41,7 @@ Namespace V4_2.MassentraegheitsRechner.Formen
 
         Public Overrides ReadOnly Property FormTyp As DriveControl.Rechner.Mtr.Enums.Koerperform
             Get
-                Return DriveControl.Rechner.Mtr.Enums.Koerperform.USER_DEFINED
+                Return DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit
             End Get
         End Property
 

@@ -2,7 +2,7 @@ Imports Nova.Tools
 
 Namespace V4_2.MassentraegheitsRechner.Formen
     ''' <summary>
-    ''' Cylinder shape reported as ZYLINDER_HORIZONTAL. Its fields match the entity one to one.
+    ''' Cylinder shape reported as HorizontalerZylinder. Its fields match the entity one to one.
     ''' </summary>
     Public Class HorizontalerZylinder
         Inherits KoerperForm
@@ -17,7 +17,7 @@ Namespace V4_2.MassentraegheitsRechner.Formen
 
         Public Overrides ReadOnly Property FormTyp As DriveControl.Rechner.Mtr.Enums.Koerperform
             Get
-                Return DriveControl.Rechner.Mtr.Enums.Koerperform.ZYLINDER_HORIZONTAL
+                Return DriveControl.Rechner.Mtr.Enums.Koerperform.HorizontalerZylinder
             End Get
         End Property
 

@@ -2,7 +2,7 @@ Imports Nova.Tools
 
 Namespace V4_2.MassentraegheitsRechner.Formen
     ''' <summary>
-    ''' Cylinder shape reported as ZYLINDER_VERTIKAL. Its fields match the entity one to one.
+    ''' Cylinder shape reported as VertikalerZylinder. Its fields match the entity one to one.
     ''' </summary>
     Public Class VertikalerZylinder
         Inherits KoerperForm
@@ -17,7 +17,7 @@ Namespace V4_2.MassentraegheitsRechner.Formen
 
         Public Overrides ReadOnly Property FormTyp As DriveControl.Rechner.Mtr.Enums.Koerperform
             Get
-                Return DriveControl.Rechner.Mtr.Enums.Koerperform.ZYLINDER_VERTIKAL
+                Return DriveControl.Rechner.Mtr.Enums.Koerperform.VertikalerZylinder
             End Get
         End Property
 

@@ -28,7 +28,7 @@ Namespace V4_3.MassentraegheitsRechner.Formen
             Masse = k.Masse
         End Sub
 
-        Public Overrides ReadOnly Property FormTyp As Koerperform
+        Public Overrides ReadOnly Property FormTyp As DriveControl.Rechner.Mtr.Enums.Koerperform
             Get
                 ' This fixed value is what Einzelkoerper.InEntitaetLaden passes on as the entity's
                 ' Koerperform.

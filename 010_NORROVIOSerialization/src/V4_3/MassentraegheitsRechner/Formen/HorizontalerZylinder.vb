@@ -12,9 +12,9 @@ Namespace V4_3.MassentraegheitsRechner.Formen
         Public Property AussenDurchmesser As Double
         Public Property InnenDurchmesser As Double
 
-        Public Overrides ReadOnly Property FormTyp As Koerperform
+        Public Overrides ReadOnly Property FormTyp As DriveControl.Rechner.Mtr.Enums.Koerperform
             Get
-                Return Koerperform.HorizontalerZylinder
+                Return DriveControl.Rechner.Mtr.Enums.Koerperform.HorizontalerZylinder
             End Get
         End Property
 

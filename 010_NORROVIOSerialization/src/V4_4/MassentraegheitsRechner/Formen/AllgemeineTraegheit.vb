@@ -39,7 +39,7 @@ Public Class AllgemeineTraegheit
 
     Public Overrides ReadOnly Property FormTyp As DriveControl.Rechner.Mtr.Enums.Koerperform
         Get
-            Return DriveControl.Rechner.Mtr.Enums.Koerperform.Allgemein
+            Return DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit
         End Get
     End Property
 

@@ -22,7 +22,7 @@ Namespace V3.Regelstrecke.AppLast.Riemen
             applikation.MassenträgheitSpannrolle = appRiemen.TW_Js.ToV4()
             ' Reibkoeffizient_mi is a plain Double, so it is wrapped in a TechnischerWert before
             ' ToV4.
-            applikation.Reibung = New V3.TechnischerWert(appRiemen.Reibkoeffizient_mi).ToV4()
+            applikation.Reibung = New V3.Regelstrecke.TechnischerWert(appRiemen.Reibkoeffizient_mi).ToV4()
             applikation.Wirkungsgrad = appRiemen.TW_Eta.ToV4()
 
             Dim last = AddLastObjekt(Of V4.Regelstrecke.LastObjekte.Riemen.Last)(lastliste)

@@ -155,7 +155,7 @@ Namespace V3.Regelstrecke.AppLast.RitzelZahnstange
             applikation.Neigung = appRitzelZahnstange.TW_Alpha.ToV4()
             ' The Double coefficient is wrapped in a new TechnischerWert because ToV4 is called on
             ' TechnischerWert values.
-            applikation.Reibung = New V3.TechnischerWert(appRitzelZahnstange.Reibkoeffizient_mi).ToV4()
+            applikation.Reibung = New V3.Regelstrecke.TechnischerWert(appRitzelZahnstange.Reibkoeffizient_mi).ToV4()
             applikation.Wirkungsgrad = appRitzelZahnstange.TW_Eta.ToV4()
 
             Dim last = AddLastObjekt(Of V4.Regelstrecke.LastObjekte.RitzelZahnstange.Last)(lastliste)

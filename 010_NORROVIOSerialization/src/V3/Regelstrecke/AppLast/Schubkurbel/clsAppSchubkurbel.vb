@@ -303,7 +303,7 @@ Namespace V3.Regelstrecke.AppLast.Schubkurbel
             applikation.Offset = appSchubkurbel.TW_x.ToV4()
             applikation.Wirkungsgrad = appSchubkurbel.TW_Eta.ToV4()
             ' The Double coefficient is wrapped in a TechnischerWert so it can go through ToV4.
-            applikation.Reibung = New V3.TechnischerWert(appSchubkurbel.Reibkoeffizient_mi).ToV4()
+            applikation.Reibung = New V3.Regelstrecke.TechnischerWert(appSchubkurbel.Reibkoeffizient_mi).ToV4()
 
             Dim last = AddLastObjekt(Of V4.Regelstrecke.LastObjekte.Schubkurbel.Last)(lastliste)
             last.MasseLast = appSchubkurbel.TW_m.ToV4()

@@ -148,12 +148,12 @@ Namespace V3.Regelstrecke.AppLast.Spindel
             applikation.Massenträgheit = appSpindel.TW_Js.ToV4()
             ' Both Double coefficients are wrapped in a TechnischerWert to reach ToV4. Swapping
             ' miS and mi would silently exchange the spindle-nut and general coefficients.
-            applikation.ReibkoeffizientSpindelUmlaufmutter = New V3.TechnischerWert(appSpindel.Reibkoeffizient_miS).ToV4()
+            applikation.ReibkoeffizientSpindelUmlaufmutter = New V3.Regelstrecke.TechnischerWert(appSpindel.Reibkoeffizient_miS).ToV4()
             applikation.Neigung = appSpindel.TW_Alpha.ToV4()
             applikation.MasseTisch = appSpindel.TW_mT.ToV4()
             ' TW_mC lands in Applikation here, not in a separate counterbalance object.
             applikation.Ausgleichsmasse = appSpindel.TW_mC.ToV4()
-            applikation.Reibkoeffizient = New V3.TechnischerWert(appSpindel.Reibkoeffizient_mi).ToV4()
+            applikation.Reibkoeffizient = New V3.Regelstrecke.TechnischerWert(appSpindel.Reibkoeffizient_mi).ToV4()
             applikation.Wirkungsgrad = appSpindel.TW_Eta.ToV4()
 
             Dim last = AddLastObjekt(Of V4.Regelstrecke.LastObjekte.Spindel.Last)(lastliste)

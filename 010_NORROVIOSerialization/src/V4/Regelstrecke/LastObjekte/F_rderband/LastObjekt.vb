@@ -38,7 +38,7 @@ Namespace V4.Regelstrecke.LastObjekte.Förderband
         ''' </summary>
         Public Overrides Function ToV4_1() As V4_1.Regelstrecke.LastObjekt
             Return New V4_1.Regelstrecke.LastObjekte.Förderband.Applikation With {
-                .Riementyp = DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Riementyp_1, 'V4 unterstützt keine anderen Riementypen
+                .Riementyp = DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.GlatterRiemen, 'V4 unterstützt keine anderen Riementypen
                 .AxialerLastangriffspunkt = AxialerLastangriffspunkt.ToV4_1,
                 .DurchmesserTrommel = DurchmesserTrommel.ToV4_1,
                 .MassenträgheitTrommel = MassenträgheitTrommel.ToV4_1,

@@ -94,7 +94,7 @@ Namespace V4.Regelstrecke.LastObjekte.KomplexeLast
 
         Public Function ToDriveControl(norrovioApps As DCLast.Einstellungen.NORROVIOApps) As DC.ZeitIntervall
 
-            ' Converts to the live load model. Zeit and Pause always use Maß.Zeit_ms. Path, speed,
+            ' Converts to the live load model. Zeit and Pause always use Maß.Zeit. Path, speed,
             ' acceleration and jerk units depend on the current app's Bewegungstyp.
             Dim intervall As DC.ZeitIntervall
             Select Case True
@@ -111,7 +111,7 @@ Namespace V4.Regelstrecke.LastObjekte.KomplexeLast
 
             intervall.Beschreibung = Beschreibung
             intervall.ProfileType = Profiltyp
-            intervall.Zeit = Zeit.ToDriveControl(Maß.Zeit_ms).GetKalkWert()
+            intervall.Zeit = Zeit.ToDriveControl(Maß.Zeit).GetKalkWert()
             ' FromDriveControl converts back with the same Bewegungstyp-based unit, so a value
             ' returns in the unit it left in.
             intervall.Weg = Weg.ToDriveControl(bewegungstypMgr.GetMaßIDWeg()).GetKalkWert()
@@ -225,9 +225,9 @@ Namespace V4.Regelstrecke.LastObjekte.KomplexeLast
                 .AnfangsBeschleinigung = eigeneBewegung.Beschleunigen.ToDriveControl(bewegungstypMgr.GetMaßIDBeschleunigung()).GetKalkWert(),
                 .EndBeschleinigung = eigeneBewegung.Bremsen.ToDriveControl(bewegungstypMgr.GetMaßIDBeschleunigung()).GetKalkWert(),
                 .BeschlRegel = eigeneBewegung.Beschleunigungsregel,
-                .MitBeschlRegel = (eigeneBewegung.Beschleunigungsregel = DC.Beschleunigungsregel.BeschlRegelAn1 OrElse
-                                   eigeneBewegung.Beschleunigungsregel = DC.Beschleunigungsregel.BeschlRegelAn2),
-                .Pause = eigeneBewegung.Pause.ToDriveControl(Maß.Zeit_ms).GetKalkWert()
+                .MitBeschlRegel = (eigeneBewegung.Beschleunigungsregel = DC.Beschleunigungsregel.Regel_1_2 OrElse
+                                   eigeneBewegung.Beschleunigungsregel = DC.Beschleunigungsregel.Regel_1_3),
+                .Pause = eigeneBewegung.Pause.ToDriveControl(Maß.Zeit).GetKalkWert()
         }
 
             Return b
@@ -235,18 +235,18 @@ Namespace V4.Regelstrecke.LastObjekte.KomplexeLast
 
         ''' <summary>
         ''' The result depends only on AuswahlZeit and AuswahlGeschwindigkeit, and AuswahlZeit wins.
-        ''' Zeit=True with Geschw=True gives Zeit_Geschwindigkeit. Zeit=True with Geschw=False gives
-        ''' Zeit_Weg. Zeit=False gives Weg_Geschwindigkeit whatever the other flags hold.
+        ''' Zeit=True with Geschw=True gives ZeitGeschwindigkeit. Zeit=True with Geschw=False gives
+        ''' ZeitWeg. Zeit=False gives WegGeschwindigkeit whatever the other flags hold.
         ''' </summary>
         Private Function GetInputType() As DC.ZeitWegGeschwEingabetyp
             If AuswahlZeit Then
                 If AuswahlGeschwindigkeit Then
-                    Return DC.ZeitWegGeschwEingabetyp.Zeit_Geschwindigkeit
+                    Return DC.ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                 Else
-                    Return DC.ZeitWegGeschwEingabetyp.Zeit_Weg
+                    Return DC.ZeitWegGeschwEingabetyp.ZeitWeg
                 End If
             Else
-                Return DC.ZeitWegGeschwEingabetyp.Weg_Geschwindigkeit
+                Return DC.ZeitWegGeschwEingabetyp.WegGeschwindigkeit
             End If
         End Function
 
@@ -281,7 +281,7 @@ Namespace V4.Regelstrecke.LastObjekte.KomplexeLast
             ergebnis.Beschreibung = intervall.Beschreibung
             ergebnis.Profiltyp = intervall.ProfileType
             ' Uses the same unit IDs as ToDriveControl so values round-trip unchanged.
-            ergebnis.Zeit = TechnischerWert.FromDriveControl(intervall.Zeit.ToTechnischerWert(Maß.Zeit_ms))
+            ergebnis.Zeit = TechnischerWert.FromDriveControl(intervall.Zeit.ToTechnischerWert(Maß.Zeit))
             ergebnis.Weg = TechnischerWert.FromDriveControl(intervall.Weg.ToTechnischerWert(bewegungstypMgr.GetMaßIDWeg))
             ergebnis.StartGeschwindigkeit = TechnischerWert.FromDriveControl(intervall.StartGeschwindigkeit.ToTechnischerWert(bewegungstypMgr.GetMaßIDGeschwindigkeit))
             ergebnis.EndGeschwindigkeit = TechnischerWert.FromDriveControl(intervall.EndGeschwindigkeit.ToTechnischerWert(bewegungstypMgr.GetMaßIDGeschwindigkeit))
@@ -303,7 +303,7 @@ Namespace V4.Regelstrecke.LastObjekte.KomplexeLast
             Dim bewegungstypMgr = New DCLast.BewegungstypManager(norrovioApps.CurrentAppDefaults.Bewegungstyp)
 
             ergebnis.RuckEingabetyp = segment.RuckInputType
-            ergebnis.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(Maß.Prozent))
+            ergebnis.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(Maß.Dimensionslos))
             ergebnis.RuckAbsolut = TechnischerWert.FromDriveControl(segment.Ruck.ToTechnischerWert(bewegungstypMgr.GetMaßIDRuck()))
             ergebnis.Beschleunigung = TechnischerWert.FromDriveControl(segment.BeschleunigungMax.ToTechnischerWert(bewegungstypMgr.GetMaßIDBeschleunigung()))
             ergebnis.Beschleunigungstyp = segment.BeschleunigungType
@@ -339,15 +339,15 @@ Namespace V4.Regelstrecke.LastObjekte.KomplexeLast
 
             ' This format keeps a single jerk input type, taken from EndRuckInputType.
             ergebnis.RuckEingabetyp = bewegung.EndRuckInputType
-            ergebnis.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsSKurveProz.ToTechnischerWert(Maß.Prozent))
-            ergebnis.RuckProzentBremsen = TechnischerWert.FromDriveControl(bewegung.EndSKurveProz.ToTechnischerWert(Maß.Prozent))
+            ergebnis.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsSKurveProz.ToTechnischerWert(Maß.Dimensionslos))
+            ergebnis.RuckProzentBremsen = TechnischerWert.FromDriveControl(bewegung.EndSKurveProz.ToTechnischerWert(Maß.Dimensionslos))
             ergebnis.RuckAbsolutBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsRuck.ToTechnischerWert(bewegungstypMgr.GetMaßIDRuck()))
             ergebnis.RuckAbsolutBremsen = TechnischerWert.FromDriveControl(bewegung.EndRuck.ToTechnischerWert(bewegungstypMgr.GetMaßIDRuck()))
             ergebnis.MaxGeschwindigkeit = TechnischerWert.FromDriveControl(bewegung.MaxGeschwindigkeit.ToTechnischerWert(bewegungstypMgr.GetMaßIDGeschwindigkeit()))
             ergebnis.Beschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsBeschleinigung.ToTechnischerWert(bewegungstypMgr.GetMaßIDBeschleunigung()))
             ergebnis.Bremsen = TechnischerWert.FromDriveControl(bewegung.EndBeschleinigung.ToTechnischerWert(bewegungstypMgr.GetMaßIDBeschleunigung()))
             ergebnis.Beschleunigungsregel = bewegung.BeschlRegel
-            ergebnis.Pause = TechnischerWert.FromDriveControl(bewegung.Pause.ToTechnischerWert(Maß.Zeit_ms))
+            ergebnis.Pause = TechnischerWert.FromDriveControl(bewegung.Pause.ToTechnischerWert(Maß.Zeit))
             ergebnis.Zusatzdaten = New List(Of Zusatzdaten)
             Dim index = 0
             For Each zd In bewegung.ZusatzDatenList

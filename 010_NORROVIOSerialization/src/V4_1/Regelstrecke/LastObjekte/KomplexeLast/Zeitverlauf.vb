@@ -56,7 +56,7 @@ Namespace V4_1.Regelstrecke.LastObjekte.KomplexeLast
 
             objekt.Beschreibung = Me.Beschreibung
             objekt.ProfileType = Me.Profiltyp
-            objekt.Zeit = Me.Zeit.ToDriveControl(DriveControl.Einheiten.Maß.Zeitmoment).GetKalkWert()
+            objekt.Zeit = Me.Zeit.ToDriveControl(DriveControl.Einheiten.Maß.Zeit).GetKalkWert()
             objekt.Weg = Me.Weg.ToDriveControl(bewegungsTyp.GetMaßIDWeg()).GetKalkWert()
             objekt.StartGeschwindigkeit = Me.StartGeschwindigkeit.ToDriveControl(bewegungsTyp.GetMaßIDGeschwindigkeit()).GetKalkWert()
             objekt.EndGeschwindigkeit = Me.EndGeschwindigkeit.ToDriveControl(bewegungsTyp.GetMaßIDGeschwindigkeit()).GetKalkWert()
@@ -93,7 +93,7 @@ Namespace V4_1.Regelstrecke.LastObjekte.KomplexeLast
 
             Dim segment As Einzelsegment = DirectCast(Me, Einzelsegment)
 
-            ' SKurveProz takes the raw Wert without unit conversion. This matches the KeinMaß used
+            ' SKurveProz takes the raw Wert without unit conversion. This matches the Dimensionslos used
             ' when loading.
             Dim result = New NORROVIO.Load.Zeitverlauf.EinzelSegment(norrovioApps.CurrentAppDefaults.ZusatzDatenDefaults) With
                 {
@@ -154,7 +154,7 @@ Namespace V4_1.Regelstrecke.LastObjekte.KomplexeLast
             Dim bewegungSerial As Bewegung = DirectCast(Me, Bewegung)
 
             ' MitBeschlRegel is not stored. It is recomputed here and is true only for the rules
-            ' Ruck_Beschleunigung and Weg_Beschleunigung.
+            ' Regel_1_2 and Regel_1_3.
             Return New NORROVIO.Load.Zeitverlauf.Bewegung(norrovioApps.CurrentAppDefaults.ZusatzDatenDefaults, zusatzDatenList) With
                 {
                 .AnfangsSKurveProz = bewegungSerial.RuckProzentBeschleunigen.Wert,
@@ -165,25 +165,25 @@ Namespace V4_1.Regelstrecke.LastObjekte.KomplexeLast
                 .AnfangsBeschleinigung = bewegungSerial.Beschleunigen.ToDriveControl(bewegungsTyp.GetMaßIDBeschleunigung()).GetKalkWert(),
                 .EndBeschleinigung = bewegungSerial.Bremsen.ToDriveControl(bewegungsTyp.GetMaßIDBeschleunigung()).GetKalkWert(),
                 .BeschlRegel = bewegungSerial.Beschleunigungsregel,
-                .MitBeschlRegel = (bewegungSerial.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Ruck_Beschleunigung OrElse bewegungSerial.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Weg_Beschleunigung),
-                .Pause = bewegungSerial.Pause.ToDriveControl(DriveControl.Einheiten.Maß.Zeitmoment).GetKalkWert()
+                .MitBeschlRegel = (bewegungSerial.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2 OrElse bewegungSerial.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_3),
+                .Pause = bewegungSerial.Pause.ToDriveControl(DriveControl.Einheiten.Maß.Zeit).GetKalkWert()
             }
         End Function
 
         ''' <summary>
-        ''' AuswahlWeg is not read. When AuswahlZeit is False, the result is always WegGeschw_Zeit,
+        ''' AuswahlWeg is not read. When AuswahlZeit is False, the result is always WegGeschwindigkeit,
         ''' whatever AuswahlGeschwindigkeit holds.
         ''' </summary>
         Private Function GetInputType() As ZeitWegGeschwEingabetyp
 
             If Me.AuswahlZeit Then
                 If Me.AuswahlGeschwindigkeit Then
-                    Return ZeitWegGeschwEingabetyp.ZeitWeg_Geschwindigkeit
+                    Return ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                 Else
-                    Return ZeitWegGeschwEingabetyp.ZeitGeschw_Weg
+                    Return ZeitWegGeschwEingabetyp.ZeitWeg
                 End If
             Else
-                Return ZeitWegGeschwEingabetyp.WegGeschw_Zeit
+                Return ZeitWegGeschwEingabetyp.WegGeschwindigkeit
             End If
         End Function
 
@@ -211,7 +211,7 @@ Namespace V4_1.Regelstrecke.LastObjekte.KomplexeLast
 
             intervallSerial.Beschreibung = intervall.Beschreibung
             intervallSerial.Profiltyp = intervall.ProfileType
-            intervallSerial.Zeit = TechnischerWert.FromDriveControl(intervall.Zeit.ToTechnischerWert(DriveControl.Einheiten.Maß.Zeitmoment))
+            intervallSerial.Zeit = TechnischerWert.FromDriveControl(intervall.Zeit.ToTechnischerWert(DriveControl.Einheiten.Maß.Zeit))
             intervallSerial.Weg = TechnischerWert.FromDriveControl(intervall.Weg.ToTechnischerWert(bewegungsTyp.GetMaßIDWeg()))
             intervallSerial.StartGeschwindigkeit = TechnischerWert.FromDriveControl(intervall.StartGeschwindigkeit.ToTechnischerWert(bewegungsTyp.GetMaßIDGeschwindigkeit()))
             intervallSerial.EndGeschwindigkeit = TechnischerWert.FromDriveControl(intervall.EndGeschwindigkeit.ToTechnischerWert(bewegungsTyp.GetMaßIDGeschwindigkeit()))
@@ -231,7 +231,7 @@ Namespace V4_1.Regelstrecke.LastObjekte.KomplexeLast
             seg.RuckEingabetyp = segment.RuckInputType
             ' The S-curve percentage is stored without a unit. ToDriveControl reads its Wert
             ' directly.
-            seg.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(DriveControl.Einheiten.Maß.KeinMaß))
+            seg.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(DriveControl.Einheiten.Maß.Dimensionslos))
             seg.RuckAbsolut = TechnischerWert.FromDriveControl(segment.Ruck.ToTechnischerWert(bewegungsTyp.GetMaßIDRuck()))
             seg.Beschleunigung = TechnischerWert.FromDriveControl(segment.BeschleunigungMax.ToTechnischerWert(bewegungsTyp.GetMaßIDBeschleunigung()))
             seg.Beschleunigungstyp = segment.BeschleunigungType
@@ -262,23 +262,23 @@ Namespace V4_1.Regelstrecke.LastObjekte.KomplexeLast
             Return seg
         End Function
 
-        Private Shared Function FromBewegung(dcBewegung As NORROVIO.Load.Zeitverlauf.Bewegung, last As NORROVIO.Load.KomplexeLastFall, norrovioApps As DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps) As KomplexeLast.Bewegung
-            Dim bew As New KomplexeLast.Bewegung
+        Private Shared Function FromBewegung(dcBewegung As NORROVIO.Load.Zeitverlauf.Bewegung, last As NORROVIO.Load.KomplexeLastFall, norrovioApps As DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps) As Bewegung
+            Dim bew As New Bewegung
             Dim bewegungsTyp As New DriveControl.Regelstrecke.Last.BewegungstypManager(norrovioApps.CurrentAppDefaults.Bewegungstyp)
 
             ' A move stores only one jerk input type, and it is taken from the braking side.
             bew.RuckEingabetyp = dcBewegung.EndRuckInputType
-            bew.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(dcBewegung.AnfangsSKurveProz.ToTechnischerWert(DriveControl.Einheiten.Maß.KeinMaß))
-            bew.RuckProzentBremsen = TechnischerWert.FromDriveControl(dcBewegung.EndSKurveProz.ToTechnischerWert(DriveControl.Einheiten.Maß.KeinMaß))
+            bew.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(dcBewegung.AnfangsSKurveProz.ToTechnischerWert(DriveControl.Einheiten.Maß.Dimensionslos))
+            bew.RuckProzentBremsen = TechnischerWert.FromDriveControl(dcBewegung.EndSKurveProz.ToTechnischerWert(DriveControl.Einheiten.Maß.Dimensionslos))
             bew.RuckAbsolutBeschleunigen = TechnischerWert.FromDriveControl(dcBewegung.AnfangsRuck.ToTechnischerWert(bewegungsTyp.GetMaßIDRuck()))
             bew.RuckAbsolutBremsen = TechnischerWert.FromDriveControl(dcBewegung.EndRuck.ToTechnischerWert(bewegungsTyp.GetMaßIDRuck()))
             bew.MaxGeschwindigkeit = TechnischerWert.FromDriveControl(dcBewegung.MaxGeschwindigkeit.ToTechnischerWert(bewegungsTyp.GetMaßIDGeschwindigkeit()))
             bew.Beschleunigen = TechnischerWert.FromDriveControl(dcBewegung.AnfangsBeschleinigung.ToTechnischerWert(bewegungsTyp.GetMaßIDBeschleunigung()))
             bew.Bremsen = TechnischerWert.FromDriveControl(dcBewegung.EndBeschleinigung.ToTechnischerWert(bewegungsTyp.GetMaßIDBeschleunigung()))
             bew.Beschleunigungsregel = dcBewegung.BeschlRegel
-            ' The pause is stored in the Zeitmoment unit, the same unit ToDriveControlBewegung
+            ' The pause is stored in the Zeit unit, the same unit ToDriveControlBewegung
             ' converts it back from.
-            bew.Pause = TechnischerWert.FromDriveControl(dcBewegung.Pause.ToTechnischerWert(DriveControl.Einheiten.Maß.Zeitmoment))
+            bew.Pause = TechnischerWert.FromDriveControl(dcBewegung.Pause.ToTechnischerWert(DriveControl.Einheiten.Maß.Zeit))
             bew.Zusatzdaten = New List(Of Zusatzdaten)
 
             Dim ZusatzdatenIndex As Integer = 0

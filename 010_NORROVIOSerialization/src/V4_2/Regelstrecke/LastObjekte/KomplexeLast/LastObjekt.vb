@@ -120,7 +120,7 @@ Namespace V4_2.Regelstrecke.LastObjekte.KomplexeLast
             Dim typeManager As BewegungstypManager = New BewegungstypManager(norrovioApps.CurrentAppDefaults.Bewegungstyp)
 
             neuesSegment.RuckEingabetyp = segment.RuckInputType
-            neuesSegment.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(Maß.Prozent))
+            neuesSegment.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(Maß.Dimensionslos))
             neuesSegment.RuckAbsolut = TechnischerWert.FromDriveControl(segment.Ruck.ToTechnischerWert(typeManager.GetMaßIDRuck()))
             neuesSegment.Beschleunigung = TechnischerWert.FromDriveControl(segment.BeschleunigungMax.ToTechnischerWert(typeManager.GetMaßIDBeschleunigung()))
             neuesSegment.Beschleunigungstyp = segment.BeschleunigungType
@@ -155,8 +155,8 @@ Namespace V4_2.Regelstrecke.LastObjekte.KomplexeLast
             newBewegung.RuckEingabetyp = bewegung.EndRuckInputType
             ' Anfangs values map to the Beschleunigen fields and End values map to the Bremsen
             ' fields, for both the percentage and the absolute jerk.
-            newBewegung.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsSKurveProz.ToTechnischerWert(Maß.Prozent))
-            newBewegung.RuckProzentBremsen = TechnischerWert.FromDriveControl(bewegung.EndSKurveProz.ToTechnischerWert(Maß.Prozent))
+            newBewegung.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsSKurveProz.ToTechnischerWert(Maß.Dimensionslos))
+            newBewegung.RuckProzentBremsen = TechnischerWert.FromDriveControl(bewegung.EndSKurveProz.ToTechnischerWert(Maß.Dimensionslos))
             newBewegung.RuckAbsolutBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsRuck.ToTechnischerWert(typeManager.GetMaßIDRuck()))
             newBewegung.RuckAbsolutBremsen = TechnischerWert.FromDriveControl(bewegung.EndRuck.ToTechnischerWert(typeManager.GetMaßIDRuck()))
             newBewegung.MaxGeschwindigkeit = TechnischerWert.FromDriveControl(bewegung.MaxGeschwindigkeit.ToTechnischerWert(typeManager.GetMaßIDGeschwindigkeit()))
@@ -295,8 +295,8 @@ Namespace V4_2.Regelstrecke.LastObjekte.KomplexeLast
             Next
 
             Dim neueBewegung As Bewegung = DirectCast(Me, Bewegung)
-            ' MitBeschlRegel is not stored. It is True only when the rule is SinCosMitRuck or
-            ' LinearMitRUck.
+            ' MitBeschlRegel is not stored. It is True only when the rule is Regel_1_2 or
+            ' Regel_1_3.
             Return New NORROVIO.Load.Zeitverlauf.Bewegung(norrovioApps.CurrentAppDefaults.ZusatzDatenDefaults, zusatzDatenItemList) With {
                 .AnfangsSKurveProz = neueBewegung.RuckProzentBeschleunigen.Wert,
                 .EndSKurveProz = neueBewegung.RuckProzentBremsen.Wert,
@@ -306,21 +306,21 @@ Namespace V4_2.Regelstrecke.LastObjekte.KomplexeLast
                 .AnfangsBeschleinigung = neueBewegung.Beschleunigen.ToDriveControl(typeManager.GetMaßIDBeschleunigung()).GetKalkWert(),
                 .EndBeschleinigung = neueBewegung.Bremsen.ToDriveControl(typeManager.GetMaßIDBeschleunigung()).GetKalkWert(),
                 .BeschlRegel = neueBewegung.Beschleunigungsregel,
-                .MitBeschlRegel = neueBewegung.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.SinCosMitRuck OrElse neueBewegung.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.LinearMitRUck,
+                .MitBeschlRegel = neueBewegung.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2 OrElse neueBewegung.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_3,
                 .Pause = neueBewegung.Pause.ToDriveControl(Maß.Zeit).GetKalkWert()
     }
         End Function
 
         ''' <summary>
         ''' Maps the two selection flags to the input type. AuswahlZeit True with
-        ''' AuswahlGeschwindigkeit True gives Zeit_Geschw. AuswahlZeit True alone gives Zeit_Weg.
-        ''' AuswahlZeit False always gives Weg_Geschw, whatever the other flags say. AuswahlWeg is
+        ''' AuswahlGeschwindigkeit True gives ZeitGeschwindigkeit. AuswahlZeit True alone gives ZeitWeg.
+        ''' AuswahlZeit False always gives WegGeschwindigkeit, whatever the other flags say. AuswahlWeg is
         ''' not read here.
         ''' </summary>
         Private Function GetInputType() As ZeitWegGeschwEingabetyp
             Return If(Me.AuswahlZeit,
-                If(Me.AuswahlGeschwindigkeit = True, ZeitWegGeschwEingabetyp.Zeit_Geschw, ZeitWegGeschwEingabetyp.Zeit_Weg),
-                ZeitWegGeschwEingabetyp.Weg_Geschw)
+                If(Me.AuswahlGeschwindigkeit = True, ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit, ZeitWegGeschwEingabetyp.ZeitWeg),
+                ZeitWegGeschwEingabetyp.WegGeschwindigkeit)
         End Function
     End Class
 

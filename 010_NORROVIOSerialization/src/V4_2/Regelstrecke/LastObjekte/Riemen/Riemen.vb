@@ -10,7 +10,7 @@ Namespace V4_2.Regelstrecke.LastObjekte.Riemen
     ''' </summary>
     <System.Xml.Serialization.XmlType("Riemen.Applikation")> _
     Public Class Applikation
-        Inherits NORROVIO.Serialization.Regelstrecke.LastObjekt
+        Inherits LastObjekt
 
         Public Overrides ReadOnly Property LastTyp() As LastTyp
             Get
@@ -51,7 +51,7 @@ Namespace V4_2.Regelstrecke.LastObjekte.Riemen
 
     <System.Xml.Serialization.XmlType("Riemen.Last")> _
    Public Class Last
-        Inherits NORROVIO.Serialization.Regelstrecke.LastObjekt
+        Inherits LastObjekt
 
         Public Overrides ReadOnly Property LastTyp() As LastTyp
             Get

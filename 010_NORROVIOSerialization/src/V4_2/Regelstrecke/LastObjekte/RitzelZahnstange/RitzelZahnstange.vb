@@ -4,7 +4,7 @@ Namespace V4_2.Regelstrecke.LastObjekte.RitzelZahnstange
 
     <System.Xml.Serialization.XmlType("RitzelZahnstange.Applikation")> _
     Public Class Applikation
-        Inherits NORROVIO.Serialization.Regelstrecke.LastObjekt
+        Inherits LastObjekt
 
         Public Overrides ReadOnly Property LastTyp() As LastTyp
             Get
@@ -41,7 +41,7 @@ Namespace V4_2.Regelstrecke.LastObjekte.RitzelZahnstange
     ''' </summary>
     <System.Xml.Serialization.XmlType("RitzelZahnstange.Last")> _
     Public Class Last
-        Inherits NORROVIO.Serialization.Regelstrecke.LastObjekt
+        Inherits LastObjekt
 
         Public Overrides ReadOnly Property LastTyp() As LastTyp
             Get
@@ -60,7 +60,7 @@ Namespace V4_2.Regelstrecke.LastObjekte.RitzelZahnstange
 
     <System.Xml.Serialization.XmlType("RitzelZahnstange.Lastausgleich")> _
     Public Class Lastausgleich
-        Inherits NORROVIO.Serialization.Regelstrecke.LastObjekt
+        Inherits LastObjekt
 
         ''' <summary>
         ''' This is read-only, so it is not written to the file. The kind always comes from the

@@ -8,7 +8,7 @@ Namespace V4_2.Regelstrecke.LastObjekte.Schubkurbel
 
     <System.Xml.Serialization.XmlType("Schubkurbel.Applikation")> _
     Public Class Applikation
-        Inherits NORROVIO.Serialization.Regelstrecke.LastObjekt
+        Inherits LastObjekt
 
         Public Overrides ReadOnly Property LastTyp() As LastTyp
             Get
@@ -48,7 +48,7 @@ Namespace V4_2.Regelstrecke.LastObjekte.Schubkurbel
 
     <System.Xml.Serialization.XmlType("Schubkurbel.Bewegungsprofil")> _
     Public Class Bewegungsprofil
-        Inherits NORROVIO.Serialization.Regelstrecke.LastObjekt
+        Inherits LastObjekt
 
         Public Overrides ReadOnly Property LastTyp() As LastTyp
             Get
@@ -79,7 +79,7 @@ Namespace V4_2.Regelstrecke.LastObjekte.Schubkurbel
 
     <System.Xml.Serialization.XmlType("Schubkurbel.Last")> _
     Public Class Last
-        Inherits NORROVIO.Serialization.Regelstrecke.LastObjekt
+        Inherits LastObjekt
 
         Public Overrides ReadOnly Property LastTyp() As LastTyp
             Get
@@ -102,7 +102,7 @@ Namespace V4_2.Regelstrecke.LastObjekte.Schubkurbel
     ''' </summary>
     <System.Xml.Serialization.XmlType("Schubkurbel.Lastausgleich")> _
     Public Class Lastausgleich
-        Inherits NORROVIO.Serialization.Regelstrecke.LastObjekt
+        Inherits LastObjekt
 
         Public Overrides ReadOnly Property LastTyp() As LastTyp
             Get

@@ -18,7 +18,7 @@ Namespace V4_3.Regelstrecke.LastObjekte.KomplexeLast
     <XmlInclude(GetType(Einzelsegment))>
     <XmlInclude(GetType(Bewegung))>
     Public MustInherit Class Zeitintervall
-        Inherits Nova.Tools.UpgradableEntity
+        Inherits UpgradableEntity
 
         ''' <summary>
         ''' The subtype-specific fields are filled first, then the common fields are set on the
@@ -68,7 +68,7 @@ Namespace V4_3.Regelstrecke.LastObjekte.KomplexeLast
             ' Jerk is saved both as a percentage and as an absolute value, whatever the input type
             ' is, so either one can be restored.
             zv.RuckEingabetyp = segment.RuckInputType
-            zv.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(Maß.Prozent))
+            zv.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(Maß.Dimensionslos))
             zv.RuckAbsolut = TechnischerWert.FromDriveControl(segment.Ruck.ToTechnischerWert(bwt.GetMaßIDRuck()))
             zv.Beschleunigung = TechnischerWert.FromDriveControl(segment.BeschleunigungMax.ToTechnischerWert(bwt.GetMaßIDBeschleunigung()))
             zv.Beschleunigungstyp = segment.BeschleunigungType
@@ -106,8 +106,8 @@ Namespace V4_3.Regelstrecke.LastObjekte.KomplexeLast
             ' motion.
             zv.RuckEingabetyp = quellBewegung.EndRuckInputType
 
-            zv.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(quellBewegung.AnfangsSKurveProz.ToTechnischerWert(Maß.Prozent))
-            zv.RuckProzentBremsen = TechnischerWert.FromDriveControl(quellBewegung.EndSKurveProz.ToTechnischerWert(Maß.Prozent))
+            zv.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(quellBewegung.AnfangsSKurveProz.ToTechnischerWert(Maß.Dimensionslos))
+            zv.RuckProzentBremsen = TechnischerWert.FromDriveControl(quellBewegung.EndSKurveProz.ToTechnischerWert(Maß.Dimensionslos))
             zv.RuckAbsolutBeschleunigen = TechnischerWert.FromDriveControl(quellBewegung.AnfangsRuck.ToTechnischerWert(bwt.GetMaßIDRuck()))
             zv.RuckAbsolutBremsen = TechnischerWert.FromDriveControl(quellBewegung.EndRuck.ToTechnischerWert(bwt.GetMaßIDRuck()))
             zv.MaxGeschwindigkeit = TechnischerWert.FromDriveControl(quellBewegung.MaxGeschwindigkeit.ToTechnischerWert(bwt.GetMaßIDGeschwindigkeit()))
@@ -308,25 +308,25 @@ Namespace V4_3.Regelstrecke.LastObjekte.KomplexeLast
                     .AnfangsBeschleinigung = zv.Beschleunigen.ToDriveControl(bwt.GetMaßIDBeschleunigung()).GetKalkWert(),
                     .EndBeschleinigung = zv.Bremsen.ToDriveControl(bwt.GetMaßIDBeschleunigung()).GetKalkWert(),
                     .BeschlRegel = zv.Beschleunigungsregel,
-                    .MitBeschlRegel = zv.Beschleunigungsregel = Load.Zeitverlauf.Beschleunigungsregel.LinBeginn OrElse zv.Beschleunigungsregel = Load.Zeitverlauf.Beschleunigungsregel.LinEnde,
+                    .MitBeschlRegel = zv.Beschleunigungsregel = Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2 OrElse zv.Beschleunigungsregel = Load.Zeitverlauf.Beschleunigungsregel.Regel_1_3,
                     .Pause = zv.Pause.ToDriveControl(Maß.Zeit).GetKalkWert()
                 }
         End Function
 
 
         ''' <summary>
-        ''' Time and velocity selected gives Nichts, time alone gives Zeit, and no time gives
-        ''' Geschwindigkeit. AuswahlWeg is not read here.
+        ''' Time and velocity selected gives ZeitGeschwindigkeit, time alone gives ZeitWeg, and no time gives
+        ''' WegGeschwindigkeit. AuswahlWeg is not read here.
         ''' </summary>
         Private Function GetInputType() As NORROVIO.Load.Zeitverlauf.ZeitWegGeschwEingabetyp
             If Me.AuswahlZeit Then
                 If Me.AuswahlGeschwindigkeit Then
-                    Return NORROVIO.Load.Zeitverlauf.ZeitWegGeschwEingabetyp.Nichts
+                    Return NORROVIO.Load.Zeitverlauf.ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                 Else
-                    Return NORROVIO.Load.Zeitverlauf.ZeitWegGeschwEingabetyp.Zeit
+                    Return NORROVIO.Load.Zeitverlauf.ZeitWegGeschwEingabetyp.ZeitWeg
                 End If
             Else
-                Return NORROVIO.Load.Zeitverlauf.ZeitWegGeschwEingabetyp.Geschwindigkeit
+                Return NORROVIO.Load.Zeitverlauf.ZeitWegGeschwEingabetyp.WegGeschwindigkeit
             End If
         End Function
 
@@ -337,7 +337,7 @@ Namespace V4_3.Regelstrecke.LastObjekte.KomplexeLast
     ''' item or Nothing per segment.
     ''' </summary>
     Public Class Zusatzdaten
-        Inherits Nova.Tools.UpgradableEntity(Of V4_2.Regelstrecke.LastObjekte.KomplexeLast.Zusatzdaten)
+        Inherits UpgradableEntity(Of V4_2.Regelstrecke.LastObjekte.KomplexeLast.Zusatzdaten)
 
         ''' <summary>
         ''' The list is created up front so that the converters and the serializer can add items
@@ -353,7 +353,7 @@ Namespace V4_3.Regelstrecke.LastObjekte.KomplexeLast
     End Class
 
     Public Class ZusatzdatenItem
-        Inherits Nova.Tools.UpgradableEntity(Of V4_2.Regelstrecke.LastObjekte.KomplexeLast.ZusatzdatenItem)
+        Inherits UpgradableEntity(Of V4_2.Regelstrecke.LastObjekte.KomplexeLast.ZusatzdatenItem)
 
         Public Sub New()
         End Sub

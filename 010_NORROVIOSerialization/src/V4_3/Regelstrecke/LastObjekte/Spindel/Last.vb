@@ -5,7 +5,7 @@ Namespace V4_3.Regelstrecke.LastObjekte.Spindel
     ''' </summary>
     <System.Xml.Serialization.XmlType("Spindel.Last")> _
     Public Class Last
-        Inherits NORROVIO.Serialization.LastObjekt
+        Inherits LastObjekt
 
         ''' <summary>
         ''' Wickler.Last returns the same LastTyp.Last, so this value alone does not tell a spindle

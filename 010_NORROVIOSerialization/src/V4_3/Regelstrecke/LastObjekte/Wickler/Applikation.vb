@@ -5,7 +5,7 @@ Namespace V4_3.Regelstrecke.LastObjekte.Wickler
     ''' </summary>
     <System.Xml.Serialization.XmlType("Wickler.Applikation")> _
     Public Class Applikation
-        Inherits NORROVIO.Serialization.LastObjekt
+        Inherits LastObjekt
 
         ''' <summary>
         ''' Both Applikation classes return Applikationsdaten, so the load group must come from the

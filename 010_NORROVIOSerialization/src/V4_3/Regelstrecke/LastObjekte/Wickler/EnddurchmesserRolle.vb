@@ -7,7 +7,7 @@ Namespace V4_3.Regelstrecke.LastObjekte.Wickler
     ''' </summary>
     <System.Xml.Serialization.XmlType("Wickler.EnddurchmesserRolle")> _
     Public Class EnddurchmesserRolle
-        Inherits NORROVIO.Serialization.LastObjekt
+        Inherits LastObjekt
 
         Public Overrides ReadOnly Property LastTyp() As NORROVIO.Serialization.LastTyp
             Get

@@ -5,7 +5,7 @@ Namespace V4_3.Regelstrecke.LastObjekte.Wickler
     ''' </summary>
     <System.Xml.Serialization.XmlType("Wickler.Last")> _
     Public Class Last
-        Inherits NORROVIO.Serialization.LastObjekt
+        Inherits LastObjekt
 
         ''' <summary>
         ''' Spindel.Last returns the same LastTyp.Last, so this value alone does not tell a winder

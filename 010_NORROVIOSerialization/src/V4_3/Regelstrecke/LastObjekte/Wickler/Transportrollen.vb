@@ -5,7 +5,7 @@ Namespace V4_3.Regelstrecke.LastObjekte.Wickler
     ''' </summary>
     <System.Xml.Serialization.XmlType("Wickler.Transportrollen")> _
     Public Class Transportrollen
-        Inherits NORROVIO.Serialization.LastObjekt
+        Inherits LastObjekt
 
         Public Overrides ReadOnly Property LastTyp() As NORROVIO.Serialization.LastTyp
             Get

@@ -69,7 +69,7 @@ Public MustInherit Class Zeitintervall
         ripped.RuckEingabetyp = segment.RuckInputType
 
         'Werte konvertieren
-        ripped.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(NORROVIO.DriveControl.Einheiten.Maß.RuckprozentfΔ))
+        ripped.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos))
         ripped.RuckAbsolut = TechnischerWert.FromDriveControl(segment.Ruck.ToTechnischerWert(bwTypFac.GetMaßIDRuck))
         ' Only BeschleunigungMax is saved. On reading it is written to both BeschleunigungMin and
         ' BeschleunigungMax.
@@ -112,8 +112,8 @@ Public MustInherit Class Zeitintervall
         ripped.RuckEingabetyp = bewegung.EndRuckInputType
 
         'Werte konvertieren
-        ripped.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsSKurveProz.ToTechnischerWert(NORROVIO.DriveControl.Einheiten.Maß.RuckprozentfΔ))
-        ripped.RuckProzentBremsen = TechnischerWert.FromDriveControl(bewegung.EndSKurveProz.ToTechnischerWert(NORROVIO.DriveControl.Einheiten.Maß.RuckprozentfΔ))
+        ripped.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsSKurveProz.ToTechnischerWert(NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos))
+        ripped.RuckProzentBremsen = TechnischerWert.FromDriveControl(bewegung.EndSKurveProz.ToTechnischerWert(NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos))
         ripped.RuckAbsolutBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsRuck.ToTechnischerWert(bwTypFac.GetMaßIDRuck))
         ripped.RuckAbsolutBremsen = TechnischerWert.FromDriveControl(bewegung.EndRuck.ToTechnischerWert(bwTypFac.GetMaßIDRuck))
         ripped.MaxGeschwindigkeit = TechnischerWert.FromDriveControl(bewegung.MaxGeschwindigkeit.ToTechnischerWert(bwTypFac.GetMaßIDGeschwindigkeit))
@@ -293,8 +293,8 @@ Public MustInherit Class Zeitintervall
         unRip.AnfangsBeschleinigung = ripped.Beschleunigen.ToDriveControl(bwTypFac.GetMaßIDBeschleunigung).GetKalkWert
         unRip.EndBeschleinigung = ripped.Bremsen.ToDriveControl(bwTypFac.GetMaßIDBeschleunigung).GetKalkWert
         unRip.BeschlRegel = ripped.Beschleunigungsregel
-        ' True only for STL or STV. Every other rule turns the acceleration rule off.
-        unRip.MitBeschlRegel = ripped.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.STL OrElse ripped.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.STV
+        ' True only for Regel_1_2 or Regel_1_3. Every other rule turns the acceleration rule off.
+        unRip.MitBeschlRegel = ripped.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2 OrElse ripped.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_3
         unRip.Pause = ripped.Pause.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Zeit).GetKalkWert
 
         Return unRip

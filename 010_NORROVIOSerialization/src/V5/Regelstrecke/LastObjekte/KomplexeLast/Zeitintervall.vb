@@ -69,7 +69,7 @@ Namespace V5.Regelstrecke.LastObjekte.KomplexeLast
             Dim bewegungstypManager As New BewegungstypManager(norrovioApps.CurrentAppDefaults.Bewegungstyp)
 
             result.RuckEingabetyp = segment.RuckInputType
-            result.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(Maß.Ruck_Prozent))
+            result.RuckProzent = TechnischerWert.FromDriveControl(segment.SKurveProz.ToTechnischerWert(Maß.Dimensionslos))
             result.RuckAbsolut = TechnischerWert.FromDriveControl(segment.Ruck.ToTechnischerWert(bewegungstypManager.GetMaßIDRuck))
             ' Only the maximum acceleration is stored. ToDriveControlSegment writes it back into
             ' both minimum and maximum.
@@ -104,8 +104,8 @@ Namespace V5.Regelstrecke.LastObjekte.KomplexeLast
             ' Only the braking jerk input type is stored. AnfangsRuck and EndRuck keep separate
             ' values, though.
             result.RuckEingabetyp = bewegung.EndRuckInputType
-            result.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsSKurveProz.ToTechnischerWert(Maß.Ruck_Prozent))
-            result.RuckProzentBremsen = TechnischerWert.FromDriveControl(bewegung.EndSKurveProz.ToTechnischerWert(Maß.Ruck_Prozent))
+            result.RuckProzentBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsSKurveProz.ToTechnischerWert(Maß.Dimensionslos))
+            result.RuckProzentBremsen = TechnischerWert.FromDriveControl(bewegung.EndSKurveProz.ToTechnischerWert(Maß.Dimensionslos))
             result.RuckAbsolutBeschleunigen = TechnischerWert.FromDriveControl(bewegung.AnfangsRuck.ToTechnischerWert(bewegungstypManager.GetMaßIDRuck))
             result.RuckAbsolutBremsen = TechnischerWert.FromDriveControl(bewegung.EndRuck.ToTechnischerWert(bewegungstypManager.GetMaßIDRuck))
 
@@ -232,26 +232,26 @@ Namespace V5.Regelstrecke.LastObjekte.KomplexeLast
             Next
 
             Dim bewegung As Bewegung = CType(Me, Bewegung)
-            ' MitBeschlRegel is True only for NachLastgrenzen or NachSollmomenten. Every other
+            ' MitBeschlRegel is True only for Regel_1_2 or Regel_1_3. Every other
             ' rule turns it off.
-            Return New Global.NORROVIO.Load.Zeitverlauf.Bewegung(norrovioApps.CurrentAppDefaults.ZusatzDatenDefaults, zsList) With {.AnfangsSKurveProz = bewegung.RuckProzentBeschleunigen.Wert, .EndSKurveProz = bewegung.RuckProzentBremsen.Wert, .AnfangsRuck = bewegung.RuckAbsolutBeschleunigen.ToDriveControl(bewegungstypManager.GetMaßIDRuck).GetKalkWert, .EndRuck = bewegung.RuckAbsolutBremsen.ToDriveControl(bewegungstypManager.GetMaßIDRuck).GetKalkWert, .MaxGeschwindigkeit = bewegung.MaxGeschwindigkeit.ToDriveControl(bewegungstypManager.GetMaßIDGeschwindigkeit).GetKalkWert, .AnfangsBeschleinigung = bewegung.Beschleunigen.ToDriveControl(bewegungstypManager.GetMaßIDBeschleunigung).GetKalkWert, .EndBeschleinigung = bewegung.Bremsen.ToDriveControl(bewegungstypManager.GetMaßIDBeschleunigung).GetKalkWert, .BeschlRegel = bewegung.Beschleunigungsregel, .MitBeschlRegel = bewegung.Beschleunigungsregel = Beschleunigungsregel.NachLastgrenzen OrElse bewegung.Beschleunigungsregel = Beschleunigungsregel.NachSollmomenten, .Pause = bewegung.Pause.ToDriveControl(Maß.Zeit).GetKalkWert}
+            Return New Global.NORROVIO.Load.Zeitverlauf.Bewegung(norrovioApps.CurrentAppDefaults.ZusatzDatenDefaults, zsList) With {.AnfangsSKurveProz = bewegung.RuckProzentBeschleunigen.Wert, .EndSKurveProz = bewegung.RuckProzentBremsen.Wert, .AnfangsRuck = bewegung.RuckAbsolutBeschleunigen.ToDriveControl(bewegungstypManager.GetMaßIDRuck).GetKalkWert, .EndRuck = bewegung.RuckAbsolutBremsen.ToDriveControl(bewegungstypManager.GetMaßIDRuck).GetKalkWert, .MaxGeschwindigkeit = bewegung.MaxGeschwindigkeit.ToDriveControl(bewegungstypManager.GetMaßIDGeschwindigkeit).GetKalkWert, .AnfangsBeschleinigung = bewegung.Beschleunigen.ToDriveControl(bewegungstypManager.GetMaßIDBeschleunigung).GetKalkWert, .EndBeschleinigung = bewegung.Bremsen.ToDriveControl(bewegungstypManager.GetMaßIDBeschleunigung).GetKalkWert, .BeschlRegel = bewegung.Beschleunigungsregel, .MitBeschlRegel = bewegung.Beschleunigungsregel = Beschleunigungsregel.Regel_1_2 OrElse bewegung.Beschleunigungsregel = Beschleunigungsregel.Regel_1_3, .Pause = bewegung.Pause.ToDriveControl(Maß.Zeit).GetKalkWert}
         End Function
 
         ''' <summary>
         ''' Maps the three selection flags to one input type. Time with speed gives
-        ''' Zeit_Geschwindigkeit, and time alone gives Zeit_Weg. Without time the result is always
-        ''' Weg_Geschwindigkeit, whatever AuswahlWeg says. For example, AuswahlZeit False with
-        ''' AuswahlGeschwindigkeit True still yields Weg_Geschwindigkeit.
+        ''' ZeitGeschwindigkeit, and time alone gives ZeitWeg. Without time the result is always
+        ''' WegGeschwindigkeit, whatever AuswahlWeg says. For example, AuswahlZeit False with
+        ''' AuswahlGeschwindigkeit True still yields WegGeschwindigkeit.
         ''' </summary>
         Private Function GetInputType() As ZeitWegGeschwEingabetyp
             If AuswahlZeit Then
                 If AuswahlGeschwindigkeit Then
-                    Return ZeitWegGeschwEingabetyp.Zeit_Geschwindigkeit
+                    Return ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                 Else
-                    Return ZeitWegGeschwEingabetyp.Zeit_Weg
+                    Return ZeitWegGeschwEingabetyp.ZeitWeg
                 End If
             End If
-            Return ZeitWegGeschwEingabetyp.Weg_Geschwindigkeit
+            Return ZeitWegGeschwEingabetyp.WegGeschwindigkeit
         End Function
     End Class
 

@@ -36,12 +36,12 @@ Namespace V3.Regelstrecke.AppLast.KomplexeLast.Bewegung
                 .RuckAbsolutBremsen = Me.EndRuck.ToV4
                 .Beschleunigen = Me.AnfangsBeschleinigung.ToV4
                 .Bremsen = Me.EndBeschleinigung.ToV4
-                ' The rule is taken only when enabled. Otherwise NichtVorhanden is written, so a
+                ' The rule is taken only when enabled. Otherwise Manuell is written, so a
                 ' stored BeschlRegel is ignored.
                 If Me.MitBeschlRegel Then
                     .Beschleunigungsregel = Me.BeschlRegel
                 Else
-                    .Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.NichtVorhanden
+                    .Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Manuell
                 End If
             End With
             Return bewegungV4

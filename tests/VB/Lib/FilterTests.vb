@@ -1,0 +1,89 @@
+Imports NORROVIO.DriveControl
+Imports NORROVIO.DriveControl.Entities
+Imports NORROVIO.DriveControl.Repositories
+Imports NORROVIO.Lib.Filter
+Imports NORROVIO.Lib.Filter.Getriebefilter
+Imports NORROVIO.Lib.Filter.Motorenfilter
+Imports NORROVIO.Lib.Filter.Rad
+Imports NORROVIO.Lib.Filter.Ritzel
+Imports Telerik.WinControls.Data
+Imports FilterDescriptor = NORROVIO.Lib.Filter.FilterDescriptor
+
+Namespace [Lib]
+
+    ''' <summary>
+    ''' The product-selection filters on the shipped catalogue, set as 002's selection dialogs set
+    ''' them: product filter arguments, grid column filters (converted from the grid's
+    ''' descriptors) and the gearbox chosen for pinions and wheels.
+    ''' </summary>
+    <Collection("Repositories")>
+    Public Class FilterTests
+        Inherits Katalog
+
+        Private Shared Function Spaltenfilter(feld As String, filterOperator As FilterOperator, wert As Object) As List(Of FilterDescriptor)
+            Return New List(Of FilterDescriptor) From {FilterDescriptor.FromTelerik(New Telerik.WinControls.Data.FilterDescriptor(feld, filterOperator, wert))}
+        End Function
+
+        <Fact>
+        Public Sub Getriebefilter_ChoosesBySeriesRatioAndColumn()
+            Dim alle = Repositories.Current.GetriebeRepository.GetGetriebeDetails()
+            Using manager As New GetriebefilterManager(0, False)
+                ' Series NW, ratio 0 to 6 (NW060-5-2A, NW090-5-2A), then the column filter size > 60.
+                manager.Produktfilter.FilterArgs = New GetriebeProduktfilterArgs(
+                    New GetriebeRepository.GetriebeDetails({"NW"}, alle.AbtriebswellenAusfuehrungen, alle.Typen, alle.VerdrehspielMin, alle.VerdrehspielMax, 0, 6, alle.Schutzarten),
+                    GetriebeLifecycleFilter.Aktuell)
+                manager.Spaltenfilter.FilterDescriptors = Spaltenfilter("Baugroesse", FilterOperator.IsGreaterThan, 60)
+
+                Assert.Equal({"NW090-5-2A"}, manager.VerfügbareGetriebe.Select(Function(g) g.Produktschluessel))
+                Assert.True(manager(True))
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Motorenfilter_ChoosesByMakerAndColumnUnderItsGridName()
+            Using manager As New MotorenfilterManager(0)
+                manager.Produktfilter.FilterArgs = New MotorenProduktfilterArgs({"Beispielwerk"}, {False}, {"B5", "B14"}, {False}, {Motortyp.Servomotor}, {Motorauslegung.Nenndatenauslegung})
+                ' The grid column AuslastungT1max filters the motors' Max_Drehmoment (BW90 K3: 18 Nm, BW60 K1: 4.5 Nm).
+                manager.Spaltenfilter.FilterDescriptors = Spaltenfilter("AuslastungT1max", FilterOperator.IsGreaterThan, 10)
+
+                Assert.Equal({"BW90 K3"}, manager.VerfügbareMotoren.Select(Function(m) m.Bezeichnung))
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Ritzelfilter_ChoosesThePinionsOfTheGearboxInterface()
+            Dim getriebe = Repositories.Current.GetriebeRepository.GetGetriebe("NP090-5-1B")
+            Dim manager As New RitzelFilterManager(New RitzelFeldFilterFactory(Nothing, False))
+
+            manager.Geometrieabgleich.FilterAktiv = True
+            manager.AktualisiereRitzelFeldFilterFactory(New RitzelFeldFilterFactory(getriebe, manager.Geometrieabgleich.FilterAktiv), getriebe)
+
+            Assert.Equal({"PM1"}, manager.VerfuegbareRitzel.Select(Function(r) r.Ritzel_Typ))
+        End Sub
+
+        <Fact>
+        Public Sub Radfilter_ChoosesTheWheelsOfTheGearboxInterface()
+            Dim manager As New RadFilterManager(New RadFeldFilterFactory(Nothing, False))
+            Dim getriebe = Repositories.Current.GetriebeRepository.GetGetriebe("NP060-5-1A")
+
+            manager.AktualisiereRadFeldFilterFactory(New RadFeldFilterFactory(getriebe, False), getriebe)
+            Assert.Equal({"Laufrad 125"}, manager.VerfuegbareRaeder.Select(Function(r) r.Benennung))
+
+            ' A series without a wheel interface (NW) leaves no wheel.
+            getriebe = Repositories.Current.GetriebeRepository.GetGetriebe("NW090-5-2A")
+            manager.AktualisiereRadFeldFilterFactory(New RadFeldFilterFactory(getriebe, False), getriebe)
+            Assert.Empty(manager.VerfuegbareRaeder)
+        End Sub
+
+        <Fact>
+        Public Sub Spaltenfilter_RejectsTheLikeOperator()
+            Using manager As New GetriebefilterManager(0, False)
+                Dim ex = Assert.Throws(Of InvalidOperationException)(Sub() manager.Spaltenfilter.FilterDescriptors = Spaltenfilter("Serie", FilterOperator.IsLike, "N%"))
+
+                Assert.Contains("Contains", ex.Message)
+            End Using
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,100 @@
+Imports NORROVIO.DriveControl.Rechner.Mtr.Enums
+Imports NORROVIO.Lib.Rechner
+Imports NORROVIO.Lib.Rechner.Mtr
+Imports Entities = NORROVIO.DriveControl.Rechner.Mtr.Entities
+
+Namespace [Lib]
+
+    ''' <summary>The calculators behind 002's UI/Rechner forms and the mass-inertia calculator.</summary>
+    Public Class RechnerTests
+
+        <Fact>
+        Public Sub Kraftangriffspunkt_AddsTheSecondLengthWholeOrHalved()
+            ' 100 mm to the mounting edge plus 40 mm beyond it: 140, or 100 + 40 / 2 = 120 when halved.
+            Assert.Equal(140.0, RechnerLogikModul.BerechneKraftangriffspunktRechnerAngriffspunkt(100, 40, False))
+            Assert.Equal(120.0, RechnerLogikModul.BerechneKraftangriffspunktRechnerAngriffspunkt(100, 40, True))
+        End Sub
+
+        <Fact>
+        Public Sub Teilkreis_FromTeethModuleAndHelixAngle()
+            ' d = z · m / cos β in metres: 20 · 2 mm / cos 20° = 40 / 0.9396926 mm = 0.0425671 m.
+            Assert.Equal(0.0425671, RechnerLogikModul.BerechneTeilkreisRechnerDurchmesser(20, 20, 2), 7)
+            ' Module and diametral pitch convert by 25.4 / x both ways: 25.4 / 2 = 12.7.
+            Assert.Equal(12.7, RechnerLogikModul.BerechneTeilkreisRechnerModulOderDiametralPitch(2), 10)
+            Assert.Equal(0.0, RechnerLogikModul.BerechneTeilkreisRechnerModulOderDiametralPitch(0))
+        End Sub
+
+        ''' <summary>
+        ''' Steel cuboid 0.1 x 0.2 x 0.2 m on the axis: V = 0.004 m³, m = 0.004 · 7850 = 31.4 kg,
+        ''' J = m · (0.2² + 0.2²) / 12 = 31.4 · 0.0066667 = 0.2093333 kgm², centre at 0.1 / 2 = 0.05 m.
+        ''' A body of 2 kg and 0.1 kgm² entered directly, 0.5 m off the axis, starting at 0.3 m:
+        ''' J = 0.1 + 2 · 0.5² = 0.6 kgm², centre 0.3 m.
+        ''' Together: m = 33.4 kg, J = 0.8093333 kgm², centre (31.4 · 0.05 + 2 · 0.3) / 33.4 = 0.0649701 m,
+        ''' substitute radius 2 · 0.5 / 33.4 = 0.0299401 m at 0°.
+        ''' </summary>
+        <Fact>
+        Public Sub Gesamtsystem_SumsTwoBodies()
+            Dim quader As New Entities.EinzelKoerper With {
+                .Koerperform = Koerperform.Quader, .Koerper = New Entities.Quader With {.Laenge = 0.1, .Hoehe = 0.2, .Tiefe = 0.2},
+                .Material = MaterialProvider.Finde(Material.Stahl), .Anzahl = 1, .Vorzeichen = Vorzeichen.Positiv,
+                .RaeumlicheVerteilung = RaeumlicheVerteilung.AufEinemPunkt}
+            Dim allgemein As New Entities.EinzelKoerper With {
+                .Koerper = New Entities.AllgemeineKoerperForm With {.Masse = 2, .Traegheit = 0.1},
+                .Anzahl = 1, .Vorzeichen = Vorzeichen.Positiv, .AchsenAbstand = 0.5, .AbweichenderStartpunkt = 0.3,
+                .RaeumlicheVerteilung = RaeumlicheVerteilung.AufEinemPunkt}
+            Dim entity As New Entities.Gesamtsystem With {.EinzelkoerperListe = New List(Of Entities.EinzelKoerper) From {quader, allgemein}}
+
+            Dim system As New Gesamtsystem(entity)
+
+            Assert.Equal(33.4, entity.Masse, 7)
+            Assert.Equal(0.8093333, entity.Traegheit, 7)
+            Assert.Equal(0.0649701, entity.Schwerpunkt, 7)
+            Assert.Equal(0.0299401, entity.ErsatzRadius, 7)
+            Assert.Equal(0.0, entity.ErsatzWinkel)
+            Assert.Equal(2, system.EinzelkoerperListe.Count)
+        End Sub
+
+        <Fact>
+        Public Sub Gesamtsystem_SubtractsANegativeBody()
+            ' A body of 2 kg, J 0.01 minus a bore of 0.5 kg, J 0.001: 1.5 kg, J 0.009.
+            Dim koerper = Function(masse As Double, traegheit As Double, vorzeichen As Vorzeichen) New Entities.EinzelKoerper With {
+                .Koerper = New Entities.AllgemeineKoerperForm With {.Masse = masse, .Traegheit = traegheit},
+                .Anzahl = 1, .Vorzeichen = vorzeichen, .RaeumlicheVerteilung = RaeumlicheVerteilung.AufEinemPunkt}
+            Dim entity As New Entities.Gesamtsystem With {.EinzelkoerperListe = New List(Of Entities.EinzelKoerper) From {
+                koerper(2, 0.01, Vorzeichen.Positiv), koerper(0.5, 0.001, Vorzeichen.Negativ)}}
+
+            Dim system As New Gesamtsystem(entity)
+
+            Assert.Equal(1.5, entity.Masse, 10)
+            Assert.Equal(0.009, entity.Traegheit, 10)
+        End Sub
+
+        <Fact>
+        Public Sub Einzelkoerper_WithoutSpatialDistributionIsRejected()
+            Dim entity As New Entities.EinzelKoerper With {.Koerper = New Entities.AllgemeineKoerperForm With {.Masse = 1}, .Anzahl = 1, .Vorzeichen = Vorzeichen.Positiv}
+
+            Dim gesamt As New Entities.Gesamtsystem With {.EinzelkoerperListe = New List(Of Entities.EinzelKoerper) From {entity}}
+
+            Assert.Throws(Of PELNOVAN.Tools.UnhandledEnumValueException)(Function() New Gesamtsystem(gesamt))
+        End Sub
+
+    End Class
+
+    ''' <summary>The power calculator converts the speed through the unit table, so it runs on the shipped catalogue.</summary>
+    <Collection("Repositories")>
+    Public Class LeistungsRechnerTests
+        Inherits Katalog
+
+        <Fact>
+        Public Sub Leistung_FromTorqueAndSpeed()
+            ' 3600 °/s = 10 revolutions per second = 10 Hz; P = 2π · T · f = 2π · 10 Nm · 10 Hz = 628.31853 W,
+            ' and back: T = P / (2π · f) = 10 Nm.
+            Assert.Equal(628.31853, RechnerLogikModul.BerechneLeistungsRechnerLeistung(10, 3600), 5)
+            Assert.Equal(10.0, RechnerLogikModul.BerechneLeistungsRechnerDrehmoment(628.31853, 3600), 5)
+            ' A standing shaft gives torque 0 instead of dividing by zero.
+            Assert.Equal(0.0, RechnerLogikModul.BerechneLeistungsRechnerDrehmoment(628.31853, 0))
+        End Sub
+
+    End Class
+
+End Namespace
