@@ -67,7 +67,8 @@ namespace UpdateService
             try { Answer(ctx.Request, ctx.Response); }
             catch (Exception ex)
             {
-                try { Send(ctx.Response, 500, "Internal Server Error", ex.Message); } catch (Exception) { }
+                Record("500 " + ex);
+                try { Send(ctx.Response, 500, "Internal Server Error", ex.Message); } catch (Exception) { ctx.Response.Abort(); }
             }
         }
 
