@@ -326,7 +326,7 @@ Public Module Main
             Case "TR"
                 Telerik.WinControls.Localization.LocalizationProvider(Of Telerik.WinControls.UI.Localization.RadGridLocalizationProvider).CurrentProvider = New Nova.WinForms.TelerikExt.RadGridLocalizationProviders.TurkishRadGridLocalizationProvider
             Case "CN"
-                Telerik.WinControls.Localization.LocalizationProvider(Of Telerik.WinControls.UI.Localization.RadGridLocalizationProvider).CurrentProvider = New Temp.RadGridLocalizationProvider.ChineseRadGridLocalizationProvider
+                Telerik.WinControls.Localization.LocalizationProvider(Of Telerik.WinControls.UI.Localization.RadGridLocalizationProvider).CurrentProvider = New Nova.WinForms.TelerikExt.RadGridLocalizationProviders.ChineseRadGridLocalizationProvider
             Case Else
                 Throw New InvalidOperationException($"Für die Sprache '{gApp.Environment.Config.Sprache}' wurde kein RadGridLocalizationProvider festgelegt!")
         End Select
@@ -507,7 +507,7 @@ Public Module Main
             End If
         End If
 
-        Dim exhandler = New Nova.Utility.ExceptionHandler(e)
+        Dim exhandler = New ExceptionHandler(e)
         exhandler.Publish()
     End Sub
 

@@ -69,9 +69,16 @@ Public Class Tools
         MessageBoxHelper.Show(GetFehlendeEingabeSprachtext(sprachCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, "NORROVIO")
     End Sub
 
+    ''' <summary>
+    ''' The language text for a language code (the activation and licence texts use it).
+    ''' </summary>
+    Public Shared Function Gip(sprachcode As String) As String
+        Return Main.gApp.Language.Text(sprachcode)
+    End Function
+
     Public Shared Function GetFehlendeEingabeSprachtext(feldSprachcode As String) As String
-        Dim msgPromptMissingValue = Main.gApp.Language.GetText("norrovio_msgPromptMissingValue")
-        Dim sprachcodeFeld = Main.gApp.Language.GetText(feldSprachcode)
+        Dim msgPromptMissingValue = Main.gApp.Language.Text("norrovio_msgPromptMissingValue")
+        Dim sprachcodeFeld = Main.gApp.Language.Text(feldSprachcode)
         Return $"{msgPromptMissingValue} {sprachcodeFeld}"
     End Function
 
@@ -133,13 +140,13 @@ Public Class Tools
     Public Shared Function ToMotorWert(technischerWert As DriveControl.Einheiten.TechnischerWert, feldname As String) As Double
         Dim spalte = DriveControl.Repositories.Repositories.Current.TabellenspaltenRepository.GetMotorTabellenSpalte(feldname)
         Dim zielEinheit = DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(spalte.MassID, spalte.EinheitenID)
-        Return Einheitensystem.Instance.Umrechnen(technischerWert, zielEinheit, spalte.MassID).Wert
+        Return Einheiten.Einheitensystem.Instance.Umrechnen(technischerWert, zielEinheit, spalte.MassID).Wert
     End Function
 
     Public Shared Function ToGetriebeWert(technischerWert As DriveControl.Einheiten.TechnischerWert, feldname As String) As Double
         Dim spalte = DriveControl.Repositories.Repositories.Current.TabellenspaltenRepository.GetGetriebeTabellenSpalte(feldname)
         Dim zielEinheit = DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(spalte.MassID, spalte.EinheitenID)
-        Return Einheitensystem.Instance.Umrechnen(technischerWert, zielEinheit, spalte.MassID).Wert
+        Return Einheiten.Einheitensystem.Instance.Umrechnen(technischerWert, zielEinheit, spalte.MassID).Wert
     End Function
 
     Public Shared Function GetMeldungsdetailsDateiname() As String

@@ -38,7 +38,8 @@ namespace XYChartNet
             public Color LineColor { get; set; } = Color.Black;
         }
 
-        public class ScaleSettings
+        /// <summary>The scale of an axis (the callers name it C_YScale; the X axes use it too).</summary>
+        public class C_YScale
         {
             public bool Visible { get; set; } = true;
             public string Label { get; set; } = "";
@@ -57,7 +58,7 @@ namespace XYChartNet
         public class Axis
         {
             public LineSettings Grid { get; } = new LineSettings();
-            public ScaleSettings Scale { get; } = new ScaleSettings();
+            public C_YScale Scale { get; } = new C_YScale();
         }
 
         public class Stack
@@ -281,8 +282,8 @@ namespace XYChartNet
                 var p = _profiles[i];
                 int n = Math.Min(p.NumSamples, _data.GetLength(0));
                 if (!p.Visible || n < 2 || 2 * i + 1 >= _data.GetLength(1)) continue;
-                var xScale = p.XScale < _xAxes.Count ? _xAxes[p.XScale].Scale : new ScaleSettings();
-                var yScale = p.YScale < _yAxes.Count ? _yAxes[p.YScale].Scale : new ScaleSettings();
+                var xScale = p.XScale < _xAxes.Count ? _xAxes[p.XScale].Scale : new C_YScale();
+                var yScale = p.YScale < _yAxes.Count ? _yAxes[p.YScale].Scale : new C_YScale();
                 Range(i, n, 0, xScale, out double xMin, out double xMax);
                 Range(i, n, 1, yScale, out double yMin, out double yMax);
                 var band = StackBand(p.YScale, plot);
@@ -302,7 +303,7 @@ namespace XYChartNet
         }
 
         /// <summary>The value range of one column of a profile: its data (auto) or the manual limits.</summary>
-        private void Range(int profile, int n, int column, ScaleSettings scale, out double min, out double max)
+        private void Range(int profile, int n, int column, C_YScale scale, out double min, out double max)
         {
             if (scale.ScaleMode == ScaleModes.manual)
             {
@@ -328,7 +329,7 @@ namespace XYChartNet
         }
 
         /// <summary>A sample as drawn: scaled, and as its logarithm on a logarithmic scale.</summary>
-        private static double Value(double v, ScaleSettings scale)
+        private static double Value(double v, C_YScale scale)
         {
             v *= scale.ScaleFactor;
             return scale.ScaleType == ScaleTypes.LOGARITHMIC ? Math.Log10(Math.Max(v, 1e-12)) : v;

@@ -1,5 +1,5 @@
 // Stands in for Telerik UI for WinForms (Telerik.WinControls.UI basic controls): labels, buttons, toggle,
-// check and radio buttons, text box, group box, panels, separator, spin editor, track bar, progress and
+// check and radio buttons, text box, group box, panels, scroll bars, separator, spin editor, track bar, progress and
 // waiting bars, toggle switch. Own code written from the callers in this tree, drawn with Windows Forms.
 using System;
 using System.Collections.Generic;
@@ -539,8 +539,46 @@ namespace Telerik.WinControls.UI
 
         public RadScrollablePanelContainer PanelContainer { get { return _container; } }
         public RadScrollablePanelElement PanelElement { get { return _element; } }
-        public ScrollBar VerticalScrollbar { get { return new VScrollBar(); } }
-        public ScrollBar HorizontalScrollbar { get { return new HScrollBar(); } }
+        public RadVScrollBar VerticalScrollbar { get { return _vScroll ?? (_vScroll = new PanelScrollBar(_container)); } }
+        public RadHScrollBar HorizontalScrollbar { get { return _hScroll ?? (_hScroll = new PanelHScrollBar(_container)); } }
+        private RadVScrollBar _vScroll;
+        private RadHScrollBar _hScroll;
+
+        /// <summary>The vertical scroll bar of the panel: reads and moves the container's scroll position.</summary>
+        private sealed class PanelScrollBar : RadVScrollBar
+        {
+            private readonly ScrollableControl _c;
+            internal PanelScrollBar(ScrollableControl c)
+            {
+                _c = c;
+                c.Scroll += (s, e) => { if (e.ScrollOrientation == ScrollOrientation.VerticalScroll) OnValueChanged(EventArgs.Empty); };
+                c.MouseWheel += (s, e) => OnValueChanged(EventArgs.Empty);
+            }
+            public override int Minimum { get { return _c.VerticalScroll.Minimum; } set { } }
+            public override int Maximum { get { return _c.VerticalScroll.Maximum; } set { } }
+            public override int Value
+            {
+                get { return -_c.AutoScrollPosition.Y; }
+                set { if (value != Value) { _c.AutoScrollPosition = new Point(-_c.AutoScrollPosition.X, value); OnValueChanged(EventArgs.Empty); } }
+            }
+        }
+
+        private sealed class PanelHScrollBar : RadHScrollBar
+        {
+            private readonly ScrollableControl _c;
+            internal PanelHScrollBar(ScrollableControl c)
+            {
+                _c = c;
+                c.Scroll += (s, e) => { if (e.ScrollOrientation == ScrollOrientation.HorizontalScroll) OnValueChanged(EventArgs.Empty); };
+            }
+            public override int Minimum { get { return _c.HorizontalScroll.Minimum; } set { } }
+            public override int Maximum { get { return _c.HorizontalScroll.Maximum; } set { } }
+            public override int Value
+            {
+                get { return -_c.AutoScrollPosition.X; }
+                set { if (value != Value) { _c.AutoScrollPosition = new Point(value, -_c.AutoScrollPosition.Y); OnValueChanged(EventArgs.Empty); } }
+            }
+        }
         public bool AutoScroll { get { return _container.AutoScroll; } set { _container.AutoScroll = value; } }
         public void ScrollControlIntoView(Control control) { _container.ScrollControlIntoView(control); }
 
@@ -550,6 +588,57 @@ namespace Telerik.WinControls.UI
             if (_element.PanelBorder.Visibility == ElementVisibility.Visible)
                 using (var p = new Pen(Color.FromArgb(200, 200, 200))) e.Graphics.DrawRectangle(p, 0, 0, Width - 1, Height - 1);
         }
+    }
+
+    public class RadScrollBarElement : LightVisualElement { }
+
+    /// <summary>A scroll bar: a value between Minimum and Maximum that raises ValueChanged when it moves.</summary>
+    public class RadScrollBar : RadControl
+    {
+        private readonly RadScrollBarElement _element = new RadScrollBarElement();
+        private int _min, _max = 100, _value;
+
+        public RadScrollBar() { RootElement.Children.Add(_element); }
+
+        public event EventHandler ValueChanged;
+        protected virtual void OnValueChanged(EventArgs e) { ValueChanged?.Invoke(this, e); }
+
+        public RadScrollBarElement ScrollBarElement { get { return _element; } }
+        public virtual int Minimum { get { return _min; } set { _min = value; } }
+        public virtual int Maximum { get { return _max; } set { _max = value; } }
+        public int SmallChange { get; set; } = 1;
+        public int LargeChange { get; set; } = 10;
+
+        public virtual int Value
+        {
+            get { return _value; }
+            set
+            {
+                int v = Math.Max(Minimum, Math.Min(Maximum, value));
+                if (v == _value) return;
+                _value = v;
+                OnValueChanged(EventArgs.Empty);
+            }
+        }
+
+        /// <summary>Moves to the start (Minimum).</summary>
+        public void PerformFirst() { Value = Minimum; }
+        public void PerformLast() { Value = Maximum; }
+    }
+
+    public class RadVScrollBar : RadScrollBar { }
+    public class RadHScrollBar : RadScrollBar { }
+
+    /// <summary>The element of a separator: two lines side by side.</summary>
+    public class SeparatorElement : LightVisualElement
+    {
+        public SeparatorElement()
+        {
+            Children.Add(Line1);
+            Children.Add(Line2);
+        }
+        public LinePrimitive Line1 { get; } = new LinePrimitive();
+        public LinePrimitive Line2 { get; } = new LinePrimitive();
     }
 
     public class RadSeparator : RadControl
@@ -848,6 +937,9 @@ namespace Telerik.WinControls.UI
             }
         }
 
+        /// <summary>Puts the indicator back at its start position.</summary>
+        public void ResetWaiting() { _phase = 0; Invalidate(); }
+
         public void StopWaiting()
         {
             _element.IsWaiting = false;
@@ -995,7 +1087,11 @@ namespace Telerik.WinControls.UI
         public string SvgImageXml { get; set; }
         public RadImageLayout ImageLayout { get; set; } = RadImageLayout.None;
         public bool ContextMenuEnabled { get { return _element.ContextMenuEnabled; } set { _element.ContextMenuEnabled = value; } }
-        public RadSvgImage DefaultSvgImage { get { return _element.DefaultSvgImage; } set { _element.DefaultSvgImage = value; } }
+        public RadSvgImage DefaultSvgImage { get { return _element.DefaultSvgImage; } set { _element.DefaultSvgImage = value; Invalidate(); } }
+        public string DefaultSvgImageXml { get { return DefaultSvgImage?.Xml ?? ""; } set { DefaultSvgImage = string.IsNullOrEmpty(value) ? null : RadSvgImage.FromXml(value); } }
+        public Image DefaultImage { get { return _element.DefaultImage; } set { _element.DefaultImage = value; Invalidate(); } }
+        public string DefaultText { get { return _element.DefaultText; } set { _element.DefaultText = value; Invalidate(); } }
+        public ContentAlignment ImageAlignment { get { return _element.ImageAlignment; } set { _element.ImageAlignment = value; Invalidate(); } }
 
         public new virtual AnchorStyles Anchor { get { return base.Anchor; } set { base.Anchor = value; } }
 
@@ -1012,9 +1108,14 @@ namespace Telerik.WinControls.UI
         protected override void OnPaint(PaintEventArgs e)
         {
             base.OnPaint(e);
-            Image image = Image ?? SvgImage?.Render(ClientSize);
-            if (image == null) return;
+            Image image = Image ?? SvgImage?.Render(ClientSize) ?? DefaultImage ?? DefaultSvgImage?.Render(ClientSize);
             Rectangle r = ClientRectangle;
+            if (image == null)
+            {
+                if (!string.IsNullOrEmpty(DefaultText))
+                    TextRenderer.DrawText(e.Graphics, DefaultText, Font, r, ForeColor, TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter | TextFormatFlags.WordBreak);
+                return;
+            }
             switch (ImageLayout)
             {
                 case RadImageLayout.Stretch: e.Graphics.DrawImage(image, r); break;
@@ -1026,7 +1127,7 @@ namespace Telerik.WinControls.UI
                         break;
                     }
                 case RadImageLayout.Center: e.Graphics.DrawImage(image, RadPaint.Align(r, image.Size, ContentAlignment.MiddleCenter)); break;
-                default: e.Graphics.DrawImage(image, 0, 0, image.Width, image.Height); break;
+                default: e.Graphics.DrawImage(image, RadPaint.Align(r, image.Size, ImageAlignment)); break;
             }
         }
     }

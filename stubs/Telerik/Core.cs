@@ -25,22 +25,25 @@ namespace Telerik.WinControls
     public enum RadFitToSizeMode { FitToParentBounds, FitToParentContent, FitToParentPadding }
     public enum ProgressOrientation { Top, Bottom, Left, Right, Forward = Right, Backward = Left }
     public enum GradientStyles { Solid, Linear, Radial, Glass, OfficeGlass, OfficeGlassRect, Vista, Gel, Lux }
+    public enum BorderBoxStyle { SingleBorder, FourBorders, OuterInnerBorders }
 
     /// <summary>Identifies a property of an element whose value can be set locally and reset.</summary>
     public class RadProperty
     {
-        private RadProperty(string name, Type ownerType, object defaultValue)
+        private RadProperty(string name, Type propertyType, Type ownerType, object defaultValue)
         {
             Name = name;
+            PropertyType = propertyType;
             OwnerType = ownerType;
             DefaultValue = defaultValue;
         }
         public string Name { get; private set; }
+        public Type PropertyType { get; private set; }
         public Type OwnerType { get; private set; }
         public object DefaultValue { get; private set; }
         public static RadProperty Register(string name, Type propertyType, Type ownerType, object defaultValue)
         {
-            return new RadProperty(name, ownerType, defaultValue);
+            return new RadProperty(name, propertyType, ownerType, defaultValue);
         }
         public override string ToString() { return Name; }
     }
@@ -69,6 +72,9 @@ namespace Telerik.WinControls
         public bool IsLocalValue(RadProperty property) { return _values.ContainsKey(property); }
 
         public void ResetValue(RadProperty property) { ResetValue(property, ValueResetFlags.All); }
+
+        /// <summary>Clears a locally set value; the default returns.</summary>
+        public void ResetLocalValue(RadProperty property) { ResetValue(property, ValueResetFlags.Local); }
 
         public void ResetValue(RadProperty property, ValueResetFlags flags)
         {
@@ -213,6 +219,32 @@ namespace Telerik.WinControls
         {
             for (var p = _parent; p != null; p = p._parent) if (p is T t) return t;
             return null;
+        }
+
+        /// <summary>The parents of this element, nearest first, that match the predicate.</summary>
+        public IEnumerable<RadElement> GetAncestors(Predicate<RadElement> predicate)
+        {
+            for (var p = _parent; p != null; p = p._parent) if (predicate(p)) yield return p;
+        }
+
+        /// <summary>The element tree of the hosting control, if any.</summary>
+        public RadElementTree ElementTree
+        {
+            get
+            {
+                Control c = ElementTreeControl;
+                return c is RadControl rc ? rc.ElementTree : c == null ? null : new RadElementTree(c);
+            }
+        }
+
+        private Dictionary<string, object> _themeOverrides;
+
+        /// <summary>Keeps a value for a property in a visual state; the plain state (no '.') takes it at once.</summary>
+        public void SetThemeValueOverride(RadProperty property, object value, string state, params Type[] childElementTypes)
+        {
+            if (_themeOverrides == null) _themeOverrides = new Dictionary<string, object>();
+            _themeOverrides[state + "|" + property.Name] = value;
+            if (state == null || state.IndexOf('.') < 0) SetValue(property, value);
         }
 
         /// <summary>The control that hosts this element's tree, if any.</summary>
@@ -360,7 +392,7 @@ namespace Telerik.WinControls
 
         public virtual Color BackColor { get { return (Color)GetValue(BackColorProperty); } set { SetValue(BackColorProperty, value); } }
         public virtual Color ForeColor { get { return (Color)GetValue(ForeColorProperty); } set { SetValue(ForeColorProperty, value); } }
-        public virtual Font Font { get { return (Font)GetValue(FontProperty); } set { SetValue(FontProperty, value); } }
+        public virtual Font Font { get { return (Font)GetValue(FontProperty) ?? ElementTreeControl?.Font; } set { SetValue(FontProperty, value); } }
         public SmoothingMode SmoothingMode { get { return (SmoothingMode)GetValue(SmoothingModeProperty); } set { SetValue(SmoothingModeProperty, value); } }
         public double Opacity { get; set; } = 1.0;
         public int DefaultSize { get; set; }
@@ -383,6 +415,7 @@ namespace Telerik.WinControls
         public bool UseDefaultDisabledPaint { get; set; }
         public ContentAlignment TextAlignment { get; set; } = ContentAlignment.MiddleLeft;
         public Color BorderColor { get; set; }
+        public Telerik.WinControls.UI.RadScreenTipElement ScreenTip { get; set; }
 
         public event EventHandler TextChanged;
         public event KeyEventHandler KeyDown;
@@ -396,6 +429,13 @@ namespace Telerik.WinControls
 
         public void Select() { }
         public bool Focus() { ElementTreeControl?.Focus(); return true; }
+    }
+
+    /// <summary>The element tree of a control: the control that hosts the elements.</summary>
+    public class RadElementTree
+    {
+        internal RadElementTree(Control control) { Control = control; }
+        public Control Control { get; private set; }
     }
 
     /// <summary>The root of a control's element tree.</summary>
@@ -566,7 +606,7 @@ namespace Telerik.WinControls
         public static void RegisterTheme(RadThemeComponentBase theme) { ThemeResolutionService.Register(theme.ThemeName); }
     }
 
-    /// <summary>Stand-in for the display DPI queries; reads the DPI from a screen-sized graphics.</summary>
+    /// <summary>Stand-in for the display DPI queries (reads the DPI from a screen-sized graphics) and SendMessage.</summary>
     public static class NativeMethods
     {
         public enum DpiType { Effective = 0, Angular = 1, Raw = 2 }
@@ -583,6 +623,12 @@ namespace Telerik.WinControls
                 return new SizeF(96, 96);
             }
         }
+
+        public const int WM_SETREDRAW = 0x000B;
+
+        /// <summary>Sends a window message (user32; under Mono the WinApi stand-in takes it).</summary>
+        [System.Runtime.InteropServices.DllImport("user32.dll")]
+        public static extern IntPtr SendMessage(IntPtr hWnd, int msg, bool wParam, int lParam);
 
         public static bool IsWindows8OrHigher { get { return false; } }
         public static bool IsWindows10CreatorsUpdateOrHigher { get { return false; } }
@@ -639,18 +685,18 @@ namespace Telerik.WinControls.Primitives
 
     public class BorderPrimitive : BasePrimitive
     {
-        public float Width { get; set; } = 1f;
+        public static readonly RadProperty WidthProperty = RadProperty.Register("Width", typeof(float), typeof(BorderPrimitive), 1f);
+        public float Width { get { return (float)GetValue(WidthProperty); } set { SetValue(WidthProperty, value); } }
         public Color Color { get; set; }
         public GradientStyles GradientStyle { get; set; }
         public BorderBoxStyle BoxStyle { get; set; }
     }
 
-    public enum BorderBoxStyle { SingleBorder, FourBorders, OuterInnerBorders }
-
     public class ImagePrimitive : BasePrimitive
     {
         private Image _image;
         public Image Image { get { return _image; } set { _image = value; OnPropertyChanged("Image"); } }
+        public RadSvgImage SvgImage { get; set; }
         public ImageLayout ImageLayout { get; set; } = ImageLayout.None;
         public ImageScaling ImageScaling { get; set; }
         public Size ScaleSize { get; set; }
@@ -665,6 +711,7 @@ namespace Telerik.WinControls.Primitives
     }
 
     public class FocusPrimitive : BasePrimitive { }
+    public class LinePrimitive : BasePrimitive { }
     public class ArrowPrimitive : BasePrimitive { }
 }
 

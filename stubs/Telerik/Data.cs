@@ -326,6 +326,8 @@ namespace Telerik.WinControls.Data
         public GroupDescriptor(string propertyName) { _groupNames.Add(propertyName, ListSortDirection.Ascending); }
         public GroupDescriptor(params SortDescriptor[] descriptors) { _groupNames.AddRange(descriptors); }
         public SortDescriptorCollection GroupNames { get { return _groupNames; } }
+        /// <summary>Aggregate expressions whose values the group header shows through Format.</summary>
+        public System.Collections.ObjectModel.Collection<string> Aggregates { get; } = new System.Collections.ObjectModel.Collection<string>();
         public string Format { get; set; }
     }
 

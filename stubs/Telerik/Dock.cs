@@ -543,6 +543,13 @@ namespace Telerik.WinControls.UI.Docking
 
         public void CloseWindows(IEnumerable<DockWindow> windows) { foreach (var w in windows.ToList()) CloseWindow(w); }
 
+        /// <summary>Removes the window; with CloseAndDispose it is disposed afterwards.</summary>
+        public void RemoveWindow(DockWindow window, DockWindowCloseAction closeAction)
+        {
+            RemoveWindow(window);
+            if (closeAction == DockWindowCloseAction.CloseAndDispose) window.Dispose();
+        }
+
         public void RemoveWindow(DockWindow window)
         {
             DockTabStrip strip = window.TabStrip;

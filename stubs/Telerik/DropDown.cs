@@ -49,6 +49,10 @@ namespace Telerik.WinControls.UI
 
         public object Value { get { return _hasValue ? _value : (DataBoundItem ?? Text); } set { _value = value; _hasValue = true; } }
         public object DataBoundItem { get; internal set; }
+        /// <summary>The value shown for the item: the display member's value of a bound item, else the text.</summary>
+        public object DisplayValue { get { return _hasDisplayValue ? _displayValue : Text; } internal set { _displayValue = value; _hasDisplayValue = true; } }
+        private object _displayValue;
+        private bool _hasDisplayValue;
         public Image Image { get; set; }
         public bool Selected { get; set; }
         public bool Active { get; set; }
@@ -64,6 +68,7 @@ namespace Telerik.WinControls.UI
         internal RadListDataItemCollection(RadDropDownListElement owner) { _owner = owner; }
 
         public RadListDataItem Add(string text) { var i = new RadListDataItem(text); Add(i); return i; }
+        public bool Contains(string text) { return this.Any(i => i.Text == text); }
         public void AddRange(IEnumerable<RadListDataItem> items) { foreach (var i in items.ToList()) Add(i); }
         public void AddRange(params RadListDataItem[] items) { foreach (var i in items) Add(i); }
         public void AddRange(params string[] texts) { foreach (var t in texts) Add(t); }
@@ -252,6 +257,23 @@ namespace Telerik.WinControls.UI
         }
 
         public string DisplayMember { get { return _displayMember; } set { _displayMember = value ?? ""; if (IsBound) Rebind(); } }
+
+        private string _formatString = "";
+
+        /// <summary>Format of the shown text of bound items: a composite format ("{0:N1}") or a plain one ("N1").</summary>
+        public string FormatString { get { return _formatString; } set { _formatString = value ?? ""; if (IsBound) Rebind(); } }
+
+        private string Format(object value)
+        {
+            if (string.IsNullOrEmpty(_formatString)) return Convert.ToString(value);
+            if (_formatString.Contains("{0")) return string.Format(_formatString, value);
+            return value is IFormattable f ? f.ToString(_formatString, null) : Convert.ToString(value);
+        }
+
+        public int ItemHeight { get; set; } = 18;
+        public RadListElement ListElement { get; } = new RadListElement();
+        /// <summary>The pop-up of the list; its Width, when set while the pop-up opens, is the list's width.</summary>
+        public DropDownPopupForm Popup { get; } = new DropDownPopupForm();
         public string ValueMember { get { return _valueMember; } set { _valueMember = value ?? ""; if (IsBound) Rebind(); } }
 
         private void Rebind()
@@ -270,7 +292,8 @@ namespace Telerik.WinControls.UI
                 if (data is IEnumerable e)
                     foreach (object o in e)
                     {
-                        var item = new RadListDataItem(Convert.ToString(dp != null ? dp.GetValue(o) : o)) { DataBoundItem = o };
+                        object display = dp != null ? dp.GetValue(o) : o;
+                        var item = new RadListDataItem(Format(display)) { DataBoundItem = o, DisplayValue = display };
                         item.Value = vp != null ? vp.GetValue(o) : o;
                         var args = new ListItemDataBindingEventArgs(item);
                         ItemDataBinding?.Invoke(this, args);
@@ -425,6 +448,24 @@ namespace Telerik.WinControls.UI
 
     public enum SizingMode { None, RightBottom, UpDown, UpDownAndRightBottom }
 
+    /// <summary>The list inside a drop-down's pop-up, with its vertical scroll bar.</summary>
+    public class RadListElement : LightVisualElement
+    {
+        public RadListElement()
+        {
+            VScrollBar.Size = new Size(SystemInformation.VerticalScrollBarWidth, 0);
+            Children.Add(VScrollBar);
+        }
+        public RadScrollBarElement VScrollBar { get; } = new RadScrollBarElement();
+    }
+
+    /// <summary>The size of a drop-down's pop-up.</summary>
+    public class DropDownPopupForm
+    {
+        public int Width { get; set; }
+        public int Height { get; set; }
+    }
+
     /// <summary>A text box with a drop-down button; the concrete controls fill the pop-up.</summary>
     public abstract class DropDownHost : RadControl
     {
@@ -535,7 +576,7 @@ namespace Telerik.WinControls.UI
             _element.TextChanged += (s, e) => OnTextChanged(e);
             _element.DataBindingComplete += (s, e) => DataBindingComplete?.Invoke(this, e);
             _element.ItemDataBound += (s, e) => ItemDataBound?.Invoke(this, e);
-            _element.PopupOpening += (s, e) => PopupOpening?.Invoke(this, e);
+            _element.PopupOpening += (s, e) => PopupOpening?.Invoke(s, e);
             _element.PopupOpened += (s, e) => PopupOpened?.Invoke(this, e);
             _element.PopupClosed += (s, e) => PopupClosed?.Invoke(this, e);
         }
@@ -569,6 +610,7 @@ namespace Telerik.WinControls.UI
         public SizingMode DropDownSizingMode { get { return _element.DropDownSizingMode; } set { _element.DropDownSizingMode = value; } }
         public string NullText { get { return _element.NullText; } set { _element.NullText = value; } }
         public SortStyle SortStyle { get { return _element.SortStyle; } set { _element.SortStyle = value; } }
+        public string FormatString { get { return _element.FormatString; } set { _element.FormatString = value; } }
         public int MaxDropDownItems { get { return _element.MaxDropDownItems; } set { _element.MaxDropDownItems = value; } }
         public bool ReadOnly { get { return Box.ReadOnly && !Enabled; } set { } }
         public bool EnableMouseWheel { get; set; } = true;
@@ -585,7 +627,17 @@ namespace Telerik.WinControls.UI
             else if (e.KeyCode == Keys.Up && _element.SelectedIndex > 0) { SelectedIndex--; e.Handled = true; }
         }
 
-        protected override bool BeforePopup() { return _element.RaisePopupOpening(); }
+        protected override void OnSizeChanged(EventArgs e)
+        {
+            base.OnSizeChanged(e);
+            if (_element != null) _element.Size = Size;
+        }
+
+        protected override bool BeforePopup()
+        {
+            _element.Popup.Width = _element.DropDownWidth > 0 ? _element.DropDownWidth : Width;
+            return _element.RaisePopupOpening();
+        }
 
         protected override Control CreatePopupContent()
         {
@@ -593,7 +645,7 @@ namespace Telerik.WinControls.UI
             foreach (var i in Items) list.Items.Add(i.Text);
             list.SelectedIndex = SelectedIndex;
             int rows = Math.Max(1, Math.Min(Items.Count, DefaultItemsCountInDropDown > 0 ? DefaultItemsCountInDropDown : 6));
-            int width = _element.DropDownWidth > 0 ? _element.DropDownWidth : Width;
+            int width = _element.Popup.Width;
             list.Size = new Size(Math.Max(width, DropDownMinSize.Width), Math.Max(rows * list.ItemHeight + 4, DropDownMinSize.Height));
             list.MouseClick += (s, e) => { int idx = list.IndexFromPoint(e.Location); if (idx >= 0) { SelectedIndex = idx; ClosePopup(); } };
             list.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter && list.SelectedIndex >= 0) { SelectedIndex = list.SelectedIndex; ClosePopup(); } };
@@ -666,8 +718,10 @@ namespace Telerik.WinControls.UI
         public event EventHandler SelectedValueChanged;
         public event GridViewBindingCompleteEventHandler DataBindingComplete;
 
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RadGridView EditorControl { get { return _editor; } }
         public RadMultiColumnComboBoxElement MultiColumnComboBoxElement { get { return _element; } }
+        public GridViewColumnCollection Columns { get { return _editor.Columns; } }
         public object DataSource { get { return _editor.DataSource; } set { _editor.DataSource = value; } }
         public string DisplayMember { get { return _displayMember; } set { _displayMember = value ?? ""; ShowText(); } }
         public string ValueMember { get { return _valueMember; } set { _valueMember = value ?? ""; } }

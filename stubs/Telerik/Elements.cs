@@ -28,14 +28,17 @@ namespace Telerik.WinControls.UI
         public static readonly RadProperty BackColor2Property = RadProperty.Register("BackColor2", typeof(Color), typeof(LightVisualElement), Color.Empty);
         public static readonly RadProperty GradientStyleProperty = RadProperty.Register("GradientStyle", typeof(GradientStyles), typeof(LightVisualElement), GradientStyles.Linear);
         public static readonly RadProperty ImageProperty = RadProperty.Register("Image", typeof(Image), typeof(LightVisualElement), null);
+        public static readonly RadProperty BackColor3Property = RadProperty.Register("BackColor3", typeof(Color), typeof(LightVisualElement), Color.Empty);
+        public static readonly RadProperty BackColor4Property = RadProperty.Register("BackColor4", typeof(Color), typeof(LightVisualElement), Color.Empty);
+        public static readonly RadProperty SvgImageProperty = RadProperty.Register("SvgImage", typeof(RadSvgImage), typeof(LightVisualElement), null);
 
         public bool DrawFill { get { return (bool)GetValue(DrawFillProperty); } set { SetValue(DrawFillProperty, value); } }
         public bool DrawBorder { get { return (bool)GetValue(DrawBorderProperty); } set { SetValue(DrawBorderProperty, value); } }
         public int NumberOfColors { get { return (int)GetValue(NumberOfColorsProperty); } set { SetValue(NumberOfColorsProperty, value); } }
         public GradientStyles GradientStyle { get { return (GradientStyles)GetValue(GradientStyleProperty); } set { SetValue(GradientStyleProperty, value); } }
         public Color BackColor2 { get { return (Color)GetValue(BackColor2Property); } set { SetValue(BackColor2Property, value); } }
-        public Color BackColor3 { get; set; }
-        public Color BackColor4 { get; set; }
+        public Color BackColor3 { get { return (Color)GetValue(BackColor3Property); } set { SetValue(BackColor3Property, value); } }
+        public Color BackColor4 { get { return (Color)GetValue(BackColor4Property); } set { SetValue(BackColor4Property, value); } }
         public float GradientAngle { get; set; }
         public float GradientPercentage { get; set; }
         public float GradientPercentage2 { get; set; }
@@ -51,8 +54,12 @@ namespace Telerik.WinControls.UI
         public Color BorderTopColor { get; set; }
         public Color BorderBottomColor { get; set; }
         public float BorderWidth { get; set; } = 1f;
+        public float BorderLeftWidth { get; set; } = 1f;
+        public float BorderTopWidth { get; set; } = 1f;
+        public float BorderRightWidth { get; set; } = 1f;
+        public float BorderBottomWidth { get; set; } = 1f;
         public GradientStyles BorderGradientStyle { get; set; }
-        public Telerik.WinControls.Primitives.BorderBoxStyle BorderBoxStyle { get; set; }
+        public BorderBoxStyle BorderBoxStyle { get; set; }
         public virtual Image Image { get { return (Image)GetValue(ImageProperty); } set { SetValue(ImageProperty, value); } }
         public ContentAlignment ImageAlignment { get; set; } = ContentAlignment.MiddleCenter;
         public ImageLayout ImageLayout { get; set; }
@@ -62,12 +69,14 @@ namespace Telerik.WinControls.UI
         public ImageLayout BackgroundImageLayout { get; set; }
         public bool ShowHorizontalLine { get; set; }
         public bool EnableImageTransparency { get; set; }
-        public RadSvgImage SvgImage { get; set; }
+        public RadSvgImage SvgImage { get { return (RadSvgImage)GetValue(SvgImageProperty); } set { SetValue(SvgImageProperty, value); } }
     }
 
     /// <summary>Button-like item: image, text and their layout.</summary>
     public class RadButtonItem : LightVisualElement, IButtonControl
     {
+        public static new readonly RadProperty SvgImageProperty = LightVisualElement.SvgImageProperty;
+
         private DisplayStyle _displayStyle = DisplayStyle.ImageAndText;
         private string _svgImageXml;
 
@@ -329,12 +338,6 @@ namespace Telerik.WinControls.UI
         public new bool Focus() { _item.TextBoxControl.Focus(); return true; }
     }
 
-    public static class RadObjectExtensionsForReset
-    {
-        /// <summary>Clears a locally set colour of a border; the default look returns.</summary>
-        public static void ResetLocalValue(this RadObject element, RadProperty property) { element.ResetValue(property, ValueResetFlags.Local); }
-    }
-
     public class RadPanelElement : LightVisualElement
     {
         private readonly FillPrimitive _fill = new FillPrimitive();
@@ -378,6 +381,7 @@ namespace Telerik.WinControls.UI
 
         public event ProgressBarHandler ValueChanged;
 
+        public LightVisualElement TextElement { get; } = new LightVisualElement();
         public ProgressIndicatorElement IndicatorElement1 { get { return _indicator1; } }
         public ProgressIndicatorElement IndicatorElement2 { get { return _indicator2; } }
         public int Minimum { get { return _min; } set { _min = value; Changed(ProgressBarSenderEvent.MinimumChanged); } }
@@ -460,6 +464,19 @@ namespace Telerik.WinControls.UI
         public int WaitingStep { get; set; } = 1;
         public WaitingBarStyles WaitingStyle { get { return _content.WaitingStyle; } set { _content.WaitingStyle = value; } }
         public bool IsWaiting { get; internal set; }
+
+        /// <summary>Starts the animation; a waiting bar control hosting this element runs its timer.</summary>
+        public void StartWaiting()
+        {
+            if (ElementTreeControl is RadWaitingBar bar && bar.WaitingBarElement == this) bar.StartWaiting();
+            else IsWaiting = true;
+        }
+
+        public void StopWaiting()
+        {
+            if (ElementTreeControl is RadWaitingBar bar && bar.WaitingBarElement == this) bar.StopWaiting();
+            else IsWaiting = false;
+        }
     }
 
     public class ToggleSwitchPartElement : LightVisualElement { }

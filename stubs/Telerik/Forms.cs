@@ -329,14 +329,17 @@ namespace Telerik.WinControls.UI
     }
 }
 
-namespace Telerik.WinControls.UI.SplashScreen
+namespace Telerik.WinControls.UI
 {
+    using Telerik.WinControls.UI.SplashScreen;
+
     /// <summary>Shows a splash form on its own UI thread until Close is called.</summary>
     public static class RadSplashScreenManager
     {
         private static Thread _thread;
 
         public static Form SplashInstance { get; private set; }
+        public static bool TopMost { get; set; } = true;
         public static bool IsSplashOpened { get { return SplashInstance != null && !SplashInstance.IsDisposed && SplashInstance.Visible; } }
 
         public static event SplashFormEventHandler SplashCreated;
@@ -349,6 +352,7 @@ namespace Telerik.WinControls.UI.SplashScreen
             _thread = new Thread(() =>
             {
                 Form form = (Form)Activator.CreateInstance(formType);
+                form.TopMost = TopMost;
                 SplashInstance = form;
                 SplashCreated?.Invoke(null, new SplashFormEventArgs(form));
                 form.Shown += (s, e) => ready.Set();
@@ -363,6 +367,7 @@ namespace Telerik.WinControls.UI.SplashScreen
 
         public static void Show(Form form)
         {
+            form.TopMost = TopMost;
             SplashInstance = form;
             form.Show();
         }

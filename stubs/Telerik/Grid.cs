@@ -35,8 +35,17 @@ namespace Telerik.WinControls.UI
     public enum GridUINotifyAction { Reset, DataChanged, StateChanged, RowHeightChanged, ColumnWidthChanged, ViewChanged }
     public enum RadSortOrder { None, Ascending, Descending }
 
-    public interface IHierarchicalRow { }
+    public interface IHierarchicalRow
+    {
+        IList<GridViewRowInfo> ChildRows { get; }
+    }
     public interface IContextMenuProvider { }
+
+    /// <summary>The selected rows of a grid, in grid order.</summary>
+    public class GridViewSelectedRowsCollection : ReadOnlyCollection<GridViewRowInfo>
+    {
+        public GridViewSelectedRowsCollection(IList<GridViewRowInfo> rows) : base(rows) { }
+    }
 
     public class TableViewDefinition { }
     public class ColumnGroupsViewDefinition : TableViewDefinition { }
@@ -408,6 +417,14 @@ namespace Telerik.WinControls.UI
         public Font Font { get; set; }
         public bool CustomizeFill { get; set; }
         public bool DrawFill { get; set; }
+        public bool CustomizeBorder { get; set; }
+        public BorderBoxStyle BorderBoxStyle { get; set; }
+        public Color BorderColor { get; set; }
+        public Color BorderLeftColor { get; set; }
+        public Color BorderTopColor { get; set; }
+        public Color BorderRightColor { get; set; }
+        public Color BorderBottomColor { get; set; }
+        public float BorderWidth { get; set; } = 1f;
     }
 
     public class GridViewCellInfoCollection : IEnumerable<GridViewCellInfo>
@@ -489,6 +506,8 @@ namespace Telerik.WinControls.UI
         public PinnedRowPosition PinPosition { get; set; }
         public int HierarchyLevel { get { return 0; } }
         public GridViewRowInfo Parent { get { return null; } }
+        /// <summary>The rows below this one; the rows of this grid form one flat level, so there are none.</summary>
+        public IList<GridViewRowInfo> ChildRows { get { return new GridViewRowInfo[0]; } }
         public string ErrorText { get; set; }
 
         public int Index { get { return ViewTemplate == null ? -1 : ViewTemplate.Rows.IndexOf(this); } }
@@ -1052,9 +1071,17 @@ namespace Telerik.WinControls.UI
         public GridRowHeaderCellElement(GridViewColumn column, GridRowElement row) : base(column, row) { }
     }
 
+    public class GridFilterButtonElement : LightVisualElement { }
+
+    public class GridGroupContentCellElement : GridVirtualizedCellElement
+    {
+        public GridGroupContentCellElement(GridViewColumn column, GridRowElement row) : base(column, row) { }
+    }
+
     public class GridFilterCellElement : GridVirtualizedCellElement
     {
         public GridFilterCellElement(GridViewDataColumn column, GridRowElement row) : base(column, row) { }
+        public GridFilterButtonElement FilterButton { get; } = new GridFilterButtonElement();
         public FilterDescriptor Descriptor { get; set; }
     }
 
@@ -1377,6 +1404,8 @@ namespace Telerik.WinControls.UI
         public GridTableElement TableElement { get { return _gridElement.TableElement; } }
         public GridViewColumnCollection Columns { get { return _template.Columns; } }
         public GridViewRowCollection Rows { get { return _template.Rows; } }
+        public int RowCount { get { return Rows.Count; } }
+        public GridViewAutoSizeColumnsMode AutoSizeColumnsMode { get { return _template.AutoSizeColumnsMode; } set { _template.AutoSizeColumnsMode = value; } }
         public IList<GridViewRowInfo> ChildRows { get { return _template.ChildRows; } }
         public FilterDescriptorCollection FilterDescriptors { get { return _template.FilterDescriptors; } }
         public SortDescriptorCollection SortDescriptors { get { return _template.SortDescriptors; } }
@@ -1441,7 +1470,7 @@ namespace Telerik.WinControls.UI
             get { return _currentRow == null || CurrentColumn == null ? null : _currentRow.Cells[CurrentColumn]; }
         }
 
-        public IList<GridViewRowInfo> SelectedRows
+        public GridViewSelectedRowsCollection SelectedRows
         {
             get
             {
@@ -1449,7 +1478,7 @@ namespace Telerik.WinControls.UI
                 foreach (DataGridViewRow r in _grid.SelectedRows) { var row = RowAt(r.Index); if (row != null) rows.Add(row); }
                 if (rows.Count == 0 && _grid.SelectedCells.Count > 0)
                     rows.AddRange(_grid.SelectedCells.Cast<DataGridViewCell>().Select(c => RowAt(c.RowIndex)).Where(r => r != null).Distinct());
-                return rows.OrderBy(r => _template.ChildRows.IndexOf(r)).ToList().AsReadOnly();
+                return new GridViewSelectedRowsCollection(rows.OrderBy(r => _template.ChildRows.IndexOf(r)).ToList());
             }
         }
 
@@ -1848,7 +1877,7 @@ namespace Telerik.WinControls.UI
                     using (var b = new SolidBrush(Color.FromArgb(235, 235, 235))) e.Graphics.FillRectangle(b, r);
                     if (w > 0) using (var b = new SolidBrush(RadPaint.Or(pb.IndicatorElement1.BackColor, Color.FromArgb(6, 176, 37)))) e.Graphics.FillRectangle(b, new Rectangle(r.X, r.Y, w, r.Height));
                     e.Graphics.DrawRectangle(Pens.Gray, r);
-                    TextRenderer.DrawText(e.Graphics, pb.Text, e.CellStyle.Font, r, RadPaint.Or(pb.ForeColor, e.CellStyle.ForeColor), TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter | TextFormatFlags.NoPrefix);
+                    TextRenderer.DrawText(e.Graphics, pb.Text, e.CellStyle.Font, r, RadPaint.Or(pb.TextElement.ForeColor, RadPaint.Or(pb.ForeColor, e.CellStyle.ForeColor)), TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter | TextFormatFlags.NoPrefix);
                     drewText = true;
                 }
                 else if (child is ImagePrimitive ip && ip.Image != null)

@@ -43,6 +43,7 @@ namespace Telerik.WinControls.UI
     public enum PageViewItemSizeMode { Individual, EqualWidth, EqualHeight, EqualSize }
 
     public class RadPageViewStripElement : RadPageViewElement { }
+    public class RadPageViewContentAreaElement : LightVisualElement { }
 
     public class RadPageViewCancelEventArgs : CancelEventArgs
     {
@@ -74,7 +75,7 @@ namespace Telerik.WinControls.UI
         public RadPageViewPage(string text) : this() { Text = text; }
 
         public RadPageViewItem Item { get { return _item; } }
-        public Size ItemSize { get; set; }
+        public SizeF ItemSize { get; set; }
         public Image Image { get; set; }
         public string Title { get; set; }
         public string Description { get; set; }
@@ -297,7 +298,10 @@ namespace Telerik.WinControls.UI
         public Orientation Orientation { get; set; }
     }
 
-    public class CommandBarButton : RadCommandBarBaseItem { }
+    public class CommandBarButton : RadCommandBarBaseItem
+    {
+        public string DisplayName { get; set; }
+    }
     public class CommandBarToggleButton : RadCommandBarBaseItem
     {
         public Telerik.WinControls.Enumerations.ToggleState ToggleState { get; set; }

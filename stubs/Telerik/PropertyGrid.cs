@@ -33,6 +33,8 @@ namespace Telerik.WinControls.UI
         public bool FitInAvailableSize { get; set; }
     }
 
+    public class StackLayoutElementLite : StackLayoutElement { }
+
     /// <summary>One editable entry of a property store.</summary>
     public class PropertyStoreItem : INotifyPropertyChanged
     {

@@ -13,10 +13,10 @@ using Telerik.WinControls.Primitives;
 namespace Telerik.WinControls
 {
     /// <summary>The element tree of a control.</summary>
-    public class ComponentElementTree
+    public class ComponentElementTree : RadElementTree
     {
-        internal ComponentElementTree(RadControl control) { Control = control; }
-        public RadControl Control { get; private set; }
+        internal ComponentElementTree(RadControl control) : base(control) { Control = control; }
+        public new RadControl Control { get; private set; }
         public RootRadElement RootElement { get { return Control.RootElement; } }
         public bool EnableApplicationThemeName { get; set; } = true;
         public string ThemeName { get { return Control.ThemeName; } set { Control.ThemeName = value; } }
@@ -81,6 +81,9 @@ namespace Telerik.WinControls
             if (_initCount == 0) { AdjustSize(); Invalidate(); }
         }
 
+        /// <summary>Scales the control for the screen DPI; the stand-in draws at 96 DPI, so nothing changes.</summary>
+        public virtual void PerformRadAutoScale() { }
+
         public virtual void BeginUpdate() { SuspendLayout(); }
         public virtual void EndUpdate() { ResumeLayout(true); Invalidate(); }
         public void LoadElementTree() { }
@@ -107,10 +110,21 @@ namespace Telerik.WinControls
             base.OnMouseHover(e);
             var args = new ToolTipTextNeededEventArgs(null, ToolTipTextOf());
             OnToolTipTextNeeded(this, args);
-            if (!args.Cancel && !string.IsNullOrEmpty(args.ToolTipText))
+            string tip = args.Cancel ? null : args.ToolTipText;
+            var item = _root.Children.FirstOrDefault() as RadItem;
+            if (item != null && ScreenTipNeeded != null)
+            {
+                // The handler puts a screen tip on the item; its texts are shown as the tool tip.
+                OnScreenTipNeeded(this, new ScreenTipNeededEventArgs(item));
+                var st = item.ScreenTip;
+                if (st != null)
+                    tip = string.Join(Environment.NewLine, new[] { st.CaptionText, st.MainText }.Concat(st.ChildrenHierarchy.OfType<RadItem>().Select(i => i.Text))
+                        .Where(t => !string.IsNullOrEmpty(t)));
+            }
+            if (!string.IsNullOrEmpty(tip))
             {
                 if (_toolTip == null) _toolTip = new ToolTip();
-                if (args.ToolTipText != _lastTip) { _toolTip.SetToolTip(this, args.ToolTipText); _lastTip = args.ToolTipText; }
+                if (tip != _lastTip) { _toolTip.SetToolTip(this, tip); _lastTip = tip; }
             }
         }
 

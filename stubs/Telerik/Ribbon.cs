@@ -105,6 +105,7 @@ namespace Telerik.WinControls.UI
         public ItemStyleChangingEventArgs(RadElement element) { Element = element; }
         public RadElement Element { get; private set; }
         public RadElement NewStyle { get; set; }
+        public RadProperty Property { get; set; }
     }
 
     public delegate void ItemStyleChangingEventHandler(object sender, ItemStyleChangingEventArgs args);
@@ -118,7 +119,10 @@ namespace Telerik.WinControls.UI
             Children.Add(ApplicationButtonElement);
             Children.Add(CaptionFill);
             Children.Add(CaptionBorder);
+            Children.Add(ContentArea);
         }
+        /// <summary>The area beside the tab strip; the ribbon shows the items put into it after the tab buttons.</summary>
+        public RadPageViewContentAreaElement ContentArea { get; } = new RadPageViewContentAreaElement();
         public RadRibbonBarCaption RibbonCaption { get; } = new RadRibbonBarCaption();
         public RadQuickAccessToolBar QuickAccessToolBar { get; } = new RadQuickAccessToolBar();
         public RadApplicationMenuButtonElement ApplicationButtonElement { get; } = new RadApplicationMenuButtonElement();
@@ -281,6 +285,7 @@ namespace Telerik.WinControls.UI
                     _tabStrip.Controls.Add(b);
                     _itemControls[tab] = b;
                 }
+                AddItems(_tabStrip, _element.ContentArea.Children.SelectMany(c => c is StackLayoutElement ? c.Children.ToList() : new List<RadElement> { c }).ToList());
                 if (_selected != null)
                     foreach (var group in _selected.Items.OfType<RadRibbonBarGroup>())
                     {

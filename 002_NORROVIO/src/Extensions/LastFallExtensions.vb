@@ -10,13 +10,13 @@ Namespace Extensions
 		Public Function GetBezeichnung(lastfall As Lastfall) As String
 			Dim bezeichnung = ""
 			Select Case lastfall
-				Case lastfall.Konstantlast
+				Case lastfall.KonstDrehzahl
 					bezeichnung = Main.gApp.Language.Text("norrovio_tstcmdALN_Konst")
-				Case lastfall.DreiecksBetrieb
+				Case lastfall.Dreieckbetrieb
 					bezeichnung = Main.gApp.Language.Text("NORROVIO_Druck_DreiecksBetrieb")
 				Case lastfall.TrapezBetrieb
 					bezeichnung = Main.gApp.Language.Text("NORROVIO_Druck_TrapezBetrieb")
-				Case lastfall.KomplexerLastfall
+				Case lastfall.KomplexeLast
 					bezeichnung = Main.gApp.Language.Text("NORROVIO_Druck_KomplexerLastfall")
 				Case Else
 					Throw New PELNOVAN.Tools.UnhandledEnumValueException(lastfall)

@@ -149,7 +149,7 @@ End Module
 Public Module RadMultiColumnComboBoxExtensions
 	<Extension>
 	Public Sub SetNorrovioStandardCombo(radMultiColumnCombo As RadMultiColumnComboBox, dataSource As Object, maxDropDownItems As Integer, width As Integer)
-		radMultiColumnCombo.SetLikeFilterMode
+		SetLikeFilterMode(radMultiColumnCombo)
 		radMultiColumnCombo.SetDataSourceAndResetSelectedValue(dataSource)
 		radMultiColumnCombo.MultiColumnComboBoxElement.MaxDropDownItems = maxDropDownItems
 		radMultiColumnCombo.MultiColumnComboBoxElement.DropDownWidth = width

@@ -87,7 +87,7 @@ Public Class XYChartKomplexeLastHelper
         Get
             Return New Dictionary(Of Zeitverlauf.Zeitpunkt, String) From {
                 {
-                    Zeitverlauf.Zeitpunkt.Anfang,
+                    Zeitverlauf.Zeitpunkt.Start,
                     gApp.Language.Text("norrovio_lblZDataAnfang")
                 },
                 {
@@ -384,7 +384,7 @@ Public Class XYChartKomplexeLastHelper
         Dim lSegmentMaxSamples, lSegmentSamples As Integer
         Dim aPointCounts() As Integer
         Dim aPointsTable(,) As Double
-        Dim einheit(4) As Maß
+        Dim einheit(4) As Einheiten.Maß
         Dim chartSettings = komplexeLast.ChartSettings
 
         RedrawCrosshairs(xyChart, chartSettings.CrosshairColor, chartSettings.CrosshairLineWidth)
@@ -402,7 +402,7 @@ Public Class XYChartKomplexeLastHelper
                 .Grid.LineColor = Color.LightGray
                 With .Scale
                     .Visible = True
-                    .Label = gApp.Language.Text("Maß_Zeit", "Zeit") & " (" & GetKonfigurationseinheit(Maß.Zeit).Einheit & ")"
+                    .Label = gApp.Language.Text("Maß_Zeit", "Zeit") & " (" & GetKonfigurationseinheit(Einheiten.Maß.Zeit).Einheit & ")"
                     .ScaleMode = XYChartNETCtl.ScaleModes.auto
                 End With
             End With
@@ -536,15 +536,15 @@ Public Class XYChartKomplexeLastHelper
 
             ' Einheiten holen
             If norrovioApps.CurrentAppDefaults.Bewegungstyp = 0 Then
-                einheit(1) = Maß.Winkel
-                einheit(2) = Maß.Drehzahl
-                einheit(3) = Maß.Winkelbeschleunigung
-                einheit(4) = Maß.DRuck
+                einheit(1) = Einheiten.Maß.Winkel
+                einheit(2) = Einheiten.Maß.Drehzahl
+                einheit(3) = Einheiten.Maß.Winkelbeschleunigung
+                einheit(4) = Einheiten.Maß.Winkelruck
             Else
-                einheit(1) = Maß.Weg
-                einheit(2) = Maß.Geschwindigkeit
-                einheit(3) = Maß.Beschleunigung
-                einheit(4) = Maß.Ruck
+                einheit(1) = Einheiten.Maß.Weg
+                einheit(2) = Einheiten.Maß.Geschwindigkeit
+                einheit(3) = Einheiten.Maß.Beschleunigung
+                einheit(4) = Einheiten.Maß.Ruck
             End If
 
             ' Profile index 0 to 3 maps to chart settings index 1 to 4 and to Y scale 0 to 3.
@@ -646,7 +646,7 @@ Public Class XYChartKomplexeLastHelper
                 .Grid.LineColor = Color.LightGray
                 With .Scale
                     .Visible = True
-                    .Label = gApp.Language.Text("Maß_Zeit", "Zeit") & " (" & GetKonfigurationseinheit(Maß.Zeit).Einheit & ")"
+                    .Label = gApp.Language.Text("Maß_Zeit", "Zeit") & " (" & GetKonfigurationseinheit(Einheiten.Maß.Zeit).Einheit & ")"
                     .ScaleMode = XYChartNETCtl.ScaleModes.auto
                 End With
             End With
@@ -767,31 +767,31 @@ Public Class XYChartKomplexeLastHelper
     ''' 0.001 gives 1000. Labels are rebuilt to name the new units.
     ''' </summary>
     Public Shared Sub ReScaleDynamikXYChart(norrovioApps As NORROVIOApps, xychart As XYChartNETCtl)
-        Dim einheit(4) As Maß
+        Dim einheit(4) As Einheiten.Maß
         Dim faktor(4) As Double
 
         'Einheiten holen
         If norrovioApps.CurrentAppDefaults.Bewegungstyp = 0 Then
-            einheit(1) = Maß.Winkel
-            einheit(2) = Maß.Drehzahl
-            einheit(3) = Maß.Winkelbeschleunigung
-            einheit(4) = Maß.DRuck
+            einheit(1) = Einheiten.Maß.Winkel
+            einheit(2) = Einheiten.Maß.Drehzahl
+            einheit(3) = Einheiten.Maß.Winkelbeschleunigung
+            einheit(4) = Einheiten.Maß.Winkelruck
         Else
-            einheit(1) = Maß.Weg
-            einheit(2) = Maß.Geschwindigkeit
-            einheit(3) = Maß.Beschleunigung
-            einheit(4) = Maß.Ruck
+            einheit(1) = Einheiten.Maß.Weg
+            einheit(2) = Einheiten.Maß.Geschwindigkeit
+            einheit(3) = Einheiten.Maß.Beschleunigung
+            einheit(4) = Einheiten.Maß.Ruck
         End If
 
         'Umrechnungsfaktoren
-        faktor(1) = Einheitensystem.Instance.GetKalkEinheit(einheit(1)).a1
-        faktor(2) = Einheitensystem.Instance.GetKalkEinheit(einheit(2)).a1
-        faktor(3) = Einheitensystem.Instance.GetKalkEinheit(einheit(3)).a1
-        faktor(4) = Einheitensystem.Instance.GetKalkEinheit(einheit(4)).a1
+        faktor(1) = Einheiten.Einheitensystem.Instance.GetKalkEinheit(einheit(1)).a1
+        faktor(2) = Einheiten.Einheitensystem.Instance.GetKalkEinheit(einheit(2)).a1
+        faktor(3) = Einheiten.Einheitensystem.Instance.GetKalkEinheit(einheit(3)).a1
+        faktor(4) = Einheiten.Einheitensystem.Instance.GetKalkEinheit(einheit(4)).a1
 
         With xychart
             ' The time axis is rescaled the same way as the Y axes.
-            .XAxis(0).Scale.ScaleFactor = Einheitensystem.Instance.GetKalkEinheit(Maß.Zeit).a1 / Tools.GetKonfigurationseinheit(Maß.Zeit).a1
+            .XAxis(0).Scale.ScaleFactor = Einheiten.Einheitensystem.Instance.GetKalkEinheit(Einheiten.Maß.Zeit).a1 / Tools.GetKonfigurationseinheit(Einheiten.Maß.Zeit).a1
             .YAxis(0).Scale.ScaleFactor = faktor(1) / Tools.GetKonfigurationseinheit(einheit(1)).a1
             .YAxis(1).Scale.ScaleFactor = faktor(2) / Tools.GetKonfigurationseinheit(einheit(2)).a1
             .YAxis(2).Scale.ScaleFactor = faktor(3) / Tools.GetKonfigurationseinheit(einheit(3)).a1

@@ -191,7 +191,7 @@ Public Class JsonExportForm
         }
     End Function
 
-    Private Function GetRequestUebertragungsElment(verbindungsElement As Verbindungselemente.Verbindungselement, id As Integer) As ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.IRequestUebertragungsElement
+    Private Function GetRequestUebertragungsElment(verbindungsElement As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement, id As Integer) As ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.IRequestUebertragungsElement
         ' Each branch passes the base-typed element where a subtype is expected, so it is cast at
         ' run time. Typ must agree with the actual class, or the cast throws InvalidCastException.
         ' An unknown Typ throws.
@@ -213,7 +213,7 @@ Public Class JsonExportForm
         End Select
     End Function
 
-    Private Function GetStirnradstufeRequestModel(verbindungsElement As Verbindungselemente.Zahnradstufe, id As Integer) As ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.StirnradstufeRequest
+    Private Function GetStirnradstufeRequestModel(verbindungsElement As DriveControl.Regelstrecke.Verbindungselemente.Zahnradstufe, id As Integer) As ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.StirnradstufeRequest
         Return New ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.StirnradstufeRequest() With {
                 .Id = id,
                 .DurchmesserM2 = verbindungsElement.d02,
@@ -236,10 +236,10 @@ Public Class JsonExportForm
         Return grad * Math.PI / 180
     End Function
 
-    Private Function GetWellenkupplungRequestModel(verbindungsElement As Verbindungselemente.Wellenkupplung, id As Integer) As ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.WellenkupplungRequest
+    Private Function GetWellenkupplungRequestModel(verbindungsElement As DriveControl.Regelstrecke.Verbindungselemente.Wellenkupplung, id As Integer) As ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.WellenkupplungRequest
         ' C is treated as a value in DrehmomentNm and sent as its GetKalkWert. DurchgehendeWelle,
         ' by contrast, sends its C as stored.
-        Dim steifigkeit = New TechnischerWert(verbindungsElement.C, Einheitensystem.Instance.DrehmomentNm, Maß.drehmoment)
+        Dim steifigkeit = New Einheiten.TechnischerWert(verbindungsElement.C, Einheiten.Einheitensystem.Instance.DrehmomentNm, Einheiten.Maß.drehmoment)
 
         Return New ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.WellenkupplungRequest() With {
                 .Id = id,
@@ -249,7 +249,7 @@ Public Class JsonExportForm
             }
     End Function
 
-    Private Function GetDurchgehendeWelleRequestModel(verbindungsElement As Verbindungselemente.DurchgehendeWelle, id As Integer) As ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.DurchgehendeWelleRequest
+    Private Function GetDurchgehendeWelleRequestModel(verbindungsElement As DriveControl.Regelstrecke.Verbindungselemente.DurchgehendeWelle, id As Integer) As ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.DurchgehendeWelleRequest
         Return New ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.DurchgehendeWelleRequest() With {
             .Id = id,
             .Massentraegheit = verbindungsElement.Jk,
@@ -260,7 +260,7 @@ Public Class JsonExportForm
     ''' <summary>
     ''' Vorspannkraft is Fv in InputFvMode, otherwise half of FT. For example, FT = 400 gives 200.
     ''' </summary>
-    Private Function GetRiemenstufeRequestModel(verbindungsElement As Verbindungselemente.Riemenstufe, id As Integer) As ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.RiemenstufeRequest
+    Private Function GetRiemenstufeRequestModel(verbindungsElement As DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe, id As Integer) As ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.RiemenstufeRequest
         Return New ApiContracts.Models.RegelstreckenKalkulation.UebertragungsElement.RiemenstufeRequest() With {
                 .Id = id,
                 .DurchmesserM1 = verbindungsElement.d01,
@@ -282,12 +282,12 @@ Public Class JsonExportForm
         ' object is not the V5 AllgemeineLast Applikation.
         Dim allgemeineLast = CType(_lastObjekte.Single(Function(l) l.LastTyp = LastTyp.Allgemeine_Last), NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.AllgemeineLast.Applikation)
         ' First throws when the repository holds no drehsteifigkeit unit with EinheitenID 2.
-        Dim Einheit = DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheiten(Maß.drehsteifigkeit).First(Function(e) e.EinheitenID = 2)
+        Dim Einheit = DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheiten(Einheiten.Maß.drehsteifigkeit).First(Function(e) e.EinheitenID = 2)
 
         Dim ApplikationsDaten = New AllgemeineLastApplikationsDatenRequest() With {
             .RadialForce = allgemeineLast.RadialerLastangriffspunkt.Wert.GetEingabezahlGerundet,
             .AxialForce = allgemeineLast.AxialerLastangriffspunkt.Wert.GetEingabezahlGerundet,
-            .Steifigkeit = allgemeineLast.Torsionssteifigkeit.Wert.ToTechnischerWert(Einheit, Maß.drehsteifigkeit).GetKalkWert.GetEingabezahlGerundet
+            .Steifigkeit = allgemeineLast.Torsionssteifigkeit.Wert.ToTechnischerWert(Einheit, Einheiten.Maß.drehsteifigkeit).GetKalkWert.GetEingabezahlGerundet
         }
 
         ' Ids are 1-based in interval order.
@@ -436,8 +436,8 @@ Public Class JsonExportForm
     ''' ZeitWegGeschwEingabetyp.
     ''' </summary>
     Private Function GetInputType(inputTypeAlt As ZeitWegGeschwEingabetyp, profiltypAlt As ZeitintervallProfiltyp) As EingabeTyp
-        If profiltypAlt = ZeitintervallProfiltyp.Dreieck_Sprung_AB Then
-            Return EingabeTyp.tas
+        If profiltypAlt = ZeitintervallProfiltyp.Vaj Then
+            Return EingabeTyp.GeschwindigkeitBeschleunigung
         End If
 
         Return inputTypeAlt + 1
@@ -449,30 +449,30 @@ Public Class JsonExportForm
     ''' </summary>
     Private Function GetNeuenProfilTyp(profiltypAlt As ZeitintervallProfiltyp) As ApiContracts.Models.RegelstreckenKalkulation.Applikationen.Profiltyp
         Select Case profiltypAlt
-            Case ZeitintervallProfiltyp.Trapez, ZeitintervallProfiltyp.Dreieck,
-                ZeitintervallProfiltyp.Dreieck_konst_Jerk, ZeitintervallProfiltyp.Dreieck_Sprung_AB
-                Return Profiltyp.EigenesDreieckProfil
+            Case ZeitintervallProfiltyp.KonstanteGeschwindigkeit, ZeitintervallProfiltyp.Linear,
+                ZeitintervallProfiltyp.Pause, ZeitintervallProfiltyp.Vaj
+                Return Applikationen.Profiltyp.Linear
 
-            Case ZeitintervallProfiltyp.Haversine_Phasenverschoben
-                Return Profiltyp.Haversine_Phasenverschoben
+            Case ZeitintervallProfiltyp.Sinus
+                Return Applikationen.Profiltyp.Sinus
 
-            Case ZeitintervallProfiltyp.Cos2_Phasenverschoben
-                Return Profiltyp.Cos2_Phasenverschoben
+            Case ZeitintervallProfiltyp.GenSinus
+                Return Applikationen.Profiltyp.GenSinus
 
-            Case ZeitintervallProfiltyp.Cos2_Phasensynchron
-                Return Profiltyp.Cos2_Phasensynchron
+            Case ZeitintervallProfiltyp.ModSinus
+                Return Applikationen.Profiltyp.ModSinus
 
-            Case ZeitintervallProfiltyp.Norm_Dyn
-                Return Profiltyp.Norm_dyn
+            Case ZeitintervallProfiltyp.ModTrapez
+                Return Applikationen.Profiltyp.ModTrapez
 
-            Case ZeitintervallProfiltyp.Fallbeschl
-                Return Profiltyp.Fallbeschl
+            Case ZeitintervallProfiltyp.Polynom3Ordnung
+                Return Applikationen.Profiltyp.Polynom3Ordnung
 
-            Case ZeitintervallProfiltyp.Norm_real
-                Return Profiltyp.Norm_real
+            Case ZeitintervallProfiltyp.Polynom5Ordnung
+                Return Applikationen.Profiltyp.Polynom5Ordnung
 
-            Case ZeitintervallProfiltyp.Bremsbeschl
-                Return Profiltyp.Bremsbeschl
+            Case ZeitintervallProfiltyp.Polynom7Ordnung
+                Return Applikationen.Profiltyp.Polynom7Ordnung
 
             Case Else
                 Throw New PELNOVAN.Tools.UnhandledEnumValueException(profiltypAlt)
@@ -589,7 +589,7 @@ Public Class JsonExportForm
                         ' discriminator is added. The loop then goes on to the next interface.
                         If Not existingProperty Then
                             ' Manuell eine Property hinzufügen
-                            Dim typeProperty As New JsonProperty() With {
+                            Dim typeProperty As New Newtonsoft.Json.Serialization.JsonProperty() With {
                                 .PropertyName = typeDiscriminatorPropertyName,
                                 .PropertyType = GetType(String),
                                 .Readable = True,

@@ -55,7 +55,7 @@ Namespace UI
                         Else
                             ' At MaximaleAnzahlRegelstrecken open designs, Ctrl+N does nothing and
                             ' shows no message.
-                            If Not (GetAnzahlOffeneRegelstrecken() >= MaximaleAnzahlRegelstrecken) Then NeueAuslegung(Regelstrecke.Last.Einstellungen.Applikation.Allgemein)
+                            If Not (GetAnzahlOffeneRegelstrecken() >= MaximaleAnzahlRegelstrecken) Then NeueAuslegung(DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein)
                         End If
                     Case Keys.O
                         Cursor.Current = Cursors.WaitCursor
@@ -538,7 +538,7 @@ Namespace UI
             ResetProjekt()
 
             ' Eine Auslegung neu anlegen
-            NeueAuslegung(Regelstrecke.Last.Einstellungen.Applikation.Allgemein)
+            NeueAuslegung(DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein)
         End Sub
 
         Private Sub ResetProjekt()
@@ -564,13 +564,13 @@ Namespace UI
 
         End Sub
 
-        Private Sub SerialisierteRegelstreckenLaden(regelstrecken As IEnumerable(Of Regelstrecke))
+        Private Sub SerialisierteRegelstreckenLaden(regelstrecken As IEnumerable(Of Serialization.V5.Regelstrecke.Regelstrecke))
             Dim i As Integer = 0
             For Each serialisierteRegelstrecke In regelstrecken
                 i += 1
                 ' Only the last design gets True as the third argument; for three designs the
                 ' values are False, False, True.
-                NeueAuslegung(serialisierteRegelstrecke, Regelstrecke.Last.Einstellungen.Applikation.Allgemein, i = regelstrecken.Count)
+                NeueAuslegung(serialisierteRegelstrecke, DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein, i = regelstrecken.Count)
             Next
         End Sub
 
@@ -657,7 +657,7 @@ Namespace UI
                 .Titel &= String.Format(" ({0})", gApp.Language.Text("NORROVIO_Kopie"))
             End With
 
-            NeueAuslegung(duplizierteRegelstrecke, Regelstrecke.Last.Einstellungen.Applikation.Allgemein, True)
+            NeueAuslegung(duplizierteRegelstrecke, DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein, True)
         End Sub
 
         Private Sub OpenProjektinformationen()

@@ -273,11 +273,11 @@ Partial Public Class MainForm
 #Region "Setup & Teardown"
 
     Private Sub SonderabtriebswellenMeldungAktualisieren(sonderwelle As SonderAbtriebswelle)
-        Dim meldung = New Meldung("Abtriebswelle_Sonderabtriebswelle")
+        Dim meldung = New DriveControl.Regelstrecke.Meldungen.Meldung("Abtriebswelle_Sonderabtriebswelle")
         ' A copy is built and assigned as a new DataSource, so the grid sees the change. An
         ' inactive shaft leaves the list unchanged, and a message whose code is already listed is
         ' not added twice.
-        Dim meldungListe = New List(Of Meldung)(MeldungenGridView.DataSource)
+        Dim meldungListe = New List(Of DriveControl.Regelstrecke.Meldungen.Meldung)(MeldungenGridView.DataSource)
 
         If sonderwelle.Aktiv AndAlso Not MeldungenGridView.DataSource.Any(Function(m) m.Meldungscode = meldung.Meldungscode) Then
             meldungListe.Add(meldung)

@@ -62,6 +62,18 @@ Namespace Nova
             Assert.Throws(Of FileNotFoundException)(Sub() Call New Reader(ReaderSchema.AllString).Import(file))
         End Sub
 
+        <Fact>
+        Public Sub NameTypeBezeichnerTakesTypesFromLineTwoAndSkipsDescriptions()
+            Dim inhalt = "Neu;Alt" & vbCrLf & "String;Double" & vbCrLf & "Neue Spalte;Alte Spalte" & vbCrLf & "Nennstrom;1,5"
+            Using reader As New StreamReader(New MemoryStream(Text.Encoding.UTF8.GetBytes(inhalt)))
+                Dim csv As New Reader(ReaderSchema.NameTypeBezeichner)
+                csv.NumberFormat.NumberDecimalSeparator = ","
+                Dim result = csv.Import(reader)
+                Assert.Equal({GetType(String), GetType(Double)}, result.Columns.Cast(Of DataColumn).Select(Function(c) c.DataType))
+                Assert.Equal(New Object() {"Nennstrom", 1.5}, Assert.Single(result.Rows.Cast(Of DataRow)).ItemArray)
+            End Using
+        End Sub
+
     End Class
 
 End Namespace

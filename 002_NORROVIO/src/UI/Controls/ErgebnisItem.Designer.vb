@@ -65,7 +65,7 @@ Partial Class ErgebnisItem
         Me.ProgressBar.IstLambda = False
         Me.ProgressBar.Location = New System.Drawing.Point(0, 0)
         Me.ProgressBar.Margin = New System.Windows.Forms.Padding(0)
-        Me.ProgressBar.MassID = NORROVIO.DriveControl.Einheiten.Maß.Keine
+        Me.ProgressBar.MassID = NORROVIO.DriveControl.Einheiten.Maß.Undefiniert
         Me.ProgressBar.Name = "ProgressBar"
         Me.ProgressBar.Size = New System.Drawing.Size(168, 21)
         Me.ProgressBar.TabIndex = 0

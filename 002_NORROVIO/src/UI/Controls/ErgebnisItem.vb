@@ -202,7 +202,7 @@ Public Class ErgebnisItem
         ' A missing expected or actual result shows as "-", so the tooltip always has two lines.
         If kalkulationsErgebnis Is Nothing Then Return "-"
 
-        Dim tw As TechnischerWert = kalkulationsErgebnis.ToAnzeigeWert
+        Dim tw As DriveControl.Einheiten.TechnischerWert = kalkulationsErgebnis.ToAnzeigeWert
         Dim sb = New StringBuilder
 
         ' The display value is formatted with its own unit, then the raw value follows in

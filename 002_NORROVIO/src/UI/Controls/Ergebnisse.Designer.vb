@@ -184,7 +184,7 @@ Partial Class Ergebnisse
         Me.GesamtzeitErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.GesamtzeitErgebnisItem.BackColor = System.Drawing.Color.White
         Me.GesamtzeitErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GesamtzeitErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Maschine
+        Me.GesamtzeitErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
         Me.GesamtzeitErgebnisItem.Location = New System.Drawing.Point(0, 26)
         Me.GesamtzeitErgebnisItem.Name = "GesamtzeitErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.GesamtzeitErgebnisItem, Nothing)
@@ -199,7 +199,7 @@ Partial Class Ergebnisse
         Me.ZykluszeitErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.ZykluszeitErgebnisItem.BackColor = System.Drawing.Color.White
         Me.ZykluszeitErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ZykluszeitErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Maschine
+        Me.ZykluszeitErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
         Me.ZykluszeitErgebnisItem.Location = New System.Drawing.Point(0, 51)
         Me.ZykluszeitErgebnisItem.Name = "ZykluszeitErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.ZykluszeitErgebnisItem, Nothing)
@@ -214,7 +214,7 @@ Partial Class Ergebnisse
         Me.EinschaltdauerErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.EinschaltdauerErgebnisItem.BackColor = System.Drawing.Color.White
         Me.EinschaltdauerErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.EinschaltdauerErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Maschine
+        Me.EinschaltdauerErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
         Me.EinschaltdauerErgebnisItem.Location = New System.Drawing.Point(0, 76)
         Me.EinschaltdauerErgebnisItem.Name = "EinschaltdauerErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.EinschaltdauerErgebnisItem, Nothing)
@@ -229,7 +229,7 @@ Partial Class Ergebnisse
         Me.MaxDrehmomentErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MaxDrehmomentErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MaxDrehmomentErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MaxDrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Maschine
+        Me.MaxDrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
         Me.MaxDrehmomentErgebnisItem.Location = New System.Drawing.Point(0, 101)
         Me.MaxDrehmomentErgebnisItem.Name = "MaxDrehmomentErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MaxDrehmomentErgebnisItem, Nothing)
@@ -244,7 +244,7 @@ Partial Class Ergebnisse
         Me.MidDrehzahlErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MidDrehzahlErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MidDrehzahlErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MidDrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Maschine
+        Me.MidDrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
         Me.MidDrehzahlErgebnisItem.Location = New System.Drawing.Point(0, 176)
         Me.MidDrehzahlErgebnisItem.Name = "MidDrehzahlErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MidDrehzahlErgebnisItem, Nothing)
@@ -259,7 +259,7 @@ Partial Class Ergebnisse
         Me.MaxDrehzahlErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MaxDrehzahlErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MaxDrehzahlErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MaxDrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Maschine
+        Me.MaxDrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
         Me.MaxDrehzahlErgebnisItem.Location = New System.Drawing.Point(0, 151)
         Me.MaxDrehzahlErgebnisItem.Name = "MaxDrehzahlErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MaxDrehzahlErgebnisItem, Nothing)
@@ -274,7 +274,7 @@ Partial Class Ergebnisse
         Me.MidApplikationsDrehmomentErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MidApplikationsDrehmomentErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MidApplikationsDrehmomentErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MidApplikationsDrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Maschine
+        Me.MidApplikationsDrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
         Me.MidApplikationsDrehmomentErgebnisItem.Location = New System.Drawing.Point(0, 126)
         Me.MidApplikationsDrehmomentErgebnisItem.Name = "MidApplikationsDrehmomentErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MidApplikationsDrehmomentErgebnisItem, Nothing)
@@ -570,7 +570,7 @@ Partial Class Ergebnisse
         Me.MaxAntriebsdrehzahlErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MaxAntriebsdrehzahlErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MaxAntriebsdrehzahlErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MaxAntriebsdrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Antrieb
+        Me.MaxAntriebsdrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Motor
         Me.MaxAntriebsdrehzahlErgebnisItem.Location = New System.Drawing.Point(0, 748)
         Me.MaxAntriebsdrehzahlErgebnisItem.Name = "MaxAntriebsdrehzahlErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MaxAntriebsdrehzahlErgebnisItem, Nothing)
@@ -585,7 +585,7 @@ Partial Class Ergebnisse
         Me.MaxMotorAbtriebsdrehmomentErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MaxMotorAbtriebsdrehmomentErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MaxMotorAbtriebsdrehmomentErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MaxMotorAbtriebsdrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Antrieb
+        Me.MaxMotorAbtriebsdrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Motor
         Me.MaxMotorAbtriebsdrehmomentErgebnisItem.Location = New System.Drawing.Point(0, 698)
         Me.MaxMotorAbtriebsdrehmomentErgebnisItem.Name = "MaxMotorAbtriebsdrehmomentErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MaxMotorAbtriebsdrehmomentErgebnisItem, Nothing)
@@ -600,7 +600,7 @@ Partial Class Ergebnisse
         Me.MidMotorAntriebsdrehmomentErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MidMotorAntriebsdrehmomentErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MidMotorAntriebsdrehmomentErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MidMotorAntriebsdrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Antrieb
+        Me.MidMotorAntriebsdrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Motor
         Me.MidMotorAntriebsdrehmomentErgebnisItem.Location = New System.Drawing.Point(0, 723)
         Me.MidMotorAntriebsdrehmomentErgebnisItem.Name = "MidMotorAntriebsdrehmomentErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MidMotorAntriebsdrehmomentErgebnisItem, Nothing)
@@ -615,7 +615,7 @@ Partial Class Ergebnisse
         Me.MidAntriebsdrehzahlErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MidAntriebsdrehzahlErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MidAntriebsdrehzahlErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MidAntriebsdrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Antrieb
+        Me.MidAntriebsdrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Motor
         Me.MidAntriebsdrehzahlErgebnisItem.Location = New System.Drawing.Point(0, 773)
         Me.MidAntriebsdrehzahlErgebnisItem.Name = "MidAntriebsdrehzahlErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MidAntriebsdrehzahlErgebnisItem, Nothing)
@@ -631,7 +631,7 @@ Partial Class Ergebnisse
         Me.LambdaErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.LambdaErgebnisItem.BackColor = System.Drawing.Color.White
         Me.LambdaErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.LambdaErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Antrieb
+        Me.LambdaErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Motor
         Me.LambdaErgebnisItem.Location = New System.Drawing.Point(0, 798)
         Me.LambdaErgebnisItem.Name = "LambdaErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.LambdaErgebnisItem, Nothing)

@@ -55,7 +55,7 @@ Partial Class ExpertenErgebnisItem
         Me.ErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.ErgebnisItem.BackColor = System.Drawing.Color.White
         Me.ErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Dummy
+        Me.ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
         Me.ErgebnisItem.Location = New System.Drawing.Point(0, 0)
         Me.ErgebnisItem.Margin = New System.Windows.Forms.Padding(0)
         Me.ErgebnisItem.Name = "ErgebnisItem"

@@ -448,7 +448,7 @@ Partial Class ExpertenErgebnisse
         Me.L10PlanetenträgerErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.L10PlanetenträgerErgebnisItem.BackColor = System.Drawing.Color.White
         Me.L10PlanetenträgerErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.L10PlanetenträgerErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Planetentraeger
+        Me.L10PlanetenträgerErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Planetentraegerlagerung
         Me.L10PlanetenträgerErgebnisItem.Location = New System.Drawing.Point(0, 447)
         Me.L10PlanetenträgerErgebnisItem.Name = "L10PlanetenträgerErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.L10PlanetenträgerErgebnisItem, Nothing)
@@ -504,7 +504,7 @@ Partial Class ExpertenErgebnisse
         Me.MittleresDrehmoment1ErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MittleresDrehmoment1ErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MittleresDrehmoment1ErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MittleresDrehmoment1ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformation
+        Me.MittleresDrehmoment1ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformationen
         Me.MittleresDrehmoment1ErgebnisItem.InfoButtonEnabled = False
         Me.MittleresDrehmoment1ErgebnisItem.Location = New System.Drawing.Point(0, 545)
         Me.MittleresDrehmoment1ErgebnisItem.Name = "MittleresDrehmoment1ErgebnisItem"
@@ -520,7 +520,7 @@ Partial Class ExpertenErgebnisse
         Me.MittleresDrehmoment2ErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MittleresDrehmoment2ErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MittleresDrehmoment2ErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MittleresDrehmoment2ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformation
+        Me.MittleresDrehmoment2ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformationen
         Me.MittleresDrehmoment2ErgebnisItem.InfoButtonEnabled = False
         Me.MittleresDrehmoment2ErgebnisItem.Location = New System.Drawing.Point(0, 570)
         Me.MittleresDrehmoment2ErgebnisItem.Name = "MittleresDrehmoment2ErgebnisItem"
@@ -536,7 +536,7 @@ Partial Class ExpertenErgebnisse
         Me.MittleresAbtriebsdrehmoment33ErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MittleresAbtriebsdrehmoment33ErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MittleresAbtriebsdrehmoment33ErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MittleresAbtriebsdrehmoment33ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformation
+        Me.MittleresAbtriebsdrehmoment33ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformationen
         Me.MittleresAbtriebsdrehmoment33ErgebnisItem.InfoButtonEnabled = False
         Me.MittleresAbtriebsdrehmoment33ErgebnisItem.Location = New System.Drawing.Point(0, 595)
         Me.MittleresAbtriebsdrehmoment33ErgebnisItem.Name = "MittleresAbtriebsdrehmoment33ErgebnisItem"
@@ -552,7 +552,7 @@ Partial Class ExpertenErgebnisse
         Me.MittleresAbtriebsdrehmoment3ErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MittleresAbtriebsdrehmoment3ErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MittleresAbtriebsdrehmoment3ErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MittleresAbtriebsdrehmoment3ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformation
+        Me.MittleresAbtriebsdrehmoment3ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformationen
         Me.MittleresAbtriebsdrehmoment3ErgebnisItem.InfoButtonEnabled = False
         Me.MittleresAbtriebsdrehmoment3ErgebnisItem.Location = New System.Drawing.Point(0, 620)
         Me.MittleresAbtriebsdrehmoment3ErgebnisItem.Name = "MittleresAbtriebsdrehmoment3ErgebnisItem"
@@ -758,7 +758,7 @@ Partial Class ExpertenErgebnisse
         Me.ZyklischeThermischeAuslastungErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.ZyklischeThermischeAuslastungErgebnisItem.BackColor = System.Drawing.Color.White
         Me.ZyklischeThermischeAuslastungErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ZyklischeThermischeAuslastungErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.WinkelstufenLagerungGrundergebnisse
+        Me.ZyklischeThermischeAuslastungErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Motor
         Me.ZyklischeThermischeAuslastungErgebnisItem.InfoButtonEnabled = False
         Me.ZyklischeThermischeAuslastungErgebnisItem.Location = New System.Drawing.Point(0, 1115)
         Me.ZyklischeThermischeAuslastungErgebnisItem.Name = "ZyklischeThermischeAuslastungErgebnisItem"
@@ -851,7 +851,7 @@ Partial Class ExpertenErgebnisse
         Me.MittleresAbtriebsdrehmoment7ErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MittleresAbtriebsdrehmoment7ErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MittleresAbtriebsdrehmoment7ErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MittleresAbtriebsdrehmoment7ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformation
+        Me.MittleresAbtriebsdrehmoment7ErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformationen
         Me.MittleresAbtriebsdrehmoment7ErgebnisItem.InfoButtonEnabled = False
         Me.MittleresAbtriebsdrehmoment7ErgebnisItem.Location = New System.Drawing.Point(0, 645)
         Me.MittleresAbtriebsdrehmoment7ErgebnisItem.Name = "MittleresAbtriebsdrehmoment7ErgebnisItem"
@@ -867,7 +867,7 @@ Partial Class ExpertenErgebnisse
         Me.LastwechselProZyklusExpertenErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.LastwechselProZyklusExpertenErgebnisItem.BackColor = System.Drawing.Color.White
         Me.LastwechselProZyklusExpertenErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.LastwechselProZyklusExpertenErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformation
+        Me.LastwechselProZyklusExpertenErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformationen
         Me.LastwechselProZyklusExpertenErgebnisItem.InfoButtonEnabled = False
         Me.LastwechselProZyklusExpertenErgebnisItem.Location = New System.Drawing.Point(0, 670)
         Me.LastwechselProZyklusExpertenErgebnisItem.Name = "LastwechselProZyklusExpertenErgebnisItem"
@@ -928,7 +928,7 @@ Partial Class ExpertenErgebnisse
         Me.EigenfrequenzExpertenErgebnisItem.AutoSize = True
         Me.EigenfrequenzExpertenErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.EigenfrequenzExpertenErgebnisItem.BackColor = System.Drawing.Color.White
-        Me.EigenfrequenzExpertenErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformation
+        Me.EigenfrequenzExpertenErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Zusatzinformationen
         Me.EigenfrequenzExpertenErgebnisItem.InfoButtonEnabled = False
         Me.EigenfrequenzExpertenErgebnisItem.Location = New System.Drawing.Point(0, 695)
         Me.EigenfrequenzExpertenErgebnisItem.Name = "EigenfrequenzExpertenErgebnisItem"

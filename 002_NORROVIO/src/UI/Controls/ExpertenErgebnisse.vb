@@ -31,7 +31,7 @@ Public Class ExpertenErgebnisse : Inherits NorrovioControl : Implements IErgebni
 
             ' The global hook runs before the info buttons are refreshed, so
             ' UpdateInfoButtonsVisibility sees whatever state the hook leaves behind.
-            _GlobalApplication_.AfterErgebnisseSet(Me)
+            UI.Controls.Ergebnisse.AfterErgebnisseSet(Me)
 
             UpdateInfoButtonsVisibility()
         End Set
@@ -43,7 +43,7 @@ Public Class ExpertenErgebnisse : Inherits NorrovioControl : Implements IErgebni
         End Get
         Set (Value As List(Of KalkulationsErgebnis))
             _expected = Value
-            _GlobalApplication_.AfterExpectedSet(Me)
+            UI.Controls.Ergebnisse.AfterExpectedSet(Me)
         End Set
     End Property
 
@@ -57,7 +57,7 @@ Public Class ExpertenErgebnisse : Inherits NorrovioControl : Implements IErgebni
         Set (Value As Boolean)
             _isLoading = Value
 
-            _GlobalApplication_.AfterIsLoadingSet(Me)
+            UI.Controls.Ergebnisse.AfterIsLoadingSet(Me)
         End Set
     End Property
 
@@ -85,20 +85,20 @@ Public Class ExpertenErgebnisse : Inherits NorrovioControl : Implements IErgebni
     End Property
 
     Public Sub Reset() Implements IErgebnisse.Reset
-        _GlobalApplication_.Reset(Me)
+        UI.Controls.Ergebnisse.Reset(Me)
         ' The info buttons are refreshed after the global reset, matching the order used in the
         ' Ergebnisse setter.
         UpdateInfoButtonsVisibility()
     End Sub
 
     Private Sub Me_Load(sender As Object, e As EventArgs) Handles Me.Load
-        _GlobalApplication_.FormLoad(Me)
+        UI.Controls.Ergebnisse.FormLoad(Me)
     End Sub
 
     Private Sub Me_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         ' This passes the same SetTranslations handler that was given to FormInit in the
         ' constructor.
-        _GlobalApplication_.FormDisposed(Me, AddressOf SetTranslations)
+        UI.Controls.Ergebnisse.FormDisposed(Me, AddressOf SetTranslations)
         ' This removes the handlers from exactly the items they were added to in the constructor.
         For Each ergebnisItemInfoButton As ExpertenErgebnisItem In _enabledInfoButtonErgebnisItems
             RemoveHandler ergebnisItemInfoButton.InfoButtonClicked, AddressOf ErgebnisItemInfoButton_Click
@@ -106,7 +106,7 @@ Public Class ExpertenErgebnisse : Inherits NorrovioControl : Implements IErgebni
     End Sub
 
     Private Sub SetTranslations(sender As Object, e As SpracheGeändertEventArgs)
-        _GlobalApplication_.SetTranslations(Me, sender, e)
+        UI.Controls.Ergebnisse.SetTranslations(Me, sender, e)
     End Sub
 
     ''' <summary>
@@ -123,7 +123,7 @@ Public Class ExpertenErgebnisse : Inherits NorrovioControl : Implements IErgebni
         InitializeComponent()
         ' FormInit runs after InitializeComponent, so the designer's child controls already exist
         ' when it is called.
-        _GlobalApplication_.FormInit(Me, AddressOf SetTranslations)
+        UI.Controls.Ergebnisse.FormInit(Me, AddressOf SetTranslations)
 
         ' Only items whose InfoButtonEnabled is already true after InitializeComponent are
         ' collected here. An item enabled later gets no click handler and no visibility updates.

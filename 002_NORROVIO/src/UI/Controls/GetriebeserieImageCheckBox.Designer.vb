@@ -1,6 +1,6 @@
 Namespace UI.Controls
 Partial Class GetriebeserieImageCheckBox
-    Inherits NORROVIO.UI.Common.ImageCheckBox
+    Inherits NORROVIO.UI.Controls.ImageCheckBox
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Public Sub New(ByVal container As System.ComponentModel.IContainer)

@@ -2,7 +2,7 @@ Option Infer On
 
 Namespace UI.Controls
 Public Class GetriebeserieImageCheckBox
-    Inherits NORROVIO.UI.Common.ImageCheckBox
+    Inherits NORROVIO.UI.Controls.ImageCheckBox
 
     Private _Baureihe As String
     ''' <summary>

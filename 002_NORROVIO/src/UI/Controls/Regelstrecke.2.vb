@@ -51,7 +51,7 @@ Partial Public Class Regelstrecke
         ' total-system entity. Both must be set.
         Return New NORROVIO.Serialization.V5.Regelstrecke.VerbindungselementTypen.DurchgehendeWelle With
             {
-                    .MassenträgheitGesamtsystem = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(abtriebsWelle_Dweller.Jk.ToTechnischerWert(Maß.Massenträgheitsmoment).ToAnzeigeWert),
+                    .MassenträgheitGesamtsystem = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(abtriebsWelle_Dweller.Jk.ToTechnischerWert(Maß.Trägheit).ToAnzeigeWert),
                     .Verdrehsteifigkeit = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(abtriebsWelle_Dweller.C.ToTechnischerWert(Maß.Drehsteifigkeit).ToAnzeigeWert),
                     .MassentraegheitGesamtsystem = NORROVIO.Serialization.V5.MassentraegheitsRechner.GesamtSystem.AusEntitaetEinlesen(abtriebsWelle_Dweller.MassentraegheitGesamtsystem)
             }
@@ -67,9 +67,9 @@ Partial Public Class Regelstrecke
         ' Keep the two inertia members separate here too.
         Return New NORROVIO.Serialization.V5.Regelstrecke.VerbindungselementTypen.Wellenkupplung With
             {
-                .MassenträgheitGesamtsystem = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(abtriebsWelleKupplung.Jk.ToTechnischerWert(Maß.Massenträgheitsmoment).ToAnzeigeWert),
+                .MassenträgheitGesamtsystem = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(abtriebsWelleKupplung.Jk.ToTechnischerWert(Maß.Trägheit).ToAnzeigeWert),
                 .Verdrehsteifigkeit = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(abtriebsWelleKupplung.C.ToTechnischerWert(Maß.Drehsteifigkeit).ToAnzeigeWert),
-                .Verdrehspiel = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(abtriebsWelleKupplung.S.ToTechnischerWert(Maß.Verdrehwinkel).ToAnzeigeWert),
+                .Verdrehspiel = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(abtriebsWelleKupplung.S.ToTechnischerWert(Maß.Verdrehspiel).ToAnzeigeWert),
                 .MassentraegheitGesamtsystem = NORROVIO.Serialization.V5.MassentraegheitsRechner.GesamtSystem.AusEntitaetEinlesen(abtriebsWelleKupplung.MassentraegheitGesamtsystem)
             }
 
@@ -91,13 +91,13 @@ Partial Public Class Regelstrecke
             {
                 .TeilkreisZahnrad1 = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.d01.ToTechnischerWert(Maß.Länge).ToAnzeigeWert),
                 .TeilkreisZahnrad2 = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.d02.ToTechnischerWert(Maß.Länge).ToAnzeigeWert),
-                .MassenträgheitZahnrad1 = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.J1.ToTechnischerWert(Maß.Massenträgheitsmoment).ToAnzeigeWert),
-                .MassenträgheitZahnrad2 = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.J2.ToTechnischerWert(Maß.Massenträgheitsmoment).ToAnzeigeWert),
+                .MassenträgheitZahnrad1 = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.J1.ToTechnischerWert(Maß.Trägheit).ToAnzeigeWert),
+                .MassenträgheitZahnrad2 = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.J2.ToTechnischerWert(Maß.Trägheit).ToAnzeigeWert),
                 .Torsionssteifigkeit = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.c2.ToTechnischerWert(Maß.Drehsteifigkeit).ToAnzeigeWert),
                 .SchrägungswinkelVerzahnung = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.Beta.ToTechnischerWert(Maß.Winkel).ToAnzeigeWert),
                 .Reibmoment = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.Tr.ToTechnischerWert(Maß.Drehmoment).ToAnzeigeWert),
                 .Wirkungsgrad = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(New NORROVIO.DriveControl.Einheiten.TechnischerWert(zahnradstufe.ni, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad)),
-                .Verdrehspiel = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.s2.ToTechnischerWert(Maß.Verdrehwinkel).ToAnzeigeWert),
+                .Verdrehspiel = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.s2.ToTechnischerWert(Maß.Verdrehspiel).ToAnzeigeWert),
                 .AxialerLastangriffspunkt = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(zahnradstufe.X2.ToTechnischerWert(Maß.Länge).ToAnzeigeWert),
                 .MassentraegheitGesamtsystemJM3 = NORROVIO.Serialization.V5.MassentraegheitsRechner.GesamtSystem.AusEntitaetEinlesen(zahnradstufe.MassentraegheitGesamtsystemJM3),
                 .MassentraegheitGesamtsystemJM4 = NORROVIO.Serialization.V5.MassentraegheitsRechner.GesamtSystem.AusEntitaetEinlesen(zahnradstufe.MassentraegheitGesamtsystemJM4)

@@ -60,7 +60,7 @@ Partial Public Class Regelstrecke
     ''' The element must be a Riemenstufe, or DirectCast throws InvalidCastException. Each value is
     ''' converted to its display unit before saving.
     ''' </summary>
-    Private Shared Function CreateSerializationVerbindungselementRiemenstufe(verbindungselement As Verbindungselement) As Serialization.V5.Regelstrecke.Verbindungselement
+    Private Shared Function CreateSerializationVerbindungselementRiemenstufe(verbindungselement As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement) As Serialization.V5.Regelstrecke.Verbindungselement
         Dim riemenstufe = DirectCast(verbindungselement, NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe)
         ' Efficiency is the exception: ni is tagged as percent as it stands, without conversion to
         ' a display value.
@@ -73,7 +73,7 @@ Partial Public Class Regelstrecke
                 .Wellenbelastung = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.Fv.ToTechnischerWert(Einheiten.Maß.KraftUnsortiert).ToAnzeigeWert()),
                 .Trumkraft = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.FT.ToTechnischerWert(Einheiten.Maß.KraftUnsortiert).ToAnzeigeWert()),
                 .Reibmoment = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.Tr.ToTechnischerWert(Einheiten.Maß.Drehmoment).ToAnzeigeWert()),
-                .Wirkungsgrad = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(New Einheiten.TechnischerWert(riemenstufe.ni, Einheiten.Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad)),
+                .Wirkungsgrad = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(New DriveControl.Einheiten.TechnischerWert(riemenstufe.ni, Einheiten.Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad)),
                 .Verdrehspiel = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.s2.ToTechnischerWert(Einheiten.Maß.Winkelabstand).ToAnzeigeWert()),
                 .AxialerLastangriffspunkt = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.X2.ToTechnischerWert(Einheiten.Maß.LängeSpannung).ToAnzeigeWert()),
                 .MassentraegheitGesamtsystemJM3 = Serialization.V5.MassentraegheitsRechner.GesamtSystem.AusEntitaetEinlesen(riemenstufe.MassentraegheitGesamtsystemJM3),

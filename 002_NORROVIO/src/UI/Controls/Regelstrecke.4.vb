@@ -33,7 +33,7 @@ Namespace UI.Controls
         ''' Callers treat Nothing as zero time segments.
         ''' </summary>
         Public Function GetKomplexeLastWennAktiv() As KomplexeLastFall Implements IRegelstrecke.GetKomplexeLastWennAktiv
-            If LetzteKalkulation.LastBerechnungsErgebnis.NorrovioApps.BetriebsTyp = Lastfall.AntriebsleistungMitZyklischenAnteil Then
+            If LetzteKalkulation.LastBerechnungsErgebnis.NorrovioApps.BetriebsTyp = Lastfall.KomplexeLast Then
                 Return LetzteKalkulation.LastBerechnungsErgebnis.BasicAppLast.CalcLastFall
             Else
                 Return Nothing
@@ -623,9 +623,9 @@ Namespace UI.Controls
                 Case GetriebeLifecycleStatus.Unbekannt
                     Return Nothing
                 Case GetriebeLifecycleStatus.LifecycleAbgekuendigt
-                    Return New Meldung("Produkt_Abgekuendigt")
+                    Return New DriveControl.Regelstrecke.Meldungen.Meldung("Produkt_Abgekuendigt")
                 Case GetriebeLifecycleStatus.LifecycleProduktAuslaufService
-                    Return New Meldung("Produkt_ServicePhase")
+                    Return New DriveControl.Regelstrecke.Meldungen.Meldung("Produkt_ServicePhase")
                 Case Else
                     Throw New UnhandledEnumValueException(Getriebe.Lifecycle_Status)
             End Select

@@ -153,7 +153,7 @@ Partial Public Class Regelstrecke
         ' The value is converted to its display unit first. With the "-dyn-" marker the unit text
         ' comes from that conversion and is put in brackets. Otherwise the stored unit string is
         ' used as it is.
-        Dim tw As TechnischerWert = messung.Wert.ToTechnischerWert(messung.MassID).ToAnzeigeWert
+        Dim tw As DriveControl.Einheiten.TechnischerWert = messung.Wert.ToTechnischerWert(messung.MassID).ToAnzeigeWert
         If messung.Einheit = "-dyn-" Then
             einheit = "[" & tw.Einheit.Einheit & "]"
         Else

@@ -87,24 +87,24 @@ Namespace UI.Controls
             Dim result = GetriebeGeometrieabgleich.MotorEinbauPrüfen(Motor, Getriebe).ToArray
 
             If result.Contains(GeometrieabgleichResult.MotorwelleZuBreit) Then
-                Yield New Meldung("Geometrieabgleich_MotorwelleZuBreit")
+                Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Geometrieabgleich_MotorwelleZuBreit")
             End If
             If result.Contains(GeometrieabgleichResult.MotorwelleZuKurz) Then
-                Yield New Meldung("Geometrieabgleich_MotorwelleZuKurz")
+                Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Geometrieabgleich_MotorwelleZuKurz")
             End If
             If result.Contains(GeometrieabgleichResult.ZentrierdurchmesserZuKlein) Then
-                Yield New Meldung("Geometrieabgleich_ZentrierdurchmesserZuKlein")
+                Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Geometrieabgleich_ZentrierdurchmesserZuKlein")
             End If
             If result.Contains(GeometrieabgleichResult.ZentrierDurchmesserZuGroß) Then
-                Yield New Meldung("Geometrieabgleich_ZentrierdurchmesserZuGross")
+                Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Geometrieabgleich_ZentrierdurchmesserZuGross")
             End If
             If result.Contains(GeometrieabgleichResult.Biegemoment_nicht_zulässig_) Then
-                Yield New Meldung("Geometrieabgleich_BiegemomentNichtZulaessig")
+                Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Geometrieabgleich_BiegemomentNichtZulaessig")
             End If
             ' Any result at all, including kinds not checked above, adds the summary message last.
             ' An empty result yields no messages.
             If result.Any Then
-                Yield New Meldung("Geometrieabgleich_MotorNichtAnbaubar")
+                Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Geometrieabgleich_MotorNichtAnbaubar")
             End If
         End Function
 

@@ -782,7 +782,7 @@ Partial Class Regelstrecke
         Me.GeometriedatenD60.EnableLayoutWhitespace = False
         Me.GeometriedatenD60.LabelWidth = 40
         Me.GeometriedatenD60.Location = New System.Drawing.Point(3, 3)
-        Me.GeometriedatenD60.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.mm
+        Me.GeometriedatenD60.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.GeometriedatenD60.Maximum = Nothing
         Me.GeometriedatenD60.Minimum = Nothing
         Me.GeometriedatenD60.Name = "GeometriedatenD60"
@@ -808,7 +808,7 @@ Partial Class Regelstrecke
         Me.GeometriedatenL60.EnableLayoutWhitespace = False
         Me.GeometriedatenL60.LabelWidth = 40
         Me.GeometriedatenL60.Location = New System.Drawing.Point(3, 30)
-        Me.GeometriedatenL60.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.mm
+        Me.GeometriedatenL60.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.GeometriedatenL60.Maximum = Nothing
         Me.GeometriedatenL60.Minimum = Nothing
         Me.GeometriedatenL60.Name = "GeometriedatenL60"
@@ -834,7 +834,7 @@ Partial Class Regelstrecke
         Me.GeometriedatenD61.EnableLayoutWhitespace = False
         Me.GeometriedatenD61.LabelWidth = 40
         Me.GeometriedatenD61.Location = New System.Drawing.Point(3, 57)
-        Me.GeometriedatenD61.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.mm
+        Me.GeometriedatenD61.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.GeometriedatenD61.Maximum = Nothing
         Me.GeometriedatenD61.Minimum = Nothing
         Me.GeometriedatenD61.Name = "GeometriedatenD61"
@@ -860,7 +860,7 @@ Partial Class Regelstrecke
         Me.GeometriedatenL61.EnableLayoutWhitespace = False
         Me.GeometriedatenL61.LabelWidth = 40
         Me.GeometriedatenL61.Location = New System.Drawing.Point(3, 84)
-        Me.GeometriedatenL61.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.mm
+        Me.GeometriedatenL61.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.GeometriedatenL61.Maximum = Nothing
         Me.GeometriedatenL61.Minimum = Nothing
         Me.GeometriedatenL61.Name = "GeometriedatenL61"
@@ -886,7 +886,7 @@ Partial Class Regelstrecke
         Me.GeometriedatenD65.EnableLayoutWhitespace = False
         Me.GeometriedatenD65.LabelWidth = 40
         Me.GeometriedatenD65.Location = New System.Drawing.Point(3, 111)
-        Me.GeometriedatenD65.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.mm
+        Me.GeometriedatenD65.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.GeometriedatenD65.Maximum = Nothing
         Me.GeometriedatenD65.Minimum = Nothing
         Me.GeometriedatenD65.Name = "GeometriedatenD65"
@@ -1000,7 +1000,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenMotor_TN.EnableLayoutWhitespace = False
         Me.TechnischeDatenMotor_TN.LabelWidth = 40
         Me.TechnischeDatenMotor_TN.Location = New System.Drawing.Point(3, 3)
-        Me.TechnischeDatenMotor_TN.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Nm
+        Me.TechnischeDatenMotor_TN.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.TechnischeDatenMotor_TN.Maximum = Nothing
         Me.TechnischeDatenMotor_TN.Minimum = Nothing
         Me.TechnischeDatenMotor_TN.Name = "TechnischeDatenMotor_TN"
@@ -1025,7 +1025,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenMotor_Tmax.EnableLayoutWhitespace = False
         Me.TechnischeDatenMotor_Tmax.LabelWidth = 40
         Me.TechnischeDatenMotor_Tmax.Location = New System.Drawing.Point(3, 30)
-        Me.TechnischeDatenMotor_Tmax.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Nm
+        Me.TechnischeDatenMotor_Tmax.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.TechnischeDatenMotor_Tmax.Maximum = Nothing
         Me.TechnischeDatenMotor_Tmax.Minimum = Nothing
         Me.TechnischeDatenMotor_Tmax.Name = "TechnischeDatenMotor_Tmax"
@@ -1050,7 +1050,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenMotor_nN.EnableLayoutWhitespace = False
         Me.TechnischeDatenMotor_nN.LabelWidth = 40
         Me.TechnischeDatenMotor_nN.Location = New System.Drawing.Point(3, 57)
-        Me.TechnischeDatenMotor_nN.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.U_pro_min
+        Me.TechnischeDatenMotor_nN.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Drehzahl
         Me.TechnischeDatenMotor_nN.Maximum = Nothing
         Me.TechnischeDatenMotor_nN.Minimum = Nothing
         Me.TechnischeDatenMotor_nN.Name = "TechnischeDatenMotor_nN"
@@ -1075,7 +1075,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenMotor_nmax.EnableLayoutWhitespace = False
         Me.TechnischeDatenMotor_nmax.LabelWidth = 40
         Me.TechnischeDatenMotor_nmax.Location = New System.Drawing.Point(3, 84)
-        Me.TechnischeDatenMotor_nmax.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.U_pro_min
+        Me.TechnischeDatenMotor_nmax.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Drehzahl
         Me.TechnischeDatenMotor_nmax.Maximum = Nothing
         Me.TechnischeDatenMotor_nmax.Minimum = Nothing
         Me.TechnischeDatenMotor_nmax.Name = "TechnischeDatenMotor_nmax"
@@ -1100,7 +1100,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenMotor_J.EnableLayoutWhitespace = False
         Me.TechnischeDatenMotor_J.LabelWidth = 40
         Me.TechnischeDatenMotor_J.Location = New System.Drawing.Point(3, 111)
-        Me.TechnischeDatenMotor_J.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.kga_Quadrat
+        Me.TechnischeDatenMotor_J.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.TechnischeDatenMotor_J.Maximum = Nothing
         Me.TechnischeDatenMotor_J.Minimum = Nothing
         Me.TechnischeDatenMotor_J.Name = "TechnischeDatenMotor_J"
@@ -1125,7 +1125,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenMotor_P.EnableLayoutWhitespace = False
         Me.TechnischeDatenMotor_P.LabelWidth = 40
         Me.TechnischeDatenMotor_P.Location = New System.Drawing.Point(3, 138)
-        Me.TechnischeDatenMotor_P.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.W
+        Me.TechnischeDatenMotor_P.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Leistung
         Me.TechnischeDatenMotor_P.Maximum = Nothing
         Me.TechnischeDatenMotor_P.Minimum = Nothing
         Me.TechnischeDatenMotor_P.Name = "TechnischeDatenMotor_P"
@@ -1150,7 +1150,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenMotor_dT.EnableLayoutWhitespace = False
         Me.TechnischeDatenMotor_dT.LabelWidth = 40
         Me.TechnischeDatenMotor_dT.Location = New System.Drawing.Point(3, 165)
-        Me.TechnischeDatenMotor_dT.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Kelvin
+        Me.TechnischeDatenMotor_dT.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Temperatur
         Me.TechnischeDatenMotor_dT.Maximum = Nothing
         Me.TechnischeDatenMotor_dT.Minimum = Nothing
         Me.TechnischeDatenMotor_dT.Name = "TechnischeDatenMotor_dT"
@@ -1761,7 +1761,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenGetriebe_J1.EnableLayoutWhitespace = False
         Me.TechnischeDatenGetriebe_J1.LabelWidth = 40
         Me.TechnischeDatenGetriebe_J1.Location = New System.Drawing.Point(3, 165)
-        Me.TechnischeDatenGetriebe_J1.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.kga_Quadrat
+        Me.TechnischeDatenGetriebe_J1.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.TechnischeDatenGetriebe_J1.Maximum = Nothing
         Me.TechnischeDatenGetriebe_J1.Minimum = Nothing
         Me.TechnischeDatenGetriebe_J1.Name = "TechnischeDatenGetriebe_J1"
@@ -1787,7 +1787,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenGetriebe_P.EnableLayoutWhitespace = False
         Me.TechnischeDatenGetriebe_P.LabelWidth = 40
         Me.TechnischeDatenGetriebe_P.Location = New System.Drawing.Point(3, 192)
-        Me.TechnischeDatenGetriebe_P.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Anzahl_Wirkungsgrad
+        Me.TechnischeDatenGetriebe_P.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Anzahl
         Me.TechnischeDatenGetriebe_P.Maximum = Nothing
         Me.TechnischeDatenGetriebe_P.Minimum = Nothing
         Me.TechnischeDatenGetriebe_P.Name = "TechnischeDatenGetriebe_P"
@@ -1812,7 +1812,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenGetriebe_n1D.EnableLayoutWhitespace = False
         Me.TechnischeDatenGetriebe_n1D.LabelWidth = 40
         Me.TechnischeDatenGetriebe_n1D.Location = New System.Drawing.Point(3, 84)
-        Me.TechnischeDatenGetriebe_n1D.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.U_pro_min
+        Me.TechnischeDatenGetriebe_n1D.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Drehzahl
         Me.TechnischeDatenGetriebe_n1D.Maximum = Nothing
         Me.TechnischeDatenGetriebe_n1D.Minimum = Nothing
         Me.TechnischeDatenGetriebe_n1D.Name = "TechnischeDatenGetriebe_n1D"
@@ -1837,7 +1837,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenGetriebe_n1max.EnableLayoutWhitespace = False
         Me.TechnischeDatenGetriebe_n1max.LabelWidth = 40
         Me.TechnischeDatenGetriebe_n1max.Location = New System.Drawing.Point(3, 111)
-        Me.TechnischeDatenGetriebe_n1max.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.U_pro_min
+        Me.TechnischeDatenGetriebe_n1max.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Drehzahl
         Me.TechnischeDatenGetriebe_n1max.Maximum = Nothing
         Me.TechnischeDatenGetriebe_n1max.Minimum = Nothing
         Me.TechnischeDatenGetriebe_n1max.Name = "TechnischeDatenGetriebe_n1max"
@@ -1862,7 +1862,7 @@ Partial Class Regelstrecke
         Me.TechnischerDatenGetriebe_Verdrehspiel.EnableLayoutWhitespace = False
         Me.TechnischerDatenGetriebe_Verdrehspiel.LabelWidth = 40
         Me.TechnischerDatenGetriebe_Verdrehspiel.Location = New System.Drawing.Point(3, 138)
-        Me.TechnischerDatenGetriebe_Verdrehspiel.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Grad
+        Me.TechnischerDatenGetriebe_Verdrehspiel.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Winkel
         Me.TechnischerDatenGetriebe_Verdrehspiel.Maximum = Nothing
         Me.TechnischerDatenGetriebe_Verdrehspiel.Minimum = Nothing
         Me.TechnischerDatenGetriebe_Verdrehspiel.Name = "TechnischerDatenGetriebe_Verdrehspiel"
@@ -1887,7 +1887,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenGetriebe_T2Z.EnableLayoutWhitespace = False
         Me.TechnischeDatenGetriebe_T2Z.LabelWidth = 40
         Me.TechnischeDatenGetriebe_T2Z.Location = New System.Drawing.Point(3, 3)
-        Me.TechnischeDatenGetriebe_T2Z.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Nm
+        Me.TechnischeDatenGetriebe_T2Z.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.TechnischeDatenGetriebe_T2Z.Maximum = Nothing
         Me.TechnischeDatenGetriebe_T2Z.Minimum = Nothing
         Me.TechnischeDatenGetriebe_T2Z.Name = "TechnischeDatenGetriebe_T2Z"
@@ -1912,7 +1912,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenGetriebe_T2D.EnableLayoutWhitespace = False
         Me.TechnischeDatenGetriebe_T2D.LabelWidth = 40
         Me.TechnischeDatenGetriebe_T2D.Location = New System.Drawing.Point(3, 57)
-        Me.TechnischeDatenGetriebe_T2D.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Nm
+        Me.TechnischeDatenGetriebe_T2D.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.TechnischeDatenGetriebe_T2D.Maximum = Nothing
         Me.TechnischeDatenGetriebe_T2D.Minimum = Nothing
         Me.TechnischeDatenGetriebe_T2D.Name = "TechnischeDatenGetriebe_T2D"
@@ -1937,7 +1937,7 @@ Partial Class Regelstrecke
         Me.TechnischeDatenGetriebe_T2max.EnableLayoutWhitespace = False
         Me.TechnischeDatenGetriebe_T2max.LabelWidth = 40
         Me.TechnischeDatenGetriebe_T2max.Location = New System.Drawing.Point(3, 30)
-        Me.TechnischeDatenGetriebe_T2max.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Nm
+        Me.TechnischeDatenGetriebe_T2max.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.TechnischeDatenGetriebe_T2max.Maximum = Nothing
         Me.TechnischeDatenGetriebe_T2max.Minimum = Nothing
         Me.TechnischeDatenGetriebe_T2max.Name = "TechnischeDatenGetriebe_T2max"

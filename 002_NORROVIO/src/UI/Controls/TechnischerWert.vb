@@ -207,11 +207,11 @@ Partial Public Class TechnischerWert
         Set(value As Double)
             ' Nothing is stored while MassID is None or at design time. The value is converted
             ' into the selected unit and goes through bac, which updates the display.
-            If _massID = Einheiten.Maß.None OrElse _isInDesignMode Then
+            If _massID = Einheiten.Maß.Undefiniert OrElse _isInDesignMode Then
                 Exit Property
             End If
             Dim techWert As New DriveControl.Einheiten.TechnischerWert(value, wertEinheit, _massID)
-            bac = Einheitensystem.Instance.Umrechnen(techWert, Einheit, _massID)
+            bac = Einheiten.Einheitensystem.Instance.Umrechnen(techWert, Einheit, _massID)
         End Set
     End Property
 
@@ -396,7 +396,7 @@ Partial Public Class TechnischerWert
         If sofortUmrechnen Then
             ' The conversion must come before the unit is reassigned below, because it reads the
             ' old unit from _technischerWert.
-            Dim vergleichswert As DriveControl.Einheiten.TechnischerWert = Einheitensystem.Instance.Umrechnen(_technischerWert, GetAusgewählteEinheit(), _massID)
+            Dim vergleichswert As DriveControl.Einheiten.TechnischerWert = Einheiten.Einheitensystem.Instance.Umrechnen(_technischerWert, GetAusgewählteEinheit(), _massID)
             WertTextBox.Wert = vergleichswert.Wert
             _technischerWert.Einheit = GetAusgewählteEinheit()
             _technischerWert.Wert = vergleichswert.Wert
@@ -445,10 +445,10 @@ Partial Public Class TechnischerWert
         ' becomes 1000.
         Dim xMinDouble, xMax As Double?
         If Minimum IsNot Nothing Then
-            xMinDouble = Einheitensystem.Instance.Umrechnen(Minimum.Value.ToTechnischerWert(MassID), GetAusgewählteEinheit(), MassID).Wert
+            xMinDouble = Einheiten.Einheitensystem.Instance.Umrechnen(Minimum.Value.ToTechnischerWert(MassID), GetAusgewählteEinheit(), MassID).Wert
         End If
         If Maximum IsNot Nothing Then
-            xMax = Einheitensystem.Instance.Umrechnen(Maximum.Value.ToTechnischerWert(MassID), GetAusgewählteEinheit(), MassID).Wert
+            xMax = Einheiten.Einheitensystem.Instance.Umrechnen(Maximum.Value.ToTechnischerWert(MassID), GetAusgewählteEinheit(), MassID).Wert
         End If
         WertTextBox.SetMinMax(xMinDouble, xMax)
     End Sub
@@ -485,7 +485,7 @@ Partial Public Class TechnischerWert
     End Sub
 
     Private Sub LadeStandardEinheitMetrisch()
-        If _massID = Einheiten.Maß.None Then
+        If _massID = Einheiten.Maß.Undefiniert Then
             _standardEinheitMetrisch = Nothing
             Exit Sub
         End If

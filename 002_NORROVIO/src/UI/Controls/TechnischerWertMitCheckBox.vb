@@ -54,7 +54,7 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
     ''' <summary>
     ''' Held in the currently selected unit. It is Nothing until units are bound.
     ''' </summary>
-    Private _technischerWert As TechnischerWert
+    Private _technischerWert As DriveControl.Einheiten.TechnischerWert
     ''' <summary>
     ''' Set while the control writes to the text box or dropdown itself, so the change handlers
     ''' ignore those writes.
@@ -243,11 +243,11 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
     Public WriteOnly Property Wert(allgemeineEinheit As Entities.Einheit) As Double
         Set(ByVal value As Double)
             ' With no Maß the assignment is ignored silently.
-            If Me.MassID = Einheiten.Maß.Unbekannt Then Exit Property
+            If Me.MassID = Einheiten.Maß.Undefiniert Then Exit Property
 
-            Dim techWert As New TechnischerWert(value, allgemeineEinheit, Me.MassID)
+            Dim techWert As New DriveControl.Einheiten.TechnischerWert(value, allgemeineEinheit, Me.MassID)
             ' Converted into the selected unit so the displayed unit stays unchanged.
-            Me.TechnischerWert = Einheitensystem.Instance.Umrechnen(techWert, Me.Einheit, Me.MassID)
+            Me.TechnischerWert = Einheiten.Einheitensystem.Instance.Umrechnen(techWert, Me.Einheit, Me.MassID)
         End Set
     End Property
 
@@ -272,11 +272,11 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
     End Property
 
     <Browsable(False)>
-    Public Property TechnischerWert() As TechnischerWert
+    Public Property TechnischerWert() As DriveControl.Einheiten.TechnischerWert
         Get
             Return _technischerWert
         End Get
-        Set(ByVal value As TechnischerWert)
+        Set(ByVal value As DriveControl.Einheiten.TechnischerWert)
             ' Nothing is ignored and the previous value is kept.
             If value Is Nothing Then Return
 
@@ -369,7 +369,7 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
         ' the typed number stays and only the unit changes: 2 m becomes 2 mm.
         Dim soll_WertImmerBeibehalten As Boolean = Me.ReadOnly OrElse Main.gApp.Environment.Config.EingabeWerteUmrechnenBeiEinheitenAenderung
         If soll_WertImmerBeibehalten Then
-            Dim techWert As TechnischerWert = Einheitensystem.Instance.Umrechnen(Me._technischerWert, GetAusgewählteEinheit(), Me._massID)
+            Dim techWert As DriveControl.Einheiten.TechnischerWert = Einheiten.Einheitensystem.Instance.Umrechnen(Me._technischerWert, GetAusgewählteEinheit(), Me._massID)
             ' Written while _changeIntern is set, so WertTextBox_ValueChanged does not build a
             ' second object or raise ValueChanged here.
             WertTextBox.Wert = techWert.Wert
@@ -388,7 +388,7 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
         If Not soll_WertImmerBeibehalten Then
             ' Only in the relabel path does the quantity change, so only here is ValueChanged
             ' raised.
-            Me._technischerWert = New TechnischerWert(WertTextBox.Wert, GetAusgewählteEinheit(), Me._massID)
+            Me._technischerWert = New DriveControl.Einheiten.TechnischerWert(WertTextBox.Wert, GetAusgewählteEinheit(), Me._massID)
             RaiseEvent ValueChanged(Me, New TechnischerWertValueChangedEventArgs(Me._technischerWert))
         End If
     End Sub
@@ -397,7 +397,7 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
         If _changeIntern Then Exit Sub
 
         ' A new instance per edit, so objects handed out earlier are not changed by typing.
-        Me._technischerWert = New TechnischerWert(WertTextBox.Wert, GetAusgewählteEinheit(), Me._massID)
+        Me._technischerWert = New DriveControl.Einheiten.TechnischerWert(WertTextBox.Wert, GetAusgewählteEinheit(), Me._massID)
         RaiseEvent ValueChanged(Me, New TechnischerWertValueChangedEventArgs(Me._technischerWert))
     End Sub
 
@@ -426,7 +426,7 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
 
         If Me.Minimum.HasValue Then
             Dim metrischMinimum = Me.Minimum.Value.ToTechnischerWert(Me.MassID)
-            Dim minimum = Einheitensystem.Instance.Umrechnen(metrischMinimum, GetAusgewählteEinheit(), Me.MassID)
+            Dim minimum = Einheiten.Einheitensystem.Instance.Umrechnen(metrischMinimum, GetAusgewählteEinheit(), Me.MassID)
             WertTextBox.Minimum = minimum.Wert
         Else
             WertTextBox.Minimum = Nothing
@@ -434,7 +434,7 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
 
         If Me.Maximum.HasValue Then
             Dim metrischMaximum = Me.Maximum.Value.ToTechnischerWert(Me.MassID)
-            Dim maximum = Einheitensystem.Instance.Umrechnen(metrischMaximum, GetAusgewählteEinheit(), Me.MassID)
+            Dim maximum = Einheiten.Einheitensystem.Instance.Umrechnen(metrischMaximum, GetAusgewählteEinheit(), Me.MassID)
             WertTextBox.Maximum = maximum.Wert
         Else
             WertTextBox.Maximum = Nothing
@@ -474,7 +474,7 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
 
     Private Sub LadeStandardEinheitMetrisch()
         ' Without a Maß there is no standard unit.
-        If _massID = Einheiten.Maß.Unbekannt Then
+        If _massID = Einheiten.Maß.Undefiniert Then
             _standardEinheitMetrisch = Nothing
             Exit Sub
         End If
@@ -505,9 +505,9 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
         ' A DefaultEinheitenID takes precedence over the configured user unit.
         If DefaultEinheitenID.HasValue Then
             Dim maß As Entities.Maß = NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetMaß(MassID)
-            TechnischerWert = New TechnischerWert(wert, NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(maß, DefaultEinheitenID.Value), MassID)
+            TechnischerWert = New DriveControl.Einheiten.TechnischerWert(wert, NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(maß, DefaultEinheitenID.Value), MassID)
         Else
-            TechnischerWert = New TechnischerWert(wert, Tools.GetKonfigurationseinheit(MassID), MassID)
+            TechnischerWert = New DriveControl.Einheiten.TechnischerWert(wert, Tools.GetKonfigurationseinheit(MassID), MassID)
         End If
     End Sub
 

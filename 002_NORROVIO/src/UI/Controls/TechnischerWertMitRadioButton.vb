@@ -187,10 +187,10 @@ Partial Public Class TechnischerWertMitRadioButton
         Set(value As Double)
             ' Without MassID the write is dropped silently.
             If Me._massID <> Nothing Then
-                Dim temp = New TechnischerWert(value, allgemeineEinheit, Me._massID)
+                Dim temp = New DriveControl.Einheiten.TechnischerWert(value, allgemeineEinheit, Me._massID)
 
                 'Umrechnen muss mit Einheitensystem erfolgen
-                Me.TechnischerWert = Einheitensystem.Instance.Umrechnen(temp, Me.Einheit, Me.MassID)
+                Me.TechnischerWert = DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(temp, Me.Einheit, Me.MassID)
             End If
         End Set
     End Property
@@ -215,14 +215,14 @@ Partial Public Class TechnischerWertMitRadioButton
         End Set
     End Property
 
-    Private _technischerWert As TechnischerWert
+    Private _technischerWert As DriveControl.Einheiten.TechnischerWert
 
     <System.ComponentModel.Browsable(False)>
-    Public Property TechnischerWert As TechnischerWert
+    Public Property TechnischerWert As DriveControl.Einheiten.TechnischerWert
         Get
             Return Me._technischerWert
         End Get
-        Set(value As TechnischerWert)
+        Set(value As DriveControl.Einheiten.TechnischerWert)
             ' Nothing is ignored and the previous value stays.
             If value IsNot Nothing Then
                 Me._technischerWert = value
@@ -345,7 +345,7 @@ Partial Public Class TechnischerWertMitRadioButton
             'Wert in Kalkulationseinheit liegt vor
             Dim kalkTechnischerWert = Me.Minimum.Value.ToTechnischerWert(Me.MassID)
             'Umrechnen in ausgewählte Einheit
-            Dim einheitenMinimum = Einheitensystem.Instance.Umrechnen(kalkTechnischerWert, Me.GetAusgewählteEinheit(), Me.MassID)
+            Dim einheitenMinimum = DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(kalkTechnischerWert, Me.GetAusgewählteEinheit(), Me.MassID)
             Me.WertTextBox.Minimum = einheitenMinimum.Wert
         Else
             Me.WertTextBox.Minimum = Nothing
@@ -355,7 +355,7 @@ Partial Public Class TechnischerWertMitRadioButton
             'Wert in Kalkulationseinheit liegt vor
             Dim kalkTechnischerWert = Me.Maximum.Value.ToTechnischerWert(Me.MassID)
             'Umrechnen in ausgewählte Einheit
-            Dim einheitenMaximum = Einheitensystem.Instance.Umrechnen(kalkTechnischerWert, Me.GetAusgewählteEinheit(), Me.MassID)
+            Dim einheitenMaximum = DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(kalkTechnischerWert, Me.GetAusgewählteEinheit(), Me.MassID)
             Me.WertTextBox.Maximum = einheitenMaximum.Wert
         Else
             Me.WertTextBox.Maximum = Nothing
@@ -445,9 +445,9 @@ Partial Public Class TechnischerWertMitRadioButton
         ' of MassID.
         If Me.DefaultEinheitenID.HasValue Then
             Dim mass = Repositories.Current.EinheitRepository.GetMaß(Me.MassID)
-            Me.TechnischerWert = New TechnischerWert(wert, Repositories.Current.EinheitRepository.GetEinheit(mass, Me.DefaultEinheitenID.Value), Me.MassID)
+            Me.TechnischerWert = New DriveControl.Einheiten.TechnischerWert(wert, Repositories.Current.EinheitRepository.GetEinheit(mass, Me.DefaultEinheitenID.Value), Me.MassID)
         Else
-            Me.TechnischerWert = New TechnischerWert(wert, Tools.GetKonfigurationseinheit(Me.MassID), Me.MassID)
+            Me.TechnischerWert = New DriveControl.Einheiten.TechnischerWert(wert, Tools.GetKonfigurationseinheit(Me.MassID), Me.MassID)
         End If
     End Sub
 
@@ -503,7 +503,7 @@ Partial Public Class TechnischerWertMitRadioButton
 
         If umrechnenBeiAenderung Then
             Dim einheit = Me.GetAusgewählteEinheit()
-            Dim einheitenwert = Einheitensystem.Instance.Umrechnen(Me._technischerWert, einheit, Me._massID)
+            Dim einheitenwert = DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(Me._technischerWert, einheit, Me._massID)
 
             'Twert setzen (wird aber nicht für ChangeMonitor benötigt, da Einheit und kalkWert des Technischen Wertes identisch bleibt)
             Me.WertTextBox.Wert = einheitenwert.Wert
@@ -528,7 +528,7 @@ Partial Public Class TechnischerWertMitRadioButton
         If Not umrechnenBeiAenderung Then
             ' Without conversion the number in the text box is kept and paired with the new unit,
             ' so ValueChanged reports a different physical quantity.
-            Me._technischerWert = New TechnischerWert(Me.WertTextBox.Wert, Me.GetAusgewählteEinheit, Me._massID)
+            Me._technischerWert = New DriveControl.Einheiten.TechnischerWert(Me.WertTextBox.Wert, Me.GetAusgewählteEinheit, Me._massID)
             RaiseEvent ValueChanged(Me, New NORROVIO.Lib.EventArgs.TechnischerWertValueChangedEventArgs(Me._technischerWert))
         End If
     End Sub
@@ -539,7 +539,7 @@ Partial Public Class TechnischerWertMitRadioButton
         End If
         ' Each edit creates a new TechnischerWert in the selected unit instead of changing the old
         ' one.
-        Me._technischerWert = New TechnischerWert(Me.WertTextBox.Wert, Me.GetAusgewählteEinheit, Me._massID)
+        Me._technischerWert = New DriveControl.Einheiten.TechnischerWert(Me.WertTextBox.Wert, Me.GetAusgewählteEinheit, Me._massID)
         RaiseEvent ValueChanged(Me, New NORROVIO.Lib.EventArgs.TechnischerWertValueChangedEventArgs(Me._technischerWert))
     End Sub
 

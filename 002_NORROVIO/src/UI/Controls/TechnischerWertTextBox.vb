@@ -7,7 +7,7 @@ Imports Telerik.WinControls
 Imports Telerik.WinControls.Primitives
 Imports Telerik.WinControls.UI
 Namespace UI.Controls
-<DefaultEvent(NameOf(ValueChanged))>
+<DefaultEvent(NameOf(TechnischerWertTextBox.ValueChanged))>
 Public Class TechnischerWertTextBox
     Inherits RadButtonTextBox
     Implements IChangeMonitorControl

@@ -125,12 +125,12 @@ Partial Public Class DokumentationRegelstrecke
     ''' explicit einheit is still appended.
     ''' </summary>
     Private Sub FillErgebnis(ByVal table As RenderTable, ByVal row As Integer, ByVal zeichenParagraph As RenderObject, ByVal ergebnisItem As KalkulationsErgebnis, ByVal maßId As DriveControl.Einheiten.Maß, Optional ByVal einheit As String = "")
-        Dim anzeigeWert As TechnischerWert = Nothing
+        Dim anzeigeWert As Einheiten.TechnischerWert = Nothing
         If ergebnisItem IsNot Nothing Then
             With table
                 .Cells(row, 0).Text = GetFormattedParagraph(Main.gApp.Language.Text(ergebnisItem.SprachCode)).Text
                 .Cells(row, 1).RenderObject = zeichenParagraph
-                If maßId <> Maß.Undefiniert Then
+                If maßId <> Einheiten.Maß.Undefiniert Then
                     anzeigeWert = ergebnisItem.Wert.ToTechnischerWert(maßId).ToAnzeigeWert
                     .Cells(row, 2).Text = ZahlenformatManager.Instance.GetZahlFormatiert(anzeigeWert.Wert)
                 End If
@@ -138,7 +138,7 @@ Partial Public Class DokumentationRegelstrecke
                 ' An explicit einheit replaces the unit of the display value. Without one, a unit
                 ' is added only when a value was converted and its measure is not Maß.Keine.
                 If String.IsNullOrEmpty(einheit) Then
-                    If anzeigeWert IsNot Nothing AndAlso anzeigeWert.MassID <> Maß.Keine Then
+                    If anzeigeWert IsNot Nothing AndAlso anzeigeWert.MassID <> Einheiten.Maß.Dimensionslos Then
                         .Cells(row, 2).Text &= String.Format(" {0}", anzeigeWert.Einheit.Einheit)
                     End If
                 Else
@@ -492,20 +492,20 @@ Partial Public Class DokumentationRegelstrecke
     ''' </summary>
     Private Function GetBewegungsprofilText() As String
         Select Case _norrovioApps.BetriebsTyp
-            Case Lastfall.KomplexeLasteingabe : Return Main.gApp.Language.Text("NORROVIO_Druck_ProfilKomplexeBewegung")
-            Case Lastfall.Dreieck : Return Main.gApp.Language.Text("NORROVIO_Druck_ProfilDreiecksBewegung")
-            Case Lastfall.Konstant : Return Main.gApp.Language.Text("NORROVIO_Druck_ProfilKonstanteDrehzahl")
-            Case Lastfall.Trapez : Return Main.gApp.Language.Text("NORROVIO_Druck_ProfilTrapezBetrieb")
+            Case Lastfall.KomplexeLast : Return Main.gApp.Language.Text("NORROVIO_Druck_ProfilKomplexeBewegung")
+            Case Lastfall.Dreieckbetrieb : Return Main.gApp.Language.Text("NORROVIO_Druck_ProfilDreiecksBewegung")
+            Case Lastfall.KonstDrehzahl : Return Main.gApp.Language.Text("NORROVIO_Druck_ProfilKonstanteDrehzahl")
+            Case Lastfall.Trapezbetrieb : Return Main.gApp.Language.Text("NORROVIO_Druck_ProfilTrapezBetrieb")
             Case Else : Throw New UnhandledEnumValueException(_norrovioApps.BetriebsTyp)
         End Select
     End Function
 
     Private Function GetBewegungsprofilImage() As Bitmap
         Select Case _norrovioApps.BetriebsTyp
-            Case Lastfall.KomplexeLasteingabe : Return My.Resources.Res_Regelstrecke.Lastfall_komplexe_Lasteingabe
-            Case Lastfall.Dreieck : Return My.Resources.Res_Regelstrecke.DreiecksBetrieb
-            Case Lastfall.Konstant : Return My.Resources.Res_Regelstrecke.Lastfall_konst_Geschwindigkeit
-            Case Lastfall.Trapez : Return My.Resources.Res_Regelstrecke.Lastfall_1_3Regel
+            Case Lastfall.KomplexeLast : Return My.Resources.Res_Regelstrecke.Lastfall_komplexe_Lasteingabe
+            Case Lastfall.Dreieckbetrieb : Return My.Resources.Res_Regelstrecke.DreiecksBetrieb
+            Case Lastfall.KonstDrehzahl : Return My.Resources.Res_Regelstrecke.Lastfall_konst_Geschwindigkeit
+            Case Lastfall.Trapezbetrieb : Return My.Resources.Res_Regelstrecke.Lastfall_1_3Regel
             Case Else : Throw New UnhandledEnumValueException(_norrovioApps.BetriebsTyp)
         End Select
 

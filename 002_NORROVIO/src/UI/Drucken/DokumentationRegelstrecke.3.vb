@@ -352,38 +352,38 @@ Partial Public Class DokumentationRegelstrecke
         ' Erst denken, dann rechnen ....
 
         Dim j1IDEinheit As Short = NORROVIO.DriveControl.Repositories.Repositories.Current.TabellenspaltenRepository.GetGetriebeTabellenSpalte("J1").EinheitenID
-        Dim j1 = _regelstrecke.Getriebe.Getriebe.J1.ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Drehmassentraegheit, j1IDEinheit), Maß.Drehmassentraegheit).ToAnzeigeWert
+        Dim j1 = _regelstrecke.Getriebe.Getriebe.J1.ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Einheiten.Maß.Trägheit, j1IDEinheit), Einheiten.Maß.Trägheit).ToAnzeigeWert
 
-        Dim T01 = _regelstrecke.Getriebe.Getriebe.T1_leer.ToTechnischerWert(Maß.Moment).ToAnzeigeWert
+        Dim T01 = _regelstrecke.Getriebe.Getriebe.T1_leer.ToTechnischerWert(Einheiten.Maß.Drehmoment).ToAnzeigeWert
         ' T2Z, T2D, T2max, n1D and n1max come from the calculation core's gearbox torque state,
         ' not from the gearbox record. They reflect the current calculation, not only the
         ' catalogue data.
-        Dim t2z = _kalkulationsKern.DrehmomentRechner.DrehmomentGetriebe.T2Z.ToTechnischerWert(Maß.Moment).ToAnzeigeWert
-        Dim t2d = _kalkulationsKern.DrehmomentRechner.DrehmomentGetriebe.T2D.ToTechnischerWert(Maß.Moment).ToAnzeigeWert
-        Dim t2max = _kalkulationsKern.DrehmomentRechner.DrehmomentGetriebe.T2Max.ToTechnischerWert(Maß.Moment).ToAnzeigeWert
-        Dim n1max = _kalkulationsKern.DrehmomentRechner.DrehmomentGetriebe.Kennfeld.n1Max.ToTechnischerWert(Einheitensystem.Instance.DrehzahlUproMin, Maß.Drehzahl).ToAnzeigeWert
+        Dim t2z = _kalkulationsKern.DrehmomentRechner.DrehmomentGetriebe.T2Z.ToTechnischerWert(Einheiten.Maß.Drehmoment).ToAnzeigeWert
+        Dim t2d = _kalkulationsKern.DrehmomentRechner.DrehmomentGetriebe.T2D.ToTechnischerWert(Einheiten.Maß.Drehmoment).ToAnzeigeWert
+        Dim t2max = _kalkulationsKern.DrehmomentRechner.DrehmomentGetriebe.T2Max.ToTechnischerWert(Einheiten.Maß.Drehmoment).ToAnzeigeWert
+        Dim n1max = _kalkulationsKern.DrehmomentRechner.DrehmomentGetriebe.Kennfeld.n1Max.ToTechnischerWert(Einheiten.Einheitensystem.Instance.DrehzahlUproMin, Einheiten.Maß.Drehzahl).ToAnzeigeWert
 
         Dim verdrehspielIDEinheit As Short = NORROVIO.DriveControl.Repositories.Repositories.Current.TabellenspaltenRepository.GetGetriebeTabellenSpalte("Verdrehspiel").EinheitenID
-        Dim verdrehSp = _regelstrecke.Getriebe.Getriebe.Verdrehspiel.ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Winkel, verdrehspielIDEinheit), Maß.Winkel).ToAnzeigeWert
+        Dim verdrehSp = _regelstrecke.Getriebe.Getriebe.Verdrehspiel.ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Einheiten.Maß.Winkel, verdrehspielIDEinheit), Einheiten.Maß.Winkel).ToAnzeigeWert
 
         Dim masseIDEinheit As Short = NORROVIO.DriveControl.Repositories.Repositories.Current.TabellenspaltenRepository.GetGetriebeTabellenSpalte("Masse").EinheitenID
         ' Mass is computed from both gearbox and motor by BerechneMasse, so it can differ from the
         ' gearbox record's own value.
-        Dim masse = KalkulationsKern.BerechneMasse(_regelstrecke.Getriebe.Getriebe, _regelstrecke.Motor).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Masse, masseIDEinheit), Maß.Masse).ToAnzeigeWert
+        Dim masse = KalkulationsKern.BerechneMasse(_regelstrecke.Getriebe.Getriebe, _regelstrecke.Motor).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Einheiten.Maß.Masse, masseIDEinheit), Einheiten.Maß.Masse).ToAnzeigeWert
 
         Dim ctIDEinheit As Short = NORROVIO.DriveControl.Repositories.Repositories.Current.TabellenspaltenRepository.GetGetriebeTabellenSpalte("cT2").EinheitenID
-        Dim ct2 = _regelstrecke.Getriebe.Getriebe.cT2.ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Drehsteifigkeit, ctIDEinheit), Maß.Drehsteifigkeit).ToAnzeigeWert
+        Dim ct2 = _regelstrecke.Getriebe.Getriebe.cT2.ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Einheiten.Maß.Drehsteifigkeit, ctIDEinheit), Einheiten.Maß.Drehsteifigkeit).ToAnzeigeWert
 
         Dim n1DIDEinheit As Short = NORROVIO.DriveControl.Repositories.Repositories.Current.TabellenspaltenRepository.GetGetriebeTabellenSpalte("n1D").EinheitenID
-        Dim n1d = _kalkulationsKern.DrehmomentRechner.DrehmomentGetriebe.Kennfeld.n1D.ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Drehzahl, n1DIDEinheit), Maß.Drehzahl).ToAnzeigeWert
+        Dim n1d = _kalkulationsKern.DrehmomentRechner.DrehmomentGetriebe.Kennfeld.n1D.ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Einheiten.Maß.Drehzahl, n1DIDEinheit), Einheiten.Maß.Drehzahl).ToAnzeigeWert
 
-        Dim T2stop = _regelstrecke.Getriebe.Getriebe.T2Not.ToTechnischerWert(Maß.Moment).ToAnzeigeWert
+        Dim T2stop = _regelstrecke.Getriebe.Getriebe.T2Not.ToTechnischerWert(Einheiten.Maß.Drehmoment).ToAnzeigeWert
 
         Dim wirkungsgradFaktorIDEinheit As Short = NORROVIO.DriveControl.Repositories.Repositories.Current.TabellenspaltenRepository.GetGetriebeTabellenSpalte("Wirkungsgrad").EinheitenID
-        Dim wirkungsgrad = _regelstrecke.Getriebe.Getriebe.Wirkungsgrad.ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Faktor, wirkungsgradFaktorIDEinheit), Maß.Faktor).ToAnzeigeWert
+        Dim wirkungsgrad = _regelstrecke.Getriebe.Getriebe.Wirkungsgrad.ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Einheiten.Maß.Wirkungsgrad, wirkungsgradFaktorIDEinheit), Einheiten.Maß.Wirkungsgrad).ToAnzeigeWert
 
-        Dim frmax = _regelstrecke.Getriebe.Getriebe.Frmax_Ab.ToTechnischerWert(Maß.Kraft).ToAnzeigeWert
-        Dim famax = _regelstrecke.Getriebe.Getriebe.Famax_Ab.ToTechnischerWert(Maß.Kraft).ToAnzeigeWert
+        Dim frmax = _regelstrecke.Getriebe.Getriebe.Frmax_Ab.ToTechnischerWert(Einheiten.Maß.Kraft).ToAnzeigeWert
+        Dim famax = _regelstrecke.Getriebe.Getriebe.Famax_Ab.ToTechnischerWert(Einheiten.Maß.Kraft).ToAnzeigeWert
 
         .Cells(1, 2).Text = ZahlenformatManager.Instance.GetZahlMitEinheitFormatiert(t2z)
         .Cells(2, 2).Text = ZahlenformatManager.Instance.GetZahlMitEinheitFormatiert(t2max)

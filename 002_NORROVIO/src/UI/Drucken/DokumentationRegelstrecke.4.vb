@@ -79,16 +79,16 @@ Partial Public Class DokumentationRegelstrecke
             Dim ModulIDEinheit As Short = GetRitzelEinheitenId("Modul")
             ' DirectCast does no conversion, so Modul must already hold a Double. The unit ID
             ' comes from the string key, which must match the key used by GetRitzelEinheitenId.
-            Dim Getriebe_Aktueller_RitzelModul As TechnischerWert = DirectCast(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Modul, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Laenge, ModulIDEinheit), Maß.Laenge).ToAnzeigeWert()
+            Dim Getriebe_Aktueller_RitzelModul As TechnischerWert = DirectCast(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Modul, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, ModulIDEinheit), Maß.Länge).ToAnzeigeWert()
 
             Dim WinkelIDEinheit As Short = GetRitzelEinheitenId("Schraegungswinkel")
             Dim getriebe_Aktueller_RitzelSchraegungswinkel As TechnischerWert = DirectCast(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Schraegungswinkel, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Winkel, WinkelIDEinheit), Maß.Winkel).ToAnzeigeWert()
             'Ritzel Waelzkreisdurchmesser
 
             Dim Waelzkreisdurchmesser_EinheitenID As Short = GetRitzelEinheitenId("Waelzkreisdurchmesser")
-            Dim Getriebe_Aktueller_Ritzel_Waelzkreisdurchmesser As TechnischerWert = DirectCast(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Waelzkreisdurchmesser, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Laenge, Waelzkreisdurchmesser_EinheitenID), Maß.Laenge).ToAnzeigeWert()
+            Dim Getriebe_Aktueller_Ritzel_Waelzkreisdurchmesser As TechnischerWert = DirectCast(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Waelzkreisdurchmesser, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, Waelzkreisdurchmesser_EinheitenID), Maß.Länge).ToAnzeigeWert()
             Dim jritzelEinheitenID As Short = GetRitzelEinheitenId("J_Ritzel")
-            Dim _jAktueller_Ritzel As TechnischerWert = DirectCast(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.J_Ritzel, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Traegheitsmoment, jritzelEinheitenID), Maß.Traegheitsmoment).ToAnzeigeWert()
+            Dim _jAktueller_Ritzel As TechnischerWert = DirectCast(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.J_Ritzel, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Trägheit, jritzelEinheitenID), Maß.Trägheit).ToAnzeigeWert()
 
             ' Table layout: column 0 holds the label, column 1 the formula symbol, column 2 the
             ' value; rows start at 1.
@@ -213,13 +213,13 @@ Partial Public Class DokumentationRegelstrecke
         With table
             Dim _radDurchmesserUnitID_DrehstarrKraft As Short = GetRadEinheitenId("Durchmesser")
 
-            Dim aktuellesGetriebe_Aktueller_Rad_Durchmesser As TechnischerWert = DirectCast(_regelstrecke.AppLast.RadKalkulation.Rad.Durchmesser, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Laenge, _radDurchmesserUnitID_DrehstarrKraft), Maß.Laenge).ToAnzeigeWert()
+            Dim aktuellesGetriebe_Aktueller_Rad_Durchmesser As TechnischerWert = DirectCast(_regelstrecke.AppLast.RadKalkulation.Rad.Durchmesser, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, _radDurchmesserUnitID_DrehstarrKraft), Maß.Länge).ToAnzeigeWert()
             Dim _LastangriffUnitID_DrehstarrKraft As Short = GetRadEinheitenId("Lastangriff")
-            Dim aktuellesGetriebe_Aktueller_Radlastangriff As TechnischerWert = DirectCast(_regelstrecke.AppLast.RadKalkulation.Rad.Lastangriff, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Laenge, _LastangriffUnitID_DrehstarrKraft), Maß.Laenge).ToAnzeigeWert()
+            Dim aktuellesGetriebe_Aktueller_Radlastangriff As TechnischerWert = DirectCast(_regelstrecke.AppLast.RadKalkulation.Rad.Lastangriff, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, _LastangriffUnitID_DrehstarrKraft), Maß.Länge).ToAnzeigeWert()
             Dim _radmassentraegheitUnitID_DrehstarrKraft As Short = GetRadEinheitenId("Massentraegheit")
             ' Inertia is converted with the moment-of-inertia dimension, not length, so its unit
             ' ID must belong to that dimension.
-            Dim aktuellesGetriebe_Aktueller_Radmassentraegheit As TechnischerWert = DirectCast(_regelstrecke.AppLast.RadKalkulation.Rad.Massentraegheit, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Traegheitsmoment, _radmassentraegheitUnitID_DrehstarrKraft), Maß.Traegheitsmoment).ToAnzeigeWert()
+            Dim aktuellesGetriebe_Aktueller_Radmassentraegheit As TechnischerWert = DirectCast(_regelstrecke.AppLast.RadKalkulation.Rad.Massentraegheit, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Trägheit, _radmassentraegheitUnitID_DrehstarrKraft), Maß.Trägheit).ToAnzeigeWert()
             Dim _radmasseUnitID As Short = GetRadEinheitenId("Masse")
             Dim aktuellesGetriebe_Aktueller_Radmasse As TechnischerWert = DirectCast(_regelstrecke.AppLast.RadKalkulation.Rad.Masse, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Masse, _radmasseUnitID), Maß.Masse).ToAnzeigeWert()
 
@@ -330,11 +330,11 @@ Partial Public Class DokumentationRegelstrecke
 
         ' The shaft values are taken as millimetres and then turned into display values, so they
         ' follow the unit set for display.
-        Dim d3 = New TechnischerWert(op8.D3, Einheitensystem.Instance.LaengeMM, Maß.Laenge).ToAnzeigeWert()
-        Dim d4 = New TechnischerWert(op8.D4, Einheitensystem.Instance.LaengeMM, Maß.Laenge).ToAnzeigeWert()
-        Dim r = New TechnischerWert(op8.R, Einheitensystem.Instance.LaengeMM, Maß.Laenge).ToAnzeigeWert()
-        Dim l3 = New TechnischerWert(op8.L3, Einheitensystem.Instance.LaengeMM, Maß.Laenge).ToAnzeigeWert()
-        Dim l4 = New TechnischerWert(op8.L4, Einheitensystem.Instance.LaengeMM, Maß.Laenge).ToAnzeigeWert()
+        Dim d3 = New TechnischerWert(op8.D3, Einheitensystem.Instance.LaengeMM, Maß.Länge).ToAnzeigeWert()
+        Dim d4 = New TechnischerWert(op8.D4, Einheitensystem.Instance.LaengeMM, Maß.Länge).ToAnzeigeWert()
+        Dim r = New TechnischerWert(op8.R, Einheitensystem.Instance.LaengeMM, Maß.Länge).ToAnzeigeWert()
+        Dim l3 = New TechnischerWert(op8.L3, Einheitensystem.Instance.LaengeMM, Maß.Länge).ToAnzeigeWert()
+        Dim l4 = New TechnischerWert(op8.L4, Einheitensystem.Instance.LaengeMM, Maß.Länge).ToAnzeigeWert()
 
         With table
             .Cells(1, 0).Text = gApp.Language.Text("norrovio_lblWellendurchm")
@@ -365,9 +365,9 @@ Partial Public Class DokumentationRegelstrecke
             ' Rows 7 to 9 exist only for variant "A"; any other variant gives a table of six rows.
             If op8.OP = "A" Then
 
-                Dim l5 = New TechnischerWert(op8.L5, Einheitensystem.Instance.LaengeMM, Maß.Laenge).ToAnzeigeWert()
-                Dim l6 = New TechnischerWert(op8.L6, Einheitensystem.Instance.LaengeMM, Maß.Laenge).ToAnzeigeWert()
-                Dim b = New TechnischerWert(op8.B, Einheitensystem.Instance.LaengeMM, Maß.Laenge).ToAnzeigeWert()
+                Dim l5 = New TechnischerWert(op8.L5, Einheitensystem.Instance.LaengeMM, Maß.Länge).ToAnzeigeWert()
+                Dim l6 = New TechnischerWert(op8.L6, Einheitensystem.Instance.LaengeMM, Maß.Länge).ToAnzeigeWert()
+                Dim b = New TechnischerWert(op8.B, Einheitensystem.Instance.LaengeMM, Maß.Länge).ToAnzeigeWert()
 
                 .Cells(7, 0).Text = gApp.Language.Text("norrovio_OP8_L5")
                 .Cells(7, 1).Text = "L5"

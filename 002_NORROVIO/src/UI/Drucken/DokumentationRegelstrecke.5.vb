@@ -243,7 +243,7 @@ Namespace UI.Drucken
                 ' "Massenträgheitsmoment", not from the default unit of the measure. It must match
                 ' the unit the stored value is in.
                 Dim einheitenIdMM = Repositories.Current.TabellenspaltenRepository.GetMotorTabellenSpalte("Massenträgheitsmoment").EinheitenID
-                Dim massenTraegheistmoment = _regelstrecke.Motor.Massenträgheitsmoment.ToTechnischerWert(Repositories.Current.EinheitRepository.GetEinheit(Maß.MassentraegheitCAx, einheitenIdMM), Maß.MassentraegheitCAx).ToAnzeigeWert
+                Dim massenTraegheistmoment = _regelstrecke.Motor.Massenträgheitsmoment.ToTechnischerWert(Repositories.Current.EinheitRepository.GetEinheit(Maß.Trägheit, einheitenIdMM), Maß.Trägheit).ToAnzeigeWert
                 Dim masse = _regelstrecke.Motor.Masse.ToTechnischerWert(Maß.Masse).ToAnzeigeWert
 
                 ' Values in the same order as the labels, so a row added or moved there must be

@@ -68,12 +68,12 @@ Namespace UI.Drucken
                 rowNr += 1
                 FillErgebnis(renderTable, rowNr, GetFormattedParagraph("t<sub>cyc</sub>"), _kalkulationsKern.Ergebnisse.Werte.Zykluszeit?.ToDriveControl, Einheiten.Maß.Zeit, "")
                 rowNr += 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("ED"), _kalkulationsKern.Ergebnisse.Werte.Einschaltdauer?.ToDriveControl, Einheiten.Maß.Prozent, "%")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("ED"), _kalkulationsKern.Ergebnisse.Werte.Einschaltdauer?.ToDriveControl, Einheiten.Maß.Wirkungsgrad, "%")
 
                 rowNr += 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>A, max</sub>"), _kalkulationsKern.Ergebnisse.Werte.MaxDrehmoment?.ToDriveControl, Einheiten.Maß.Moment, "")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>A, max</sub>"), _kalkulationsKern.Ergebnisse.Werte.MaxDrehmoment?.ToDriveControl, Einheiten.Maß.Drehmoment, "")
                 rowNr += 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>A, m</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresApplikationsDrehmoment?.ToDriveControl, Einheiten.Maß.Moment, "")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>A, m</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresApplikationsDrehmoment?.ToDriveControl, Einheiten.Maß.Drehmoment, "")
 
                 rowNr += 1
                 FillErgebnis(renderTable, rowNr, GetFormattedParagraph("n<sub>A, max</sub>"), _kalkulationsKern.Ergebnisse.Werte.MaxDrehzahl?.ToDriveControl, Einheiten.Maß.Drehzahl, "")
@@ -108,9 +108,9 @@ Namespace UI.Drucken
 
                 ' Werte des Getriebes
                 rowNr = 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>2, max</sub>"), _kalkulationsKern.Ergebnisse.Werte.MaxAbtriebsdrehmoment?.ToDriveControl, Einheiten.Maß.Moment, "")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>2, max</sub>"), _kalkulationsKern.Ergebnisse.Werte.MaxAbtriebsdrehmoment?.ToDriveControl, Einheiten.Maß.Drehmoment, "")
                 rowNr += 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>2, rmc</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresAbtriebsdrehmoment?.ToDriveControl, Einheiten.Maß.Moment, "")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>2, rmc</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresAbtriebsdrehmoment?.ToDriveControl, Einheiten.Maß.Drehmoment, "")
                 rowNr += 1
                 FillErgebnis(renderTable, rowNr, GetFormattedParagraph("n<sub>2, max</sub>"), _kalkulationsKern.Ergebnisse.Werte.MaxAbtriebsdrehzahl?.ToDriveControl, Einheiten.Maß.Drehzahl, "")
                 rowNr += 1
@@ -128,19 +128,19 @@ Namespace UI.Drucken
                 ' to "h" to match.
                 FillErgebnis(renderTable, rowNr, GetFormattedParagraph("Lh"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.Lebensdauer?.ToDriveControl), Einheiten.Maß.Zeit, "h")
                 rowNr += 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>TZ</sub>"), _kalkulationsKern.Ergebnisse.Werte.SystemSicherheit?.ToDriveControl, Einheiten.Maß.Sicherheit, "")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>TZ</sub>"), _kalkulationsKern.Ergebnisse.Werte.SystemSicherheit?.ToDriveControl, Einheiten.Maß.Dimensionslos, "")
                 rowNr += 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>L</sub>"), _kalkulationsKern.Ergebnisse.Werte.LagerSicherheit?.ToDriveControl, Einheiten.Maß.Sicherheit, "")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>L</sub>"), _kalkulationsKern.Ergebnisse.Werte.LagerSicherheit?.ToDriveControl, Einheiten.Maß.Dimensionslos, "")
                 rowNr += 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>d</sub>"), _kalkulationsKern.Ergebnisse.Werte.DynamischeWellensicherheit?.ToDriveControl, Einheiten.Maß.Sicherheit, "")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>d</sub>"), _kalkulationsKern.Ergebnisse.Werte.DynamischeWellensicherheit?.ToDriveControl, Einheiten.Maß.Dimensionslos, "")
                 rowNr += 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>f</sub>"), _kalkulationsKern.Ergebnisse.Werte.StatischeWellensicherheit?.ToDriveControl, Einheiten.Maß.Sicherheit, "")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>f</sub>"), _kalkulationsKern.Ergebnisse.Werte.StatischeWellensicherheit?.ToDriveControl, Einheiten.Maß.Dimensionslos, "")
                 rowNr += 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>p</sub>"), _kalkulationsKern.Ergebnisse.Werte.SicherheitPassfeder?.ToDriveControl, Einheiten.Maß.Sicherheit, "")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>p</sub>"), _kalkulationsKern.Ergebnisse.Werte.SicherheitPassfeder?.ToDriveControl, Einheiten.Maß.Dimensionslos, "")
                 rowNr += 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>ϑ</sub>"), _kalkulationsKern.Ergebnisse.Werte.ThermischeSicherheit?.ToDriveControl, Einheiten.Maß.Sicherheit, "")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("S<sub>ϑ</sub>"), _kalkulationsKern.Ergebnisse.Werte.ThermischeSicherheit?.ToDriveControl, Einheiten.Maß.Dimensionslos, "")
                 rowNr += 1
-                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("f<sub>dyn</sub>"), _kalkulationsKern.Ergebnisse.Werte.DynamikFaktor?.ToDriveControl, Einheiten.Maß.Sicherheit, "")
+                FillErgebnis(renderTable, rowNr, GetFormattedParagraph("f<sub>dyn</sub>"), _kalkulationsKern.Ergebnisse.Werte.DynamikFaktor?.ToDriveControl, Einheiten.Maß.Dimensionslos, "")
 
                 DefiniereInnenabstandUndGridLines(renderTable)
                 renderTable.SplitVertBehavior = SplitBehaviorEnum.SplitIfLarge
@@ -217,9 +217,9 @@ Namespace UI.Drucken
                 ' Werte des Motors / Applikation
                 With renderTable
                     rowNr = 1
-                    FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>1, max</sub>"), _kalkulationsKern.Ergebnisse.Werte.MaxAntriebsdrehmoment?.ToDriveControl, Einheiten.Maß.Moment, "")
+                    FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>1, max</sub>"), _kalkulationsKern.Ergebnisse.Werte.MaxAntriebsdrehmoment?.ToDriveControl, Einheiten.Maß.Drehmoment, "")
                     rowNr += 1
-                    FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>1, m2</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresAntriebsdrehmoment?.ToDriveControl, Einheiten.Maß.Moment, "")
+                    FillErgebnis(renderTable, rowNr, GetFormattedParagraph("T<sub>1, m2</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresAntriebsdrehmoment?.ToDriveControl, Einheiten.Maß.Drehmoment, "")
                     rowNr += 1
                     FillErgebnis(renderTable, rowNr, GetFormattedParagraph("n<sub>1, max</sub>"), _kalkulationsKern.Ergebnisse.Werte.MaxAntriebsDrehzahl?.ToDriveControl, Einheiten.Maß.Drehzahl, "")
                     rowNr += 1
@@ -228,14 +228,14 @@ Namespace UI.Drucken
                     ' The flag is true only for the lambda row. It is reset immediately
                     ' afterwards, so every other row is filled with it false.
                     _istLambda = True
-                    FillErgebnis(renderTable, rowNr, GetFormattedParagraph("λ<sub>1, max</sub>"), _kalkulationsKern.Ergebnisse.Werte.Lambda?.ToDriveControl, Einheiten.Maß.Sicherheit, "")
+                    FillErgebnis(renderTable, rowNr, GetFormattedParagraph("λ<sub>1, max</sub>"), _kalkulationsKern.Ergebnisse.Werte.Lambda?.ToDriveControl, Einheiten.Maß.Dimensionslos, "")
                     _istLambda = False
 
                     If _expertenModus Then
                         rowNr += 1
                         ' This row appears only in expert mode, so the table has one more row
                         ' there.
-                        FillErgebnis(renderTable, rowNr, GetFormattedParagraph("I2t"), _kalkulationsKern.Ergebnisse.Werte.ZyklischeThermischeAuslastung?.ToDriveControl, Einheiten.Maß.Sicherheit, "")
+                        FillErgebnis(renderTable, rowNr, GetFormattedParagraph("I2t"), _kalkulationsKern.Ergebnisse.Werte.ZyklischeThermischeAuslastung?.ToDriveControl, Einheiten.Maß.Dimensionslos, "")
                     End If
 
                     ' If Motor is Nothing, the comparison yields Nothing, which If treats as

@@ -54,13 +54,13 @@ Namespace UI.Drucken
                     Case 1
                         ' The ?. operator passes Nothing on when a stage result is missing,
                         ' instead of failing while the report is built.
-                        FillErgebnis(table, Increment(reihe), GetFormattedParagraph("Lh<sub>PS1</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.VerzahnungPlanetenstufe1_Lebensdauer?.ToDriveControl()), Maß.Stunden, "h")
+                        FillErgebnis(table, Increment(reihe), GetFormattedParagraph("Lh<sub>PS1</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.VerzahnungPlanetenstufe1_Lebensdauer?.ToDriveControl()), Maß.Zeit, "h")
                     Case 2
-                        FillErgebnis(table, Increment(reihe), GetFormattedParagraph("Lh<sub>PS2</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.VerzahnungPlanetenstufe2_Lebensdauer?.ToDriveControl()), Maß.Stunden, "h")
+                        FillErgebnis(table, Increment(reihe), GetFormattedParagraph("Lh<sub>PS2</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.VerzahnungPlanetenstufe2_Lebensdauer?.ToDriveControl()), Maß.Zeit, "h")
                     Case 3
-                        FillErgebnis(table, Increment(reihe), GetFormattedParagraph("Lh<sub>PS3</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.VerzahnungPlanetenstufe3_Lebensdauer?.ToDriveControl()), Maß.Stunden, "h")
+                        FillErgebnis(table, Increment(reihe), GetFormattedParagraph("Lh<sub>PS3</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.VerzahnungPlanetenstufe3_Lebensdauer?.ToDriveControl()), Maß.Zeit, "h")
                     Case 4
-                        FillErgebnis(table, Increment(reihe), GetFormattedParagraph("Lh<sub>WI</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.VerzahnungPlanetenstufe1_Lebensdauer?.ToDriveControl()), Maß.Stunden, "h")
+                        FillErgebnis(table, Increment(reihe), GetFormattedParagraph("Lh<sub>WI</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.VerzahnungPlanetenstufe1_Lebensdauer?.ToDriveControl()), Maß.Zeit, "h")
                 End Select
             Next
             DefiniereInnenabstandUndGridLines(table)
@@ -88,9 +88,9 @@ Namespace UI.Drucken
             Dim i As Integer = 1
             ' Rows are numbered from 1 in each table. The counter i is reset for every section
             ' because each section builds a new table.
-            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hA</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10AbtriebswelleA?.ToDriveControl()), Maß.Stunden, "h")
+            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hA</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10AbtriebswelleA?.ToDriveControl()), Maß.Zeit, "h")
             i += 1
-            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hB</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10AbtriebswelleB?.ToDriveControl()), Maß.Stunden, "h")
+            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hB</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10AbtriebswelleB?.ToDriveControl()), Maß.Zeit, "h")
             DefiniereInnenabstandUndGridLines(table)
             dataArea.Children.Add(table)
             dataArea.SplitVertBehavior = SplitBehaviorEnum.SplitIfLarge    'avoid splitting of table
@@ -113,11 +113,11 @@ Namespace UI.Drucken
             i = 1
             ' Planet gear bearing lifetimes. Three rows are always printed, whatever the number of
             ' gearing stages above.
-            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hpl1</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10Planetenradstufe1?.ToDriveControl()), Maß.Stunden, "h")
+            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hpl1</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10Planetenradstufe1?.ToDriveControl()), Maß.Zeit, "h")
             i += 1
-            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hpl2</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10Planetenradstufe2?.ToDriveControl()), Maß.Stunden, "h")
+            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hpl2</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10Planetenradstufe2?.ToDriveControl()), Maß.Zeit, "h")
             i += 1
-            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hpl3</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10Planetenradstufe3?.ToDriveControl()), Maß.Stunden, "h")
+            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hpl3</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10Planetenradstufe3?.ToDriveControl()), Maß.Zeit, "h")
 
             DefiniereInnenabstandUndGridLines(table)
             dataArea.Children.Add(table)
@@ -140,13 +140,13 @@ Namespace UI.Drucken
 
             i = 1
             ' Angle drive bearing lifetimes, input side A/B and output side A/B, in that order.
-            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hAnA</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10WinkelantriebA?.ToDriveControl()), Maß.Stunden, "h")
+            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hAnA</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10WinkelantriebA?.ToDriveControl()), Maß.Zeit, "h")
             i += 1
-            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hAnB</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10WinkelantriebB?.ToDriveControl()), Maß.Stunden, "h")
+            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hAnB</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10WinkelantriebB?.ToDriveControl()), Maß.Zeit, "h")
             i += 1
-            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hAbA</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10WinkelabtriebA?.ToDriveControl()), Maß.Stunden, "h")
+            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hAbA</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10WinkelabtriebA?.ToDriveControl()), Maß.Zeit, "h")
             i += 1
-            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hAbB</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10WinkelabtriebB?.ToDriveControl()), Maß.Stunden, "h")
+            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hAbB</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10WinkelabtriebB?.ToDriveControl()), Maß.Zeit, "h")
 
             DefiniereInnenabstandUndGridLines(table)
             dataArea.Children.Add(table)
@@ -170,7 +170,7 @@ Namespace UI.Drucken
 
             i = 1
             ' Planet carrier bearing lifetime, a single row.
-            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hT</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10Planetentraeger?.ToDriveControl()), Maß.Stunden, "h")
+            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hT</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10Planetentraeger?.ToDriveControl()), Maß.Zeit, "h")
             DefiniereInnenabstandUndGridLines(table)
             dataArea.Children.Add(table)
             dataArea.SplitVertBehavior = SplitBehaviorEnum.SplitIfLarge    'avoid splitting of table
@@ -192,7 +192,7 @@ Namespace UI.Drucken
 
             i = 1
             ' Drive pinion bearing lifetime, a single row.
-            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hM</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10Antriebsritzel?.ToDriveControl()), Maß.Stunden, "h")
+            FillErgebnis(table, i, GetFormattedParagraph("L<sub>10hM</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.L10Antriebsritzel?.ToDriveControl()), Maß.Zeit, "h")
             DefiniereInnenabstandUndGridLines(table)
             dataArea.Children.Add(table)
             dataArea.SplitVertBehavior = SplitBehaviorEnum.SplitIfLarge    'avoid splitting of table
@@ -224,8 +224,8 @@ Namespace UI.Drucken
             FillErgebnis(table, Increment(i), GetFormattedParagraph("T<sub>2, m7</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresAbtriebsdrehmoment7?.ToDriveControl(), Maß.Drehmoment, "")
             ' Load cycles per cycle are unitless and go through Maß.WertOhneEinheit. The natural
             ' frequency uses Maß.Frequenz.
-            FillErgebnis(table, Increment(i), GetFormattedParagraph("LWZ"), _kalkulationsKern.Ergebnisse.Werte.LastwechselProZyklus?.ToDriveControl(), Maß.WertOhneEinheit, "")
-            FillErgebnis(table, Increment(i), GetFormattedParagraph("f0"), _kalkulationsKern.Ergebnisse.Werte.Eigenfrequenz?.ToDriveControl(), Maß.Frequenz, "")
+            FillErgebnis(table, Increment(i), GetFormattedParagraph("LWZ"), _kalkulationsKern.Ergebnisse.Werte.LastwechselProZyklus?.ToDriveControl(), Maß.Dimensionslos, "")
+            FillErgebnis(table, Increment(i), GetFormattedParagraph("f0"), _kalkulationsKern.Ergebnisse.Werte.Eigenfrequenz?.ToDriveControl(), Maß.Eigenfrequenz, "")
 
             DefiniereInnenabstandUndGridLines(table)
             dataArea.Children.Add(table)
@@ -249,11 +249,11 @@ Namespace UI.Drucken
             i = 1
             ' Shaft safety factors are unitless, so each row uses Maß.WertOhneEinheit with an
             ' empty suffix.
-            FillErgebnis(table, i, GetFormattedParagraph("S<sub>d1</sub>"), _kalkulationsKern.Ergebnisse.Werte.DynamischeWellenauslastungAd1?.ToDriveControl(), Maß.WertOhneEinheit, "")
+            FillErgebnis(table, i, GetFormattedParagraph("S<sub>d1</sub>"), _kalkulationsKern.Ergebnisse.Werte.DynamischeWellenauslastungAd1?.ToDriveControl(), Maß.Dimensionslos, "")
             i += 1
-            FillErgebnis(table, i, GetFormattedParagraph("S<sub>d2</sub>"), _kalkulationsKern.Ergebnisse.Werte.DynamischeWellenauslastungAd2?.ToDriveControl(), Maß.WertOhneEinheit, "")
+            FillErgebnis(table, i, GetFormattedParagraph("S<sub>d2</sub>"), _kalkulationsKern.Ergebnisse.Werte.DynamischeWellenauslastungAd2?.ToDriveControl(), Maß.Dimensionslos, "")
             i += 1
-            FillErgebnis(table, i, GetFormattedParagraph("S<sub>d3</sub>"), _kalkulationsKern.Ergebnisse.Werte.DynamischeWellenauslastungAd3?.ToDriveControl(), Maß.WertOhneEinheit, "")
+            FillErgebnis(table, i, GetFormattedParagraph("S<sub>d3</sub>"), _kalkulationsKern.Ergebnisse.Werte.DynamischeWellenauslastungAd3?.ToDriveControl(), Maß.Dimensionslos, "")
 
             DefiniereInnenabstandUndGridLines(table)
             dataArea.Children.Add(table)
@@ -275,11 +275,11 @@ Namespace UI.Drucken
             table = GetNewErgebnisTable()
 
             i = 1
-            FillErgebnis(table, i, GetFormattedParagraph("S<sub>f1</sub>"), _kalkulationsKern.Ergebnisse.Werte.StatischeWellenauslastungAf1?.ToDriveControl(), Maß.WertOhneEinheit, "")
+            FillErgebnis(table, i, GetFormattedParagraph("S<sub>f1</sub>"), _kalkulationsKern.Ergebnisse.Werte.StatischeWellenauslastungAf1?.ToDriveControl(), Maß.Dimensionslos, "")
             i += 1
-            FillErgebnis(table, i, GetFormattedParagraph("S<sub>f2</sub>"), _kalkulationsKern.Ergebnisse.Werte.StatischeWellenauslastungAf2?.ToDriveControl(), Maß.WertOhneEinheit, "")
+            FillErgebnis(table, i, GetFormattedParagraph("S<sub>f2</sub>"), _kalkulationsKern.Ergebnisse.Werte.StatischeWellenauslastungAf2?.ToDriveControl(), Maß.Dimensionslos, "")
             i += 1
-            FillErgebnis(table, i, GetFormattedParagraph("S<sub>f3</sub>"), _kalkulationsKern.Ergebnisse.Werte.StatischeWellenauslastungAf3?.ToDriveControl(), Maß.WertOhneEinheit, "")
+            FillErgebnis(table, i, GetFormattedParagraph("S<sub>f3</sub>"), _kalkulationsKern.Ergebnisse.Werte.StatischeWellenauslastungAf3?.ToDriveControl(), Maß.Dimensionslos, "")
 
             DefiniereInnenabstandUndGridLines(table)
             dataArea.Children.Add(table)
@@ -306,8 +306,8 @@ Namespace UI.Drucken
             i = 1
             ' Safety factors of the clamping system and the inner components. This section has two
             ' rows.
-            FillErgebnis(table, i, GetFormattedParagraph("S<sub>SP</sub>"), _kalkulationsKern.Ergebnisse.Werte.SicherheitSpannsystem?.ToDriveControl(), Maß.WertOhneEinheit, "")
-            FillErgebnis(table, Increment(i), GetFormattedParagraph("S<sub>IK</sub>"), _kalkulationsKern.Ergebnisse.Werte.SicherheitInnereKomponenten?.ToDriveControl(), Maß.WertOhneEinheit, "")
+            FillErgebnis(table, i, GetFormattedParagraph("S<sub>SP</sub>"), _kalkulationsKern.Ergebnisse.Werte.SicherheitSpannsystem?.ToDriveControl(), Maß.Dimensionslos, "")
+            FillErgebnis(table, Increment(i), GetFormattedParagraph("S<sub>IK</sub>"), _kalkulationsKern.Ergebnisse.Werte.SicherheitInnereKomponenten?.ToDriveControl(), Maß.Dimensionslos, "")
 
             DefiniereInnenabstandUndGridLines(table)
             dataArea.Children.Add(table)
@@ -336,7 +336,7 @@ Namespace UI.Drucken
                 i += 1
                 ' This row is passed Maß.Keine together with the "h" suffix. Its value cell is
                 ' rewritten below from the hour conversion.
-                FillErgebnis(table, i, GetFormattedParagraph("L<sub>h, oil min</sub>"), _kalkulationsKern.Ergebnisse.Werte.Schmierstoffgebrauchsdauer1?.ToDriveControl(), Maß.Keine, "h")
+                FillErgebnis(table, i, GetFormattedParagraph("L<sub>h, oil min</sub>"), _kalkulationsKern.Ergebnisse.Werte.Schmierstoffgebrauchsdauer1?.ToDriveControl(), Maß.Dimensionslos, "h")
                 ' This replaces the value cell of the row just filled (row i, column 2), so it
                 ' must run before i is advanced. The lifetime is converted into the hour unit and
                 ' formatted here. The row above is filled with Maß.Keine. When the value is
@@ -347,10 +347,10 @@ Namespace UI.Drucken
                             .GetZahlFormatiert(
                                 Einheitensystem.Instance _
                                     .Umrechnen(_kalkulationsKern.Ergebnisse.Werte.Schmierstoffgebrauchsdauer1.Wert.
-                                        ToTechnischerWert(Maß.Stunden), Einheitensystem.Instance.Stunden, Maß.Stunden) _
+                                        ToTechnischerWert(Maß.Zeit), Einheitensystem.Instance.Stunden, Maß.Zeit) _
                                     .Wert)
                 i += 1
-                FillErgebnis(table, i, GetFormattedParagraph("L<sub>h, oil max</sub>"), _kalkulationsKern.Ergebnisse.Werte.Schmierstoffgebrauchsdauer2?.ToDriveControl(), Maß.Keine, "h")
+                FillErgebnis(table, i, GetFormattedParagraph("L<sub>h, oil max</sub>"), _kalkulationsKern.Ergebnisse.Werte.Schmierstoffgebrauchsdauer2?.ToDriveControl(), Maß.Dimensionslos, "h")
                 ' Same overwrite as for the minimum oil lifetime, applied to row i of the maximum
                 ' value.
                 If _kalkulationsKern.Ergebnisse.Werte.Schmierstoffgebrauchsdauer2 IsNot Nothing Then _
@@ -359,7 +359,7 @@ Namespace UI.Drucken
                             .GetZahlFormatiert(
                                 Einheitensystem.Instance _
                                     .Umrechnen(_kalkulationsKern.Ergebnisse.Werte.Schmierstoffgebrauchsdauer2.Wert.
-                                        ToTechnischerWert(Maß.Stunden), Einheitensystem.Instance.Stunden, Maß.Stunden) _
+                                        ToTechnischerWert(Maß.Zeit), Einheitensystem.Instance.Stunden, Maß.Zeit) _
                                     .Wert)
 
                 DefiniereInnenabstandUndGridLines(table)
@@ -397,9 +397,9 @@ Namespace UI.Drucken
                 table = GetNewErgebnisTable()
 
                 i = 1
-                FillErgebnis(table, i, GetFormattedParagraph("S<sub>r</sub>"), _kalkulationsKern.Ergebnisse.Werte.RitzelSicherheitSr?.ToDriveControl(), Maß.WertOhneEinheit, "")
+                FillErgebnis(table, i, GetFormattedParagraph("S<sub>r</sub>"), _kalkulationsKern.Ergebnisse.Werte.RitzelSicherheitSr?.ToDriveControl(), Maß.Dimensionslos, "")
                 i += 1
-                FillErgebnis(table, i, GetFormattedParagraph("S<sub>s</sub>"), _kalkulationsKern.Ergebnisse.Werte.RitzelSicherheitSs?.ToDriveControl(), Maß.WertOhneEinheit, "")
+                FillErgebnis(table, i, GetFormattedParagraph("S<sub>s</sub>"), _kalkulationsKern.Ergebnisse.Werte.RitzelSicherheitSs?.ToDriveControl(), Maß.Dimensionslos, "")
 
                 DefiniereInnenabstandUndGridLines(table)
                 dataArea.Children.Add(table)

@@ -52,7 +52,7 @@ Namespace UI.Drucken
             Dim area As New C1.C1Preview.RenderArea()
             'Menü - Messuhren - Staub o
             text = New C1.C1Preview.RenderText()
-            text.Text = String.Format("{0} 0: {1}", gApp.Language.Text(norrovio_Messuhr.ToString()), gApp.Language.Text(_kalkulationsKern.Ergebnisse.Messuhr0.UhrPlatzSprachcode))
+            text.Text = String.Format("{0} 0: {1}", gApp.Language.Text(Sprachcodes.norrovio_Messuhr.ToString()), gApp.Language.Text(_kalkulationsKern.Ergebnisse.Messuhr0.UhrPlatzSprachcode))
             With text.Style
                 .Font = New Font("Arial", 10, FontStyle.Bold)
                 .TextColor = NORROVIOColors.FensaniaHellGruen
@@ -69,14 +69,14 @@ Namespace UI.Drucken
             With table
                 ' Fügt der Tabelle die beiden Zellen hinzu
                 .Cells(tableRowIndex, 0).Text = gApp.Language.Text("Regelstrecke_Applikation")
-                .Cells(tableRowIndex, 1).Text = gApp.Language.Text(norrovio_AppShort.ToString())
+                .Cells(tableRowIndex, 1).Text = gApp.Language.Text(Sprachcodes.norrovio_AppShort.ToString())
                 .Cells(tableRowIndex, 2).Text = _norrovioApps.AppType.GetBezeichnung()
             End With
             tableRowIndex += 1
 
-            FillMessuhr(table, tableRowIndex, _kalkulationsKern.Ergebnisse.Messuhr0.Tcyc, Maß.Zeit, "")
+            FillMessuhr(table, tableRowIndex, _kalkulationsKern.Ergebnisse.Messuhr0.Tcyc, DriveControl.Einheiten.Maß.Zeit, "")
             tableRowIndex += 1
-            FillMessuhr(table, tableRowIndex, _kalkulationsKern.Ergebnisse.Messuhr0.Nz, Maß.Zyklen, "")
+            FillMessuhr(table, tableRowIndex, _kalkulationsKern.Ergebnisse.Messuhr0.Nz, DriveControl.Einheiten.Maß.Anzahl, "")
 
             ' The units of the speed and acceleration rows follow the motion type of the current
             ' application defaults.
@@ -95,7 +95,7 @@ Namespace UI.Drucken
                 ' torque comes from Messuhren(1), the second measuring point, not from Messuhr0,
                 ' so that list needs at least two entries here.
                 messung = Messuhr0.GetRitzelMessuhr0d0(2 * CDbl(_kalkulationsKern.Ergebnisse.Messuhren(1).Tmax.Wert) / _kalkulationsKern.Regelstrecke.AppLast.RitzelZahnstanged0)
-                FillMessuhr(table, tableRowIndex, messung, Maß.KraftKN, "")
+                FillMessuhr(table, tableRowIndex, messung, DriveControl.Einheiten.Maß.Kraft, "")
             End If
 
             DefiniereInnenabstandUndGridLines(table)
@@ -120,7 +120,7 @@ Namespace UI.Drucken
 
                 'Menü - Messuhren - Staub o
                 text = New C1.C1Preview.RenderText()
-                text.Text = messuhr.GetMessungsPlatz(gApp.Language.Text(norrovio_Messuhr.ToString), gApp.Language.Text(messuhr.UhrPlatzSprachcode))
+                text.Text = messuhr.GetMessungsPlatz(gApp.Language.Text(Sprachcodes.norrovio_Messuhr.ToString), gApp.Language.Text(messuhr.UhrPlatzSprachcode))
                 With text.Style
                     .Font = New Font("Arial", 10, FontStyle.Bold)
                     .TextColor = NORROVIOColors.FensaniaHellGruen
@@ -136,25 +136,25 @@ Namespace UI.Drucken
 
                 ' tableRowIndex is not reset for a new table, so row numbers carry on from the
                 ' previous table.
-                FillMessuhr(table, tableRowIndex, messuhr.J, Maß.TraegheitsmomentkgQcm, "")
+                FillMessuhr(table, tableRowIndex, messuhr.J, DriveControl.Einheiten.Maß.Trägheit, "")
                 tableRowIndex += 1
-                FillMessuhr(table, tableRowIndex, messuhr.I, Maß.Nichts, "")
+                FillMessuhr(table, tableRowIndex, messuhr.I, DriveControl.Einheiten.Maß.Undefiniert, "")
                 tableRowIndex += 1
-                FillMessuhr(table, tableRowIndex, messuhr.Nmax, Maß.Drehzahl, "")
+                FillMessuhr(table, tableRowIndex, messuhr.Nmax, DriveControl.Einheiten.Maß.Drehzahl, "")
                 tableRowIndex += 1
-                FillMessuhr(table, tableRowIndex, messuhr.Nm, Maß.Drehzahl, "")
+                FillMessuhr(table, tableRowIndex, messuhr.Nm, DriveControl.Einheiten.Maß.Drehzahl, "")
                 tableRowIndex += 1
-                FillMessuhr(table, tableRowIndex, messuhr.Tmax, Maß.DrehmomentNm, "")
+                FillMessuhr(table, tableRowIndex, messuhr.Tmax, DriveControl.Einheiten.Maß.Drehmoment, "")
                 tableRowIndex += 1
-                FillMessuhr(table, tableRowIndex, messuhr.Tm1, Maß.DrehmomentNm, "")
+                FillMessuhr(table, tableRowIndex, messuhr.Tm1, DriveControl.Einheiten.Maß.Drehmoment, "")
                 tableRowIndex += 1
-                FillMessuhr(table, tableRowIndex, messuhr.Tm2, Maß.DrehmomentNm, "")
+                FillMessuhr(table, tableRowIndex, messuhr.Tm2, DriveControl.Einheiten.Maß.Drehmoment, "")
                 tableRowIndex += 1
-                FillMessuhr(table, tableRowIndex, messuhr.Pmax, Maß.Leistung, "")
+                FillMessuhr(table, tableRowIndex, messuhr.Pmax, DriveControl.Einheiten.Maß.Leistung, "")
                 tableRowIndex += 1
-                FillMessuhr(table, tableRowIndex, messuhr.Pm1, Maß.Leistung, "")
+                FillMessuhr(table, tableRowIndex, messuhr.Pm1, DriveControl.Einheiten.Maß.Leistung, "")
                 tableRowIndex += 1
-                FillMessuhr(table, tableRowIndex, messuhr.Lambda, Maß.Nichts, "")
+                FillMessuhr(table, tableRowIndex, messuhr.Lambda, DriveControl.Einheiten.Maß.Undefiniert, "")
 
                 DefiniereInnenabstandUndGridLines(table)
 

@@ -218,7 +218,7 @@ Namespace UI.Drucken
             progressBar.Height = 20
             ' Takes the colour from the on-screen bar's indicator so the printed gauge matches the
             ' colour shown in the dialog.
-            progressBar.ProgressBarElement.SetBarBackColor(dynamicProgressBar.ProgressBar.ProgressBarElement.IndicatorElement1.BackColor3)
+            SetBarBackColor(progressBar.ProgressBarElement, dynamicProgressBar.ProgressBar.ProgressBarElement.IndicatorElement1.BackColor3)
 
             ' The bitmap is one pixel wider and taller than the control, and the whole bitmap area
             ' is passed to DrawToBitmap.
@@ -229,7 +229,7 @@ Namespace UI.Drucken
 
 #Region "Verbindungselement"
 
-        Private Shared Function GetVerbindungselementDruckliste(element As Verbindungselemente.Verbindungselement) As List(Of DruckElement)
+        Private Shared Function GetVerbindungselementDruckliste(element As DriveControl.Regelstrecke.Verbindungselemente.Verbindungselement) As List(Of DruckElement)
             ' Cases are tested top to bottom and the first match wins. If one of these types ever
             ' derives from another, the more specific type must come first.
             Select Case True
@@ -253,15 +253,15 @@ Namespace UI.Drucken
             ' unit strings come from fixed units of Einheitensystem, while the values pass through
             ' ToAnzeigeWert.
             Dim toReturn As New List(Of DruckElement) From {New DruckElement("norrovio_lblTyp", Main.gApp.Language.Text("norrovio_lblTyp"), Main.gApp.Language.Text("norrovio_DurchWelle"), ""),
-                                 New DruckElement("norrovio_lblMassentraegheit", "J", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(welle.Jk.ToTechnischerWert(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
-                                 New DruckElement("norrovio_lblVerdrehsteifigkeit", "c", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(welle.C.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehfedersteife).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilonewtonmeterProRadiant.Einheit)}
+                                 New DruckElement("norrovio_lblMassentraegheit", "J", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(welle.Jk.ToTechnischerWert(DriveControl.Einheiten.Maß.Trägheit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
+                                 New DruckElement("norrovio_lblVerdrehsteifigkeit", "c", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(welle.C.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehsteifigkeit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilonewtonmeterProRadiant.Einheit)}
             Return toReturn
         End Function
 
         Private Shared Function GetWellenkupplungDruckliste(kupplung As Wellenkupplung) As List(Of DruckElement)
             Dim toReturn As New List(Of DruckElement) From {New DruckElement("norrovio_lblTyp", Main.gApp.Language.Text("norrovio_lblTyp"), Main.gApp.Language.Text("norrovio_WellenKupp"), ""),
-                                                            New DruckElement("norrovio_lblMassentraegheit", "J", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(kupplung.Jk.ToTechnischerWert(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
-                                                            New DruckElement("norrovio_lblVerdrehsteifigkeit", "c", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(kupplung.C.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehfedersteife).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilonewtonmeterProRadiant.Einheit),
+                                                            New DruckElement("norrovio_lblMassentraegheit", "J", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(kupplung.Jk.ToTechnischerWert(DriveControl.Einheiten.Maß.Trägheit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
+                                                            New DruckElement("norrovio_lblVerdrehsteifigkeit", "c", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(kupplung.C.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehsteifigkeit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilonewtonmeterProRadiant.Einheit),
                                                             New DruckElement("Maß_Verdrehspiel", "s", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(kupplung.S.ToTechnischerWert(DriveControl.Einheiten.Maß.Verdrehspiel).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Bogenminute.Einheit)}
             Return toReturn
         End Function
@@ -270,21 +270,21 @@ Namespace UI.Drucken
             ' The efficiency value is built with WirkungsgradProzent as its unit, while the other
             ' values take only their Maß.
             Dim toReturn As New List(Of DruckElement) From {New DruckElement("norrovio_lblTyp", Main.gApp.Language.Text("norrovio_lblTyp"), Main.gApp.Language.Text("norrovio_Riemenstufe"), ""),
-                                                            New DruckElement("norrovio_UE_RS_d01", "d<sub>M1</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.d01.ToTechnischerWert(DriveControl.Einheiten.Maß.Lage).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit),
-                                                            New DruckElement("norrovio_UE_RS_d02", "d<sub>M2</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.d02.ToTechnischerWert(DriveControl.Einheiten.Maß.Lage).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit),
-                                                            New DruckElement("norrovio_UE_RS_J1", "J<sub>M1</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.J1.ToTechnischerWert(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
-                                                            New DruckElement("norrovio_UE_RS_J2", "J<sub>M2</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.J2.ToTechnischerWert(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
-                                                            New DruckElement("norrovio_UE_c2", "c", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.c2.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehfedersteife).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilonewtonmeterProRadiant.Einheit),
+                                                            New DruckElement("norrovio_UE_RS_d01", "d<sub>M1</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.d01.ToTechnischerWert(DriveControl.Einheiten.Maß.Länge).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit),
+                                                            New DruckElement("norrovio_UE_RS_d02", "d<sub>M2</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.d02.ToTechnischerWert(DriveControl.Einheiten.Maß.Länge).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit),
+                                                            New DruckElement("norrovio_UE_RS_J1", "J<sub>M1</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.J1.ToTechnischerWert(DriveControl.Einheiten.Maß.Trägheit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
+                                                            New DruckElement("norrovio_UE_RS_J2", "J<sub>M2</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.J2.ToTechnischerWert(DriveControl.Einheiten.Maß.Trägheit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
+                                                            New DruckElement("norrovio_UE_c2", "c", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.c2.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehsteifigkeit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilonewtonmeterProRadiant.Einheit),
                                                             New DruckElement("norrovio_UE_RS_Fv", "F<sub>V</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Fv.ToTechnischerWert(DriveControl.Einheiten.Maß.Kraft).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Newton.Einheit),
                                                             New DruckElement("norrovio_UE_RS_FT", "F<sub>T</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.FT.ToTechnischerWert(DriveControl.Einheiten.Maß.Kraft).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Newton.Einheit),
-                                                            New DruckElement("norrovio_UE_Tr", "T<sub>R</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Tr.ToTechnischerWert(DriveControl.Einheiten.Maß.Trägheitszeitkonstante).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Sekunde.Einheit),
+                                                            New DruckElement("norrovio_UE_Tr", "T<sub>R</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Tr.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Sekunde.Einheit),
                                                             New DruckElement("Maß_Wirkungsgrad", "η", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.ni.ToTechnischerWert(DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, DriveControl.Einheiten.Maß.Wirkungsgrad).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent.Einheit),
                                                             New DruckElement("Maß_Verdrehspiel", "s", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.s2.ToTechnischerWert(DriveControl.Einheiten.Maß.Verdrehspiel).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Bogenminute.Einheit)}
 
             ' Only stages on the load side get the extra "A" row, so the list has 11 rows here and
             ' 12 on the load side.
             If stufe.EinbauOrt = DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.Laststrang Then
-                toReturn.Add(New DruckElement("norrovio_lblALN_x2", "A", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.X2.ToTechnischerWert(DriveControl.Einheiten.Maß.Lage).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit))
+                toReturn.Add(New DruckElement("norrovio_lblALN_x2", "A", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.X2.ToTechnischerWert(DriveControl.Einheiten.Maß.Länge).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit))
             End If
 
             Return toReturn
@@ -292,20 +292,20 @@ Namespace UI.Drucken
 
         Private Shared Function GetZahnradstufeDruckliste(stufe As Zahnradstufe) As List(Of DruckElement)
             Dim toReturn As New List(Of DruckElement) From {New DruckElement("norrovio_lblTyp", Main.gApp.Language.Text("norrovio_lblTyp"), Main.gApp.Language.Text("norrovio_Zahnradstufe"), ""),
-                                                            New DruckElement("norrovio_UE_ZRS_d01", "d<sub>M1</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.d01.ToTechnischerWert(DriveControl.Einheiten.Maß.Lage).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit),
-                                                            New DruckElement("norrovio_UE_ZRS_d02", "d<sub>M2</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.d02.ToTechnischerWert(DriveControl.Einheiten.Maß.Lage).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit),
-                                                            New DruckElement("norrovio_UE_ZRS_J1", "J<sub>M1</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.J1.ToTechnischerWert(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
-                                                            New DruckElement("norrovio_UE_ZRS_J2", "J<sub>M2</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.J2.ToTechnischerWert(DriveControl.Einheiten.Maß.Massenträgheitsmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
-                                                            New DruckElement("norrovio_UE_c2", "c", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.c2.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehfedersteife).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilonewtonmeterProRadiant.Einheit),
+                                                            New DruckElement("norrovio_UE_ZRS_d01", "d<sub>M1</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.d01.ToTechnischerWert(DriveControl.Einheiten.Maß.Länge).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit),
+                                                            New DruckElement("norrovio_UE_ZRS_d02", "d<sub>M2</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.d02.ToTechnischerWert(DriveControl.Einheiten.Maß.Länge).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit),
+                                                            New DruckElement("norrovio_UE_ZRS_J1", "J<sub>M1</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.J1.ToTechnischerWert(DriveControl.Einheiten.Maß.Trägheit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
+                                                            New DruckElement("norrovio_UE_ZRS_J2", "J<sub>M2</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.J2.ToTechnischerWert(DriveControl.Einheiten.Maß.Trägheit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
+                                                            New DruckElement("norrovio_UE_c2", "c", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.c2.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehsteifigkeit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilonewtonmeterProRadiant.Einheit),
                                                             New DruckElement("norrovio_UE_ZRS_betta", "β", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Beta.ToTechnischerWert(DriveControl.Einheiten.Maß.Winkel).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Grad.Einheit),
-                                                            New DruckElement("norrovio_UE_Tr", "T<sub>R</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Tr.ToTechnischerWert(DriveControl.Einheiten.Maß.Trägheitszeitkonstante).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Sekunde.Einheit),
+                                                            New DruckElement("norrovio_UE_Tr", "T<sub>R</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Tr.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Sekunde.Einheit),
                                                             New DruckElement("Maß_Wirkungsgrad", "η", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.ni.ToTechnischerWert(DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, DriveControl.Einheiten.Maß.Wirkungsgrad).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent.Einheit),
                                                             New DruckElement("Maß_Verdrehspiel", "s", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.s2.ToTechnischerWert(DriveControl.Einheiten.Maß.Verdrehspiel).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Bogenminute.Einheit)}
 
             ' Only stages on the load side get the extra "A" row, so the list has 10 rows here and
             ' 11 on the load side.
             If stufe.EinbauOrt = DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.Laststrang Then
-                toReturn.Add(New DruckElement("norrovio_lblALN_x2", "A", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.X2.ToTechnischerWert(DriveControl.Einheiten.Maß.Lage).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit))
+                toReturn.Add(New DruckElement("norrovio_lblALN_x2", "A", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.X2.ToTechnischerWert(DriveControl.Einheiten.Maß.Länge).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit))
             End If
 
             Return toReturn

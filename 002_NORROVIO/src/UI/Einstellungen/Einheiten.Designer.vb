@@ -249,7 +249,7 @@ Partial Class Einheiten
         'StreckeDropDown
         '
         Me.StreckeDropDown.Location = New System.Drawing.Point(142, 128)
-        Me.StreckeDropDown.MassID = NORROVIO.DriveControl.Einheiten.Maß.Strecke
+        Me.StreckeDropDown.MassID = NORROVIO.DriveControl.Einheiten.Maß.Weg
         Me.StreckeDropDown.Name = "StreckeDropDown"
         Me.StreckeDropDown.Size = New System.Drawing.Size(88, 20)
         Me.StreckeDropDown.TabIndex = 4
@@ -543,7 +543,7 @@ Partial Class Einheiten
         'TrägheitDropDown
         '
         Me.TrägheitDropDown.Location = New System.Drawing.Point(399, 215)
-        Me.TrägheitDropDown.MassID = NORROVIO.DriveControl.Einheiten.Maß.Traegheit
+        Me.TrägheitDropDown.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.TrägheitDropDown.Name = "TrägheitDropDown"
         Me.TrägheitDropDown.Size = New System.Drawing.Size(88, 20)
         Me.TrägheitDropDown.TabIndex = 24

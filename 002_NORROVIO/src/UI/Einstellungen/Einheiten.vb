@@ -94,7 +94,7 @@ Public Class Einheiten
             benutzereinheitenStruktur.Add(EinheitenDropDown.MassID, EinheitenDropDown.Einheit.EinheitenID)
         Next
         ' Leistung
-        benutzereinheitenStruktur.Add(NORROVIO.DriveControl.Einheiten.Maß.LeistungKW, 1)
+        benutzereinheitenStruktur.Add(NORROVIO.DriveControl.Einheiten.Maß.Energie, 1)
         gApp.Environment.Config.Benutzereinheiten = benutzereinheitenStruktur
         gApp.Environment.Config.Einheitensystem = GetEinheitensystemNachRadioButton()
         gApp.Environment.Config.EingabeWerteUmrechnenBeiEinheitenAenderung = UmrechnenInNeueEinheitRadRadioButton.IsChecked
@@ -171,9 +171,9 @@ Public Class Einheiten
 
     Private Function GetEinheitensystemNachRadioButton() As DriveControl.Entities.Einheitensystem
         Select Case True
-            Case MetrischRadioButton.IsChecked : Return Einheitensystem.Metrisch
-            Case USRadioButton.IsChecked : Return Einheitensystem.US
-            Case BenutzerdefiniertRadioButton.IsChecked : Return Einheitensystem.Benutzerdefiniert
+            Case MetrischRadioButton.IsChecked : Return DriveControl.Entities.Einheitensystem.Metrisch
+            Case USRadioButton.IsChecked : Return DriveControl.Entities.Einheitensystem.US
+            Case BenutzerdefiniertRadioButton.IsChecked : Return DriveControl.Entities.Einheitensystem.Benutzerdefiniert
             Case Else
                 ' Thrown when no system radio is checked.
                 Throw New System.InvalidOperationException("Nicht implementierte Auswahl des Einheitensystems. Verfügbar sind nur metrisch oder US!")
@@ -182,9 +182,9 @@ Public Class Einheiten
 
     Private Function GetRadioButtonNachEinheitensystem() As RadRadioButton
         Select Case gApp.Environment.Config.Einheitensystem
-            Case Einheitensystem.Metrisch : Return MetrischRadioButton
-            Case Einheitensystem.US : Return USRadioButton
-            Case Einheitensystem.Benutzerdefiniert : Return BenutzerdefiniertRadioButton
+            Case DriveControl.Entities.Einheitensystem.Metrisch : Return MetrischRadioButton
+            Case DriveControl.Entities.Einheitensystem.US : Return USRadioButton
+            Case DriveControl.Entities.Einheitensystem.Benutzerdefiniert : Return BenutzerdefiniertRadioButton
             Case Else
                 Throw New PELNOVAN.Tools.UnhandledEnumValueException(gApp.Environment.Config.Einheitensystem)
         End Select

@@ -22,7 +22,7 @@ Public Class Op8SonderabtriebswelleForm
     Public Sub New()
 
         InitializeComponent()
-        _längenMaß = Maß.Längen
+        _längenMaß = Maß.Länge
 
     End Sub
 
@@ -136,13 +136,13 @@ Public Class Op8SonderabtriebswelleForm
 
     Private Sub SetTranslations()
 
-        Me.Text = App.Language.Text("norrovio_OP8SonderWelle")
-        lblWS.Text = App.Language.Text("norrovio_Werkstoff")
+        Me.Text = gApp.Language.Text("norrovio_OP8SonderWelle")
+        lblWS.Text = gApp.Language.Text("norrovio_Werkstoff")
 
-        ÜbernehmenButton.Text = App.Language.Text("NORROVIO_Übernehmen")
-        AbbrechenButton.Text = App.Language.Text("NORROVIO_Abbrechen")
+        ÜbernehmenButton.Text = gApp.Language.Text("NORROVIO_Übernehmen")
+        AbbrechenButton.Text = gApp.Language.Text("NORROVIO_Abbrechen")
 
-        WellenauswahlLabel.Text = App.Language.Text("NORROVIO_Wellenauswahl")
+        WellenauswahlLabel.Text = gApp.Language.Text("NORROVIO_Wellenauswahl")
 
     End Sub
 
@@ -164,8 +164,8 @@ Public Class Op8SonderabtriebswelleForm
 
         ' Keys 0 and 1 are converted to Boolean wherever the selection is read, so they must stay
         ' 0 for the standard shaft and 1 for the special shaft.
-        wellenListe.Add(0, App.Language.Text("NORROVIO_Standardwelle"))
-        wellenListe.Add(1, App.Language.Text("NORROVIO_Sonderwelle"))
+        wellenListe.Add(0, gApp.Language.Text("NORROVIO_Standardwelle"))
+        wellenListe.Add(1, gApp.Language.Text("NORROVIO_Sonderwelle"))
 
         WellenauswahlRadDropDownList.DataSource = wellenListe
         ' When special shafts are not allowed, the list is disabled and ReadData selects 0.
@@ -255,12 +255,12 @@ Public Class Op8SonderabtriebswelleForm
     ''' </summary>
     Private Function CheckData() As Boolean
 
-        Dim L4 = Einheitensystem.Instance.Umrechnen(L4TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Längen).Wert
-        Dim L5 = Einheitensystem.Instance.Umrechnen(L5TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Längen).Wert
-        Dim L6 = Einheitensystem.Instance.Umrechnen(L6TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Längen).Wert
-        Dim D3 = Einheitensystem.Instance.Umrechnen(D3TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Längen).Wert
-        Dim D4 = Einheitensystem.Instance.Umrechnen(D4TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Längen).Wert
-        Dim R = Einheitensystem.Instance.Umrechnen(RTechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Längen).Wert
+        Dim L4 = Einheitensystem.Instance.Umrechnen(L4TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
+        Dim L5 = Einheitensystem.Instance.Umrechnen(L5TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
+        Dim L6 = Einheitensystem.Instance.Umrechnen(L6TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
+        Dim D3 = Einheitensystem.Instance.Umrechnen(D3TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
+        Dim D4 = Einheitensystem.Instance.Umrechnen(D4TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
+        Dim R = Einheitensystem.Instance.Umrechnen(RTechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
 
         If L4 < 1 Or L4 > 1000 Then
             MessageBoxManager.Show("1000 ≥ L4 ≥ 1", MsgBoxStyle.Exclamation, "NORROVIO")

@@ -66,7 +66,7 @@ Partial Class Umgebungsbedingungen
         Me.ThetaGU_TechnischerWert.EinheitenID = New Integer?(CType(0, Integer))
         Me.ThetaGU_TechnischerWert.LabelWidth = 35
         Me.ThetaGU_TechnischerWert.Location = New System.Drawing.Point(3, 5)
-        Me.ThetaGU_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperaturdifferenz
+        Me.ThetaGU_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
         Me.ThetaGU_TechnischerWert.Maximum = Nothing
         Me.ThetaGU_TechnischerWert.Minimum = Nothing
         Me.ThetaGU_TechnischerWert.Name = "ThetaGU_TechnischerWert"
@@ -90,7 +90,7 @@ Partial Class Umgebungsbedingungen
         Me.ThetaU_TechnischerWert.EinheitenID = New Integer?(CType(0, Integer))
         Me.ThetaU_TechnischerWert.LabelWidth = 35
         Me.ThetaU_TechnischerWert.Location = New System.Drawing.Point(3, 37)
-        Me.ThetaU_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperaturdifferenz
+        Me.ThetaU_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
         Me.ThetaU_TechnischerWert.Maximum = Nothing
         Me.ThetaU_TechnischerWert.Minimum = Nothing
         Me.ThetaU_TechnischerWert.Name = "ThetaU_TechnischerWert"
@@ -115,7 +115,7 @@ Partial Class Umgebungsbedingungen
         Me.ThetaS_TechnischerWert.EinheitenID = CType(0, Short)
         Me.ThetaS_TechnischerWert.LabelWidth = 35
         Me.ThetaS_TechnischerWert.Location = New System.Drawing.Point(3, 69)
-        Me.ThetaS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperaturdifferenz
+        Me.ThetaS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
         Me.ThetaS_TechnischerWert.Maximum = Nothing
         Me.ThetaS_TechnischerWert.Minimum = Nothing
         Me.ThetaS_TechnischerWert.Name = "ThetaS_TechnischerWert"

@@ -266,7 +266,7 @@ Partial Public Class KomplexeLastDefinition
 
         For Each _dataDefault As NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.DatenDefaults In NorrovioApps.CurrentAppDefaults.ZusatzDatenDefaults
 
-            Dim _colName As String = NORROVIO.Load.KomplexeLastFall.GetGridColName(_dataDefault, NORROVIO.Load.Zeitverlauf.Zeitpunkt.Anfang)
+            Dim _colName As String = NORROVIO.Load.KomplexeLastFall.GetGridColName(_dataDefault, NORROVIO.Load.Zeitverlauf.Zeitpunkt.Start)
             Dim _Breite As Integer = _komplexeLastTabellenManager(_colName).Breite
             SetGridColumnStyle(_colName, _Breite, True, True, True, ContentAlignment.MiddleCenter)
 

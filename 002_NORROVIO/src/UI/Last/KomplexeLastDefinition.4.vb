@@ -161,7 +161,7 @@ Namespace UI.Last
                         If MessageBoxManager.Show("'" & zid.Value & " " & zeitInvervall.Beschreibung & "' " & gApp.Language.Text("norrovio_SplitQ"), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "NORROVIO") <> MsgBoxResult.No Then
                             ' The movement is replaced by parts named after the localized texts
                             ' for acceleration, constant travel, braking and the constant profile.
-                            KomplexeLast.ZeitIntervalle.SplitMove(zid.Value - 1, gApp.Language.Text("Maß_Beschleunigung"), gApp.Language.Text("norrovio_KonstFahrt"), gApp.Language.Text("norrovio_lblBremsen"), gApp.Language.Text(ZeitProfile.GetZeitintervallKurzerNameSprachcode(ZeitintervallProfiltyp.KonstProfil)))
+                            KomplexeLast.ZeitIntervalle.SplitMove(zid.Value - 1, gApp.Language.Text("Maß_Beschleunigung"), gApp.Language.Text("norrovio_KonstFahrt"), gApp.Language.Text("norrovio_lblBremsen"), gApp.Language.Text(ZeitProfile.GetZeitintervallKurzerNameSprachcode(ZeitintervallProfiltyp.Pause)))
                             RefreshDataView()
                         End If
                     End If

@@ -136,7 +136,7 @@ Public Class KomplexeLastTabellenManager
         tabelle.Columns.Add(MassName, GetType(Maß))
         tabelle.Columns.Add(BezeichnungColumnName, GetType(String))
 
-        AddWerteRow(tabelle, "-", Maß.Unbekannt, spalten)
+        AddWerteRow(tabelle, "-", Maß.Undefiniert, spalten)
 
         For Each datenDefault As DatenDefaults In NORROVIOApplicationDefaults.BasisDatenDefaults
             AddWerteRow(tabelle, datenDefault.Name, datenDefault.MassID, spalten)
@@ -164,7 +164,7 @@ Public Class KomplexeLastTabellenManager
     ''' the list must already have at least two entries, or Insert(2, …) throws.
     ''' </summary>
     Private Shared Function EnsureContainsStromstaerkeDefault(ByVal defaults As IEnumerable(Of DatenDefaults)) As IEnumerable(Of DatenDefaults)
-        Dim i As New DatenDefaults("I", "I", Maß.Stromstärke, "norrovio_Stromstaerke")
+        Dim i As New DatenDefaults("I", "I", Maß.Strom, "norrovio_Stromstaerke")
         Dim defaultList = defaults.ToList()
 
         If defaultList.Contains(i) Then
@@ -293,10 +293,10 @@ Public Class KomplexeLastTabellenManager
                     .GetValueOrDefault().ToTechnischerWert(Maß.Winkel).ToAnzeigeWert().Wert
 
                 zeitsegmentTabellenRow("vA") = zeitsegmentTabellenRow.Field(Of Double?)("vA") _
-                    .GetValueOrDefault().ToTechnischerWert(Maß.Winkelgeschwindigkeit).ToAnzeigeWert().Wert
+                    .GetValueOrDefault().ToTechnischerWert(Maß.Drehzahl).ToAnzeigeWert().Wert
 
                 zeitsegmentTabellenRow("vE") = zeitsegmentTabellenRow.Field(Of Double?)("vE") _
-                    .GetValueOrDefault().ToTechnischerWert(Maß.Winkelgeschwindigkeit).ToAnzeigeWert().Wert
+                    .GetValueOrDefault().ToTechnischerWert(Maß.Drehzahl).ToAnzeigeWert().Wert
 
                 zeitsegmentTabellenRow("a") = zeitsegmentTabellenRow.Field(Of Double?)("a") _
                     .GetValueOrDefault().ToTechnischerWert(Maß.Winkelbeschleunigung).ToAnzeigeWert().Wert

@@ -249,9 +249,9 @@ Partial Public Class LastSegment
     Private Sub SegmentZeitCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles SegmentZeitCheckBox.CheckStateChanged
         ' Stillstand always keeps time as an input; forcing the state re-enters this handler once,
         ' and the forced value then falls through unchanged.
-        If _segProfileType = ZeitintervallProfiltyp.Stillstand Then
+        If _segProfileType = ZeitintervallProfiltyp.Pause Then
             SegmentZeitCheckBox.CheckState = CheckState.Checked
-        ElseIf _segProfileType <> ZeitintervallProfiltyp.Ruckbegrenzt Then
+        ElseIf _segProfileType <> ZeitintervallProfiltyp.Vaj Then
             SetSegmentZeitWegGeschwindigkeitAktiv()
             ' For non-jerk-limited profiles, a count of 3 while checked means the check is
             ' reverted. Setting CheckState raises this event again with Unchecked, and that second
@@ -273,7 +273,7 @@ Partial Public Class LastSegment
     Private Sub SegmentWegCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles SegmentWegCheckBox.CheckStateChanged
         ' Stillstand never allows distance as an input. The count check below still runs, but an
         ' unchecked box passes it.
-        If _segProfileType = ZeitintervallProfiltyp.Stillstand Then
+        If _segProfileType = ZeitintervallProfiltyp.Pause Then
             SegmentWegCheckBox.CheckState = CheckState.Unchecked
         Else
             SetSegmentZeitWegGeschwindigkeitAktiv()
@@ -325,7 +325,7 @@ Partial Public Class LastSegment
 
     Private Sub SegmentBeschleunigungCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles SegmentBeschleunigungCheckBox.CheckStateChanged
         ' Ruckbegrenzt always requires the maximum acceleration as an input.
-        If _segProfileType = ZeitintervallProfiltyp.Ruckbegrenzt Then
+        If _segProfileType = ZeitintervallProfiltyp.Vaj Then
             SegmentBeschleunigungCheckBox.CheckState = CheckState.Checked
         End If
         If SegmentBeschleunigungCheckBox.CheckState = CheckState.Checked Then
@@ -392,7 +392,7 @@ Partial Public Class LastSegment
         SetBewegungImage()
         SetCheckBoxenBewegung()
         Select Case _bewBeschlRegel
-            Case Beschleunigungsregel.Keine
+            Case Beschleunigungsregel.Manuell
                 BeschleunigungBewegungAbsolutRadioButton.Enabled = True
                 BeschleunigungBewegungUeberZeitRadioButton.Enabled = True
                 ' Only MitBeschlRegel is cleared; BeschlRegel keeps its previous value.
@@ -400,7 +400,7 @@ Partial Public Class LastSegment
                 SetBewegungBeschleunigungControlsEnabled()
             ' With a rule, acceleration and braking are derived, so all four fields and both mode
             ' radio buttons are locked.
-            Case Beschleunigungsregel.Komfort, Beschleunigungsregel.Standard
+            Case Beschleunigungsregel.Regel_1_2, Beschleunigungsregel.Regel_1_3
                 BeschleunigungBewegungAbsolut_TechnischerWert.ReadOnly = True
                 BeschleunigungBewegungUeberZeit_TechnischerWert.ReadOnly = True
                 BremsenBewegungAbsolut_TechnischerWert.ReadOnly = True

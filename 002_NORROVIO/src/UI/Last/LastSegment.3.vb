@@ -139,7 +139,7 @@ Namespace UI.Last
             ' open if the status after WriteData is not "OK". No discards the changes. Cancel
             ' keeps the form open.
             If Changed AndAlso Me.DialogResult = Windows.Forms.DialogResult.Cancel Then
-                Select Case MsgBoxQuestion(gApp.Language.Text("norrovio_FrageDateiSpeichern"), MsgBoxQuestionID.YesNoCancel)
+                Select Case Nova.UI.Tools.MsgBoxQuestion(gApp.Language.Text("norrovio_FrageDateiSpeichern"), Nova.UI.Tools.MsgBoxQuestionID.YesNoCancel)
                     Case MsgBoxResult.Yes
                         Cursor.Current = Cursors.WaitCursor
                         WriteData()

@@ -85,7 +85,7 @@ Partial Class LastSegment
 		AbbrechenButton.Text = Main.gApp.Language.Text("NORROVIO_Abbrechen", False)
 
 		KonstanteGeschwindigkeitBewegung_TechnischerWert.Bezeichnung =
-			Main.gApp.Language.Text(ZeitProfile.GetZeitintervallNameSprachcode(ZeitintervallProfiltyp.Const))
+			Main.gApp.Language.Text(ZeitProfile.GetZeitintervallNameSprachcode(ZeitintervallProfiltyp.KonstanteGeschwindigkeit))
 		lblSegConst.Text = Main.gApp.Language.Text("norrovio_Const")
 		lblSegZDAnfang.Text = Main.gApp.Language.Text("norrovio_lblZDataAnfang", False)
 		lblSegZDEnde.Text = Main.gApp.Language.Text("norrovio_lblZDataEnde", False)
@@ -175,7 +175,7 @@ Partial Class LastSegment
 			SegmentRuckAbsolut_TechnischerWert.RadioButtonChecked = True
 		End If
 
-		If EinzelSegment.BeschleunigungType = Beschleunigungsart.Anfang Then
+		If EinzelSegment.BeschleunigungType = Beschleunigungsart.Start Then
 			SegmentBeschleunigungStartRadioButton.Checked = True
 		Else
 			SegmentBeschleunigungEndeRadioButton.Checked = True
@@ -187,7 +187,7 @@ Partial Class LastSegment
 		SegmentEndGeschwindigkeit_TechnischerWert.KalkWert = EinzelSegment.EndGeschwindigkeit
 		SegmentBeschlMax_TechnischerWert.KalkWert = EinzelSegment.BeschleunigungMax
 
-		Dim twProz As New TechnischerWert(EinzelSegment.SKurveProz, Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Beschleunigungsruck)
+		Dim twProz As New TechnischerWert(EinzelSegment.SKurveProz, Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad)
 		SegmentRuckProzentual_TechnischerWert.KalkWert = twProz.ToKalkWert.Wert
 
 		' Only the absolute jerk values are rounded up; the percentage values go through
@@ -233,10 +233,10 @@ Partial Class LastSegment
 		' This runs after both acceleration values are in their inputs and before the jerk values
 		' are loaded.
 		SynchronisiereBewegungBeschleunigung()
-		Dim twProz As New TechnischerWert(Bewegung.AnfangsSKurveProz, Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Beschleunigungsruck)
+		Dim twProz As New TechnischerWert(Bewegung.AnfangsSKurveProz, Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad)
 		RuckStartProzentual_TechnischerWert.KalkWert = twProz.ToKalkWert.Wert
 
-		twProz = New TechnischerWert(Bewegung.EndSKurveProz, Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Beschleunigungsruck)
+		twProz = New TechnischerWert(Bewegung.EndSKurveProz, Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad)
 		RuckEndeProzentual_TechnischerWert.KalkWert = twProz.ToKalkWert.Wert
 
 		RuckStartAbsolut_TechnischerWert.KalkWert = ZahlenformatManager.ZahlAufrunden(Bewegung.AnfangsRuck)
@@ -299,13 +299,13 @@ Partial Class LastSegment
 				' Sinus, unlike the other types that report no problem.
 				s = "OK"
 
-			Case ZeitintervallProfiltyp.Quadratisch_S_Kurve
+			Case ZeitintervallProfiltyp.Vaj
 				If SegmentStartGeschwindigkeit_TechnischerWert.KalkWert.Equals(SegmentEndGeschwindigkeit_TechnischerWert.KalkWert) Then
 					If Len(s) > 0 Then s &= vbNewLine
 					s &= Main.gApp.Language.Text("norrovio_Status_GleicheGeschw", False)
 				End If
 
-				If SegmentBeschlMax_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+				If SegmentBeschlMax_TechnischerWert.KalkWert.Equals(0.0) Then
 					If Len(s) > 0 Then s &= vbNewLine
 					s &= Main.gApp.Language.Text("norrovio_Status_Beschl_gr_Null", "Beschleunigung darf nicht 0 sein!")
 				End If
@@ -319,89 +319,89 @@ Partial Class LastSegment
 					End If
 				End If
 
-			Case ZeitintervallProfiltyp.Linear_Zeitoptimal
+			Case ZeitintervallProfiltyp.KonstanteGeschwindigkeit
 				SetSegmentLinearEingabetyp()
 
 				Select Case _linearInputType
-					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.nichtlösbar
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.NotDef
 						' Assignment rather than append is safe here because nothing has been
 						' written to s yet in this branch.
 						s = Main.gApp.Language.Text("norrovio_Status_Zu_weing_Param", "Aufgabe nicht lösbar! Zu wenig Eingangsinformationen.")
 
-					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_Zeit
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.VandT
 						' Zeit ist Null
-						If SegmentZeit_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+						If SegmentZeit_TechnischerWert.KalkWert.Equals(0.0) Then
 							s = Main.gApp.Language.Text("norrovio_Status_Zeit_gr_Null", "Zeit darf nicht gleich 0 sein!")
 						End If
 
-					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_Weg_und_1_Geschwindigkeit
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.VandS
 						' Weg ist Null
-						If SegmentWeg_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+						If SegmentWeg_TechnischerWert.KalkWert.Equals(0.0) Then
 							s = Main.gApp.Language.Text("norrovio_Status_Weg_gr_Null", "Weg darf nicht gleich 0 sein")
 						End If
 
 						' Konstante Geschwindigkeit darf nicht Null sein
-						If SegmentStartGeschwindigkeit_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+						If SegmentStartGeschwindigkeit_TechnischerWert.KalkWert.Equals(0.0) Then
 							If Len(s) > 0 Then s &= vbNewLine
 							s &= Main.gApp.Language.Text("norrovio_Status_ConstGeschw_gr_Null", False)
-						ElseIf SegmentWeg_TechnischerWert.TechnischerWert.KalkWert / SegmentStartGeschwindigkeit_TechnischerWert.TechnischerWert.KalkWert <= 0 Then
+						ElseIf SegmentWeg_TechnischerWert.KalkWert / SegmentStartGeschwindigkeit_TechnischerWert.KalkWert <= 0 Then
 							If Len(s) > 0 Then s &= vbNewLine
 							s &= Main.gApp.Language.Text("norrovio_Status_WegGeschw_gl_Richtung", "Weg und Geschwindigkeiten müssen gleiche Richtung haben!")
 						End If
 
-					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_2_Geschwindigkeiten
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.SandT
 						' Zeit ist Null
-						If SegmentZeit_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+						If SegmentZeit_TechnischerWert.KalkWert.Equals(0.0) Then
 							s = Main.gApp.Language.Text("norrovio_Status_Zeit_gr_Null", "Zeit darf nicht gleich 0 sein!")
 						End If
 				End Select
 
-			Case ZeitintervallProfiltyp.Linear_Weg_optimal
+			Case ZeitintervallProfiltyp.Linear
 				SetSegmentLinearEingabetyp()
 
 				Select Case _linearInputType
-					Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.nichtlösbar
+					Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.NotDef
 						s = Main.gApp.Language.Text("norrovio_Status_Zu_weing_Param", "Aufgabe nicht lösbar! Zu wenig Eingangsinformationen.")
 
-					Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_Zeit
+					Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.VandT
 						' Zeit ist Null
-						If SegmentZeit_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+						If SegmentZeit_TechnischerWert.KalkWert.Equals(0.0) Then
 							s = Main.gApp.Language.Text("norrovio_Status_Zeit_gr_Null", "Zeit darf nicht gleich 0 sein!")
 						End If
 
-					Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_Weg_und_1_Geschwindigkeit
+					Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.VandS
 						' Weg ist Null
-						If SegmentWeg_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+						If SegmentWeg_TechnischerWert.KalkWert.Equals(0.0) Then
 							' This assignment starts s, and the speed checks below append to it.
 							s = Main.gApp.Language.Text("norrovio_Status_Weg_gr_Null", "Weg darf nicht gleich 0 sein")
 						End If
 
 						' Geschwindigkeits-Vorzeichen sind unterschiedlich?
-						If Math.Abs(Math.Sign(SegmentStartGeschwindigkeit_TechnischerWert.TechnischerWert.KalkWert) -
-									Math.Sign(SegmentEndGeschwindigkeit_TechnischerWert.TechnischerWert.KalkWert)) > 1 Then
+						If Math.Abs(Math.Sign(SegmentStartGeschwindigkeit_TechnischerWert.KalkWert) -
+									Math.Sign(SegmentEndGeschwindigkeit_TechnischerWert.KalkWert)) > 1 Then
 							If Len(s) > 0 Then s &= vbNewLine
 							s &= Main.gApp.Language.Text("norrovio_Status_Geschw_gl_Richtung", "Geschwindigkeiten müssen gleiche Richtung haben!")
 						ElseIf (SegmentStartGeschwindigkeit_TechnischerWert.KalkWert + SegmentEndGeschwindigkeit_TechnischerWert.KalkWert).Equals(0.0) Then
 							If Len(s) > 0 Then s &= vbNewLine
 							s &= Main.gApp.Language.Text("norrovio_Status_SummeGeschw_gr_Null", "Summe der Geschwindigkeiten darf nicht 0 sein!")
-						ElseIf SegmentWeg_TechnischerWert.TechnischerWert.KalkWert / (SegmentStartGeschwindigkeit_TechnischerWert.TechnischerWert.KalkWert + SegmentEndGeschwindigkeit_TechnischerWert.TechnischerWert.KalkWert) <= 0 Then
+						ElseIf SegmentWeg_TechnischerWert.KalkWert / (SegmentStartGeschwindigkeit_TechnischerWert.KalkWert + SegmentEndGeschwindigkeit_TechnischerWert.KalkWert) <= 0 Then
 							If Len(s) > 0 Then s &= vbNewLine
 							s &= Main.gApp.Language.Text("norrovio_Status_WegGeschw_gl_Richtung", "Weg und Geschwindigkeiten müssen gleiche Richtung haben!")
 						End If
 
-					Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_2_Geschwindigkeiten
+					Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.SandT
 						' Zeit ist Null
-						If SegmentZeit_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+						If SegmentZeit_TechnischerWert.KalkWert.Equals(0.0) Then
 							s = Main.gApp.Language.Text("norrovio_Status_Zeit_gr_Null", "Zeit darf nicht gleich 0 sein!")
 						End If
 
 						' Weg ist ungleich Null:
-						If Not SegmentWeg_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+						If Not SegmentWeg_TechnischerWert.KalkWert.Equals(0.0) Then
 							' aber konstante Geschwindigkeit ist ungleich Null:
-							If Not SegmentStartGeschwindigkeit_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+							If Not SegmentStartGeschwindigkeit_TechnischerWert.KalkWert.Equals(0.0) Then
 								' The direction check runs only when both Weg and start speed are
 								' non-zero, so it never divides by zero.
-								If SegmentWeg_TechnischerWert.TechnischerWert.KalkWert / SegmentStartGeschwindigkeit_TechnischerWert.TechnischerWert.KalkWert <= 0 Then
+								If SegmentWeg_TechnischerWert.KalkWert / SegmentStartGeschwindigkeit_TechnischerWert.KalkWert <= 0 Then
 									If Len(s) > 0 Then s &= vbNewLine
 									s &= Main.gApp.Language.Text("norrovio_Status_WegGeschw_gl_Richtung", "Weg und Geschwindigkeiten müssen gleiche Richtung haben!")
 								End If
@@ -419,28 +419,28 @@ Partial Class LastSegment
 					End If
 				End If
 
-			Case ZeitintervallProfiltyp.UserDefined,
-				 ZeitintervallProfiltyp.Faltung_Dreieck,
-				 ZeitintervallProfiltyp.Faltung_Einheitssprung,
-				 ZeitintervallProfiltyp.Faltung_Trapez_2_Parameter,
-				 ZeitintervallProfiltyp.Faltung_Trapez_3_Parameter,
-				 ZeitintervallProfiltyp.Faltung_Trapez_4_Parameter,
-				 ZeitintervallProfiltyp.Einzelsinus,
-				 ZeitintervallProfiltyp.Einheitssprung,
-				 ZeitintervallProfiltyp.Dreieck
+			Case ZeitintervallProfiltyp.Subsegment,
+				 ZeitintervallProfiltyp.GenSinus,
+				 ZeitintervallProfiltyp.ModSinus,
+				 ZeitintervallProfiltyp.ModTrapez,
+				 ZeitintervallProfiltyp.Polynom3Ordnung,
+				 ZeitintervallProfiltyp.Polynom5Ordnung,
+				 ZeitintervallProfiltyp.Sinus,
+				 ZeitintervallProfiltyp.Polynom7Ordnung,
+				 ZeitintervallProfiltyp.Pause
 
 				SetSegmentLinearEingabetyp()
 
 				Select Case _linearInputType
 					' For these profile types an unsolvable input combination adds no message, and
 					' the status ends up "OK".
-					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.nichtlösbar
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.NotDef
 
-					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_Zeit
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.VandT
 						' Zeit ist Null
 						s = CheckIfZeitNull()
 
-					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_2_Geschwindigkeiten
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.SandT
 						' Zeit ist Null
 						s = CheckIfZeitNull()
 						' Weg is checked only when Zeit passed, so this branch shows at most one
@@ -449,7 +449,7 @@ Partial Class LastSegment
 							s = CheckIfWegNull()
 						End If
 
-					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.mit_Weg_und_1_Geschwindigkeit
+					Case DriveControl.Regelstrecke.Last.Einstellungen.LinearInputType.VandS
 						' Weg ist Null
 						s = CheckIfWegNull()
 
@@ -477,7 +477,7 @@ Partial Class LastSegment
 	End Sub
 
 	Private Function CheckIfZeitNull() As String
-		If SegmentZeit_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+		If SegmentZeit_TechnischerWert.KalkWert.Equals(0.0) Then
 			Return Main.gApp.Language.Text("norrovio_Status_Zeit_gr_Null", "Zeit darf nicht gleich 0 sein!")
 		End If
 		' Nothing means no problem; callers test the result with Len or String.IsNullOrEmpty.
@@ -486,7 +486,7 @@ Partial Class LastSegment
 
 	Private Function CheckIfWegNull() As String
 		' Weg ist Null / keine Bewegung
-		If SegmentWeg_TechnischerWert.TechnischerWert.KalkWert.Equals(0.0) Then
+		If SegmentWeg_TechnischerWert.KalkWert.Equals(0.0) Then
 			Return Main.gApp.Language.Text("norrovio_Status_Weg_gr_Null", "Weg darf nicht gleich 0 sein")
 		End If
 		Return Nothing

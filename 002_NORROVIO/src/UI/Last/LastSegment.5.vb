@@ -33,14 +33,14 @@ Partial Public Class LastSegment
 
 
         Select Case _linearInputType
-            Case LinearInputType.NitThreeDataentered
+            Case LinearInputType.NotDef
                 sStatus = Main.gApp.Language.Text("norrovio_Status_Zu_weing_Param", "Aufgabe nicht lösbar! Zu wenig Eingangsinformationen.")
 
-            Case LinearInputType.TZV, LinearInputType.TVV
+            Case LinearInputType.VandT, LinearInputType.SandT
                 If ZeitBewegung_TechnischerWert.bac.Wert.Equals(0) Then
                     sStatus = Main.gApp.Language.Text("norrovio_Status_Zeit_gr_Null", "Zeit darf nicht gleich 0 sein!")
                 End If
-                If (_linearInputType = LinearInputType.TVV) Then
+                If (_linearInputType = LinearInputType.SandT) Then
                     If _posInfosZeigen Then
                         ' A path beyond the absolute maximum is a status error. A path within it
                         ' can still produce only the softer end-position warning.
@@ -55,7 +55,7 @@ Partial Public Class LastSegment
                     ' For TVV the zero-acceleration rule applies only when the absolute
                     ' acceleration input is selected. TWV below applies it whenever no
                     ' acceleration rule is set.
-                    If (GetBewegungsBeschleunigungsregel() = Beschleunigungsregel.keine) And BeschleunigungBewegungAbsolutRadioButton.Checked Then
+                    If (GetBewegungsBeschleunigungsregel() = Beschleunigungsregel.Manuell) And BeschleunigungBewegungAbsolutRadioButton.Checked Then
                         If Not BeschleunigungBewegungAbsolut_TechnischerWert.bac.Wert.Equals(0) Then
                             If Not BremsenBewegungAbsolut_TechnischerWert.bac.Wert.Equals(0) Then
                                 ' Both accelerations are non-zero, so leaving the Select here
@@ -70,7 +70,7 @@ Partial Public Class LastSegment
                     End If
                 End If
 
-            Case LinearInputType.TWV
+            Case LinearInputType.VandS
                 If WegBewegung_TechnischerWert.bac.Wert.Equals(0) Then
                     sStatus = Main.gApp.Language.Text("norrovio_Status_Weg_gr_Null", "Weg darf nicht gleich 0 sein")
                 End If
@@ -97,7 +97,7 @@ Partial Public Class LastSegment
                     If Len(sStatus) > 0 Then sStatus = sStatus & vbNewLine
                     sStatus = sStatus & Main.gApp.Language.Text("norrovio_Status_WegGeschw_gl_Richtung", "Weg und Geschwindigkeiten müssen gleiche Richtung haben!")
                 End If
-                If (GetBewegungsBeschleunigungsregel() = Beschleunigungsregel.keine) Then
+                If (GetBewegungsBeschleunigungsregel() = Beschleunigungsregel.Manuell) Then
                     If Not BeschleunigungBewegungAbsolut_TechnischerWert.bac.Wert.Equals(0) Then
                         If Not BremsenBewegungAbsolut_TechnischerWert.bac.Wert.Equals(0) Then
                             Exit Select
@@ -115,7 +115,7 @@ Partial Public Class LastSegment
             If SegmentRuckProzentual_TechnischerWert.RadioButtonChecked Then
                 ' Converted to the percent unit before the check, so 0 to 100 refers to percent
                 ' whatever unit the field displays.
-                Dim ruckProzent As Double = Einheitensystem.Instance.Umrechnen(RuckStartProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Sonstiges).Wert
+                Dim ruckProzent As Double = Einheitensystem.Instance.Umrechnen(RuckStartProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
                 If ruckProzent < 0 Or ruckProzent > 100 Then
                     If Len(sStatus) > 0 Then sStatus = sStatus & vbNewLine
                     sStatus = sStatus & Main.gApp.Language.Text("norrovio_Status_ProzRuck_zw_NullHundert", "Der prozentuale Ruck muss zwischen 0 und 100 liegen!")
@@ -125,7 +125,7 @@ Partial Public Class LastSegment
             ' The end ruck is checked only if the start ruck passed, so the range message appears
             ' at most once.
             If Not ruckProzError Then
-                Dim ruckProzent As Double = Einheitensystem.Instance.Umrechnen(RuckEndeProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Sonstiges).Wert
+                Dim ruckProzent As Double = Einheitensystem.Instance.Umrechnen(RuckEndeProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
                 If ruckProzent < 0 Or ruckProzent > 100 Then
                     If Len(sStatus) > 0 Then sStatus = sStatus & vbNewLine
                     sStatus = sStatus & Main.gApp.Language.Text("norrovio_Status_ProzRuck_zw_NullHundert", "Der prozentuale Ruck muss zwischen 0 und 100 liegen!")
@@ -185,19 +185,19 @@ Partial Public Class LastSegment
         ' Exactly two of time, path and speed must be checked. Any other count is treated as too
         ' few inputs.
         If CheckSegLinearInputDataCount() <> 2 Then
-            _linearInputType = LinearInputType.NitThreeDataentered
+            _linearInputType = LinearInputType.NotDef
             Exit Sub
         End If
         If SegmentZeitCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
-            _linearInputType = LinearInputType.TZV
+            _linearInputType = LinearInputType.VandT
             Exit Sub
         End If
         If SegmentWegCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
-            _linearInputType = LinearInputType.TWV
+            _linearInputType = LinearInputType.VandS
             Exit Sub
         End If
         If SegmentZeitCheckBox.Checked And SegmentWegCheckBox.Checked Then
-            _linearInputType = LinearInputType.TVV
+            _linearInputType = LinearInputType.SandT
             Exit Sub
         End If
         ' Reached only when the count reports two entries but none of the three pairs is checked.
@@ -207,19 +207,19 @@ Partial Public Class LastSegment
 
     Private Sub SetBewegungLinearEingabetyp()
         If CheckBewLinearInputDataCount() <> 2 Then
-            _linearInputType = LinearInputType.NitThreeDataentered
+            _linearInputType = LinearInputType.NotDef
             Exit Sub
         End If
         If ZeitBewegungCheckBox.Checked And GeschwindigkeitBewegungCheckBox.Checked Then
-            _linearInputType = LinearInputType.TZV
+            _linearInputType = LinearInputType.VandT
             Exit Sub
         End If
         If WegBewegungCheckBox.Checked And GeschwindigkeitBewegungCheckBox.Checked Then
-            _linearInputType = LinearInputType.TWV
+            _linearInputType = LinearInputType.VandS
             Exit Sub
         End If
         If ZeitBewegungCheckBox.Checked And WegBewegungCheckBox.Checked Then
-            _linearInputType = LinearInputType.TVV
+            _linearInputType = LinearInputType.SandT
             Exit Sub
         End If
         Throw New UnknownControlStateException("Unknown control state")
@@ -248,11 +248,11 @@ Partial Public Class LastSegment
                 EinzelSegment.Beschreibung = ZeitintervallNameTextBox.Text
                 EinzelSegment.ProfileType = _segProfileType
                 If SegmentZeitCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.TZV
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                 ElseIf SegmentWegCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.TWV
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                 ElseIf SegmentZeitCheckBox.Checked And SegmentWegCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.TVV
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.ZeitWeg
                 End If
                 EinzelSegment.MitRuck = SegmentRuckCheckBox.Checked
                 If Me.SegmentRuckProzentual_TechnischerWert.RadioButtonChecked Then
@@ -265,7 +265,7 @@ Partial Public Class LastSegment
                 EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                 EinzelSegment.EndGeschwindigkeit = SegmentEndGeschwindigkeit_TechnischerWert.KalkWert
                 EinzelSegment.BeschleunigungMax = SegmentBeschlMax_TechnischerWert.KalkWert
-                EinzelSegment.SKurveProz = Einheitensystem.Instance.Umrechnen(SegmentRuckProzentual_TechnischerWert.TechnischerWert, Einheitensystem.Instance.WirkungsgradProzent, Maß.Sonstiges).Wert
+                EinzelSegment.SKurveProz = Einheitensystem.Instance.Umrechnen(SegmentRuckProzentual_TechnischerWert.TechnischerWert, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
                 EinzelSegment.Ruck = SegmentRuckAbsolut_TechnischerWert.KalkWert
 
                 For i As Integer = 0 To NorrovioApps.CurrentAppDefaults.ZusatzDatenDefaults.Count - 1
@@ -277,15 +277,15 @@ Partial Public Class LastSegment
             Else
                 Bewegung.Beschreibung = ZeitintervallNameTextBox.Text
                 If ZeitBewegungCheckBox.Checked And GeschwindigkeitBewegungCheckBox.Checked Then
-                    Bewegung.InputType = ZeitWegGeschwEingabetyp.TZV
+                    Bewegung.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                 ElseIf WegBewegungCheckBox.Checked And GeschwindigkeitBewegungCheckBox.Checked Then
-                    Bewegung.InputType = ZeitWegGeschwEingabetyp.TWV
+                    Bewegung.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                 ElseIf ZeitBewegungCheckBox.Checked And WegBewegungCheckBox.Checked Then
-                    Bewegung.InputType = ZeitWegGeschwEingabetyp.TVV
+                    Bewegung.InputType = ZeitWegGeschwEingabetyp.ZeitWeg
                 End If
                 ' MitBeschlRegel is only ever set to False here. When a rule is selected, the item
                 ' keeps its previous flag.
-                If GetBewegungsBeschleunigungsregel() = Beschleunigungsregel.keine Then
+                If GetBewegungsBeschleunigungsregel() = Beschleunigungsregel.Manuell Then
                     Bewegung.MitBeschlRegel = False
                 End If
                 Bewegung.BeschlRegel = GetBewegungsBeschleunigungsregel()
@@ -308,8 +308,8 @@ Partial Public Class LastSegment
                 Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert
                 ' The percentages are converted with the same unit as in the status check, so the
                 ' stored value matches the checked 0 to 100 range.
-                Bewegung.AnfangsSKurveProz = Einheitensystem.Instance.Umrechnen(RuckStartProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Sonstiges).Wert
-                Bewegung.EndSKurveProz = Einheitensystem.Instance.Umrechnen(RuckEndeProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Sonstiges).Wert
+                Bewegung.AnfangsSKurveProz = Einheitensystem.Instance.Umrechnen(RuckStartProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
+                Bewegung.EndSKurveProz = Einheitensystem.Instance.Umrechnen(RuckEndeProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
                 Bewegung.AnfangsRuck = RuckStartAbsolut_TechnischerWert.KalkWert
                 Bewegung.EndRuck = RuckEndeAbsolut_TechnischerWert.KalkWert
                 Bewegung.Pause = KonstanteGeschwindigkeitBewegung_TechnischerWert.KalkWert

@@ -20,27 +20,27 @@ Partial Public Class LastSegment
             EinzelSegment.Beschreibung = ZeitintervallNameTextBox.Text
             EinzelSegment.ProfileType = _segProfileType
 
-            If EinzelSegment.ProfileType = ZeitintervallProfiltyp.Direkteingabe_moegl Then
+            If EinzelSegment.ProfileType = ZeitintervallProfiltyp.Pause Then
                 EinzelSegment.Zeit = SegmentZeit_TechnischerWert.KalkWert
-            ElseIf EinzelSegment.ProfileType = ZeitintervallProfiltyp.ruck_nicht_festgelegt Then
+            ElseIf EinzelSegment.ProfileType = ZeitintervallProfiltyp.KonstanteGeschwindigkeit Then
                 ' The pairs are tested in a fixed order: Zeit+Geschwindigkeit, then
                 ' Weg+Geschwindigkeit, then Zeit+Weg. If all three boxes are checked, the first
                 ' pair wins. If fewer than two are checked, InputType, time and distance are left
                 ' unchanged.
                 If SegmentZeitCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.Geschwindigkeit_Zeit
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                     EinzelSegment.Zeit = SegmentZeit_TechnischerWert.KalkWert
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                     EinzelSegment.EndGeschwindigkeit = SegmentEndGeschwindigkeit_TechnischerWert.KalkWert
 
                 ElseIf SegmentWegCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.Geschwindigkeit_Weg
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                     EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                     EinzelSegment.EndGeschwindigkeit = SegmentEndGeschwindigkeit_TechnischerWert.KalkWert
 
                 ElseIf SegmentZeitCheckBox.Checked And SegmentWegCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.Zeit_Weg
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.ZeitWeg
                     EinzelSegment.Zeit = SegmentZeit_TechnischerWert.KalkWert
                     ' Zeit_Weg writes only the start speed, because the end speed follows from
                     ' time and distance.
@@ -49,7 +49,7 @@ Partial Public Class LastSegment
 
                 End If
 
-            ElseIf EinzelSegment.ProfileType = ZeitintervallProfiltyp.ruckbegrenzt_Zeit_Weg_Geschwindigkeit_immer_moegl Then
+            ElseIf EinzelSegment.ProfileType = ZeitintervallProfiltyp.Linear Then
                 ' MitRuck is written first because the check below reads it back to decide whether
                 ' the minimum acceleration is forced to 0.
                 EinzelSegment.MitRuck = SegmentRuckCheckBox.Checked
@@ -59,7 +59,7 @@ Partial Public Class LastSegment
                     EinzelSegment.RuckInputType = Zeitverlauf.RuckEingabetyp.Prozentual
                     ' The percent value is converted from the efficiency-percent unit into plain
                     ' percent before it is stored as SKurveProz.
-                    EinzelSegment.SKurveProz = Einheiten.Einheitensystem.Instance.Umrechnen(SegmentRuckProzentual_TechnischerWert.TechnischerWert, Einheiten.Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Prozent).Wert
+                    EinzelSegment.SKurveProz = Einheiten.Einheitensystem.Instance.Umrechnen(SegmentRuckProzentual_TechnischerWert.TechnischerWert, Einheiten.Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad).Wert
                 Else
                     EinzelSegment.RuckInputType = Zeitverlauf.RuckEingabetyp.Absolut
                     EinzelSegment.Ruck = SegmentRuckAbsolut_TechnischerWert.KalkWert
@@ -70,19 +70,19 @@ Partial Public Class LastSegment
                 End If
 
                 If SegmentZeitCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.Geschwindigkeit_Zeit
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                     EinzelSegment.Zeit = SegmentZeit_TechnischerWert.KalkWert
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                     EinzelSegment.EndGeschwindigkeit = SegmentEndGeschwindigkeit_TechnischerWert.KalkWert
 
                 ElseIf SegmentWegCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.Geschwindigkeit_Weg
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                     EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                     EinzelSegment.EndGeschwindigkeit = SegmentEndGeschwindigkeit_TechnischerWert.KalkWert
 
                 ElseIf SegmentZeitCheckBox.Checked And SegmentWegCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.Zeit_Weg
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.ZeitWeg
                     EinzelSegment.Zeit = SegmentZeit_TechnischerWert.KalkWert
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                     EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
@@ -90,13 +90,13 @@ Partial Public Class LastSegment
                 End If
 
 
-            ElseIf EinzelSegment.ProfileType = ZeitintervallProfiltyp.ruckbegrenzt_mit_Beschleunigung_und_Geschwindigkeit_1_abhaengig Then
+            ElseIf EinzelSegment.ProfileType = ZeitintervallProfiltyp.Vaj Then
 
                 EinzelSegment.MitRuck = SegmentRuckCheckBox.Checked
 
                 If SegmentRuckProzentual_TechnischerWert.RadioButtonChecked Then
                     EinzelSegment.RuckInputType = Zeitverlauf.RuckEingabetyp.Prozentual
-                    EinzelSegment.SKurveProz = Einheiten.Einheitensystem.Instance.Umrechnen(SegmentRuckProzentual_TechnischerWert.TechnischerWert, Einheiten.Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Prozent).Wert
+                    EinzelSegment.SKurveProz = Einheiten.Einheitensystem.Instance.Umrechnen(SegmentRuckProzentual_TechnischerWert.TechnischerWert, Einheiten.Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad).Wert
                 Else
                     EinzelSegment.RuckInputType = Zeitverlauf.RuckEingabetyp.Absolut
                     EinzelSegment.Ruck = SegmentRuckAbsolut_TechnischerWert.KalkWert
@@ -118,26 +118,26 @@ Partial Public Class LastSegment
                 ' Start acceleration is used when its radio button is checked. Any other state
                 ' falls back to mean acceleration.
                 If SegmentBeschleunigungStartRadioButton.Checked Then
-                    EinzelSegment.BeschleunigungType = Zeitverlauf.Beschleunigungsart.Anfangsbeschleunigung
+                    EinzelSegment.BeschleunigungType = Zeitverlauf.Beschleunigungsart.Start
                 Else
-                    EinzelSegment.BeschleunigungType = Zeitverlauf.Beschleunigungsart.MittlereBeschleunigung
+                    EinzelSegment.BeschleunigungType = Zeitverlauf.Beschleunigungsart.Ende
                 End If
 
 
                 If SegmentZeitCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.Geschwindigkeit_Zeit
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                     EinzelSegment.Zeit = SegmentZeit_TechnischerWert.KalkWert
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                     EinzelSegment.EndGeschwindigkeit = SegmentEndGeschwindigkeit_TechnischerWert.KalkWert
 
                 ElseIf SegmentWegCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.Geschwindigkeit_Weg
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                     EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                     EinzelSegment.EndGeschwindigkeit = SegmentEndGeschwindigkeit_TechnischerWert.KalkWert
 
                 ElseIf SegmentZeitCheckBox.Checked And SegmentWegCheckBox.Checked Then
-                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.Zeit_Weg
+                    EinzelSegment.InputType = ZeitWegGeschwEingabetyp.ZeitWeg
                     EinzelSegment.Zeit = SegmentZeit_TechnischerWert.KalkWert
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                     EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
@@ -239,7 +239,7 @@ Partial Public Class LastSegment
             ' Same pair priority as for segments. Only the two pairs that include speed write
             ' MaxGeschwindigkeit.
             If ZeitBewegungCheckBox.Checked And GeschwindigkeitBewegungCheckBox.Checked Then
-                Bewegung.InputType = ZeitWegGeschwEingabetyp.Geschwindigkeit_Zeit
+                Bewegung.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                 Bewegung.Zeit = ZeitBewegung_TechnischerWert.KalkWert
                 Bewegung.StartGeschwindigkeit = GeschwindkeitStartBewegung_TechnischerWert.KalkWert
                 Bewegung.MaxGeschwindigkeit = GeschwindigkeitMaxBewegung_TechnischerWert.KalkWert
@@ -248,7 +248,7 @@ Partial Public Class LastSegment
                 Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert
 
             ElseIf WegBewegungCheckBox.Checked And GeschwindigkeitBewegungCheckBox.Checked Then
-                Bewegung.InputType = ZeitWegGeschwEingabetyp.Geschwindigkeit_Weg
+                Bewegung.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                 Bewegung.Weg = WegBewegung_TechnischerWert.KalkWert
                 Bewegung.StartGeschwindigkeit = GeschwindkeitStartBewegung_TechnischerWert.KalkWert
                 Bewegung.MaxGeschwindigkeit = GeschwindigkeitMaxBewegung_TechnischerWert.KalkWert
@@ -257,7 +257,7 @@ Partial Public Class LastSegment
                 Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert
 
             ElseIf ZeitBewegungCheckBox.Checked And WegBewegungCheckBox.Checked Then
-                Bewegung.InputType = ZeitWegGeschwEingabetyp.Zeit_Weg
+                Bewegung.InputType = ZeitWegGeschwEingabetyp.ZeitWeg
                 Bewegung.Zeit = ZeitBewegung_TechnischerWert.KalkWert
                 Bewegung.StartGeschwindigkeit = GeschwindkeitStartBewegung_TechnischerWert.KalkWert
                 Bewegung.EndGeschwindigkeit = GeschwindigkeitEndeBewegung_TechnischerWert.KalkWert
@@ -324,29 +324,29 @@ Partial Public Class LastSegment
         Select Case _segProfileType
             ' Only the time box is offered, and it is pre-checked, matching the write path that
             ' stores only Zeit for this type.
-            Case ZeitintervallProfiltyp.Direkteingabe_moegl ' Stufe ohne Beschleunigung
+            Case ZeitintervallProfiltyp.Pause ' Stufe ohne Beschleunigung
                 Me.SegmentZeitCheckBox.Enabled = True
                 Me.SegmentZeitCheckBox.CheckState = CheckState.Checked
-            Case ZeitintervallProfiltyp.ruck_nicht_festgelegt, ZeitintervallProfiltyp.ruckbegrenzt_Zeit_Weg_Geschwindigkeit_immer_moegl
+            Case ZeitintervallProfiltyp.KonstanteGeschwindigkeit, ZeitintervallProfiltyp.Linear
                 Me.SegmentZeitCheckBox.Enabled = True
                 Me.SegmentWegCheckBox.Enabled = True
                 Me.SegmentGeschwindigkeitCheckBox.Enabled = True
-                If _segProfileType = ZeitintervallProfiltyp.ruckbegrenzt_Zeit_Weg_Geschwindigkeit_immer_moegl Then
+                If _segProfileType = ZeitintervallProfiltyp.Linear Then
                     Me.SegmentRuckCheckBox.Enabled = True
                 End If
                 ' The cast throws if EinzelSegment is not a ZeitIntervall. Setting Checked here
                 ' raises the boxes' change events.
                 Select Case CType(EinzelSegment, ZeitIntervall).InputType
 
-                    Case ZeitWegGeschwEingabetyp.Geschwindigkeit_Zeit
+                    Case ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                         Me.SegmentZeitCheckBox.Checked = True
                         Me.SegmentGeschwindigkeitCheckBox.Checked = True
 
-                    Case ZeitWegGeschwEingabetyp.Geschwindigkeit_Weg
+                    Case ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                         Me.SegmentWegCheckBox.Checked = True
                         Me.SegmentGeschwindigkeitCheckBox.Checked = True
 
-                    Case ZeitWegGeschwEingabetyp.Zeit_Weg
+                    Case ZeitWegGeschwEingabetyp.ZeitWeg
                         Me.SegmentZeitCheckBox.Checked = True
                         Me.SegmentWegCheckBox.Checked = True
                 End Select
@@ -354,7 +354,7 @@ Partial Public Class LastSegment
             ' Speed, acceleration and jerk are fixed as checked and time and distance stay
             ' disabled. This matches the write path, which stores speeds and maximum acceleration
             ' for this type.
-            Case ZeitintervallProfiltyp.ruckbegrenzt_mit_Beschleunigung_und_Geschwindigkeit_1_abhaengig
+            Case ZeitintervallProfiltyp.Vaj
 
                 Me.SegmentGeschwindigkeitCheckBox.Enabled = True
                 Me.SegmentBeschleunigungCheckBox.Enabled = True
@@ -378,15 +378,15 @@ Partial Public Class LastSegment
 
                 Select Case CType(EinzelSegment, ZeitIntervall).InputType
 
-                    Case ZeitWegGeschwEingabetyp.Geschwindigkeit_Zeit
+                    Case ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                         Me.SegmentZeitCheckBox.Checked = True
                         Me.SegmentGeschwindigkeitCheckBox.Checked = True
 
-                    Case ZeitWegGeschwEingabetyp.Geschwindigkeit_Weg
+                    Case ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                         Me.SegmentWegCheckBox.Checked = True
                         Me.SegmentGeschwindigkeitCheckBox.Checked = True
 
-                    Case ZeitWegGeschwEingabetyp.Zeit_Weg
+                    Case ZeitWegGeschwEingabetyp.ZeitWeg
                         Me.SegmentZeitCheckBox.Checked = True
                         Me.SegmentWegCheckBox.Checked = True
 
@@ -394,14 +394,14 @@ Partial Public Class LastSegment
 
                 ' The acceleration-type choice is shown, with start acceleration preselected, for
                 ' every type here except these two.
-                If (_segProfileType <> ZeitintervallProfiltyp.Freier_Bewegungsauftrag) And (_segProfileType <> ZeitintervallProfiltyp.Schraubenverschiebeaufzug) Then
+                If (_segProfileType <> ZeitintervallProfiltyp.Sinus) And (_segProfileType <> ZeitintervallProfiltyp.ModSinus) Then
                     SegmentBeschleunigungStartRadioButton.Checked = True
                     BeschleunigungstypTableLayoutPanel.Visible = True
                 End If
 
                 ' This type is the one case in this branch where jerk can be chosen. It starts
                 ' unchecked.
-                If _segProfileType = ZeitintervallProfiltyp.Speed_vorgegeben_Beschleunigung_frei_Steigung Then
+                If _segProfileType = ZeitintervallProfiltyp.Subsegment Then
                     Me.SegmentRuckCheckBox.Enabled = True
                     Me.SegmentRuckCheckBox.Checked = False
                 End If
@@ -412,7 +412,7 @@ Partial Public Class LastSegment
 
     Private Sub SetCheckBoxenBewegung()
         ' The acceleration box reflects only whether the rule is SSC.
-        If _bewBeschlRegel = Beschleunigungsregel.SSC Then
+        If _bewBeschlRegel = Beschleunigungsregel.Manuell Then
             Me.BewegungBeschleunigungCheckBox.CheckState = CheckState.Checked
         Else
             Me.BewegungBeschleunigungCheckBox.CheckState = CheckState.Unchecked
@@ -434,13 +434,13 @@ Partial Public Class LastSegment
         Me.RuckBewegungCheckBox.Enabled = True
 
         Select Case CType(Bewegung, ZeitIntervall).InputType
-            Case ZeitWegGeschwEingabetyp.Geschwindigkeit_Zeit
+            Case ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                 Me.ZeitBewegungCheckBox.CheckState = CheckState.Checked
                 Me.GeschwindigkeitBewegungCheckBox.CheckState = CheckState.Checked
-            Case ZeitWegGeschwEingabetyp.Geschwindigkeit_Weg
+            Case ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                 Me.WegBewegungCheckBox.CheckState = CheckState.Checked
                 Me.GeschwindigkeitBewegungCheckBox.CheckState = CheckState.Checked
-            Case ZeitWegGeschwEingabetyp.Zeit_Weg
+            Case ZeitWegGeschwEingabetyp.ZeitWeg
                 Me.ZeitBewegungCheckBox.CheckState = CheckState.Checked
                 Me.WegBewegungCheckBox.CheckState = CheckState.Checked
         End Select
@@ -454,11 +454,11 @@ Partial Public Class LastSegment
     ''' </summary>
     Private Sub SetBewegungImage()
         Select Case _bewBeschlRegel
-            Case NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.kuerzestmoegliche_Bewegung
+            Case NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2
                 BewegungPictureBox.Image = My.Resources.Res_Last.Bewegung_Dreieck
-            Case NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.ruckbegrenzt
+            Case NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_3
                 BewegungPictureBox.Image = My.Resources.Res_Last.Bewegung_Trapez
-            Case NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.SSC
+            Case NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Manuell
                 BewegungPictureBox.Image = My.Resources.Res_Last.Bewegung_manuell
             Case Else
                 Throw New PELNOVAN.Tools.UnhandledEnumValueException(_bewBeschlRegel)

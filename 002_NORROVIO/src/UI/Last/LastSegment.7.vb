@@ -87,7 +87,7 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 	''' </summary>
 	Private Sub SynchronisiereBewegungBeschleunigung()
 		Select Case _bewBeschlRegel
-			Case Load.Zeitverlauf.Beschleunigungsregel.UnbestimmterZustand
+			Case NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Manuell
 
 				'BewBeschleunigungUeberZeitRadioButton und BewBeschleunigungAbsolut*RadioBotton sind immer synchron
 				If BeschleunigungBewegungAbsolutRadioButton.Checked Then
@@ -98,7 +98,7 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 					Throw New UnknownControlStateException("Unbekannter Bewegung-Beschleunigung-RadioButton-Zustand.")
 				End If
 
-			Case Load.Zeitverlauf.Beschleunigungsregel.AbsoluteBeschleunigung, Beschleunigungsregel.ProgrammeierteBeschleunigung
+			Case NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2, Beschleunigungsregel.Regel_1_3
 
 				'Change event tells progr. changed value -> change related controls
 				SynchronisiereBewegungDauerZuBeschleunigungAbsolut()
@@ -154,27 +154,27 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 		Select Case _segProfileType
 			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.Pause
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_Pause
-			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.KonstGeschwindigkeit
+			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.KonstanteGeschwindigkeit
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_KonstGeschwindigkeit
-			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.LinearGeschwindigkeit
+			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.Linear
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_linear
 			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.VAJ
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_vaj
 			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.SubSegment
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_Subsegment
-			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.Sinusfunktion
+			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.Sinus
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_Sinus
-			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.GeneigteSinusfunktion
+			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.GenSinus
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_geneigterSinus
-			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.ModifizierteSinusfunktion
+			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.ModSinus
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_modifizierterSinus
-			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.ModifiziertesTrapez
+			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.ModTrapez
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_modifiziertesTrapez
-			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.Polynom3
+			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.Polynom3Ordnung
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_Polynom3
-			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.Polynom5
+			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.Polynom5Ordnung
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_Polynom5
-			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.Polynom7
+			Case NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.Polynom7Ordnung
 				Me.SegmentPictureBox.Image = My.Resources.Res_Last.Segment_Polynom7
 			Case Else
 				Throw New UnhandledEnumValueException(_segProfileType)
@@ -280,7 +280,7 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 		SegmentStartGeschwindkeitHolenButton.Enabled = False
 		SegmentEndGeschwindigkeit_TechnischerWert.ReadOnly = True
 		If SegmentGeschwindigkeitCheckBox.CheckState = CheckState.Checked Then
-			If (_segProfileType = NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.KonstGeschwindigkeit) Then
+			If (_segProfileType = NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.KonstanteGeschwindigkeit) Then
 				SegmentStartGeschwindigkeit_TechnischerWert.ReadOnly = False
 				SegmentStartGeschwindkeitHolenButton.Enabled = True
 
@@ -298,7 +298,7 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 			End If
 
 		Else
-			If _segProfileType = NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.KonstGeschwindigkeit Or
+			If _segProfileType = NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.KonstanteGeschwindigkeit Or
 				_segProfileType = NORROVIO.Load.Zeitverlauf.ZeitintervallProfiltyp.Pause Then
 				SegmentStartGeschwindigkeit_TechnischerWert.ReadOnly = True
 				SegmentStartGeschwindkeitHolenButton.Enabled = False
@@ -347,7 +347,7 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 		SegmentStartGeschwindigkeit_TechnischerWert.Init(bewegungstypManager.GetMaßIDGeschwindigkeit(), Main.gApp.Language.Text("norrovio_lblZdataAnfang"), 0, True)
 		SegmentEndGeschwindigkeit_TechnischerWert.Init(bewegungstypManager.GetMaßIDGeschwindigkeit(), Main.gApp.Language.Text("norrovio_lblZDataEnde"), 0, True)
 		SegmentBeschlMax_TechnischerWert.Init(bewegungstypManager.GetMaßIDBeschleunigung(), Main.gApp.Language.Text("norrovio_lblSegBeschlMax"), 0, True)
-		SegmentRuckProzentual_TechnischerWert.Init(Maß.Prozent, "", 0, True)
+		SegmentRuckProzentual_TechnischerWert.Init(Maß.Wirkungsgrad, "", 0, True)
 		SegmentRuckAbsolut_TechnischerWert.Init(bewegungstypManager.GetMaßIDRuck(), "", 0, True)
 		SegmentRuckMax_TechnischerWert.Init(bewegungstypManager.GetMaßIDRuck(), Main.gApp.Language.Text("norrovio_lblSegBeschlMax"), 0, True)
 	End Sub
@@ -364,8 +364,8 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 		BremsenBewegungAbsolut_TechnischerWert.Init(bewegungstypManager.GetMaßIDBeschleunigung(), "", 0, True)
 		BeschleunigungBewegungUeberZeit_TechnischerWert.Init(Maß.Zeit, "", 0, True)
 		BremsenBewegungUeberZeit_TechnischerWert.Init(Maß.Zeit, "", 0, True)
-		RuckStartProzentual_TechnischerWert.Init(Maß.Prozent, "", 0, True)
-		RuckEndeProzentual_TechnischerWert.Init(Maß.Prozent, "", 0, True)
+		RuckStartProzentual_TechnischerWert.Init(Maß.Wirkungsgrad, "", 0, True)
+		RuckEndeProzentual_TechnischerWert.Init(Maß.Wirkungsgrad, "", 0, True)
 		RuckStartAbsolut_TechnischerWert.Init(bewegungstypManager.GetMaßIDRuck(), "", 0, True)
 		RuckEndeAbsolut_TechnischerWert.Init(bewegungstypManager.GetMaßIDRuck(), "", 0, True)
 	End Sub

@@ -158,12 +158,12 @@ Partial Public Class LastSegment
         ' lands in this branch.
         If NorrovioApps.CurrentAppDefaults.Bewegungstyp = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Linear Then
             yScaleFacs(1) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Weg).a1
-            yScaleFacs(2) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.TranslationsGeschwindigkeit).a1
-            yScaleFacs(3) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.TranslationsBeschleunigung).a1
-            yScaleFacs(4) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.TranslationsRuck).a1
+            yScaleFacs(2) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Geschwindigkeit).a1
+            yScaleFacs(3) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Beschleunigung).a1
+            yScaleFacs(4) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Ruck).a1
         Else
             yScaleFacs(1) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Winkel).a1
-            yScaleFacs(2) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.WinkelGeschwindigkeit).a1
+            yScaleFacs(2) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Drehzahl).a1
             yScaleFacs(3) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.WinkelBeschleunigung).a1
             yScaleFacs(4) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.WinkelRuck).a1
         End If
@@ -302,12 +302,12 @@ Partial Public Class LastSegment
         Dim yScaleFacs(4) As Double
         If NorrovioApps.CurrentAppDefaults.Bewegungstyp = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.BewegungsTyp.Linear Then
             yScaleFacs(1) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Weg).a1
-            yScaleFacs(2) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.TranslationsGeschwindigkeit).a1
-            yScaleFacs(3) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.TranslationsBeschleunigung).a1
-            yScaleFacs(4) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.TranslationsRuck).a1
+            yScaleFacs(2) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Geschwindigkeit).a1
+            yScaleFacs(3) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Beschleunigung).a1
+            yScaleFacs(4) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Ruck).a1
         Else
             yScaleFacs(1) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Winkel).a1
-            yScaleFacs(2) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.WinkelGeschwindigkeit).a1
+            yScaleFacs(2) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Drehzahl).a1
             yScaleFacs(3) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.WinkelBeschleunigung).a1
             yScaleFacs(4) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.WinkelRuck).a1
         End If

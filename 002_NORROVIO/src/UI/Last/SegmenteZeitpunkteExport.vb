@@ -180,19 +180,19 @@ Public Class SegmenteZeitpunkteExport
         For Each zusatzdaten In NORROVIOApps.CurrentAppDefaults.ZusatzDatenDefaults
             Select Case modus
                 Case ExcelExportModus.Zeitsegmente
-                    AddTechnischerWertColumn(zusatzdaten, Zeitverlauf.Zeitpunkt.Anfang)
+                    AddTechnischerWertColumn(zusatzdaten, Zeitverlauf.Zeitpunkt.Start)
                     AddTechnischerWertColumn(zusatzdaten, Zeitverlauf.Zeitpunkt.Ende)
                 Case ExcelExportModus.Zeitpunkte
                     ' In point mode the column is keyed by the plain name, with no start/end
                     ' variant.
                     Dim fieldName = zusatzdaten.Name
-                    Dim header = GetGridColumnHeader(Zeitverlauf.Zeitpunkt.Anfang, zusatzdaten)
+                    Dim header = GetGridColumnHeader(Zeitverlauf.Zeitpunkt.Start, zusatzdaten)
                     LastRadGridView.Columns.Add(GridColumnsHelper.GetGridTechnischerWertColumn(fieldName, header, 60,
                                                                                                zusatzdaten.MassID))
                 Case ExcelExportModus.LineareSegmentierung
                     ' In this mode the header is the field name itself, not a translated caption.
-                    AddTechnischerWertColumn(zusatzdaten, Zeitverlauf.Zeitpunkt.Anfang,
-                                             KomplexeLastFall.GetGridColName(zusatzdaten, Zeitverlauf.Zeitpunkt.Anfang))
+                    AddTechnischerWertColumn(zusatzdaten, Zeitverlauf.Zeitpunkt.Start,
+                                             KomplexeLastFall.GetGridColName(zusatzdaten, Zeitverlauf.Zeitpunkt.Start))
                     AddTechnischerWertColumn(zusatzdaten, Zeitverlauf.Zeitpunkt.Ende,
                                              KomplexeLastFall.GetGridColName(zusatzdaten, Zeitverlauf.Zeitpunkt.Ende))
                 Case Else
@@ -210,7 +210,7 @@ Public Class SegmenteZeitpunkteExport
                                                                        120)
         Dim tSpalte = GridColumnsHelper.GetGridTechnischerWertColumn("T", gApp.Language.Text("Maß_Zeit"), 60, CType(Einheiten.Maß.Zeit, Short), True)
         Dim sSpalte = GridColumnsHelper.GetGridTechnischerWertColumn("S", gApp.Language.Text("Maß_Weg"), 60, bmg.GetMaßIDWeg, True)
-        Dim vASpalte = GridColumnsHelper.GetGridTechnischerWertColumn("vA", GetGeschwindigkeitSpalteBezeichnung(Zeitverlauf.Zeitpunkt.Anfang), 60, bmg.GetMaßIDGeschwindigkeit, True)
+        Dim vASpalte = GridColumnsHelper.GetGridTechnischerWertColumn("vA", GetGeschwindigkeitSpalteBezeichnung(Zeitverlauf.Zeitpunkt.Start), 60, bmg.GetMaßIDGeschwindigkeit, True)
         Dim vESpalte = GridColumnsHelper.GetGridTechnischerWertColumn("vE", GetGeschwindigkeitSpalteBezeichnung(Zeitverlauf.Zeitpunkt.Ende), 60, bmg.GetMaßIDGeschwindigkeit, True)
         Dim aSpalte = GridColumnsHelper.GetGridTechnischerWertColumn("a", gApp.Language.Text("norrovio_Beschl"), 60, bmg.GetMaßIDBeschleunigung, True)
         Dim rSpalte = GridColumnsHelper.GetGridTechnischerWertColumn("r", gApp.Language.Text("Maß_Ruck"), 60, bmg.GetMaßIDRuck, True)
@@ -254,10 +254,10 @@ Public Class SegmenteZeitpunkteExport
         ' The field name is lower-case "t" here, unlike "T" in the other modes. It has to match
         ' the linear segmentation table.
         Dim tSpalte = GridColumnsHelper.GetGridTechnischerWertColumn("t", "t", 60, CType(Einheiten.Maß.Zeit, Short))
-        Dim vASpalte = LastGridColumnsHelper.GetGeschwindigkeitSpaltenname(KomplexeLast, Zeitverlauf.Zeitpunkt.Anfang)
+        Dim vASpalte = LastGridColumnsHelper.GetGeschwindigkeitSpaltenname(KomplexeLast, Zeitverlauf.Zeitpunkt.Start)
         Dim vESpalte = LastGridColumnsHelper.GetGeschwindigkeitSpaltenname(KomplexeLast, Zeitverlauf.Zeitpunkt.Ende)
         Dim vAHeadertext = LastGridColumnsHelper.GetGeschwindigkeitSpaltenHeadertext(KomplexeLast,
-                                                                                     Zeitverlauf.Zeitpunkt.Anfang)
+                                                                                     Zeitverlauf.Zeitpunkt.Start)
         Dim vEHeadertext = LastGridColumnsHelper.GetGeschwindigkeitSpaltenHeadertext(KomplexeLast,
                                                                                      Zeitverlauf.Zeitpunkt.Ende)
 
@@ -285,7 +285,7 @@ Public Class SegmenteZeitpunkteExport
 
         ' Other time points get no start or end suffix.
         Select Case zeitPunkt
-            Case Zeitverlauf.Zeitpunkt.Anfang
+            Case Zeitverlauf.Zeitpunkt.Start
                 result &= vbCrLf & gApp.Language.Text("norrovio_lblZDataAnfang")
             Case Zeitverlauf.Zeitpunkt.Ende
                 result &= vbCrLf & gApp.Language.Text("norrovio_lblZDataEnde")
@@ -305,7 +305,7 @@ Public Class SegmenteZeitpunkteExport
         Dim bremsenText = gApp.Language.Text("norrovio_lblBremsen")
         Dim zeitIntervallText =
                 gApp.Language.Text(
-                    Zeitverlauf.ZeitProfile.GetZeitintervallKurzerNameSprachcode(Zeitverlauf.ZeitintervallProfiltyp.Plus))
+                    Zeitverlauf.ZeitProfile.GetZeitintervallKurzerNameSprachcode(Zeitverlauf.ZeitintervallProfiltyp.Pause))
 
         ' This changes the intervals of the shared KomplexeLast and runs again on every mode or
         ' step change. It has to come before GetDataTable, which builds its table from these
@@ -340,7 +340,7 @@ Public Class SegmenteZeitpunkteExport
 
     Private Function GetGeschwindigkeitSpalteBezeichnung(zeitPunkt As Load.Zeitverlauf.Zeitpunkt) As String
         Select Case zeitPunkt
-            Case Zeitverlauf.Zeitpunkt.Anfang
+            Case Zeitverlauf.Zeitpunkt.Start
                 Return gApp.Language.Text("Maß_Geschwindigkeit") & vbCrLf &
                        gApp.Language.Text("norrovio_lblZDataAnfang")
             Case Zeitverlauf.Zeitpunkt.Ende

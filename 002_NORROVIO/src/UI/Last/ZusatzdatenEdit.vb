@@ -242,7 +242,7 @@ Public Class ZusatzdatenEdit
         Dim konstfahrt As String = gApp.Language.Text("norrovio_KonstFahrt")
         Dim bremsen As String = gApp.Language.Text("norrovio_lblBremsen")
         Dim anhalten As String = gApp.Language.Text(ZeitProfile.GetZeitintervallKurzerNameSprachcode _
-                                                        (ZeitintervallProfiltyp.Ruhezeit))
+                                                        (ZeitintervallProfiltyp.Pause))
 
         Dim einzelsegmente = CType(ersteIntervall, Bewegung).GetEinzelSegmente(beschleunigung, konstfahrt, bremsen, anhalten)
 

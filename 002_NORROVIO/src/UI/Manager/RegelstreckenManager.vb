@@ -410,7 +410,7 @@ Namespace UI.Manager
         ''' </summary>
         Private Sub MeldungenAktualisieren(regelstrecke As IRegelstrecke)
             Check4ArgumentNull(regelstrecke, NameOf(regelstrecke))
-            Dim meldungen() As Meldung = MeldungenErmitteln(regelstrecke).ToArray()
+            Dim meldungen() As DriveControl.Regelstrecke.Meldungen.Meldung = MeldungenErmitteln(regelstrecke).ToArray()
             _registrierteRegelstrecken(regelstrecke).MeldungenVerarbeiten(meldungen)
             DirectCast(regelstrecke, IMeldungenVerarbeitung).MeldungenVerarbeiten(meldungen)
             RaiseEvent MeldungenAktualisiert(Me, New MeldungenAktualisiertEventArgs(meldungen))

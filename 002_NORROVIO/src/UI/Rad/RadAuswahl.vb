@@ -351,7 +351,7 @@ Public Class RadAuswahl
         RadDurchmesserUpDownComboBox.Enabled = verwenden
     End Sub
 
-    Public Sub SetDefaults()
+    Public Sub SetDefaults() Implements IContainerInformation.SetDefaults
     End Sub
 
     Private Function ZulaessigkeitsFilter(ByVal getriebeAuswahl As Entities.Getriebe) As Boolean

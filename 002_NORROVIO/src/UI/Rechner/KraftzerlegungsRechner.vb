@@ -74,10 +74,10 @@ Public Class KraftzerlegungsRechner
     End Sub
 
     Private Sub InitialisiereTechnischeWerte()
-        KraftTechnischerWert.InitialisiereLeerUndMitStandardEinheit(Maß.Kraft)
-        WinkelTechnischerWert.InitialisiereLeerUndMitStandardEinheit(Maß.Winkel)
-        RadialKraftTechnischerWert.InitialisiereLeerUndMitStandardEinheit(Maß.Kraft)
-        AxialKraftTechnischerWert.InitialisiereLeerUndMitStandardEinheit(Maß.Kraft)
+        KraftTechnischerWert.InitialisiereLeerUndMitStandardEinheit(DriveControl.Einheiten.Maß.Kraft)
+        WinkelTechnischerWert.InitialisiereLeerUndMitStandardEinheit(DriveControl.Einheiten.Maß.Winkel)
+        RadialKraftTechnischerWert.InitialisiereLeerUndMitStandardEinheit(DriveControl.Einheiten.Maß.Kraft)
+        AxialKraftTechnischerWert.InitialisiereLeerUndMitStandardEinheit(DriveControl.Einheiten.Maß.Kraft)
     End Sub
 
     Private Sub EingabeTechnischerWert_ValueChanged(sender As Object, e As EventArgs) Handles KraftTechnischerWert.ValueChanged, WinkelTechnischerWert.ValueChanged

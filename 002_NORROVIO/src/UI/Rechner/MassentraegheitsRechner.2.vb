@@ -120,9 +120,9 @@ Partial Public Class MassentraegheitsRechner
         Try
             _changeIntern = True
             Me.Text = Main.gApp.Language.Text("norrovio_MTRFormCaption")
-            NeuesSystemRadButton.SetScreenTipTextCode("norrovio_ToolTip_Neu")
-            SystemOeffnenRadButton.SetScreenTipTextCode("NORROVIO_MTROeffnen")
-            SystemSpeichernRadButton.SetScreenTipTextCode("Menu_SpeichernUnter")
+            ScreenTipExtender.SetScreenTipTextCode(NeuesSystemRadButton, "norrovio_ToolTip_Neu")
+            ScreenTipExtender.SetScreenTipTextCode(SystemOeffnenRadButton, "NORROVIO_MTROeffnen")
+            ScreenTipExtender.SetScreenTipTextCode(SystemSpeichernRadButton, "Menu_SpeichernUnter")
 
             EinzelKoerperLabel.Text = Main.gApp.Language.Text("norrovio_MTREinzelKoerper")
             BeschreibungFormattableLabel.Text = Main.gApp.Language.Text("norrovio_Beschreibung")
@@ -139,30 +139,30 @@ Partial Public Class MassentraegheitsRechner
             VerteilungWinkelverteilungRadioButton.Text = Main.gApp.Language.Text("norrovio_MTRWinkelVer")
 
             'Screentips
-            AchsenAbstandTechnischerWert.SetScreenTipTextCode("norrovio_MTR_Z")
-            StartWinkelTechnischerWert.SetScreenTipTextCode("norrovio_Startwinkel")
-            VerteilungsWinkelTechnischerWert.SetScreenTipTextCode("norrovio_MTR_deltaTTT")
-            AllgemeineTraegheitControl.TraegheitTechnischerWert.SetScreenTipTextCode("norrovio_lblMassentraegheit")
-            AllgemeineTraegheitControl.MasseTechnischerWert.SetScreenTipTextCode("Maß_Masse")
-            KegelstumpfControl.HoeheTechnischerWert.SetScreenTipTextCode("norrovio_MTR_Hoehe")
-            KegelstumpfControl.DurchmesserObenTechnischerWert.SetScreenTipTextCode("norrovio_MTR_KegelDUnten")
-            KegelstumpfControl.DurchmesserUntenTechnischerWert.SetScreenTipTextCode("norrovio_MTR_KegelDOben")
-            KugelControl.DurchmesserTechnischerWert.SetScreenTipTextCode("norrovio_MTR_Durchmesser")
-            QuaderControl.HoeheTechnischerWert.SetScreenTipTextCode("norrovio_MTR_Hoehe")
-            QuaderControl.BreiteTechnischerWert.SetScreenTipTextCode("norrovio_MTR_Breite")
-            QuaderControl.LaengeTechnischerWert.SetScreenTipTextCode("Maß_Laenge")
-            ZylinderControl.LaengeTechnischerWert.SetScreenTipTextCode("Maß_Laenge")
-            ZylinderControl.AussendurchmesserTechnischerWert.SetScreenTipTextCode("norrovio_MTR_ZylDAussen")
-            ZylinderControl.InnendurchmesserTechnischerWert.SetScreenTipTextCode("norrovio_MTR_ZylDInnen")
+            ScreenTipExtender.SetScreenTipTextCode(AchsenAbstandTechnischerWert, "norrovio_MTR_Z")
+            ScreenTipExtender.SetScreenTipTextCode(StartWinkelTechnischerWert, "norrovio_Startwinkel")
+            ScreenTipExtender.SetScreenTipTextCode(VerteilungsWinkelTechnischerWert, "norrovio_MTR_deltaTTT")
+            ScreenTipExtender.SetScreenTipTextCode(AllgemeineTraegheitControl.TraegheitTechnischerWert, "norrovio_lblMassentraegheit")
+            ScreenTipExtender.SetScreenTipTextCode(AllgemeineTraegheitControl.MasseTechnischerWert, "Maß_Masse")
+            ScreenTipExtender.SetScreenTipTextCode(KegelstumpfControl.HoeheTechnischerWert, "norrovio_MTR_Hoehe")
+            ScreenTipExtender.SetScreenTipTextCode(KegelstumpfControl.DurchmesserObenTechnischerWert, "norrovio_MTR_KegelDUnten")
+            ScreenTipExtender.SetScreenTipTextCode(KegelstumpfControl.DurchmesserUntenTechnischerWert, "norrovio_MTR_KegelDOben")
+            ScreenTipExtender.SetScreenTipTextCode(KugelControl.DurchmesserTechnischerWert, "norrovio_MTR_Durchmesser")
+            ScreenTipExtender.SetScreenTipTextCode(QuaderControl.HoeheTechnischerWert, "norrovio_MTR_Hoehe")
+            ScreenTipExtender.SetScreenTipTextCode(QuaderControl.BreiteTechnischerWert, "norrovio_MTR_Breite")
+            ScreenTipExtender.SetScreenTipTextCode(QuaderControl.LaengeTechnischerWert, "Maß_Laenge")
+            ScreenTipExtender.SetScreenTipTextCode(ZylinderControl.LaengeTechnischerWert, "Maß_Laenge")
+            ScreenTipExtender.SetScreenTipTextCode(ZylinderControl.AussendurchmesserTechnischerWert, "norrovio_MTR_ZylDAussen")
+            ScreenTipExtender.SetScreenTipTextCode(ZylinderControl.InnendurchmesserTechnischerWert, "norrovio_MTR_ZylDInnen")
 
             GesamtsystemLabel.Text = Main.gApp.Language.Text("norrovio_MTRGesamtsystem")
-            AbweichenderStartpunktGesamtTechnischerWert.SetScreenTipTextCode("norrovio_MTR_As")
-            AbweichenderStartpunktEKTechnischerWert.SetScreenTipTextCode("norrovio_MTR_Aek")
+            ScreenTipExtender.SetScreenTipTextCode(AbweichenderStartpunktGesamtTechnischerWert, "norrovio_MTR_As")
+            ScreenTipExtender.SetScreenTipTextCode(AbweichenderStartpunktEKTechnischerWert, "norrovio_MTR_Aek")
 
-            KoerperHinzufuegenButton.SetScreenTipTextCode("norrovio_MTRNewTTT")
-            KoerperUeberschreibenButton.SetScreenTipTextCode("norrovio_MTRReplaceTTT")
-            KoerperLoeschenButton.SetScreenTipTextCode("norrovio_MTRDelTTT")
-            AlleLoeschenButton.SetScreenTipTextCode("norrovio_MTRDelAllTTT")
+            ScreenTipExtender.SetScreenTipTextCode(KoerperHinzufuegenButton, "norrovio_MTRNewTTT")
+            ScreenTipExtender.SetScreenTipTextCode(KoerperUeberschreibenButton, "norrovio_MTRReplaceTTT")
+            ScreenTipExtender.SetScreenTipTextCode(KoerperLoeschenButton, "norrovio_MTRDelTTT")
+            ScreenTipExtender.SetScreenTipTextCode(AlleLoeschenButton, "norrovio_MTRDelAllTTT")
             UebernehmenButton.Text = Main.gApp.Language.Text("NORROVIO_Übernehmen")
             ' Without Übernehmen there is nothing to cancel, so the second button is labelled
             ' close.
@@ -231,7 +231,7 @@ Partial Public Class MassentraegheitsRechner
         DirectCast(Me.GesamtSystemGrid.Columns.Item("Koerperform"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("norrovio_lblTyp")
         ' The header shows the configured unit, matching the unit the footer converts into.
         DirectCast(Me.GesamtSystemGrid.Columns.Item("Masse"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("Maß_Masse") & " [" & Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Masse).Einheit & "]"
-        DirectCast(Me.GesamtSystemGrid.Columns.Item("Traegheit"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("Maß_Traegheit") & " [" & Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Traegheit).Einheit & "]"
+        DirectCast(Me.GesamtSystemGrid.Columns.Item("Traegheit"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("Maß_Traegheit") & " [" & Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Trägheit).Einheit & "]"
         DirectCast(Me.GesamtSystemGrid.Columns.Item("ErsatzRadius"), GridViewDataColumn).HeaderText = "R" & " [" & Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge).Einheit & "]"
         DirectCast(Me.GesamtSystemGrid.Columns.Item("ErsatzWinkel"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("Maß_Winkel") & " [" & Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Winkel).Einheit & "]"
         DirectCast(Me.GesamtSystemGrid.Columns.Item("Schwerpunkt"), GridViewDataColumn).HeaderText = "SP" & " [" & Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge).Einheit & "]"
@@ -252,7 +252,7 @@ Partial Public Class MassentraegheitsRechner
         ' Entity values are held in the calculation unit and converted to the configured unit, the
         ' same unit shown in the column headers.
         newRow.Add(New SettableSummaryRowItem("Masse", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.Masse, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Masse, Short)), Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Masse)))))
-        newRow.Add(New SettableSummaryRowItem("Traegheit", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.Traegheit, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Traegheit, Short)), Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Traegheit)))))
+        newRow.Add(New SettableSummaryRowItem("Traegheit", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.Traegheit, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Trägheit, Short)), Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Trägheit)))))
         newRow.Add(New SettableSummaryRowItem("ErsatzRadius", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.ErsatzRadius, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Länge, Short)), Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge)))))
         newRow.Add(New SettableSummaryRowItem("ErsatzWinkel", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.ErsatzWinkel, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Winkel, Short)), Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Winkel)))))
         newRow.Add(New SettableSummaryRowItem("Schwerpunkt", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.Schwerpunkt, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Länge, Short)), Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge)))))
@@ -269,7 +269,7 @@ Partial Public Class MassentraegheitsRechner
             _changeIntern = True
             KoerperFormenDropDown.DisplayMember = "SprachCode"
             KoerperFormenDropDown.ValueMember = "KoerperFormID"
-            Dim FormItems = KoerperForm.GetMtrComboBoxItems
+            Dim FormItems = Entitaeten.KoerperForm.GetMtrComboBoxItems
             For Each item In FormItems
                 ' The language code is replaced in place by its translated text. The property
                 ' keeps the name SprachCode because DisplayMember binds to it.

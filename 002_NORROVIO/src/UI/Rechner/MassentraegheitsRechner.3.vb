@@ -427,7 +427,7 @@ Namespace UI.Rechner
             ' A clone is edited so that changes in the controls do not touch the grid's body until
             ' it is overwritten. Berechne brings mass and inertia up to date for the loaded
             ' values.
-            Einzelkoerper = CType(GesamtSystemGrid.CurrentRow.DataBoundItem, Einzelkoerper).Klonen()
+            Einzelkoerper = CType(GesamtSystemGrid.CurrentRow.DataBoundItem, [Lib].Rechner.Mtr.Einzelkoerper).Klonen()
             Einzelkoerper.Berechne()
             SynchronisiereControlsZuEinzelkoerper()
         End Sub
@@ -497,7 +497,7 @@ Namespace UI.Rechner
             If Einzelkoerper.Entity.Masse <> 0 Then
                 ' A clone goes into the system, so later edits of the working body do not alter
                 ' the listed one.
-                Dim hinzuzufuegenderEinzelkoerper As Einzelkoerper = Einzelkoerper.Klonen()
+                Dim hinzuzufuegenderEinzelkoerper As [Lib].Rechner.Mtr.Einzelkoerper = Einzelkoerper.Klonen()
 
 
                 GesamtSystem.EinzelkoerperHinzufuegen(hinzuzufuegenderEinzelkoerper)
@@ -520,10 +520,10 @@ Namespace UI.Rechner
             ' Pinned rows are never overwritten, and neither is a body with zero mass.
             If Einzelkoerper.Entity.Masse <> 0 AndAlso GesamtSystemGrid.CurrentRow IsNot Nothing AndAlso Not GesamtSystemGrid.CurrentRow.IsPinned Then
 
-                Dim hinzuzufuegenderEinzelkoerper As Einzelkoerper
+                Dim hinzuzufuegenderEinzelkoerper As [Lib].Rechner.Mtr.Einzelkoerper
                 ' The position is found by reference to the row's bound item, so the clone
                 ' replaces exactly that list entry.
-                Dim index As Int32 = GesamtSystem.EinzelkoerperListe.IndexOf(CType(GesamtSystemGrid.CurrentRow.DataBoundItem, Einzelkoerper))
+                Dim index As Int32 = GesamtSystem.EinzelkoerperListe.IndexOf(CType(GesamtSystemGrid.CurrentRow.DataBoundItem, [Lib].Rechner.Mtr.Einzelkoerper))
 
                 hinzuzufuegenderEinzelkoerper = Einzelkoerper.Klonen
                 GesamtSystem.EinzelkoerperUeberschreiben(hinzuzufuegenderEinzelkoerper, index)
@@ -539,7 +539,7 @@ Namespace UI.Rechner
             If GesamtSystemGrid.CurrentRow IsNot Nothing AndAlso _
                Not GesamtSystemGrid.CurrentRow.IsPinned Then
                 Cursor.Current = Cursors.WaitCursor
-                GesamtSystem.EinzelkoerperEntfernen(CType(GesamtSystemGrid.CurrentRow.DataBoundItem, Einzelkoerper))
+                GesamtSystem.EinzelkoerperEntfernen(CType(GesamtSystemGrid.CurrentRow.DataBoundItem, [Lib].Rechner.Mtr.Einzelkoerper))
                 GesamtSystem.Berechne()
                 InitialisiereGesamtsystemGridDataSource()
             End If
@@ -579,7 +579,7 @@ Namespace UI.Rechner
                     Dim geladenesGesamtSystem = GesamtsystemLoader.Instance.FromXml(openFileDialog.FileName, xmlString)
                     ' If the loaded file holds no system, the null-conditional passes Nothing to
                     ' the constructor.
-                    GesamtSystem = New Gesamtsystem(geladenesGesamtSystem.GesamtSystem?.InEntitaetLaden)
+                    GesamtSystem = New [Lib].Rechner.Mtr.Gesamtsystem(geladenesGesamtSystem.GesamtSystem?.InEntitaetLaden)
                 End If
             End Using
 

@@ -161,7 +161,7 @@ Partial Public Class MassentraegheitsRechner
             ' The form is shown as its translated name. The bound item must be an Einzelkoerper.
             e.CellElement.Text =
                 Main.gApp.Language.Text(
-                    KoerperForm.GetSprachCode(CType(e.Row.DataBoundItem, Einzelkoerper).Entity.Koerperform))
+                    Entitaeten.KoerperForm.GetSprachCode(CType(e.Row.DataBoundItem, [Lib].Rechner.Mtr.Einzelkoerper).Entity.Koerperform))
         End If
 
         'Färbe Spalte "VorzeichenAlsSymbol" bei Werten "+", "=" und "-" (Gesamtübersicht)
@@ -189,15 +189,15 @@ Partial Public Class MassentraegheitsRechner
 
         Select Case e.Column.Name
             Case "Masse"
-                maß = Einheiten.Maß.Kilogramm
+                maß = Einheiten.Maß.Masse
             Case "Traegheit"
-                maß = Einheiten.Maß.Laenge2
+                maß = Einheiten.Maß.Trägheit
             Case "ErsatzRadius"
-                maß = Einheiten.Maß.Laenge
+                maß = Einheiten.Maß.Länge
             Case "ErsatzWinkel"
                 maß = Einheiten.Maß.Winkel
             Case "Schwerpunkt"
-                maß = Einheiten.Maß.Laenge
+                maß = Einheiten.Maß.Länge
             Case Else
                 Return
         End Select

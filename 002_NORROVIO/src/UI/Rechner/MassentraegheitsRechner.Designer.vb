@@ -447,7 +447,7 @@ Namespace UI.Rechner
             Me.MasseTechnischerWert.EinheitenID = 0
             Me.MasseTechnischerWert.LabelWidth = 60
             Me.MasseTechnischerWert.Location = New System.Drawing.Point(3, 191)
-            Me.MasseTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Gewicht
+            Me.MasseTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Masse
             Me.MasseTechnischerWert.Maximum = Nothing
             Me.MasseTechnischerWert.Minimum = Nothing
             Me.MasseTechnischerWert.Name = "MasseTechnischerWert"
@@ -471,7 +471,7 @@ Namespace UI.Rechner
             Me.DichteTechnischerWert.EinheitenID = 0
             Me.DichteTechnischerWert.LabelWidth = 60
             Me.DichteTechnischerWert.Location = New System.Drawing.Point(3, 164)
-            Me.DichteTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Traegheit
+            Me.DichteTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Dichte
             Me.DichteTechnischerWert.Maximum = Nothing
             Me.DichteTechnischerWert.Minimum = Nothing
             Me.DichteTechnischerWert.Name = "DichteTechnischerWert"

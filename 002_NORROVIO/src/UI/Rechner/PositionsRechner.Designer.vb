@@ -91,7 +91,7 @@ Partial Class PositionsRechner
         Me.BogenmassTechnischerWertMitRadioButton.EinheitenID = 0
         Me.BogenmassTechnischerWertMitRadioButton.LabelWidth = 25
         Me.BogenmassTechnischerWertMitRadioButton.Location = New System.Drawing.Point(210, 83)
-        Me.BogenmassTechnischerWertMitRadioButton.MassID = NORROVIO.DriveControl.Einheiten.Maß.Bogenmass
+        Me.BogenmassTechnischerWertMitRadioButton.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.BogenmassTechnischerWertMitRadioButton.Maximum = Nothing
         Me.BogenmassTechnischerWertMitRadioButton.Minimum = Nothing
         Me.BogenmassTechnischerWertMitRadioButton.Name = "BogenmassTechnischerWertMitRadioButton"
@@ -116,7 +116,7 @@ Partial Class PositionsRechner
         Me.DurchmesserTechnischerWert.EinheitenID = New Integer?(0)
         Me.DurchmesserTechnischerWert.LabelWidth = 25
         Me.DurchmesserTechnischerWert.Location = New System.Drawing.Point(210, 56)
-        Me.DurchmesserTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Bogenmass
+        Me.DurchmesserTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.DurchmesserTechnischerWert.Maximum = Nothing
         Me.DurchmesserTechnischerWert.Minimum = Nothing
         Me.DurchmesserTechnischerWert.Name = "DurchmesserTechnischerWert"
@@ -140,7 +140,7 @@ Partial Class PositionsRechner
         Me.VerdrehspielTechnischerWertMitRadioButton.EinheitenID = 0
         Me.VerdrehspielTechnischerWertMitRadioButton.LabelWidth = 25
         Me.VerdrehspielTechnischerWertMitRadioButton.Location = New System.Drawing.Point(210, 29)
-        Me.VerdrehspielTechnischerWertMitRadioButton.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehwinkel
+        Me.VerdrehspielTechnischerWertMitRadioButton.MassID = NORROVIO.DriveControl.Einheiten.Maß.Winkel
         Me.VerdrehspielTechnischerWertMitRadioButton.Maximum = Nothing
         Me.VerdrehspielTechnischerWertMitRadioButton.Minimum = Nothing
         Me.VerdrehspielTechnischerWertMitRadioButton.Name = "VerdrehspielTechnischerWertMitRadioButton"

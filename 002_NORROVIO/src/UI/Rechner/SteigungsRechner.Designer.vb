@@ -97,7 +97,7 @@ Partial Class SteigungsRechner
         Me.SteigungTechnischerWert.EinheitenID = 0
         Me.SteigungTechnischerWert.LabelWidth = 20
         Me.SteigungTechnischerWert.Location = New System.Drawing.Point(3, 158)
-        Me.SteigungTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Steigung
+        Me.SteigungTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Wirkungsgrad
         Me.SteigungTechnischerWert.Maximum = Nothing
         Me.SteigungTechnischerWert.Minimum = Nothing
         Me.SteigungTechnischerWert.Name = "SteigungTechnischerWert"

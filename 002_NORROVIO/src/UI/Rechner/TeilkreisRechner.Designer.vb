@@ -383,7 +383,7 @@ Partial Class TeilkreisRechner
         Me.TeilkreisDurchmesserTechnischerWert.DefaultEinheitenID = Nothing
         Me.TeilkreisDurchmesserTechnischerWert.EinheitenDropDownEnabled = True
         Me.TeilkreisDurchmesserTechnischerWert.EinheitenID = 0
-        Me.TeilkreisDurchmesserTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Laenge
+        Me.TeilkreisDurchmesserTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.TeilkreisDurchmesserTechnischerWert.EnableLayoutWhitespace = False
         Me.TeilkreisDurchmesserTechnischerWert.LabelWidth = 25
         Me.TeilkreisDurchmesserTechnischerWert.Location = New System.Drawing.Point(34, 168)

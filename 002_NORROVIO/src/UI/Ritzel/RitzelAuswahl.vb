@@ -812,7 +812,7 @@ Public Class RitzelAuswahl
 
 #Region "Zubehör und Regelstreckenzubehör"
 
-    Public Sub SetDefaults()
+    Public Sub SetDefaults() Implements IContainerInformation.SetDefaults
     End Sub
 
     Private Function GetAbtriebswelleFilter(ByVal feld As GetriebeFeld, ByVal erlaubteAbtriebswellen As String()) As GetriebeFeldFilter

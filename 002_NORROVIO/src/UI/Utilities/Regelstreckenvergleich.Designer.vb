@@ -23,8 +23,8 @@ Partial Class Regelstreckenvergleich
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Me.Regelstreckenergebnisse1 = New NORROVIO.UI.Controls.ag()
-        Me.Regelstreckenergebnisse2 = New NORROVIO.UI.Controls.ag()
+        Me.Regelstreckenergebnisse1 = New NORROVIO.UI.Controls.Ergebnisse()
+        Me.Regelstreckenergebnisse2 = New NORROVIO.UI.Controls.Ergebnisse()
         Me.TableLayoutPanel2 = New Telerik.WinControls.UI.DoubleBufferedTableLayoutPanel()
         Me.Auslegung1Label = New Telerik.WinControls.UI.RadLabel()
         Me.Auslegung2Label = New Telerik.WinControls.UI.RadLabel()
@@ -237,8 +237,8 @@ Partial Class Regelstreckenvergleich
 
     End Sub
 
-    Friend WithEvents Regelstreckenergebnisse1 As NORROVIO.UI.Controls.ag
-    Friend WithEvents Regelstreckenergebnisse2 As NORROVIO.UI.Controls.ag
+    Friend WithEvents Regelstreckenergebnisse1 As NORROVIO.UI.Controls.Ergebnisse
+    Friend WithEvents Regelstreckenergebnisse2 As NORROVIO.UI.Controls.Ergebnisse
     Friend WithEvents TableLayoutPanel2 As Telerik.WinControls.UI.DoubleBufferedTableLayoutPanel
     Friend WithEvents Auslegung1Label As Telerik.WinControls.UI.RadLabel
     Friend WithEvents Auslegung2Label As Telerik.WinControls.UI.RadLabel

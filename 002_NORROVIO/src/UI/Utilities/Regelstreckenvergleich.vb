@@ -132,7 +132,7 @@ Public Class Regelstreckenvergleich
     End If
   End Sub
 
-  Private Sub ReadDataErgebnisse(dropDown As RadDropDownList, ergebnisse As ag, getriebeLabel As RadLabel)
+  Private Sub ReadDataErgebnisse(dropDown As RadDropDownList, ergebnisse As UI.Controls.Ergebnisse, getriebeLabel As RadLabel)
     Dim auslegung = DirectCast(dropDown.SelectedItem.DataBoundItem, Auslegung)
     If String.IsNullOrEmpty(auslegung.GetriebeProduktschlüssel) Then
       getriebeLabel.Text = String.Format("({0})", _keinGetriebeGewähltSprachtext)

@@ -260,7 +260,7 @@ Public Class Reader
 
         Select Case menSchema
 
-            Case ReaderSchema.AutoDetect, ReaderSchema.AllString
+            Case ReaderSchema.AutoDetect, ReaderSchema.AllString, ReaderSchema.NameTypeBezeichner
                 ' GetSchema reads ahead and rewinds the stream, so the data loop below starts at
                 ' the first line again.
                 mSchema = GetSchema()
@@ -312,7 +312,7 @@ Public Class Reader
                 intCurrentLine += 1
 
                 ' The header was already used by GetSchema, or is ignored for a specified schema.
-                If bFirstLine = True AndAlso mbColumnNamesInFirstLine Then
+                If (bFirstLine = True AndAlso mbColumnNamesInFirstLine) OrElse (menSchema = ReaderSchema.NameTypeBezeichner AndAlso intCurrentLine <= 3) Then
 
                     'Spaltennamen lesen
                     bFirstLine = False
@@ -579,6 +579,20 @@ Public Class Reader
                 End If
 
                 bLookForSchema = False
+
+                If menSchema = ReaderSchema.NameTypeBezeichner Then
+                    ' The second line names the column types (e.g. String, Double); the third holds
+                    ' descriptions only and is skipped with the header lines in Import.
+                    strValues = Split(msrCSVFile.ReadLine())
+                    For intColumn = 0 To datResult.Columns.Count - 1
+                        strValue = TrimValue(strValues(intColumn))
+                        datResult.Columns(intColumn).DataType = If(Type.GetType(strValue, False, True), Type.GetType("System." & strValue, True, True))
+                    Next
+                    msrCSVFile.BaseStream.Position = 0
+                    msrCSVFile.DiscardBufferedData()
+
+                    Return datResult
+                End If
 
                 If menSchema = ReaderSchema.AllString Then
                     ' AllString needs only the first line.

@@ -119,6 +119,11 @@ Namespace Utility.CheckSum
 		End Property
 
 
+		''' <summary>
+		''' Der Wert, der bei <see cref="SaltedCheckSum"/> an die Rohdaten gehängt wird.
+		''' </summary>
+		Public Property SaltedValue As String = mstrSaltedValue
+
 		Public Property SaltedCheckSum As Boolean Implements ICheckSum.SaltedCheckSum
 			Set(value As Boolean)
 				mbSalted = value
@@ -139,7 +144,7 @@ Namespace Utility.CheckSum
 			Using oSHA = System.Security.Cryptography.SHA1.Create
 				Dim bVal As Byte()
 				If Me.SaltedCheckSum Then
-					bVal = oSHA.ComputeHash(Encoding.UTF8.GetBytes(Me.RawData & mstrSaltedValue))
+					bVal = oSHA.ComputeHash(Encoding.UTF8.GetBytes(Me.RawData & Me.SaltedValue))
 				Else
 					bVal = oSHA.ComputeHash(Encoding.UTF8.GetBytes(Me.RawData))
 				End If

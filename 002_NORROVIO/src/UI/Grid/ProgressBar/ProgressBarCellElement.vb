@@ -59,7 +59,7 @@ Namespace UI.Grid.ProgressBar
             _progressbarElement.Text = DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(ausl.Wert)
             _progressbarElement.ToolTipText = String.Format("{0}: {1}%", Main.gApp.Language.Text("Regelstrecke_Auslastung"),
                     DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(pbp.BarPercentageValueEffective))
-            _progressbarElement.SetBarBackColor(pbp.BarBackColor)
+            SetBarBackColor(_progressbarElement, pbp.BarBackColor)
 
             _progressbarElement.TextElement.ForeColor = pbp.ForeColor
 

@@ -127,7 +127,7 @@ Namespace UI.Grid.TechnischerWert
                     If value IsNot Nothing AndAlso value IsNot DBNull.Value AndAlso aktEinheit IsNot Nothing Then
                         Dim quellEinheit As Einheit = If(Column.EinheitenID.HasValue, aktEinheit, Einheit)
                         Dim wert As New DriveControl.Einheiten.TechnischerWert(CDbl(value), quellEinheit, Column.MassID)
-                        wert = Einheitensystem.Instance.Umrechnen(wert, Einheit, Column.MassID)
+                        wert = DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(wert, Einheit, Column.MassID)
                         row.Cells(Column.FieldName).Value = wert.Wert
                     End If
                 Next

@@ -157,7 +157,7 @@ Partial Class BewegungZusatzDatenRow
         Me.twcDataA1.EnableLayoutWhitespace = False
         Me.twcDataA1.LabelWidth = 86
         Me.twcDataA1.Location = New System.Drawing.Point(97, 3)
-        Me.twcDataA1.MassID = NORROVIO.DriveControl.Einheiten.Maß.None
+        Me.twcDataA1.MassID = NORROVIO.DriveControl.Einheiten.Maß.Undefiniert
         Me.twcDataA1.Maximum = Nothing
         Me.twcDataA1.Minimum = Nothing
         Me.twcDataA1.Name = "twcDataA1"
@@ -185,7 +185,7 @@ Partial Class BewegungZusatzDatenRow
         Me.twcDataE1.EnableLayoutWhitespace = False
         Me.twcDataE1.LabelWidth = 86
         Me.twcDataE1.Location = New System.Drawing.Point(97, 29)
-        Me.twcDataE1.MassID = NORROVIO.DriveControl.Einheiten.Maß.None
+        Me.twcDataE1.MassID = NORROVIO.DriveControl.Einheiten.Maß.Undefiniert
         Me.twcDataE1.Maximum = Nothing
         Me.twcDataE1.Minimum = Nothing
         Me.twcDataE1.Name = "twcDataE1"
@@ -213,7 +213,7 @@ Partial Class BewegungZusatzDatenRow
         Me.twcDataA2.EnableLayoutWhitespace = False
         Me.twcDataA2.LabelWidth = 86
         Me.twcDataA2.Location = New System.Drawing.Point(173, 3)
-        Me.twcDataA2.MassID = NORROVIO.DriveControl.Einheiten.Maß.None
+        Me.twcDataA2.MassID = NORROVIO.DriveControl.Einheiten.Maß.Undefiniert
         Me.twcDataA2.Maximum = Nothing
         Me.twcDataA2.Minimum = Nothing
         Me.twcDataA2.Name = "twcDataA2"
@@ -241,7 +241,7 @@ Partial Class BewegungZusatzDatenRow
         Me.twcDataE2.EnableLayoutWhitespace = False
         Me.twcDataE2.LabelWidth = 86
         Me.twcDataE2.Location = New System.Drawing.Point(173, 29)
-        Me.twcDataE2.MassID = NORROVIO.DriveControl.Einheiten.Maß.None
+        Me.twcDataE2.MassID = NORROVIO.DriveControl.Einheiten.Maß.Undefiniert
         Me.twcDataE2.Maximum = Nothing
         Me.twcDataE2.Minimum = Nothing
         Me.twcDataE2.Name = "twcDataE2"
@@ -269,7 +269,7 @@ Partial Class BewegungZusatzDatenRow
         Me.twcDataA3.EnableLayoutWhitespace = False
         Me.twcDataA3.LabelWidth = 86
         Me.twcDataA3.Location = New System.Drawing.Point(249, 3)
-        Me.twcDataA3.MassID = NORROVIO.DriveControl.Einheiten.Maß.None
+        Me.twcDataA3.MassID = NORROVIO.DriveControl.Einheiten.Maß.Undefiniert
         Me.twcDataA3.Maximum = Nothing
         Me.twcDataA3.Minimum = Nothing
         Me.twcDataA3.Name = "twcDataA3"
@@ -297,7 +297,7 @@ Partial Class BewegungZusatzDatenRow
         Me.twcDataE3.EnableLayoutWhitespace = False
         Me.twcDataE3.LabelWidth = 86
         Me.twcDataE3.Location = New System.Drawing.Point(249, 29)
-        Me.twcDataE3.MassID = NORROVIO.DriveControl.Einheiten.Maß.None
+        Me.twcDataE3.MassID = NORROVIO.DriveControl.Einheiten.Maß.Undefiniert
         Me.twcDataE3.Maximum = Nothing
         Me.twcDataE3.Minimum = Nothing
         Me.twcDataE3.Name = "twcDataE3"
@@ -325,7 +325,7 @@ Partial Class BewegungZusatzDatenRow
         Me.twcDataA4.EnableLayoutWhitespace = False
         Me.twcDataA4.LabelWidth = 86
         Me.twcDataA4.Location = New System.Drawing.Point(325, 3)
-        Me.twcDataA4.MassID = NORROVIO.DriveControl.Einheiten.Maß.None
+        Me.twcDataA4.MassID = NORROVIO.DriveControl.Einheiten.Maß.Undefiniert
         Me.twcDataA4.Maximum = Nothing
         Me.twcDataA4.Minimum = Nothing
         Me.twcDataA4.Name = "twcDataA4"
@@ -352,7 +352,7 @@ Partial Class BewegungZusatzDatenRow
         Me.twcDataE4.EnableLayoutWhitespace = False
         Me.twcDataE4.LabelWidth = 86
         Me.twcDataE4.Location = New System.Drawing.Point(325, 29)
-        Me.twcDataE4.MassID = NORROVIO.DriveControl.Einheiten.Maß.None
+        Me.twcDataE4.MassID = NORROVIO.DriveControl.Einheiten.Maß.Undefiniert
         Me.twcDataE4.Maximum = Nothing
         Me.twcDataE4.Minimum = Nothing
         Me.twcDataE4.Name = "twcDataE4"

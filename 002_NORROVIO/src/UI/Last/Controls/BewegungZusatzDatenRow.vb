@@ -28,7 +28,7 @@ Namespace UI.Last.Controls
         Private _zentripetalkraftDaten As ZentripetalkraftDatenEventArgs
 
         Public Event ConstValueChanged(ByVal sender As Object, ByVal e As EventArgs)
-        Public Event Changed As EventHandler(Of EventArgs) Implements Nova.UI.Extender.ChangeMonitor.IChangeMonitorControl.Changed
+        Public Event Changed As EventHandler(Of EventArgs)
         Public Event ZentripetalkraftDatenBenoetigt As EventHandler(Of ZentripetalkraftDatenEventArgs)
         Public Event MassenTraegheitRechnerGeaendert(ByVal sender As Object, ByVal e As [Lib].Rechner.Mtr.Gesamtsystem)
 
@@ -214,7 +214,7 @@ Namespace UI.Last.Controls
             ' The target field is picked before any dialog opens, from the last field entered.
             ' CurSelValueType must be Anfang or Ende and _activPhase must be 1 to 4, otherwise
             ' GetTechnischenWert throws.
-            Dim cWert As TechnischerWert = GetTechnischenWert(CurSelValueType, _activPhase)
+            Dim cWert As UI.Controls.TechnischerWert = GetTechnischenWert(CurSelValueType, _activPhase)
 
             'mtr => Massenträgheitsmoment
             '09.02.2018 Vorerst wird nur Masse und Trägheit unterstützt Radius Start/Ende ist zu viel des guten
@@ -294,7 +294,7 @@ Namespace UI.Last.Controls
 
         Private Sub twcDataA1_Enter(sender As Object, e As EventArgs) Handles twcDataA1.Enter
             _activPhase = 1
-            CurSelValueType = Zeitpunkt.Anfang
+            CurSelValueType = Zeitpunkt.Start
         End Sub
 
         Private Sub twcDataA2_Enter(sender As Object, e As EventArgs) Handles twcDataA2.Enter
@@ -302,21 +302,21 @@ Namespace UI.Last.Controls
             ' editable, so the target stays on the last writable field entered.
             If Not twcDataA2.ReadOnly Then
                 _activPhase = 2
-                CurSelValueType = Zeitpunkt.Anfang
+                CurSelValueType = Zeitpunkt.Start
             End If
         End Sub
 
         Private Sub twcDataA3_Enter(sender As Object, e As EventArgs) Handles twcDataA3.Enter
             If Not twcDataA3.ReadOnly Then
                 _activPhase = 3
-                CurSelValueType = Zeitpunkt.Anfang
+                CurSelValueType = Zeitpunkt.Start
             End If
         End Sub
 
         Private Sub twcDataA4_Enter(sender As Object, e As EventArgs) Handles twcDataA4.Enter
             If Not twcDataA4.ReadOnly Then
                 _activPhase = 4
-                CurSelValueType = Zeitpunkt.Anfang
+                CurSelValueType = Zeitpunkt.Start
             End If
         End Sub
 
@@ -367,7 +367,7 @@ Namespace UI.Last.Controls
 
             Select Case e.Zeitpunkt.Value
 
-                Case Zeitpunkt.Anfang
+                Case Zeitpunkt.Start
                     Select Case e.Phase
                         Case 1
                             e.MasseLast = twcDataA1.KalkWert
@@ -475,7 +475,7 @@ Namespace UI.Last.Controls
 
                 _massenTraegheitGesamtsystem = gesamtSystem
                 Dim wert = GetMassenTraegheitsWert(Me._massenTraegheitGesamtsystem)
-                Dim cWert As TechnischerWert = GetTechnischenWert(CurSelValueType, _activPhase)
+                Dim cWert As UI.Controls.TechnischerWert = GetTechnischenWert(CurSelValueType, _activPhase)
                 cWert.KalkWert = wert
                 If chkConst.Checked Then
                     SetConstData()
@@ -494,13 +494,13 @@ Namespace UI.Last.Controls
 
             Select Case twcDataA1.MassID
 
-                Case Maß.Massenträgheit
+                Case Maß.Trägheit
                     wert = massenTraegheitGesamtSystem.Entity.Traegheit
 
                 Case Maß.Masse
                     wert = massenTraegheitGesamtSystem.Entity.Masse
 
-                Case Maß.Ersatzradius, Maß.Radius
+                Case Maß.Länge, Maß.Weg
                     wert = massenTraegheitGesamtSystem.Entity.ErsatzRadius
 
                 Case Else
@@ -523,7 +523,7 @@ Namespace UI.Last.Controls
             Dim cWert As UI.Controls.TechnischerWert
 
             Select Case zeitpunkt
-                Case Zeitpunkt.Anfang
+                Case Zeitpunkt.Start
 
                     Select Case phase
                         Case 1

@@ -152,7 +152,7 @@ Partial Class Dynamik
         Me.alpha_TechnischerWert.EinheitenID = CType(0, Short)
         Me.alpha_TechnischerWert.Location = New System.Drawing.Point(0, 84)
         Me.alpha_TechnischerWert.Margin = New System.Windows.Forms.Padding(0, 3, 0, 3)
-        Me.alpha_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.AnguläreBeschleunigung
+        Me.alpha_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Winkelbeschleunigung
         Me.alpha_TechnischerWert.Maximum = Nothing
         Me.alpha_TechnischerWert.Minimum = Nothing
         Me.alpha_TechnischerWert.Name = "alpha_TechnischerWert"

@@ -158,31 +158,31 @@ Public Class Dynamik
 
         Select Case dynamikOptionen
 
-            Case Dynamikauswahl.tUndS2
+            Case Dynamikauswahl.t_s2
                 t_TechnischerWert.Checked = True
                 s2_TechnischerWert.Checked = True
 
-            Case Dynamikauswahl.tUndN2
+            Case Dynamikauswahl.t_n2
                 t_TechnischerWert.Checked = True
                 n2_TechnischerWert.Checked = True
 
-            Case Dynamikauswahl.tUndAlpha2
+            Case Dynamikauswahl.t_a2
                 t_TechnischerWert.Checked = True
                 alpha_TechnischerWert.Checked = True
 
-            Case Dynamikauswahl.n2UndS2
+            Case Dynamikauswahl.s2_n2
                 s2_TechnischerWert.Checked = True
                 n2_TechnischerWert.Checked = True
 
-            Case Dynamikauswahl.S2UndAlpha2
+            Case Dynamikauswahl.s2_a2
                 s2_TechnischerWert.Checked = True
                 alpha_TechnischerWert.Checked = True
 
-            Case Dynamikauswahl.n2UndAlpha2
+            Case Dynamikauswahl.n2_a2
                 n2_TechnischerWert.Checked = True
                 alpha_TechnischerWert.Checked = True
 
-            Case Dynamikauswahl.Unbekannt
+            Case Dynamikauswahl.Ungültig
 
             Case Else
                 Throw New UnhandledEnumValueException(dynamikOptionen)
@@ -201,11 +201,11 @@ Public Class Dynamik
 
         Select Case _lastFall
 
-            Case Lastfall.Beschleunigung, Lastfall.Absenken
+            Case Lastfall.KonstDrehzahl, Lastfall.KomplexeLast
                 _technischeWertControls = New List(Of TechnischerWertMitCheckBox) From {
                     t_TechnischerWert, s2_TechnischerWert, n2_TechnischerWert}
 
-            Case Lastfall.Verzoegerung, Lastfall.Anheben
+            Case Lastfall.Dreieckbetrieb, Lastfall.Trapezbetrieb
                 _technischeWertControls = New List(Of TechnischerWertMitCheckBox) From {
                     t_TechnischerWert, s2_TechnischerWert, n2_TechnischerWert, alpha_TechnischerWert}
 
@@ -294,12 +294,12 @@ Public Class Dynamik
 
         Dim ergebnis As New Dictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
 
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Last, NameOf(LastenAusgabe.MaxAbtriebsdrehzahl)), {Me.n2_TechnischerWert})
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Last, NameOf(LastenAusgabe.MittlereAbtriebsdrehzahl)), {Me.n2_TechnischerWert})
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Last, NameOf(LastenAusgabe.MaxAbtriebsdrehmoment)), {Me.alpha_TechnischerWert})
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Last, NameOf(LastenAusgabe.MittleresAbtriebsdrehmoment7)), {Me.alpha_TechnischerWert})
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Last, NameOf(LastenAusgabe.MittlereAxialkraft)), {Me.n2_TechnischerWert})
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Last, NameOf(LastenAusgabe.ThermischeAuslastung)), {Me.n2_TechnischerWert, Me.t_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.MaxAbtriebsdrehzahl)), {Me.n2_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.MittlereAbtriebsdrehzahl)), {Me.n2_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.MaxAbtriebsdrehmoment)), {Me.alpha_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.MittleresAbtriebsdrehmoment7)), {Me.alpha_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.MittlereAxialkraft)), {Me.n2_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.ThermischeAuslastung)), {Me.n2_TechnischerWert, Me.t_TechnischerWert})
 
         Return ergebnis
 
@@ -318,18 +318,18 @@ Public Class Dynamik
 
             Select Case neuerBewegungstyp
                 Case BewegungsTyp.Rotation
-                    s2_TechnischerWert.MassID = Maß.Winkel
-                    n2_TechnischerWert.MassID = Maß.Drehzahl
+                    s2_TechnischerWert.MassID = Einheiten.Maß.Winkel
+                    n2_TechnischerWert.MassID = Einheiten.Maß.Drehzahl
                     n2_TechnischerWert.Bezeichnung = "n<sub>2</sub>"
                     ScreenTipExtender.SetScreenTipTextCode(n2_TechnischerWert, "Maß_Drehzahl")
-                    alpha_TechnischerWert.MassID = Maß.AnguläreBeschleunigung
+                    alpha_TechnischerWert.MassID = Einheiten.Maß.Winkelbeschleunigung
                     alpha_TechnischerWert.Bezeichnung = "α<sub>2</sub>"
                 Case BewegungsTyp.Linear
-                    s2_TechnischerWert.MassID = Maß.Strecke
-                    n2_TechnischerWert.MassID = Maß.Geschwindigkeit
+                    s2_TechnischerWert.MassID = Einheiten.Maß.Weg
+                    n2_TechnischerWert.MassID = Einheiten.Maß.Geschwindigkeit
                     n2_TechnischerWert.Bezeichnung = "v<sub>2</sub>"
                     ScreenTipExtender.SetScreenTipTextCode(n2_TechnischerWert, "Maß_Geschwindigkeit")
-                    alpha_TechnischerWert.MassID = Maß.Beschleunigung
+                    alpha_TechnischerWert.MassID = Einheiten.Maß.Beschleunigung
                     alpha_TechnischerWert.Bezeichnung = "a<sub>2</sub>"
 
                 Case Else
@@ -368,16 +368,16 @@ Public Class Dynamik
 
         Select Case Me.Dynamikauswahl
 
-            Case Dynamikauswahl.tUndN2
+            Case Dynamikauswahl.t_n2
                 SetKalkWert_S2(segment.Weg)
 
-            Case Dynamikauswahl.tUndS2
+            Case Dynamikauswahl.t_s2
                 SetKalkWert_n2(segment.EndGeschwindigkeit)
 
-            Case Dynamikauswahl.n2UndS2
+            Case Dynamikauswahl.s2_n2
                 SetKalkWert_t(segment.Zeit)
 
-            Case Dynamikauswahl.tUndAlpha2
+            Case Dynamikauswahl.t_a2
 
         End Select
 
@@ -390,27 +390,27 @@ Public Class Dynamik
 
         Select Case Me.Dynamikauswahl
 
-            Case Dynamikauswahl.tUndN2
+            Case Dynamikauswahl.t_n2
                 SetKalkWert_S2(aktuelleBewegung.Weg)
                 SetKalkWert_alpha2(aktuelleBewegung.AnfangsBeschleinigung)
 
-            Case Dynamikauswahl.tUndS2
+            Case Dynamikauswahl.t_s2
                 SetKalkWert_n2(aktuelleBewegung.MaxGeschwindigkeit)
                 SetKalkWert_alpha2(aktuelleBewegung.AnfangsBeschleinigung)
 
-            Case Dynamikauswahl.n2UndS2
+            Case Dynamikauswahl.s2_n2
                 SetKalkWert_t(aktuelleBewegung.Zeit)
                 SetKalkWert_alpha2(aktuelleBewegung.AnfangsBeschleinigung)
 
-            Case Dynamikauswahl.tUndAlpha2
+            Case Dynamikauswahl.t_a2
                 SetKalkWert_n2(aktuelleBewegung.MaxGeschwindigkeit)
                 SetKalkWert_S2(aktuelleBewegung.Weg)
 
-            Case Dynamikauswahl.n2UndAlpha2
+            Case Dynamikauswahl.n2_a2
                 SetKalkWert_t(aktuelleBewegung.Zeit)
                 SetKalkWert_S2(aktuelleBewegung.Weg)
 
-            Case Dynamikauswahl.S2UndAlpha2
+            Case Dynamikauswahl.s2_a2
                 SetKalkWert_t(aktuelleBewegung.Zeit)
                 SetKalkWert_n2(aktuelleBewegung.MaxGeschwindigkeit)
 
@@ -548,7 +548,7 @@ Public Class Dynamik
 
     Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of Lastfall) Implements ILastControl(Of DriveControl.Regelstrecke.Last.Dynamik.Dynamik).ZugeordneteLastfälle
         Get
-            Return {Lastfall.Beschleunigung, Lastfall.Verzoegerung, Lastfall.Anheben}
+            Return {Lastfall.KonstDrehzahl, Lastfall.Dreieckbetrieb, Lastfall.Trapezbetrieb}
         End Get
     End Property
 
@@ -603,7 +603,7 @@ Public Class Dynamik
 
             ' alpha is not in the list for these cases, so SetCheckBoxAktivierung does not touch
             ' it. It is unchecked, disabled and set to zero here instead.
-            If _lastFall = Lastfall.Beschleunigung OrElse _lastFall = Lastfall.Absenken Then
+            If _lastFall = Lastfall.KonstDrehzahl OrElse _lastFall = Lastfall.KomplexeLast Then
                 alpha_TechnischerWert.Checked = False
                 alpha_TechnischerWert.ControlsEnabled = False
                 alpha_TechnischerWert.KalkWert = 0
@@ -624,7 +624,7 @@ Public Class Dynamik
 
         Select Case Me.Dynamikauswahl
 
-            Case Dynamikauswahl.tUndS2
+            Case Dynamikauswahl.t_s2
                 ' Only an exact zero is reported; negative values pass this check. Direction is
                 ' compared only for the two combinations that include alpha2.
                 If Not t.Wert.Equals(0) Then
@@ -637,7 +637,7 @@ Public Class Dynamik
                     Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Dynamik_WegGroesserNull")
                 End If
 
-            Case Dynamikauswahl.tUndN2
+            Case Dynamikauswahl.t_n2
                 If Not t.Wert.Equals(0) Then
                 Else
                     Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Dynamik_ZeitGroesserNull")
@@ -648,7 +648,7 @@ Public Class Dynamik
                     Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Dynamik_GeschwindigkeitGroesserNull")
                 End If
 
-            Case Dynamikauswahl.tUndAlpha2
+            Case Dynamikauswahl.t_a2
                 If Not t.Wert.Equals(0) Then
                 Else
                     Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Dynamik_ZeitGroesserNull")
@@ -659,7 +659,7 @@ Public Class Dynamik
                     Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Dynamik_BeschleunigungGroesserNull")
                 End If
 
-            Case Dynamikauswahl.n2UndS2
+            Case Dynamikauswahl.s2_n2
                 If Not s2.Wert.Equals(0) Then
                 Else
                     Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Dynamik_WegGroesserNull")
@@ -670,7 +670,7 @@ Public Class Dynamik
                     Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Dynamik_GeschwindigkeitGroesserNull")
                 End If
 
-            Case Dynamikauswahl.n2UndAlpha2
+            Case Dynamikauswahl.n2_a2
 
                 Dim die_richtigen_Mmeldungen_wurden_bereits_geliefert As Boolean = False
 
@@ -695,7 +695,7 @@ Public Class Dynamik
                     Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Dynamik_GeschwindigkeitBeschleunigungGleicheRichtung")
                 End If
 
-            Case Dynamikauswahl.S2UndAlpha2
+            Case Dynamikauswahl.s2_a2
 
                 Dim die_richtigen_Mmeldungen_wurden_bereits_geliefert As Boolean = False
 
@@ -718,7 +718,7 @@ Public Class Dynamik
                     Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Dynamik_WegBeschleunigungGleicheRichtung")
                 End If
 
-            Case Dynamikauswahl.Unbekannt
+            Case Dynamikauswahl.Ungültig
                 Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Dynamik_BerechnungNichtMoeglich")
 
             Case Else

@@ -256,7 +256,7 @@ Public Class Einsatzdauer
 
         Dim dict As New Dictionary(Of NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
 
-        Dim ef1 = New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.LastFall, "MittlereAxialkraft")
+        Dim ef1 = New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittlereAxialkraft")
         ' Calculation results under the "MittlereAxialkraft" key are highlighted on the operating
         ' hours box.
         dict.Add(ef1, {Me.tB_TechnischerWert})
@@ -298,18 +298,18 @@ Public Class Einsatzdauer
 
             ' In a Lieferfall the duty cycle comes from the calculation and the user cannot edit
             ' it. In every other load case the editor is unlocked again.
-            If Me.GetNorrovioApps().BetriebsTyp = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Lieferfall Then
+            If Me.GetNorrovioApps().BetriebsTyp = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KomplexeLast Then
                 Me.EinschaltdauerSpinEditor.Enabled = False
 
                 ' If the calculation returns no duty cycle, the editor keeps its last value even
                 ' though it is locked.
                 Dim einschaltdauerWert As Double? = Me._letzteKalkulation?.KalkulationsKern.Ergebnisse.Werte.Einschaltdauer?.Wert
                 If einschaltdauerWert.HasValue Then
-                    Dim kDouble As NORROVIO.DriveControl.Einheiten.TechnischerWert = NORROVIO.DriveControl.Extensions.DoubleExtensions.ToTechnischerWert(einschaltdauerWert.Value, Maß.Prozent)
+                    Dim kDouble As NORROVIO.DriveControl.Einheiten.TechnischerWert = NORROVIO.DriveControl.Extensions.DoubleExtensions.ToTechnischerWert(einschaltdauerWert.Value, Maß.Wirkungsgrad)
 
                     ' The result is converted from Prozent into the WirkungsgradProzent unit
                     ' before it goes into the spin editor.
-                    Dim nDouble As NORROVIO.DriveControl.Einheiten.TechnischerWert = Einheitensystem.Instance.Umrechnen(kDouble, Einheitensystem.Instance.WirkungsgradProzent, Maß.Prozent)
+                    Dim nDouble As NORROVIO.DriveControl.Einheiten.TechnischerWert = Einheitensystem.Instance.Umrechnen(kDouble, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad)
 
                     ' The flag is saved and restored rather than reset to False, so a surrounding
                     ' internal change keeps its state. While it is set, this write raises no

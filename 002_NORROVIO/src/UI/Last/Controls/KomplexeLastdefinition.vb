@@ -186,7 +186,7 @@ Namespace UI.Last.Controls
         Public Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs) Implements ILastSteuerelement.ValueChanged
 
         Public Property Getriebe As DriveControl.Entities.Getriebe Implements ILastControl.Getriebe
-        Public Property Umgebungsbedingungen As Umgebungsbedingungen Implements ILastControl.Umgebungsbedingungen
+        Public Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastControl.Umgebungsbedingungen
         Public Property Motor As DriveControl.Entities.Motor Implements ILastControl.Motor
         Public Property RegelstreckenGuid As Guid Implements ILastControl.RegelstreckenGuid
 
@@ -266,7 +266,7 @@ Namespace UI.Last.Controls
                 ' intervals exist.
                 If (Me.GetNorrovioApps.AppType = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Zentrumswickler) OrElse Me.GetNorrovioApps.AppType = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Kontaktwickler Then
                     If (Not schwungradLast.KraefteFzFsOK) Then
-                        Yield New Meldung("Wickler_ZugkraftreduzierungGroesserZugkraft")
+                        Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Wickler_ZugkraftreduzierungGroesserZugkraft")
                     End If
                 End If
             End If
@@ -274,15 +274,15 @@ Namespace UI.Last.Controls
             ' The profile counts as missing when it has no intervals or a total time of exactly
             ' zero. The continuity and range checks run only otherwise.
             If (schwungradLast.ZeitIntervalle.Count = 0 Or schwungradLast.GesamtZeit.Equals(0R)) Then
-                Yield New Meldung("Last_KomplexeLastdefinition_FehlendesBewegungsprofil")
+                Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Last_KomplexeLastdefinition_FehlendesBewegungsprofil")
             Else
                 If (Not schwungradLast.BewegungsStartEndgeschwindigkeitStetig()) Then
-                    Yield New Meldung("Last_KomplexeLastdefinition_GeschwindigkeitUnstetig")
+                    Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Last_KomplexeLastdefinition_GeschwindigkeitUnstetig")
                 End If
                 ' The range check runs only when the load carries position information and the
                 ' application status allows the check.
                 If (schwungradLast.MitPosInfos AndAlso Me._letzteKalkulation.LastBerechnungsErgebnis.BasicAppLast.AppStatusForFall4CheckOK AndAlso Not schwungradLast.PositionCheckingTool.CheckOKLastPosition4ZeitIntervalle(schwungradLast.ZeitIntervalle)) Then
-                    Yield New Meldung("Last_KomplexeLastdefinition_UngueltigerBereich")
+                    Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Last_KomplexeLastdefinition_UngueltigerBereich")
                 End If
             End If
         End Function

@@ -41,7 +41,7 @@ Namespace UI.Last.Controls
 
         Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) Implements ILastSteuerelement.TechnischerWertKalkulationsErgebnisKeysMapping
         Public Property LetzteKalkulation As Manager.RegelstreckeKalkuliertEventArgs Implements ILastSteuerelement.LetzteKalkulation
-        Public ReadOnly Property ZugeordneteLastfaelle As IEnumerable(Of Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
+        Public ReadOnly Property ZugeordneteLastfaelle As IEnumerable(Of Lastfall)
         Public ReadOnly Property BezeichnungSprachcode As String Implements ILastSteuerelement.BezeichnungSprachcode
             Get
                 Return "Regelstrecke_Lasteingabe"
@@ -58,7 +58,7 @@ Namespace UI.Last.Controls
         End Property
         Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
             Get
-                Return {Lastfall.MotorTraceDateiImport}
+                Return {Lastfall.KomplexeLast}
             End Get
         End Property
 

@@ -134,7 +134,7 @@ Public Class MessuhrenGrafik
 
             Dim _maß As DriveControl.Entities.Maß = GetProfilTypeMass(_parameter, _messUhrNr)
             If _maß IsNot Nothing Then
-                If _maß.MassID = DriveControl.Einheiten.Maß.Stromstärke_A Then
+                If _maß.MassID = DriveControl.Einheiten.Maß.Strom Then
                     ProfilScaleFactor = 1.0
                     Exit Property
                 Else
@@ -497,10 +497,10 @@ Public Sub RefreshDataView()
                     Select Case chartFunctionsSettings.CurrentMessuhrOrt
                         Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnMotor
                             .Label = String.Format("{0} ({1})", Main.gApp.Language.Text("Maß_Drehzahl", "Drehzahl"),
-                                Tools.GetKonfigurationseinheit(DriveControl.Einheiten.Maß.Drehzahl_U_min).Einheit)
+                                Tools.GetKonfigurationseinheit(DriveControl.Einheiten.Maß.Drehzahl).Einheit)
                         Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnGetriebekennfeld
                             .Label = String.Format("{0} ({1})", Main.gApp.Language.Text("Maß_Antriebsdrehzahl", "Antriebsdrehzahl"),
-                                Tools.GetKonfigurationseinheit(DriveControl.Einheiten.Maß.Drehzahl_U_min).Einheit)
+                                Tools.GetKonfigurationseinheit(DriveControl.Einheiten.Maß.Drehzahl).Einheit)
                         Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnGetriebeWoehlerlinien
                             .Label = String.Format("{0}", Main.gApp.Language.Text("Maß_LastwechselBauteil", "Lastwechsel Bauteil"))
                         Case Else
@@ -948,7 +948,7 @@ Public Sub RefreshDataView()
         Select Case parameter
 
             Case Regelstrecke.Messuhren.Messuhrparameter.StromMotor
-                einheit = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(DriveControl.Einheiten.Maß.Stromstärke_A)
+                einheit = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(DriveControl.Einheiten.Maß.Strom)
 
 
             Case Regelstrecke.Messuhren.Messuhrparameter.Motorwicklungstemperatur, Regelstrecke.Messuhren.Messuhrparameter.Temperatur,
@@ -960,7 +960,7 @@ Public Sub RefreshDataView()
                  Regelstrecke.Messuhren.Messuhrparameter.Zahnpressung, Regelstrecke.Messuhren.Messuhrparameter.Fresstemperatur, Regelstrecke.Messuhren.Messuhrparameter.Ausfallwahrscheinlichkeit, Regelstrecke.Messuhren.Messuhrparameter.Lagerbeanspruchung, Regelstrecke.Messuhren.Messuhrparameter.Verschleissleistung, Regelstrecke.Messuhren.Messuhrparameter.Lebensdauer
                 einheit = Tools.GetKonfigurationseinheit(Regelstrecke.Messuhren.MessuhrenChartSettings.GetAnzeigeMaß(messUhrNr, parameter, NorrovioApps.CurrentAppDefaults.Applikation, NorrovioApps.CurrentAppDefaults.Bewegungstyp))
             Case Else
-                einheit = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(DriveControl.Einheiten.Maß.Stromstärke_A)
+                einheit = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(DriveControl.Einheiten.Maß.Strom)
         End Select
 
         Return einheit

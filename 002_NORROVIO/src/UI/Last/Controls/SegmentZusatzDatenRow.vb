@@ -221,7 +221,7 @@ Public Class SegmentZusatzDatenRow
     End Sub
 
     Private Sub twcDataA_Enter(sender As Object, e As EventArgs) Handles TWC_Start.Enter
-        CurSelValueType = Zeitpunkt.ANFANG
+        CurSelValueType = Zeitpunkt.Start
     End Sub
 
     Private Sub twcDataE_Enter(sender As Object, e As EventArgs) Handles TWC_Ende.Enter
@@ -286,7 +286,7 @@ Public Class SegmentZusatzDatenRow
         If Not e.Zeitpunkt.HasValue Then Throw New InvalidOperationException("Ein Zeitpunkt muss für die Zentripetalkraft angegeben werden.")
 
         Select Case e.Zeitpunkt.Value
-            Case Zeitpunkt.ANFANG
+            Case Zeitpunkt.Start
                 e.MasseLast = TWC_Start.KalkWert
             Case Zeitpunkt.ENDE
                 e.MasseLast = TWC_Ende.KalkWert
@@ -377,11 +377,11 @@ Public Class SegmentZusatzDatenRow
     ''' </summary>
     Private Function GetMassenTraegheitsWert(massenTraegheitGesamtSystem As NORROVIO.Lib.Rechner.Mtr.Gesamtsystem) As Double
         Select Case TWC_Start.MassID
-            Case NORROVIO.DriveControl.Einheiten.Maß.J_MasseTraegheitsmoment
+            Case NORROVIO.DriveControl.Einheiten.Maß.Trägheit
                 Return massenTraegheitGesamtSystem.Entity.Traegheit
-            Case NORROVIO.DriveControl.Einheiten.Maß.M_MasseKoerper
+            Case NORROVIO.DriveControl.Einheiten.Maß.Masse
                 Return massenTraegheitGesamtSystem.Entity.Masse
-            Case NORROVIO.DriveControl.Einheiten.Maß.R_mm, NORROVIO.DriveControl.Einheiten.Maß.R_zErsatzHebelarm
+            Case NORROVIO.DriveControl.Einheiten.Maß.Länge, NORROVIO.DriveControl.Einheiten.Maß.Weg
                 Return massenTraegheitGesamtSystem.Entity.ErsatzRadius
             Case Else
                 Throw New PELNOVAN.Tools.UnhandledEnumValueException(TWC_Start.MassID)
@@ -418,7 +418,7 @@ Public Class SegmentZusatzDatenRow
         If chkConst.Checked Then
             'bei const reagiert beides
             wert = TWC_Start
-        ElseIf CurSelValueType = Zeitpunkt.ANFANG Then
+        ElseIf CurSelValueType = Zeitpunkt.Start Then
             wert = TWC_Start
         ElseIf CurSelValueType = Zeitpunkt.ENDE Then
             wert = TWC_Ende

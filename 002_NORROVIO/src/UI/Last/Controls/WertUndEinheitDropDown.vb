@@ -73,7 +73,7 @@ Partial Public Class WertUndEinheitDropDown
             ' Columns 0 and 1 of the value table are taken to be the value and the name.
             WerteRadMultiColumnComboBox.Columns(0).HeaderText = Main.gApp.Language.Text("NORROVIO_Druck_Wert")
             WerteRadMultiColumnComboBox.Columns(1).HeaderText = Main.gApp.Language.Text("NORROVIO_Druck_Name")
-            WerteRadMultiColumnComboBox.SetNullableValue()
+            WerteRadMultiColumnComboBox.SetNullableValue(Nothing)
             AddHandler WerteRadMultiColumnComboBox.SelectedValueChanged, AddressOf WerteRadDropDownList_SelectedValueChanged
         End If
     End Sub

@@ -438,9 +438,9 @@ Namespace UI.Manager.Applikation
         End Function
         Protected Function IstLastfall123(lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) As Boolean
             Select Case lastfall
-                Case DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Lastfall1, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Lastfall2, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Lastfall3
+                Case DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KonstDrehzahl, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Dreieckbetrieb, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Trapezbetrieb
                     Return True
-                Case DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Betrieb
+                Case DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KomplexeLast
                     Return False
                 Case Else
                     ' Any Lastfall value other than the four listed throws.
@@ -491,7 +491,7 @@ Namespace UI.Manager.Applikation
             ' handler while LastfallWechselEinstellungen computes the required types.
             _motorTraceModusAktiv = motorTraceModusAktiv
             ' Toggling the trace mode always switches to Betrieb, whatever case was active.
-            LastfallWechseln(DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Betrieb, language, regelstreckenGuid, getriebe, umgebungsbedingungen, motor)
+            LastfallWechseln(DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KomplexeLast, language, regelstreckenGuid, getriebe, umgebungsbedingungen, motor)
 
         End Sub
 
@@ -598,7 +598,7 @@ Namespace UI.Manager.Applikation
             ' message is added only when the check returns false.
             Dim ergebnis = ikraftangriffspunktElement?.ValidiereKraftangriffspunktGegenGetriebe(LetzteKalkulation)
             If ergebnis IsNot Nothing AndAlso Not ergebnis.Value Then
-                Yield New Meldung(ergebnis.Comment)
+                Yield New DriveControl.Regelstrecke.Meldungen.Meldung(ergebnis.Comment)
 
             End If
             For Each meldung In LastfallHandler.MeldungenErmitteln()

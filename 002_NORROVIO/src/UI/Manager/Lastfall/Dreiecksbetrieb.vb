@@ -17,7 +17,7 @@ Namespace UI.Manager.Lastfall
 
         Overrides ReadOnly Property Lastfall() As NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Lastfall
             Get
-                Return NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Dreiecksbetrieb
+                Return NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Dreieckbetrieb
             End Get
         End Property
 
@@ -40,63 +40,63 @@ Namespace UI.Manager.Lastfall
             'Dreiecksbetrieb
             '--------------------
             Dim dreieckBewegung = New Bewegung(zusatzdatenDefaults) With {
-                .ProfileType = ZeitintervallProfiltyp.Dreiecksbetrieb,
+                .ProfileType = ZeitintervallProfiltyp.Linear,
                 .Beschreibung = "Dreiecksbetrieb"
                 }
             'ParameterSatz für bewegung muss eingelesen werden
             Select Case dynamikBerechnungsTyp.Dynamikauswahl
-                Case Dynamikauswahl.TZginTZ
+                Case Dynamikauswahl.t_n2
                     If Not (dynamikBerechnungsTyp.t = 0 Or dynamikBerechnungsTyp.n2 = 0) Then
-                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.Zeit
+                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                         dreieckBewegung.Zeit = dynamikBerechnungsTyp.t
                         dreieckBewegung.MitBeschlRegel = True
-                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Dreieck
+                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Regel_1_2
                         dreieckBewegung.MaxGeschwindigkeit = dynamikBerechnungsTyp.n2
                     End If
-                Case Dynamikauswahl.TZginSW
+                Case Dynamikauswahl.t_s2
                     If Not (dynamikBerechnungsTyp.t = 0 Or dynamikBerechnungsTyp.s2 = 0) Then
-                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.Zeit
+                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                         dreieckBewegung.Zeit = dynamikBerechnungsTyp.t
                         dreieckBewegung.MitBeschlRegel = True
-                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Dreieck
+                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Regel_1_2
                         ' The triangle's peak speed is twice its mean speed. Example: s2 = 100, t
                         ' = 4 gives a mean of 25 and a peak of 50.
                         dreieckBewegung.MaxGeschwindigkeit = 2 * dynamikBerechnungsTyp.s2 / dynamikBerechnungsTyp.t
                     End If
-                Case Dynamikauswahl.SWginn
+                Case Dynamikauswahl.s2_n2
                     If Not (dynamikBerechnungsTyp.s2 = 0 Or dynamikBerechnungsTyp.n2 = 0) Then
-                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.Weg
+                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                         dreieckBewegung.Weg = dynamikBerechnungsTyp.s2
                         dreieckBewegung.MitBeschlRegel = True
-                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Dreieck
+                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Regel_1_2
                         dreieckBewegung.MaxGeschwindigkeit = dynamikBerechnungsTyp.n2
                     End If
-                Case Dynamikauswahl.TZgina
+                Case Dynamikauswahl.t_a2
                     If Not (dynamikBerechnungsTyp.t = 0 Or dynamikBerechnungsTyp.alpha2 = 0) Then
-                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.Zeit
+                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                         dreieckBewegung.Zeit = dynamikBerechnungsTyp.t
                         dreieckBewegung.MitBeschlRegel = True
-                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Dreieck
+                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Regel_1_2
                         ' The peak is reached at t/2 under constant acceleration. Example: alpha2
                         ' = 10, t = 4 gives 20.
                         dreieckBewegung.MaxGeschwindigkeit = dynamikBerechnungsTyp.alpha2 * dynamikBerechnungsTyp.t / 2 '#1889
                     End If
-                Case Dynamikauswahl.nginA
+                Case Dynamikauswahl.n2_a2
                     If Not (dynamikBerechnungsTyp.n2 = 0 Or dynamikBerechnungsTyp.alpha2 = 0) Then
-                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.Zeit
+                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                         ' The total time is twice the ramp time n2/alpha2. Example: n2 = 30,
                         ' alpha2 = 10 gives 6.
                         dreieckBewegung.Zeit = 2 * dynamikBerechnungsTyp.n2 / dynamikBerechnungsTyp.alpha2
                         dreieckBewegung.MitBeschlRegel = True
-                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Dreieck
+                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Regel_1_2
                         dreieckBewegung.MaxGeschwindigkeit = dynamikBerechnungsTyp.n2
                     End If
-                Case Dynamikauswahl.SWgina
+                Case Dynamikauswahl.s2_a2
                     If Not (dynamikBerechnungsTyp.s2 = 0 Or dynamikBerechnungsTyp.alpha2 = 0) Then
-                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.Weg
+                        dreieckBewegung.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                         dreieckBewegung.Weg = dynamikBerechnungsTyp.s2
                         dreieckBewegung.MitBeschlRegel = True
-                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Dreieck
+                        dreieckBewegung.BeschlRegel = Beschleunigungsregel.Regel_1_2
                         ' This equals sqrt(s2 * alpha2): half the distance is covered while
                         ' accelerating. Example: s2 = 100, alpha2 = 4 gives 4 * 5 = 20.
                         dreieckBewegung.MaxGeschwindigkeit = dynamikBerechnungsTyp.alpha2 * Math.Sqrt(dynamikBerechnungsTyp.s2 / dynamikBerechnungsTyp.alpha2)
@@ -104,7 +104,7 @@ Namespace UI.Manager.Lastfall
             End Select
             ' Distance inputs set Weg, not Zeit. This extra Calculate runs before the pause step,
             ' which reads Zeit.
-            If {Dynamikauswahl.SWgina, Dynamikauswahl.SWginn}.Contains(dynamikBerechnungsTyp.Dynamikauswahl) Then _
+            If {Dynamikauswahl.s2_a2, Dynamikauswahl.s2_n2}.Contains(dynamikBerechnungsTyp.Dynamikauswahl) Then _
                 dreieckBewegung.Calculate()
             'Pausenzeit von Gesamtbewegung berechnen und setzen
             If Not Equals(betriebsdaten.Einschaltdauer, 0) Then

@@ -19,7 +19,7 @@ Namespace UI.Manager.Lastfall
         ''' </summary>
         Public Overrides ReadOnly Property Lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall
             Get
-                Return DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KomplexerLastfall
+                Return DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KomplexeLast
             End Get
         End Property
 
@@ -52,7 +52,7 @@ Namespace UI.Manager.Lastfall
         ''' </summary>
         ''' <typeparam name="T">Controltyp, welche einer Dynamik entspricht</typeparam>
         ''' <param name="lastControls">Aktive Controls der Last</param>
-        Protected Overrides Function GetDynamikBerechnungsEntity(Of T As {New, Load.KomplexeLastFall, ILastControl})(lastControls As IEnumerable(Of ILastControl)) As Load.KomplexeLastFall
+        Protected Overrides Function GetDynamikBerechnungsEntity(Of T As Load.KomplexeLastFall)(lastControls As IEnumerable(Of ILastControl)) As Load.KomplexeLastFall
             ' Controls are matched by exact type, so a derived control type would not be found.
             ' Single throws unless exactly one matching control is present. The mode check must
             ' agree with InnerLastControlTypes.

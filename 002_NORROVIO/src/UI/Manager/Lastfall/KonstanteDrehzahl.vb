@@ -39,7 +39,7 @@ Namespace UI.Manager.Lastfall
         ''' </summary>
         ''' <typeparam name="T">Controltyp, welche einer Dynamik entspricht</typeparam>
         ''' <param name="lastControls">Aktive Controls der Last</param>
-        Protected Overrides Function GetDynamikBerechnungsEntity(Of T As {New, Dynamik, ILastControl})(lastControls As IEnumerable(Of ILastControl)) As Dynamik
+        Protected Overrides Function GetDynamikBerechnungsEntity(Of T As Dynamik)(lastControls As IEnumerable(Of ILastControl)) As Dynamik
             Dim entity As New Dynamik
             ' The plain name Dynamik refers to the entity through the import alias above, so the
             ' control type has to be written in full. Single throws unless exactly one such
@@ -79,7 +79,7 @@ Namespace UI.Manager.Lastfall
         ''' </summary>
         Public Overrides ReadOnly Property Lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall
             Get
-                Return DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KonstanteDrehzahl
+                Return DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KonstDrehzahl
             End Get
         End Property
 
@@ -101,14 +101,14 @@ Namespace UI.Manager.Lastfall
         ''' <param name="setZusatzdatenAction">Action, mit der bei einem Zeitintervall die Zusatzdaten angehangen werden können</param>
         Protected Overrides Iterator Function GetZeitintervalle(befuellteDriveControlEntity As Object, dynamikBerechnungsTyp As Dynamik, betriebsdaten As Betriebsdaten, zusatzdatenDefaults As List(Of DatenDefaults), setZusatzdatenAction As Action(Of Object, Load.Zeitverlauf.EinzelSegment, Boolean, Load.Zeitverlauf.Bewegung)) As IEnumerable(Of Load.Zeitverlauf.ZeitIntervall)
             Dim _zi As New EinzelSegment(zusatzdatenDefaults)
-            _zi.ProfileType = ZeitintervallProfiltyp.rampe
+            _zi.ProfileType = ZeitintervallProfiltyp.Linear
             _zi.Beschreibung = "Konst. Drehzahl"
             ' If no case matches or a required value is zero, the segment is still calculated and
             ' yielded, just without the inputs set here.
             Select Case dynamikBerechnungsTyp.Dynamikauswahl
                 Case Dynamikauswahl.t_n2
                     If Not (dynamikBerechnungsTyp.t = 0 Or dynamikBerechnungsTyp.n2 = 0) Then
-                        _zi.InputType = ZeitWegGeschwEingabetyp.Zeit_Geschwindigkeit
+                        _zi.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                         _zi.Zeit = dynamikBerechnungsTyp.t
                         _zi.StartGeschwindigkeit = dynamikBerechnungsTyp.n2
                         ' Equal start and end speed keep the ramp at constant speed.
@@ -116,7 +116,7 @@ Namespace UI.Manager.Lastfall
                     End If
                 Case Dynamikauswahl.t_s2
                     If Not (dynamikBerechnungsTyp.t = 0 Or dynamikBerechnungsTyp.s2 = 0) Then
-                        _zi.InputType = ZeitWegGeschwEingabetyp.Zeit_Geschwindigkeit
+                        _zi.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
                         _zi.Zeit = dynamikBerechnungsTyp.t
                         ' Speed is travel divided by time: s2 = 10 and t = 4 give 2.5. The zero
                         ' check above keeps t from being a zero divisor.
@@ -125,7 +125,7 @@ Namespace UI.Manager.Lastfall
                     End If
                 Case Dynamikauswahl.s2_n2
                     If Not (dynamikBerechnungsTyp.s2 = 0 Or dynamikBerechnungsTyp.n2 = 0) Then
-                        _zi.InputType = ZeitWegGeschwEingabetyp.Weg_Geschwindigkeit
+                        _zi.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
                         _zi.Weg = dynamikBerechnungsTyp.s2
                         _zi.StartGeschwindigkeit = dynamikBerechnungsTyp.n2
                         _zi.EndGeschwindigkeit = _zi.StartGeschwindigkeit
@@ -140,9 +140,9 @@ Namespace UI.Manager.Lastfall
             '###########################################
             Dim _pause As New EinzelSegment(zusatzdatenDefaults)
 
-            _pause.ProfileType = ZeitintervallProfiltyp.Gleichzeitig
+            _pause.ProfileType = ZeitintervallProfiltyp.Pause
             _pause.Beschreibung = "Pause"
-            _pause.InputType = ZeitWegGeschwEingabetyp.Zeit_Geschwindigkeit
+            _pause.InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit
             ' The pause fills the cycle up to t / Einschaltdauer * 100. For example, t = 2 with
             ' Einschaltdauer 40 gives 3. At Einschaltdauer 100 the pause is 0, and above 100 it is
             ' negative.

@@ -76,10 +76,10 @@ Namespace UI.Manager.Lastfall
             Return New LastBerechnungsErgebnis(norrovioApps, basisAppLast, ergebnisAppLast)
         End Function
 
-        Protected Function BasicAppLastInstanzErstellen(basicAppLastType As Type, driveControlEntityInstance As Object, norrovioApps As NORROVIOApps, einsatzdauer As Betriebsdaten) As BasicAppLast
+        Protected Function BasicAppLastInstanzErstellen(basicAppLastType As Type, driveControlEntityInstance As Object, norrovioApps As NORROVIOApps, einsatzdauer As Betriebsdaten) As DriveControl.Regelstrecke.Last.BasicAppLast
             ' The type needs a constructor taking NORROVIOApps, the entity and Betriebsdaten in
             ' this order, or CreateInstance throws.
-            Return DirectCast(Activator.CreateInstance(basicAppLastType, norrovioApps, driveControlEntityInstance, einsatzdauer), BasicAppLast)
+            Return DirectCast(Activator.CreateInstance(basicAppLastType, norrovioApps, driveControlEntityInstance, einsatzdauer), DriveControl.Regelstrecke.Last.BasicAppLast)
         End Function
 
         Private Function CreateBasicAppLast(
@@ -88,7 +88,7 @@ Namespace UI.Manager.Lastfall
         dynamikBerechnungsEntity As Object,
         norrovioApps As NORROVIOApps,
         lastControls As ILastControl(),
-        setZusatzdaten As Action(Of Object, EinzelSegment, Boolean, Bewegung)) As BasicAppLast
+        setZusatzdaten As Action(Of Object, EinzelSegment, Boolean, Bewegung)) As DriveControl.Regelstrecke.Last.BasicAppLast
 
             ' The total time must be known before the operating data can derive its duration
             ' values, and those values must be set before the BasicAppLast is built from them.

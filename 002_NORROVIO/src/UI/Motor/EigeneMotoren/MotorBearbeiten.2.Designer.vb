@@ -480,7 +480,7 @@ Partial Public Class MotorBearbeiten
         Me.Servomotor_J_TechnischerWert.EnableLayoutWhitespace = False
         Me.Servomotor_J_TechnischerWert.LabelWidth = 40
         Me.Servomotor_J_TechnischerWert.Location = New System.Drawing.Point(3, 111)
-        Me.Servomotor_J_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Massentraegheit
+        Me.Servomotor_J_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.Servomotor_J_TechnischerWert.Maximum = Nothing
         Me.Servomotor_J_TechnischerWert.Minimum = Nothing
         Me.Servomotor_J_TechnischerWert.Name = "Servomotor_J_TechnischerWert"

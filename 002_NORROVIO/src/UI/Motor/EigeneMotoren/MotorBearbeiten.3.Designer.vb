@@ -298,7 +298,7 @@ Partial Public Class MotorBearbeiten
         Schrittmotor_J_TechnischerWert.EnableLayoutWhitespace = False
         Schrittmotor_J_TechnischerWert.LabelWidth = 40
         Schrittmotor_J_TechnischerWert.Location = New System.Drawing.Point(3, 84)
-        Schrittmotor_J_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Massenträgheit
+        Schrittmotor_J_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Schrittmotor_J_TechnischerWert.Maximum = Nothing
         Schrittmotor_J_TechnischerWert.Minimum = Nothing
         Schrittmotor_J_TechnischerWert.Name = "Schrittmotor_J_TechnischerWert"

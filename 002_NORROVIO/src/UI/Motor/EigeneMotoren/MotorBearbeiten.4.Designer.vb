@@ -509,7 +509,7 @@ Partial Class MotorBearbeiten
         Me.Wicklungstemperaturdifferenz_TechnischerWert.EnableLayoutWhitespace = False
         Me.Wicklungstemperaturdifferenz_TechnischerWert.LabelWidth = 86
         Me.Wicklungstemperaturdifferenz_TechnischerWert.Location = New System.Drawing.Point(51, 336)
-        Me.Wicklungstemperaturdifferenz_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Bereich_Prozess
+        Me.Wicklungstemperaturdifferenz_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
         Me.Wicklungstemperaturdifferenz_TechnischerWert.Maximum = CType(1500.0R, Double?)
         Me.Wicklungstemperaturdifferenz_TechnischerWert.Minimum = Nothing
         Me.Wicklungstemperaturdifferenz_TechnischerWert.Name = "Wicklungstemperaturdifferenz_TechnischerWert"

@@ -73,8 +73,8 @@ Partial Public Class MotorBearbeiten
         ' Captions with a unit have the form "<localized name> [<unit symbol>]". The symbol is
         ' read from Einheitensystem.Instance when this runs, so a later unit change is not shown
         ' until SetTranslations runs again.
-        NennkennfeldServomotorDrehzahlLabel.Text = $"{Main.gApp.Language.Text("Maß_Drehzahl")} [{Einheitensystem.Instance.DrehzahlUproMin.Einheit}]"
-        NennkennfeldServomotorDrehmomentLabel.Text = $"{Main.gApp.Language.Text("Maß_Drehmoment")} [{Einheitensystem.Instance.DrehmomentNm.Einheit}]"
+        NennkennfeldServomotorDrehzahlLabel.Text = $"{Main.gApp.Language.Text("Maß_Drehzahl")} [{Einheiten.Einheitensystem.Instance.DrehzahlUproMin.Einheit}]"
+        NennkennfeldServomotorDrehmomentLabel.Text = $"{Main.gApp.Language.Text("Maß_Drehmoment")} [{Einheiten.Einheitensystem.Instance.DrehmomentNm.Einheit}]"
         WicklungstemperaturdifferenzLabel.Text = Main.gApp.Language.Text("norrovio_Wicklungstemperaturdifferenz_K")
         NennkennfeldSchrittmotorHinweisLabel.Text = Main.gApp.Language.Text("norrovio_Nennkennfeld_Schrittmotor_Hinweis")
         NennkennfeldSchrittmotorNenneigenschaftenLabel.Text = Main.gApp.Language.Text("norrovio_Nenneigenschaften")
@@ -82,23 +82,23 @@ Partial Public Class MotorBearbeiten
 
         MaximalkennfeldServomotorHinweisLabel.Text = Main.gApp.Language.Text("norrovio_Maximalkennfeld_Servomotor_Hinweis")
         MaximalkennfeldServomotorMaximalkennfeldLabel.Text = Main.gApp.Language.Text("norrovio_Maximalkennfeld")
-        MaximalkennfeldServomotorDrehzahlLabel.Text = $"{Main.gApp.Language.Text("Maß_Drehzahl")} [{Einheitensystem.Instance.DrehzahlUproMin.Einheit}]"
-        MaximalkennfeldServomotorDrehmomentLabel.Text = $"{Main.gApp.Language.Text("Maß_Drehmoment")} [{Einheitensystem.Instance.DrehmomentNm.Einheit}]"
+        MaximalkennfeldServomotorDrehzahlLabel.Text = $"{Main.gApp.Language.Text("Maß_Drehzahl")} [{Einheiten.Einheitensystem.Instance.DrehzahlUproMin.Einheit}]"
+        MaximalkennfeldServomotorDrehmomentLabel.Text = $"{Main.gApp.Language.Text("Maß_Drehmoment")} [{Einheiten.Einheitensystem.Instance.DrehmomentNm.Einheit}]"
         MaximalkennfeldSchrittmotorHinweisLabel.Text = Main.gApp.Language.Text("norrovio_Maximalkennfeld_Schrittmotor_Hinweis")
         MaximalkennfeldSchrittmotorMaximalkennfeldLabel.Text = Main.gApp.Language.Text("norrovio_Maximalkennfeld")
-        MaximalkennfeldSchrittmotorDrehmomentLabel.Text = $"{Main.gApp.Language.Text("Maß_Drehmoment")} [{Einheitensystem.Instance.DrehmomentNm.Einheit}]"
+        MaximalkennfeldSchrittmotorDrehmomentLabel.Text = $"{Main.gApp.Language.Text("Maß_Drehmoment")} [{Einheiten.Einheitensystem.Instance.DrehmomentNm.Einheit}]"
         ' The stepper characteristic is captioned as a frequency with the DrehzahlHertz unit, not
         ' with the rpm unit used for the servo speed axes.
-        MaximalkennfeldSchrittmotorFrequenzLabel.Text = $"{Main.gApp.Language.Text("norrovio_Frequenz")} [{Einheitensystem.Instance.DrehzahlHertz.Einheit}]"
+        MaximalkennfeldSchrittmotorFrequenzLabel.Text = $"{Main.gApp.Language.Text("norrovio_Frequenz")} [{Einheiten.Einheitensystem.Instance.DrehzahlHertz.Einheit}]"
 
         TemperaturKorrekturUmgebungstempererturLabel.Text = Main.gApp.Language.Text("norrovio_KorrekturUmgebungstemperatur")
-        TemperaturUTempLabel.Text = $"{Main.gApp.Language.Text("norrovio_UTemp")} [{Einheitensystem.Instance.TemperaturC.Einheit}]"
+        TemperaturUTempLabel.Text = $"{Main.gApp.Language.Text("norrovio_UTemp")} [{Einheiten.Einheitensystem.Instance.TemperaturC.Einheit}]"
         ' The load factor unit comes from the configured unit for Maß.Proz, not from
         ' Einheitensystem like the other captions.
-        TemperaturLastfaktorLabel.Text = $"{Main.gApp.Language.Text("norrovio_Lastfaktor")} [{Tools.GetKonfigurationseinheit(Maß.Proz).Einheit}]"
+        TemperaturLastfaktorLabel.Text = $"{Main.gApp.Language.Text("norrovio_Lastfaktor")} [{Tools.GetKonfigurationseinheit(Einheiten.Maß.Wirkungsgrad).Einheit}]"
         AufstellhoeheKorrekturAufstellhoeheLabel.Text = Main.gApp.Language.Text("norrovio_KorrekturAufstellhoehe")
-        AufstellhoeheLabel.Text = $"{Main.gApp.Language.Text("norrovio_lblAufstellhoehe")} [{Einheitensystem.Instance.LaengeM.Einheit}]"
-        AufstellhoeheLastfaktorLabel.Text = $"{Main.gApp.Language.Text("norrovio_Lastfaktor")} [{Tools.GetKonfigurationseinheit(Maß.Proz).Einheit}]"
+        AufstellhoeheLabel.Text = $"{Main.gApp.Language.Text("norrovio_lblAufstellhoehe")} [{Einheiten.Einheitensystem.Instance.LaengeM.Einheit}]"
+        AufstellhoeheLastfaktorLabel.Text = $"{Main.gApp.Language.Text("norrovio_Lastfaktor")} [{Tools.GetKonfigurationseinheit(Einheiten.Maß.Wirkungsgrad).Einheit}]"
 
         AbmessungenLabel.Text = Main.gApp.Language.Text("norrovio_Abmessungen")
         GeometrieHinweisLabel.Text = Main.gApp.Language.Text("norrovio_GeometrieHinweis")

@@ -21,7 +21,7 @@ Partial Class MotorBearbeiten
         Me.MS_TechnischerWert.EnableLayoutWhitespace = false
         Me.MS_TechnischerWert.LabelWidth = 25
         Me.MS_TechnischerWert.Location = New System.Drawing.Point(3, 114)
-        Me.MS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Moment
+        Me.MS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.MS_TechnischerWert.Maximum = Nothing
         Me.MS_TechnischerWert.Minimum = Nothing
         Me.MS_TechnischerWert.Name = "MS_TechnischerWert"
@@ -61,7 +61,7 @@ Partial Class MotorBearbeiten
         Me.As1_TechnischerWert.EnableLayoutWhitespace = false
         Me.As1_TechnischerWert.LabelWidth = 25
         Me.As1_TechnischerWert.Location = New System.Drawing.Point(290, 60)
-        Me.As1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Stromstärke
+        Me.As1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Strom
         Me.As1_TechnischerWert.Maximum = Nothing
         Me.As1_TechnischerWert.Minimum = Nothing
         Me.As1_TechnischerWert.Name = "As1_TechnischerWert"
@@ -88,7 +88,7 @@ Partial Class MotorBearbeiten
         Me.As2_TechnischerWert.EnableLayoutWhitespace = false
         Me.As2_TechnischerWert.LabelWidth = 25
         Me.As2_TechnischerWert.Location = New System.Drawing.Point(290, 87)
-        Me.As2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Stromstärke
+        Me.As2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Strom
         Me.As2_TechnischerWert.Maximum = Nothing
         Me.As2_TechnischerWert.Minimum = Nothing
         Me.As2_TechnischerWert.Name = "As2_TechnischerWert"
@@ -115,7 +115,7 @@ Partial Class MotorBearbeiten
         Me.As3_TechnischerWert.EnableLayoutWhitespace = false
         Me.As3_TechnischerWert.LabelWidth = 25
         Me.As3_TechnischerWert.Location = New System.Drawing.Point(290, 114)
-        Me.As3_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Stromstärke
+        Me.As3_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Strom
         Me.As3_TechnischerWert.Maximum = Nothing
         Me.As3_TechnischerWert.Minimum = Nothing
         Me.As3_TechnischerWert.Name = "As3_TechnischerWert"
@@ -142,7 +142,7 @@ Partial Class MotorBearbeiten
         Me.As4_TechnischerWert.EnableLayoutWhitespace = false
         Me.As4_TechnischerWert.LabelWidth = 25
         Me.As4_TechnischerWert.Location = New System.Drawing.Point(290, 141)
-        Me.As4_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Stromstärke
+        Me.As4_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Strom
         Me.As4_TechnischerWert.Maximum = Nothing
         Me.As4_TechnischerWert.Minimum = Nothing
         Me.As4_TechnischerWert.Name = "As4_TechnischerWert"
@@ -169,7 +169,7 @@ Partial Class MotorBearbeiten
         Me.As5_TechnischerWert.EnableLayoutWhitespace = false
         Me.As5_TechnischerWert.LabelWidth = 25
         Me.As5_TechnischerWert.Location = New System.Drawing.Point(290, 168)
-        Me.As5_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Stromstärke
+        Me.As5_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Strom
         Me.As5_TechnischerWert.Maximum = Nothing
         Me.As5_TechnischerWert.Minimum = Nothing
         Me.As5_TechnischerWert.Name = "As5_TechnischerWert"
@@ -196,7 +196,7 @@ Partial Class MotorBearbeiten
         Me.As6_TechnischerWert.EnableLayoutWhitespace = false
         Me.As6_TechnischerWert.LabelWidth = 25
         Me.As6_TechnischerWert.Location = New System.Drawing.Point(290, 195)
-        Me.As6_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Stromstärke
+        Me.As6_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Strom
         Me.As6_TechnischerWert.Maximum = Nothing
         Me.As6_TechnischerWert.Minimum = Nothing
         Me.As6_TechnischerWert.Name = "As6_TechnischerWert"
@@ -223,7 +223,7 @@ Partial Class MotorBearbeiten
         Me.As7_TechnischerWert.EnableLayoutWhitespace = false
         Me.As7_TechnischerWert.LabelWidth = 25
         Me.As7_TechnischerWert.Location = New System.Drawing.Point(290, 222)
-        Me.As7_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Stromstärke
+        Me.As7_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Strom
         Me.As7_TechnischerWert.Maximum = Nothing
         Me.As7_TechnischerWert.Minimum = Nothing
         Me.As7_TechnischerWert.Name = "As7_TechnischerWert"
@@ -250,7 +250,7 @@ Partial Class MotorBearbeiten
         Me.As8_TechnischerWert.EnableLayoutWhitespace = false
         Me.As8_TechnischerWert.LabelWidth = 25
         Me.As8_TechnischerWert.Location = New System.Drawing.Point(290, 249)
-        Me.As8_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Stromstärke
+        Me.As8_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Strom
         Me.As8_TechnischerWert.Maximum = Nothing
         Me.As8_TechnischerWert.Minimum = Nothing
         Me.As8_TechnischerWert.Name = "As8_TechnischerWert"
@@ -277,7 +277,7 @@ Partial Class MotorBearbeiten
         Me.As9_TechnischerWert.EnableLayoutWhitespace = false
         Me.As9_TechnischerWert.LabelWidth = 25
         Me.As9_TechnischerWert.Location = New System.Drawing.Point(290, 276)
-        Me.As9_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Stromstärke
+        Me.As9_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Strom
         Me.As9_TechnischerWert.Maximum = Nothing
         Me.As9_TechnischerWert.Minimum = Nothing
         Me.As9_TechnischerWert.Name = "As9_TechnischerWert"
@@ -304,7 +304,7 @@ Partial Class MotorBearbeiten
         Me.As10_TechnischerWert.EnableLayoutWhitespace = false
         Me.As10_TechnischerWert.LabelWidth = 25
         Me.As10_TechnischerWert.Location = New System.Drawing.Point(290, 303)
-        Me.As10_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Stromstärke
+        Me.As10_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Strom
         Me.As10_TechnischerWert.Maximum = Nothing
         Me.As10_TechnischerWert.Minimum = Nothing
         Me.As10_TechnischerWert.Name = "As10_TechnischerWert"
@@ -587,7 +587,7 @@ Partial Class MotorBearbeiten
         Me.Servomotor_Max0T_TechnischerWert.EnableLayoutWhitespace = false
         Me.Servomotor_Max0T_TechnischerWert.LabelWidth = 86
         Me.Servomotor_Max0T_TechnischerWert.Location = New System.Drawing.Point(227, 48)
-        Me.Servomotor_Max0T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Moment
+        Me.Servomotor_Max0T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Servomotor_Max0T_TechnischerWert.Maximum = Nothing
         Me.Servomotor_Max0T_TechnischerWert.Minimum = Nothing
         Me.Servomotor_Max0T_TechnischerWert.Name = "Servomotor_Max0T_TechnischerWert"
@@ -643,7 +643,7 @@ Partial Class MotorBearbeiten
         Me.Servomotor_Max1T_TechnischerWert.EnableLayoutWhitespace = false
         Me.Servomotor_Max1T_TechnischerWert.LabelWidth = 86
         Me.Servomotor_Max1T_TechnischerWert.Location = New System.Drawing.Point(227, 75)
-        Me.Servomotor_Max1T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Moment
+        Me.Servomotor_Max1T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Servomotor_Max1T_TechnischerWert.Maximum = Nothing
         Me.Servomotor_Max1T_TechnischerWert.Minimum = Nothing
         Me.Servomotor_Max1T_TechnischerWert.Name = "Servomotor_Max1T_TechnischerWert"
@@ -699,7 +699,7 @@ Partial Class MotorBearbeiten
         Me.Servomotor_Max2T_TechnischerWert.EnableLayoutWhitespace = false
         Me.Servomotor_Max2T_TechnischerWert.LabelWidth = 86
         Me.Servomotor_Max2T_TechnischerWert.Location = New System.Drawing.Point(227, 102)
-        Me.Servomotor_Max2T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Moment
+        Me.Servomotor_Max2T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Servomotor_Max2T_TechnischerWert.Maximum = Nothing
         Me.Servomotor_Max2T_TechnischerWert.Minimum = Nothing
         Me.Servomotor_Max2T_TechnischerWert.Name = "Servomotor_Max2T_TechnischerWert"

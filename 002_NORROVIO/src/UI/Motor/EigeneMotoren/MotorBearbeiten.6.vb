@@ -213,7 +213,7 @@ Partial Public Class MotorBearbeiten
     ''' callers can collect it.
     ''' </summary>
     Private Function CheckTechnischerWertAngegeben(technischerWert As TechnischerWert, sprachCode As String) As Boolean
-        If CheckData(technischerWert, sprachCode, False) Then
+        If Tools.CheckData(technischerWert, sprachCode, False) Then
             If Not _readOnlyModus Then SetTextBoxBorders(technischerWert, True)
 
             Return True

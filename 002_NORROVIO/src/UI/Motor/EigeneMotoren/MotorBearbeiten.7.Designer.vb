@@ -24,7 +24,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max4f_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max4f_TechnischerWert.LabelWidth = 40
         Me.Schrittmotor_Max4f_TechnischerWert.Location = New System.Drawing.Point(3, 166)
-        Me.Schrittmotor_Max4f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassFX_4f
+        Me.Schrittmotor_Max4f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehzahl
         Me.Schrittmotor_Max4f_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max4f_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max4f_TechnischerWert.Name = "Schrittmotor_Max4f_TechnischerWert"
@@ -52,7 +52,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max5f_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max5f_TechnischerWert.LabelWidth = 40
         Me.Schrittmotor_Max5f_TechnischerWert.Location = New System.Drawing.Point(3, 193)
-        Me.Schrittmotor_Max5f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassFX_4f
+        Me.Schrittmotor_Max5f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehzahl
         Me.Schrittmotor_Max5f_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max5f_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max5f_TechnischerWert.Name = "Schrittmotor_Max5f_TechnischerWert"
@@ -80,7 +80,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max6f_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max6f_TechnischerWert.LabelWidth = 40
         Me.Schrittmotor_Max6f_TechnischerWert.Location = New System.Drawing.Point(3, 220)
-        Me.Schrittmotor_Max6f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassFX_4f
+        Me.Schrittmotor_Max6f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehzahl
         Me.Schrittmotor_Max6f_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max6f_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max6f_TechnischerWert.Name = "Schrittmotor_Max6f_TechnischerWert"
@@ -108,7 +108,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max7f_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max7f_TechnischerWert.LabelWidth = 40
         Me.Schrittmotor_Max7f_TechnischerWert.Location = New System.Drawing.Point(3, 247)
-        Me.Schrittmotor_Max7f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassFX_4f
+        Me.Schrittmotor_Max7f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehzahl
         Me.Schrittmotor_Max7f_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max7f_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max7f_TechnischerWert.Name = "Schrittmotor_Max7f_TechnischerWert"
@@ -136,7 +136,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max8f_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max8f_TechnischerWert.LabelWidth = 40
         Me.Schrittmotor_Max8f_TechnischerWert.Location = New System.Drawing.Point(3, 274)
-        Me.Schrittmotor_Max8f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassFX_4f
+        Me.Schrittmotor_Max8f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehzahl
         Me.Schrittmotor_Max8f_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max8f_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max8f_TechnischerWert.Name = "Schrittmotor_Max8f_TechnischerWert"
@@ -164,7 +164,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max9f_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max9f_TechnischerWert.LabelWidth = 40
         Me.Schrittmotor_Max9f_TechnischerWert.Location = New System.Drawing.Point(3, 301)
-        Me.Schrittmotor_Max9f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassFX_4f
+        Me.Schrittmotor_Max9f_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehzahl
         Me.Schrittmotor_Max9f_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max9f_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max9f_TechnischerWert.Name = "Schrittmotor_Max9f_TechnischerWert"
@@ -192,7 +192,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max0T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max0T_TechnischerWert.LabelWidth = 86
         Me.Schrittmotor_Max0T_TechnischerWert.Location = New System.Drawing.Point(227, 58)
-        Me.Schrittmotor_Max0T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.TorqueFX_0T
+        Me.Schrittmotor_Max0T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Schrittmotor_Max0T_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max0T_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max0T_TechnischerWert.Name = "Schrittmotor_Max0T_TechnischerWert"
@@ -220,7 +220,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max1T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max1T_TechnischerWert.LabelWidth = 86
         Me.Schrittmotor_Max1T_TechnischerWert.Location = New System.Drawing.Point(227, 85)
-        Me.Schrittmotor_Max1T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.TorqueFX_0T
+        Me.Schrittmotor_Max1T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Schrittmotor_Max1T_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max1T_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max1T_TechnischerWert.Name = "Schrittmotor_Max1T_TechnischerWert"
@@ -248,7 +248,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max2T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max2T_TechnischerWert.LabelWidth = 86
         Me.Schrittmotor_Max2T_TechnischerWert.Location = New System.Drawing.Point(227, 112)
-        Me.Schrittmotor_Max2T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.TorqueFX_0T
+        Me.Schrittmotor_Max2T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Schrittmotor_Max2T_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max2T_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max2T_TechnischerWert.Name = "Schrittmotor_Max2T_TechnischerWert"
@@ -276,7 +276,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max3T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max3T_TechnischerWert.LabelWidth = 86
         Me.Schrittmotor_Max3T_TechnischerWert.Location = New System.Drawing.Point(227, 139)
-        Me.Schrittmotor_Max3T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.TorqueFX_0T
+        Me.Schrittmotor_Max3T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Schrittmotor_Max3T_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max3T_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max3T_TechnischerWert.Name = "Schrittmotor_Max3T_TechnischerWert"
@@ -304,7 +304,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max4T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max4T_TechnischerWert.LabelWidth = 86
         Me.Schrittmotor_Max4T_TechnischerWert.Location = New System.Drawing.Point(227, 166)
-        Me.Schrittmotor_Max4T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.TorqueFX_0T
+        Me.Schrittmotor_Max4T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Schrittmotor_Max4T_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max4T_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max4T_TechnischerWert.Name = "Schrittmotor_Max4T_TechnischerWert"
@@ -332,7 +332,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max5T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max5T_TechnischerWert.LabelWidth = 86
         Me.Schrittmotor_Max5T_TechnischerWert.Location = New System.Drawing.Point(227, 193)
-        Me.Schrittmotor_Max5T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.TorqueFX_0T
+        Me.Schrittmotor_Max5T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Schrittmotor_Max5T_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max5T_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max5T_TechnischerWert.Name = "Schrittmotor_Max5T_TechnischerWert"
@@ -360,7 +360,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max6T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max6T_TechnischerWert.LabelWidth = 86
         Me.Schrittmotor_Max6T_TechnischerWert.Location = New System.Drawing.Point(227, 220)
-        Me.Schrittmotor_Max6T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.TorqueFX_0T
+        Me.Schrittmotor_Max6T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Schrittmotor_Max6T_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max6T_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max6T_TechnischerWert.Name = "Schrittmotor_Max6T_TechnischerWert"
@@ -388,7 +388,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max7T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max7T_TechnischerWert.LabelWidth = 86
         Me.Schrittmotor_Max7T_TechnischerWert.Location = New System.Drawing.Point(227, 247)
-        Me.Schrittmotor_Max7T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.TorqueFX_0T
+        Me.Schrittmotor_Max7T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Schrittmotor_Max7T_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max7T_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max7T_TechnischerWert.Name = "Schrittmotor_Max7T_TechnischerWert"
@@ -416,7 +416,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max8T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max8T_TechnischerWert.LabelWidth = 86
         Me.Schrittmotor_Max8T_TechnischerWert.Location = New System.Drawing.Point(227, 274)
-        Me.Schrittmotor_Max8T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.TorqueFX_0T
+        Me.Schrittmotor_Max8T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Schrittmotor_Max8T_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max8T_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max8T_TechnischerWert.Name = "Schrittmotor_Max8T_TechnischerWert"
@@ -444,7 +444,7 @@ Partial Class MotorBearbeiten
         Me.Schrittmotor_Max9T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Schrittmotor_Max9T_TechnischerWert.LabelWidth = 86
         Me.Schrittmotor_Max9T_TechnischerWert.Location = New System.Drawing.Point(227, 301)
-        Me.Schrittmotor_Max9T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.TorqueFX_0T
+        Me.Schrittmotor_Max9T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Schrittmotor_Max9T_TechnischerWert.Maximum = Nothing
         Me.Schrittmotor_Max9T_TechnischerWert.Minimum = Nothing
         Me.Schrittmotor_Max9T_TechnischerWert.Name = "Schrittmotor_Max9T_TechnischerWert"
@@ -681,7 +681,7 @@ Partial Class MotorBearbeiten
         Me.Umgebungstemperatur0_TechnischerWert.EnableLayoutWhitespace = False
         Me.Umgebungstemperatur0_TechnischerWert.LabelWidth = 18
         Me.Umgebungstemperatur0_TechnischerWert.Location = New System.Drawing.Point(3, 58)
-        Me.Umgebungstemperatur0_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperature_T
+        Me.Umgebungstemperatur0_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
         Me.Umgebungstemperatur0_TechnischerWert.Maximum = CType(363.15R, Double?)
         Me.Umgebungstemperatur0_TechnischerWert.Minimum = CType(213.15R, Double?)
         Me.Umgebungstemperatur0_TechnischerWert.Name = "Umgebungstemperatur0_TechnischerWert"
@@ -709,7 +709,7 @@ Partial Class MotorBearbeiten
         Me.TemperaturLastfaktor0_TechnischerWert.EnableLayoutWhitespace = False
         Me.TemperaturLastfaktor0_TechnischerWert.LabelWidth = 86
         Me.TemperaturLastfaktor0_TechnischerWert.Location = New System.Drawing.Point(227, 58)
-        Me.TemperaturLastfaktor0_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.fLasttemperatur_T
+        Me.TemperaturLastfaktor0_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Wirkungsgrad
         Me.TemperaturLastfaktor0_TechnischerWert.Maximum = CType(1.0R, Double?)
         Me.TemperaturLastfaktor0_TechnischerWert.Minimum = CType(0.0R, Double?)
     End Sub

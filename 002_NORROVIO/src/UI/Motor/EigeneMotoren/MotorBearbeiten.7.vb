@@ -95,7 +95,7 @@ Partial Public Class MotorBearbeiten
 
 		' A voltage type must be selected, because SelectedValue is converted without a Nothing
 		' check. This runs before the identity fields are checked.
-		Return (Nennspannung:=Servomotor_U_TechnischerWert.TechnischerWert.Wert, Spannungstyp:=SpannungstypServomotorRadDropDownList.SelectedValue.ToString())
+		Return (Nennspannung:=Servomotor_U_TechnischerWert.bac.Wert, Spannungstyp:=SpannungstypServomotorRadDropDownList.SelectedValue.ToString())
 	End Function
 
 	Private Function CheckSchrittmotor(ByVal checkNennDaten As Boolean, ByVal checkNennkennfeld As Boolean, ByVal checkMaximalkennfeld As Boolean) As (Nennspannung As Double, Spannungstyp As String)
@@ -106,7 +106,7 @@ Partial Public Class MotorBearbeiten
 		SetTabPageImage(StartStoppKennfeldSchrittmotorTabPage, checkNennkennfeld)
 		SetTabPageImage(MaximalkennfeldSchrittmotorTabPage, checkMaximalkennfeld)
 
-		Return (Nennspannung:=Schrittmotor_U_TechnischerWert.TechnischerWert.Wert, Spannungstyp:=SpannungstypSchrittmotorRadDropDownList.SelectedValue.ToString())
+		Return (Nennspannung:=Schrittmotor_U_TechnischerWert.bac.Wert, Spannungstyp:=SpannungstypSchrittmotorRadDropDownList.SelectedValue.ToString())
 	End Function
 
 	''' <summary>
@@ -254,7 +254,7 @@ Partial Public Class MotorBearbeiten
 	Private Sub RefreshMaximalkennfeldSchrittmotorXyChart()
 		RefreshXyChart(MaximalkennfeldSchrittmotorXyChartNETCtl, Color.Red)
 		With MaximalkennfeldSchrittmotorXyChartNETCtl
-			SetXYAxis(MaximalkennfeldSchrittmotorXyChartNETCtl, "norrovio_Frequenz", "Frequenz", Einheitensystem.Instance.DrehzahlHertz.Einheit, "Maß_Drehmoment", "Drehmoment", Einheitensystem.Instance.DrehmomentNm.Einheit)
+			SetXYAxis(MaximalkennfeldSchrittmotorXyChartNETCtl, "norrovio_Frequenz", "Frequenz", Einheiten.Einheitensystem.Instance.DrehzahlHertz.Einheit, "Maß_Drehmoment", "Drehmoment", Einheiten.Einheitensystem.Instance.DrehmomentNm.Einheit)
 
 			' VB upper bounds give 201 rows by 2 columns. Column 0 is x and column 1 is y.
 			' SetEmptyPoints loops to 200 and must match this size.
@@ -295,7 +295,7 @@ Partial Public Class MotorBearbeiten
 	Private Sub RefreshTemperaturXyChart()
 		RefreshXyChart(TemperaturXyChartNETCtl, Color.Red)
 		With TemperaturXyChartNETCtl
-			SetXYAxis(TemperaturXyChartNETCtl, "Maß_Temperatur", "Temperatur", Einheitensystem.Instance.TemperaturC.Einheit, "norrovio_Lastfaktor", "Lastfaktor", Tools.GetKonfigurationseinheit(Maß.Faktor).Einheit)
+			SetXYAxis(TemperaturXyChartNETCtl, "Maß_Temperatur", "Temperatur", Einheiten.Einheitensystem.Instance.TemperaturC.Einheit, "norrovio_Lastfaktor", "Lastfaktor", Tools.GetKonfigurationseinheit(Einheiten.Maß.Wirkungsgrad).Einheit)
 
 			Dim drawingPoints = New Double(200, 1) {}
 			Dim lastValue = New Double(1) {}
@@ -316,7 +316,7 @@ Partial Public Class MotorBearbeiten
 	Private Sub RefreshMaximalkennfeldServomotorXyChart()
 		RefreshXyChart(MaximalkennfeldServomotorXyChartNETCtl, Color.Red)
 		With MaximalkennfeldServomotorXyChartNETCtl
-			SetXYAxis(MaximalkennfeldServomotorXyChartNETCtl, "Maß_Drehzahl", "Drehzahl", Einheitensystem.Instance.DrehzahlUproMin.Einheit, "Maß_Drehmoment", "Drehmoment", Einheitensystem.Instance.DrehmomentNm.Einheit)
+			SetXYAxis(MaximalkennfeldServomotorXyChartNETCtl, "Maß_Drehzahl", "Drehzahl", Einheiten.Einheitensystem.Instance.DrehzahlUproMin.Einheit, "Maß_Drehmoment", "Drehmoment", Einheiten.Einheitensystem.Instance.DrehmomentNm.Einheit)
 
 			Dim drawingPoints = New Double(200, 1) {}
 			Dim lastValue = New Double(1) {}
@@ -342,7 +342,7 @@ Partial Public Class MotorBearbeiten
 	Private Sub RefreshNennkennfeldXyChart()
 		RefreshXyChart(NennkennfeldServomotorXyChartNETCtl, Color.Blue)
 		With NennkennfeldServomotorXyChartNETCtl
-			SetXYAxis(NennkennfeldServomotorXyChartNETCtl, "Maß_Drehzahl", "Drehzahl", Einheitensystem.Instance.DrehzahlUproMin.Einheit, "Maß_Drehmoment", "Drehmoment", Einheitensystem.Instance.DrehmomentNm.Einheit)
+			SetXYAxis(NennkennfeldServomotorXyChartNETCtl, "Maß_Drehzahl", "Drehzahl", Einheiten.Einheitensystem.Instance.DrehzahlUproMin.Einheit, "Maß_Drehmoment", "Drehmoment", Einheiten.Einheitensystem.Instance.DrehmomentNm.Einheit)
 
 			Dim drawingPoints = New Double(200, 1) {}
 			Dim lastValue = New Double(1) {}
@@ -368,7 +368,7 @@ Partial Public Class MotorBearbeiten
 	Private Sub RefreshAufstellhoeheXyChart()
 		RefreshXyChart(AufstellhoeheXyChartNETCtl, Color.Red)
 		With AufstellhoeheXyChartNETCtl
-			SetXYAxis(AufstellhoeheXyChartNETCtl, "norrovio_lblAufstellhoehe", "Aufstellhöhe", Einheitensystem.Instance.LaengeM.Einheit, "norrovio_Lastfaktor", "Lastfaktor", Tools.GetKonfigurationseinheit(Maß.Faktor).Einheit)
+			SetXYAxis(AufstellhoeheXyChartNETCtl, "norrovio_lblAufstellhoehe", "Aufstellhöhe", Einheiten.Einheitensystem.Instance.LaengeM.Einheit, "norrovio_Lastfaktor", "Lastfaktor", Tools.GetKonfigurationseinheit(Einheiten.Maß.Wirkungsgrad).Einheit)
 
 			Dim drawingPoints = New Double(200, 1) {}
 			Dim lastValue = New Double(1) {}

@@ -35,7 +35,7 @@ Partial Class MotorBearbeiten
         Me.Umgebungstemperatur1_TechnischerWert.EnableLayoutWhitespace = False
         Me.Umgebungstemperatur1_TechnischerWert.LabelWidth = 18
         Me.Umgebungstemperatur1_TechnischerWert.Location = New System.Drawing.Point(3, 85)
-        Me.Umgebungstemperatur1_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Temperature
+        Me.Umgebungstemperatur1_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Temperatur
         Me.Umgebungstemperatur1_TechnischerWert.Maximum = New Double?(363.15R)
         Me.Umgebungstemperatur1_TechnischerWert.Minimum = New Double?(213.15R)
         Me.Umgebungstemperatur1_TechnischerWert.Name = "Umgebungstemperatur1_TechnischerWert"
@@ -64,7 +64,7 @@ Partial Class MotorBearbeiten
         Me.Umgebungstemperatur2_TechnischerWert.EnableLayoutWhitespace = False
         Me.Umgebungstemperatur2_TechnischerWert.LabelWidth = 18
         Me.Umgebungstemperatur2_TechnischerWert.Location = New System.Drawing.Point(3, 112)
-        Me.Umgebungstemperatur2_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Temperature
+        Me.Umgebungstemperatur2_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Temperatur
         Me.Umgebungstemperatur2_TechnischerWert.Maximum = New Double?(363.15R)
         Me.Umgebungstemperatur2_TechnischerWert.Minimum = New Double?(213.15R)
         Me.Umgebungstemperatur2_TechnischerWert.Name = "Umgebungstemperatur2_TechnischerWert"
@@ -93,7 +93,7 @@ Partial Class MotorBearbeiten
         Me.Umgebungstemperatur3_TechnischerWert.EnableLayoutWhitespace = False
         Me.Umgebungstemperatur3_TechnischerWert.LabelWidth = 18
         Me.Umgebungstemperatur3_TechnischerWert.Location = New System.Drawing.Point(3, 139)
-        Me.Umgebungstemperatur3_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Temperature
+        Me.Umgebungstemperatur3_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Temperatur
         Me.Umgebungstemperatur3_TechnischerWert.Maximum = New Double?(363.15R)
         Me.Umgebungstemperatur3_TechnischerWert.Minimum = New Double?(213.15R)
         Me.Umgebungstemperatur3_TechnischerWert.Name = "Umgebungstemperatur3_TechnischerWert"
@@ -122,7 +122,7 @@ Partial Class MotorBearbeiten
         Me.Umgebungstemperatur4_TechnischerWert.EnableLayoutWhitespace = False
         Me.Umgebungstemperatur4_TechnischerWert.LabelWidth = 18
         Me.Umgebungstemperatur4_TechnischerWert.Location = New System.Drawing.Point(3, 166)
-        Me.Umgebungstemperatur4_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Temperature
+        Me.Umgebungstemperatur4_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Temperatur
         Me.Umgebungstemperatur4_TechnischerWert.Maximum = New Double?(363.15R)
         Me.Umgebungstemperatur4_TechnischerWert.Minimum = New Double?(213.15R)
         Me.Umgebungstemperatur4_TechnischerWert.Name = "Umgebungstemperatur4_TechnischerWert"
@@ -150,7 +150,7 @@ Partial Class MotorBearbeiten
         Me.TemperaturLastfaktor1_TechnischerWert.EnableLayoutWhitespace = False
         Me.TemperaturLastfaktor1_TechnischerWert.LabelWidth = 86
         Me.TemperaturLastfaktor1_TechnischerWert.Location = New System.Drawing.Point(227, 85)
-        Me.TemperaturLastfaktor1_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Percent_normalized
+        Me.TemperaturLastfaktor1_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Wirkungsgrad
         Me.TemperaturLastfaktor1_TechnischerWert.Maximum = New Double?(1.0R)
         Me.TemperaturLastfaktor1_TechnischerWert.Minimum = New Double?(0.0R)
         Me.TemperaturLastfaktor1_TechnischerWert.Name = "TemperaturLastfaktor1_TechnischerWert"
@@ -178,7 +178,7 @@ Partial Class MotorBearbeiten
         Me.TemperaturLastfaktor2_TechnischerWert.EnableLayoutWhitespace = False
         Me.TemperaturLastfaktor2_TechnischerWert.LabelWidth = 86
         Me.TemperaturLastfaktor2_TechnischerWert.Location = New System.Drawing.Point(227, 112)
-        Me.TemperaturLastfaktor2_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Percent_normalized
+        Me.TemperaturLastfaktor2_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Wirkungsgrad
         Me.TemperaturLastfaktor2_TechnischerWert.Maximum = New Double?(1.0R)
         Me.TemperaturLastfaktor2_TechnischerWert.Minimum = New Double?(0.0R)
         Me.TemperaturLastfaktor2_TechnischerWert.Name = "TemperaturLastfaktor2_TechnischerWert"
@@ -206,7 +206,7 @@ Partial Class MotorBearbeiten
         Me.TemperaturLastfaktor3_TechnischerWert.EnableLayoutWhitespace = False
         Me.TemperaturLastfaktor3_TechnischerWert.LabelWidth = 86
         Me.TemperaturLastfaktor3_TechnischerWert.Location = New System.Drawing.Point(227, 139)
-        Me.TemperaturLastfaktor3_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Percent_normalized
+        Me.TemperaturLastfaktor3_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Wirkungsgrad
         Me.TemperaturLastfaktor3_TechnischerWert.Maximum = New Double?(1.0R)
         Me.TemperaturLastfaktor3_TechnischerWert.Minimum = New Double?(0.0R)
         Me.TemperaturLastfaktor3_TechnischerWert.Name = "TemperaturLastfaktor3_TechnischerWert"
@@ -234,7 +234,7 @@ Partial Class MotorBearbeiten
         Me.TemperaturLastfaktor4_TechnischerWert.EnableLayoutWhitespace = False
         Me.TemperaturLastfaktor4_TechnischerWert.LabelWidth = 86
         Me.TemperaturLastfaktor4_TechnischerWert.Location = New System.Drawing.Point(227, 166)
-        Me.TemperaturLastfaktor4_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Percent_normalized
+        Me.TemperaturLastfaktor4_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Wirkungsgrad
         Me.TemperaturLastfaktor4_TechnischerWert.Maximum = New Double?(1.0R)
         Me.TemperaturLastfaktor4_TechnischerWert.Minimum = New Double?(0.0R)
         Me.TemperaturLastfaktor4_TechnischerWert.Name = "TemperaturLastfaktor4_TechnischerWert"
@@ -609,7 +609,7 @@ Partial Class MotorBearbeiten
         Me.AufstellhoeheLastfaktor_0_TechnischerWert.EnableLayoutWhitespace = False
         Me.AufstellhoeheLastfaktor_0_TechnischerWert.LabelWidth = 86
         Me.AufstellhoeheLastfaktor_0_TechnischerWert.Location = New System.Drawing.Point(227, 58)
-        Me.AufstellhoeheLastfaktor_0_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Percent_normalized
+        Me.AufstellhoeheLastfaktor_0_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Wirkungsgrad
         Me.AufstellhoeheLastfaktor_0_TechnischerWert.Maximum = New Double?(1.0R)
         Me.AufstellhoeheLastfaktor_0_TechnischerWert.Minimum = Nothing
         Me.AufstellhoeheLastfaktor_0_TechnischerWert.Name = "AufstellhoeheLastfaktor_0_TechnischerWert"
@@ -637,7 +637,7 @@ Partial Class MotorBearbeiten
         Me.AufstellhoeheLastfaktor_1_TechnischerWert.EnableLayoutWhitespace = False
         Me.AufstellhoeheLastfaktor_1_TechnischerWert.LabelWidth = 86
         Me.AufstellhoeheLastfaktor_1_TechnischerWert.Location = New System.Drawing.Point(227, 85)
-        Me.AufstellhoeheLastfaktor_1_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Percent_normalized
+        Me.AufstellhoeheLastfaktor_1_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Wirkungsgrad
         Me.AufstellhoeheLastfaktor_1_TechnischerWert.Maximum = New Double?(1.0R)
         Me.AufstellhoeheLastfaktor_1_TechnischerWert.Minimum = Nothing
         Me.AufstellhoeheLastfaktor_1_TechnischerWert.Name = "AufstellhoeheLastfaktor_1_TechnischerWert"
@@ -665,7 +665,7 @@ Partial Class MotorBearbeiten
         Me.AufstellhoeheLastfaktor_2_TechnischerWert.EnableLayoutWhitespace = False
         Me.AufstellhoeheLastfaktor_2_TechnischerWert.LabelWidth = 86
         Me.AufstellhoeheLastfaktor_2_TechnischerWert.Location = New System.Drawing.Point(227, 112)
-        Me.AufstellhoeheLastfaktor_2_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Percent_normalized
+        Me.AufstellhoeheLastfaktor_2_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Wirkungsgrad
         Me.AufstellhoeheLastfaktor_2_TechnischerWert.Maximum = New Double?(1.0R)
         Me.AufstellhoeheLastfaktor_2_TechnischerWert.Minimum = Nothing
         Me.AufstellhoeheLastfaktor_2_TechnischerWert.Name = "AufstellhoeheLastfaktor_2_TechnischerWert"
@@ -693,7 +693,7 @@ Partial Class MotorBearbeiten
         Me.AufstellhoeheLastfaktor_3_TechnischerWert.EnableLayoutWhitespace = False
         Me.AufstellhoeheLastfaktor_3_TechnischerWert.LabelWidth = 86
         Me.AufstellhoeheLastfaktor_3_TechnischerWert.Location = New System.Drawing.Point(227, 139)
-        Me.AufstellhoeheLastfaktor_3_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Percent_normalized
+        Me.AufstellhoeheLastfaktor_3_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Wirkungsgrad
         Me.AufstellhoeheLastfaktor_3_TechnischerWert.Maximum = New Double?(1.0R)
         Me.AufstellhoeheLastfaktor_3_TechnischerWert.Minimum = Nothing
         Me.AufstellhoeheLastfaktor_3_TechnischerWert.Name = "AufstellhoeheLastfaktor_3_TechnischerWert"

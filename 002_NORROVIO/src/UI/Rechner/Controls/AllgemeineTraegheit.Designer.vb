@@ -82,7 +82,7 @@ Partial Class AllgemeineTraegheit
         Me.TraegheitTechnischerWert.EinheitenID = CType(0, Integer?)
         Me.TraegheitTechnischerWert.LabelWidth = 60
         Me.TraegheitTechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.TraegheitTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Massentraegheitsmoment
+        Me.TraegheitTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.TraegheitTechnischerWert.Maximum = Nothing
         Me.TraegheitTechnischerWert.Minimum = Nothing
         Me.TraegheitTechnischerWert.Name = "TraegheitTechnischerWert"

@@ -64,7 +64,7 @@ Partial Class Kegelstumpf
         Me.DurchmesserObenTechnischerWert.EinheitenID = CType(0, Integer?)
         Me.DurchmesserObenTechnischerWert.LabelWidth = 60
         Me.DurchmesserObenTechnischerWert.Location = New System.Drawing.Point(3, 57)
-        Me.DurchmesserObenTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Laenge
+        Me.DurchmesserObenTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.DurchmesserObenTechnischerWert.Maximum = Nothing
         Me.DurchmesserObenTechnischerWert.Minimum = Nothing
         Me.DurchmesserObenTechnischerWert.Name = "DurchmesserObenTechnischerWert"
@@ -85,7 +85,7 @@ Partial Class Kegelstumpf
         Me.HoeheTechnischerWert.EinheitenID = CType(0, Integer?)
         Me.HoeheTechnischerWert.LabelWidth = 60
         Me.HoeheTechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.HoeheTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Laenge
+        Me.HoeheTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.HoeheTechnischerWert.Maximum = Nothing
         Me.HoeheTechnischerWert.Minimum = Nothing
         Me.HoeheTechnischerWert.Name = "HoeheTechnischerWert"
@@ -106,7 +106,7 @@ Partial Class Kegelstumpf
         Me.DurchmesserUntenTechnischerWert.EinheitenID = CType(0, Integer?)
         Me.DurchmesserUntenTechnischerWert.LabelWidth = 60
         Me.DurchmesserUntenTechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Me.DurchmesserUntenTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Laenge
+        Me.DurchmesserUntenTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.DurchmesserUntenTechnischerWert.Maximum = Nothing
         Me.DurchmesserUntenTechnischerWert.Minimum = Nothing
         Me.DurchmesserUntenTechnischerWert.Name = "DurchmesserUntenTechnischerWert"

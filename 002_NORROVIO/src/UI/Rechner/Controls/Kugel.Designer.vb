@@ -58,7 +58,7 @@ Partial Class Kugel
         Me.DurchmesserTechnischerWert.EinheitenID = 0
         Me.DurchmesserTechnischerWert.LabelWidth = 60
         Me.DurchmesserTechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.DurchmesserTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Erdmasse
+        Me.DurchmesserTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.DurchmesserTechnischerWert.Maximum = Nothing
         Me.DurchmesserTechnischerWert.Minimum = Nothing
         Me.DurchmesserTechnischerWert.Name = "DurchmesserTechnischerWert"

@@ -65,7 +65,7 @@ Partial Class Quader
         Me.BreiteTechnischerWert.EinheitenID = 0
         Me.BreiteTechnischerWert.LabelWidth = 60
         Me.BreiteTechnischerWert.Location = New System.Drawing.Point(3, 57)
-        Me.BreiteTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Erdmasse
+        Me.BreiteTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.BreiteTechnischerWert.Maximum = Nothing
         Me.BreiteTechnischerWert.Minimum = Nothing
         Me.BreiteTechnischerWert.Name = "BreiteTechnischerWert"
@@ -86,7 +86,7 @@ Partial Class Quader
         Me.LaengeTechnischerWert.EinheitenID = 0
         Me.LaengeTechnischerWert.LabelWidth = 60
         Me.LaengeTechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.LaengeTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Erdmasse
+        Me.LaengeTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.LaengeTechnischerWert.Maximum = Nothing
         Me.LaengeTechnischerWert.Minimum = Nothing
         Me.LaengeTechnischerWert.Name = "LaengeTechnischerWert"
@@ -107,7 +107,7 @@ Partial Class Quader
         Me.HoeheTechnischerWert.EinheitenID = 0
         Me.HoeheTechnischerWert.LabelWidth = 60
         Me.HoeheTechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Me.HoeheTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Erdmasse
+        Me.HoeheTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.HoeheTechnischerWert.Maximum = Nothing
         Me.HoeheTechnischerWert.Minimum = Nothing
         Me.HoeheTechnischerWert.Name = "HoeheTechnischerWert"

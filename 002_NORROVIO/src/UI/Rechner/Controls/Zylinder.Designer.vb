@@ -71,7 +71,7 @@ Partial Class Zylinder
         Me.InnendurchmesserTechnischerWert.EinheitenID = New Nullable(Of Integer)(0)
         Me.InnendurchmesserTechnischerWert.LabelWidth = 60
         Me.InnendurchmesserTechnischerWert.Location = New System.Drawing.Point(3, 57)
-        Me.InnendurchmesserTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Empty
+        Me.InnendurchmesserTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.InnendurchmesserTechnischerWert.Maximum = Nothing
         Me.InnendurchmesserTechnischerWert.Minimum = Nothing
         Me.InnendurchmesserTechnischerWert.Name = "InnendurchmesserTechnischerWert"
@@ -92,7 +92,7 @@ Partial Class Zylinder
         Me.LaengeTechnischerWert.EinheitenID = New Nullable(Of Integer)(0)
         Me.LaengeTechnischerWert.LabelWidth = 60
         Me.LaengeTechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.LaengeTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Empty
+        Me.LaengeTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.LaengeTechnischerWert.Maximum = Nothing
         Me.LaengeTechnischerWert.Minimum = Nothing
         Me.LaengeTechnischerWert.Name = "LaengeTechnischerWert"
@@ -113,7 +113,7 @@ Partial Class Zylinder
         Me.AussendurchmesserTechnischerWert.EinheitenID = New Nullable(Of Integer)(0)
         Me.AussendurchmesserTechnischerWert.LabelWidth = 60
         Me.AussendurchmesserTechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Me.AussendurchmesserTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Empty
+        Me.AussendurchmesserTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.AussendurchmesserTechnischerWert.Maximum = Nothing
         Me.AussendurchmesserTechnischerWert.Minimum = Nothing
         Me.AussendurchmesserTechnischerWert.Name = "AussendurchmesserTechnischerWert"

@@ -67,7 +67,7 @@ Partial Class DurchgehendeWelle
 		Me.C_TechnischerWert.LabelWidth = 25
 		Me.C_TechnischerWert.Location = New System.Drawing.Point(6, 30)
         Me.C_TechnischerWert.Margin = New System.Windows.Forms.Padding(6, 3, 6, 3)
-        Me.C_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Verdrehsteifigkeit
+        Me.C_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Drehsteifigkeit
         Me.C_TechnischerWert.Maximum = New Double?()
         Me.C_TechnischerWert.Minimum = New Double?()
         Me.C_TechnischerWert.Name = "C_TechnischerWert"
@@ -91,7 +91,7 @@ Partial Class DurchgehendeWelle
 		Me.J_TechnischerWert.LabelWidth = 25
 		Me.J_TechnischerWert.Location = New System.Drawing.Point(6, 3)
         Me.J_TechnischerWert.Margin = New System.Windows.Forms.Padding(6, 3, 6, 3)
-        Me.J_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Trägheitsmoment
+        Me.J_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Trägheit
         Me.J_TechnischerWert.Maximum = New Double?()
         Me.J_TechnischerWert.Minimum = New Double?()
         Me.J_TechnischerWert.Name = "J_TechnischerWert"

@@ -106,7 +106,7 @@ Partial Class Riemenstufe
         Me.C_TechnischerWert.EinheitenID = New Integer?(0)
         Me.C_TechnischerWert.LabelWidth = 25
         Me.C_TechnischerWert.Location = New System.Drawing.Point(3, 111)
-        Me.C_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Federkonstante
+        Me.C_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehsteifigkeit
         Me.C_TechnischerWert.Maximum = Nothing
         Me.C_TechnischerWert.Minimum = Nothing
         Me.C_TechnischerWert.Name = "C_TechnischerWert"
@@ -129,7 +129,7 @@ Partial Class Riemenstufe
         Me.JM2_TechnischerWert.EinheitenID = New Integer?(0)
         Me.JM2_TechnischerWert.LabelWidth = 25
         Me.JM2_TechnischerWert.Location = New System.Drawing.Point(3, 84)
-        Me.JM2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Massenträgheit
+        Me.JM2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.JM2_TechnischerWert.Maximum = Nothing
         Me.JM2_TechnischerWert.Minimum = Nothing
         Me.JM2_TechnischerWert.Name = "JM2_TechnischerWert"
@@ -153,7 +153,7 @@ Partial Class Riemenstufe
         Me.JM1_TechnischerWert.EinheitenID = New Integer?(0)
         Me.JM1_TechnischerWert.LabelWidth = 25
         Me.JM1_TechnischerWert.Location = New System.Drawing.Point(3, 57)
-        Me.JM1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Massenträgheit
+        Me.JM1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.JM1_TechnischerWert.Maximum = Nothing
         Me.JM1_TechnischerWert.Minimum = Nothing
         Me.JM1_TechnischerWert.Name = "JM1_TechnischerWert"
@@ -306,7 +306,7 @@ Partial Class Riemenstufe
         Me.TR_TechnischerWert.EinheitenID = New Integer?(0)
         Me.TR_TechnischerWert.LabelWidth = 25
         Me.TR_TechnischerWert.Location = New System.Drawing.Point(3, 192)
-        Me.TR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Motormoment
+        Me.TR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.TR_TechnischerWert.Maximum = Nothing
         Me.TR_TechnischerWert.Minimum = Nothing
         Me.TR_TechnischerWert.Name = "TR_TechnischerWert"

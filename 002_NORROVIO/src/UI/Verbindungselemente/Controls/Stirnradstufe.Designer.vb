@@ -65,7 +65,7 @@ Partial Class Stirnradstufe
         Me.C_TechnischerWert.EinheitenID = New Integer?(0)
         Me.C_TechnischerWert.LabelWidth = 25
         Me.C_TechnischerWert.Location = New System.Drawing.Point(3, 111)
-        Me.C_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Verfahrweg
+        Me.C_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehsteifigkeit
         Me.C_TechnischerWert.Maximum = Nothing
         Me.C_TechnischerWert.Minimum = Nothing
         Me.C_TechnischerWert.Name = "C_TechnischerWert"
@@ -181,7 +181,7 @@ Partial Class Stirnradstufe
         Me.A_TechnischerWert.EinheitenID = New Integer?(0)
         Me.A_TechnischerWert.LabelWidth = 25
         Me.A_TechnischerWert.Location = New System.Drawing.Point(3, 246)
-        Me.A_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Laenge
+        Me.A_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.A_TechnischerWert.Maximum = Nothing
         Me.A_TechnischerWert.Minimum = Nothing
         Me.A_TechnischerWert.Name = "A_TechnischerWert"
@@ -245,7 +245,7 @@ Partial Class Stirnradstufe
         Me.JM2_TechnischerWert.EinheitenID = New Integer?(0)
         Me.JM2_TechnischerWert.LabelWidth = 25
         Me.JM2_TechnischerWert.Location = New System.Drawing.Point(3, 84)
-        Me.JM2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Massentraegheit
+        Me.JM2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.JM2_TechnischerWert.Maximum = Nothing
         Me.JM2_TechnischerWert.Minimum = Nothing
         Me.JM2_TechnischerWert.Name = "JM2_TechnischerWert"
@@ -269,7 +269,7 @@ Partial Class Stirnradstufe
         Me.JM1_TechnischerWert.EinheitenID = New Integer?(0)
         Me.JM1_TechnischerWert.LabelWidth = 25
         Me.JM1_TechnischerWert.Location = New System.Drawing.Point(3, 57)
-        Me.JM1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Massentraegheit
+        Me.JM1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.JM1_TechnischerWert.Maximum = Nothing
         Me.JM1_TechnischerWert.Minimum = Nothing
         Me.JM1_TechnischerWert.Name = "JM1_TechnischerWert"
@@ -294,7 +294,7 @@ Partial Class Stirnradstufe
         Me.DM2_TechnischerWert.EinheitenID = New Integer?(0)
         Me.DM2_TechnischerWert.LabelWidth = 25
         Me.DM2_TechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Me.DM2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Laenge
+        Me.DM2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.DM2_TechnischerWert.Maximum = Nothing
         Me.DM2_TechnischerWert.Minimum = Nothing
         Me.DM2_TechnischerWert.Name = "DM2_TechnischerWert"
@@ -319,7 +319,7 @@ Partial Class Stirnradstufe
         Me.DM1_TechnischerWert.EinheitenID = New Integer?(0)
         Me.DM1_TechnischerWert.LabelWidth = 25
         Me.DM1_TechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.DM1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Laenge
+        Me.DM1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.DM1_TechnischerWert.Maximum = Nothing
         Me.DM1_TechnischerWert.Minimum = Nothing
         Me.DM1_TechnischerWert.Name = "DM1_TechnischerWert"

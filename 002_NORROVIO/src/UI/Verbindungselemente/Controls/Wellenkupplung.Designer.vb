@@ -67,7 +67,7 @@ Partial Class Wellenkupplung
         Me.J_TechnischerWert.LabelWidth = 25
         Me.J_TechnischerWert.Location = New System.Drawing.Point(6, 3)
         Me.J_TechnischerWert.Margin = New System.Windows.Forms.Padding(6, 3, 6, 3)
-        Me.J_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Traegheitsmoment
+        Me.J_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.J_TechnischerWert.Maximum = Nothing
         Me.J_TechnischerWert.Minimum = Nothing
         Me.J_TechnischerWert.Name = "J_TechnischerWert"
@@ -91,7 +91,7 @@ Partial Class Wellenkupplung
         Me.C_TechnischerWert.LabelWidth = 25
         Me.C_TechnischerWert.Location = New System.Drawing.Point(6, 30)
         Me.C_TechnischerWert.Margin = New System.Windows.Forms.Padding(6, 3, 6, 3)
-        Me.C_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Verdrehsteifigkeit
+        Me.C_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehsteifigkeit
         Me.C_TechnischerWert.Maximum = Nothing
         Me.C_TechnischerWert.Minimum = Nothing
         Me.C_TechnischerWert.Name = "C_TechnischerWert"
@@ -115,7 +115,7 @@ Partial Class Wellenkupplung
         Me.S_TechnischerWert.LabelWidth = 25
         Me.S_TechnischerWert.Location = New System.Drawing.Point(6, 57)
         Me.S_TechnischerWert.Margin = New System.Windows.Forms.Padding(6, 3, 6, 3)
-        Me.S_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Breite
+        Me.S_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Verdrehspiel
         Me.S_TechnischerWert.Maximum = Nothing
         Me.S_TechnischerWert.Minimum = Nothing
         Me.S_TechnischerWert.Name = "S_TechnischerWert"

@@ -72,18 +72,18 @@ Public Class AllgemeinerLastfallEntity
                                                             .Bewegungstyp = BewegungsTyp.Rotation}
 
         ' Only T, Fa and Fr get MinusByMirror, so inertia J keeps its sign under mirroring.
-        Dim zusatzDatenDefaults As DatenDefaults = New DatenDefaults("J", "J", Einheiten.Maß.MMA, "norrovio_lblMassentraegheit", My.Resources.Res_ScreenTips.AllgemeinerLastfall_Massentraegheitsmoment)
+        Dim zusatzDatenDefaults As DatenDefaults = New DatenDefaults("J", "J", Einheiten.Maß.Trägheit, "norrovio_lblMassentraegheit", My.Resources.Res_ScreenTips.AllgemeinerLastfall_Massentraegheitsmoment)
         returnVal.ZusatzDatenDefaults.Add(zusatzDatenDefaults)
 
-        zusatzDatenDefaults = New DatenDefaults("T", "T", Einheiten.Maß.MNM, "norrovio_Prozessmoment", My.Resources.Res_ScreenTips.AllgemeinerLastfall_Prozessmoment)
+        zusatzDatenDefaults = New DatenDefaults("T", "T", Einheiten.Maß.Drehmoment, "norrovio_Prozessmoment", My.Resources.Res_ScreenTips.AllgemeinerLastfall_Prozessmoment)
         zusatzDatenDefaults.MinusByMirror = True
         returnVal.ZusatzDatenDefaults.Add(zusatzDatenDefaults)
 
-        zusatzDatenDefaults = New DatenDefaults("Fa", "F<sub>A</sub>", Einheiten.Maß.N, "norrovio_Axialkraft", My.Resources.Res_ScreenTips.AllgemeinerLastfall_Axialkraft)
+        zusatzDatenDefaults = New DatenDefaults("Fa", "F<sub>A</sub>", Einheiten.Maß.Kraft, "norrovio_Axialkraft", My.Resources.Res_ScreenTips.AllgemeinerLastfall_Axialkraft)
         zusatzDatenDefaults.MinusByMirror = True
         returnVal.ZusatzDatenDefaults.Add(zusatzDatenDefaults)
 
-        zusatzDatenDefaults = New DatenDefaults("Fr", "F<sub>R</sub>", Einheiten.Maß.N, "norrovio_Radialkraft", My.Resources.Res_ScreenTips.AllgemeinerLastfall_Radialkraft)
+        zusatzDatenDefaults = New DatenDefaults("Fr", "F<sub>R</sub>", Einheiten.Maß.Kraft, "norrovio_Radialkraft", My.Resources.Res_ScreenTips.AllgemeinerLastfall_Radialkraft)
         zusatzDatenDefaults.MinusByMirror = True
         returnVal.ZusatzDatenDefaults.Add(zusatzDatenDefaults)
 

@@ -142,7 +142,7 @@ Partial Class Applikationsdaten
         Me.Torsionssteifigkeit_TechnischerWert.EinheitenID = New Integer?(0)
         Me.Torsionssteifigkeit_TechnischerWert.LabelWidth = 17
         Me.Torsionssteifigkeit_TechnischerWert.Location = New System.Drawing.Point(3, 57)
-        Me.Torsionssteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Winkelsteifigkeit
+        Me.Torsionssteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehsteifigkeit
         Me.Torsionssteifigkeit_TechnischerWert.Maximum = Nothing
         Me.Torsionssteifigkeit_TechnischerWert.Minimum = 0.0R
         Me.Torsionssteifigkeit_TechnischerWert.Name = "Torsionssteifigkeit_TechnischerWert"

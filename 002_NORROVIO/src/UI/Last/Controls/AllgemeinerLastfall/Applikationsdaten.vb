@@ -112,10 +112,10 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
 
             ' Each of these four results of the symmetric radial shaft force group highlights both
             ' the A and R fields. The stiffness field is linked to no result.
-            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.WellenSymmRadialkraft, "MittlereAxialkraft"), New IHighlightErgebnisHover() {R_TechnischerWert, A_TechnischerWert})
-            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.WellenSymmRadialkraft, "DynWellenauslastung"), New IHighlightErgebnisHover() {R_TechnischerWert, A_TechnischerWert})
-            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.WellenSymmRadialkraft, "StatWellenauslastung"), New IHighlightErgebnisHover() {R_TechnischerWert, A_TechnischerWert})
-            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.WellenSymmRadialkraft, "GetriebeLebensdauer"), New IHighlightErgebnisHover() {R_TechnischerWert, A_TechnischerWert})
+            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereAxialkraft"), New IHighlightErgebnisHover() {R_TechnischerWert, A_TechnischerWert})
+            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "DynWellenauslastung"), New IHighlightErgebnisHover() {R_TechnischerWert, A_TechnischerWert})
+            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "StatWellenauslastung"), New IHighlightErgebnisHover() {R_TechnischerWert, A_TechnischerWert})
+            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "GetriebeLebensdauer"), New IHighlightErgebnisHover() {R_TechnischerWert, A_TechnischerWert})
 
             Return result
 

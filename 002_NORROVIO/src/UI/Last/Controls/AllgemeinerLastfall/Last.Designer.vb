@@ -79,7 +79,7 @@ Partial Class Last
         Me.TP_TechnischerWert.EinheitenID = 0
         Me.TP_TechnischerWert.LabelWidth = 0
         Me.TP_TechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.TP_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment_norrovio_unit_Nm
+        Me.TP_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.TP_TechnischerWert.Maximum = Nothing
         Me.TP_TechnischerWert.Minimum = Nothing
         Me.TP_TechnischerWert.Name = "TP_TechnischerWert"
@@ -103,7 +103,7 @@ Partial Class Last
         Me.J2_TechnischerWert.EinheitenID = 0
         Me.J2_TechnischerWert.LabelWidth = 0
         Me.J2_TechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Me.J2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Massentraegheitsmoment_norrovio_unit_kgm2
+        Me.J2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.J2_TechnischerWert.Maximum = Nothing
         Me.J2_TechnischerWert.Minimum = Nothing
         Me.J2_TechnischerWert.Name = "J2_TechnischerWert"
@@ -128,7 +128,7 @@ Partial Class Last
         Me.FR_TechnischerWert.EinheitenID = 0
         Me.FR_TechnischerWert.LabelWidth = 0
         Me.FR_TechnischerWert.Location = New System.Drawing.Point(3, 57)
-        Me.FR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft_norrovio_unit_N
+        Me.FR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
         Me.FR_TechnischerWert.Maximum = Nothing
         Me.FR_TechnischerWert.Minimum = Nothing
         Me.FR_TechnischerWert.Name = "FR_TechnischerWert"
@@ -170,7 +170,7 @@ Partial Class Last
         Me.FA_TechnischerWert.EinheitenID = 0
         Me.FA_TechnischerWert.LabelWidth = 0
         Me.FA_TechnischerWert.Location = New System.Drawing.Point(3, 84)
-        Me.FA_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft_norrovio_unit_N
+        Me.FA_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
         Me.FA_TechnischerWert.Maximum = Nothing
         Me.FA_TechnischerWert.Minimum = Nothing
         Me.FA_TechnischerWert.Name = "FA_TechnischerWert"

@@ -117,7 +117,7 @@ Partial Public Class Last
 
     Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
         Get
-            Return {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.AlleLastfälle, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Durchzugsantrieb, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.RotationImGenerator}
+            Return {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KonstDrehzahl, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Dreieckbetrieb, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Trapezbetrieb}
         End Get
     End Property
 
@@ -274,18 +274,18 @@ Partial Public Class Last
         Dim mapping = New Dictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
 
         ' Prozessmoment / T
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.LastMoment, "MaxAbtriebsdrehmoment"), {J2_TechnischerWert, TP_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"), {J2_TechnischerWert, TP_TechnischerWert})
         ' Both torque result keys map to the inertia field as well as the torque field, so either
         ' result highlights both inputs.
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.LastMoment, "MittleresAbtriebsdrehmoment7"), {J2_TechnischerWert, TP_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), {J2_TechnischerWert, TP_TechnischerWert})
 
         ' Radialkraft / FR
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.LastMoment, "MaxRadialkraft"), {FR_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.LastMoment, "MittlereRadialkraft"), {FR_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxRadialkraft"), {FR_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereRadialkraft"), {FR_TechnischerWert})
 
         ' Axialkraft / FA
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.LastMoment, "MaxAxialkraft"), {FA_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.LastMoment, "MittlereAxialkraft"), {FA_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAxialkraft"), {FA_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereAxialkraft"), {FA_TechnischerWert})
 
         Return mapping
     End Function

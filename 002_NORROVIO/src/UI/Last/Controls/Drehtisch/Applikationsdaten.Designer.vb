@@ -99,7 +99,7 @@ Partial Class Applikationsdaten
         Me.A_TechnischerWert.EinheitenID = 0
         Me.A_TechnischerWert.LabelWidth = 19
         Me.A_TechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.A_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge_Mechanik
+        Me.A_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.A_TechnischerWert.Maximum = Nothing
         Me.A_TechnischerWert.Minimum = Nothing
         Me.A_TechnischerWert.Name = "A_TechnischerWert"
@@ -190,7 +190,7 @@ Partial Class Applikationsdaten
         Me.Torsionssteifigkeit_TechnischerWert.EinheitenID = 0
         Me.Torsionssteifigkeit_TechnischerWert.LabelWidth = 17
         Me.Torsionssteifigkeit_TechnischerWert.Location = New System.Drawing.Point(3, 111)
-        Me.Torsionssteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Torsionssteifigkeit
+        Me.Torsionssteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehsteifigkeit
         Me.Torsionssteifigkeit_TechnischerWert.Maximum = Nothing
         Me.Torsionssteifigkeit_TechnischerWert.Minimum = 0R
         Me.Torsionssteifigkeit_TechnischerWert.Name = "Torsionssteifigkeit_TechnischerWert"

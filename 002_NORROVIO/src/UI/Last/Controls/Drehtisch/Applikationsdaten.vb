@@ -125,7 +125,7 @@ Public Class Applikationsdaten
     ''' </summary>
     Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As _
         Lazy(Of IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) =
-            New Lazy(Of IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover)))(AddressOf GetTechnischerWertKalkulationsErgebnisKeysMapping) Implements IHighlightKalkulationsergebnisFromDriveControlEntity.TechnischerWertKalkulationsErgebnisKeysMapping
+            New Lazy(Of IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover)))(AddressOf GetTechnischerWertKalkulationsErgebnisKeysMapping) Implements ILastSteuerelement.TechnischerWertKalkulationsErgebnisKeysMapping
 
     ''' <summary>
     ''' Maps a calculation result key to the fields highlighted when that result is hovered.
@@ -195,12 +195,12 @@ Public Class Applikationsdaten
     ''' <summary>
     ''' Kept for the interface; this class takes the gearbox from LetzteKalkulation instead.
     ''' </summary>
-    Public Property Getriebe As DriveControl.Entities.Getriebe Implements ITechnischerWertSteuerelement.Getriebe
-    Public Property Umgebungsbedingungen As NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ITechnischerWertSteuerelement.Umgebungsbedingungen
-    Public Property Motor As DriveControl.Entities.Motor Implements ITechnischerWertSteuerelement.Motor
-    Public Property RegelstreckenGuid As Guid Implements ITechnischerWertSteuerelement.RegelstreckenGuid
+    Public Property Getriebe As DriveControl.Entities.Getriebe Implements ILastSteuerelement.Getriebe
+    Public Property Umgebungsbedingungen As NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastSteuerelement.Umgebungsbedingungen
+    Public Property Motor As DriveControl.Entities.Motor Implements ILastSteuerelement.Motor
+    Public Property RegelstreckenGuid As Guid Implements ILastSteuerelement.RegelstreckenGuid
 
-    Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs Implements ITechnischerWertSteuerelement.LetzteKalkulation
+    Public Property LetzteKalkulation As RegelstreckeKalkuliertEventArgs Implements ILastSteuerelement.LetzteKalkulation
         Get
             Return Me._letzteKalkulation
         End Get

@@ -81,18 +81,18 @@ Namespace UI.Last.Controls.Drehtisch
             Dim NORROVIOApplicationDefaults As New NORROVIOApplicationDefaults With {.Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Drehtisch, .Name = "Drehtisch", .KurzerName = "Drehtisch", .NameSprachcode = "norrovio_mnuDrehtisch",
                                                                            .Icon = "IconDrehtisch", .Bewegungstyp = BewegungsTyp}
 
-            Dim ZDD As New DatenDefaults("J", "J", Maß.kgm2, "norrovio_lblMassentraegheit", My.Resources.Res_ScreenTips.Drehtisch_Massentraegheit_Gesamtsystem) With {.MtrModeWithA = True}
+            Dim ZDD As New DatenDefaults("J", "J", Maß.Trägheit, "norrovio_lblMassentraegheit", My.Resources.Res_ScreenTips.Drehtisch_Massentraegheit_Gesamtsystem) With {.MtrModeWithA = True}
             NORROVIOApplicationDefaults.ZusatzDatenDefaults.Add(ZDD)
 
-            ZDD = New DatenDefaults("m", "m", Maß.kg, "Maß_Masse", My.Resources.Res_ScreenTips.Drehtisch_Gesamtmasse) With {.MtrModeWithA = True}
+            ZDD = New DatenDefaults("m", "m", Maß.Masse, "Maß_Masse", My.Resources.Res_ScreenTips.Drehtisch_Gesamtmasse) With {.MtrModeWithA = True}
             NORROVIOApplicationDefaults.ZusatzDatenDefaults.Add(ZDD)
 
-            ZDD = New DatenDefaults("R", "R<sub>er</sub>", Maß.Meter, "norrovio_Ersatzradius", My.Resources.Res_ScreenTips.Drehtisch_Ersatzradius) With {.MtrModeWithA = True}
+            ZDD = New DatenDefaults("R", "R<sub>er</sub>", Maß.Länge, "norrovio_Ersatzradius", My.Resources.Res_ScreenTips.Drehtisch_Ersatzradius) With {.MtrModeWithA = True}
             NORROVIOApplicationDefaults.ZusatzDatenDefaults.Add(ZDD)
 
             ' Only the process torque is marked MinusByMirror; J, m and R are marked MtrModeWithA
             ' instead.
-            ZDD = New DatenDefaults("Tp", "T<sub>P</sub>", Maß.Nm, "norrovio_Prozessmoment", My.Resources.Res_ScreenTips.Drehtisch_Prozessmoment) With {.MinusByMirror = True}
+            ZDD = New DatenDefaults("Tp", "T<sub>P</sub>", Maß.Drehmoment, "norrovio_Prozessmoment", My.Resources.Res_ScreenTips.Drehtisch_Prozessmoment) With {.MinusByMirror = True}
             NORROVIOApplicationDefaults.ZusatzDatenDefaults.Add(ZDD)
 
             NORROVIOApplicationDefaults.LastDynamikSeite = eLastDynamikSeiten.lds_P1

@@ -104,7 +104,7 @@ Partial Class Last
 		Me.TP_TechnischerWert.EinheitenID = New System.Nullable(Of Integer)(0)
 		Me.TP_TechnischerWert.LabelWidth = 0
 		Me.TP_TechnischerWert.Location = New System.Drawing.Point(3, 3)
-		Me.TP_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Torque
+		Me.TP_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
 		Me.TP_TechnischerWert.Maximum = Nothing
 		Me.TP_TechnischerWert.Minimum = Nothing
 		Me.TP_TechnischerWert.Name = "TP_TechnischerWert"

@@ -153,7 +153,7 @@ Partial Class Applikationsdaten
         Mi_TechnischerWertTextBox.EinheitenID = 0
         Mi_TechnischerWertTextBox.LabelWidth = 19
         Mi_TechnischerWertTextBox.Location = New Point(3, 334)
-        Mi_TechnischerWertTextBox.MassID = NORROVIO.DriveControl.Einheiten.Maß.ReibKoefizient_todo
+        Mi_TechnischerWertTextBox.MassID = NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos
         Mi_TechnischerWertTextBox.Maximum = 1R
         Mi_TechnischerWertTextBox.Minimum = 0.1R
         Mi_TechnischerWertTextBox.Name = "Mi_TechnischerWertTextBox"
@@ -177,7 +177,7 @@ Partial Class Applikationsdaten
         Eta_TechnischerWert.EinheitenID = 0
         Eta_TechnischerWert.LabelWidth = 19
         Eta_TechnischerWert.Location = New Point(3, 361)
-        Eta_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Wirkungsgrad_todo
+        Eta_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Wirkungsgrad
         Eta_TechnischerWert.Maximum = 1.0R
         Eta_TechnischerWert.Minimum = CType(Nothing, Double?)
         Eta_TechnischerWert.Name = "Eta_TechnischerWert"
@@ -201,7 +201,7 @@ Partial Class Applikationsdaten
         Gamma_TechnischerWert.Enabled = False
         Gamma_TechnischerWert.LabelWidth = 17
         Gamma_TechnischerWert.Location = New Point(3, 307)
-        Gamma_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.ReibKoefizient_todo
+        Gamma_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos
         Gamma_TechnischerWert.Maximum = 89R
         Gamma_TechnischerWert.Minimum = 1R
         Gamma_TechnischerWert.Name = "Gamma_TechnischerWert"
@@ -225,7 +225,7 @@ Partial Class Applikationsdaten
         JS_TechnischerWert.EinheitenID = 0
         JS_TechnischerWert.LabelWidth = 19
         JS_TechnischerWert.Location = New Point(3, 280)
-        JS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassentraegheitsMoment_todo
+        JS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         JS_TechnischerWert.Maximum = CType(Nothing, Double?)
         JS_TechnischerWert.Minimum = CType(Nothing, Double?)
         JS_TechnischerWert.Name = "JS_TechnischerWert"
@@ -249,7 +249,7 @@ Partial Class Applikationsdaten
         DS_TechnischerWert.EinheitenID = 0
         DS_TechnischerWert.LabelWidth = 22
         DS_TechnischerWert.Location = New Point(3, 253)
-        DS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Durchmesser_todo
+        DS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         DS_TechnischerWert.Maximum = CType(Nothing, Double?)
         DS_TechnischerWert.Minimum = CType(Nothing, Double?)
         DS_TechnischerWert.Name = "DS_TechnischerWert"
@@ -273,7 +273,7 @@ Partial Class Applikationsdaten
         MB_TechnischerWert.EinheitenID = 0
         MB_TechnischerWert.LabelWidth = 25
         MB_TechnischerWert.Location = New Point(3, 226)
-        MB_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Masse_todo
+        MB_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Masse
         MB_TechnischerWert.Maximum = CType(Nothing, Double?)
         MB_TechnischerWert.Minimum = CType(Nothing, Double?)
         MB_TechnischerWert.Name = "MB_TechnischerWert"
@@ -298,7 +298,7 @@ Partial Class Applikationsdaten
         Alpha_TechnischerWert.EinheitenID = 0
         Alpha_TechnischerWert.LabelWidth = 19
         Alpha_TechnischerWert.Location = New Point(3, 199)
-        Alpha_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.ReibKoefizient_todo
+        Alpha_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Winkel
         Alpha_TechnischerWert.Maximum = CType(Nothing, Double?)
         Alpha_TechnischerWert.Minimum = CType(Nothing, Double?)
         Alpha_TechnischerWert.Name = "Alpha_TechnischerWert"
@@ -323,7 +323,7 @@ Partial Class Applikationsdaten
         FV_TechnischerWert.EinheitenID = 0
         FV_TechnischerWert.LabelWidth = 21
         FV_TechnischerWert.Location = New Point(3, 172)
-        FV_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft_todo
+        FV_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
         FV_TechnischerWert.Maximum = CType(Nothing, Double?)
         FV_TechnischerWert.Minimum = CType(Nothing, Double?)
         FV_TechnischerWert.Name = "FV_TechnischerWert"
@@ -347,7 +347,7 @@ Partial Class Applikationsdaten
         JA_TechnischerWert.EinheitenID = 0
         JA_TechnischerWert.LabelWidth = 19
         JA_TechnischerWert.Location = New Point(3, 145)
-        JA_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassentraegheitsMoment_todo
+        JA_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         JA_TechnischerWert.Maximum = CType(Nothing, Double?)
         JA_TechnischerWert.Minimum = CType(Nothing, Double?)
         JA_TechnischerWert.Name = "JA_TechnischerWert"
@@ -371,7 +371,7 @@ Partial Class Applikationsdaten
         JT_TechnischerWert.EinheitenID = 0
         JT_TechnischerWert.LabelWidth = 18
         JT_TechnischerWert.Location = New Point(3, 118)
-        JT_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassentraegheitsMoment_todo
+        JT_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         JT_TechnischerWert.Maximum = CType(Nothing, Double?)
         JT_TechnischerWert.Minimum = CType(Nothing, Double?)
         JT_TechnischerWert.Name = "JT_TechnischerWert"
@@ -396,7 +396,7 @@ Partial Class Applikationsdaten
         D_TechnischerWert.EinheitenID = 0
         D_TechnischerWert.LabelWidth = 19
         D_TechnischerWert.Location = New Point(3, 91)
-        D_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Durchmesser_todo
+        D_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         D_TechnischerWert.Maximum = CType(Nothing, Double?)
         D_TechnischerWert.Minimum = CType(Nothing, Double?)
         D_TechnischerWert.Name = "D_TechnischerWert"
@@ -421,7 +421,7 @@ Partial Class Applikationsdaten
         A_TechnischerWert.EinheitenID = 0
         A_TechnischerWert.LabelWidth = 19
         A_TechnischerWert.Location = New Point(3, 64)
-        A_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Durchmesser_todo
+        A_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         A_TechnischerWert.Maximum = CType(Nothing, Double?)
         A_TechnischerWert.Minimum = CType(Nothing, Double?)
         A_TechnischerWert.Name = "A_TechnischerWert"
@@ -445,7 +445,7 @@ Partial Class Applikationsdaten
         Linearsteifigkeit_TechnischerWert.EinheitenID = 0
         Linearsteifigkeit_TechnischerWert.LabelWidth = 17
         Linearsteifigkeit_TechnischerWert.Location = New Point(3, 388)
-        Linearsteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.LinearSteifigkeitsMass
+        Linearsteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.LineareSteifigkeit
         Linearsteifigkeit_TechnischerWert.Maximum = CType(Nothing, Double?)
         Linearsteifigkeit_TechnischerWert.Minimum = 0.0R
         Linearsteifigkeit_TechnischerWert.Name = "Linearsteifigkeit_TechnischerWert"

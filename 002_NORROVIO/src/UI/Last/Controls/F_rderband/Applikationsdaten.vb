@@ -290,17 +290,17 @@ Namespace UI.Last.Controls.Förderband
             ' Maps a calculation result to the inputs that are highlighted when it is hovered. For
             ' example, MaxAbtriebsdrehmoment marks d, JT, JA and α. The key strings must match the
             ' result names exactly, or nothing is highlighted.
-            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Berechnung, "MaxAbtriebsdrehzahl"),
+            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehzahl"),
                             {D_TechnischerWert})
-            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Berechnung, "MittlereAbtriebsdrehzahl"),
+            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereAbtriebsdrehzahl"),
                            {D_TechnischerWert})
-            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Berechnung, "MaxAbtriebsdrehmoment"),
+            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"),
                            {D_TechnischerWert, JT_TechnischerWert, JA_TechnischerWert, Alpha_TechnischerWert})
-            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Berechnung, "MittleresAbtriebsdrehmoment7"),
+            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"),
                             {D_TechnischerWert, JT_TechnischerWert, JA_TechnischerWert, Alpha_TechnischerWert})
-            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Berechnung, "MittlereAxialkraft"),
+            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereAxialkraft"),
                            {A_TechnischerWert, D_TechnischerWert})
-            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Berechnung, "DynWellenauslastung"),
+            result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "DynWellenauslastung"),
                            {A_TechnischerWert})
             Return result
         End Function

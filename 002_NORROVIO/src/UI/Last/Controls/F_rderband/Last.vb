@@ -90,10 +90,10 @@ Public Class Last
     Private Function GetTechnischerWertKalkulationsErgebnisKeysMapping() As IDictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of NORROVIO.UI.Controls.IHighlightErgebnisHover))
         Dim mapping = New Dictionary(Of KalkulationsErgebnisKey, IEnumerable(Of NORROVIO.UI.Controls.IHighlightErgebnisHover))()
 
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.MA, "MaxAbtriebsdrehmoment"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.M_TechnischerWert, Me.FP_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.MA, "MittleresAbtriebsdrehmoment7"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.M_TechnischerWert, Me.FP_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.MA, "MaxRadialkraft"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.M_TechnischerWert, Me.FP_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.MA, "MittlereRadialkraft"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.M_TechnischerWert, Me.FP_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.M_TechnischerWert, Me.FP_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.M_TechnischerWert, Me.FP_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxRadialkraft"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.M_TechnischerWert, Me.FP_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereRadialkraft"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.M_TechnischerWert, Me.FP_TechnischerWert})
 
         Return mapping
     End Function
@@ -177,9 +177,9 @@ Public Class Last
 
     Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
         Get
-            Return {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.BeschleunigenLasthaltung,
-                    DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.GleichfoermigLasthaltung,
-                    DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.VerzoegernLasthaltung}
+            Return {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KonstDrehzahl,
+                    DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Dreieckbetrieb,
+                    DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Trapezbetrieb}
         End Get
     End Property
 

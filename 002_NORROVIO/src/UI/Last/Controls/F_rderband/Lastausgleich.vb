@@ -29,7 +29,7 @@ Public Class Lastausgleich
     Public ReadOnly Property MC() As DriveControl.Einheiten.TechnischerWert
 
         Get
-            Return MC_TechnischerWert.Technischer_Wert
+            Return MC_TechnischerWert.bac
         End Get
     End Property
 
@@ -125,18 +125,18 @@ Public Class Lastausgleich
         ' All four results map to the one mass field, so highlighting any of them marks
         ' m<sub>C</sub>. Dictionary.Add throws on a repeated key, so every key must differ.
         result.Add(
-            New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Last,
+            New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
                                            NameOf(DriveControl.Entities.KalkulationsErgebnisItems.Last.
                                                MaxAbtriebsdrehmoment)), {MC_TechnischerWert})
         result.Add(
-            New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Last,
+            New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
                                                 NameOf(DriveControl.Entities.KalkulationsErgebnisItems.Last.
                                                     MittleresAbtriebsdrehmoment7)), {MC_TechnischerWert})
-        result.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Last,
+        result.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
                                            NameOf(DriveControl.Entities.KalkulationsErgebnisItems.Last.
                                                MaxRadialkraft)), {MC_TechnischerWert})
         result.Add(
-            New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Last,
+            New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
                                                 NameOf(DriveControl.Entities.KalkulationsErgebnisItems.Last.
                                                     MittlereRadialkraft)), {MC_TechnischerWert})
         Return result
@@ -194,7 +194,7 @@ Public Class Lastausgleich
         ' Lastausgleich object.
         Dim l = CType(lastEntity, Serialization.V5.Regelstrecke.LastObjekte.Förderband.Lastausgleich)
         ' The stored value is converted with the field's MassID, so it is read back as a mass.
-        MC_TechnischerWert.Technischer_Wert = l.Ausgleichsmasse.ToDriveControl(MC_TechnischerWert.MassID)
+        MC_TechnischerWert.bac = l.Ausgleichsmasse.ToDriveControl(MC_TechnischerWert.MassID)
         ' A new Gesamtsystem is built even when the stored one is missing, so after SetLast the
         ' field is never Nothing.
         Me._massenTraegheitGesamtsystem = New [Lib].Rechner.Mtr.Gesamtsystem(l.MassentraegheitGesamtsystem?.InEntitaetLaden)
@@ -228,7 +228,7 @@ Public Class Lastausgleich
 
             ' The print uses the displayed value and unit. The text code and label match the
             ' screen tip code and Bezeichnung set in the designer.
-            Dim tw = MC_TechnischerWert.Technischer_Wert.ToAnzeigeWert()
+            Dim tw = MC_TechnischerWert.bac.ToAnzeigeWert()
             result.Add(New DruckElement("norrovio_RZS_cm", "m<sub>C</sub>",
                                         DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(tw.Wert),
                                         tw.Einheit.Einheit))

@@ -170,7 +170,7 @@ Partial Class Applikationsdaten
         Me.A_TechnischerWert.EinheitenID = New Integer?(0)
         Me.A_TechnischerWert.LabelWidth = 25
         Me.A_TechnischerWert.Location = New System.Drawing.Point(3, 33)
-        Me.A_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.LastangriffInM
+        Me.A_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.A_TechnischerWert.Maximum = Nothing
         Me.A_TechnischerWert.Minimum = Nothing
         Me.A_TechnischerWert.Name = "A_TechnischerWert"
@@ -194,7 +194,7 @@ Partial Class Applikationsdaten
         Me.DR_TechnischerWert.EinheitenID = New Integer?(0)
         Me.DR_TechnischerWert.LabelWidth = 25
         Me.DR_TechnischerWert.Location = New System.Drawing.Point(3, 87)
-        Me.DR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.LastangriffInM
+        Me.DR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.DR_TechnischerWert.Maximum = Nothing
         Me.DR_TechnischerWert.Minimum = Nothing
         Me.DR_TechnischerWert.Name = "DR_TechnischerWert"
@@ -218,7 +218,7 @@ Partial Class Applikationsdaten
         Me.JR_TechnischerWert.EinheitenID = New Integer?(0)
         Me.JR_TechnischerWert.LabelWidth = 25
         Me.JR_TechnischerWert.Location = New System.Drawing.Point(3, 114)
-        Me.JR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassentraegheitsMmoment
+        Me.JR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.JR_TechnischerWert.Maximum = Nothing
         Me.JR_TechnischerWert.Minimum = Nothing
         Me.JR_TechnischerWert.Name = "JR_TechnischerWert"
@@ -243,7 +243,7 @@ Partial Class Applikationsdaten
         Me.DRG_TechnischerWert.EinheitenID = New Integer?(0)
         Me.DRG_TechnischerWert.LabelWidth = 25
         Me.DRG_TechnischerWert.Location = New System.Drawing.Point(3, 168)
-        Me.DRG_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.LastangriffInM
+        Me.DRG_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.DRG_TechnischerWert.Maximum = Nothing
         Me.DRG_TechnischerWert.Minimum = Nothing
         Me.DRG_TechnischerWert.Name = "DRG_TechnischerWert"
@@ -267,7 +267,7 @@ Partial Class Applikationsdaten
         Me.JRG_TechnischerWert.EinheitenID = New Integer?(0)
         Me.JRG_TechnischerWert.LabelWidth = 25
         Me.JRG_TechnischerWert.Location = New System.Drawing.Point(3, 195)
-        Me.JRG_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassentraegheitsMmoment
+        Me.JRG_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.JRG_TechnischerWert.Maximum = Nothing
         Me.JRG_TechnischerWert.Minimum = Nothing
         Me.JRG_TechnischerWert.Name = "JRG_TechnischerWert"
@@ -316,7 +316,7 @@ Partial Class Applikationsdaten
         Me.MIR_TechnischerWert.EinheitenID = New Integer?(0)
         Me.MIR_TechnischerWert.LabelWidth = 25
         Me.MIR_TechnischerWert.Location = New System.Drawing.Point(3, 249)
-        Me.MIR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.VerteilungsFaktor0bis1
+        Me.MIR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos
         Me.MIR_TechnischerWert.Maximum = CType(1.0R, Double?)
         Me.MIR_TechnischerWert.Minimum = CType(0.0R, Double?)
         Me.MIR_TechnischerWert.Name = "MIR_TechnischerWert"
@@ -341,7 +341,7 @@ Partial Class Applikationsdaten
         Me.Cr_TechnischerWert.EinheitenID = New Integer?(0)
         Me.Cr_TechnischerWert.LabelWidth = 25
         Me.Cr_TechnischerWert.Location = New System.Drawing.Point(3, 276)
-        Me.Cr_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.VerteilungsFaktor0bis1
+        Me.Cr_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos
         Me.Cr_TechnischerWert.Maximum = CType(1.0R, Double?)
         Me.Cr_TechnischerWert.Minimum = CType(0.0R, Double?)
         Me.Cr_TechnischerWert.Name = "Cr_TechnischerWert"
@@ -366,7 +366,7 @@ Partial Class Applikationsdaten
         Me.Eta_TechnischerWert.EinheitenID = New Integer?(0)
         Me.Eta_TechnischerWert.LabelWidth = 25
         Me.Eta_TechnischerWert.Location = New System.Drawing.Point(3, 303)
-        Me.Eta_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Wirkungsgrad0bis1
+        Me.Eta_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Wirkungsgrad
         Me.Eta_TechnischerWert.Maximum = CType(1.0R, Double?)
         Me.Eta_TechnischerWert.Minimum = Nothing
         Me.Eta_TechnischerWert.Name = "Eta_TechnischerWert"
@@ -494,7 +494,7 @@ Partial Class Applikationsdaten
         Me.Linearsteifigkeit_TechnischerWert.EinheitenID = New Integer?(0)
         Me.Linearsteifigkeit_TechnischerWert.LabelWidth = 17
         Me.Linearsteifigkeit_TechnischerWert.Location = New System.Drawing.Point(3, 384)
-        Me.Linearsteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.lin_Steifigkeit
+        Me.Linearsteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.LineareSteifigkeit
         Me.Linearsteifigkeit_TechnischerWert.Maximum = CType(Nothing, Double?)
         Me.Linearsteifigkeit_TechnischerWert.Minimum = CType(0.0R, Double?)
         Me.Linearsteifigkeit_TechnischerWert.Name = "Linearsteifigkeit_TechnischerWert"

@@ -14,7 +14,7 @@ Imports Nova.WinForms.TelerikExt.Extensions
 
 Namespace UI.Last.Controls.Fahrantrieb
 ''' <summary>Default Applikationsdaten für Fahrantriebe.</summary>
-<DefaultEvent(NameOf(ValueChanged))>
+<DefaultEvent(NameOf(Applikationsdaten.ValueChanged))>
 Public Class Applikationsdaten
     Inherits Common.NorrovioControl
     Implements ILastSteuerelement
@@ -503,9 +503,9 @@ Public Class Applikationsdaten
             Dim uDurch = rep.GetRadTabellenSpalte("Durchmesser").EinheitenID
             Dim uLast = rep.GetRadTabellenSpalte("Lastangriff").EinheitenID
             Dim uTraegheit = rep.GetRadTabellenSpalte("Massentraegheit").EinheitenID
-            AKalkWert = driveControlEntityInstance.A.ToTechnischerWert(einheitenrepo.GetEinheit(Einheiten.Maß.LastangriffInM, uLast), Einheiten.Maß.LastangriffInM).GetKalkWert()
-            DR_TechnischerWert.KalkWert = driveControlEntityInstance.d_r.ToTechnischerWert(einheitenrepo.GetEinheit(Einheiten.Maß.LastangriffInM, uDurch), Einheiten.Maß.LastangriffInM).GetKalkWert()
-            JR_TechnischerWert.KalkWert = driveControlEntityInstance.J_r.ToTechnischerWert(einheitenrepo.GetEinheit(Einheiten.Maß.MassentraegheitsMmoment, uTraegheit), Einheiten.Maß.MassentraegheitsMmoment).GetKalkWert()
+            AKalkWert = driveControlEntityInstance.A.ToTechnischerWert(einheitenrepo.GetEinheit(Einheiten.Maß.Länge, uLast), Einheiten.Maß.Länge).GetKalkWert()
+            DR_TechnischerWert.KalkWert = driveControlEntityInstance.d_r.ToTechnischerWert(einheitenrepo.GetEinheit(Einheiten.Maß.Länge, uDurch), Einheiten.Maß.Länge).GetKalkWert()
+            JR_TechnischerWert.KalkWert = driveControlEntityInstance.J_r.ToTechnischerWert(einheitenrepo.GetEinheit(Einheiten.Maß.Trägheit, uTraegheit), Einheiten.Maß.Trägheit).GetKalkWert()
             ' Friction and rolling resistance are factors in the range 0..1 and are taken over
             ' without unit conversion.
             MIR_TechnischerWert.Wert = driveControlEntityInstance.mi_R

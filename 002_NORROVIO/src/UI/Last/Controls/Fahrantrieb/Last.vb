@@ -11,7 +11,7 @@ Namespace UI.Last.Controls.Fahrantrieb
 ''' <summary>
 ''' Makes ValueChanged the event the designer wires up when the control is double-clicked.
 ''' </summary>
-<DefaultEvent(NameOf(ValueChanged))>
+<DefaultEvent(NameOf(Last.ValueChanged))>
 Public Class Last
     Inherits Common.NorrovioControl
     Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb)
@@ -138,10 +138,10 @@ Public Class Last
     ''' </summary>
     Private Function GetTechnischerWertKalkulationsErgebnisKeysMapping() As IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of UI.Controls.IHighlightErgebnisHover))
         Dim mapping = New Dictionary(Of KalkulationsErgebnisKey, IEnumerable(Of UI.Controls.IHighlightErgebnisHover))
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.RegelParameter, "MaxAbtriebsdrehmoment"), {M_TechnischerWert, FP_TechnischerWert, FZ_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.RegelParameter, "MittleresAbtriebsdrehmoment7"), {M_TechnischerWert, FP_TechnischerWert, FZ_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.RegelParameter, "MaxRadialkraft"), {M_TechnischerWert, FP_TechnischerWert, FZ_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.RegelParameter, "MittlereRadialkraft"), {M_TechnischerWert, FP_TechnischerWert, FZ_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"), {M_TechnischerWert, FP_TechnischerWert, FZ_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), {M_TechnischerWert, FP_TechnischerWert, FZ_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxRadialkraft"), {M_TechnischerWert, FP_TechnischerWert, FZ_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereRadialkraft"), {M_TechnischerWert, FP_TechnischerWert, FZ_TechnischerWert})
         Return mapping
     End Function
 
@@ -232,7 +232,7 @@ Public Class Last
         Get
             ' Lastfall.Null is listed so that this control also covers the case where no load case
             ' is set.
-            Return New Lastfall() {Lastfall.Null, Lastfall.Vorschubantrieb, Lastfall.Fahrantrieb}
+            Return New Lastfall() {Lastfall.KonstDrehzahl, Lastfall.Dreieckbetrieb, Lastfall.Trapezbetrieb}
         End Get
     End Property
 #End Region

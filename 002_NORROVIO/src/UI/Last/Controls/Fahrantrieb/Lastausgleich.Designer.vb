@@ -80,7 +80,7 @@ Partial Class Lastausgleich
         Me.MC_TechnischerWert.EinheitenDropDownEnabled = True
         Me.MC_TechnischerWert.EinheitenID = 0
         Me.MC_TechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.MC_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Rotationsträgheit
+        Me.MC_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Masse
         Me.MC_TechnischerWert.Maximum = Nothing
         Me.MC_TechnischerWert.Minimum = Nothing
         Me.MC_TechnischerWert.Name = "MC_TechnischerWert"

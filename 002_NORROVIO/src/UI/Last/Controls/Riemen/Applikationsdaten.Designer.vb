@@ -214,7 +214,7 @@ Partial Class Applikationsdaten
         Me.J1_TechnischerWert.EinheitenID = New Integer?(0)
         Me.J1_TechnischerWert.LabelWidth = 18
         Me.J1_TechnischerWert.Location = New System.Drawing.Point(3, 145)
-        Me.J1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassenTraegheit
+        Me.J1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.J1_TechnischerWert.Maximum = Nothing
         Me.J1_TechnischerWert.Minimum = Nothing
         Me.J1_TechnischerWert.Name = "J1_TechnischerWert"
@@ -297,7 +297,7 @@ Partial Class Applikationsdaten
         Me.J2_TechnischerWert.EinheitenID = New Integer?(0)
         Me.J2_TechnischerWert.LabelWidth = 18
         Me.J2_TechnischerWert.Location = New System.Drawing.Point(3, 172)
-        Me.J2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassenTraegheit
+        Me.J2_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.J2_TechnischerWert.Maximum = Nothing
         Me.J2_TechnischerWert.Minimum = Nothing
         Me.J2_TechnischerWert.Name = "J2_TechnischerWert"
@@ -411,7 +411,7 @@ Partial Class Applikationsdaten
         Me.JS_TechnischerWert.EinheitenID = New Integer?(0)
         Me.JS_TechnischerWert.LabelWidth = 19
         Me.JS_TechnischerWert.Location = New System.Drawing.Point(3, 280)
-        Me.JS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.MassenTraegheit
+        Me.JS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.JS_TechnischerWert.Maximum = Nothing
         Me.JS_TechnischerWert.Minimum = Nothing
         Me.JS_TechnischerWert.Name = "JS_TechnischerWert"
@@ -453,7 +453,7 @@ Partial Class Applikationsdaten
         Me.Gamma_TechnischerWert.EinheitenID = New Integer?(0)
         Me.Gamma_TechnischerWert.LabelWidth = 17
         Me.Gamma_TechnischerWert.Location = New System.Drawing.Point(3, 307)
-        Me.Gamma_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.DimensionslosA01
+        Me.Gamma_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos
         Me.Gamma_TechnischerWert.Maximum = 89.0R
         Me.Gamma_TechnischerWert.Minimum = 1.0R
         Me.Gamma_TechnischerWert.Name = "Gamma_TechnischerWert"
@@ -502,7 +502,7 @@ Partial Class Applikationsdaten
         Me.Mi_TechnischerWertTextBox.EinheitenID = New Integer?(0)
         Me.Mi_TechnischerWertTextBox.LabelWidth = 19
         Me.Mi_TechnischerWertTextBox.Location = New System.Drawing.Point(3, 334)
-        Me.Mi_TechnischerWertTextBox.MassID = NORROVIO.DriveControl.Einheiten.Maß.DimensionslosA01
+        Me.Mi_TechnischerWertTextBox.MassID = NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos
         Me.Mi_TechnischerWertTextBox.Maximum = 1.0R
         Me.Mi_TechnischerWertTextBox.Minimum = 0.1R
         Me.Mi_TechnischerWertTextBox.Name = "Mi_TechnischerWertTextBox"
@@ -525,7 +525,7 @@ Partial Class Applikationsdaten
         Me.Torsionssteifigkeit_TechnischerWert.EinheitenID = New Integer?(0)
         Me.Torsionssteifigkeit_TechnischerWert.LabelWidth = 17
         Me.Torsionssteifigkeit_TechnischerWert.Location = New System.Drawing.Point(3, 388)
-        Me.Torsionssteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Torsionssteifigkeit
+        Me.Torsionssteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehsteifigkeit
         Me.Torsionssteifigkeit_TechnischerWert.Maximum = Nothing
         Me.Torsionssteifigkeit_TechnischerWert.Minimum = 0.0R
         Me.Torsionssteifigkeit_TechnischerWert.Name = "Torsionssteifigkeit_TechnischerWert"

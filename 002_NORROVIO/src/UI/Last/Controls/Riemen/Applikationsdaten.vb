@@ -424,28 +424,28 @@ Public Class Applikationsdaten
 
         Dim mapping = New Dictionary(Of KalkulationsErgebnisKey, IEnumerable(Of NORROVIO.UI.Controls.IHighlightErgebnisHover))
 
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Maximalwerte, "MaxAbtriebsdrehzahl"),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehzahl"),
                     New NORROVIO.UI.Controls.IHighlightErgebnisHover() {D1_TechnischerWert, D2_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Maximalwerte, "MittlereAbtriebsdrehzahl"),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereAbtriebsdrehzahl"),
                     New NORROVIO.UI.Controls.IHighlightErgebnisHover() {D1_TechnischerWert, D2_TechnischerWert})
 
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Maximalwerte, "MaxAbtriebsdrehmoment"),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"),
                     New NORROVIO.UI.Controls.IHighlightErgebnisHover() {D1_TechnischerWert, D2_TechnischerWert, J1_TechnischerWert, J2_TechnischerWert, MR_TechnischerWert, DS_TechnischerWert, JS_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Maximalwerte, "MittleresAbtriebsdrehmoment7"),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"),
                     New NORROVIO.UI.Controls.IHighlightErgebnisHover() {D1_TechnischerWert, D2_TechnischerWert, J1_TechnischerWert, J2_TechnischerWert, MR_TechnischerWert, DS_TechnischerWert, JS_TechnischerWert})
 
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Maximalwerte, "MaxRadialkraft"),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxRadialkraft"),
                     New NORROVIO.UI.Controls.IHighlightErgebnisHover() {FV_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Maximalwerte, "MittlereRadialkraft"),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereRadialkraft"),
                     New NORROVIO.UI.Controls.IHighlightErgebnisHover() {FV_TechnischerWert})
 
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Maximalwerte, "MittlereAxialkraft"),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereAxialkraft"),
                     New NORROVIO.UI.Controls.IHighlightErgebnisHover() {A_TechnischerWert})
 
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Maximalwerte, "DynWellenauslastung"),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "DynWellenauslastung"),
                     New NORROVIO.UI.Controls.IHighlightErgebnisHover() {A_TechnischerWert})
 
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Maximalwerte, "ThermischeAuslastung"),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "ThermischeAuslastung"),
                     New NORROVIO.UI.Controls.IHighlightErgebnisHover() {D1_TechnischerWert, D2_TechnischerWert})
 
         Return mapping
@@ -653,13 +653,13 @@ Public Class Applikationsdaten
         _massenTraegheitGesamtsystemJS = New NORROVIO.Lib.Rechner.Mtr.Gesamtsystem(riemenLastEntity.MassentraegheitGesamtsystemJS?.InEntitaetLaden)
     End Sub
 
-    Public ReadOnly Property ZugeordneteApplikationen As System.Collections.Generic.IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements Common.ISerialisierungsSteuerelement.ZugeordneteApplikationen
+    Public ReadOnly Property ZugeordneteApplikationen As System.Collections.Generic.IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
             Return New Einstellungen.Applikation() {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Riemen}
         End Get
     End Property
 
-    Public ReadOnly Property ZugeordneteLastfälle As System.Collections.Generic.IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements Common.ISerialisierungsSteuerelement.ZugeordneteLastfälle
+    Public ReadOnly Property ZugeordneteLastfälle As System.Collections.Generic.IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
         Get
             ' The panel is offered for every load case.
             Return Tools.GetEnumValues(Of Einstellungen.Lastfall)()

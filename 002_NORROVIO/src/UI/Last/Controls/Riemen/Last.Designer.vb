@@ -70,7 +70,7 @@ Partial Class Last
         Me.JL_TechnischerWert.EinheitenDropDownEnabled = True
         Me.JL_TechnischerWert.EinheitenID = CType(0, Integer?)
         Me.JL_TechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Me.JL_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Massentraegheitsmoment
+        Me.JL_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.JL_TechnischerWert.Maximum = Nothing
         Me.JL_TechnischerWert.Minimum = Nothing
         Me.JL_TechnischerWert.Name = "JL_TechnischerWert"

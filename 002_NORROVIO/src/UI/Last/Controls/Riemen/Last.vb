@@ -52,7 +52,7 @@ Public Class Last
     <ComponentModel.ReadOnly(True)>
     Public ReadOnly Property TP As DriveControl.Einheiten.TechnischerWert
         Get
-            Return TP_TechnischerWert.Value
+            Return TP_TechnischerWert.bac
         End Get
     End Property
 
@@ -67,7 +67,7 @@ Public Class Last
     <ComponentModel.ReadOnly(True)>
     Public ReadOnly Property JL As DriveControl.Einheiten.TechnischerWert
         Get
-            Return JL_TechnischerWert.Value
+            Return JL_TechnischerWert.bac
         End Get
     End Property
 
@@ -108,8 +108,8 @@ Public Class Last
 
         ' Both result keys map to both fields, so highlighting either result marks T_P and J_L
         ' together.
-        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Motorregler, "MaxAbtriebsdrehmoment"), {Me.TP_TechnischerWert, Me.JL_TechnischerWert})
-        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Motorregler, "MittleresAbtriebsdrehmoment7"), {Me.TP_TechnischerWert, Me.JL_TechnischerWert})
+        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"), {Me.TP_TechnischerWert, Me.JL_TechnischerWert})
+        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), {Me.TP_TechnischerWert, Me.JL_TechnischerWert})
 
         Return mapping
     End Function
@@ -164,7 +164,7 @@ Public Class Last
         JL_TechnischerWert.ResetValue()
     End Sub
 
-    Public Sub SetDefaults()
+    Public Sub SetDefaults() Implements IContainerInformation.SetDefaults
     End Sub
 
     Public Function GetLast() As LastObjekt Implements ILastControl.GetLast
@@ -184,8 +184,8 @@ Public Class Last
 
         ' The field's own MassID is used so the restored value keeps its quantity, torque here and
         ' inertia below.
-        TP_TechnischerWert.Value = riemenLast.Prozessmoment.ToDriveControl(TP_TechnischerWert.MassID)
-        JL_TechnischerWert.Value = riemenLast.MassenträgheitLast.ToDriveControl(JL_TechnischerWert.MassID)
+        TP_TechnischerWert.bac = riemenLast.Prozessmoment.ToDriveControl(TP_TechnischerWert.MassID)
+        JL_TechnischerWert.bac = riemenLast.MassenträgheitLast.ToDriveControl(JL_TechnischerWert.MassID)
 
         ' This field is never Nothing after loading; if the project holds no calculator data, the
         ' constructor receives Nothing as its entity.
@@ -198,10 +198,10 @@ Public Class Last
 #Region "Implementation of IApplikationAdapter"
 
     'Diese Last kann nur zur "Förderanlage Riemen" gehören
-    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
+    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
             ' Only the belt conveyor application is returned.
-            Return {Applikation.Riemen}
+            Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Riemen}
         End Get
     End Property
 
@@ -214,7 +214,7 @@ Public Class Last
     Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
         Get
             ' The load cases offered for this load are motion, deceleration and acceleration.
-            Return {Lastfall.Bewegung, Lastfall.Verzögerung, Lastfall.Beschleunigung}
+            Return {Lastfall.KonstDrehzahl, Lastfall.Dreieckbetrieb, Lastfall.Trapezbetrieb}
         End Get
     End Property
 
@@ -229,8 +229,8 @@ Public Class Last
             Dim druckElemente As New List(Of DruckElement)
             'ZU DRUCKENDE WERTE BESCHAFFEN           
             'Kalk Wert 1
-            Dim wert1 As DriveControl.Einheiten.TechnischerWert = TP_TechnischerWert.Value.ToAnzeigeWert
-            Dim wert2 As DriveControl.Einheiten.TechnischerWert = JL_TechnischerWert.Value.ToAnzeigeWert
+            Dim wert1 As DriveControl.Einheiten.TechnischerWert = TP_TechnischerWert.bac.ToAnzeigeWert
+            Dim wert2 As DriveControl.Einheiten.TechnischerWert = JL_TechnischerWert.bac.ToAnzeigeWert
             'NEUES DRUCKELEMENT AN LISTE ANHÄNGEN    
             druckElemente.Add(New DruckElement("norrovio_Prozessmoment", "T<sub>P</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(wert1.Wert), wert1.Einheit.Einheit))
             druckElemente.Add(New DruckElement("norrovio_lblMassentraegheitLast", "J<sub>L</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(wert2.Wert), wert2.Einheit.Einheit))

@@ -63,7 +63,7 @@ Namespace UI.Last.Controls.Riemen
 
             dat = New DriveControl.Regelstrecke.Last.Einstellungen.DatenDefaults("JL",
                                                                                 "J<sub>L</sub>",
-                                                                                DriveControl.Einheiten.Maß.tTraegheitsmoment,
+                                                                                DriveControl.Einheiten.Maß.Trägheit,
                                                                                 "norrovio_lblMTLast",
                                                                                 My.Resources.Res_ScreenTips.Riemen_Massentraegheit_Last)
             dat.MtrModeWithA = True
@@ -71,7 +71,7 @@ Namespace UI.Last.Controls.Riemen
 
             dat = New DriveControl.Regelstrecke.Last.Einstellungen.DatenDefaults("Tp",
                                                                                 "T<sub>P</sub>",
-                                                                                DriveControl.Einheiten.Maß.tDrehmoment,
+                                                                                DriveControl.Einheiten.Maß.Drehmoment,
                                                                                 "norrovio_Prozessmoment",
                                                                                 My.Resources.Res_ScreenTips.Riemen_TP)
             dat.MinusByMirror = True

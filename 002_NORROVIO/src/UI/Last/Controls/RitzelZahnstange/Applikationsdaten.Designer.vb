@@ -184,7 +184,7 @@ Partial Class Applikationsdaten
 		Me.JR_TechnischerWert.EinheitenID = 0
 		Me.JR_TechnischerWert.LabelWidth = 18
 		Me.JR_TechnischerWert.Location = New System.Drawing.Point(3, 57)
-		Me.JR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Massenträgheit
+		Me.JR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
 		Me.JR_TechnischerWert.Maximum = Nothing
 		Me.JR_TechnischerWert.Minimum = Nothing
 		Me.JR_TechnischerWert.Name = "JR_TechnischerWert"
@@ -332,7 +332,7 @@ Partial Class Applikationsdaten
 		Me.Linearsteifigkeit_TechnischerWert.EinheitenID = 0
 		Me.Linearsteifigkeit_TechnischerWert.LabelWidth = 17
 		Me.Linearsteifigkeit_TechnischerWert.Location = New System.Drawing.Point(3, 192)
-		Me.Linearsteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Linearsteifigkeit
+		Me.Linearsteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.LineareSteifigkeit
 		Me.Linearsteifigkeit_TechnischerWert.Maximum = Nothing
 		Me.Linearsteifigkeit_TechnischerWert.Minimum = 0.0R
 		Me.Linearsteifigkeit_TechnischerWert.Name = "Linearsteifigkeit_TechnischerWert"

@@ -87,7 +87,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
 		<System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
 		Public ReadOnly Property Mi() As NORROVIO.DriveControl.Einheiten.TechnischerWert
 			Get
-				Return New NORROVIO.DriveControl.Einheiten.TechnischerWert(Mi_TechnischerWertTextBox.Wert, Nothing, Maß.Zahl)
+				Return New NORROVIO.DriveControl.Einheiten.TechnischerWert(Mi_TechnischerWertTextBox.Wert, Nothing, Einheiten.Maß.Dimensionslos)
 			End Get
 		End Property
 
@@ -352,9 +352,9 @@ Namespace UI.Last.Controls.RitzelZahnstange
 				Dim massentraegheit = NORROVIO.DriveControl.Repositories.Repositories.Current.TabellenspaltenRepository.GetRitzelTabellenSpalte("J_Ritzel")
 				Dim axialerLastangriffspunkt = NORROVIO.DriveControl.Repositories.Repositories.Current.TabellenspaltenRepository.GetRitzelTabellenSpalte("Lastangriffspunkt_A")
 
-				Me.AKalkWert = driveControlEntityInstance.A.ToTechnischerWert(DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Abmessung, axialerLastangriffspunkt.EinheitenID), Maß.Abmessung).GetKalkWert
-				D_TechnischerWert.KalkWert = driveControlEntityInstance.d.ToTechnischerWert(DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Abmessung, radialerLastangriffspunkt.EinheitenID), Maß.Abmessung).GetKalkWert
-				JR_TechnischerWert.KalkWert = driveControlEntityInstance.Jr.ToTechnischerWert(DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Massenträgheit, massentraegheit.EinheitenID), Maß.Massenträgheit).GetKalkWert
+				Me.AKalkWert = driveControlEntityInstance.A.ToTechnischerWert(DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Einheiten.Maß.Länge, axialerLastangriffspunkt.EinheitenID), Einheiten.Maß.Länge).GetKalkWert
+				D_TechnischerWert.KalkWert = driveControlEntityInstance.d.ToTechnischerWert(DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Einheiten.Maß.Länge, radialerLastangriffspunkt.EinheitenID), Einheiten.Maß.Länge).GetKalkWert
+				JR_TechnischerWert.KalkWert = driveControlEntityInstance.Jr.ToTechnischerWert(DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Einheiten.Maß.Trägheit, massentraegheit.EinheitenID), Einheiten.Maß.Trägheit).GetKalkWert
 				' β is taken over as it stands, with no unit conversion, unlike the three values
 				' above.
 				Beta_TechnischerWert.KalkWert = driveControlEntityInstance.Beta

@@ -108,7 +108,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
 
             result.Add(
                 New DriveControl.Entities.KalkulationsErgebnisKey(
-                    DriveControl.Entities.KalkulationsErgebnisItemGruppe.DrehRadialkraft,
+                    DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
                     "MaxAbtriebsdrehmoment"
                 ),
                 {M_TechnischerWert, FP_TechnischerWert}
@@ -116,7 +116,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
 
             result.Add(
                 New DriveControl.Entities.KalkulationsErgebnisKey(
-                    DriveControl.Entities.KalkulationsErgebnisItemGruppe.DrehRadialkraft,
+                    DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
                     "MittleresAbtriebsdrehmoment7"
                 ),
                 {M_TechnischerWert, FP_TechnischerWert}
@@ -124,7 +124,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
 
             result.Add(
                 New DriveControl.Entities.KalkulationsErgebnisKey(
-                    DriveControl.Entities.KalkulationsErgebnisItemGruppe.DrehRadialkraft,
+                    DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
                     "MaxRadialkraft"
                 ),
                 {M_TechnischerWert, FP_TechnischerWert}
@@ -132,7 +132,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
 
             result.Add(
                 New DriveControl.Entities.KalkulationsErgebnisKey(
-                    DriveControl.Entities.KalkulationsErgebnisItemGruppe.DrehRadialkraft,
+                    DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
                     "MittlereRadialkraft"
                 ),
                 {M_TechnischerWert, FP_TechnischerWert}
@@ -215,7 +215,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
         Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements _
             ILastSteuerelement.ZugeordneteLastfälle
             Get
-                Return {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Geschlossen, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Offen, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Anfangsbeschleunigung}
+                Return {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KonstDrehzahl, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Dreieckbetrieb, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Trapezbetrieb}
             End Get
 
         End Property

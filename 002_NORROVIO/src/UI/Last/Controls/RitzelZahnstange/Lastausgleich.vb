@@ -106,10 +106,10 @@ Partial Public Class Lastausgleich
 
         Dim result = New Dictionary(Of NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of NORROVIO.UI.Controls.IHighlightErgebnisHover))
 
-        result.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Rechenwerte, "MaxAbtriebsdrehmoment"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.MC_TechnischerWert, Me.FC_TechnischerWert})
-        result.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Rechenwerte, "MittleresAbtriebsdrehmoment7"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.MC_TechnischerWert, Me.FC_TechnischerWert})
-        result.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Rechenwerte, "MaxRadialkraft"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.MC_TechnischerWert, Me.FC_TechnischerWert})
-        result.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Rechenwerte, "MittlereRadialkraft"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.MC_TechnischerWert, Me.FC_TechnischerWert})
+        result.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.MC_TechnischerWert, Me.FC_TechnischerWert})
+        result.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.MC_TechnischerWert, Me.FC_TechnischerWert})
+        result.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxRadialkraft"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.MC_TechnischerWert, Me.FC_TechnischerWert})
+        result.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittlereRadialkraft"), New NORROVIO.UI.Controls.IHighlightErgebnisHover() {Me.MC_TechnischerWert, Me.FC_TechnischerWert})
         Return result
     End Function
 

@@ -313,28 +313,28 @@ Public Class Applikationsdaten
         Dim d As New Dictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of NORROVIO.UI.Controls.IHighlightErgebnisHover))
 
         ' The maximum output torque depends on both lengths, masses and inertias, and on the tilt.
-        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Lastmoment, "MaxAbtriebsdrehmoment"),
+        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"),
             {LK_TechnischerWert, MK_TechnischerWert, JK_TechnischerWert,
                 LS_TechnischerWert, MS_TechnischerWert, JS_TechnischerWert, Alpha_TechnischerWert})
         ' Unlike the maximum, the mean output torque entry does not list JK.
-        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Lastmoment, "MittleresAbtriebsdrehmoment7"),
+        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"),
             {LK_TechnischerWert, MK_TechnischerWert,
                 LS_TechnischerWert, MS_TechnischerWert, JS_TechnischerWert, Alpha_TechnischerWert})
 
-        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Lastmoment, "MaxRadialkraft"),
+        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxRadialkraft"),
             {LK_TechnischerWert, MK_TechnischerWert,
                 LS_TechnischerWert, MS_TechnischerWert, Alpha_TechnischerWert})
-        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Lastmoment, "MittlereRadialkraft"),
+        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittlereRadialkraft"),
             {LK_TechnischerWert, MK_TechnischerWert,
                 LS_TechnischerWert, MS_TechnischerWert, Alpha_TechnischerWert})
 
         ' The axial force and both shaft-load results depend only on the load application point A.
-        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Lastmoment, "MittlereAxialkraft"),
+        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittlereAxialkraft"),
             {A_TechnischerWert})
 
-        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Lastmoment, "DynWellenauslastung"),
+        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "DynWellenauslastung"),
             {A_TechnischerWert})
-        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Lastmoment, "StatWellenauslastung"),
+        d.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "StatWellenauslastung"),
             {A_TechnischerWert})
         Return d
     End Function

@@ -243,8 +243,8 @@ Namespace UI.Last.Controls.Schubkurbel
 
             ' Both radial force results highlight the start angle field, and no other field is
             ' linked to a result.
-            dict.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Vektor, NameOf(KalkulationsErgebnisItem.MaxRadialkraft)), New IHighlightErgebnisHover() {Me.AlphaS_TechnischerWert})
-            dict.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Vektor, NameOf(KalkulationsErgebnisItem.MittlereRadialkraft)), New IHighlightErgebnisHover() {Me.AlphaS_TechnischerWert})
+            dict.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(KalkulationsErgebnisItem.MaxRadialkraft)), New IHighlightErgebnisHover() {Me.AlphaS_TechnischerWert})
+            dict.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(KalkulationsErgebnisItem.MittlereRadialkraft)), New IHighlightErgebnisHover() {Me.AlphaS_TechnischerWert})
 
             Return dict
         End Function
@@ -252,7 +252,7 @@ Namespace UI.Last.Controls.Schubkurbel
 #Region "Interface - ILastSteuerelement"
 
         Public Property Getriebe As Entities.Getriebe Implements ILastSteuerelement.Getriebe
-        Public Property Umgebungsbedingungen As Umgebungsbedingungen.Umgebungsbedingungen Implements ILastSteuerelement.Umgebungsbedingungen
+        Public Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen Implements ILastSteuerelement.Umgebungsbedingungen
 
         Public Property Motor As Entities.Motor Implements ILastSteuerelement.Motor
         Public Property RegelstreckenGuid As Guid Implements ILastSteuerelement.RegelstreckenGuid
@@ -358,9 +358,9 @@ Namespace UI.Last.Controls.Schubkurbel
 
         End Sub
 
-        Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
+        Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
             Get
-                Return New Applikation() {Applikation.Schubkurbel}
+                Return New DriveControl.Regelstrecke.Last.Einstellungen.Applikation() {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Schubkurbel}
             End Get
         End Property
 

@@ -98,7 +98,7 @@ Public Class Last
     ''' <summary>
     ''' Mapping der Kalkulationsergebnisse auf die Steuerelemente.
     ''' </summary>
-    Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover)))
+    Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) Implements ILastSteuerelement.TechnischerWertKalkulationsErgebnisKeysMapping
     ''' <summary>
     ''' Liefert das Mapping wie die Steuerelemente bei einer Kalkulation zu aktualisieren sind.
     ''' </summary>
@@ -108,10 +108,10 @@ Public Class Last
         ' Each of the four results maps to both the mass and the thrust field, so any of them
         ' highlights both inputs.
         Return New Dictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover)) From {
-        {New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Antriebssystem_Abtrieb, "MaxAbtriebsdrehmoment"), {M_TechnischerWert, FS_TechnischerWert}},
-        {New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Antriebssystem_Abtrieb, "MittleresAbtriebsdrehmoment7"), {M_TechnischerWert, FS_TechnischerWert}},
-        {New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Antriebssystem_Abtrieb, "MaxRadialkraft"), {M_TechnischerWert, FS_TechnischerWert}},
-        {New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Antriebssystem_Abtrieb, "MittlereRadialkraft"), {M_TechnischerWert, FS_TechnischerWert}}}
+        {New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"), {M_TechnischerWert, FS_TechnischerWert}},
+        {New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), {M_TechnischerWert, FS_TechnischerWert}},
+        {New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxRadialkraft"), {M_TechnischerWert, FS_TechnischerWert}},
+        {New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittlereRadialkraft"), {M_TechnischerWert, FS_TechnischerWert}}}
     End Function
 
 #Region "Partial Implementations"
@@ -182,7 +182,7 @@ Public Class Last
 
 	Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
 		Get
-			Return {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Vorwärts, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Rückwärts, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Beschleunigung}
+			Return {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KonstDrehzahl, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Dreieckbetrieb, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Trapezbetrieb}
 		End Get
 	End Property
 

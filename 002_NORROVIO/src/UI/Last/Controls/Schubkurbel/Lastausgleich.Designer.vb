@@ -138,7 +138,7 @@ Partial Class Lastausgleich
         Me.JA_TechnischerWert.EinheitenDropDownEnabled = True
         Me.JA_TechnischerWert.EinheitenID = New Integer?(0)
         Me.JA_TechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Me.JA_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Massentraegheit
+        Me.JA_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.JA_TechnischerWert.Maximum = Nothing
         Me.JA_TechnischerWert.Minimum = Nothing
         Me.JA_TechnischerWert.Name = "JA_TechnischerWert"
@@ -178,7 +178,7 @@ Partial Class Lastausgleich
         Me.LA_TechnischerWert.EinheitenDropDownEnabled = True
         Me.LA_TechnischerWert.EinheitenID = New Integer?(0)
         Me.LA_TechnischerWert.Location = New System.Drawing.Point(3, 57)
-        Me.LA_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Laenge
+        Me.LA_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.LA_TechnischerWert.Maximum = Nothing
         Me.LA_TechnischerWert.Minimum = Nothing
         Me.LA_TechnischerWert.Name = "LA_TechnischerWert"

@@ -106,8 +106,8 @@ Public Class Lastausgleich
     Private Function GetTechnischerWertKalkulationsErgebnisKeysMapping() As IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of UI.Controls.IHighlightErgebnisHover))
         Dim mapping As New Dictionary(Of KalkulationsErgebnisKey, IEnumerable(Of UI.Controls.IHighlightErgebnisHover))
 
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.DrehmomentUndKraft, "MaxAbtriebsdrehmoment"), New UI.Controls.IHighlightErgebnisHover() {MA_TechnischerWert, JA_TechnischerWert, LA_TechnischerWert, DA_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.DrehmomentUndKraft, "MittleresAbtriebsdrehmoment7"), New UI.Controls.IHighlightErgebnisHover() {MA_TechnischerWert, LA_TechnischerWert, DA_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"), New UI.Controls.IHighlightErgebnisHover() {MA_TechnischerWert, JA_TechnischerWert, LA_TechnischerWert, DA_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), New UI.Controls.IHighlightErgebnisHover() {MA_TechnischerWert, LA_TechnischerWert, DA_TechnischerWert})
 
         Return mapping
     End Function

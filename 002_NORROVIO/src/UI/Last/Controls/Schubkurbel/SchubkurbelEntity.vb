@@ -104,7 +104,7 @@ Namespace UI.Last.Controls.Schubkurbel
             ' Linear motion allows only load case Var1. Return ends the sequence so none of the
             ' base class's cases follow.
             If GetBewegungsTyp() = BewegungsTyp.Linear Then
-                Yield Lastfall.Var1
+                Yield Lastfall.KonstDrehzahl
                 Return
             End If
             For Each erlaubterLastfall In MyBase.GetErlaubteLastfaelle()

@@ -125,7 +125,7 @@ Partial Class Applikationsdaten
     Me.P_TechnischerWert.EinheitenID = 0
     Me.P_TechnischerWert.LabelWidth = 19
     Me.P_TechnischerWert.Location = New System.Drawing.Point(3, 3)
-    Me.P_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Steigung
+    Me.P_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.SteigungProUmdrehung
     Me.P_TechnischerWert.Maximum = Nothing
     Me.P_TechnischerWert.Minimum = Nothing
     Me.P_TechnischerWert.Name = "P_TechnischerWert"
@@ -149,7 +149,7 @@ Partial Class Applikationsdaten
     Me.D_TechnischerWert.EinheitenID = 0
     Me.D_TechnischerWert.LabelWidth = 19
     Me.D_TechnischerWert.Location = New System.Drawing.Point(3, 30)
-    Me.D_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Steigung
+    Me.D_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
     Me.D_TechnischerWert.Maximum = Nothing
     Me.D_TechnischerWert.Minimum = Nothing
     Me.D_TechnischerWert.Name = "D_TechnischerWert"
@@ -173,7 +173,7 @@ Partial Class Applikationsdaten
     Me.JS_TechnischerWert.EinheitenID = 0
     Me.JS_TechnischerWert.LabelWidth = 19
     Me.JS_TechnischerWert.Location = New System.Drawing.Point(3, 57)
-    Me.JS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Traegheit
+    Me.JS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
     Me.JS_TechnischerWert.Maximum = Nothing
     Me.JS_TechnischerWert.Minimum = Nothing
     Me.JS_TechnischerWert.Name = "JS_TechnischerWert"
@@ -215,7 +215,7 @@ Partial Class Applikationsdaten
     Me.MiS_TechnischerWertTextBox.EinheitenID = 0
     Me.MiS_TechnischerWertTextBox.LabelWidth = 22
     Me.MiS_TechnischerWertTextBox.Location = New System.Drawing.Point(3, 84)
-    Me.MiS_TechnischerWertTextBox.MassID = NORROVIO.DriveControl.Einheiten.Maß.Reibungskoeffizient
+    Me.MiS_TechnischerWertTextBox.MassID = NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos
     Me.MiS_TechnischerWertTextBox.Maximum = CType(1.0R, Double?)
     Me.MiS_TechnischerWertTextBox.Minimum = CType(0R, Double?)
     Me.MiS_TechnischerWertTextBox.Name = "MiS_TechnischerWertTextBox"
@@ -239,7 +239,7 @@ Partial Class Applikationsdaten
     Me.Alpha_TechnischerWert.EinheitenID = 0
     Me.Alpha_TechnischerWert.LabelWidth = 19
     Me.Alpha_TechnischerWert.Location = New System.Drawing.Point(3, 111)
-    Me.Alpha_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Reibungskoeffizient
+    Me.Alpha_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Winkel
     Me.Alpha_TechnischerWert.Maximum = Nothing
     Me.Alpha_TechnischerWert.Minimum = Nothing
     Me.Alpha_TechnischerWert.Name = "Alpha_TechnischerWert"
@@ -346,7 +346,7 @@ Partial Class Applikationsdaten
     Me.MiT_TechnischerWertTextBox.EinheitenID = 0
     Me.MiT_TechnischerWertTextBox.LabelWidth = 21
     Me.MiT_TechnischerWertTextBox.Location = New System.Drawing.Point(3, 192)
-    Me.MiT_TechnischerWertTextBox.MassID = NORROVIO.DriveControl.Einheiten.Maß.Reibungskoeffizient
+    Me.MiT_TechnischerWertTextBox.MassID = NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos
     Me.MiT_TechnischerWertTextBox.Maximum = CType(1.0R, Double?)
     Me.MiT_TechnischerWertTextBox.Minimum = CType(0R, Double?)
     Me.MiT_TechnischerWertTextBox.Name = "MiT_TechnischerWertTextBox"
@@ -392,7 +392,7 @@ Partial Class Applikationsdaten
     Me.Linearsteifigkeit_TechnischerWert.EinheitenID = 0
     Me.Linearsteifigkeit_TechnischerWert.LabelWidth = 17
     Me.Linearsteifigkeit_TechnischerWert.Location = New System.Drawing.Point(3, 273)
-    Me.Linearsteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.SteifigkeitLinear
+    Me.Linearsteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.LineareSteifigkeit
     Me.Linearsteifigkeit_TechnischerWert.Maximum = Nothing
     Me.Linearsteifigkeit_TechnischerWert.Minimum = CType(0R, Double?)
     Me.Linearsteifigkeit_TechnischerWert.Name = "Linearsteifigkeit_TechnischerWert"

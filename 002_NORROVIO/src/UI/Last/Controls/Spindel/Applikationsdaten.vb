@@ -269,14 +269,14 @@ Namespace UI.Last.Controls.Spindel
     Private Function GetTechnischerWertKalkulationsErgebnisKeysMapping() As IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
       Dim mapping As New Dictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
 
-      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.GeschwindigkeitenBeschleunigungen, "MaxAbtriebsdrehzahl"), New IHighlightErgebnisHover() {P_TechnischerWert})
-      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.GeschwindigkeitenBeschleunigungen, "MittlereAbtriebsdrehzahl"), New IHighlightErgebnisHover() {P_TechnischerWert})
+      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehzahl"), New IHighlightErgebnisHover() {P_TechnischerWert})
+      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereAbtriebsdrehzahl"), New IHighlightErgebnisHover() {P_TechnischerWert})
       ' Max output torque depends on pitch, diameter and tilt angle. Axial force below depends on
       ' the angle only.
-      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.GeschwindigkeitenBeschleunigungen, "MaxAbtriebsdrehmoment"), New IHighlightErgebnisHover() {P_TechnischerWert, D_TechnischerWert, Alpha_TechnischerWert})
-      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.GeschwindigkeitenBeschleunigungen, "MittleresAbtriebsdrehmoment7"), New IHighlightErgebnisHover() {P_TechnischerWert, D_TechnischerWert, Alpha_TechnischerWert})
-      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.GeschwindigkeitenBeschleunigungen, "MaxAxialkraft"), New IHighlightErgebnisHover() {Alpha_TechnischerWert})
-      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.GeschwindigkeitenBeschleunigungen, "MittlereAxialkraft"), New IHighlightErgebnisHover() {P_TechnischerWert, D_TechnischerWert})
+      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"), New IHighlightErgebnisHover() {P_TechnischerWert, D_TechnischerWert, Alpha_TechnischerWert})
+      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), New IHighlightErgebnisHover() {P_TechnischerWert, D_TechnischerWert, Alpha_TechnischerWert})
+      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAxialkraft"), New IHighlightErgebnisHover() {Alpha_TechnischerWert})
+      mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittlereAxialkraft"), New IHighlightErgebnisHover() {P_TechnischerWert, D_TechnischerWert})
       Return mapping
     End Function
 

@@ -145,7 +145,7 @@ Public Class Last
 
     Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of Lastfall) Implements ILastControl.ZugeordneteLastfälle
         Get
-            Return New Lastfall() {Lastfall.Einschalten, Lastfall.Ausschalten, Lastfall.Bremsen}.ToList()
+            Return New Lastfall() {Lastfall.KonstDrehzahl, Lastfall.Dreieckbetrieb, Lastfall.Trapezbetrieb}.ToList()
         End Get
     End Property
 
@@ -160,9 +160,9 @@ Public Class Last
         Dim dictionary As New Dictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
         ' Each of the three motor-start results depends on both inputs, so a hover over any of
         ' them highlights both fields.
-        dictionary.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.StartAufzugsmotor, "MaxAbtriebsdrehmoment"), New IHighlightErgebnisHover() {FP_TechnischerWert, M_TechnischerWert})
-        dictionary.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.StartAufzugsmotor, "MittleresAbtriebsdrehmoment7"), New IHighlightErgebnisHover() {FP_TechnischerWert, M_TechnischerWert})
-        dictionary.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.StartAufzugsmotor, "MaxAxialkraft"), New IHighlightErgebnisHover() {FP_TechnischerWert, M_TechnischerWert})
+        dictionary.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"), New IHighlightErgebnisHover() {FP_TechnischerWert, M_TechnischerWert})
+        dictionary.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), New IHighlightErgebnisHover() {FP_TechnischerWert, M_TechnischerWert})
+        dictionary.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAxialkraft"), New IHighlightErgebnisHover() {FP_TechnischerWert, M_TechnischerWert})
         Return dictionary
     End Function
 

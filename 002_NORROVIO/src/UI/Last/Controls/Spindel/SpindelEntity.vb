@@ -85,7 +85,7 @@ Namespace UI.Last.Controls.Spindel
 
             val.ZusatzDatenDefaults.Add(datendefault)
 
-            datendefault = New DatenDefaults("Fp", "F<sub>P</sub>", Einheiten.Maß.Prozesskraft, "norrovio_RZS_Fp", Res_ScreenTips.Spindel_Prozesskraft)
+            datendefault = New DatenDefaults("Fp", "F<sub>P</sub>", Einheiten.Maß.Kraft, "norrovio_RZS_Fp", Res_ScreenTips.Spindel_Prozesskraft)
             ' Only the process force is flagged MinusByMirror. The mass entry keeps the default.
             datendefault.MinusByMirror = True
             val.ZusatzDatenDefaults.Add(datendefault)

@@ -93,7 +93,7 @@ Partial Class Antriebswalze
         Me.DA_TechnischerWert.EinheitenDropDownEnabled = True
         Me.DA_TechnischerWert.EinheitenID = 0
         Me.DA_TechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.DA_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Durchmesser
+        Me.DA_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Länge
         Me.DA_TechnischerWert.Maximum = Nothing
         Me.DA_TechnischerWert.Minimum = Nothing
         Me.DA_TechnischerWert.Name = "DA_TechnischerWert"
@@ -115,7 +115,7 @@ Partial Class Antriebswalze
         Me.JA_TechnischerWert.EinheitenDropDownEnabled = True
         Me.JA_TechnischerWert.EinheitenID = 0
         Me.JA_TechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Me.JA_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Massenträgheit
+        Me.JA_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Trägheit
         Me.JA_TechnischerWert.Maximum = Nothing
         Me.JA_TechnischerWert.Minimum = Nothing
         Me.JA_TechnischerWert.Name = "JA_TechnischerWert"

@@ -135,13 +135,13 @@ Public Class Antriebswalze
         Dim mapping As New Dictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
         ' Each calculated result is linked to the inputs it depends on. Diameter affects speeds
         ' and torques, inertia affects torques, and mass affects forces.
-        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.WicklerAntrieb, "MaxAbtriebsdrehzahl"), {DA_TechnischerWert})
-        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.WicklerAntrieb, "MittlereAbtriebsdrehzahl"), {DA_TechnischerWert})
-        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.WicklerAntrieb, "MaxAbtriebsdrehmoment"), {DA_TechnischerWert, JA_TechnischerWert})
-        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.WicklerAntrieb, "MittleresAbtriebsdrehmoment7"), {DA_TechnischerWert, JA_TechnischerWert})
-        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.WicklerAntrieb, "MaxRadialkraft"), {MA_TechnischerWert})
-        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.WicklerAntrieb, "MittlereRadialkraft"), {MA_TechnischerWert})
-        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.WicklerAntrieb, "MaxAxialkraft"), {MA_TechnischerWert})
+        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehzahl"), {DA_TechnischerWert})
+        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittlereAbtriebsdrehzahl"), {DA_TechnischerWert})
+        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"), {DA_TechnischerWert, JA_TechnischerWert})
+        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), {DA_TechnischerWert, JA_TechnischerWert})
+        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxRadialkraft"), {MA_TechnischerWert})
+        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittlereRadialkraft"), {MA_TechnischerWert})
+        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxAxialkraft"), {MA_TechnischerWert})
         Return mapping
     End Function
 
@@ -237,7 +237,7 @@ Public Class Antriebswalze
 	End Property
 
 #Region "IContainerInfo"
-    Public ReadOnly Property BezeichnungSprachcode As String Implements IControlInformation.BezeichnungSprachcode
+    Public ReadOnly Property BezeichnungSprachcode As String Implements IContainerInformation.BezeichnungSprachcode
         Get
             Return "Regelstrecke_Antriebswalze"
         End Get

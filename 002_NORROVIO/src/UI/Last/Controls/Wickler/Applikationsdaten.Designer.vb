@@ -239,7 +239,7 @@ Partial Class Applikationsdaten
         Me.JWK_TechnischerWert.EnableLayoutWhitespace = False
         Me.JWK_TechnischerWert.LabelWidth = 26
         Me.JWK_TechnischerWert.Location = New System.Drawing.Point(3, 162)
-        Me.JWK_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheitsmoment
+        Me.JWK_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.JWK_TechnischerWert.Maximum = Nothing
         Me.JWK_TechnischerWert.Minimum = Nothing
         Me.JWK_TechnischerWert.Name = "JWK_TechnischerWert"
@@ -490,7 +490,7 @@ Partial Class Applikationsdaten
         Me.Torsionssteifigkeit_TechnischerWert.EinheitenID = 0
         Me.Torsionssteifigkeit_TechnischerWert.LabelWidth = 17
         Me.Torsionssteifigkeit_TechnischerWert.Location = New System.Drawing.Point(3, 270)
-        Me.Torsionssteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.LinearerFederkoeffizient
+        Me.Torsionssteifigkeit_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehsteifigkeit
         Me.Torsionssteifigkeit_TechnischerWert.Maximum = Nothing
         Me.Torsionssteifigkeit_TechnischerWert.Minimum = New Double?(0.0R)
         Me.Torsionssteifigkeit_TechnischerWert.Name = "Torsionssteifigkeit_TechnischerWert"

@@ -87,7 +87,7 @@ Partial Class EnddurchmesserRolle
         Me.DEnd_TechnischerWert.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DEnd_TechnischerWert.EinheitenID = CType(0, Short)
         Me.DEnd_TechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.DEnd_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Lange
+        Me.DEnd_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.DEnd_TechnischerWert.Maximum = Nothing
         Me.DEnd_TechnischerWert.Minimum = Nothing
         Me.DEnd_TechnischerWert.Name = "DEnd_TechnischerWert"
@@ -113,7 +113,7 @@ Partial Class EnddurchmesserRolle
         Me.N_TechnischerWertTextBox.EinheitenID = New Integer?(CType(0, Integer))
         Me.N_TechnischerWertTextBox.Enabled = True
         Me.N_TechnischerWertTextBox.Location = New System.Drawing.Point(3, 30)
-        Me.N_TechnischerWertTextBox.MassID = NORROVIO.DriveControl.Einheiten.Maß.Momentanleistung
+        Me.N_TechnischerWertTextBox.MassID = NORROVIO.DriveControl.Einheiten.Maß.Anzahl
         Me.N_TechnischerWertTextBox.Maximum = Nothing
         Me.N_TechnischerWertTextBox.Minimum = Nothing
         Me.N_TechnischerWertTextBox.Name = "N_TechnischerWertTextBox"
@@ -137,7 +137,7 @@ Partial Class EnddurchmesserRolle
         Me.Dn1_TechnischerWert.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Dn1_TechnischerWert.EinheitenID = CType(0, Short)
         Me.Dn1_TechnischerWert.Location = New System.Drawing.Point(3, 57)
-        Me.Dn1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Lange
+        Me.Dn1_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.Dn1_TechnischerWert.Maximum = Nothing
         Me.Dn1_TechnischerWert.Minimum = Nothing
         Me.Dn1_TechnischerWert.Name = "Dn1_TechnischerWert"
@@ -164,7 +164,7 @@ Partial Class EnddurchmesserRolle
         Me.Dn_TechnischerWert.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Dn_TechnischerWert.EinheitenID = CType(0, Short)
         Me.Dn_TechnischerWert.Location = New System.Drawing.Point(3, 84)
-        Me.Dn_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Lange
+        Me.Dn_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.Dn_TechnischerWert.Maximum = Nothing
         Me.Dn_TechnischerWert.Minimum = Nothing
         Me.Dn_TechnischerWert.Name = "Dn_TechnischerWert"

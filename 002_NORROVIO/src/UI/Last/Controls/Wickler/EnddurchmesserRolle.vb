@@ -78,7 +78,7 @@ Partial Public Class EnddurchmesserRolle
         Get
             ' The getter carries only the number: no unit and Maß.Unset. The setter copies only
             ' Wert and drops the unit of the given value.
-            Return New DriveControl.Einheiten.TechnischerWert(N_TechnischerWertTextBox.Wert, Nothing, Einheiten.Maß.Unset)
+            Return New DriveControl.Einheiten.TechnischerWert(N_TechnischerWertTextBox.Wert, Nothing, Einheiten.Maß.Undefiniert)
         End Get
         Set(value As DriveControl.Einheiten.TechnischerWert)
             N_TechnischerWertTextBox.Wert = value.Wert
@@ -197,10 +197,10 @@ Partial Public Class EnddurchmesserRolle
     Private Function GetTechnischerWertKalkulationsErgebnisKeysMapping() As IDictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
         Dim result = New Dictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
         ' All four output-roll results highlight the target diameter field.
-        result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.AbtriebsrolleKennwerte, NameOf(NORROVIO.Calc.LastProfiler.AbtriebsrollelKennwerte.MaxAbtriebsdrehzahl)), {DEnd_TechnischerWert})
-        result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.AbtriebsrolleKennwerte, NameOf(NORROVIO.Calc.LastProfiler.AbtriebsrollelKennwerte.MittlereAbtriebsdrehzahl)), {DEnd_TechnischerWert})
-        result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.AbtriebsrolleKennwerte, NameOf(NORROVIO.Calc.LastProfiler.AbtriebsrollelKennwerte.MaxAbtriebsdrehmoment)), {DEnd_TechnischerWert})
-        result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.AbtriebsrolleKennwerte, NameOf(NORROVIO.Calc.LastProfiler.AbtriebsrollelKennwerte.MittleresAbtriebsdrehmoment7)), {DEnd_TechnischerWert})
+        result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.LastProfiler.AbtriebsrollelKennwerte.MaxAbtriebsdrehzahl)), {DEnd_TechnischerWert})
+        result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.LastProfiler.AbtriebsrollelKennwerte.MittlereAbtriebsdrehzahl)), {DEnd_TechnischerWert})
+        result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.LastProfiler.AbtriebsrollelKennwerte.MaxAbtriebsdrehmoment)), {DEnd_TechnischerWert})
+        result.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.LastProfiler.AbtriebsrollelKennwerte.MittleresAbtriebsdrehmoment7)), {DEnd_TechnischerWert})
         Return result
     End Function
 
@@ -259,7 +259,7 @@ Partial Public Class EnddurchmesserRolle
 
     Private _TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover)))
 
-    Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) Implements IHighlightErgebnisHoverLast.TechnischerWertKalkulationsErgebnisKeysMapping
+    Public ReadOnly Property TechnischerWertKalkulationsErgebnisKeysMapping As Lazy(Of IDictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))) Implements ILastSteuerelement.TechnischerWertKalkulationsErgebnisKeysMapping
         Get
             Return _TechnischerWertKalkulationsErgebnisKeysMapping
         End Get

@@ -66,7 +66,7 @@ Partial Class Last
         Me.FS_TechnischerWert.EinheitenDropDownEnabled = True
         Me.FS_TechnischerWert.EinheitenID = New Integer?(0)
         Me.FS_TechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Me.FS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Gewichtskraft
+        Me.FS_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
         Me.FS_TechnischerWert.Maximum = Nothing
         Me.FS_TechnischerWert.Minimum = Nothing
         Me.FS_TechnischerWert.Name = "FS_TechnischerWert"
@@ -89,7 +89,7 @@ Partial Class Last
         Me.Fz_TechnischerWert.EinheitenDropDownEnabled = True
         Me.Fz_TechnischerWert.EinheitenID = New Integer?(0)
         Me.Fz_TechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.Fz_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Gewichtskraft
+        Me.Fz_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
         Me.Fz_TechnischerWert.Maximum = Nothing
         Me.Fz_TechnischerWert.Minimum = Nothing
         Me.Fz_TechnischerWert.Name = "Fz_TechnischerWert"

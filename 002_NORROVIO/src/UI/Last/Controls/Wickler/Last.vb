@@ -94,11 +94,11 @@ Public Class Last
     Private Function GetTechnischerWertKalkulationsErgebnisKeysMapping() As IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
         Return New Dictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover)) From {
         {
-            New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.LastDaten, "MaxAbtriebsdrehmoment"),
+            New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"),
             DirectCast({Fz_TechnischerWert, FS_TechnischerWert}, IEnumerable(Of IHighlightErgebnisHover))
             },
         {
-            New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.LastDaten, "MittleresAbtriebsdrehmoment7"),
+            New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"),
             DirectCast({Fz_TechnischerWert, FS_TechnischerWert}, IEnumerable(Of IHighlightErgebnisHover))
             }
                     }
@@ -230,9 +230,9 @@ Public Class Last
 
     Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastControl(Of DriveControl.Regelstrecke.Last.Wickler.Wickler).ZugeordneteLastfälle
         Get
-            Return {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Allgemein,
-                DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Beschleunigungslast,
-                DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Nenndrehmoment}
+            Return {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KonstDrehzahl,
+                DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Dreieckbetrieb,
+                DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Trapezbetrieb}
         End Get
     End Property
 

@@ -55,8 +55,8 @@ Public Class Material
         Dim mapping As New Dictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of NORROVIO.UI.Controls.IHighlightErgebnisHover))
         ' Both result keys map to all three inputs, so hovering either torque result highlights b,
         ' s and ρ together.
-        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Last, "MaxAbtriebsdrehmoment"), {Me.B_TechnischerWert, Me.S_TechnischerWert, Me.Roh_TechnischerWert})
-        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Last, "MittleresAbtriebsdrehmoment7"), {Me.B_TechnischerWert, Me.S_TechnischerWert, Me.Roh_TechnischerWert})
+        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MaxAbtriebsdrehmoment"), {Me.B_TechnischerWert, Me.S_TechnischerWert, Me.Roh_TechnischerWert})
+        mapping.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), {Me.B_TechnischerWert, Me.S_TechnischerWert, Me.Roh_TechnischerWert})
         Return mapping
     End Function
 

@@ -48,7 +48,7 @@ Partial Class Transportrollen
         Me.DT_TechnischerWert.EinheitenDropDownEnabled = True
         Me.DT_TechnischerWert.EinheitenID = New Integer?(0)
         Me.DT_TechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.DT_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Lange
+        Me.DT_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.DT_TechnischerWert.Maximum = Nothing
         Me.DT_TechnischerWert.Minimum = Nothing
         Me.DT_TechnischerWert.Name = "DT_TechnischerWert"
@@ -70,7 +70,7 @@ Partial Class Transportrollen
         Me.JT_TechnischerWert.EinheitenDropDownEnabled = True
         Me.JT_TechnischerWert.EinheitenID = New Integer?(0)
         Me.JT_TechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Me.JT_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Traegheit
+        Me.JT_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
         Me.JT_TechnischerWert.Maximum = Nothing
         Me.JT_TechnischerWert.Minimum = Nothing
         Me.JT_TechnischerWert.Name = "JT_TechnischerWert"

@@ -164,7 +164,7 @@ Namespace UI.Last.Controls.Wickler
     ''' <summary>
     ''' Zugeordnete Applikationen zu dieser Last
     ''' </summary>    
-    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Applikation)
+    Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
             Return New Applikation() {
                 Applikation.Zentrumswickler,
@@ -185,7 +185,7 @@ Namespace UI.Last.Controls.Wickler
     End Property
 
 
-    Public ReadOnly Property ZugeordneteLastfälle As System.Collections.Generic.IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall)
+    Public ReadOnly Property ZugeordneteLastfälle As System.Collections.Generic.IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
         Get
             ' Every Lastfall value applies to transport rollers.
             Return Tools.GetEnumValues(Of Lastfall)()
