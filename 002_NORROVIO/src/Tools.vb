@@ -203,7 +203,7 @@ Public Class Tools
 
         ' Returns Nothing when authentication is off or the user or password is blank. The domain
         ' may be empty.
-        If config.ProxyAuthentifizierung = ProxyAuthentifizierung.KeineAuthentifizierung OrElse String.IsNullOrWhiteSpace(config.ProxyBenutzer) OrElse String.IsNullOrWhiteSpace(config.ProxyPasswort) Then
+        If config.ProxyAuthentifizierung = ProxyAuthentifizierung.Keine OrElse String.IsNullOrWhiteSpace(config.ProxyBenutzer) OrElse String.IsNullOrWhiteSpace(config.ProxyPasswort) Then
             Return Nothing
         End If
 

@@ -584,7 +584,7 @@ Namespace Configuration
 				Dim erg As ProxyAuthentifizierung
 				Dim st As String = GetSetting("ProxyAuthentifizierung")
 				If String.IsNullOrEmpty(st) Then
-					erg = ProxyAuthentifizierung.NTLM
+					erg = ProxyAuthentifizierung.Keine
 				Else
 					' Stored as the integer value of the enum. Empty text gives NTLM.
 					erg = CType(CInt(st), ProxyAuthentifizierung)

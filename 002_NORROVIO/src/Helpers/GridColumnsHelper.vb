@@ -104,13 +104,13 @@ Namespace Helpers
 			For Each spalte In spalten
 				Dim col As Telerik.WinControls.UI.GridViewDataColumn
 				Select Case spalte.Typ
-					Case Entities.TabellenspaltenTyp.String
+					Case Entities.TabellenspaltenTyp.TextBoxColumn
 						col = New Telerik.WinControls.UI.GridViewTextBoxColumn
-					Case Entities.TabellenspaltenTyp.Bool
+					Case Entities.TabellenspaltenTyp.CheckBoxColumn
 						col = New Telerik.WinControls.UI.GridViewCheckBoxColumn
-					Case Entities.TabellenspaltenTyp.Double
+					Case Entities.TabellenspaltenTyp.NumericColumn
 						col = New Telerik.WinControls.UI.GridViewDecimalColumn() With {.ShowUpDownButtons = False}
-					Case Entities.TabellenspaltenTyp.ProgressBar
+					Case Entities.TabellenspaltenTyp.ProgressBarColumn
 						col = New UI.Grid.ProgressBar.ProgressBarColumn
 					Case Else
 						' An unknown type throws partway through, and columns already added stay

@@ -367,7 +367,7 @@ Public Class XYChartKomplexeLastHelper
             Case GraphTyp.Dynamik
                 DrawSegmentDynamikXyChart(komplexeLast, norrovioApps, xyChart, bOneGraph)
 
-            Case GraphTyp.ZusatzData
+            Case GraphTyp.Zusatzdaten
                 DrawSegmentZusatzDataXyChart(komplexeLast, norrovioApps, xyChart, bOneGraph)
 
             Case Else
@@ -753,7 +753,7 @@ Public Class XYChartKomplexeLastHelper
             Case GraphTyp.Dynamik
                 ReScaleDynamikXYChart(norrovioApps, xyChart)
 
-            Case GraphTyp.ZusatzData
+            Case GraphTyp.Zusatzdaten
                 ReScaleZusatzDataXyChart(komplexeLast, norrovioApps, xyChart)
 
             Case Else

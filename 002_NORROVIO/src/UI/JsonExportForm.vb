@@ -156,7 +156,7 @@ Public Class JsonExportForm
         ' Only Allgemeine_Last is handled. Any other application type throws NotSupportedException
         ' out of the click handler.
         Select Case _regelstrecke.Calc.Regelstrecke.NORROVIOApps.AppType
-            Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemeine_Last
+            Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein
                 Return GetAllgemeineLastRequestModel()
 
             Case Else
@@ -280,7 +280,7 @@ Public Class JsonExportForm
 
         ' Single throws unless exactly one Allgemeine_Last object exists. The CType throws if that
         ' object is not the V5 AllgemeineLast Applikation.
-        Dim allgemeineLast = CType(_lastObjekte.Single(Function(l) l.LastTyp = LastTyp.Allgemeine_Last), NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.AllgemeineLast.Applikation)
+        Dim allgemeineLast = CType(_lastObjekte.Single(Function(l) l.LastTyp = LastTyp.Applikationsdaten), NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.AllgemeineLast.Applikation)
         ' First throws when the repository holds no drehsteifigkeit unit with EinheitenID 2.
         Dim Einheit = DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheiten(Einheiten.Maß.drehsteifigkeit).First(Function(e) e.EinheitenID = 2)
 
@@ -419,14 +419,14 @@ Public Class JsonExportForm
             .a_peak = zeitintervall.Einzelsegment.BeschleunigungType + 1,
             .j_sc = 0,
             .j_abs = GetGradZuRad(zeitintervall.Einzelsegment.Ruck).GetEingabezahlGerundet,
-            .J_s = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.J).StartWert.GetEingabezahlGerundet,
-            .J_e = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.J).EndWert.GetEingabezahlGerundet,
-            .T_s = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.T).StartWert.GetEingabezahlGerundet,
-            .T_e = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.T).EndWert.GetEingabezahlGerundet,
-            .Fa_s = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.Fa).StartWert.GetEingabezahlGerundet,
-            .Fa_e = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.Fa).EndWert.GetEingabezahlGerundet,
-            .Fr_s = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.Fr).StartWert.GetEingabezahlGerundet,
-            .Fr_e = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.Fr).EndWert.GetEingabezahlGerundet
+            .J_s = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.eJ2).StartWert.GetEingabezahlGerundet,
+            .J_e = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.eJ2).EndWert.GetEingabezahlGerundet,
+            .T_s = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.eTp).StartWert.GetEingabezahlGerundet,
+            .T_e = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.eTp).EndWert.GetEingabezahlGerundet,
+            .Fa_s = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.eFa).StartWert.GetEingabezahlGerundet,
+            .Fa_e = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.eFa).EndWert.GetEingabezahlGerundet,
+            .Fr_s = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.eFr).StartWert.GetEingabezahlGerundet,
+            .Fr_e = zeitintervall.Einzelsegment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.eFr).EndWert.GetEingabezahlGerundet
         }
     End Function
 

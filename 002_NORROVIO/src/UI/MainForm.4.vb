@@ -392,7 +392,7 @@ Namespace UI
             KatalogePDFDropDownButton.Items.Clear()
 
             ' Series are listed by Sortierung, and each item's Tag carries the series link.
-            For Each serie In Repositories.Current.GetriebeRepository.GetGetriebeBaureihen.OrderBy(Function(bg) bg.Sortierung)
+            For Each serie In DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebeBaureihen.OrderBy(Function(bg) bg.Sortierung)
                 Dim menuItem = New RadMenuItem
                 menuItem.Text = serie.Serie
                 menuItem.Tag = serie.Link
@@ -446,14 +446,14 @@ Namespace UI
                     ' Otherwise the original extension is kept if a writer supports it. If none
                     ' does, the original name is offered with the last readable extension.
                     If String.IsNullOrEmpty(DateiNameOriginal) Then
-                        dlg.DefaultExt = RegelstreckenLoader.Instance.ReadableFileExtension.Last
+                        dlg.DefaultExt = RegelstreckenLoader.Instance.ReadableFileExtensions.Last
                     Else
                         Dim dateiendung = Path.GetExtension(DateiNameOriginal)
-                        If GetRegelstreckenFileWriter.Any(Function(writer) writer.FileExt.Equals(dateiendung)) Then
+                        If GetRegelstreckenFileWriter.Any(Function(writer) writer.WritableFileExtensions.Contains(dateiendung)) Then
                             dlg.DefaultExt = dateiendung
                             dlg.FileName = Path.GetFileName(Dateiname)
                         Else
-                            dlg.DefaultExt = RegelstreckenLoader.Instance.ReadableFileExtension.Last
+                            dlg.DefaultExt = RegelstreckenLoader.Instance.ReadableFileExtensions.Last
                             dlg.FileName = Path.GetFileName(Path.ChangeExtension(DateiNameOriginal, dlg.DefaultExt))
                         End If
 
@@ -542,7 +542,7 @@ Namespace UI
         End Sub
 
         Private Sub ResetProjekt()
-            Repositories.Current.ProjektRepository.Projekt = GetLicenseStandardProjektdaten()
+            DriveControl.Repositories.Repositories.Current.ProjektRepository.Projekt = GetLicenseStandardProjektdaten()
         End Sub
 
         Private Sub AlleAuslegungenSchließen()
@@ -603,7 +603,7 @@ Namespace UI
                     If reader Is RegelstreckenLoader.Instance Then
                         Dim regelstreckenFactory = RegelstreckenLoader.Instance.FromXml(Path.GetFileNameWithoutExtension(pfad), norrovioData)
                         SerialisierteRegelstreckenLaden(regelstreckenFactory.Regelstrecken)
-                        Repositories.Current.ProjektRepository.Projekt = regelstreckenFactory.GetDeserializedProjekt()
+                        DriveControl.Repositories.Repositories.Current.ProjektRepository.Projekt = regelstreckenFactory.GetDeserializedProjekt()
 
                     ElseIf reader Is RegelstreckenTestLoader.Instance Then
                         Dim versionssicherheit = RegelstreckenTestLoader.Instance.FromXml(Path.GetFileNameWithoutExtension(pfad), norrovioData)

@@ -190,10 +190,10 @@ Partial Public Class MainForm
             Case MessuhrGrafikAufrufsort.Motor
                 SprachCodeId_messuhren_aufrufsort = "Regelstrecke_Motor"
 
-            Case MessuhrGrafikAufrufsort.Welle1_GetriebeKennfeld
+            Case MessuhrGrafikAufrufsort.GetriebeKennfeld
                 SprachCodeId_messuhren_aufrufsort = "Regelstrecke_GetriebeKennfeld"
 
-            Case MessuhrGrafikAufrufsort.Welle1_GetriebeWoehlerlinien
+            Case MessuhrGrafikAufrufsort.GetriebeWoehlerlinien
                 SprachCodeId_messuhren_aufrufsort = "Regelstrecke_GetriebeWoehlerlinien"
 
             Case Else
@@ -290,7 +290,7 @@ Partial Public Class MainForm
         ' False when there is no current design or no gearbox. True only for ServiceOnly and
         ' ObsoleteParts.
         Return _regelstreckenManager.AktuelleRegelstrecke?.Getriebe IsNot Nothing AndAlso
-               {GetriebeLifecycleStatus.ServiceOnly, GetriebeLifecycleStatus.ObsoleteParts}.Contains(_regelstreckenManager.AktuelleRegelstrecke.Getriebe.Lifecycle_Status)
+               {GetriebeLifecycleStatus.AbgekuendigtServicePhase, GetriebeLifecycleStatus.Abgekuendigt}.Contains(_regelstreckenManager.AktuelleRegelstrecke.Getriebe.Lifecycle_Status)
     End Function
 
 #Region "Dock"
@@ -342,7 +342,7 @@ Partial Public Class MainForm
                     ' application exits. On the next start the defaults are used because the file
                     ' is gone.
                     _layoutXmlNichtSpeichern = True
-                    Application.Exit()
+                    System.Windows.Forms.Application.Exit()
                     Return
                 End Try
                 ' Reached only when the DPI check fails. The stale layout is dropped so it cannot

@@ -55,7 +55,7 @@ Namespace UI
         Private Sub SetControlProperties()
             Select Case _auslastungsbalkenTyp
 
-                Case Enums.AuslastungsbalkenTyp.LambdaAuslastung
+                Case Enums.AuslastungsbalkenTyp.Lambda
                     Dim LambdaControlProperties As New LambdaControlProperties(_auslastung, _wert)
                     ' Lambda bars take their values from LambdaControlProperties and skip the 100
                     ' cap applied below.

@@ -53,9 +53,9 @@ Namespace UnitTesting
         ''' Nothing or False.
         ''' </summary>
         Public Iterator Function GetFiles(Optional searchOption As SearchOption = SearchOption.AllDirectories) As IEnumerable(Of ErgebnisComparisonResultMitRegelstreckenTest)
-            ' Single() throws unless WritableFileExtension holds exactly one element, and because
+            ' Single() throws unless WritableFileExtensions holds exactly one element, and because
             ' this is an iterator the exception appears only when enumeration starts.
-            For Each datei As String In Directory.EnumerateFiles(_pfad, String.Format("*{0}", RegelstreckenTestLoader.Instance.WritableFileExtension.Single()), searchOption)
+            For Each datei As String In Directory.EnumerateFiles(_pfad, String.Format("*{0}", RegelstreckenTestLoader.Instance.WritableFileExtensions.Single()), searchOption)
                 Dim vergleich As New ErgebnisComparisonResult(datei, Nothing, Nothing, Nothing, False, Nothing)
                 Yield New ErgebnisComparisonResultMitRegelstreckenTest() With {.ErgebnisComparisonResult = vergleich}
             Next

@@ -42,5 +42,13 @@ Namespace Extensions
             Return If(Double.IsInfinity(value) OrElse Double.IsNaN(value), 0, value)
         End Function
 
+        ''' <summary>
+        ''' The value rounded to the decimals an input field shows (ZahlenformatManager).
+        ''' </summary>
+        <Extension()>
+        Public Function GetEingabezahlGerundet(value As Double) As Double
+            Return ZahlenformatManager.GetEingabezahlGerundet(value)
+        End Function
+
     End Module
 End Namespace

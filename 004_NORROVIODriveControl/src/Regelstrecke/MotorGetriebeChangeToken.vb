@@ -6,5 +6,6 @@ Public Enum MotorGetriebeChangeToken
     Hinzugefügt
     Bearbeitet
     Gelöscht
+    FavoritGetriebeLoaded
 End Enum
 End Namespace

@@ -71,6 +71,29 @@ Namespace Calc
             Assert.Contains("Getriebe_MaxAbtriebsdrehmomentUeberschritten", Rechne(200).MeldungenErmitteln().Select(Function(m) m.Meldungscode))
         End Sub
 
+        ''' <summary>
+        ''' Profile 2 shows the speed at gauge 2 (gearbox output, 1:1 behind the rigid shaft); profile
+        ''' 1 is hidden. The chart gets the points over time, the export the speed every second.
+        ''' </summary>
+        <Fact>
+        Public Sub MessuhrenGrafikAndExport_ShowTheSpeedAtTheGaugeOverTime()
+            Dim kern = Rechne(20)
+            Dim settings As New Messuhren.MessuhrenChartSettings With {.CurrentMessuhrOrt = Messuhren.MessuhrGrafikAufrufsort.Messuhr2}
+            settings.CurrentMessuhrSettings.ProfilEnabled(2) = True
+            settings.CurrentMessuhrSettings.ProfilType(2) = New KurvenProfilType(7, 2, 2, 0, Messuhren.Messuhrparameter.Drehzahl, "", "n", Nothing)
+            Dim anzahl As Integer() = Nothing, daten As Double(,) = Nothing
+
+            kern.CreateMessuhrenGrafikPunkteArray(settings, anzahl, daten)
+            Assert.Equal(0, anzahl(0))
+            Assert.Equal(600.0, Enumerable.Range(0, anzahl(1)).Max(Function(k) daten(k, 3)), 6)
+
+            Dim tabelle = kern.GetMessuhrenExportTableSchema(settings, Enumerable.Range(1, 6).ToDictionary(Function(i) i, Function(i) "Drehzahl"), "Zeit")
+            tabelle = kern.GetMessuhrenExportTable(1, settings, tabelle)
+            Assert.Equal({"POS", "t", "P1"}, tabelle.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+            Assert.Equal(5, tabelle.Rows.Count)
+            Assert.Equal({0.0, 600.0, 600.0}, tabelle.Rows.Cast(Of DataRow).Take(3).Select(Function(r) CDbl(r("P1"))))
+        End Sub
+
     End Class
 
     ''' <summary>

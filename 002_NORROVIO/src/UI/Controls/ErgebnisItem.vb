@@ -207,7 +207,7 @@ Public Class ErgebnisItem
 
         ' The display value is formatted with its own unit, then the raw value follows in
         ' parentheses with the result's unit.
-        sb.Append(GetWertEinheitString(ZahlenformatManager.Instance.GetZahlFormatiert(tw.Wert), tw.Einheit))
+        sb.Append(GetWertEinheitString(DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(tw.Wert), tw.Einheit))
         sb.Append(" (")
         sb.Append(GetWertEinheitString(kalkulationsErgebnis.Wert.ToString, kalkulationsErgebnis.Einheit))
         sb.Append(")")

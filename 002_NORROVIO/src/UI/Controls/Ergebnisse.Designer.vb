@@ -626,7 +626,7 @@ Partial Class Ergebnisse
         '
         'LambdaErgebnisItem
         '
-        Me.LambdaErgebnisItem.AuslastungsbalkenTyp = NORROVIO.DriveControl.Enums.AuslastungsbalkenTyp.Szenario
+        Me.LambdaErgebnisItem.AuslastungsbalkenTyp = NORROVIO.DriveControl.Enums.AuslastungsbalkenTyp.Lambda
         Me.LambdaErgebnisItem.AutoSize = True
         Me.LambdaErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.LambdaErgebnisItem.BackColor = System.Drawing.Color.White

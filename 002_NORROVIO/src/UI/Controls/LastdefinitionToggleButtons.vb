@@ -30,11 +30,11 @@ Public Class LastdefinitionToggleButtons
     ' Dieser Aufruf ist für den Designer erforderlich.
     InitializeComponent()
 
-    _lastfallControlMapping = New Dictionary(Of Regelstrecke.Last.Einstellungen.Lastfall, RadToggleButton) From {
-      {Regelstrecke.Last.Einstellungen.Lastfall.Konstant, LasteingabeKonstantToggleButton},
-      {Regelstrecke.Last.Einstellungen.Lastfall.Dreieck, LasteingabeDreieckToggleButton},
-      {Regelstrecke.Last.Einstellungen.Lastfall.Trapez, LasteingabeTrapezToggleButton},
-      {Regelstrecke.Last.Einstellungen.Lastfall.Komplex, LasteingabeKomplexToggleButton}
+    _lastfallControlMapping = New Dictionary(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall, RadToggleButton) From {
+      {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KonstDrehzahl, LasteingabeKonstantToggleButton},
+      {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Dreieckbetrieb, LasteingabeDreieckToggleButton},
+      {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.Trapezbetrieb, LasteingabeTrapezToggleButton},
+      {DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KomplexeLast, LasteingabeKomplexToggleButton}
     }
 
     ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.

@@ -133,7 +133,7 @@ Public Class MeldungenGridView
                 Return My.Resources.InformationSvg
             Case DriveControl.Entities.Meldungsytyp.Warnung
                 Return My.Resources.WarningSvg
-            Case DriveControl.Entities.Meldungsytyp.KritischerFehler
+            Case DriveControl.Entities.Meldungsytyp.Fehler
                 Return My.Resources.CriticalErrorSvg
             Case Else
                 Throw New PELNOVAN.Tools.UnhandledEnumValueException(meldungstyp)

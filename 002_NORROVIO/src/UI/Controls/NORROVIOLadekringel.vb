@@ -46,7 +46,7 @@ Public Class NORROVIOLadekringel
         ' DoEvents lets pending window messages, such as the indicator's paint, run before the
         ' caller continues on the UI thread; pass False to avoid reentrant event handling.
         If forceWindowsMeldungen Then
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
         End If
     End Sub
 

@@ -48,16 +48,16 @@ Public Class ProxyEinstellungen
     Get
       ' Any state other than Keine checked is reported as user.
       If KeineRadioButton.IsChecked
-        Return ProxyAuthentifizierung.none
+        Return ProxyAuthentifizierung.Keine
       Else
-        Return ProxyAuthentifizierung.user
+        Return ProxyAuthentifizierung.Benutzerdefiniert
       End If
     End Get
     Set(value As ProxyAuthentifizierung)
       Select Case value
-        Case ProxyAuthentifizierung.none
+        Case ProxyAuthentifizierung.Keine
           KeineRadioButton.IsChecked = True
-        Case ProxyAuthentifizierung.user
+        Case ProxyAuthentifizierung.Benutzerdefiniert
           BenutzerdefiniertRadioButton.IsChecked = True
         Case Else
           ' Only none and user map to a button; other values throw.

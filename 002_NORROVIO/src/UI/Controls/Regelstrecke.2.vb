@@ -29,7 +29,7 @@ Partial Public Class Regelstrecke
             Case DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementTyp.Wellenkupplung
                 Return CreateSerializationVerbindungselementWellenkupplung(verbindungselement)
 
-            Case DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementTyp.Stirnradstufe
+            Case DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementTyp.Zahnradstufe
                 Return CreateSerializationVerbindungselementStirnradstufe(verbindungselement)
 
             Case DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementTyp.Riemenstufe

@@ -408,12 +408,12 @@ Partial Public Class Regelstrecke
         Cursor.Current = Cursors.WaitCursor
         Dim sortierung As MessuhrGrafikAufrufsort
         Select Case True
-            Case sender Is Messuhr0 : sortierung = MessuhrGrafikAufrufsort.DrehzahlDrehmoment
-            Case sender Is Messuhr1 : sortierung = MessuhrGrafikAufrufsort.RadialkraftAxialkraft
-            Case sender Is Messuhr2 : sortierung = MessuhrGrafikAufrufsort.LastmomentenSumme
-            Case sender Is Messuhr3 : sortierung = MessuhrGrafikAufrufsort.GleichStoßfaktoren
-            Case sender Is Messuhr4 : sortierung = MessuhrGrafikAufrufsort.WirkungsgradeVerluste
-            Case sender Is Messuhr5 : sortierung = MessuhrGrafikAufrufsort.Leistungen
+            Case sender Is Messuhr0 : sortierung = MessuhrGrafikAufrufsort.Messuhr0
+            Case sender Is Messuhr1 : sortierung = MessuhrGrafikAufrufsort.Messuhr1
+            Case sender Is Messuhr2 : sortierung = MessuhrGrafikAufrufsort.Messuhr2
+            Case sender Is Messuhr3 : sortierung = MessuhrGrafikAufrufsort.Messuhr3
+            Case sender Is Messuhr4 : sortierung = MessuhrGrafikAufrufsort.Messuhr4
+            Case sender Is Messuhr5 : sortierung = MessuhrGrafikAufrufsort.Messuhr5
             Case Else : Throw New UnknownControlStateException("Unbekannte Messuhr geklickt.")
         End Select
         ' Stored before the event is raised, so Messuhren_MouseLeave keeps the clicked gauge on

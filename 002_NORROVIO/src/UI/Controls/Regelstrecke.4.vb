@@ -258,15 +258,15 @@ Namespace UI.Controls
 
                 If feld = GetriebeFeld.Baureihe Then
                     ChangeBaureihe()
-                    GetriebeAuswahlÄndern(GetriebeFeld.Baugroesse)
+                    GetriebeAuswahlÄndern(GetriebeFeld.Baugröße)
                 End If
 
-                If feld = GetriebeFeld.Baugroesse Then
+                If feld = GetriebeFeld.Baugröße Then
                     ChangeBaugröße()
-                    GetriebeAuswahlÄndern(GetriebeFeld.Uebersetzung)
+                    GetriebeAuswahlÄndern(GetriebeFeld.Übersetzung)
                 End If
 
-                If feld = GetriebeFeld.Uebersetzung Then
+                If feld = GetriebeFeld.Übersetzung Then
                     ChangeÜbersetzung()
                 End If
             Finally
@@ -290,7 +290,7 @@ Namespace UI.Controls
         Private Sub GetriebeBaugrößeDropDown_SelectedValueChanged(sender As Object, e As EventArgs) Handles GetriebeBaugrößeDropDown.SelectedValueChanged
             Cursor.Current = Cursors.WaitCursor
             If Not _changeIntern Then
-                GetriebeAuswahlÄndern(GetriebeFeld.Baugroesse)
+                GetriebeAuswahlÄndern(GetriebeFeld.Baugröße)
             End If
         End Sub
 
@@ -302,7 +302,7 @@ Namespace UI.Controls
         Private Sub GetriebeÜbersetzungDropDown_SelectedValueChanged(sender As Object, e As EventArgs) Handles GetriebeÜbersetzungDropDown.SelectedValueChanged
             Cursor.Current = Cursors.WaitCursor
             If Not _changeIntern Then
-                GetriebeAuswahlÄndern(GetriebeFeld.Uebersetzung)
+                GetriebeAuswahlÄndern(GetriebeFeld.Übersetzung)
             End If
         End Sub
 
@@ -342,7 +342,7 @@ Namespace UI.Controls
             Cursor.Current = Cursors.WaitCursor
             ' Each picture box or button raises the same event and differs only in the call site
             ' passed. The listener decides which gauge view to open.
-            RaiseEvent MessuhrOeffnen(Me, New MessuhrOeffnenEventArgs(NORROVIO.DriveControl.Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.Regelstrecke))
+            RaiseEvent MessuhrOeffnen(Me, New MessuhrOeffnenEventArgs(NORROVIO.DriveControl.Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.Getriebe))
         End Sub
         Private Sub MotorPictureBox_Click(sender As Object, e As EventArgs) Handles MotorPictureBox.Click
             Cursor.Current = Cursors.WaitCursor
@@ -354,12 +354,12 @@ Namespace UI.Controls
         ''' </summary>
         Private Sub GetriebeGrafikRadButton_Click(sender As Object, e As EventArgs) Handles GetriebeGrafikRadButton.Click
             Cursor.Current = Cursors.WaitCursor
-            RaiseEvent MessuhrOeffnen(Me, New MessuhrOeffnenEventArgs(NORROVIO.DriveControl.Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeMitStrang))
+            RaiseEvent MessuhrOeffnen(Me, New MessuhrOeffnenEventArgs(NORROVIO.DriveControl.Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeKennfeld))
         End Sub
 
         Private Sub GetriebeWoehlerlinienGrafikRadButton_Click(sender As Object, e As EventArgs) Handles GetriebeWoehlerlinienGrafikRadButton.Click
             Cursor.Current = Cursors.WaitCursor
-            RaiseEvent MessuhrOeffnen(Me, New MessuhrOeffnenEventArgs(NORROVIO.DriveControl.Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.AxialesWöhlerlinienDiagramm))
+            RaiseEvent MessuhrOeffnen(Me, New MessuhrOeffnenEventArgs(NORROVIO.DriveControl.Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeWoehlerlinien))
         End Sub
 
         Private Sub VerbindungselementMotorGetriebePictureBox_Click(sender As Object, e As EventArgs) Handles VerbindungselementMotorGetriebePictureBox.Click
@@ -620,11 +620,11 @@ Namespace UI.Controls
             ' Each new lifecycle status must be added here, otherwise building the messages
             ' throws. Unbekannt deliberately produces no message.
             Select Case Getriebe.Lifecycle_Status
-                Case GetriebeLifecycleStatus.Unbekannt
+                Case GetriebeLifecycleStatus.Aktiv
                     Return Nothing
-                Case GetriebeLifecycleStatus.LifecycleAbgekuendigt
+                Case GetriebeLifecycleStatus.Abgekuendigt
                     Return New DriveControl.Regelstrecke.Meldungen.Meldung("Produkt_Abgekuendigt")
-                Case GetriebeLifecycleStatus.LifecycleProduktAuslaufService
+                Case GetriebeLifecycleStatus.AbgekuendigtServicePhase
                     Return New DriveControl.Regelstrecke.Meldungen.Meldung("Produkt_ServicePhase")
                 Case Else
                     Throw New UnhandledEnumValueException(Getriebe.Lifecycle_Status)

@@ -416,7 +416,7 @@ Partial Public Class Regelstrecke
             For Each kvp In _getriebeEigenschaften.Value
                 kvp.Value.SelectedValue = DirectCast(GetriebeFeldEinstellungen.Instance.GetFeldEinstellung(kvp.Key), FeldEinstellung(Of Getriebe)).OptionSelector(getriebe)
                 ' Black clears any colour left on the dropdown text from earlier marking.
-                kvp.Value.DropDownForeColor = Color.Black
+                kvp.Value.DropDownForeColor = System.Drawing.Color.Black
             Next
         End Using
 

@@ -338,8 +338,8 @@ Partial Public Class Regelstrecke
         If motorTraceModusAktiv Then
             ' Single throws unless the list for that location has exactly one DurchgehendeWelle.
             ' Trace mode forces a through shaft at both connections.
-            _verbindungselemente.MotorGetriebe = Verbindungselement.GetVerbindungselementeListe(VerbindungselementEinbauOrt.Motorflansch).Single(Function(v) v.Typ = VerbindungselementTyp.DurchgehendeWelle)
-            _verbindungselemente.GetriebeLast = Verbindungselement.GetVerbindungselementeListe(VerbindungselementEinbauOrt.Getriebetraeger).Single(Function(v) v.Typ = VerbindungselementTyp.DurchgehendeWelle)
+            _verbindungselemente.MotorGetriebe = Verbindungselement.GetVerbindungselementeListe(VerbindungselementEinbauOrt.MotorGetriebe).Single(Function(v) v.Typ = VerbindungselementTyp.DurchgehendeWelle)
+            _verbindungselemente.GetriebeLast = Verbindungselement.GetVerbindungselementeListe(VerbindungselementEinbauOrt.GetriebeLast).Single(Function(v) v.Typ = VerbindungselementTyp.DurchgehendeWelle)
 
             VerbindungselementGetriebeLastPictureBox.Image = CType(My.Resources.Res_Regelstrecke.ResourceManager.GetObject(Verbindungselement_Eingabe_DurchgehendeWelle), Bitmap)
             VerbindungselementMotorGetriebePictureBox.Image = CType(My.Resources.Res_Regelstrecke.ResourceManager.GetObject(Verbindungselement_Eingabe_DurchgehendeWelle), Bitmap)

@@ -98,7 +98,7 @@ Namespace UI.Controls
             If result.Contains(GeometrieabgleichResult.ZentrierDurchmesserZuGroß) Then
                 Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Geometrieabgleich_ZentrierdurchmesserZuGross")
             End If
-            If result.Contains(GeometrieabgleichResult.Biegemoment_nicht_zulässig_) Then
+            If result.Contains(GeometrieabgleichResult.BiegemomentNichtZulässig) Then
                 Yield New DriveControl.Regelstrecke.Meldungen.Meldung("Geometrieabgleich_BiegemomentNichtZulaessig")
             End If
             ' Any result at all, including kinds not checked above, adds the summary message last.

@@ -238,13 +238,13 @@ Partial Public Class Regelstrecke
                 ' fields that do not match.
                 If MotorenfilterManager.VerfügbareMotoren.Contains(neuerMotor) Then
                     MotorHerstellerDropDown.SelectedValue = neuerMotor.Hersteller
-                    MotorHerstellerDropDown.ForeColor = Color.Black
+                    MotorHerstellerDropDown.ForeColor = System.Drawing.Color.Black
                     MotorBaureiheDropDown.SelectedValue = neuerMotor.Baureihe
-                    MotorBaureiheDropDown.ForeColor = Color.Black
+                    MotorBaureiheDropDown.ForeColor = System.Drawing.Color.Black
                     MotorGrundtypDropDown.SelectedValue = neuerMotor.GrundTyp
-                    MotorGrundtypDropDown.ForeColor = Color.Black
+                    MotorGrundtypDropDown.ForeColor = System.Drawing.Color.Black
                     MotorSpezialtypDropDown.SelectedValue = neuerMotor.SpezialTyp
-                    MotorSpezialtypDropDown.ForeColor = Color.Black
+                    MotorSpezialtypDropDown.ForeColor = System.Drawing.Color.Black
                     Try
                         ' The voltage is selected with _changeIntern forced True, even when the
                         ' caller passed False. Motor is assigned again afterwards so it holds
@@ -252,7 +252,7 @@ Partial Public Class Regelstrecke
                         ' caller's flag, not to the old value.
                         _changeIntern = True
                         MotorSpannungUpDownDropDown.SelectedValue = New KeyValuePair(Of Double, String)(neuerMotor.Spannung, neuerMotor.Spannungstyp)
-                        MotorSpannungUpDownDropDown.ForeColor = Color.Black
+                        MotorSpannungUpDownDropDown.ForeColor = System.Drawing.Color.Black
                         Me.Motor = neuerMotor
                     Finally
                         _changeIntern = changeIntern

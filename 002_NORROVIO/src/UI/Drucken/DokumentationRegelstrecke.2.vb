@@ -78,8 +78,8 @@ Partial Public Class DokumentationRegelstrecke
         ' These flags read _druckType, _regelstrecke and _printGetriebe, so they must stay after
         ' those fields are assigned. Pinion and wheel print only for the two documentation types,
         ' and never without the gearbox section.
-        _printRitzel = (_druckType = DruckType.Dokumentation OrElse _druckType = DruckType.DokumentationGetriebe) AndAlso _regelstrecke.AppLast.FensaniaRitzelVerwenden AndAlso _printGetriebe
-        _printRad = (_druckType = DruckType.Dokumentation OrElse _druckType = DruckType.DokumentationGetriebe) AndAlso _regelstrecke.AppLast.FensaniaRadVerwenden AndAlso _printGetriebe
+        _printRitzel = (_druckType = DruckType.DokumentationRegelStrecke OrElse _druckType = DruckType.DokumentationGetriebe) AndAlso _regelstrecke.AppLast.FensaniaRitzelVerwenden AndAlso _printGetriebe
+        _printRad = (_druckType = DruckType.DokumentationRegelStrecke OrElse _druckType = DruckType.DokumentationGetriebe) AndAlso _regelstrecke.AppLast.FensaniaRadVerwenden AndAlso _printGetriebe
         ' Without a motor, _motorUi stays Nothing.
         If _regelstrecke.Motor IsNot Nothing Then
             _motorUi = GetMotorBeabeitenUi(_regelstrecke.Motor)
@@ -211,7 +211,7 @@ Partial Public Class DokumentationRegelstrecke
     Private Sub SetBody()
         _nummernFolge = 2
 
-        If _druckType = DruckType.Dokumentation Then
+        If _druckType = DruckType.DokumentationRegelStrecke Then
             PrintDeckblatt()
             PrintAllgemeineHinweise()
         End If
@@ -221,7 +221,7 @@ Partial Public Class DokumentationRegelstrecke
             ' load-only documentation.
             If _komplexeLastAktiv Then
                 PrintKomplexeLast()
-            ElseIf _druckType = DruckType.Dokumentation OrElse _druckType = DruckType.DokumentationLast Then
+            ElseIf _druckType = DruckType.DokumentationRegelStrecke OrElse _druckType = DruckType.DokumentationLast Then
                 PrintMessuhr0Image()
             End If
         End If
@@ -234,7 +234,7 @@ Partial Public Class DokumentationRegelstrecke
         If _printUebertragungselemente Then PrintUebertragungsElemente()
         If _printErgebnisse Then PrintErgebnisse()
         If _printMessuhren Then PrintMessuhren()
-        If _druckType = DruckType.Dokumentation Then PrintAllgemeinerHinweis()
+        If _druckType = DruckType.DokumentationRegelStrecke Then PrintAllgemeinerHinweis()
 
         ' This runs last so it reaches every top-level body child added above. Nested objects such
         ' as table cells are not touched here.
@@ -258,7 +258,7 @@ Partial Public Class DokumentationRegelstrecke
                 ' cover page is not counted. In a five-page documentation the second page reads 1
                 ' of 4. This must stay in step with the footer being left off the first page
                 ' below.
-                If _druckType = DruckType.Dokumentation Then suffix = " - 1"
+                If _druckType = DruckType.DokumentationRegelStrecke Then suffix = " - 1"
             End With
             With .Cells(0, 1)
                 .Text = Main.gApp.Language.Text("NORROVIO_Seite") &
@@ -280,7 +280,7 @@ Partial Public Class DokumentationRegelstrecke
 
         ' Only full documentation starts with the cover page, so only there is the footer left off
         ' the first page. Other print types number every page from 1.
-        PageLayouts.PrintFooterOnFirstPage = _druckType <> DruckType.Dokumentation
+        PageLayouts.PrintFooterOnFirstPage = _druckType <> DruckType.DokumentationRegelStrecke
     End Sub
 
     ''' <summary>

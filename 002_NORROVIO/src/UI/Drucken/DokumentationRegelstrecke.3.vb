@@ -442,7 +442,7 @@ Partial Public Class DokumentationRegelstrecke
       Body.Children.Add(rt)
 
       Dim ri As RenderImage = New RenderImage() With {
-          .Image = GetMessuhrGrafik(MessuhrGrafikAufrufsort.DokumentationGetriebe, False)
+          .Image = GetMessuhrGrafik(MessuhrGrafikAufrufsort.Getriebe, False)
       }
       ri.Style.Padding.Top = 1
       Body.Children.Add(ri)

@@ -79,16 +79,16 @@ Partial Public Class DokumentationRegelstrecke
             Dim ModulIDEinheit As Short = GetRitzelEinheitenId("Modul")
             ' DirectCast does no conversion, so Modul must already hold a Double. The unit ID
             ' comes from the string key, which must match the key used by GetRitzelEinheitenId.
-            Dim Getriebe_Aktueller_RitzelModul As TechnischerWert = DirectCast(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Modul, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, ModulIDEinheit), Maß.Länge).ToAnzeigeWert()
+            Dim Getriebe_Aktueller_RitzelModul As TechnischerWert = CType(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Modul, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, ModulIDEinheit), Maß.Länge).ToAnzeigeWert()
 
             Dim WinkelIDEinheit As Short = GetRitzelEinheitenId("Schraegungswinkel")
-            Dim getriebe_Aktueller_RitzelSchraegungswinkel As TechnischerWert = DirectCast(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Schraegungswinkel, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Winkel, WinkelIDEinheit), Maß.Winkel).ToAnzeigeWert()
+            Dim getriebe_Aktueller_RitzelSchraegungswinkel As TechnischerWert = CType(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Schraegungswinkel, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Winkel, WinkelIDEinheit), Maß.Winkel).ToAnzeigeWert()
             'Ritzel Waelzkreisdurchmesser
 
             Dim Waelzkreisdurchmesser_EinheitenID As Short = GetRitzelEinheitenId("Waelzkreisdurchmesser")
-            Dim Getriebe_Aktueller_Ritzel_Waelzkreisdurchmesser As TechnischerWert = DirectCast(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Waelzkreisdurchmesser, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, Waelzkreisdurchmesser_EinheitenID), Maß.Länge).ToAnzeigeWert()
+            Dim Getriebe_Aktueller_Ritzel_Waelzkreisdurchmesser As TechnischerWert = CType(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Waelzkreisdurchmesser, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, Waelzkreisdurchmesser_EinheitenID), Maß.Länge).ToAnzeigeWert()
             Dim jritzelEinheitenID As Short = GetRitzelEinheitenId("J_Ritzel")
-            Dim _jAktueller_Ritzel As TechnischerWert = DirectCast(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.J_Ritzel, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Trägheit, jritzelEinheitenID), Maß.Trägheit).ToAnzeigeWert()
+            Dim _jAktueller_Ritzel As TechnischerWert = CType(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.J_Ritzel, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Trägheit, jritzelEinheitenID), Maß.Trägheit).ToAnzeigeWert()
 
             ' Table layout: column 0 holds the label, column 1 the formula symbol, column 2 the
             ' value; rows start at 1.
@@ -213,15 +213,15 @@ Partial Public Class DokumentationRegelstrecke
         With table
             Dim _radDurchmesserUnitID_DrehstarrKraft As Short = GetRadEinheitenId("Durchmesser")
 
-            Dim aktuellesGetriebe_Aktueller_Rad_Durchmesser As TechnischerWert = DirectCast(_regelstrecke.AppLast.RadKalkulation.Rad.Durchmesser, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, _radDurchmesserUnitID_DrehstarrKraft), Maß.Länge).ToAnzeigeWert()
+            Dim aktuellesGetriebe_Aktueller_Rad_Durchmesser As TechnischerWert = CType(_regelstrecke.AppLast.RadKalkulation.Rad.Durchmesser, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, _radDurchmesserUnitID_DrehstarrKraft), Maß.Länge).ToAnzeigeWert()
             Dim _LastangriffUnitID_DrehstarrKraft As Short = GetRadEinheitenId("Lastangriff")
-            Dim aktuellesGetriebe_Aktueller_Radlastangriff As TechnischerWert = DirectCast(_regelstrecke.AppLast.RadKalkulation.Rad.Lastangriff, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, _LastangriffUnitID_DrehstarrKraft), Maß.Länge).ToAnzeigeWert()
+            Dim aktuellesGetriebe_Aktueller_Radlastangriff As TechnischerWert = CType(_regelstrecke.AppLast.RadKalkulation.Rad.Lastangriff, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, _LastangriffUnitID_DrehstarrKraft), Maß.Länge).ToAnzeigeWert()
             Dim _radmassentraegheitUnitID_DrehstarrKraft As Short = GetRadEinheitenId("Massentraegheit")
             ' Inertia is converted with the moment-of-inertia dimension, not length, so its unit
             ' ID must belong to that dimension.
-            Dim aktuellesGetriebe_Aktueller_Radmassentraegheit As TechnischerWert = DirectCast(_regelstrecke.AppLast.RadKalkulation.Rad.Massentraegheit, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Trägheit, _radmassentraegheitUnitID_DrehstarrKraft), Maß.Trägheit).ToAnzeigeWert()
+            Dim aktuellesGetriebe_Aktueller_Radmassentraegheit As TechnischerWert = CType(_regelstrecke.AppLast.RadKalkulation.Rad.Massentraegheit, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Trägheit, _radmassentraegheitUnitID_DrehstarrKraft), Maß.Trägheit).ToAnzeigeWert()
             Dim _radmasseUnitID As Short = GetRadEinheitenId("Masse")
-            Dim aktuellesGetriebe_Aktueller_Radmasse As TechnischerWert = DirectCast(_regelstrecke.AppLast.RadKalkulation.Rad.Masse, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Masse, _radmasseUnitID), Maß.Masse).ToAnzeigeWert()
+            Dim aktuellesGetriebe_Aktueller_Radmasse As TechnischerWert = CType(_regelstrecke.AppLast.RadKalkulation.Rad.Masse, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Masse, _radmasseUnitID), Maß.Masse).ToAnzeigeWert()
 
             .Cells(1, 0).Text = gApp.Language.Text("NORROVIO_Druck_Name")
             .Cells(2, 0).Text = gApp.Language.Text("norrovio_MTR_Durchmesser")

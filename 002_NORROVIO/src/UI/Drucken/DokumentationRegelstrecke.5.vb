@@ -63,7 +63,7 @@ Namespace UI.Drucken
             ' True only for a servomotor designed for servo operation. It adds the dT row, and the
             ' label, symbol and value blocks below must add or skip rows under exactly the same
             ' conditions, or values land beside the wrong labels.
-            Dim keineKennlinieSchleppbetriebServo As Boolean = (_regelstrecke.Motor IsNot Nothing AndAlso _regelstrecke.Motor.Motortyp = Motortyp.Servomotor AndAlso _regelstrecke.Motor.Motorauslegung = Motorauslegung.Servobetrieb)
+            Dim keineKennlinieSchleppbetriebServo As Boolean = (_regelstrecke.Motor IsNot Nothing AndAlso _regelstrecke.Motor.Motortyp = Motortyp.Servomotor AndAlso _regelstrecke.Motor.Motorauslegung = Motorauslegung.Kennlinienauslegung)
 
             Dim text As New RenderText
             With text
@@ -302,7 +302,7 @@ EndFunc:
             DefiniereInnenabstandUndGridLines(tabelle)
             ' With no motor, Motor? gives Nothing, the comparison is not True, and no break is
             ' set. In servo operation the break makes the charts start on a fresh page.
-            If _regelstrecke.Motor?.Motorauslegung = Motorauslegung.Servobetrieb Then
+            If _regelstrecke.Motor?.Motorauslegung = Motorauslegung.Kennlinienauslegung Then
                 tabelle.BreakAfter = BreakEnum.Page
             End If
             section.Children.Add(tabelle)
@@ -310,8 +310,8 @@ EndFunc:
             ' The rated characteristic chart appears only for a servomotor in servo operation, the
             ' same condition as keineKennlinieSchleppbetriebServo. The maximum chart below needs
             ' servo operation alone.
-            If (_regelstrecke.Motor?.Motortyp = Motortyp.Servomotor AndAlso _regelstrecke.Motor?.Motorauslegung = Motorauslegung.Servobetrieb) Then section.Children.Add(GetNennKennfeldRenderObject())
-            If _regelstrecke.Motor?.Motorauslegung = Motorauslegung.Servobetrieb Then
+            If (_regelstrecke.Motor?.Motortyp = Motortyp.Servomotor AndAlso _regelstrecke.Motor?.Motorauslegung = Motorauslegung.Kennlinienauslegung) Then section.Children.Add(GetNennKennfeldRenderObject())
+            If _regelstrecke.Motor?.Motorauslegung = Motorauslegung.Kennlinienauslegung Then
                 section.Children.Add(GetMaximalKennfeldRenderObject())
             Else
                 section.Children.Add(New RenderText(gApp.Language.Text("norrovio_Motor_KeineKennlinienAuslegung")))
@@ -436,7 +436,7 @@ EndFunc:
 
             ' Landscape False makes the pages after the chart go back to portrait. Number 1 makes
             ' the chart heading sub-chapter ".1".
-            PrintKomplexeLastImage(GetMessuhrGrafik(MessuhrGrafikAufrufsort.Report, True), 1, False, 3)
+            PrintKomplexeLastImage(GetMessuhrGrafik(MessuhrGrafikAufrufsort.AlleMessuhren, True), 1, False, 3)
 
             _nummernFolge += 1
         End Sub

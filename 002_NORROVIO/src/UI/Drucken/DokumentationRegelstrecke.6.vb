@@ -49,12 +49,12 @@ Namespace UI.Drucken
       Dim r = New Rectangle(chartcontrol.ClientRectangle.X, chartcontrol.ClientRectangle.Y, 1000, 400)
       Dim _bitmap = New Bitmap(CInt(r.Width), CInt(r.Height))
 
-      XYChartKomplexeLastHelper.DrawSegmentXyChart(_komplexeLast, _norrovioApps, GraphTyp.Drehzahl, chartcontrol, True)
-      XYChartKomplexeLastHelper.ReScaleXYChart(_komplexeLast, _norrovioApps, GraphTyp.Drehzahl, chartcontrol)
+      XYChartKomplexeLastHelper.DrawSegmentXyChart(_komplexeLast, _norrovioApps, GraphTyp.Dynamik, chartcontrol, True)
+      XYChartKomplexeLastHelper.ReScaleXYChart(_komplexeLast, _norrovioApps, GraphTyp.Dynamik, chartcontrol)
       chartcontrol.DrawToBitmap(_bitmap, r)
 
-      XYChartKomplexeLastHelper.DrawSegmentXyChart(_komplexeLast, _norrovioApps, GraphTyp.Drehzahl, chartcontrol, True)
-      XYChartKomplexeLastHelper.ReScaleXYChart(_komplexeLast, _norrovioApps, GraphTyp.Drehzahl, chartcontrol)
+      XYChartKomplexeLastHelper.DrawSegmentXyChart(_komplexeLast, _norrovioApps, GraphTyp.Dynamik, chartcontrol, True)
+      XYChartKomplexeLastHelper.ReScaleXYChart(_komplexeLast, _norrovioApps, GraphTyp.Dynamik, chartcontrol)
       chartcontrol.DrawToBitmap(_bitmap, r)
 
       Me.PrintKomplexeLastImage(_bitmap, 1, True, 3)
@@ -65,12 +65,12 @@ Namespace UI.Drucken
       r = New Rectangle(chartcontrol.ClientRectangle.X, chartcontrol.ClientRectangle.Y, chartcontrol.ClientRectangle.Width, chartcontrol.ClientRectangle.Height)
       _bitmap = New Bitmap(CInt(r.Width), CInt(r.Height))
 
-      XYChartKomplexeLastHelper.DrawSegmentXyChart(_komplexeLast, _norrovioApps, GraphTyp.DrehMoment, chartcontrol, True)
-      XYChartKomplexeLastHelper.ReScaleXYChart(_komplexeLast, _norrovioApps, GraphTyp.DrehMoment, chartcontrol)
+      XYChartKomplexeLastHelper.DrawSegmentXyChart(_komplexeLast, _norrovioApps, GraphTyp.Zusatzdaten, chartcontrol, True)
+      XYChartKomplexeLastHelper.ReScaleXYChart(_komplexeLast, _norrovioApps, GraphTyp.Zusatzdaten, chartcontrol)
       chartcontrol.DrawToBitmap(_bitmap, r)
 
-      XYChartKomplexeLastHelper.DrawSegmentXyChart(_komplexeLast, _norrovioApps, GraphTyp.DrehMoment, chartcontrol, True)
-      XYChartKomplexeLastHelper.ReScaleXYChart(_komplexeLast, _norrovioApps, GraphTyp.DrehMoment, chartcontrol)
+      XYChartKomplexeLastHelper.DrawSegmentXyChart(_komplexeLast, _norrovioApps, GraphTyp.Zusatzdaten, chartcontrol, True)
+      XYChartKomplexeLastHelper.ReScaleXYChart(_komplexeLast, _norrovioApps, GraphTyp.Zusatzdaten, chartcontrol)
       chartcontrol.DrawToBitmap(_bitmap, r)
       Me.PrintKomplexeLastImage(_bitmap, 2, False, 8)
 

@@ -151,7 +151,7 @@ Namespace UI.Drucken
                 renderArea.Children.Add(titleGGKennfeldRenderText)
                 ' Printed in portrait, a 650 x 400 chart image.
                 Dim imgRenderObject As New RenderImage With {
-                .Image = GetMessuhrGrafik(Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.LTU, False)
+                .Image = GetMessuhrGrafik(Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeKennfeld, False)
                 }
                 imgRenderObject.Style.Padding.Top = 1
                 renderArea.Children.Add(imgRenderObject)
@@ -258,7 +258,7 @@ Namespace UI.Drucken
                     titleMGKennfeldRenderText.Style.Spacing.Top = 2
                     renderArea.Children.Add(titleMGKennfeldRenderText)
                     Dim imgRenderObject As New RenderImage With {
-                        .Image = GetMessuhrGrafik(Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.MotorKennfeld, False)
+                        .Image = GetMessuhrGrafik(Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.Motor, False)
                     }
                     imgRenderObject.Style.Padding.Top = 1
                     renderArea.Children.Add(imgRenderObject)

@@ -199,7 +199,7 @@ Namespace UI.Drucken
 
             ' All returns True for an empty collection, so no messages at all also prints "none"
             ' instead of an empty table.
-            If _meldungen.All(Function(m) m.Typ = Meldungsytyp.Information) Then
+            If _meldungen.All(Function(m) m.Typ = Meldungsytyp.Info) Then
                 Dim textRender As New C1.C1Preview.RenderText(String.Concat(vbNewLine, gApp.Language.Text("Einstellungen_Keine")))
                 area.Children.Add(textRender)
             Else
@@ -239,7 +239,7 @@ Namespace UI.Drucken
 
                         Select Case meldung.Typ
 
-                            Case Meldungsytyp.Information  ' do nothing
+                            Case Meldungsytyp.Info  ' do nothing
 
                             Case Else
                                 ' rowIndex advances only for warnings and errors. The Nr column
@@ -370,11 +370,11 @@ Namespace UI.Drucken
         ''' </summary>
         Private Function GetRegelstreckeMessuhrImage(messpunkt As Messpunkt) As C1.C1Preview.RenderImage
             Select Case messpunkt
-                Case Messpunkt.M1 : Return GetRegelstreckeImage(messuhr1ImageVisible:=True)
-                Case Messpunkt.M2 : Return GetRegelstreckeImage(messuhr2ImageVisible:=True)
-                Case Messpunkt.M3 : Return GetRegelstreckeImage(messuhr3ImageVisible:=True)
-                Case Messpunkt.M4 : Return GetRegelstreckeImage(messuhr4ImageVisible:=True)
-                Case Messpunkt.M5 : Return GetRegelstreckeImage(messuhr5ImageVisible:=True)
+                Case Messpunkt.VorDerLast : Return GetRegelstreckeImage(messuhr1ImageVisible:=True)
+                Case Messpunkt.GetriebeAbtrieb : Return GetRegelstreckeImage(messuhr2ImageVisible:=True)
+                Case Messpunkt.GetriebeAntrieb : Return GetRegelstreckeImage(messuhr3ImageVisible:=True)
+                Case Messpunkt.MotorWelle : Return GetRegelstreckeImage(messuhr4ImageVisible:=True)
+                Case Messpunkt.NachDemMotor : Return GetRegelstreckeImage(messuhr5ImageVisible:=True)
                 Case Else : Throw New PELNOVAN.Tools.UnhandledEnumValueException(messpunkt)
             End Select
         End Function

@@ -277,13 +277,13 @@ Namespace UI.Drucken
                                                             New DruckElement("norrovio_UE_c2", "c", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.c2.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehsteifigkeit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilonewtonmeterProRadiant.Einheit),
                                                             New DruckElement("norrovio_UE_RS_Fv", "F<sub>V</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Fv.ToTechnischerWert(DriveControl.Einheiten.Maß.Kraft).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Newton.Einheit),
                                                             New DruckElement("norrovio_UE_RS_FT", "F<sub>T</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.FT.ToTechnischerWert(DriveControl.Einheiten.Maß.Kraft).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Newton.Einheit),
-                                                            New DruckElement("norrovio_UE_Tr", "T<sub>R</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Tr.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Sekunde.Einheit),
+                                                            New DruckElement("norrovio_UE_Tr", "T<sub>R</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Tr.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Sekunden.Einheit),
                                                             New DruckElement("Maß_Wirkungsgrad", "η", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.ni.ToTechnischerWert(DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, DriveControl.Einheiten.Maß.Wirkungsgrad).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent.Einheit),
                                                             New DruckElement("Maß_Verdrehspiel", "s", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.s2.ToTechnischerWert(DriveControl.Einheiten.Maß.Verdrehspiel).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Bogenminute.Einheit)}
 
             ' Only stages on the load side get the extra "A" row, so the list has 11 rows here and
             ' 12 on the load side.
-            If stufe.EinbauOrt = DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.Laststrang Then
+            If stufe.EinbauOrt = DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.GetriebeLast Then
                 toReturn.Add(New DruckElement("norrovio_lblALN_x2", "A", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.X2.ToTechnischerWert(DriveControl.Einheiten.Maß.Länge).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit))
             End If
 
@@ -298,13 +298,13 @@ Namespace UI.Drucken
                                                             New DruckElement("norrovio_UE_ZRS_J2", "J<sub>M2</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.J2.ToTechnischerWert(DriveControl.Einheiten.Maß.Trägheit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilogrammQuadratmeter.Einheit),
                                                             New DruckElement("norrovio_UE_c2", "c", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.c2.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehsteifigkeit).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.KilonewtonmeterProRadiant.Einheit),
                                                             New DruckElement("norrovio_UE_ZRS_betta", "β", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Beta.ToTechnischerWert(DriveControl.Einheiten.Maß.Winkel).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Grad.Einheit),
-                                                            New DruckElement("norrovio_UE_Tr", "T<sub>R</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Tr.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Sekunde.Einheit),
+                                                            New DruckElement("norrovio_UE_Tr", "T<sub>R</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.Tr.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehmoment).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Sekunden.Einheit),
                                                             New DruckElement("Maß_Wirkungsgrad", "η", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.ni.ToTechnischerWert(DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, DriveControl.Einheiten.Maß.Wirkungsgrad).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent.Einheit),
                                                             New DruckElement("Maß_Verdrehspiel", "s", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.s2.ToTechnischerWert(DriveControl.Einheiten.Maß.Verdrehspiel).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Bogenminute.Einheit)}
 
             ' Only stages on the load side get the extra "A" row, so the list has 10 rows here and
             ' 11 on the load side.
-            If stufe.EinbauOrt = DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.Laststrang Then
+            If stufe.EinbauOrt = DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.GetriebeLast Then
                 toReturn.Add(New DruckElement("norrovio_lblALN_x2", "A", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(stufe.X2.ToTechnischerWert(DriveControl.Einheiten.Maß.Länge).ToAnzeigeWert.Wert), DriveControl.Einheiten.Einheitensystem.Instance.Millimeter.Einheit))
             End If
 

@@ -5,6 +5,7 @@ Namespace UI.Einstellungen
 	''' </summary>
 	<Flags>
 	Public Enum Einstellung
+		Keine = 0
 		LambdaWert = 1
 		ErgebnisEingabeFelderMarkieren = 2
 		Trennzeichen = 4

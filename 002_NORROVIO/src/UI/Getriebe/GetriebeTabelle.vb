@@ -585,7 +585,7 @@ Public Class GetriebeTabelle
     ''' 15000 h bearing life the row shows 15000 h.
     ''' </summary>
     Private Sub BerechneVerfuegbareGetriebeLebensdauer(verfuegbareGetriebe As IReadOnlyCollection(Of Entities.Getriebe))
-        For Each getriebe In verfuegbareGetriebe
+        For Each getriebe As Entities.Getriebe In verfuegbareGetriebe
             Dim berechnetesLagerGetriebe As Models.BerechnetesLagerGetriebe = GetriebeZuBerechnetemLagerGetriebe(getriebe.FensaniaGetriebe)
             Dim berechneteLebensdauer As Tuple(Of Double, Double)
             If _berechneteLagerGetriebeLebensdauer.TryGetValue(berechnetesLagerGetriebe, berechneteLebensdauer) Then
@@ -606,7 +606,7 @@ Public Class GetriebeTabelle
     End Sub
 
     Private Sub BerechneVerfuegbareGetriebeDrehmoment(verfuegbareGetriebe As IReadOnlyCollection(Of Entities.Getriebe))
-        For Each getriebe In verfuegbareGetriebe
+        For Each getriebe As Entities.Getriebe In verfuegbareGetriebe
             Dim berechnetesGetriebe As Entities.BerechnetesDrehmomentGetriebe = GetriebeZuBerechnetemDrehmomentGetriebe(getriebe)
             Dim berechneteAuslastung As New Entities.BerechnetesDrehmomentGetriebeErgebnis
             ' On a hit the cached instance itself is assigned, so gearboxes with the same key

@@ -154,9 +154,9 @@ Public Class FahrantriebsAnzahlAntriebsRaederAuswahlForm : Inherits NORROVIO.UI.
         Direkt22RadRadioButton.Tag = FahrantriebAnzahlAntriebsraederTyp.Direkt22
         Direkt22bRadRadioButton.Tag = FahrantriebAnzahlAntriebsraederTyp.Direkt22b
         Direkt24RadRadioButton.Tag = FahrantriebAnzahlAntriebsraederTyp.Direkt24
-        Gefedert24RadRadioButton.Tag = FahrantriebAnzahlAntriebsraederTyp.Gefedert
-        MecanumLinks40RadRadioButton.Tag = FahrantriebAnzahlAntriebsraederTyp.Mecanum40Links
-        MecanumRechts40RadRadioButton.Tag = FahrantriebAnzahlAntriebsraederTyp.Mecanum40Rechts
+        Gefedert24RadRadioButton.Tag = FahrantriebAnzahlAntriebsraederTyp.Gefedert24
+        MecanumLinks40RadRadioButton.Tag = FahrantriebAnzahlAntriebsraederTyp.MecanumLinks40
+        MecanumRechts40RadRadioButton.Tag = FahrantriebAnzahlAntriebsraederTyp.MecanumRechts40
     End Sub
 
     Private Sub DisableMecanumControls()

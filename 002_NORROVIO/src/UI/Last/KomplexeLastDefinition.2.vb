@@ -19,7 +19,7 @@ Partial Public Class KomplexeLastDefinition
         _komplexeLastVorBearbeitung = komplexeLast
         _komplexeLastTabellenManager = New KomplexeLastTabellenManager(komplexeLast, norrovioApps)
         _driveControlEntity = driveControlEntity
-        _mergeColor = Color.Transparent
+        _mergeColor = System.Drawing.Color.Transparent
         ' The change manager has to exist before the Using block below, because the controls are
         ' built inside its scope.
         _changeManager = New Nova.UI.ChangeManager

@@ -613,7 +613,7 @@ Partial Public Class KomplexeLastDefinition
         If DynamikToolStripButton.Checked Then
             Return NORROVIO.DriveControl.Regelstrecke.GraphTyp.Dynamik
         ElseIf LastToolStripButton.Checked Then
-            Return NORROVIO.DriveControl.Regelstrecke.GraphTyp.Last
+            Return NORROVIO.DriveControl.Regelstrecke.GraphTyp.Zusatzdaten
         Else
             Throw New Nova.UI.UnknownControlStateException(String.Format("Unknown control state at {0} / {1}", "DynamikToolStripButton", "LastToolStripButton"))
         End If

@@ -33,7 +33,7 @@ Namespace UI.Last
 
             ' The settings dialog only applies to the standard chart type, so it stays disabled
             ' for any other type.
-            tsbSettings.Enabled = GetChartType() = GraphTyp.Standard
+            tsbSettings.Enabled = GetChartType() = GraphTyp.Dynamik
 
             #Region "FÜR AUTOMATISCHE SKALIERUNG"
 
@@ -221,9 +221,9 @@ Namespace UI.Last
                 dlg.PosCheckTool = _positionCheckingTool?.GetChildCopyForIndex(KomplexeLast.ZeitIntervalle, KomplexeLast.ZeitIntervalle.IndexOf(bewegung))
 
                 If bZusatzData Then
-                    dlg.Mode = EditModus.Users
+                    dlg.Mode = EditModus.Zusatzdaten
                 Else
-                    dlg.Mode = EditModus.Normal
+                    dlg.Mode = EditModus.Bewegung
                 End If
 
                 If dlg.ShowDialog(Me) = DialogResult.OK Then
@@ -245,7 +245,7 @@ Namespace UI.Last
         Private Sub EditEinzelSegment(ByRef einzelSegment As EinzelSegment, Optional ByVal bZusatzData As Boolean = False)
             Dim index As Integer
             Dim originalEinzelSegment As ZeitIntervall
-            Dim dlg As LastSegment = New LastSegment(ZeitintervallTyp.EinzelSegment, False, False, _driveControlEntity)
+            Dim dlg As LastSegment = New LastSegment(ZeitintervallTyp.Segment, False, False, _driveControlEntity)
             Try
                 dlg.VUebernahme = False
                 index = KomplexeLast.ZeitIntervalle.IndexOf(einzelSegment)
@@ -261,14 +261,14 @@ Namespace UI.Last
                 End If
 
                 dlg.EinzelSegment = editableZeitintervall
-                dlg.ZeitintervallTyp = ZeitintervallTyp.EinzelSegment
+                dlg.ZeitintervallTyp = ZeitintervallTyp.Segment
                 dlg.NorrovioApps = NorrovioApps
                 dlg.ChartSettings = KomplexeLast.ChartSettings
 
                 If bZusatzData Then
-                    dlg.Mode = EditModus.Users
+                    dlg.Mode = EditModus.Zusatzdaten
                 Else
-                    dlg.Mode = EditModus.Normal
+                    dlg.Mode = EditModus.Bewegung
                 End If
 
                 If dlg.ShowDialog(Me) = DialogResult.OK Then

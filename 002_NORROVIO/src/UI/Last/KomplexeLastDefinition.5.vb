@@ -112,7 +112,7 @@ Partial Public Class KomplexeLastDefinition
         Using dlgSave As New SaveFileDialog()
             ' The last writable extension is used as the default when the user types a name
             ' without one.
-            dlgSave.DefaultExt = KomplexeLastLoader.Instance.WritableFileExtension.Last()
+            dlgSave.DefaultExt = KomplexeLastLoader.Instance.WritableFileExtensions.Last()
             dlgSave.Filter = CType(KomplexeLastLoader.Instance, INCPFileWriter).GetDateiSpeichernDialogFilter()
 
             If dlgSave.ShowDialog(Me) = DialogResult.OK Then

@@ -107,7 +107,7 @@ Partial Public Class LastSegment
 
     Private Sub LastSegmentRadPageView_SelectedPageChanged(sender As Object, e As EventArgs) Handles LastSegmentRadPageView.SelectedPageChanged
         Select Case ZeitintervallTyp
-            Case DriveControl.Regelstrecke.Last.Einstellungen.ZeitintervallTyp.Einzelsegment
+            Case DriveControl.Regelstrecke.Last.Einstellungen.ZeitintervallTyp.Segment
                 ' No chart is drawn while the distance control of the current mode has no bac.
                 If SegmentWeg_TechnischerWert.bac Is Nothing Then Exit Sub
             Case DriveControl.Regelstrecke.Last.Einstellungen.ZeitintervallTyp.Bewegung

@@ -223,12 +223,12 @@ Namespace UI.Last
         ''' </summary>
         Private Sub SchubkurbelBewegungsrichtungPositivRadioButton_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SchubkurbelBewegungsrichtungPositivRadioButton.CheckedChanged
             If Not SchubkurbelBewegungsrichtungPositivRadioButton.Checked Then Return
-            BerechneMaximalenWeg(LastProfiler.eWEGRichtung.Positiv)
+            BerechneMaximalenWeg(LastProfiler.eWEGRichtung.ePositiv)
         End Sub
 
         Private Sub SchubkurbelBewegungsrichtungNegativRadioButton_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SchubkurbelBewegungsrichtungNegativRadioButton.CheckedChanged
             If Not SchubkurbelBewegungsrichtungNegativRadioButton.Checked Then Return
-            BerechneMaximalenWeg(LastProfiler.eWEGRichtung.Negativ)
+            BerechneMaximalenWeg(LastProfiler.eWEGRichtung.eNegativ)
         End Sub
 
         ''' <summary>
@@ -302,7 +302,7 @@ Namespace UI.Last
                     SegmentprofilRadPageViewPage.Visible = True
                     BewegungsprofilRadPageViewPage.Item.Visibility = Telerik.WinControls.ElementVisibility.Collapsed
                     fraBewZD.Item.Visibility = Telerik.WinControls.ElementVisibility.Collapsed
-                    If _editModus = EditModus.Last Then
+                    If _editModus = EditModus.Zusatzdaten Then
                         LastSegmentRadPageView.SelectedPage = SegmentprofilRadPageViewPage
                         LastSegmentRadPageView.SelectedPage = ZusätzlicheDatenSegmentRadPageViewPage
                     Else
@@ -313,7 +313,7 @@ Namespace UI.Last
                     SegmentprofilRadPageViewPage.Item.Visibility = Telerik.WinControls.ElementVisibility.Collapsed
                     ZusätzlicheDatenSegmentRadPageViewPage.Item.Visibility = Telerik.WinControls.ElementVisibility.Collapsed
 
-                    If _editModus = EditModus.Last Then
+                    If _editModus = EditModus.Zusatzdaten Then
                         LastSegmentRadPageView.SelectedPage = BewegungsprofilRadPageViewPage
                         LastSegmentRadPageView.SelectedPage = fraBewZD
                     Else

@@ -158,11 +158,11 @@ Partial Class LastSegment
         ' Der Profiltyp, der eingelesen wird, wird übersetzt:
         eingelesenerProfiltyp = New Zeitverlauf.Profiltyp With {.Name = Main.gApp.Language.Text(ZeitProfile.GetZeitintervallNameSprachcode(EinzelSegment.ProfileType)),
                                              .Typ = EinzelSegment.ProfileType}
-        ' The type is selected only if the list holds an entry with the same SerializedValue;
+        ' The type is selected only if the list holds an entry with the same Typ;
         ' otherwise the dropdown keeps its previous selection. The translated Name plays no part
         ' in the match. DataSource must be a List(Of Profiltyp), otherwise the cast or Any throws.
         If CType(ProfiltypSegmentDropDown.DataSource, List(Of Zeitverlauf.Profiltyp)).Any(Function(pt As Zeitverlauf.Profiltyp) As Boolean
-														   Return pt.SerializedValue = eingelesenerProfiltyp.SerializedValue
+														   Return pt.Typ = eingelesenerProfiltyp.Typ
 													   End Function) Then
 			ProfiltypSegmentDropDown.SetNullableValue(Of Zeitverlauf.Profiltyp)(eingelesenerProfiltyp)
 		End If

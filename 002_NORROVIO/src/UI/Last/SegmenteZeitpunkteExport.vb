@@ -164,13 +164,13 @@ Public Class SegmenteZeitpunkteExport
         Select Case True
             Case ZeitsegmenteRadioButton.IsChecked
                 SetColumnsZeitsegmente()
-                modus = ExcelExportModus.Zeitsegmente
+                modus = ExcelExportModus.Zeitintervalle
             Case ZeitpunkteRadioButton.IsChecked
                 SetColumnsZeitpunkte()
                 modus = ExcelExportModus.Zeitpunkte
             Case LineareSegmentierungRadioButton.IsChecked
                 SetColumnsLineareSegmentierung()
-                modus = ExcelExportModus.LineareSegmentierung
+                modus = ExcelExportModus.LineareSegmente
             Case Else
                 Throw New InvalidOperationException("Es wurde keine der bekannten Optionen ausgewählt.")
         End Select
@@ -179,7 +179,7 @@ Public Class SegmenteZeitpunkteExport
         ' must match the columns of the table GetDataTable returns for the same mode.
         For Each zusatzdaten In NORROVIOApps.CurrentAppDefaults.ZusatzDatenDefaults
             Select Case modus
-                Case ExcelExportModus.Zeitsegmente
+                Case ExcelExportModus.Zeitintervalle
                     AddTechnischerWertColumn(zusatzdaten, Zeitverlauf.Zeitpunkt.Start)
                     AddTechnischerWertColumn(zusatzdaten, Zeitverlauf.Zeitpunkt.Ende)
                 Case ExcelExportModus.Zeitpunkte
@@ -189,7 +189,7 @@ Public Class SegmenteZeitpunkteExport
                     Dim header = GetGridColumnHeader(Zeitverlauf.Zeitpunkt.Start, zusatzdaten)
                     LastRadGridView.Columns.Add(GridColumnsHelper.GetGridTechnischerWertColumn(fieldName, header, 60,
                                                                                                zusatzdaten.MassID))
-                Case ExcelExportModus.LineareSegmentierung
+                Case ExcelExportModus.LineareSegmente
                     ' In this mode the header is the field name itself, not a translated caption.
                     AddTechnischerWertColumn(zusatzdaten, Zeitverlauf.Zeitpunkt.Start,
                                              KomplexeLastFall.GetGridColName(zusatzdaten, Zeitverlauf.Zeitpunkt.Start))

@@ -13,6 +13,13 @@ Public Class RegelstreckeAenderungsStatusAktualisiertEventArgs
         _StatusAktualisierungen = statusAktualisierungen
     End Sub
 
+    ''' <summary>
+    ''' The same change status for each of the given designs.
+    ''' </summary>
+    Public Sub New(regelstrecken As IEnumerable(Of IRegelstrecke), geaendert As Boolean)
+        Me.New(regelstrecken.ToDictionary(Function(r) r, Function(r) geaendert))
+    End Sub
+
     Public ReadOnly Property StatusAktualisierungen As Dictionary(Of IRegelstrecke, Boolean)
         Get
             Return _StatusAktualisierungen

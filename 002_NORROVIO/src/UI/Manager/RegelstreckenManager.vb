@@ -279,7 +279,7 @@ Namespace UI.Manager
         ''' </summary>
         Public Sub SpracheWechseln(language As Nova.Web.Language.V2.Language)
             _language = language
-            For Each manager In _registrierteRegelstrecken.Values
+            For Each manager As ApplikationsManagerBase In _registrierteRegelstrecken.Values
                 manager.SetTranslations(language)
             Next
 

@@ -435,7 +435,7 @@ Public Class RadAuswahl
                 ' gearbox interface.
                 Dim erlaubteBaureihen = Repositories.Repositories.Current.RadRepository.GetRadSchnittstellen().Where(Function(r) r.Schnittstelle_Getriebe = RadSchluesselFilter.AusgewaehltesRad.Schnittstelle_Getriebe).Select(Function(s) s.Serie).Distinct()
                 Yield GetBaureihenFilter(getriebeFeld, erlaubteBaureihen)
-            Case GetriebeFeld.Baugroesse
+            Case GetriebeFeld.Baugröße
                 If RadSchluesselFilter.AusgewaehltesRad Is Nothing Then Return
 
                 Yield New GetriebeFeldFilter(getriebeFeld, AddressOf ZulaessigkeitsFilter, $"Filterung der Baureihe und Baugröße anhand der Radschnittstelle [{RadSchluesselFilter.AusgewaehltesRad.Schnittstelle_Getriebe}]")

@@ -230,11 +230,11 @@ Partial Public Class MassentraegheitsRechner
         DirectCast(Me.GesamtSystemGrid.Columns.Item("Anzahl"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("norrovio_MTRAnzahlAbk")
         DirectCast(Me.GesamtSystemGrid.Columns.Item("Koerperform"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("norrovio_lblTyp")
         ' The header shows the configured unit, matching the unit the footer converts into.
-        DirectCast(Me.GesamtSystemGrid.Columns.Item("Masse"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("Maß_Masse") & " [" & Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Masse).Einheit & "]"
-        DirectCast(Me.GesamtSystemGrid.Columns.Item("Traegheit"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("Maß_Traegheit") & " [" & Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Trägheit).Einheit & "]"
-        DirectCast(Me.GesamtSystemGrid.Columns.Item("ErsatzRadius"), GridViewDataColumn).HeaderText = "R" & " [" & Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge).Einheit & "]"
-        DirectCast(Me.GesamtSystemGrid.Columns.Item("ErsatzWinkel"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("Maß_Winkel") & " [" & Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Winkel).Einheit & "]"
-        DirectCast(Me.GesamtSystemGrid.Columns.Item("Schwerpunkt"), GridViewDataColumn).HeaderText = "SP" & " [" & Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge).Einheit & "]"
+        DirectCast(Me.GesamtSystemGrid.Columns.Item("Masse"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("Maß_Masse") & " [" & NORROVIO.Tools.GetKonfigurationseinheit(Einheiten.Maß.Masse).Einheit & "]"
+        DirectCast(Me.GesamtSystemGrid.Columns.Item("Traegheit"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("Maß_Traegheit") & " [" & NORROVIO.Tools.GetKonfigurationseinheit(Einheiten.Maß.Trägheit).Einheit & "]"
+        DirectCast(Me.GesamtSystemGrid.Columns.Item("ErsatzRadius"), GridViewDataColumn).HeaderText = "R" & " [" & NORROVIO.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge).Einheit & "]"
+        DirectCast(Me.GesamtSystemGrid.Columns.Item("ErsatzWinkel"), GridViewDataColumn).HeaderText = Main.gApp.Language.Text("Maß_Winkel") & " [" & NORROVIO.Tools.GetKonfigurationseinheit(Einheiten.Maß.Winkel).Einheit & "]"
+        DirectCast(Me.GesamtSystemGrid.Columns.Item("Schwerpunkt"), GridViewDataColumn).HeaderText = "SP" & " [" & NORROVIO.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge).Einheit & "]"
 
     End Sub
 
@@ -251,11 +251,11 @@ Partial Public Class MassentraegheitsRechner
         newRow.Add(New SettableSummaryRowItem("VorzeichenAlsSymbol", "="))
         ' Entity values are held in the calculation unit and converted to the configured unit, the
         ' same unit shown in the column headers.
-        newRow.Add(New SettableSummaryRowItem("Masse", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.Masse, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Masse, Short)), Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Masse)))))
-        newRow.Add(New SettableSummaryRowItem("Traegheit", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.Traegheit, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Trägheit, Short)), Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Trägheit)))))
-        newRow.Add(New SettableSummaryRowItem("ErsatzRadius", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.ErsatzRadius, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Länge, Short)), Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge)))))
-        newRow.Add(New SettableSummaryRowItem("ErsatzWinkel", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.ErsatzWinkel, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Winkel, Short)), Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Winkel)))))
-        newRow.Add(New SettableSummaryRowItem("Schwerpunkt", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.Schwerpunkt, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Länge, Short)), Main.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge)))))
+        newRow.Add(New SettableSummaryRowItem("Masse", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.Masse, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Masse, Short)), NORROVIO.Tools.GetKonfigurationseinheit(Einheiten.Maß.Masse)))))
+        newRow.Add(New SettableSummaryRowItem("Traegheit", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.Traegheit, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Trägheit, Short)), NORROVIO.Tools.GetKonfigurationseinheit(Einheiten.Maß.Trägheit)))))
+        newRow.Add(New SettableSummaryRowItem("ErsatzRadius", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.ErsatzRadius, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Länge, Short)), NORROVIO.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge)))))
+        newRow.Add(New SettableSummaryRowItem("ErsatzWinkel", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.ErsatzWinkel, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Winkel, Short)), NORROVIO.Tools.GetKonfigurationseinheit(Einheiten.Maß.Winkel)))))
+        newRow.Add(New SettableSummaryRowItem("Schwerpunkt", ZahlenformatManager.Instance.GetZahlFormatiert(sp.Umrechnen(Me.GesamtSystem.Entity.Schwerpunkt, sp.GetKalkEinheit(CType(DriveControl.Einheiten.Maß.Länge, Short)), NORROVIO.Tools.GetKonfigurationseinheit(Einheiten.Maß.Länge)))))
 
         Me.GesamtSystemGrid.SummaryRowsBottom.Add(newRow)
         ' The bottom summary rows were cleared above, so index 0 is the row just added. Pinning
@@ -293,11 +293,11 @@ Partial Public Class MassentraegheitsRechner
             MaterialDropDown.ValueMember = "MaterialID"
             ' The anonymous type's property names must match DisplayMember and ValueMember set
             ' above. MaterialID holds the enum value, which is cast back below.
-            MaterialDropDown.DataSource = (From mat In MaterialProvider.Alle Select New With {.MaterialID = mat.Material, .SprachCode = Main.gApp.Language.Text(mat.SprachCode)})
+            MaterialDropDown.DataSource = (From mat In MaterialProvider.Alle Select New With {.MaterialID = mat.MaterialID, .SprachCode = Main.gApp.Language.Text(mat.SprachCode)})
 
             ' Setting the selection does not fill the density here, so it is read from the
             ' provider for the default material.
-            MaterialDropDown.SelectedValue = DriveControl.Rechner.Mtr.Enums.Material.Beryllium
+            MaterialDropDown.SelectedValue = DriveControl.Rechner.Mtr.Enums.Material.Stahl
             DichteTechnischerWert.KalkWert = MaterialProvider.Finde(CType(MaterialDropDown.SelectedValue, DriveControl.Rechner.Mtr.Enums.Material)).Dichte
 
             ' Density follows the chosen material and is not entered by hand.

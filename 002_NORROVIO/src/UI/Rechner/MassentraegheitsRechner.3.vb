@@ -107,20 +107,20 @@ Namespace UI.Rechner
                 ' If neither button is checked, the previous Vorzeichen stays unchanged. The same
                 ' holds for the distribution buttons below.
                 If KoerperAddierenRadioButton.IsChecked Then
-                    Einzelkoerper.Entity.Vorzeichen = DriveControlMtrEkEnums.Vorzeichen.Addieren
+                    Einzelkoerper.Entity.Vorzeichen = DriveControlMtrEkEnums.Vorzeichen.Positiv
 
                 ElseIf KoerperSubtrahierenRadioButton.IsChecked Then
-                    Einzelkoerper.Entity.Vorzeichen = DriveControlMtrEkEnums.Vorzeichen.Subtrahieren
+                    Einzelkoerper.Entity.Vorzeichen = DriveControlMtrEkEnums.Vorzeichen.Negativ
                 End If
 
                 If VerteilungAufEinenPunktRadioButton.IsChecked Then
-                    Einzelkoerper.Entity.RaeumlicheVerteilung = DriveControlMtrEkEnums.RaeumlicheVerteilung.AufEinenPunkt
+                    Einzelkoerper.Entity.RaeumlicheVerteilung = DriveControlMtrEkEnums.RaeumlicheVerteilung.AufEinemPunkt
 
                 ElseIf VerteilungGleichmaessigUeber360RadioButton.IsChecked Then
-                    Einzelkoerper.Entity.RaeumlicheVerteilung = DriveControlMtrEkEnums.RaeumlicheVerteilung.GleichmaessigUeber360
+                    Einzelkoerper.Entity.RaeumlicheVerteilung = DriveControlMtrEkEnums.RaeumlicheVerteilung.GleichverteilungAufKreis
 
                 ElseIf VerteilungWinkelverteilungRadioButton.IsChecked Then
-                    Einzelkoerper.Entity.RaeumlicheVerteilung = DriveControlMtrEkEnums.RaeumlicheVerteilung.Winkelverteilung
+                    Einzelkoerper.Entity.RaeumlicheVerteilung = DriveControlMtrEkEnums.RaeumlicheVerteilung.WinkelverteilungSpeziell
                 End If
 
                 ' The start point is taken last, after the shape, angles and distribution mode are
@@ -161,10 +161,10 @@ Namespace UI.Rechner
                 VerteilungsWinkelTechnischerWert.KalkWert = Einzelkoerper.Entity.VerteilungsWinkelDelta
 
                 Select Case Einzelkoerper.Entity.Vorzeichen
-                    Case DriveControlMtrEkEnums.Vorzeichen.Addieren
+                    Case DriveControlMtrEkEnums.Vorzeichen.Positiv
                         KoerperAddierenRadioButton.IsChecked = True
 
-                    Case DriveControlMtrEkEnums.Vorzeichen.Subtrahieren
+                    Case DriveControlMtrEkEnums.Vorzeichen.Negativ
                         KoerperSubtrahierenRadioButton.IsChecked = True
 
                     ' Any enum value without a case fails loudly. A new Vorzeichen, distribution
@@ -174,13 +174,13 @@ Namespace UI.Rechner
                 End Select
 
                 Select Case Einzelkoerper.Entity.RaeumlicheVerteilung
-                    Case DriveControlMtrEkEnums.RaeumlicheVerteilung.AufEinenPunkt
+                    Case DriveControlMtrEkEnums.RaeumlicheVerteilung.AufEinemPunkt
                         VerteilungAufEinenPunktRadioButton.IsChecked = True
 
-                    Case DriveControlMtrEkEnums.RaeumlicheVerteilung.GleichmaessigUeber360
+                    Case DriveControlMtrEkEnums.RaeumlicheVerteilung.GleichverteilungAufKreis
                         VerteilungGleichmaessigUeber360RadioButton.IsChecked = True
 
-                    Case DriveControlMtrEkEnums.RaeumlicheVerteilung.Winkelverteilung
+                    Case DriveControlMtrEkEnums.RaeumlicheVerteilung.WinkelverteilungSpeziell
                         VerteilungWinkelverteilungRadioButton.IsChecked = True
 
                     Case Else
@@ -250,7 +250,7 @@ Namespace UI.Rechner
                         CType(Einzelkoerper.Koerper, Entitaeten.VertikalerZylinder).Entity.AussenDurchmesser = ZylinderControl.AussendurchmesserTechnischerWert.KalkWert
                         CType(Einzelkoerper.Koerper, Entitaeten.VertikalerZylinder).Entity.InnenDurchmesser = ZylinderControl.InnendurchmesserTechnischerWert.KalkWert
 
-                    Case DriveControlMtrEkEnums.Koerperform.AllgemeineKoerperform
+                    Case DriveControlMtrEkEnums.Koerperform.AllgemeineTraegheit
                         CType(Einzelkoerper.Koerper, Entitaeten.AllgemeineKoerperForm).Entity.Traegheit = AllgemeineTraegheitControl.TraegheitTechnischerWert.KalkWert
                         CType(Einzelkoerper.Koerper, Entitaeten.AllgemeineKoerperForm).Entity.Masse = AllgemeineTraegheitControl.MasseTechnischerWert.KalkWert
 
@@ -297,7 +297,7 @@ Namespace UI.Rechner
                         ZylinderControl.AussendurchmesserTechnischerWert.KalkWert = CType(Einzelkoerper.Koerper, Entitaeten.VertikalerZylinder).Entity.AussenDurchmesser
                         ZylinderControl.InnendurchmesserTechnischerWert.KalkWert = CType(Einzelkoerper.Koerper, Entitaeten.VertikalerZylinder).Entity.InnenDurchmesser
 
-                    Case DriveControlMtrEkEnums.Koerperform.AllgemeineKoerperform
+                    Case DriveControlMtrEkEnums.Koerperform.AllgemeineTraegheit
                         AllgemeineTraegheitControl.TraegheitTechnischerWert.KalkWert = CType(Einzelkoerper.Koerper, Entitaeten.AllgemeineKoerperForm).Entity.Traegheit
                         AllgemeineTraegheitControl.MasseTechnischerWert.KalkWert = CType(Einzelkoerper.Koerper, Entitaeten.AllgemeineKoerperForm).Entity.Masse
 
@@ -327,7 +327,7 @@ Namespace UI.Rechner
                 QuaderControl.Visible = False
 
                 Select Case AktuelleKoerperform
-                    Case DriveControlMtrEkEnums.Koerperform.AllgemeineKoerperform
+                    Case DriveControlMtrEkEnums.Koerperform.AllgemeineTraegheit
                         AllgemeineTraegheitControl.Visible = True
                         KoerperFormPictureBox.Image = My.Resources.Res_Rechner.MTR_Allgemeine_Traegheit
 

@@ -46,7 +46,7 @@ Partial Public Class MassentraegheitsRechner
             sfd.FileName = $"{DateTime.Now.ToString(sprache.DateTimeFormat.ShortDatePattern)}_{Main.gApp.Language.Text(GesamtsystemLoader.Instance.TypeLanguageCodeName)}"
             sfd.Filter = GesamtsystemLoader.Instance.GetDateiSpeichernDialogFilter()
             ' The last writable extension is used as the default.
-            sfd.DefaultExt = GesamtsystemLoader.Instance.WritableFileExtension.Last
+            sfd.DefaultExt = GesamtsystemLoader.Instance.WritableFileExtensions.Last
 
             If sfd.ShowDialog(Me) = DialogResult.OK Then
 

@@ -820,7 +820,7 @@ Public Class RitzelAuswahl
         ' filter runs. With a pinion in use, only gearboxes whose output shaft option is in the
         ' list pass. Without one, only gearboxes whose shaft is not in the list pass; for example,
         ' a listed shaft gives True, which is not equal to False, so that gearbox is excluded.
-        Return New GetriebeFeldFilter(feld, Function(g) erlaubteAbtriebswellen.Contains(DirectCast(GetriebeFeldEinstellungen.Instance.GetFeldEinstellung(GetriebeFeld.Abtriebswelle), FeldEinstellung(Of Getriebe)).OptionSelector.Invoke(g)) = RitzelVerwenden, $"Filterung der Ausführungsabtriebswelle auf [{String.Join(" / ", erlaubteAbtriebswellen)}].")
+        Return New GetriebeFeldFilter(feld, Function(g) erlaubteAbtriebswellen.Contains(DirectCast(GetriebeFeldEinstellungen.Instance.GetFeldEinstellung(GetriebeFeld.AusführungAbtriebswelle), FeldEinstellung(Of Getriebe)).OptionSelector.Invoke(g)) = RitzelVerwenden, $"Filterung der Ausführungsabtriebswelle auf [{String.Join(" / ", erlaubteAbtriebswellen)}].")
     End Function
 
     Public Sub FillDriveControlEntityInstance(driveControlEntityInstance As RitzelZahnstange) _
@@ -948,13 +948,13 @@ Public Class RitzelAuswahl
                     Yield GetAbtriebswelleFilter(getriebeFeld, Repositories.Current.RitzelRepository.GetAbtriebswelle(RitzelSchluesselFilter.AusgewaehltesRitzel.Ritzel_Typ))
                 End If
 
-            Case GetriebeFeld.Baugroesse
+            Case GetriebeFeld.Baugröße
                 'Wenn ein Ritzel gefunden wurde, dann soll die Auswahlliste dem Ritzel folgen.
                 If RitzelSchluesselFilter.AusgewaehltesRitzel IsNot Nothing AndAlso RitzelfilterManager.Geometrieabgleich.FilterAktiv Then
                     Yield New GetriebeFeldFilter(getriebeFeld, Function(g) Repositories.Current.RitzelRepository.GetRitzelzahnstangenSchnittstellen(RitzelSchluesselFilter.AusgewaehltesRitzel.Schnittstelle_Getriebe).Any(Function(schnittstelle) schnittstelle.Baugroesse = g.Baugroesse AndAlso schnittstelle.Serie = g.Serie), $"Filterung der Baureihe und Baugröße anhand der Ritzelschnittstelle [{RitzelSchluesselFilter.AusgewaehltesRitzel.Schnittstelle_Getriebe}]")
                 End If
 
-            Case GetriebeFeld.Abtriebswelle
+            Case GetriebeFeld.AusführungAbtriebswelle
                 Yield GetAbtriebswelleFilter(getriebeFeld, abtriebswellen)
         End Select
 

@@ -124,7 +124,7 @@ Partial Class VerbindungselementFenster
         Me.Stirnradstufe.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.Stirnradstufe.BackColor = System.Drawing.Color.White
         Me.Stirnradstufe.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.Stirnradstufe.EinbauOrt = NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.Verbindungselement
+        Me.Stirnradstufe.EinbauOrt = NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.NichtEingebaut
         Me.Stirnradstufe.Getriebe = Nothing
         Me.Stirnradstufe.Location = New System.Drawing.Point(3, 366)
         Me.Stirnradstufe.MassenTraegheitGesamtsystemJM3 = Nothing
@@ -140,7 +140,7 @@ Partial Class VerbindungselementFenster
         Me.Riemenstufe.BackColor = System.Drawing.Color.White
         Me.Riemenstufe.ChangeIntern = False
         Me.Riemenstufe.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.Riemenstufe.EinbauOrt = NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.Verbindungselement
+        Me.Riemenstufe.EinbauOrt = NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.NichtEingebaut
         Me.Riemenstufe.FVMode = True
         Me.Riemenstufe.Getriebe = Nothing
         Me.Riemenstufe.Location = New System.Drawing.Point(3, 63)

@@ -124,7 +124,7 @@ Public Class VerbindungselementFenster
                 ReadDataDurchgehendeWelle()
             Case VerbindungselementTyp.Wellenkupplung
                 ReadDataWellenkupplung()
-            Case VerbindungselementTyp.Stirnradstufe
+            Case VerbindungselementTyp.Zahnradstufe
                 ReadDataStirnradstufe()
             Case VerbindungselementTyp.Riemenstufe
                 ReadDataRiemenstufe()
@@ -214,7 +214,7 @@ Public Class VerbindungselementFenster
                 WriteDataDurchgehendeWelle()
             Case VerbindungselementTyp.Wellenkupplung
                 WriteDataWellenkupplung()
-            Case VerbindungselementTyp.Stirnradstufe
+            Case VerbindungselementTyp.Zahnradstufe
                 WriteDataStirnradstufe()
             Case VerbindungselementTyp.Riemenstufe
                 WriteDataRiemenstufe()
@@ -302,7 +302,7 @@ Public Class VerbindungselementFenster
                 DurchgehendeWelle.Visible = True
             Case VerbindungselementTyp.Wellenkupplung
                 Wellenkupplung.Visible = True
-            Case VerbindungselementTyp.Stirnradstufe
+            Case VerbindungselementTyp.Zahnradstufe
                 Stirnradstufe.Visible = True
             Case VerbindungselementTyp.Riemenstufe
                 Riemenstufe.Visible = True

@@ -3,6 +3,7 @@ Namespace Filter.Auswahl
     ''' Numbered explicitly from 1, so zero names no field; the next free value is 12.
     ''' </summary>
     Public Enum GetriebeFeld
+        Keine = 0
         Baureihe = 1
         Baugröße = 2
         Übersetzung = 3

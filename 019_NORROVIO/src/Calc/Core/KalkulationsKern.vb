@@ -541,6 +541,164 @@ Namespace NORROVIO.Calc.Core
 
 #End Region
 
+#Region "Grafik und Export der Messuhren"
+
+        ''' <summary>
+        ''' Die Punkte der sichtbaren Profile 1 bis 6 der aktuellen Messuhrgrafik für das Diagramm:
+        ''' Zeile k hält den k-ten Punkt jedes Profils, Profil i in den Spalten 2i (x) und 2i+1 (y).
+        ''' Zeitverläufe gehen über die Zeit, Motorkennlinien über die Drehzahl, Lastkollektive und
+        ''' Wöhlerlinien der Verzahnungsstufen über die Lastwechsel.
+        ''' </summary>
+        Public Sub CreateMessuhrenGrafikPunkteArray(settings As MessuhrenChartSettings, ByRef numberofpoints As Integer(), ByRef arraydata As Double(,))
+            FuelleGrafikPunkte(settings, False, numberofpoints, arraydata)
+        End Sub
+
+        ''' <summary>
+        ''' Wie CreateMessuhrenGrafikPunkteArray, die Kennlinien aber aus dem Kennfeld des Getriebes
+        ''' über der Antriebsdrehzahl (Zyklus und Betriebspunkt: Antriebsdrehzahl und Abtriebsmoment).
+        ''' </summary>
+        Public Sub CreateGetriebKennfeldGrafikPunkteArray(settings As MessuhrenChartSettings, ByRef numberofpoints As Integer(), ByRef arraydata As Double(,))
+            FuelleGrafikPunkte(settings, True, numberofpoints, arraydata)
+        End Sub
+
+        Private Sub FuelleGrafikPunkte(settings As MessuhrenChartSettings, getriebeKennfeld As Boolean, ByRef numberofpoints As Integer(), ByRef arraydata As Double(,))
+            Dim s = settings.CurrentMessuhrSettings
+            Dim kurven = Enumerable.Range(1, 6).Select(Function(i) If(s.ProfilVisible(i), Kurve(s.ProfilType(i), getriebeKennfeld), New List(Of Double()))).ToList()
+            numberofpoints = kurven.Select(Function(k) k.Count).ToArray()
+            ReDim arraydata(Math.Max(numberofpoints.Max() - 1, 0), 11)
+            For i = 0 To 5
+                For k = 0 To kurven(i).Count - 1
+                    arraydata(k, 2 * i) = kurven(i)(k)(0)
+                    arraydata(k, 2 * i + 1) = kurven(i)(k)(1)
+                Next
+            Next
+        End Sub
+
+        ''' <summary>Die Punkte {x, y} der Kurve eines Profils.</summary>
+        Private Function Kurve(profil As DriveControl.Regelstrecke.KurvenProfilType, getriebeKennfeld As Boolean) As List(Of Double())
+            Dim parameter = profil.ParameterID
+            Select Case parameter
+                Case Messuhrparameter.Maximalkennline, Messuhrparameter.Maximalkennlinie, Messuhrparameter.Zykluskennlinie, Messuhrparameter.Dauerkennlinie
+                    If getriebeKennfeld Then
+                        Return DrehmomentRechner.DrehmomentGetriebe.Kennfeld.Datenpunkte.Select(Function(d) New Double() {d.n,
+                            If(parameter = Messuhrparameter.Zykluskennlinie, d.T2Z_mod, If(parameter = Messuhrparameter.Dauerkennlinie, d.T2D_mod, d.T2Max_mod))}).ToList()
+                    End If
+                    If MotorRechner.MaxKurve Is Nothing Then Return New List(Of Double())
+                    Return MotorRechner.MaxKurve.n.Zip(MotorRechner.MaxKurve.T, Function(n, t) New Double() {n, t}).ToList()
+                Case Messuhrparameter.Nennkenlinie
+                    Dim motor = Regelstrecke.Motor
+                    If motor Is Nothing Then Return New List(Of Double())
+                    Return New List(Of Double()) From {New Double() {0, If(motor.Stillstandsdrehmoment > 0, motor.Stillstandsdrehmoment, motor.Nenndrehmoment)}, New Double() {motor.Nenndrehzahl, motor.Nenndrehmoment}}
+                Case Messuhrparameter.Zyklus
+                    Return Messpunkt(5).Select(Function(p) New Double() {p.n, p.Tp}).ToList()
+                Case Messuhrparameter.Effektivpunkt
+                    Return New List(Of Double()) From {New Double() {Mittel(Messpunkt(5), Function(p) p.n, 1, False), Mittel(Messpunkt(5), Function(p) p.Tp, 2, False)}}
+                Case Messuhrparameter.GetriebeZyklus
+                    Return Messpunkt(3).Zip(Messpunkt(2), Function(an, ab) New Double() {an.n, ab.Tp}).ToList()
+                Case Messuhrparameter.Betriebspunkt
+                    Return New List(Of Double()) From {New Double() {Mittel(Messpunkt(3), Function(p) p.n, 1, False), Mittel(Messpunkt(2), Function(p) p.Tp, 7, True)}}
+                Case Messuhrparameter.Planetenstufe1 To Messuhrparameter.Winkelstufe, Messuhrparameter.WoehlerPlanetenstufe1 To Messuhrparameter.WoehlerWinkelstufe
+                    Dim nummer = If(parameter >= Messuhrparameter.WoehlerPlanetenstufe1, parameter - Messuhrparameter.WoehlerPlanetenstufe1, parameter - Messuhrparameter.Planetenstufe1) + 1
+                    Dim stufe As DriveControl.Core.Werte.Verzahnungsstufe = Nothing
+                    If Not DrehmomentRechner.DrehmomentGetriebe.Stufen.TryGetValue(CType(nummer, DriveControl.Enums.Planetenstufe), stufe) Then Return New List(Of Double())
+                    If parameter < Messuhrparameter.WoehlerPlanetenstufe1 Then Return If(stufe.Auslastungskollektiv, New List(Of DriveControl.Core.Werte.VerzahnungsstufeAuslastung)).Select(Function(a) New Double() {a.SumLW, a.T}).ToList()
+                    If stufe.Woehlerlinie Is Nothing Then Return New List(Of Double())
+                    Return stufe.Woehlerlinie.Datenpunkte.OrderBy(Function(d) d.Key).Select(Function(d) New Double() {d.Key, d.Value}).ToList()
+                Case Else
+                    Dim punkte = Messuhrpunkte(profil.MessuhrNr)
+                    Return Enumerable.Range(0, punkte.Length).Select(Function(k) New Double() {punkte(k).t, Messwert(parameter, profil.MessuhrNr, k)}).ToList()
+            End Select
+        End Function
+
+        ''' <summary>Die Zeitpunkte einer Messuhr; Messuhr 0 ist die Last selbst.</summary>
+        Private Function Messuhrpunkte(nummer As Integer) As ZeitPunktDataStructure()
+            Return If(nummer = 0, If(Regelstrecke.AppLast.ZeitPunkteData, New ZeitPunktDataStructure() {}), Messpunkt(nummer))
+        End Function
+
+        ''' <summary>
+        ''' Der Wert einer Größe an Messuhr nummer im Zeitpunkt k, in den Einheiten der Messuhren
+        ''' (Trägheit in kgcm², Leistung in kW). Verluste und Wirkungsgrad gelten zwischen dieser
+        ''' Messuhr und der nächsten zur Last hin.
+        ''' </summary>
+        Private Function Messwert(parameter As Messuhrparameter, nummer As Integer, k As Integer) As Double
+            Dim p = Messuhrpunkte(nummer)(k)
+            Select Case parameter
+                Case Messuhrparameter.Weg : Return p.s
+                Case Messuhrparameter.Drehzahl : Return p.n
+                Case Messuhrparameter.Beschleunigung : Return p.alpha
+                Case Messuhrparameter.Ruck : Return p.r
+                Case Messuhrparameter.Drehmoment, Messuhrparameter.DrehmomentTm2, Messuhrparameter.Prozesslast : Return p.Tp
+                Case Messuhrparameter.Trägheit : Return p.J * 10000
+                Case Messuhrparameter.Lambda
+                    Dim jMotor = If(Regelstrecke.Motor Is Nothing, 0, Regelstrecke.Motor.Massenträgheitsmoment / 10000)
+                    Return If(jMotor > 0, Messpunkt(4)(k).J / jMotor, 0)
+                Case Messuhrparameter.Radialkraft : Return p.Fr
+                Case Messuhrparameter.Axialkraft : Return p.Fa
+                Case Messuhrparameter.Leistung : Return p.Tp * p.n * Math.PI / 30 / 1000
+                Case Messuhrparameter.Vorschubkraft : Return If(p.Radius > 0, p.Tp / p.Radius, 0)
+                Case Messuhrparameter.Verlustmoment, Messuhrparameter.Verlustleistung, Messuhrparameter.Wirkungsgrad
+                    If nummer < 2 Then Return If(parameter = Messuhrparameter.Wirkungsgrad, 100, 0)
+                    Dim ab = Messuhrpunkte(nummer - 1)(k)
+                    Dim an = p.Tp * p.n, abgegeben = ab.Tp * ab.n
+                    If parameter = Messuhrparameter.Verlustmoment Then Return If(p.n = 0, 0, (an - abgegeben) / p.n)
+                    If parameter = Messuhrparameter.Verlustleistung Then Return (an - abgegeben) * Math.PI / 30 / 1000
+                    Return If(an = 0, 100, abgegeben / an * 100)
+                Case Else : Return 0
+            End Select
+        End Function
+
+        ''' <summary>
+        ''' Die leere Exporttabelle: POS, t und je sichtbarem Profil eine Spalte P1, P2, ... mit der
+        ''' Beschriftung aus kurvenProfilNames (Schlüssel 1 bis 6).
+        ''' </summary>
+        Public Function GetMessuhrenExportTableSchema(settings As MessuhrenChartSettings, kurvenProfilNames As Dictionary(Of Integer, String), zeiteinheit As String) As DataTable
+            Dim table As New DataTable("Messuhren")
+            table.Columns.Add("POS", GetType(Integer))
+            table.Columns.Add("t", GetType(Double)).Caption = zeiteinheit
+            Dim spalte = 1
+            For i = 1 To 6
+                If settings.CurrentMessuhrSettings.ProfilVisible(i) Then
+                    table.Columns.Add("P" & spalte, GetType(Double)).Caption = kurvenProfilNames(i)
+                    spalte += 1
+                End If
+            Next
+            Return table
+        End Function
+
+        ''' <summary>
+        ''' Füllt die Exporttabelle mit den Werten der sichtbaren Profile alle zeitintervall Sekunden
+        ''' über das Lastspiel, zwischen den Zeitpunkten linear interpoliert.
+        ''' </summary>
+        Public Function GetMessuhrenExportTable(zeitintervall As Double, settings As MessuhrenChartSettings, exportTable As DataTable) As DataTable
+            Dim s = settings.CurrentMessuhrSettings
+            Dim kurven = Enumerable.Range(1, 6).Where(Function(i) s.ProfilVisible(i)).Select(Function(i) Kurve(s.ProfilType(i), False)).ToList()
+            Dim punkte = If(Regelstrecke.AppLast.ZeitPunkteData, New ZeitPunktDataStructure() {})
+            If zeitintervall <= 0 OrElse punkte.Length = 0 Then Return exportTable
+            Dim anzahl = CInt(Math.Floor(Zyklusdauer(punkte) / zeitintervall + 0.000001))
+            For schritt = 0 To anzahl
+                Dim t = punkte(0).t + schritt * zeitintervall
+                Dim werte As New List(Of Object) From {schritt + 1, t}
+                werte.AddRange(kurven.Select(Function(kurve) CObj(WertBei(kurve, t))))
+                exportTable.Rows.Add(werte.ToArray())
+            Next
+            Return exportTable
+        End Function
+
+        ''' <summary>Der linear interpolierte y-Wert einer nach x geordneten Kurve an der Stelle x.</summary>
+        Private Shared Function WertBei(kurve As List(Of Double()), x As Double) As Double
+            If kurve.Count = 0 Then Return 0
+            If x <= kurve(0)(0) Then Return kurve(0)(1)
+            For k = 1 To kurve.Count - 1
+                If kurve(k)(0) >= x Then
+                    Dim a = kurve(k - 1), b = kurve(k)
+                    Return If(b(0) = a(0), b(1), a(1) + (b(1) - a(1)) * (x - a(0)) / (b(0) - a(0)))
+                End If
+            Next
+            Return kurve(kurve.Count - 1)(1)
+        End Function
+
+#End Region
+
 #Region "Meldungen"
 
         ''' <summary>

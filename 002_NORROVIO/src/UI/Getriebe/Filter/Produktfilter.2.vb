@@ -52,7 +52,7 @@ Partial Public Class Produktfilter
     End Sub
 
     Private Sub SetFavoritenButtonHintergrundFarbe(aktiv As Boolean)
-        LadenRadButton.BackColor = If(aktiv, _filterAktivFarbe, Color.Empty)
+        LadenRadButton.BackColor = If(aktiv, _filterAktivFarbe, System.Drawing.Color.Empty)
     End Sub
 
     Private Sub SetFavoritenButtonHintergrundFarbe()
@@ -90,8 +90,8 @@ Partial Public Class Produktfilter
         Dim rangeMin As Double = trackBar.Ranges.First().Start
         Dim rangeMax As Double = trackBar.Ranges.First().End
 
-        If Not (rangeMin.Equals(valueMin)) Then Return NORROVIO.Lib.Enums.Orientation.Horizontal
-        If Not (rangeMax.Equals(valueMax)) Then Return NORROVIO.Lib.Enums.Orientation.Vertical
+        If Not (rangeMin.Equals(valueMin)) Then Return NORROVIO.Lib.Enums.Orientation.Left
+        If Not (rangeMax.Equals(valueMax)) Then Return NORROVIO.Lib.Enums.Orientation.Right
         Return Nothing
     End Function
 
@@ -145,7 +145,7 @@ Partial Public Class Produktfilter
     Private Sub SetControlsLifecycleStatus()
         AlleProdukteRadioButton.IsChecked = FilterManager.Produktfilter.FilterArgs.LifecycleFilter = Getriebefilter.GetriebeLifecycleFilter.alle
         AktuelleProdukteRadioButton.IsChecked = FilterManager.Produktfilter.FilterArgs.LifecycleFilter = Getriebefilter.GetriebeLifecycleFilter.aktuell
-        AbgekuendigteProdukteRadioButton.IsChecked = FilterManager.Produktfilter.FilterArgs.LifecycleFilter = Getriebefilter.GetriebeLifecycleFilter.nicht_aktuell
+        AbgekuendigteProdukteRadioButton.IsChecked = FilterManager.Produktfilter.FilterArgs.LifecycleFilter = Getriebefilter.GetriebeLifecycleFilter.Abgekuendigt
     End Sub
 
     Private Function GetAusgewaehlteLifecycleStatus() As Getriebefilter.GetriebeLifecycleFilter
@@ -155,7 +155,7 @@ Partial Public Class Produktfilter
             Case AktuelleProdukteRadioButton.IsChecked
                 Return Getriebefilter.GetriebeLifecycleFilter.aktuell
             Case AbgekuendigteProdukteRadioButton.IsChecked
-                Return Getriebefilter.GetriebeLifecycleFilter.nicht_aktuell
+                Return Getriebefilter.GetriebeLifecycleFilter.Abgekuendigt
             Case Else
                 ' Reached only when none of the three radio buttons is checked; the first checked
                 ' button in the order above decides otherwise.
@@ -281,8 +281,8 @@ Partial Public Class Produktfilter
     Private Function GetAusgewählteGetriebetypen() As Getriebetyp()
         Dim ausgewählteGetriebetyp As New List(Of Getriebetyp)
 
-        AddToListIfChecked(ausgewählteGetriebetyp, KoaxialgetriebeCheckBox, Getriebetyp.Koaxialgetriebe)
-        AddToListIfChecked(ausgewählteGetriebetyp, WinkelgetriebeCheckBox, Getriebetyp.Winkelgetriebe)
+        AddToListIfChecked(ausgewählteGetriebetyp, KoaxialgetriebeCheckBox, Getriebetyp.KA)
+        AddToListIfChecked(ausgewählteGetriebetyp, WinkelgetriebeCheckBox, Getriebetyp.W)
 
         Return ausgewählteGetriebetyp.ToArray()
     End Function

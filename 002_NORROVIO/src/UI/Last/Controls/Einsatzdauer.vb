@@ -158,10 +158,10 @@ Public Class Einsatzdauer
             ' neither is checked, reading throws.
             Select Case True
                 Case tB_TechnischerWert.RadioButtonChecked
-                    Return NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.BetriebsdauerEingabeTyp.TechnischerWert
+                    Return NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.BetriebsdauerEingabeTyp.BetriebZeit
 
                 Case NZRadioButton.IsChecked
-                    Return NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.BetriebsdauerEingabeTyp.EinsatzdauerAngaben
+                    Return NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.BetriebsdauerEingabeTyp.AnzahlZyklen
 
                 Case Else
                     ' This is reached only when neither option is checked.
@@ -171,10 +171,10 @@ Public Class Einsatzdauer
         End Get
         Set(ByVal value As NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.BetriebsdauerEingabeTyp)
             Select Case value
-                Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.BetriebsdauerEingabeTyp.TechnischerWert
+                Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.BetriebsdauerEingabeTyp.BetriebZeit
                     tB_TechnischerWert.RadioButtonChecked = True
 
-                Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.BetriebsdauerEingabeTyp.EinsatzdauerAngaben
+                Case NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.BetriebsdauerEingabeTyp.AnzahlZyklen
                     NZRadioButton.IsChecked = True
 
                 Case Else

@@ -229,7 +229,7 @@ Namespace UI.Last.Controls
 
         Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
             Get
-                Return Serialization.LastTyp.Komplex
+                Return Serialization.LastTyp.KomplexeLast
             End Get
         End Property
 

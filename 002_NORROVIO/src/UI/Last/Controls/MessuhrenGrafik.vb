@@ -282,11 +282,11 @@ Public Class MessuhrenGrafik
         SetTranslations()
 
         Select Case MessuhrenChartSettings.CurrentMessuhrOrt
-            Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnMotor
+            Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.Motor
                 Me.Text = Main.gApp.Language.Text("Regelstrecke_Motor")
-            Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnGetriebekennfeld
+            Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeKennfeld
                 Me.Text = Main.gApp.Language.Text("Regelstrecke_GetriebeKennfeld")
-            Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnGetriebeWoehlerlinien
+            Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeWoehlerlinien
                 Me.Text = Main.gApp.Language.Text("Regelstrecke_GetriebeWoehlerlinien")
             Case Else
                 Me.Text = Main.gApp.Language.Text(_messuhrenChartSettings.CurrentMessuhrSettings.Sprachcode)
@@ -474,9 +474,9 @@ Public Sub RefreshDataView()
             .Plot.Border.LineWidth = XYChartNet.XYChartNETCtl.WidthOptions.LINE_1
 
             ' Export is offered only for locations other than motor, gearbox map and Wöhler lines.
-            tsbExport.Visible = chartFunctionsSettings.CurrentMessuhrOrt <> Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnMotor AndAlso
-                                chartFunctionsSettings.CurrentMessuhrOrt <> Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnGetriebekennfeld AndAlso
-                                chartFunctionsSettings.CurrentMessuhrOrt <> Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnGetriebeWoehlerlinien
+            tsbExport.Visible = chartFunctionsSettings.CurrentMessuhrOrt <> Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.Motor AndAlso
+                                chartFunctionsSettings.CurrentMessuhrOrt <> Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeKennfeld AndAlso
+                                chartFunctionsSettings.CurrentMessuhrOrt <> Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeWoehlerlinien
 
             .Plot.Border.LineColor = Color.LightGray
 
@@ -495,13 +495,13 @@ Public Sub RefreshDataView()
 
                     'X-Achsenbeschriftung nach Funktionsart
                     Select Case chartFunctionsSettings.CurrentMessuhrOrt
-                        Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnMotor
+                        Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.Motor
                             .Label = String.Format("{0} ({1})", Main.gApp.Language.Text("Maß_Drehzahl", "Drehzahl"),
                                 Tools.GetKonfigurationseinheit(DriveControl.Einheiten.Maß.Drehzahl).Einheit)
-                        Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnGetriebekennfeld
+                        Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeKennfeld
                             .Label = String.Format("{0} ({1})", Main.gApp.Language.Text("Maß_Antriebsdrehzahl", "Antriebsdrehzahl"),
                                 Tools.GetKonfigurationseinheit(DriveControl.Einheiten.Maß.Drehzahl).Einheit)
-                        Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnGetriebeWoehlerlinien
+                        Case Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeWoehlerlinien
                             .Label = String.Format("{0}", Main.gApp.Language.Text("Maß_LastwechselBauteil", "Lastwechsel Bauteil"))
                         Case Else
                             .Label = String.Format("{0} ({1})", Main.gApp.Language.Text("Maß_Zeit", "Zeit"),
@@ -621,7 +621,7 @@ Public Sub RefreshDataView()
 
                     ' For a gearbox map with five visible axes, the first stack takes three scales
                     ' and the second takes two.
-                    If ySkalenOhneNP = 5 AndAlso MessuhrenChartSettings.CurrentMessuhrOrt = Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnGetriebekennfeld Then
+                    If ySkalenOhneNP = 5 AndAlso MessuhrenChartSettings.CurrentMessuhrOrt = Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeKennfeld Then
                         .YStack(0).NumYScales = 3
                         .YStack(1).NumYScales = 2
                     End If
@@ -672,7 +672,7 @@ Public Sub RefreshDataView()
                     Dim sprachcodeLegende As String = currentMessuhrSettings.ProfilType(i).SprachcodeLegende
 
                     ' Für Scalenbeschriftung
-                    If currentMessuhrSettings.ProfilType(i).ParameterID = Regelstrecke.Messuhren.Messuhrparameter.NennmomentMotor Then
+                    If currentMessuhrSettings.ProfilType(i).ParameterID = Regelstrecke.Messuhren.Messuhrparameter.Nennkenlinie Then
                         ' Motortyp 2 uses the Schritt label, every other value the Servo label.
                         If _calc.Regelstrecke.Motor.Motortyp = 2 Then
                             sprachcodeLegende = "Motor_Nennkennlinie_Schritt_short"
@@ -730,7 +730,7 @@ Public Sub RefreshDataView()
                         tscale.ScaleManualMax = 1.1 * _calc.m_TMmax(5)
                     End If
                     'wenn eine der Temperaturkennlinien
-                    If currentMessuhrSettings.ProfilType(i).ParameterID = Regelstrecke.Messuhren.Messuhrparameter.Motorwicklungstemperatur Then
+                    If currentMessuhrSettings.ProfilType(i).ParameterID = Regelstrecke.Messuhren.Messuhrparameter.Dauerkennlinie Then
                         xyChart.Profile(i - 1).MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.TOGGLEON
                         xyChart.Profile(i - 1).MarkerStyle = XYChartNet.XYChartNETCtl.MarkerStyleOptions.CircleTiny
                         ' Temperature markers always use the colour of profile 3, whatever profile
@@ -750,7 +750,7 @@ Public Sub RefreshDataView()
                     ' value, e.g. 500 becomes 550.
                     tscale.ScaleManualMax = GetGetriebeKennfeldYScaleMaximum() * 1.1
                     'wenn eine der Temperaturkennlinien
-                    If currentMessuhrSettings.ProfilType(i).ParameterID = Regelstrecke.Messuhren.Messuhrparameter.Temperatur Then
+                    If currentMessuhrSettings.ProfilType(i).ParameterID = Regelstrecke.Messuhren.Messuhrparameter.GetriebeZyklus Then
                         xyChart.Profile(i - 1).MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.TOGGLEON
                         xyChart.Profile(i - 1).MarkerStyle = XYChartNet.XYChartNETCtl.MarkerStyleOptions.CircleTiny
                         ' Temperature markers here always use the colour of profile 5.
@@ -877,15 +877,15 @@ Public Sub RefreshDataView()
     ''' </summary>
     Private Function IstMotorGrafik() As Boolean?
         'Grafik soll an Motor angezeigt werden
-        Return If(_messuhrenChartSettings.CurrentMessuhrOrt = Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnMotor, _calc.Regelstrecke.Motor?.Motorauslegung = 2, False)
+        Return If(_messuhrenChartSettings.CurrentMessuhrOrt = Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.Motor, _calc.Regelstrecke.Motor?.Motorauslegung = 2, False)
     End Function
 
     Private Function IstGetriebeGrafik() As Boolean
-        Return _messuhrenChartSettings.CurrentMessuhrOrt = Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnGetriebekennfeld
+        Return _messuhrenChartSettings.CurrentMessuhrOrt = Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeKennfeld
     End Function
 
     Private Function IstGetriebeWoehlerlinien() As Boolean
-        Return _messuhrenChartSettings.CurrentMessuhrOrt = Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GrafikAnGetriebeWoehlerlinien
+        Return _messuhrenChartSettings.CurrentMessuhrOrt = Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.GetriebeWoehlerlinien
     End Function
 
     ''' <summary>
@@ -947,17 +947,17 @@ Public Sub RefreshDataView()
 
         Select Case parameter
 
-            Case Regelstrecke.Messuhren.Messuhrparameter.StromMotor
+            Case Regelstrecke.Messuhren.Messuhrparameter.Lambda
                 einheit = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(DriveControl.Einheiten.Maß.Strom)
 
 
-            Case Regelstrecke.Messuhren.Messuhrparameter.Motorwicklungstemperatur, Regelstrecke.Messuhren.Messuhrparameter.Temperatur,
-                 Regelstrecke.Messuhren.Messuhrparameter.Weg, Regelstrecke.Messuhren.Messuhrparameter.Geschwindigkeit, Regelstrecke.Messuhren.Messuhrparameter.Beschleunigung,
-                 Regelstrecke.Messuhren.Messuhrparameter.Masse, Regelstrecke.Messuhren.Messuhrparameter.Kraft, Regelstrecke.Messuhren.Messuhrparameter.Drehmoment,
-                 Regelstrecke.Messuhren.Messuhrparameter.Drehzahl, Regelstrecke.Messuhren.Messuhrparameter.Kraftaenderung, Regelstrecke.Messuhren.Messuhrparameter.NennmomentMotor, Regelstrecke.Messuhren.Messuhrparameter.Auesseres_Kippmoment, _
-                 Regelstrecke.Messuhren.Messuhrparameter.Auslegungsfaktor, Regelstrecke.Messuhren.Messuhrparameter.Traegheit, Regelstrecke.Messuhren.Messuhrparameter.Spindelsteigung, Regelstrecke.Messuhren.Messuhrparameter.Getriebefaktor_i, Regelstrecke.Messuhren.Messuhrparameter.Rechenflaeche,
-                 Regelstrecke.Messuhren.Messuhrparameter.Drehwinkel, Regelstrecke.Messuhren.Messuhrparameter.Lastwechsel_Bauteil, Regelstrecke.Messuhren.Messuhrparameter.Lastwechsel_Verzahnung, Regelstrecke.Messuhren.Messuhrparameter.Zahnbeanspruchung, _
-                 Regelstrecke.Messuhren.Messuhrparameter.Zahnpressung, Regelstrecke.Messuhren.Messuhrparameter.Fresstemperatur, Regelstrecke.Messuhren.Messuhrparameter.Ausfallwahrscheinlichkeit, Regelstrecke.Messuhren.Messuhrparameter.Lagerbeanspruchung, Regelstrecke.Messuhren.Messuhrparameter.Verschleissleistung, Regelstrecke.Messuhren.Messuhrparameter.Lebensdauer
+            Case Regelstrecke.Messuhren.Messuhrparameter.Dauerkennlinie, Regelstrecke.Messuhren.Messuhrparameter.GetriebeZyklus,
+                 Regelstrecke.Messuhren.Messuhrparameter.Weg, Regelstrecke.Messuhren.Messuhrparameter.Ruck, Regelstrecke.Messuhren.Messuhrparameter.Beschleunigung,
+                 Regelstrecke.Messuhren.Messuhrparameter.Prozesslast, Regelstrecke.Messuhren.Messuhrparameter.Radialkraft, Regelstrecke.Messuhren.Messuhrparameter.Drehmoment,
+                 Regelstrecke.Messuhren.Messuhrparameter.Drehzahl, Regelstrecke.Messuhren.Messuhrparameter.Axialkraft, Regelstrecke.Messuhren.Messuhrparameter.Nennkenlinie, Regelstrecke.Messuhren.Messuhrparameter.DrehmomentTm2, _
+                 Regelstrecke.Messuhren.Messuhrparameter.Wirkungsgrad, Regelstrecke.Messuhren.Messuhrparameter.Trägheit, Regelstrecke.Messuhren.Messuhrparameter.Vorschubkraft, Regelstrecke.Messuhren.Messuhrparameter.Leistung, Regelstrecke.Messuhren.Messuhrparameter.Verlustmoment,
+                 Regelstrecke.Messuhren.Messuhrparameter.Verlustleistung, Regelstrecke.Messuhren.Messuhrparameter.Maximalkennline, Regelstrecke.Messuhren.Messuhrparameter.Zyklus, Regelstrecke.Messuhren.Messuhrparameter.Effektivpunkt, _
+                 Regelstrecke.Messuhren.Messuhrparameter.Maximalkennlinie, Regelstrecke.Messuhren.Messuhrparameter.Zykluskennlinie, Regelstrecke.Messuhren.Messuhrparameter.Betriebspunkt, Regelstrecke.Messuhren.Messuhrparameter.Planetenstufe1, Regelstrecke.Messuhren.Messuhrparameter.Planetenstufe2, Regelstrecke.Messuhren.Messuhrparameter.Planetenstufe3
                 einheit = Tools.GetKonfigurationseinheit(Regelstrecke.Messuhren.MessuhrenChartSettings.GetAnzeigeMaß(messUhrNr, parameter, NorrovioApps.CurrentAppDefaults.Applikation, NorrovioApps.CurrentAppDefaults.Bewegungstyp))
             Case Else
                 einheit = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(DriveControl.Einheiten.Maß.Strom)
@@ -975,13 +975,13 @@ Public Sub RefreshDataView()
 
         Select Case parameter
 
-            Case Regelstrecke.Messuhren.Messuhrparameter.StromMotor
+            Case Regelstrecke.Messuhren.Messuhrparameter.Lambda
                 maß = Nothing
 
-            Case Regelstrecke.Messuhren.Messuhrparameter.Motorwicklungstemperatur,
-                       Regelstrecke.Messuhren.Messuhrparameter.Weg, Regelstrecke.Messuhren.Messuhrparameter.Geschwindigkeit, Regelstrecke.Messuhren.Messuhrparameter.Beschleunigung,
-                       Regelstrecke.Messuhren.Messuhrparameter.Masse, Regelstrecke.Messuhren.Messuhrparameter.Kraft, Regelstrecke.Messuhren.Messuhrparameter.Drehmoment, Regelstrecke.Messuhren.Messuhrparameter.Drehzahl, Regelstrecke.Messuhren.Messuhrparameter.Kraftaenderung,
-                       Regelstrecke.Messuhren.Messuhrparameter.NennmomentMotor
+            Case Regelstrecke.Messuhren.Messuhrparameter.Dauerkennlinie,
+                       Regelstrecke.Messuhren.Messuhrparameter.Weg, Regelstrecke.Messuhren.Messuhrparameter.Ruck, Regelstrecke.Messuhren.Messuhrparameter.Beschleunigung,
+                       Regelstrecke.Messuhren.Messuhrparameter.Prozesslast, Regelstrecke.Messuhren.Messuhrparameter.Radialkraft, Regelstrecke.Messuhren.Messuhrparameter.Drehmoment, Regelstrecke.Messuhren.Messuhrparameter.Drehzahl, Regelstrecke.Messuhren.Messuhrparameter.Axialkraft,
+                       Regelstrecke.Messuhren.Messuhrparameter.Nennkenlinie
                 Dim mass As DriveControl.Einheiten.Maß
                 mass = Regelstrecke.Messuhren.MessuhrenChartSettings.GetAnzeigeMaß(messUhrNr, parameter, NorrovioApps.CurrentAppDefaults.Applikation, NorrovioApps.CurrentAppDefaults.Bewegungstyp)
                 maß = DriveControl.Einheiten.Einheitensystem.Instance.GetMaß(mass)

@@ -30,7 +30,7 @@ Public Class Riementyp
         Get
 
             If GlatterRiemenRadioButton.IsChecked Then
-                Return DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Riemen_ohne_Profil
+                Return DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.GlatterRiemen
             ElseIf ZahnriemenRadioButton.IsChecked Then
                 Return DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Zahnriemen
             ElseIf KeilriemenRadioButton.IsChecked Then
@@ -51,7 +51,7 @@ Public Class Riementyp
             Try
 
                 Select Case value
-                Case DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Riemen_ohne_Profil
+                Case DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.GlatterRiemen
                     GlatterRiemenRadioButton.IsChecked = True
                 Case DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.Zahnriemen
                     ZahnriemenRadioButton.IsChecked = True

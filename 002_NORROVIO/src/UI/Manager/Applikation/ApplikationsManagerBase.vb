@@ -303,7 +303,7 @@ Namespace UI.Manager.Applikation
 
             ' A missing entity or accessory list leaves the controls unchanged.
             If regelstreckeEntity?.Zubehoere IsNot Nothing Then
-                For Each zubehoer In regelstreckeEntity.Zubehoere
+                For Each zubehoer As Serialization.V5.Regelstrecke.Zubehoer.Zubehoer In regelstreckeEntity.Zubehoere
 
                     Dim zubehoerType As Type = zubehoer.GetType()
 
@@ -372,7 +372,7 @@ Namespace UI.Manager.Applikation
 
             LastfallHandler = lastfallWechselEinstellungen.NeuerLastfallHandler
             ' Every ILastFallInfo control, retained or new, is told the new load case.
-            For Each lastfall In _lastControls.Select(Function(lastControl) lastControl.Control).OfType(Of ILastFallInfo).Concat(_zubehoerControls.Select(Function(zubehoerControl) zubehoerControl.Control).OfType(Of ILastFallInfo))
+            For Each lastfall As ILastFallInfo In _lastControls.Select(Function(lastControl) lastControl.Control).OfType(Of ILastFallInfo).Concat(_zubehoerControls.Select(Function(zubehoerControl) zubehoerControl.Control).OfType(Of ILastFallInfo))
                 lastfall.LastFallAktualisieren(lastfallWechselEinstellungen.NeuerLastfallHandler.Lastfall)
             Next
         End Sub
@@ -572,7 +572,7 @@ Namespace UI.Manager.Applikation
             ''' </summary>
             Private Iterator Function GetAusfuehrungAbtriebswellePrioRegelFilterMitExklusivRegelBeruecksichtigung(getriebeFeld As GetriebeFeld) As IEnumerable(Of IFeldFilter(Of GetriebeFeld, DriveControl.Entities.Getriebe))
                 Select Case getriebeFeld
-                    Case GetriebeFeld.Ausfuehrung
+                    Case GetriebeFeld.AusführungAbtriebswelle
                         Dim exklusiveRegeln = Repositories.Repositories.Current.GetriebeRepository.GetExklusiveGetriebeBaureihePrioRegeln()
 
                         ' Exclusive entries of other applications are excluded. Those of this

@@ -53,7 +53,7 @@ Namespace UI.Motor.EigeneMotoren
             End If
 
             ' Beim Einheitensystem Ixbeza werden amerikanische Standardeinheiten verwendet
-            If Main.gApp.Environment.Config.Einheitensystem = Einheitensystem.Ixbeza Then
+            If Main.gApp.Environment.Config.Einheitensystem = Einheitensystem.US Then
                 ' The selector is set before ReadData runs in Load, so the geometry values are
                 ' shown in this unit from the start.
                 Me.EinheitenDropDown.Einheit = EinheitenDropDown.StandardEinheitAmerikanisch

@@ -69,7 +69,7 @@ Partial Public Class MotorBearbeiten
 			' keep their previous contents. Servo curves use speed points (n), stepper curves use
 			' frequency points (f).
 			Select Case _motorTyp
-				Case Motortyp.Servo
+				Case Motortyp.Servomotor
 					' The string argument is the column name of the property passed with it. Keep
 					' both in step when editing or copying a row, since a mismatch is not detected
 					' here.
@@ -93,7 +93,7 @@ Partial Public Class MotorBearbeiten
 					Servomotor_Max7T_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.Max_7T, "Max_7T")
 					Servomotor_Max8T_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.Max_8T, "Max_8T")
 					Servomotor_Max9T_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.Max_9T, "Max_9T")
-				Case Motortyp.Schritt
+				Case Motortyp.Schrittmotor
 					Schrittmotor_Max0f_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.Max_0f, "Max_0f")
 					Schrittmotor_Max1f_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.Max_1f, "Max_1f")
 					Schrittmotor_Max2f_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.Max_2f, "Max_2f")
@@ -276,7 +276,7 @@ Partial Public Class MotorBearbeiten
 		' other type keep whatever the record already holds. The stepper branch writes Haltemoment
 		' where the servo branch writes Stillstandsdrehmoment.
 		Select Case _motorTyp
-			Case Motortyp.Servo
+			Case Motortyp.Servomotor
 				Me.Motor.Nenndrehmoment = Tools.ToMotorWert(Servomotor_TNenn_TechnischerWert.bac, "Nenndrehmoment") 'Nenndrehmoment
 				Me.Motor.Nenndrehzahl = Tools.ToMotorWert(Servomotor_nNenn_TechnischerWert.bac, "Nenndrehzahl") 'Nenndrehzahl nNenn
 				Me.Motor.Max_Drehmoment = Tools.ToMotorWert(Servomotor_TMax_TechnischerWert.bac, "Max_Drehmoment") 'Maximalmoment TMax
@@ -294,7 +294,7 @@ Partial Public Class MotorBearbeiten
 				Me.Motor.Max_Strom = Tools.ToMotorWert(Servomotor_LMax_TechnischerWert.bac, "Max_Strom") ' Maximalstrom LMax
 				Me.Motor.Zeitkonstante = Tools.ToMotorWert(Servomotor_tM_TechnischerWert.bac, "Zeitkonstante") ' Zeitkonstante tM
 				Me.Motor.Stillstandsstrom = Tools.ToMotorWert(Servomotor_L0_TechnischerWert.bac, "Stillstandsstrom") ' Stillstandsstrom L0
-			Case Motortyp.Schritt
+			Case Motortyp.Schrittmotor
 				' Stepper motors store nine rated values. Nenndrehmoment, Nenndrehzahl,
 				' Stillstandsdrehmoment, Drehmomentkonstante, Max_Strom, Zeitkonstante and
 				' Stillstandsstrom are not touched for them.

@@ -158,7 +158,7 @@ Partial Public Class Riemenstufe
             _einbauOrt = value
             ' The force application point and its calculator are shown only for the Stange
             ' mounting location. In every other case both are hidden but keep their value.
-            Dim guiVisible As Boolean = VerbindungselementEinbauOrt.Stange = value
+            Dim guiVisible As Boolean = VerbindungselementEinbauOrt.GetriebeLast = value
             A_TechnischerWert.Visible = guiVisible
             BerechneAButton.Visible = guiVisible
         End Set

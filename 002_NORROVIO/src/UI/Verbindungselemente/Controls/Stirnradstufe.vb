@@ -132,7 +132,7 @@ Public Class Stirnradstufe
       _einbauOrt = value
       ' Only the UmrichterSeite location shows the force application point. On other locations A
       ' is hidden but keeps its value.
-      Dim isVisible = (value = DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.UmrichterSeite)
+      Dim isVisible = (value = DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementEinbauOrt.GetriebeLast)
       A_TechnischerWert.Visible = isVisible
       BerechneAButton.Visible = isVisible
     End Set

@@ -3,6 +3,7 @@ Namespace Rechner.Mtr.Enums
 ''' Shapes are 1 to 5, and AllgemeineTraegheit is fixed at 99.
 ''' </summary>
 Public Enum Koerperform
+    Keine = 0
     HorizontalerZylinder = 1
     VertikalerZylinder
     Quader

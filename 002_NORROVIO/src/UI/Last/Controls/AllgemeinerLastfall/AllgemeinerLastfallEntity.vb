@@ -32,29 +32,29 @@ Public Class AllgemeinerLastfallEntity
             ' Outside a pause all four values come from the load; in a pause J2 is kept and Tp, Fa
             ' and Fr are zeroed.
             If Not pause Then
-                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.J).SetConstValues = last.J2
-                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.Tp).SetConstValues = last.Tp
-                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.Fa).SetConstValues = last.Fa
-                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.Fr).SetConstValues = last.Fr
+                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.eJ2).SetConstValues = last.J2
+                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.eTp).SetConstValues = last.Tp
+                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.eFa).SetConstValues = last.Fa
+                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.eFr).SetConstValues = last.Fr
             Else
-                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.J).SetConstValues = last.J2
-                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.Tp).SetConstValues = 0
-                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.Fa).SetConstValues = 0
-                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.Fr).SetConstValues = 0
+                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.eJ2).SetConstValues = last.J2
+                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.eTp).SetConstValues = 0
+                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.eFa).SetConstValues = 0
+                neuEinseg.App_Allglast_Zusatzdata(AllgLastZDType.eFr).SetConstValues = 0
             End If
         Else
             ' Entry indices are one-based, 1 to 4.
             For i As Integer = 1 To 4
-                neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.J, i).SetConstValues = last.J2
-                neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.Tp, i).SetConstValues = last.Tp
-                neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.Fr, i).SetConstValues = last.Fr
-                neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.Fa, i).SetConstValues = last.Fa
+                neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.eJ2, i).SetConstValues = last.J2
+                neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.eTp, i).SetConstValues = last.Tp
+                neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.eFr, i).SetConstValues = last.Fr
+                neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.eFa, i).SetConstValues = last.Fa
                 ' Entry 4 is first written like the others, then its torque and forces are reset
                 ' to 0, so it carries only J2, the same as a pause segment.
                 If i = 4 Then
-                    neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.Tp, i).SetConstValues = 0
-                    neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.Fr, i).SetConstValues = 0
-                    neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.Fa, i).SetConstValues = 0
+                    neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.eTp, i).SetConstValues = 0
+                    neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.eFr, i).SetConstValues = 0
+                    neuBewegung.App_Allglast_Zusatzdata(AllgLastZDType.eFa, i).SetConstValues = 0
                 End If
             Next
         End If
@@ -87,7 +87,7 @@ Public Class AllgemeinerLastfallEntity
         zusatzDatenDefaults.MinusByMirror = True
         returnVal.ZusatzDatenDefaults.Add(zusatzDatenDefaults)
 
-        returnVal.LastDynamikSeite = DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.eLastDynamikSeiten.DynamikSeiteAllgemeineLast
+        returnVal.LastDynamikSeite = DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.eLastDynamikSeiten.eAbtrieb_Seite
 
         Return returnVal
     End Function

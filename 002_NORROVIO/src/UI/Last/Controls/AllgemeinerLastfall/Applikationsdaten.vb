@@ -189,7 +189,7 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
         ''' </summary>
         Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
             Get
-                Return Serialization.LastTyp.Applikation
+                Return Serialization.LastTyp.Applikationsdaten
             End Get
         End Property
 

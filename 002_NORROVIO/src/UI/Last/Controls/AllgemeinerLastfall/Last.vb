@@ -49,7 +49,7 @@ Partial Public Class Last
 
     Public ReadOnly Property UnterstuetzerLastTyp As NORROVIO.Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return NORROVIO.Serialization.LastTyp.Allgemein
+            Return NORROVIO.Serialization.LastTyp.Last
         End Get
     End Property
 

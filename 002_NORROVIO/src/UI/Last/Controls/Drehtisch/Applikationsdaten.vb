@@ -219,7 +219,7 @@ Public Class Applikationsdaten
 
     Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Drehtisch.Drehtisch).UnterstuetzerLastTyp
         Get
-            Return Serialization.LastTyp.Drehtisch
+            Return Serialization.LastTyp.Applikationsdaten
         End Get
     End Property
 

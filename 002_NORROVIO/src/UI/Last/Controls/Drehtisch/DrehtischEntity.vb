@@ -31,20 +31,20 @@ Namespace UI.Last.Controls.Drehtisch
                 If Not pause Then
 
                     ''' Schreibe ZusatzDaten um
-                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.J2).SetConstValues = driveControlEntity.J2
-                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.Tp).SetConstValues = driveControlEntity.Tp ' P2 
-                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.Mexz).SetConstValues = driveControlEntity.Mexz
-                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.Y2).SetConstValues = driveControlEntity.Y2
+                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.eJ2).SetConstValues = driveControlEntity.J2
+                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.eTp).SetConstValues = driveControlEntity.Tp ' P2 
+                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.emExz).SetConstValues = driveControlEntity.Mexz
+                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.eR).SetConstValues = driveControlEntity.Y2
 
                 Else
 
                     ''' Schreibe ZusatzDaten um
-                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.J2).SetConstValues = driveControlEntity.J2
+                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.eJ2).SetConstValues = driveControlEntity.J2
                     ' A pause segment gets zero process torque. J2, Mexz and Y2 keep their table
                     ' values here, unlike pause movement 4, where Mexz and Y2 are also zeroed.
-                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.Tp).SetConstValues = 0 ' P2 
-                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.Mexz).SetConstValues = driveControlEntity.Mexz
-                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.Y2).SetConstValues = driveControlEntity.Y2
+                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.eTp).SetConstValues = 0 ' P2 
+                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.emExz).SetConstValues = driveControlEntity.Mexz
+                    neuEinseg.App_Drehtisch_Zusatzdata(DrehtischZDType.eR).SetConstValues = driveControlEntity.Y2
 
                 End If
 
@@ -54,17 +54,17 @@ Namespace UI.Last.Controls.Drehtisch
                 For i = 1 To 4
 
                     ''' Schreibe ZusatzDaten um
-                    neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.J2, i).SetConstValues = driveControlEntity.J2
-                    neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.Tp, i).SetConstValues = driveControlEntity.Tp ' P2 
-                    neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.Mexz, i).SetConstValues = driveControlEntity.Mexz
-                    neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.Y2, i).SetConstValues = driveControlEntity.Y2
+                    neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.eJ2, i).SetConstValues = driveControlEntity.J2
+                    neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.eTp, i).SetConstValues = driveControlEntity.Tp ' P2 
+                    neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.emExz, i).SetConstValues = driveControlEntity.Mexz
+                    neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.eR, i).SetConstValues = driveControlEntity.Y2
 
                     ' Overwrites the values just written for movement 4. Process torque and the
                     ' Mexz and Y2 values become 0; the inertia J2 keeps the table value.
                     If i = 4 Then
-                        neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.Tp, i).SetConstValues = 0 'because Pause
-                        neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.Mexz, i).SetConstValues = 0
-                        neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.Y2, i).SetConstValues = 0
+                        neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.eTp, i).SetConstValues = 0 'because Pause
+                        neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.emExz, i).SetConstValues = 0
+                        neuBewegung.App_Drehtisch_Zusatzdata(DrehtischZDType.eR, i).SetConstValues = 0
                     End If
                 Next
             End If
@@ -95,7 +95,7 @@ Namespace UI.Last.Controls.Drehtisch
             ZDD = New DatenDefaults("Tp", "T<sub>P</sub>", Maß.Drehmoment, "norrovio_Prozessmoment", My.Resources.Res_ScreenTips.Drehtisch_Prozessmoment) With {.MinusByMirror = True}
             NORROVIOApplicationDefaults.ZusatzDatenDefaults.Add(ZDD)
 
-            NORROVIOApplicationDefaults.LastDynamikSeite = eLastDynamikSeiten.lds_P1
+            NORROVIOApplicationDefaults.LastDynamikSeite = eLastDynamikSeiten.eAbtrieb_Seite
 
             Return NORROVIOApplicationDefaults
         End Function

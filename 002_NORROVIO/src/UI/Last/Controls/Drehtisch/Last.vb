@@ -147,7 +147,7 @@ Partial Public Class Last
     ''' </summary>
     Public ReadOnly Property UnterstuetzerLastTyp As LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return LastTyp.Drehtisch
+            Return LastTyp.Last
         End Get
     End Property
 

@@ -382,7 +382,7 @@ Namespace UI.Last.Controls.Förderband
 
         Public ReadOnly Property UnterstuetzerLastTyp As LastTyp Implements ILastControl.UnterstuetzerLastTyp
             Get
-                Return LastTyp.Foerderband
+                Return LastTyp.Applikationsdaten
             End Get
         End Property
 

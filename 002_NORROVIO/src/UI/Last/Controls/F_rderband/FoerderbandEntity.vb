@@ -24,23 +24,23 @@ Public Class FoerderbandEntity
         ' Nothing then.
         If neuEinseg IsNot Nothing Then 'Einsegmentbewegung
             If Not pause Then
-                neuEinseg.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.Last_kg).SetConstValues = driveControlEntity.m
-                neuEinseg.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.ZusaetzlicheProzesskraft_N).SetConstValues = driveControlEntity.Fp
+                neuEinseg.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.em).SetConstValues = driveControlEntity.m
+                neuEinseg.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.eFp).SetConstValues = driveControlEntity.Fp
             Else
-                neuEinseg.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.Last_kg).SetConstValues = driveControlEntity.m
+                neuEinseg.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.em).SetConstValues = driveControlEntity.m
                 ' In a pause the mass stays on the belt, but the extra process force is zero.
-                neuEinseg.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.ZusaetzlicheProzesskraft_N).SetConstValues = 0
+                neuEinseg.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.eFp).SetConstValues = 0
             End If
         Else 'Mehrsegmentbewegung
 
             ' A multi-segment motion always gets exactly segments 1 to 4.
             For segmentIndex = 1 To 4
-                neuBewegung.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.Last_kg, segmentIndex).SetConstValues = driveControlEntity.m
-                neuBewegung.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.ZusaetzlicheProzesskraft_N, segmentIndex).SetConstValues = driveControlEntity.Fp
+                neuBewegung.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.em, segmentIndex).SetConstValues = driveControlEntity.m
+                neuBewegung.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.eFp, segmentIndex).SetConstValues = driveControlEntity.Fp
                 If segmentIndex = 4 Then
                     ' The fourth segment keeps the load mass but carries no process force; this
                     ' overwrites the Fp value set just above.
-                    neuBewegung.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.ZusaetzlicheProzesskraft_N, segmentIndex).SetConstValues = 0
+                    neuBewegung.App_Foerderband_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FoerderbandZDType.eFp, segmentIndex).SetConstValues = 0
                 End If
             Next
         End If
@@ -68,7 +68,7 @@ Public Class FoerderbandEntity
         dataDefaults.MinusByMirror = True
         r.ZusatzDatenDefaults.Add(dataDefaults)
 
-        r.LastDynamikSeite = NORROVIOApps.eLastDynamikSeiten.Eine
+        r.LastDynamikSeite = NORROVIOApps.eLastDynamikSeiten.eAbtrieb_Seite
         Return r
     End Function
 

@@ -117,7 +117,7 @@ Public Class Last
 
     Public ReadOnly Property UnterstuetzerLastTyp As NORROVIO.Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return Serialization.LastTyp.Förderband
+            Return Serialization.LastTyp.Last
         End Get
     End Property
 

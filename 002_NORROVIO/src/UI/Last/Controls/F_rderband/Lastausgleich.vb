@@ -44,7 +44,7 @@ Public Class Lastausgleich
     ''' </summary>
     Public ReadOnly Property UnterstuetzerLastTyp() As Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return Serialization.LastTyp.Foerderbandlast_Lastausgleich
+            Return Serialization.LastTyp.Lastausgleich
         End Get
     End Property
 

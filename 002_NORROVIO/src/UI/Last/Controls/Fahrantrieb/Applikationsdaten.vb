@@ -275,7 +275,7 @@ Public Class Applikationsdaten
         typ = Typ_UpDownListMitLabel.SelectedValue
         ' Contact force is only editable for the Bremse type. DruckObjekte uses the same Enabled
         ' state to decide whether F_f is printed.
-        FF_TechnischerWert.Enabled = typ = Regelstrecke.Last.Einstellungen.FahrantriebTyp.Bremse
+        FF_TechnischerWert.Enabled = typ = DriveControl.Regelstrecke.Last.Einstellungen.FahrantriebTyp.Gefedert
         Application.RaiseFahrantriebTypGeaendert(Me, typ)
     End Sub
 
@@ -385,7 +385,7 @@ Public Class Applikationsdaten
         If Not gApp.IstNORROVIO45 Then
             ' With no selection, value is 0, and that 0 is written back when keepIdentity is set.
             Dim value As Integer = Typ_UpDownListMitLabel.SelectedValue
-            SetDropDownDataSource(Typ_UpDownListMitLabel, Regelstrecke.Last.Einstellungen.FahrantriebTypMapping.GetFahrantriebe(gApp.Language, False))
+            SetDropDownDataSource(Typ_UpDownListMitLabel, DriveControl.Regelstrecke.Last.Einstellungen.FahrantriebTypMapping.GetFahrantriebe(gApp.Language, False))
             If keepIdentity Then Typ_UpDownListMitLabel.SelectedValue = value
         Else
             ' Blocks re-entry while an internal change is already in progress.
@@ -393,7 +393,7 @@ Public Class Applikationsdaten
             Using New BooleanTempValue(_changeIntern, Sub(Value) _changeIntern = Value)
                 Dim fensaniaRadVerwenden As Boolean? = Me.GetDriveControlEntity?.FensaniaRadVerwenden
                 ' With no entity, the list is built as if FensaniaRad is not used.
-                Dim typen = Regelstrecke.Last.Einstellungen.FahrantriebTypMapping.GetFahrantriebe(gApp.Language, If(fensaniaRadVerwenden, False))
+                Dim typen = DriveControl.Regelstrecke.Last.Einstellungen.FahrantriebTypMapping.GetFahrantriebe(gApp.Language, If(fensaniaRadVerwenden, False))
                 Dim selectedType As Integer? = Typ_UpDownListMitLabel.DropDownList.GetSelectedValue(Of Integer)
                 SetDropDownDataSource(Typ_UpDownListMitLabel, typen)
                 If keepIdentity Then
@@ -476,7 +476,7 @@ Public Class Applikationsdaten
 
     Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return Serialization.LastTyp.Laufkatze
+            Return Serialization.LastTyp.Applikationsdaten
         End Get
     End Property
 
@@ -496,8 +496,8 @@ Public Class Applikationsdaten
         ' Must run before the values are written back below. Otherwise the panel's old values
         ' would overwrite the wheel-table values.
         If FensaniaRadChanged(driveControlEntityInstance) Then
-            Dim rep = Repositories.Repositories.Current.TabellenspaltenRepository
-            Dim einheitenrepo = Repositories.Repositories.Current.EinheitRepository
+            Dim rep = DriveControl.Repositories.Repositories.Current.TabellenspaltenRepository
+            Dim einheitenrepo = DriveControl.Repositories.Repositories.Current.EinheitRepository
             ' The entity's wheel values are in the units of these wheel-table columns. They are
             ' converted with those units before being shown.
             Dim uDurch = rep.GetRadTabellenSpalte("Durchmesser").EinheitenID
@@ -623,7 +623,7 @@ Public Class Applikationsdaten
 
     Public ReadOnly Property ZugeordneteApplikationen As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
-            Return {Regelstrecke.Last.Einstellungen.Applikation.Laufkatze}
+            Return {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Fahrantrieb}
         End Get
     End Property
 

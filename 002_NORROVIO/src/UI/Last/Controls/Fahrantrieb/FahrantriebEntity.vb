@@ -43,9 +43,9 @@ Namespace UI.Last.Controls.Fahrantrieb
                 If neuEinseg IsNot Nothing Then
                     ' Einzelsegment, wenn keine Einzelsegment, dann wird ein neues Einzelsegment zugefügt
                     If pause = False Then
-                        neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.M).SetConstValues = .m
-                        neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.Fp).SetConstValues = .Fp
-                        neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.Fz).SetConstValues = .Fz
+                        neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.em).SetConstValues = .m
+                        neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.eFp).SetConstValues = .Fp
+                        neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.eFz).SetConstValues = .Fz
                         neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.alpha).SetConstValues = .alpha
 
                         ' Leaving here is required; without it the pause branch below would
@@ -54,20 +54,20 @@ Namespace UI.Last.Controls.Fahrantrieb
                     End If
                     '######### erst einmal nur für den Fahrantrieb
                     ' Pause: keine Prozesskraft 
-                    neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.M).SetConstValues = .m
+                    neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.em).SetConstValues = .m
                     ' A paused single segment keeps only the mass. Process force, lateral force
                     ' and incline angle are all set to zero.
-                    neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.Fp).SetConstValues = 0
-                    neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.Fz).SetConstValues = 0
+                    neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.eFp).SetConstValues = 0
+                    neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.eFz).SetConstValues = 0
                     neuEinseg.App_Fahrantrieb_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.alpha).SetConstValues = 0
 
                 Else
                     '' Bewegung
                     '' die Alte Bewegung ist schon herauskopiert und jetzt wird eine neue Bewegung ohne Zusatzdaten eingefugt
                     For i As Integer = 1 To NORROVIO.Load.Zeitverlauf.Bewegung.AnzahlIntervalle
-                        neuBewegung.App_Fahrantrieb_Zusatzdata(NORROVIO.Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.M, i).SetConstValues = .m
-                        neuBewegung.App_Fahrantrieb_Zusatzdata(NORROVIO.Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.Fp, i).SetConstValues = .Fp
-                        neuBewegung.App_Fahrantrieb_Zusatzdata(NORROVIO.Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.Fz, i).SetConstValues = .Fz
+                        neuBewegung.App_Fahrantrieb_Zusatzdata(NORROVIO.Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.em, i).SetConstValues = .m
+                        neuBewegung.App_Fahrantrieb_Zusatzdata(NORROVIO.Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.eFp, i).SetConstValues = .Fp
+                        neuBewegung.App_Fahrantrieb_Zusatzdata(NORROVIO.Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.eFz, i).SetConstValues = .Fz
                         neuBewegung.App_Fahrantrieb_Zusatzdata(NORROVIO.Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.alpha, i).SetConstValues = .alpha
                         ' Interval 4 is treated as the pause of the motion profile. All values are
                         ' written first and only Fp and Fz are zeroed afterwards, so this must
@@ -76,8 +76,8 @@ Namespace UI.Last.Controls.Fahrantrieb
                         If i = 4 Then
                             '##### erst einmal nur für fahrantrieb
                             '' Pause: keine Prozesskraft 
-                            neuBewegung.App_Fahrantrieb_Zusatzdata(NORROVIO.Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.Fp, i).SetConstValues = 0
-                            neuBewegung.App_Fahrantrieb_Zusatzdata(NORROVIO.Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.Fz, i).SetConstValues = 0
+                            neuBewegung.App_Fahrantrieb_Zusatzdata(NORROVIO.Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.eFp, i).SetConstValues = 0
+                            neuBewegung.App_Fahrantrieb_Zusatzdata(NORROVIO.Load.Zeitverlauf.ZeitIntervall.FahrantriebZDType.eFz, i).SetConstValues = 0
                         End If
                     Next
 

@@ -148,7 +148,7 @@ Public Class Last
     Private Sub SetFzEnabled(sender As Object, e As NORROVIO.Lib.EventArgs.FahrantriebTypGeaendertEventArgs)
         ' Centripetal force applies only to the two drive types with planetary or harmonic drive
         ' gearboxes.
-        Dim mitAntrieb = e.FahrantriebTyp = FahrantriebTyp.AntriebMitTorcPlanetengetriebe OrElse e.FahrantriebTyp = FahrantriebTyp.AntriebMitHarmonicDriveGetriebe
+        Dim mitAntrieb = e.FahrantriebTyp = FahrantriebTyp.Direkt OrElse e.FahrantriebTyp = FahrantriebTyp.Gefedert
         Me.FZ_TechnischerWert.Enabled = mitAntrieb
         Me.ZentripetalkraftRechnerRadButton.Enabled = mitAntrieb
     End Sub
@@ -166,7 +166,7 @@ Public Class Last
 
     Public ReadOnly Property UnterstuetzerLastTyp As LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return LastTyp.Fahrantrieb
+            Return LastTyp.Last
         End Get
     End Property
     ''' <summary>

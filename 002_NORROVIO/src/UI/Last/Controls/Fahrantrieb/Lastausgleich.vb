@@ -115,7 +115,7 @@ Public Class Lastausgleich
     Public ReadOnly Property UnterstuetzerLastTyp As NORROVIO.Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
             ' SetLast casts to the serialization type that matches this value.
-            Return LastTyp.ALA
+            Return LastTyp.Lastausgleich
         End Get
     End Property
 

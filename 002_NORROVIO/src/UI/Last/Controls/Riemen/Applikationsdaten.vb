@@ -530,7 +530,7 @@ Public Class Applikationsdaten
 
     Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return NORROVIO.Serialization.LastTyp.Riemen
+            Return NORROVIO.Serialization.LastTyp.Applikationsdaten
         End Get
     End Property
 

@@ -136,7 +136,7 @@ Public Class Last
 
     Public ReadOnly Property UnterstuetzerLastTyp As LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return LastTyp.Riemen
+            Return LastTyp.Last
         End Get
     End Property
 

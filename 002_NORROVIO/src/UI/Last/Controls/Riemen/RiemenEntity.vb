@@ -20,24 +20,24 @@ Namespace UI.Last.Controls.Riemen
             ' must then be set or the loop below throws.
             If neuEinseg IsNot Nothing Then
                 If Not pause Then
-                    neuEinseg.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.JL).SetConstValues = DriveControlEntity.JL
-                    neuEinseg.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.Tp).SetConstValues = DriveControlEntity.Tp
+                    neuEinseg.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.eJL).SetConstValues = DriveControlEntity.JL
+                    neuEinseg.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.eTp).SetConstValues = DriveControlEntity.Tp
                 Else
-                    neuEinseg.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.JL).SetConstValues = DriveControlEntity.JL
+                    neuEinseg.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.eJL).SetConstValues = DriveControlEntity.JL
                     ' A pause keeps the load inertia but carries no process torque, so Tp is
                     ' forced to zero whatever the entity holds.
-                    neuEinseg.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.Tp).SetConstValues = 0.0
+                    neuEinseg.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.eTp).SetConstValues = 0.0
                 End If
             Else
                 ' Motion phases are indexed 1 to 4, and every phase gets the entity's JL and Tp
                 ' before the last phase's torque is cleared.
                 For i As Integer = 1 To 4
-                    neuBewegung.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.JL, i).SetConstValues = DriveControlEntity.JL
-                    neuBewegung.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.Tp, i).SetConstValues = DriveControlEntity.Tp
+                    neuBewegung.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.eJL, i).SetConstValues = DriveControlEntity.JL
+                    neuBewegung.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.eTp, i).SetConstValues = DriveControlEntity.Tp
                     ' This must follow the assignment above in the same pass, so the fourth phase
                     ' ends with no process torque while keeping the load inertia. Swapping the two
                     ' lines would leave Tp set in the last phase.
-                    If i = 4 Then neuBewegung.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.Tp, i).SetConstValues = 0.0
+                    If i = 4 Then neuBewegung.App_Riemen_Zusatzdata(Load.Zeitverlauf.ZeitIntervall.RiemenZDType.eTp, i).SetConstValues = 0.0
                 Next
             End If
         End Sub
@@ -77,7 +77,7 @@ Namespace UI.Last.Controls.Riemen
             dat.MinusByMirror = True
             defaults.ZusatzDatenDefaults.Add(dat)
 
-            defaults.LastDynamikSeite = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.eLastDynamikSeiten.SelbsthemmungRoll_
+            defaults.LastDynamikSeite = NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps.eLastDynamikSeiten.eAbtrieb_Seite
 
             Return defaults
         End Function

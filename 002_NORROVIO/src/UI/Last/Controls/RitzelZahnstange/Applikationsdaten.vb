@@ -240,7 +240,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
 
 			' This lets queued messages, including other event handlers, run before returning, so
 			' the new enabled and read-only states repaint at once.
-			Application.DoEvents()
+			System.Windows.Forms.Application.DoEvents()
 		End Sub
 
 		Private Sub VergleicheWinkelMitTeilkreisBerechnungsgrundlage()
@@ -405,7 +405,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
 
 		Public ReadOnly Property UnterstuetzerLastTyp As LastTyp Implements ILastControl.UnterstuetzerLastTyp
 			Get
-				Return LastTyp.RitzelZahnstange
+				Return LastTyp.Applikationsdaten
 			End Get
 		End Property
 

@@ -154,7 +154,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
         ''' </summary>
         Public ReadOnly Property UnterstuetzerLastTyp As NORROVIO.Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
             Get
-                Return NORROVIO.Serialization.LastTyp.Ritzel_Zahnstange
+                Return NORROVIO.Serialization.LastTyp.Last
             End Get
         End Property
 

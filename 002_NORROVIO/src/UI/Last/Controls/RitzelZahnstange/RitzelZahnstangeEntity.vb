@@ -27,22 +27,22 @@ Namespace UI.Last.Controls.RitzelZahnstange
             If Not neuEinseg Is Nothing Then
                 ' Pause segments still carry the moving mass, but never the process force.
                 If pause = False Then
-                    neuEinseg.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.m).SetConstValues = driveControlEntity.m
-                    neuEinseg.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.Fp).SetConstValues = driveControlEntity.Fp
+                    neuEinseg.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.em).SetConstValues = driveControlEntity.m
+                    neuEinseg.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.eFp).SetConstValues = driveControlEntity.Fp
                 Else
-                    neuEinseg.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.m).SetConstValues = driveControlEntity.m
-                    neuEinseg.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.Fp).SetConstValues = 0
+                    neuEinseg.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.em).SetConstValues = driveControlEntity.m
+                    neuEinseg.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.eFp).SetConstValues = 0
                 End If
             Else
                 ' The motion gets four value slots. Each receives the mass and process force, but
                 ' slot 4 always ends with a process force of 0 because of the override below.
                 For MwNummer As Integer = 1 To 4
-                    neuBewegung.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.m, MwNummer).SetConstValues = driveControlEntity.m
-                    neuBewegung.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.Fp, MwNummer).SetConstValues = driveControlEntity.Fp
+                    neuBewegung.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.em, MwNummer).SetConstValues = driveControlEntity.m
+                    neuBewegung.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.eFp, MwNummer).SetConstValues = driveControlEntity.Fp
                     ' This must follow the Fp assignment above, or that line would overwrite the
                     ' zero.
                     If MwNummer = 4 Then
-                        neuBewegung.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.Fp, MwNummer).SetConstValues = 0
+                        neuBewegung.App_RitzelZahnstange_Zusatzdata(RitzelZahnstangeZDType.eFp, MwNummer).SetConstValues = 0
                     End If
                 Next
             End If
@@ -67,7 +67,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
                 ' Set on the process force only, not on the mass.
                 Zdd.MinusByMirror = True
                 .ZusatzDatenDefaults.Add(Zdd)
-                .LastDynamikSeite = NORROVIOApps.eLastDynamikSeiten.Keine
+                .LastDynamikSeite = NORROVIOApps.eLastDynamikSeiten.eAbtrieb_Seite
             End With
             Return result
         End Function

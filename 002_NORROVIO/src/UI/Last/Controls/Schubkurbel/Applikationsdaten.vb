@@ -411,7 +411,7 @@ Public Class Applikationsdaten
 
     Public ReadOnly Property UnterstuetzerLastTyp As NORROVIO.Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return Serialization.LastTyp.Schubkurbel
+            Return Serialization.LastTyp.Applikationsdaten
         End Get
     End Property
 

@@ -284,7 +284,7 @@ Namespace UI.Last.Controls.Schubkurbel
 
         Public ReadOnly Property UnterstuetzerLastTyp As LastTyp Implements ILastControl.UnterstuetzerLastTyp
             Get
-                Return LastTyp.Schubkurbel
+                Return LastTyp.Bewegungsprofil
             End Get
         End Property
 

@@ -124,7 +124,7 @@ Public Class Last
 	Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
 		Get
 			' Must stay the type GetLast writes and SetLast casts to.
-			Return Serialization.LastTyp.Schubkurbel
+			Return Serialization.LastTyp.Last
 		End Get
 	End Property
 

@@ -24,23 +24,23 @@ Namespace UI.Last.Controls.Schubkurbel
                 ' Both branches copy the same values, so a pause segment gets the entity's mass
                 ' and thrust force just like a motion segment.
                 If pause = False Then
-                    neuEinseg.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.Last_m).SetConstValues = driveControlEntity.m
-                    neuEinseg.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.Last_Fs).SetConstValues = driveControlEntity.Fs
+                    neuEinseg.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.em).SetConstValues = driveControlEntity.m
+                    neuEinseg.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.eFs).SetConstValues = driveControlEntity.Fs
                 Else
-                    neuEinseg.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.Last_m).SetConstValues = driveControlEntity.m
-                    neuEinseg.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.Last_Fs).SetConstValues = driveControlEntity.Fs
+                    neuEinseg.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.em).SetConstValues = driveControlEntity.m
+                    neuEinseg.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.eFs).SetConstValues = driveControlEntity.Fs
                 End If
             Else
                 ' Without a single segment, neuBewegung must not be Nothing. Its sub-entries 1 to
                 ' 4 get mass and thrust force as constants.
                 For i = 1 To 4
-                    neuBewegung.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.Last_m, i).SetConstValues = driveControlEntity.m
-                    neuBewegung.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.Last_Fs, i).SetConstValues = driveControlEntity.Fs
+                    neuBewegung.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.em, i).SetConstValues = driveControlEntity.m
+                    neuBewegung.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.eFs, i).SetConstValues = driveControlEntity.Fs
                     ' Entry 4 is first filled like the others, then overwritten here, so it always
                     ' ends with mass and thrust force at 0.0.
                     If i = 4 Then
-                        neuBewegung.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.Last_m, i).SetConstValues = 0.0
-                        neuBewegung.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.Last_Fs, i).SetConstValues = 0.0
+                        neuBewegung.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.em, i).SetConstValues = 0.0
+                        neuBewegung.App_Schubkurbel_Zusatzdata(SchubkurbelZDType.eFs, i).SetConstValues = 0.0
                     End If
                 Next
             End If
@@ -82,8 +82,8 @@ Namespace UI.Last.Controls.Schubkurbel
             ZusatzDefault.MinusByMirror = True
             ret.ZusatzDatenDefaults.Add(ZusatzDefault)
 
-            ret.RelevanteLastfälle(NORROVIOApps.eLastDynamikSeiten.html) = NORROVIOApps.eRelLastFaelle.alle
-            ret.LastDynamikSeite = NORROVIOApps.eLastDynamikSeiten.html
+            ret.RelevanteLastfälle(NORROVIOApps.eLastDynamikSeiten.eAbtrieb_Seite) = NORROVIOApps.eRelLastFaelle.eAlle
+            ret.LastDynamikSeite = NORROVIOApps.eLastDynamikSeiten.eAbtrieb_Seite
             Return ret
         End Function
 

@@ -282,7 +282,7 @@ Namespace UI.Last.Controls.Spindel
 
     Public ReadOnly Property UnterstuetzerLastTyp As LastTyp Implements ILastControl.UnterstuetzerLastTyp
       Get
-        Return LastTyp.Spindel
+        Return LastTyp.Applikationsdaten
       End Get
     End Property
 

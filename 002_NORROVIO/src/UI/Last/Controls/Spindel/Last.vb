@@ -85,7 +85,7 @@ Public Class Last
 
     Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return Serialization.LastTyp.Spindel
+            Return Serialization.LastTyp.Last
         End Get
     End Property
 

@@ -33,23 +33,23 @@ Namespace UI.Last.Controls.Spindel
 
             If Not neuEinseg Is Nothing Then
                 If Not pause Then
-                    neuEinseg.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.Masse).SetConstValues = driveControlEntity.m
-                    neuEinseg.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.Prozesskraft).SetConstValues = driveControlEntity.Fp
+                    neuEinseg.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.em).SetConstValues = driveControlEntity.m
+                    neuEinseg.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.eFp).SetConstValues = driveControlEntity.Fp
 
                 Else
-                    neuEinseg.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.Masse).SetConstValues = driveControlEntity.m
+                    neuEinseg.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.em).SetConstValues = driveControlEntity.m
                     ' In a pause the load mass stays, but no process force is applied.
-                    neuEinseg.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.Prozesskraft).SetConstValues = 0
+                    neuEinseg.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.eFp).SetConstValues = 0
                 End If
             Else
                 ' Phases are indexed 1 to 4. Each phase gets the mass, and the process force as
                 ' well except in phase 4.
                 For i As Integer = 1 To 4 Step 1
-                    neuBewegung.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.Masse, i).SetConstValues = driveControlEntity.m
-                    neuBewegung.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.Prozesskraft, i).SetConstValues = driveControlEntity.Fp
+                    neuBewegung.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.em, i).SetConstValues = driveControlEntity.m
+                    neuBewegung.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.eFp, i).SetConstValues = driveControlEntity.Fp
                     ' This overwrites the force set two lines above, so phase 4 keeps the mass but
                     ' gets zero process force.
-                    If i = 4 Then neuBewegung.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.Prozesskraft, i).SetConstValues = 0
+                    If i = 4 Then neuBewegung.App_Spindel_Zusatzdata(ZeitIntervall.SpindelZDType.eFp, i).SetConstValues = 0
 
 
                 Next
@@ -89,7 +89,7 @@ Namespace UI.Last.Controls.Spindel
             ' Only the process force is flagged MinusByMirror. The mass entry keeps the default.
             datendefault.MinusByMirror = True
             val.ZusatzDatenDefaults.Add(datendefault)
-            val.LastDynamikSeite = NORROVIOApps.eLastDynamikSeiten.Lastmasse_Prozesskraft
+            val.LastDynamikSeite = NORROVIOApps.eLastDynamikSeiten.eAbtrieb_Seite
 
             Return val
 

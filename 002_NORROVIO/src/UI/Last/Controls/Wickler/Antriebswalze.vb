@@ -147,7 +147,7 @@ Public Class Antriebswalze
 
     Public ReadOnly Property UnterstuetzerLastTyp As LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return LastTyp.Wickler_Antriebswalze
+            Return LastTyp.Antriebswalze
         End Get
     End Property
 

@@ -75,12 +75,12 @@ Namespace UI.Last.Controls.Wickler
             Get
                 ' Switch on means Spule, off means Band. The setter below must keep the same
                 ' mapping.
-                Return If(WickelartSwitch.Value, DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule, DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band)
+                Return If(WickelartSwitch.Value, DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule, DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand)
             End Get
             Set(ByVal value As DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt)
                 ' Any value other than Spule turns the switch off, so an unknown enum value reads
                 ' back as Band.
-                WickelartSwitch.Value = value = DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule
+                WickelartSwitch.Value = value = DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule
             End Set
         End Property
 
@@ -89,10 +89,10 @@ Namespace UI.Last.Controls.Wickler
             Get
                 ' Switch on means abwickeln, off means aufwickeln. Any other value written here
                 ' reads back as aufwickeln.
-                Return If(RichtungSwitch.Value, DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelRichtung.abwickeln, DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelRichtung.aufwickeln)
+                Return If(RichtungSwitch.Value, DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelRichtung.eAbwickeln, DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelRichtung.eAufwickeln)
             End Get
             Set(ByVal value As DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelRichtung)
-                RichtungSwitch.Value = value = DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelRichtung.abwickeln
+                RichtungSwitch.Value = value = DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelRichtung.eAbwickeln
             End Set
         End Property
 
@@ -322,7 +322,7 @@ Namespace UI.Last.Controls.Wickler
                     ' Wickelart is read at call time. Toggling the switch changes the pictures
                     ' only after the next LetzteKalkulation assignment.
                     Select Case Wickelart
-                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
+                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                             If hatFlanschWelle Then
                                 ScreenTipExtender.SetScreenTipImage(A_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Radialer_Lastangriffspunkt_Flanschgetriebe)
                             Else
@@ -334,7 +334,7 @@ Namespace UI.Last.Controls.Wickler
                             ScreenTipExtender.SetScreenTipImage(JWK_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Massentraegheit_Wickelkern)
                             ScreenTipExtender.SetScreenTipImage(MWK_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Masse_Wickelkern)
                             ScreenTipExtender.SetScreenTipImage(Alpha_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Neigung)
-                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule
+                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule
                             If hatFlanschWelle Then
                                 ScreenTipExtender.SetScreenTipImage(A_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Radialer_Lastangriffspunkt_Flanschgetriebe)
                             Else
@@ -352,7 +352,7 @@ Namespace UI.Last.Controls.Wickler
 
                 Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Zentrumswickler
                     Select Case Wickelart
-                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
+                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                             If hatFlanschWelle Then
                                 ScreenTipExtender.SetScreenTipImage(A_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Radialer_Lastangriffspunkt_Flanschgetriebe)
                             Else
@@ -364,7 +364,7 @@ Namespace UI.Last.Controls.Wickler
                             ScreenTipExtender.SetScreenTipImage(JWK_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Massentraegheit_Wickelkern)
                             ScreenTipExtender.SetScreenTipImage(MWK_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Masse_Wickelkern)
                             ScreenTipExtender.SetScreenTipImage(Alpha_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Neigung)
-                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule
+                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule
                             If hatFlanschWelle Then
                                 ScreenTipExtender.SetScreenTipImage(A_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Spule_Radialer_Lastangriffspunkt_Flanschgetriebe)
                             Else
@@ -421,7 +421,7 @@ Namespace UI.Last.Controls.Wickler
 #Region "ILastSteuerelement"
         Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
             Get
-                Return Serialization.LastTyp.Wickler
+                Return Serialization.LastTyp.Applikationsdaten
             End Get
         End Property
 

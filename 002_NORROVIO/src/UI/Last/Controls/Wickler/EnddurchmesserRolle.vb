@@ -134,8 +134,8 @@ Partial Public Class EnddurchmesserRolle
             ' The order and the exception match DAuswahl; a panel with no checked button makes
             ' FillDriveControlEntityInstance fail here.
             Select Case True
-                Case Dn1_TechnischerWert.RadioButtonChecked : value = AppLast.StopZyklusTyp.Zyklus_n_1
-                Case Dn_TechnischerWert.RadioButtonChecked : value = AppLast.StopZyklusTyp.Zyklus_n
+                Case Dn1_TechnischerWert.RadioButtonChecked : value = AppLast.StopZyklusTyp.EnMinus1
+                Case Dn_TechnischerWert.RadioButtonChecked : value = AppLast.StopZyklusTyp.En
                 Case Else : Throw New InvalidOperationException("Nicht unterstützte RadioButton-Auswahl beim Enddurchmesser!")
             End Select
             Return value
@@ -148,8 +148,8 @@ Partial Public Class EnddurchmesserRolle
             Try
                 _changeIntern = True
                 Select Case value
-                    Case AppLast.StopZyklusTyp.Zyklus_n : Me.DAuswahl = DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl.Dn
-                    Case AppLast.StopZyklusTyp.Zyklus_n_1 : Me.DAuswahl = DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl.Dn1
+                    Case AppLast.StopZyklusTyp.En : Me.DAuswahl = DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl.Dn
+                    Case AppLast.StopZyklusTyp.EnMinus1 : Me.DAuswahl = DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl.Dn1
                     Case Else : Throw New UnhandledEnumValueException(value)
                 End Select
             Finally
@@ -236,15 +236,15 @@ Partial Public Class EnddurchmesserRolle
             Select Case Me.GetNorrovioApps.AppType
                 Case Applikation.Zentrumswickler
                     Select Case entity.WickelArt
-                        Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Bandwicklung : Me.ScreenTipExtender1.SetScreenTipImage(DEnd_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Vorgabe_Enddurchmesser)
-                        Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spulwicklung : Me.ScreenTipExtender1.SetScreenTipImage(DEnd_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Spule_Vorgabe_Enddurchmesser)
+                        Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand : Me.ScreenTipExtender1.SetScreenTipImage(DEnd_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Vorgabe_Enddurchmesser)
+                        Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule : Me.ScreenTipExtender1.SetScreenTipImage(DEnd_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Spule_Vorgabe_Enddurchmesser)
                         Case Else : Throw New UnhandledEnumValueException(entity.WickelArt)
                     End Select
 
                 Case Applikation.Kontaktwickler
                     Select Case entity.WickelArt
-                        Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Bandwicklung : Me.ScreenTipExtender1.SetScreenTipImage(DEnd_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Vorgabe_Enddurchmesser)
-                        Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spulwicklung : Me.ScreenTipExtender1.SetScreenTipImage(DEnd_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Vorgabe_Enddurchmesser)
+                        Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand : Me.ScreenTipExtender1.SetScreenTipImage(DEnd_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Vorgabe_Enddurchmesser)
+                        Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule : Me.ScreenTipExtender1.SetScreenTipImage(DEnd_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Vorgabe_Enddurchmesser)
                         Case Else : Throw New UnhandledEnumValueException(entity.WickelArt)
                     End Select
             End Select
@@ -253,7 +253,7 @@ Partial Public Class EnddurchmesserRolle
 
     Public ReadOnly Property UnterstuetzerLastTyp As LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return LastTyp.Wickler
+            Return LastTyp.EnddurchmesserRolle
         End Get
     End Property
 

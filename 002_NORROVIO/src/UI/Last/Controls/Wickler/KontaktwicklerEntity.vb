@@ -22,7 +22,7 @@ Namespace UI.Last.Controls.Wickler
                 .Icon = "IconOWickler",
                 .Bewegungstyp = BewegungsTyp.Linear,
                 .ZusatzDatenDefaults = GetZusatzDatenDefaults(),
-                .LastDynamikSeite = NORROVIOApps.eLastDynamikSeiten.StandardBandwurm
+                .LastDynamikSeite = NORROVIOApps.eLastDynamikSeiten.eAbtrieb_Seite
                 }
         End Function
 

@@ -126,10 +126,10 @@ Public Class Last
             Select Case Me.GetNorrovioApps.AppType
                 Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Zentrumswickler
                     Select Case Me.GetDriveControlEntity.WickelArt
-                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
+                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                             ScreenTipExtender1.SetScreenTipImage(Fz_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Zugkraft)
                             ScreenTipExtender1.SetScreenTipImage(FS_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Zugkraftreduzierung)
-                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule
+                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule
                             ScreenTipExtender1.SetScreenTipImage(Fz_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Spule_Zugkraft)
                             ScreenTipExtender1.SetScreenTipImage(FS_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Spule_Zugkraftreduzierung)
                         Case Else
@@ -138,12 +138,12 @@ Public Class Last
                 Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Kontaktwickler
 
                     Select Case Me.GetDriveControlEntity.WickelArt
-                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
+                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                             ScreenTipExtender1.SetScreenTipImage(Fz_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Zugkraft)
                             ' For a contact winder, the FS picture is the transport roller variant
                             ' of the tension reduction.
                             ScreenTipExtender1.SetScreenTipImage(FS_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Zugkraftreduzierung_Transportrollen)
-                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule
+                        Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule
                             ScreenTipExtender1.SetScreenTipImage(Fz_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Zugkraft)
                             ScreenTipExtender1.SetScreenTipImage(FS_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Zugkraftreduzierung_Transportrollen)
                         Case Else
@@ -161,7 +161,7 @@ Public Class Last
     Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
             ' This fixed type ties this control to winder loads during serialization.
-            Return Serialization.LastTyp.Wickler
+            Return Serialization.LastTyp.Last
         End Get
     End Property
 

@@ -103,10 +103,10 @@ Public Class Material
                     Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Kontaktwickler
 
                         Select Case Me.GetDriveControlEntity.WickelArt
-                            Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
+                            Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                                 Me.ScreenTipExtender1.SetScreenTipImage(Me.B_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Bahnbreite)
                                 Me.ScreenTipExtender1.SetScreenTipImage(Me.S_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Materialdicke)
-                            Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule
+                            Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule
                                 Me.ScreenTipExtender1.SetScreenTipImage(Me.B_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Bahnbreite)
                                 Me.ScreenTipExtender1.SetScreenTipImage(Me.S_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Materialdicke)
                             Case Else
@@ -114,10 +114,10 @@ Public Class Material
                         End Select
                     Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Zentrumswickler
                         Select Case Me.GetDriveControlEntity.WickelArt
-                            Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
+                            Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                                 Me.ScreenTipExtender1.SetScreenTipImage(Me.B_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Bahnbreite)
                                 Me.ScreenTipExtender1.SetScreenTipImage(Me.S_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Materialdicke)
-                            Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule
+                            Case DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule
                                 Me.ScreenTipExtender1.SetScreenTipImage(Me.B_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Spule_Bahnbreite)
                                 Me.ScreenTipExtender1.SetScreenTipImage(Me.S_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Spule_Materialdicke)
                             Case Else
@@ -132,7 +132,7 @@ Public Class Material
     Public ReadOnly Property UnterstuetzerLastTyp As Serialization.LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
             ' This type tags the serialized object that GetLast produces and SetLast expects.
-            Return Serialization.LastTyp.Wickler_Material
+            Return Serialization.LastTyp.Material
         End Get
     End Property
 

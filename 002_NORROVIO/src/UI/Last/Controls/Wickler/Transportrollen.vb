@@ -134,10 +134,10 @@ Namespace UI.Last.Controls.Wickler
             ' Any winding type other than Band or Spule throws an exception, so a new type must
             ' get its own images here.
             Select Case DirectCast(CType(Me, ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler)).GetDriveControlEntity().WickelArt, NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt)
-              Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
+              Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.DT_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Durchmesser_Transportrollen)
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.JT_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Massentraegheit_Transportrollen)
-              Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule
+              Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.DT_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Durchmesser_Transportrollen)
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.JT_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Massentraegheit_Transportrollen)
               Case Else
@@ -146,10 +146,10 @@ Namespace UI.Last.Controls.Wickler
 
           Case Applikation.Zentrumswickler
             Select Case DirectCast(CType(Me, ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler)).GetDriveControlEntity().WickelArt, NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt)
-              Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
+              Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.DT_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Durchmesser_Transportrollen)
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.JT_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Massentraegheit_Transportrollen)
-              Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule
+              Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.DT_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Spule_Durchmesser_Transportrollen)
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.JT_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Spule_Massentraegheit_Transportrollen)
               Case Else
@@ -180,7 +180,7 @@ Namespace UI.Last.Controls.Wickler
 
     Public ReadOnly Property UnterstuetzerLastTyp As LastTyp Implements ILastControl.UnterstuetzerLastTyp
         Get
-            Return LastTyp.Rollen
+            Return LastTyp.Transportrollen
         End Get
     End Property
 

@@ -36,24 +36,24 @@ Namespace UI.Last.Controls.Wickler
             If neuEinseg IsNot Nothing Then
                 ' A single segment gets the entity's Fz and Fs whether or not pause is set.
                 If Not pause Then
-                    neuEinseg.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.Fz).SetConstValues = driveControlEntity.Fz
-                    neuEinseg.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.Fs).SetConstValues = driveControlEntity.Fs
+                    neuEinseg.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.eFz).SetConstValues = driveControlEntity.Fz
+                    neuEinseg.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.eFs).SetConstValues = driveControlEntity.Fs
 
                 Else
                     '3-Segment Weg, Phase 2 (Führen)
-                    neuEinseg.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.Fz).SetConstValues = driveControlEntity.Fz
-                    neuEinseg.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.Fs).SetConstValues = driveControlEntity.Fs
+                    neuEinseg.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.eFz).SetConstValues = driveControlEntity.Fz
+                    neuEinseg.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.eFs).SetConstValues = driveControlEntity.Fs
                 End If
             Else
                 ' Every phase first gets the entity's forces.
                 For executePhase As Integer = 1 To 4
-                    neuBewegung.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.Fz, executePhase).SetConstValues = driveControlEntity.Fz
-                    neuBewegung.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.Fs, executePhase).SetConstValues = driveControlEntity.Fs
+                    neuBewegung.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.eFz, executePhase).SetConstValues = driveControlEntity.Fz
+                    neuBewegung.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.eFs, executePhase).SetConstValues = driveControlEntity.Fs
                     ' Phase 4 is then overwritten with 0.0, so it always ends with no tension and
                     ' no tension reduction.
                     If executePhase = 4 Then
-                        neuBewegung.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.Fz, executePhase).SetConstValues = 0.0
-                        neuBewegung.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.Fs, executePhase).SetConstValues = 0.0
+                        neuBewegung.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.eFz, executePhase).SetConstValues = 0.0
+                        neuBewegung.App_Wickler_Zusatzdata(ZeitIntervall.WicklerZDType.eFs, executePhase).SetConstValues = 0.0
                     End If
                 Next
             End If
@@ -70,12 +70,12 @@ Namespace UI.Last.Controls.Wickler
         Protected Function GetZusatzDatenDefaults() As List(Of DatenDefaults)
 
             Select Case GetWickelArt()
-                Case Global.NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
+                Case Global.NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                     Return New List(Of DatenDefaults) From {
                                 New DatenDefaults(ZusatzDatenFzName, "F<sub>Z</sub>", Einheiten.Maß.Kraft, "norrovio_lblWFz", FzBandImage),
                                 New DatenDefaults(ZusatzDatenFsName, "F<sub>S</sub>", Einheiten.Maß.Kraft, "norrovio_lblWFs", FsBandImage)
                            }
-                Case Global.NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule
+                Case Global.NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule
                     Return New List(Of DatenDefaults) From {
                                 New DatenDefaults(ZusatzDatenFzName, "F<sub>Z</sub>", Einheiten.Maß.Kraft, "norrovio_lblWFz", FzSpuleImage),
                                 New DatenDefaults(ZusatzDatenFsName, "F<sub>S</sub>", Einheiten.Maß.Kraft, "norrovio_lblWFs", FsSpuleImage)
@@ -115,7 +115,7 @@ Namespace UI.Last.Controls.Wickler
                             .Icon = "IconZWickler",
                             .Bewegungstyp = BewegungsTyp.Linear,
                             .ZusatzDatenDefaults = GetZusatzDatenDefaults(),
-                            .LastDynamikSeite = eLastDynamikSeiten.Frei
+                            .LastDynamikSeite = eLastDynamikSeiten.eAbtrieb_Seite
                         }
 
         End Function
