@@ -4,10 +4,7 @@ Imports Nova.ApplicationUpdate
 
 Namespace ApplicationUpdate
 
-    ''' <summary>
-    ''' The updater's tests run alone: under Mono, work posted to the wizard's thread is not delivered
-    ''' while other tests use Windows Forms on other threads.
-    ''' </summary>
+    ''' <summary>The updater's tests run after the others: its wizard opens a display connection of its own, which fails while other tests open theirs.</summary>
     <CollectionDefinition("ApplicationUpdate", DisableParallelization:=True)>
     Public Class ApplicationUpdateCollection
     End Class
