@@ -302,7 +302,7 @@ Public Module Main
         'Es müssen alle Sprachen geladen werden, auch wenn sie nicht als Default eingestellt ist
         For Each language In repo.GetLanguages().Select(Function(l) l.LngID)
             gApp.Language.TwoLetterIsoLanguageName = language
-            gApp.Language.Text("asdf")
+            Dim unused = gApp.Language.Text("asdf")
         Next
 
     End Sub
@@ -363,9 +363,9 @@ Public Module Main
         ' Only portable installs keep these files next to the program, and the newer copy there
         ' goes to the user folder.
         If ins = NORROVIO.DriveControl.InstallType.ProgrammeOrdner OrElse ins = NORROVIO.DriveControl.InstallType.NetzwerkOrdner Then
-            Dim NORROVIODataPath As String = IO.Path.Combine(Nova.Tools.GetExePath(), "NORROVIO.Dat")
+            Dim NORROVIODataPath As String = IO.Path.Combine(Nova.Tools.GetExePath(), "NORROVIO.dat")
             Dim NORROVIOMdwPath As String = IO.Path.Combine(Nova.Tools.GetExePath(), "NORROVIO.mdw")
-            Dim NORROVIODataMasterPath As String = IO.Path.Combine(Tools.GetUserPath(), "NORROVIO.Dat")
+            Dim NORROVIODataMasterPath As String = IO.Path.Combine(Tools.GetUserPath(), "NORROVIO.dat")
             Dim NORROVIOMdwMasterPath As String = IO.Path.Combine(Tools.GetUserPath(), "NORROVIO.mdw")
 
             ' A missing file reports the earliest possible write time. So a missing master is

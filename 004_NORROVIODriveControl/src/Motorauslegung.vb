@@ -8,10 +8,12 @@ Public Enum Motortyp As Short
     'Diese Werte müssen die selben sein, wie in der Tabelle ZwischenWerte (vorher: MotorAuslegung).
     Servomotor = 1
     Schrittmotor = 2
+    Asynchron = 3
 End Enum
 
 Public Enum Motorauslegung As Short
     'Diese Werte müssen die selben sein, wie in der Tabelle ZwischenWerte (vorher: MotorAuslegung).
     Nenndatenauslegung = 1
     Kennlinienauslegung = 2
+    Umrichter = 3
 End Enum

@@ -1,5 +1,5 @@
-' Stand-in for the NuGet package Magick.NET.SystemDrawing (not served here): the two System.Drawing
-' bridges that ImageHandler calls on a MagickImage, Read(Bitmap) and ToBitmap(ImageFormat).
+' Stand-in for the NuGet package Magick.NET.SystemDrawing (not served here): the System.Drawing
+' bridges that ImageHandler and 002 call on a MagickImage, Read(Bitmap), ToBitmap() and ToBitmap(ImageFormat).
 ' They pass the picture through an encoded stream (PNG in, the named format out).
 Imports System.Drawing
 Imports System.Drawing.Imaging
@@ -16,6 +16,11 @@ Namespace Global.ImageMagick
                 image.Read(stream)
             End Using
         End Sub
+
+        <Extension>
+        Public Function ToBitmap(image As MagickImage) As Bitmap
+            Return image.ToBitmap(ImageFormat.Png)
+        End Function
 
         <Extension>
         Public Function ToBitmap(image As MagickImage, format As ImageFormat) As Bitmap

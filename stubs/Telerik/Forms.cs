@@ -1,5 +1,5 @@
 // Stands in for Telerik UI for WinForms (RadForm, RadRibbonForm, ShapedForm, form behaviors, the title bar
-// element, RadMessageBox, RadDesktopAlert, the splash screen manager and the overlay screen). Own code
+// element, RadMessageBox, RadDesktopAlert, DesktopAlertManager, the splash screen manager and the overlay screen). Own code
 // written from the callers in this tree: forms are Windows Forms forms; message boxes and alerts show their
 // text in plain forms.
 using System;
@@ -229,7 +229,7 @@ namespace Telerik.WinControls.UI
             }
             _window.Text = StripTags(CaptionText);
             _window.Controls["Content"].Text = StripTags(ContentText);
-            Rectangle area = Screen.PrimaryScreen.WorkingArea;
+            Rectangle area = (DesktopAlertManager.Instance.ActiveScreen ?? Screen.PrimaryScreen).WorkingArea;
             _window.Location = ScreenPosition == AlertScreenPosition.Manual ? LocationModifier
                 : new Point(area.Right - _window.Width - 8 + LocationModifier.X, area.Bottom - _window.Height - 8 + LocationModifier.Y);
             _window.Show();
@@ -254,6 +254,14 @@ namespace Telerik.WinControls.UI
             if (disposing) { _timer.Dispose(); _window?.Dispose(); }
             base.Dispose(disposing);
         }
+    }
+
+    /// <summary>Keeps the screen on which desktop alerts appear.</summary>
+    public class DesktopAlertManager
+    {
+        public static DesktopAlertManager Instance { get; } = new DesktopAlertManager();
+        public Screen ActiveScreen { get; private set; }
+        public void SetActiveScreen(Screen screen) { ActiveScreen = screen; }
     }
 
     public class SplashFormEventArgs : EventArgs

@@ -471,7 +471,7 @@ Namespace Configuration
 		End Property
 
 		'Angemeldeter Benutzer in der NORROVIO Prod DB
-		Public ReadOnly Property Benutzerversion() As Benutzerversion
+		Public Property Benutzerversion() As Benutzerversion
 			Get
 				Const Key As String = "Benutzerversion"
 				Dim erg As Benutzerversion
@@ -485,7 +485,9 @@ Namespace Configuration
 				End If
 				Return erg
 			End Get
-
+			Set(value As Benutzerversion)
+				SetSetting("Benutzerversion", CStr(CInt(value)))
+			End Set
 		End Property
 
 		Public Property ReleaseinformationenAnzeigen() As Boolean
@@ -578,7 +580,7 @@ Namespace Configuration
 		''' <summary>
 		''' Die Authentifizierung für Proxy <see cref="ProxyAuthentifizierung" /> 
 		''' </summary>
-		Public ReadOnly Property ProxyAuthentifizierung() As ProxyAuthentifizierung
+		Public Property ProxyAuthentifizierung() As ProxyAuthentifizierung
 			Get
 
 				Dim erg As ProxyAuthentifizierung
@@ -592,6 +594,9 @@ Namespace Configuration
 				Return erg
 
 			End Get
+			Set(value As ProxyAuthentifizierung)
+				SetSetting("ProxyAuthentifizierung", CStr(CInt(value)))
+			End Set
 		End Property
 
 		''' <summary>

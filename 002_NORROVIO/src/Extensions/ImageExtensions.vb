@@ -31,7 +31,7 @@ Namespace Extensions
 			' When the size already matches, the same instance is returned. Disposing the result
 			' then also disposes the source.
 			Dim scaledImage As Image =
-				If(resizeTo = image.Size, image, image.Manipulate(Sub(i) i.Scale(resizeTo.Width, resizeTo.Height)))
+				If(resizeTo = image.Size, image, image.Manipulate(Sub(i) i.Scale(CUInt(resizeTo.Width), CUInt(resizeTo.Height))))
 			Return scaledImage
 		End Function
 

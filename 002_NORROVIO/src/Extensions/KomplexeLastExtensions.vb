@@ -11,7 +11,7 @@ Namespace Extensions
 		<Extension()>
 		Public Function Clone(ByVal komplexeLast As KomplexeLastFall) As KomplexeLastFall
 			' Converting to the serialization form and back yields the deep copy.
-			Dim komplexeLastDriveControl = komplexeLast.FromDriveControl(komplexeLast.NORROVIOApps).ToDriveControl(komplexeLast.NORROVIOApps)
+			Dim komplexeLastDriveControl = Serialization.V5.Regelstrecke.LastObjekte.KomplexeLast.KomplexeLast.FromDriveControl(komplexeLast, komplexeLast.NORROVIOApps).ToDriveControl(komplexeLast.NORROVIOApps)
 			' NORROVIOApps is then set from the source, so the copy shares the original's NORROVIOApps
 			' instance.
 			komplexeLastDriveControl.NORROVIOApps = komplexeLast.NORROVIOApps

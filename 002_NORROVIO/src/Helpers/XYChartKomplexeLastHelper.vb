@@ -198,7 +198,7 @@ Public Class XYChartKomplexeLastHelper
                     aDrawPointsTable(i * 2 - 2 + lOffset, j * 2 - 2) = t_Time + lZusatzoffset
                     ' SegmenteZusatzDaten is indexed 1 to 4 here, while the matching ZeitSegmente
                     ' entry is i - 1.
-                    aDrawPointsTable(i * 2 - 2 + lOffset, j * 2 - 1) = .ZusatzDatenList(j - 1).SegmenteZusatzDaten(i).LineareWerteGerade.GetWert()
+                    aDrawPointsTable(i * 2 - 2 + lOffset, j * 2 - 1) = .ZusatzDatenList(j - 1).SegmenteZusatzDaten(i).LineareWerteGerade.GetWert(0)
 
                 Next j
 
@@ -604,7 +604,7 @@ Public Class XYChartKomplexeLastHelper
 
             'Neu Abhängige Segmente
             For Each segment In komplexeLast.ZeitIntervalle.AlleZeitSegmente
-                segment.AddDrawData(aPointCounts, aPointsTable, lSegmentMaxSamples)
+                AddDrawData(segment, aPointCounts, aPointsTable, lSegmentMaxSamples)
             Next
             ' With no samples the chart is cleared instead of being given an empty table.
             If aPointCounts(0) > 0 Then

@@ -196,7 +196,7 @@ Public Class CadDatenForm
         ' name or a timestamp.
         If CadFilesPathExists() = False Then
             Dim text As String = gApp.Language.Text("norrovio_DirNotExist") & vbNewLine & _cadFilePath & vbNewLine & gApp.Language.Text("norrovio_SelNewDir")
-            Manager.MessageBoxManager.Show(text, MsgBoxStyle.Exclamation, "NORROVIO")
+            DriveControl.Manager.MessageBoxManager.Show(text, MsgBoxStyle.Exclamation, "NORROVIO")
             Exit Sub
         End If
 
@@ -392,7 +392,7 @@ Public Class CadDatenForm
         myObj = myObj & "Motor:" & vbCrLf
         myObj = myObj & "Motor: Selected?#Yes" & vbCrLf
 
-        Dim orderMotor As Motor = Me.Motor
+        Dim orderMotor As DriveControl.Entities.Motor = Me.Motor
 
         myObj = myObj & "Motor: Manufacturer#" & orderMotor.Hersteller & vbCrLf
         myObj = myObj & "Motor: Series#" & orderMotor.Baureihe & vbCrLf

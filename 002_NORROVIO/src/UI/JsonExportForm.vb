@@ -196,16 +196,16 @@ Public Class JsonExportForm
         ' run time. Typ must agree with the actual class, or the cast throws InvalidCastException.
         ' An unknown Typ throws.
         Select Case verbindungsElement.Typ
-            Case Verbindungselemente.VerbindungselementTyp.Durchgehende_Welle
+            Case DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementTyp.DurchgehendeWelle
                 Return GetDurchgehendeWelleRequestModel(verbindungsElement, id)
 
-            Case Verbindungselemente.VerbindungselementTyp.Riemenstufe
+            Case DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementTyp.Riemenstufe
                 Return GetRiemenstufeRequestModel(verbindungsElement, id)
 
-            Case Verbindungselemente.VerbindungselementTyp.Wellenkupplung
+            Case DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementTyp.Wellenkupplung
                 Return GetWellenkupplungRequestModel(verbindungsElement, id)
 
-            Case Verbindungselemente.VerbindungselementTyp.Zahnradstufe
+            Case DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementTyp.Zahnradstufe
                 Return GetStirnradstufeRequestModel(verbindungsElement, id)
 
             Case Else

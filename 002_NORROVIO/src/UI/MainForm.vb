@@ -80,7 +80,7 @@ Partial Public Class MainForm
     ''' The event is Shared, so every MainForm instance uses one subscription list. A handler added
     ''' here stays referenced by the type until it is removed, even after its form is disposed.
     ''' </summary>
-    Private Shared Event SonderabtriebswelleBerechnet As EventHandler(Of [Lib].EventArgs.SonderwelleBerechnetEventArgs)
+    Friend Shared Event SonderabtriebswelleBerechnet As EventHandler(Of [Lib].EventArgs.SonderwelleBerechnetEventArgs)
 
     ''' <summary>
     ''' Being a Const, the value 10 is compiled into every place that reads it, so callers in other

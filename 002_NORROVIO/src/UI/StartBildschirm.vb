@@ -100,7 +100,7 @@ Namespace UI
             ' Relies on InitButtonTags having stored an Applikation in every tag. The designer
             ' gives these buttons DialogResult OK, so the dialog closes right after this click and
             ' the tag value is what the caller reads.
-            _applikation = CType(DirectCast(sender, RadButton).Tag, Einstellungen.Applikation)
+            _applikation = CType(DirectCast(sender, RadButton).Tag, DriveControl.Regelstrecke.Last.Einstellungen.Applikation)
         End Sub
 
 

@@ -10,6 +10,11 @@ Public Class TechnischerWert
         _MassID = MassID
     End Sub
 
+    ''' <summary>A plain number: no unit, MassID Undefiniert.</summary>
+    Public Sub New(wert As Double)
+        Me.Wert = wert
+    End Sub
+
     Public Property Wert As Double
     Public Property Einheit As Entities.Einheit
 

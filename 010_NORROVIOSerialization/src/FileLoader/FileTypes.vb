@@ -424,4 +424,22 @@ Namespace FileLoader
         End Property
     End Class
 
+    Public Class EigeneMotorenLoader
+        Inherits FileLoaderBase(Of V5.Regelstrecke.EigeneMotoren.EigeneMotoren)
+
+        Private Shared ReadOnly InstanceLazy As New Lazy(Of EigeneMotorenLoader)
+
+        Public Shared ReadOnly Property Instance As EigeneMotorenLoader
+            Get
+                Return InstanceLazy.Value
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property TypeLanguageCodeName As String
+            Get
+                Return "Ribbon_EigeneMotoren"
+            End Get
+        End Property
+    End Class
+
 End Namespace

@@ -12,8 +12,8 @@ Namespace [Lib].Collections
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            For Each item In Me
-                item?.Dispose()
+            For Each disposable In Me
+                disposable?.Dispose()
             Next
             Clear()
         End Sub

@@ -46,7 +46,7 @@ Public Class ErgebnisItem
         AddHandler ProgressBar.ProgressBar.MouseHover, AddressOf ProgressBar_ProgressBar_MouseHover
         AddHandler ProgressBar.ProgressBar.MouseLeave, AddressOf ProgressBar_ProgressBar_MouseLeave
 
-        If Me.IsDesignTime(DesignMode) Then
+        If Nova.UI.Extensions.IsDesignTime(Me, DesignMode) Then
 
             ' Während der Designzeit die Bilder zuweisen
             ComparisonResultPictureBox.SvgImage = My.Resources.ValidSvg
@@ -54,7 +54,7 @@ Public Class ErgebnisItem
         Else
 
             ' The comparison icon is shown only in admin mode.
-            ComparisonResultPictureBox.Visible = Adminmodus
+            ComparisonResultPictureBox.Visible = CommandLine.Adminmodus
             ComparisonResultToolTip.ToolTipTitle = gApp.Language.Text("NORROVIO_Ergebnisvergleich_ToolTipTitel")
 
         End If

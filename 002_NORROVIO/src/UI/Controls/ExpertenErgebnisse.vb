@@ -14,7 +14,7 @@ Public Class ExpertenErgebnisse : Inherits NorrovioControl : Implements IErgebni
     Private _ergebnisse As List(Of KalkulationsErgebnis)
     Private _expected As List(Of KalkulationsErgebnis)
 
-    Public Property Ergebnisse As List(Of KalkulationsErgebnis)
+    Public Property Ergebnisse As List(Of KalkulationsErgebnis) Implements IErgebnisse.Ergebnisse
         Get
             Return _ergebnisse
         End Get

@@ -3,6 +3,10 @@ Namespace UI.Controls
     Public Interface IContainerInformation
         Sub SetDefaults()
         ReadOnly Property BezeichnungSprachcode As String
+        Property RegelstreckenGuid As Guid
+        Property Getriebe As DriveControl.Entities.Getriebe
+        Property Motor As DriveControl.Entities.Motor
+        Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen
     End Interface
 
     ''' <summary>

@@ -8,6 +8,8 @@ Public Interface IErgebnisse
 	''' These attributes hide the property from the designer property grid and mark it read-only
 	''' there.
 	''' </summary>
+    Property Ergebnisse As List(Of KalkulationsErgebnis)
+
 	<Browsable(False)>
 	<[ReadOnly](True)>
     Property Expected As List(Of KalkulationsErgebnis)

@@ -55,10 +55,10 @@ Public Class LastdefinitionToggleButtons
 
   Private Function GetAktuellenLasteingabeModus() As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall?
 
-    Dim predicate As Func(Of KeyValuePair(Of Regelstrecke.Last.Einstellungen.Lastfall, RadToggleButton), Boolean) = Function(mapping) mapping.Value.IsChecked
+    Dim predicate As Func(Of KeyValuePair(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall, RadToggleButton), Boolean) = Function(mapping) mapping.Value.IsChecked
 
     ' Single throws if more than one button is checked, so at most one may be On.
-    Return If(_lastfallControlMapping.Any(predicate), _lastfallControlMapping.Single(predicate).Key, CType(Nothing, Regelstrecke.Last.Einstellungen.Lastfall?))
+    Return If(_lastfallControlMapping.Any(predicate), _lastfallControlMapping.Single(predicate).Key, CType(Nothing, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall?))
   End Function
 
   Private Sub ToggleButtons_ToggleStateChanging(sender As Object, args As StateChangingEventArgs) Handles LasteingabeKonstantToggleButton.ToggleStateChanging,
@@ -119,7 +119,7 @@ Public Class LastdefinitionToggleButtons
 
     ' Every Lastfall value needs a button in the mapping, or the indexer throws
     ' KeyNotFoundException.
-    For Each vorhandenerLastfall In Enums.Tools.GetEnumValues(Of Regelstrecke.Last.Einstellungen.Lastfall)
+    For Each vorhandenerLastfall In Enums.Tools.GetEnumValues(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall)
 
       _lastfallControlMapping(vorhandenerLastfall).Enabled = _erlaubteLastfaelle.Contains(vorhandenerLastfall)
     Next

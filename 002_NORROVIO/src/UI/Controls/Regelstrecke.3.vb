@@ -64,18 +64,18 @@ Partial Public Class Regelstrecke
         Dim riemenstufe = DirectCast(verbindungselement, NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe)
         ' Efficiency is the exception: ni is tagged as percent as it stands, without conversion to
         ' a display value.
-        Dim serialisierungselement As New Serialization.V5.Regelstrecke.VerbindungselementTypen.Riemenstufe With {.TeilkreisRiemenrad1 = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.d01.ToTechnischerWert(Einheiten.Maß.LängeSpannung).ToAnzeigeWert()),
-                .TeilkreisRiemenrad2 = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.d02.ToTechnischerWert(Einheiten.Maß.LängeSpannung).ToAnzeigeWert()),
-                .MassenträgheitRiemenrad1 = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.J1.ToTechnischerWert(Einheiten.Maß.Massenträgheit).ToAnzeigeWert()),
-                .MassenträgheitRiemenrad2 = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.J2.ToTechnischerWert(Einheiten.Maß.Massenträgheit).ToAnzeigeWert()),
-                .Torsionssteifigkeit = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.c2.ToTechnischerWert(Einheiten.Maß.Drehfederkonstante).ToAnzeigeWert()),
+        Dim serialisierungselement As New Serialization.V5.Regelstrecke.VerbindungselementTypen.Riemenstufe With {.TeilkreisRiemenrad1 = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.d01.ToTechnischerWert(DriveControl.Einheiten.Maß.Länge).ToAnzeigeWert()),
+                .TeilkreisRiemenrad2 = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.d02.ToTechnischerWert(DriveControl.Einheiten.Maß.Länge).ToAnzeigeWert()),
+                .MassenträgheitRiemenrad1 = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.J1.ToTechnischerWert(DriveControl.Einheiten.Maß.Trägheit).ToAnzeigeWert()),
+                .MassenträgheitRiemenrad2 = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.J2.ToTechnischerWert(DriveControl.Einheiten.Maß.Trägheit).ToAnzeigeWert()),
+                .Torsionssteifigkeit = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.c2.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehsteifigkeit).ToAnzeigeWert()),
                 .WellenbelastungsAuswahl = riemenstufe.InputFvMode,
-                .Wellenbelastung = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.Fv.ToTechnischerWert(Einheiten.Maß.KraftUnsortiert).ToAnzeigeWert()),
-                .Trumkraft = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.FT.ToTechnischerWert(Einheiten.Maß.KraftUnsortiert).ToAnzeigeWert()),
-                .Reibmoment = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.Tr.ToTechnischerWert(Einheiten.Maß.Drehmoment).ToAnzeigeWert()),
-                .Wirkungsgrad = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(New DriveControl.Einheiten.TechnischerWert(riemenstufe.ni, Einheiten.Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad)),
-                .Verdrehspiel = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.s2.ToTechnischerWert(Einheiten.Maß.Winkelabstand).ToAnzeigeWert()),
-                .AxialerLastangriffspunkt = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.X2.ToTechnischerWert(Einheiten.Maß.LängeSpannung).ToAnzeigeWert()),
+                .Wellenbelastung = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.Fv.ToTechnischerWert(DriveControl.Einheiten.Maß.Kraft).ToAnzeigeWert()),
+                .Trumkraft = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.FT.ToTechnischerWert(DriveControl.Einheiten.Maß.Kraft).ToAnzeigeWert()),
+                .Reibmoment = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.Tr.ToTechnischerWert(DriveControl.Einheiten.Maß.Drehmoment).ToAnzeigeWert()),
+                .Wirkungsgrad = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(New DriveControl.Einheiten.TechnischerWert(riemenstufe.ni, DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, DriveControl.Einheiten.Maß.Wirkungsgrad)),
+                .Verdrehspiel = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.s2.ToTechnischerWert(DriveControl.Einheiten.Maß.Verdrehspiel).ToAnzeigeWert()),
+                .AxialerLastangriffspunkt = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(riemenstufe.X2.ToTechnischerWert(DriveControl.Einheiten.Maß.Länge).ToAnzeigeWert()),
                 .MassentraegheitGesamtsystemJM3 = Serialization.V5.MassentraegheitsRechner.GesamtSystem.AusEntitaetEinlesen(riemenstufe.MassentraegheitGesamtsystemJM3),
                 .MassentraegheitGesamtsystemJM4 = Serialization.V5.MassentraegheitsRechner.GesamtSystem.AusEntitaetEinlesen(riemenstufe.MassentraegheitGesamtsystemJM4)}
         Return serialisierungselement
@@ -133,7 +133,7 @@ Partial Public Class Regelstrecke
     Public Property Kommentar As String Implements IRegelstrecke.Kommentar
 
 
-    Public Property SchrittmotorSchrittzahl As Double?
+    Public Property SchrittmotorSchrittzahl As Double? Implements IRegelstrecke.SchrittmotorSchrittzahl
 
     Public Property SonderAbtriebswelle As SonderAbtriebswelle Implements IRegelstrecke.SonderAbtriebswelle
 

@@ -440,9 +440,9 @@ Namespace UI.Controls
         ''' </summary>
         Private Sub GetriebeZurücksetzenButton_Click(sender As Object, e As EventArgs) Handles GetriebeZurücksetzenButton.Click
             Cursor.Current = Cursors.WaitCursor
-            SetGetriebe(Nothing)
+            SetGetriebe(CType(Nothing, DriveControl.Entities.Getriebe))
             RaiseEvent ValueChanged(Me, New EventArgs)
-            SetGetriebe(Nothing)
+            SetGetriebe(CType(Nothing, DriveControl.Entities.Getriebe))
         End Sub
 
 
@@ -488,8 +488,8 @@ Namespace UI.Controls
         Private Sub MotorZurücksetzenButton_Click(sender As Object, e As EventArgs) Handles MotorZurücksetzenButton.Click
             Cursor.Current = Cursors.WaitCursor
             'Der Motorschlüsselfilter wird durch den benutzer zurückgesetzt
-            SetMotor(Nothing, True, True) 'Beim Hersteller anfangen
-            SetMotor(Nothing, True, False) 'Von unten nach oben durcharbeiten
+            SetMotor(CType(Nothing, DriveControl.Entities.Motor), True, True) 'Beim Hersteller anfangen
+            SetMotor(CType(Nothing, DriveControl.Entities.Motor), True, False) 'Von unten nach oben durcharbeiten
         End Sub
 
         Private Sub LastZurücksetzenButton_Click(sender As Object, e As EventArgs) Handles LastZurücksetzenButton.Click

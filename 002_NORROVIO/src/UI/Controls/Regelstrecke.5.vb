@@ -414,7 +414,7 @@ Partial Public Class Regelstrecke
         Using New PELNOVAN.Tools.BooleanTempValue(_changeIntern, Sub(c) _changeIntern = c, Nothing)
 
             For Each kvp In _getriebeEigenschaften.Value
-                kvp.Value.SelectedValue = DirectCast(GetriebeFeldEinstellungen.Instance.GetFeldEinstellung(kvp.Key), FeldEinstellung(Of Getriebe)).OptionSelector(getriebe)
+                kvp.Value.SelectedValue = DirectCast(GetriebeFeldEinstellungen.Instance.GetFeldEinstellung(kvp.Key), FeldEinstellung(Of Entities.Getriebe)).OptionSelector(getriebe)
                 ' Black clears any colour left on the dropdown text from earlier marking.
                 kvp.Value.DropDownForeColor = System.Drawing.Color.Black
             Next
@@ -428,7 +428,7 @@ Partial Public Class Regelstrecke
 
     Public Sub FromSerializationObject(regelstreckeEntity As V5.Regelstrecke.Regelstrecke) Implements IRegelstrecke.FromSerializationObject
 
-        Check4ArgumentNull(regelstreckeEntity, NameOf(regelstreckeEntity), Nothing)
+        regelstreckeEntity.Check4ArgumentNull(NameOf(regelstreckeEntity), Nothing)
 
         ' An empty title in the file keeps the current title. The comment is always overwritten,
         ' even with an empty value.

@@ -202,7 +202,7 @@ Partial Public Class Regelstrecke
     Private Function TechnischeDatenMotorDTWertAnzeigen() As Boolean
         ' The value is shown only for asynchronous motors designed for inverter use. It is False
         ' without a motor.
-        Return (Motor IsNot Nothing AndAlso Motor.Motortyp = EMotorTyp.Asynchron AndAlso Motor.Motorauslegung = EMotorAuslegung.Umrichter)
+        Return (Motor IsNot Nothing AndAlso Motor.Motortyp = DriveControl.Motortyp.Asynchron AndAlso Motor.Motorauslegung = DriveControl.Motorauslegung.Umrichter)
     End Function
 #End Region
 
@@ -455,7 +455,7 @@ Partial Public Class Regelstrecke
         For Each kvp In meldungscodeControlsMapping
             ' SingleOrDefault throws if two messages share a code. A Nothing array clears every
             ' mapped highlight.
-            Dim meldung = meldungen?.SingleOrDefault(Function(m) m.Eigenschaften.Meldungscode = kvp.Key)
+            Dim meldung = meldungen?.SingleOrDefault(Function(m) m.Meldungscode = kvp.Key)
             Dim hatMeldung As Boolean = (meldung IsNot Nothing)
             ' Every mapped control is set on each call, so highlights from an earlier call are
             ' removed.

@@ -105,7 +105,7 @@ Partial Public Class Regelstrecke
         ' When the field is flagged Rot and a gearbox is selected, the old filter's chosen value
         ' is kept over the dropdown value. Otherwise the dropdown's current value is carried into
         ' the new filter.
-        Dim neueBaureihe As String = N2Str(If(GetriebeSchluesselFilter.BaureiheRot AndAlso Getriebe IsNot Nothing, GetriebeSchluesselFilter.AusgewählteBaureihe, GetriebeBaureiheDropDown.SelectedValue))
+        Dim neueBaureihe As String = Nova.Tools.N2Str(If(GetriebeSchluesselFilter.BaureiheRot AndAlso Getriebe IsNot Nothing, GetriebeSchluesselFilter.AusgewählteBaureihe, GetriebeBaureiheDropDown.SelectedValue))
         Dim neueBaugroesse? As Integer = If(GetriebeSchluesselFilter.BaugrößeRot AndAlso Getriebe IsNot Nothing, GetriebeSchluesselFilter.AusgewählteBaugröße, GetriebeBaugrößeDropDown.SelectedValue)
         Dim neueUebersetzung? As Double = If(GetriebeSchluesselFilter.ÜbersetzungRot AndAlso Getriebe IsNot Nothing, GetriebeSchluesselFilter.AusgewählteÜbersetzung, GetriebeÜbersetzungDropDown.SelectedValue)
         _getriebeSchluesselFilter = _getriebeSchluesselFilterManagerFactory.Create(GetriebefilterManager.VerfügbareGetriebe, neueBaureihe, neueBaugroesse, neueUebersetzung)
@@ -117,10 +117,10 @@ Partial Public Class Regelstrecke
     Private Sub InitMotorenSchlüsselFilter()
         ' Same rule as for the gearbox: a Rot field keeps the filter's value only while a motor is
         ' set.
-        Dim neueHersteller As String = N2Str(If(MotorenSchluesselFilter.HerstellerRot AndAlso _motor IsNot Nothing, MotorenSchluesselFilter.AusgewählterHersteller, MotorHerstellerDropDown.SelectedValue))
-        Dim neueBaureihe As String = N2Str(If(MotorenSchluesselFilter.BaureiheRot AndAlso _motor IsNot Nothing, MotorenSchluesselFilter.AusgewählteBaureihe, MotorBaureiheDropDown.SelectedValue))
-        Dim neueGrundtyp As String = N2Str(If(MotorenSchluesselFilter.GrundtypRot AndAlso _motor IsNot Nothing, MotorenSchluesselFilter.AusgewählterGrundtyp, MotorGrundtypDropDown.SelectedValue))
-        Dim neueSpezialtyp As String = N2Str(If(MotorenSchluesselFilter.SpezialtypRot AndAlso _motor IsNot Nothing, MotorenSchluesselFilter.AusgewählterSpezialtyp, MotorSpezialtypDropDown.SelectedValue))
+        Dim neueHersteller As String = Nova.Tools.N2Str(If(MotorenSchluesselFilter.HerstellerRot AndAlso _motor IsNot Nothing, MotorenSchluesselFilter.AusgewählterHersteller, MotorHerstellerDropDown.SelectedValue))
+        Dim neueBaureihe As String = Nova.Tools.N2Str(If(MotorenSchluesselFilter.BaureiheRot AndAlso _motor IsNot Nothing, MotorenSchluesselFilter.AusgewählteBaureihe, MotorBaureiheDropDown.SelectedValue))
+        Dim neueGrundtyp As String = Nova.Tools.N2Str(If(MotorenSchluesselFilter.GrundtypRot AndAlso _motor IsNot Nothing, MotorenSchluesselFilter.AusgewählterGrundtyp, MotorGrundtypDropDown.SelectedValue))
+        Dim neueSpezialtyp As String = Nova.Tools.N2Str(If(MotorenSchluesselFilter.SpezialtypRot AndAlso _motor IsNot Nothing, MotorenSchluesselFilter.AusgewählterSpezialtyp, MotorSpezialtypDropDown.SelectedValue))
         Dim spannungPair = If(MotorenSchluesselFilter.GetSpannungRot() AndAlso _motor IsNot Nothing, MotorenSchluesselFilter.AusgewaehlteSpannung, MotorSpannungUpDownDropDown.SelectedValue)
         ' An empty voltage selection becomes the default pair (0, Nothing) instead of failing the
         ' cast.
@@ -169,7 +169,7 @@ Partial Public Class Regelstrecke
             If regelstrecke.MotorID.HasValue Then
                 motor = DriveControl.Repositories.Repositories.Current.MotorRepository.GetMotor(regelstrecke.MotorID.Value)
                 If motor Is Nothing Then
-                    MessageBox.Show(Main.gApp.Language.Text("NORROVIO_MsgMotorNichtInDB").Replace("{MotorID}", regelstrecke.MotorID.Value.ToString), MessageBoxButtons.OK, MessageBoxIcon.Error, "NORROVIO")
+                    Helpers.MessageBoxHelper.Show(Main.gApp.Language.Text("NORROVIO_MsgMotorNichtInDB").Replace("{MotorID}", regelstrecke.MotorID.Value.ToString), MessageBoxButtons.OK, MessageBoxIcon.Error, "NORROVIO")
                 End If
             End If
         Else
@@ -193,7 +193,7 @@ Partial Public Class Regelstrecke
                     ' The user decides: Yes writes the loaded values to the database and refreshes
                     ' the motor list so the filters see them. No keeps the database version and
                     ' drops the loaded values.
-                    If MessageBox.Show(Main.gApp.Language.Text("NORROVIO_MsgBenutzerMotorBereitsVorhandenUeberschreiben").Replace("{MotorKey}", key.ToString), MessageBoxButtons.YesNo, MessageBoxIcon.Information, "NORROVIO") = DialogResult.Yes Then
+                    If Helpers.MessageBoxHelper.Show(Main.gApp.Language.Text("NORROVIO_MsgBenutzerMotorBereitsVorhandenUeberschreiben").Replace("{MotorKey}", key.ToString), MessageBoxButtons.YesNo, MessageBoxIcon.Information, "NORROVIO") = DialogResult.Yes Then
                         DriveControl.Repositories.Repositories.Current.MotorRepository.UpdateMotor(motor)
                         MotorenfilterManager.RefreshMotoren()
                     Else
@@ -267,7 +267,7 @@ Partial Public Class Regelstrecke
             _changeIntern = changeInternAlt
         End Try
         If berechnungDurchführen Then
-            RaiseEvent ValueChanged(Me, New EventArgs)
+            RaiseEvent ValueChanged(Me, New System.EventArgs)
         End If
     End Sub
 
@@ -345,7 +345,7 @@ Partial Public Class Regelstrecke
             getriebe = DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebe(regelstreckeEntity.GetriebeProduktschlüssel)
 
             If Not String.IsNullOrEmpty(regelstreckeEntity.GetriebeProduktschlüssel) AndAlso getriebe Is Nothing Then
-                MessageBox.Show(Main.gApp.Language.Text("NORROVIO_MsgGetriebeNichtInDB").Replace("{GetriebeProduktschlüssel}", regelstreckeEntity.GetriebeProduktschlüssel), MessageBoxButtons.OK, MessageBoxIcon.Information, "NORROVIO")
+                Helpers.MessageBoxHelper.Show(Main.gApp.Language.Text("NORROVIO_MsgGetriebeNichtInDB").Replace("{GetriebeProduktschlüssel}", regelstreckeEntity.GetriebeProduktschlüssel), MessageBoxButtons.OK, MessageBoxIcon.Information, "NORROVIO")
             End If
         End If
 

@@ -411,7 +411,7 @@ Partial Public Class DokumentationRegelstrecke
         ' The release date is the last write time of norrovio.exe in the program folder.
         ' File.GetLastWriteTime does not throw when the file is missing but returns a fixed early
         ' date.
-        Dim date1 As Date = IO.File.GetLastWriteTime(IO.Path.Combine(GetExePath(), "norrovio.exe"))
+        Dim date1 As Date = System.IO.File.GetLastWriteTime(System.IO.Path.Combine(GetExePath(), "norrovio.exe"))
         table.Cells(9, 1).Text = String.Format("{0} {1} {2}", GetExeVersion().FileVersion, Main.gApp.Language.Text("NORROVIO_Druck_Vom"), date1.ToShortDateString())
         table.Cells(9, 0).RenderObject.Style.Spacing.Top = 3
         table.Cells(9, 1).RenderObject.Style.Spacing.Top = 3
@@ -441,7 +441,7 @@ Partial Public Class DokumentationRegelstrecke
         If _regelstrecke.AppLast.FensaniaRitzelVerwenden Then
             table.Cells(3, 0).Text = Main.gApp.Language.Text("NORROVIO_Druck_Ritzel") & ":"
             ' A missing pinion calculation or pinion leaves the cell empty.
-            table.Cells(3, 1).Text = _regelstrecke.AppLast.RitzelKalkulation?.Ritzel?.Ritzel
+            table.Cells(3, 1).Text = _regelstrecke.AppLast.RitzelKalkulation?.Ritzel?.mn
         End If
         ' The wheel line appears only for the driven-axle application.
         If _norrovioApps.AppType = Applikation.Fahrantrieb AndAlso _regelstrecke.AppLast.FensaniaRadVerwenden Then

@@ -59,7 +59,7 @@ Partial Public Class DokumentationRegelstrecke
 
         Dim bildMagick As MagickImage = bild.ToMagickImage
         ' Bild verkleinern
-        bildMagick.Scale(210, 131)
+        bildMagick.Scale(210UI, 131UI)
         Dim renderbild As New RenderImage(bildMagick.ToBitmap())
         Body.Children.Add(renderbild)
 

@@ -242,7 +242,7 @@ Namespace UI.Drucken
                     ' False. In that case neither this page break nor the characteristic map below
                     ' is added. Otherwise, the break follows the table only when no map comes
                     ' after it, so a map stays on the same page as its table.
-                    If _regelstrecke.Motor?.Motorauslegung <> NORROVIO.DriveControl.Regelstrecke.Definitionen.Motorauslegung.ERKENNEN Then
+                    If _regelstrecke.Motor?.Motorauslegung <> NORROVIO.DriveControl.Motorauslegung.Kennlinienauslegung Then
                         .BreakAfter = BreakEnum.Page
                     End If
 
@@ -253,7 +253,7 @@ Namespace UI.Drucken
 
                 ' The map is printed only for this Motorauslegung value. The area's own page break
                 ' then ends the section.
-                If _regelstrecke.Motor?.Motorauslegung = NORROVIO.DriveControl.Regelstrecke.Definitionen.Motorauslegung.ERKENNEN Then
+                If _regelstrecke.Motor?.Motorauslegung = NORROVIO.DriveControl.Motorauslegung.Kennlinienauslegung Then
                     Dim titleMGKennfeldRenderText As New RenderText(Main.gApp.Language.Text("NORROVIO_Kennfelder"))
                     titleMGKennfeldRenderText.Style.Spacing.Top = 2
                     renderArea.Children.Add(titleMGKennfeldRenderText)

@@ -120,7 +120,7 @@ Namespace UI.Drucken
 
                 'Menü - Messuhren - Staub o
                 text = New C1.C1Preview.RenderText()
-                text.Text = messuhr.GetMessungsPlatz(gApp.Language.Text(Sprachcodes.norrovio_Messuhr.ToString), gApp.Language.Text(messuhr.UhrPlatzSprachcode))
+                text.Text = messuhr.MessungsPlatz(gApp.Language.Text(Sprachcodes.norrovio_Messuhr.ToString), gApp.Language.Text(messuhr.UhrPlatzSprachcode))
                 With text.Style
                     .Font = New Font("Arial", 10, FontStyle.Bold)
                     .TextColor = NORROVIOColors.FensaniaHellGruen
@@ -437,7 +437,7 @@ Namespace UI.Drucken
             Dim magickImage As ImageMagick.MagickImage = image.ToMagickImage()
 
             ' Fits the image into the width × height box. For example, 120×50 becomes 113×47.
-            magickImage.Scale(width, height)
+            magickImage.Scale(CUInt(width), CUInt(height))
 
             Return magickImage.ToBitmap()
         End Function

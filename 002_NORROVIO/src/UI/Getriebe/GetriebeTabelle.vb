@@ -146,7 +146,7 @@ Public Class GetriebeTabelle
 
         ' Without application data, the handler returns before anything is calculated or toggled.
         If Not _kalkulation.ApplikationDefiniert Then
-            Manager.MessageBoxManager.Show(gApp.Language.Text("Hinweis_KeineApplikationsdatenDefiniert"), MsgBoxStyle.Exclamation, "NORROVIO")
+            DriveControl.Manager.MessageBoxManager.Show(gApp.Language.Text("Hinweis_KeineApplikationsdatenDefiniert"), MsgBoxStyle.Exclamation, "NORROVIO")
             Exit Sub
         End If
 
@@ -284,7 +284,7 @@ Public Class GetriebeTabelle
 
     Private Sub GetriebeTabelle_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
         If e.KeyCode = Keys.F1 Then
-            gApp.OeffneNORROVIOHilfe(gApp.GetHilfeSeite(GetActiveControl(Me)), Nothing)
+            gApp.OeffneNORROVIOHilfe(gApp.GetHilfeSeite(Application.GetActiveControl(Me)), Nothing)
         End If
     End Sub
 

@@ -98,7 +98,7 @@ Partial Public Class KomplexeLastDefinition
                 ' each one is added through AddZeitintervall.
                 KomplexeLast.ZeitIntervalle.Clear()
                 For Each Intv As ZeitIntervall In loadedKomplexeLast.ZeitIntervalle
-                    KomplexeLast.AddZeitintervall(Intv)
+                    KomplexeLast.AddZeitintervall(Intv, Nothing)
                 Next
                 ' A loaded profile counts as an unsaved change to the form's data.
                 SetChangeFlag(True)

@@ -27,9 +27,9 @@ Partial Class LastSegment
 	Private Sub SetTranslations()
 		Dim formText As String = ""
 
-		' The application prefix is left out for SerienMaschine, so the title then starts directly
+		' The application prefix is left out for Allgemein, so the title then starts directly
 		' with the designation.
-		If NorrovioApps.AppType <> Applikation.SerienMaschine Then
+		If NorrovioApps.AppType <> DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein Then
 			formText = Main.gApp.Language.Text("Regelstrecke_Applikation") & " "
 		End If
 

@@ -119,7 +119,7 @@ Partial Public Class LastSegment
             .YAxis(1).Scale.ScaleFactor = 1
 
             ' Wertearrays ermitteln
-            NORROVIO.Helpers.XYChartKomplexeLastHelper.AddDrawData(EinzelSegment.ZeitSegmente.Item(0), minPointCount, tempXYChartDataArray, 100)
+            NORROVIO.Helpers.XYChartKomplexeLastHelper.AddDrawData(EinzelSegment.ZeitSegmente(0), minPointCount, tempXYChartDataArray, 100)
             ' Anzahl Samples für Profile 0 bis 3 und ChartData definieren
             For i As Integer = 0 To 3
                 ' minPointCount and tempXYChartDataArray are only filled by the helper call above.

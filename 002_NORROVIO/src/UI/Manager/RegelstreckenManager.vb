@@ -85,7 +85,7 @@ Namespace UI.Manager
         End Property
 
         Public Sub New(language As Nova.Web.Language.V2.Language)
-            Check4ArgumentNull(language, NameOf(language))
+            language.Check4ArgumentNull(NameOf(language))
             _language = language
             AddHandler Application.AktuelleAuslegungGeaendert, AddressOf Application_AktuelleAuslegungGeaendert
             AddHandler Application.AnwendungseinstellungenGeaendert, AddressOf Application_AnwendungseinstellungenGeaendert
@@ -204,7 +204,7 @@ Namespace UI.Manager
         ''' of the final removal.
         ''' </summary>
         Public Function RegelstreckeDeregistrieren(regelstrecke As IRegelstrecke, Optional changeManagerEntfernen As Boolean = True) As Boolean
-            Check4ArgumentNull(regelstrecke, NameOf(regelstrecke))
+            regelstrecke.Check4ArgumentNull(NameOf(regelstrecke))
             If (AktuelleRegelstrecke IsNot Nothing AndAlso AktuelleRegelstrecke.Equals(regelstrecke)) Then
                 AktuelleRegelstrecke = Nothing
             End If
@@ -399,7 +399,7 @@ Namespace UI.Manager
         ''' carries a fresh project snapshot.
         ''' </summary>
         Private Sub AenderungTracken(regelstrecke As IRegelstrecke, Optional aenderung As Serialization.V5.Regelstrecke.Regelstrecke = Nothing, Optional resetRedoStack As Boolean = True)
-            Check4ArgumentNull(regelstrecke, NameOf(regelstrecke))
+            regelstrecke.Check4ArgumentNull(NameOf(regelstrecke))
             Dim serialisierteRegelstrecke As Serialization.V5.Regelstrecke.Regelstrecke = If(aenderung, RegelstreckeSerialisieren(regelstrecke))
             _regelstreckenChangeManager(regelstrecke).NeueAenderung(serialisierteRegelstrecke, ProjektSerialisieren(), resetRedoStack)
         End Sub
@@ -409,7 +409,7 @@ Namespace UI.Manager
         ''' train must implement IMeldungenVerarbeitung or the DirectCast throws.
         ''' </summary>
         Private Sub MeldungenAktualisieren(regelstrecke As IRegelstrecke)
-            Check4ArgumentNull(regelstrecke, NameOf(regelstrecke))
+            regelstrecke.Check4ArgumentNull(NameOf(regelstrecke))
             Dim meldungen() As DriveControl.Regelstrecke.Meldungen.Meldung = MeldungenErmitteln(regelstrecke).ToArray()
             _registrierteRegelstrecken(regelstrecke).MeldungenVerarbeiten(meldungen)
             DirectCast(regelstrecke, IMeldungenVerarbeitung).MeldungenVerarbeiten(meldungen)
@@ -604,7 +604,7 @@ Namespace UI.Manager
         ''' project author data.
         ''' </summary>
         Public Function NORROVIODataErmitteln(fileWriter As INCPFileWriter) As SerialisierungsErgebnis
-            Check4ArgumentNull(fileWriter, NameOf(fileWriter))
+            fileWriter.Check4ArgumentNull(NameOf(fileWriter))
 
             If fileWriter Is RegelstreckenLoader.Instance Then
                 Dim serialisierteRegelstrecken = RegelstreckenSerialisieren()

@@ -493,7 +493,7 @@ Public Class MotorenTabelle
 
     Private Sub Me_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
         If e.KeyCode = Keys.F1 Then
-            Main.gApp.OeffneNORROVIOHilfe(Main.gApp.GetHilfeSeite(GetActiveControl(Me)), Nothing)
+            Main.gApp.OeffneNORROVIOHilfe(Main.gApp.GetHilfeSeite(Application.GetActiveControl(Me)), Nothing)
         End If
     End Sub
 

@@ -575,7 +575,7 @@ Namespace UI.Rechner
 
                 If openFileDialog.ShowDialog(Me) = DialogResult.OK Then
                     Cursor.Current = Cursors.WaitCursor
-                    Dim xmlString As String = IO.File.ReadAllText(openFileDialog.FileName)
+                    Dim xmlString As String = System.IO.File.ReadAllText(openFileDialog.FileName)
                     Dim geladenesGesamtSystem = GesamtsystemLoader.Instance.FromXml(openFileDialog.FileName, xmlString)
                     ' If the loaded file holds no system, the null-conditional passes Nothing to
                     ' the constructor.

@@ -48,11 +48,11 @@ Public Class PositionsRechner
         Select Case True
             Case Me.VerdrehspielTechnischerWertMitRadioButton.RadioButtonChecked  'Bogenlänge kann berechnet werden
                 Dim inputVerdrehspiel As Double = Me.VerdrehspielTechnischerWertMitRadioButton.KalkWert
-                Me.BogenmassTechnischerWertMitRadioButton.WertAlsDouble(laengenEinheit) = NORROVIO.Lib.Rechner.RechnerLogikModul.BerechneBogenmass(inputAchsDurchmesser, inputVerdrehspiel)
+                Me.BogenmassTechnischerWertMitRadioButton.Wert(laengenEinheit) = NORROVIO.Lib.Rechner.RechnerLogikModul.BerechneBogenmass(inputAchsDurchmesser, inputVerdrehspiel)
 
             Case Me.BogenmassTechnischerWertMitRadioButton.RadioButtonChecked 'Verdrehspiel kann berechnet werden
                 Dim inputBogenmass As Double = Me.BogenmassTechnischerWertMitRadioButton.TechnischerWert.GetKalkWert(laengenEinheit)
-                Me.VerdrehspielTechnischerWertMitRadioButton.WertAlsDouble(winkelEinheit) = NORROVIO.Lib.Rechner.RechnerLogikModul.BerechneVerdrehspiel(inputBogenmass, inputAchsDurchmesser)
+                Me.VerdrehspielTechnischerWertMitRadioButton.Wert(winkelEinheit) = NORROVIO.Lib.Rechner.RechnerLogikModul.BerechneVerdrehspiel(inputBogenmass, inputAchsDurchmesser)
             Case Else
                 Throw New Nova.UI.UnknownControlStateException("Das Control ist nicht berücksichtigt")
         End Select

@@ -820,7 +820,7 @@ Public Class RitzelAuswahl
         ' filter runs. With a pinion in use, only gearboxes whose output shaft option is in the
         ' list pass. Without one, only gearboxes whose shaft is not in the list pass; for example,
         ' a listed shaft gives True, which is not equal to False, so that gearbox is excluded.
-        Return New GetriebeFeldFilter(feld, Function(g) erlaubteAbtriebswellen.Contains(DirectCast(GetriebeFeldEinstellungen.Instance.GetFeldEinstellung(GetriebeFeld.AusführungAbtriebswelle), FeldEinstellung(Of Getriebe)).OptionSelector.Invoke(g)) = RitzelVerwenden, $"Filterung der Ausführungsabtriebswelle auf [{String.Join(" / ", erlaubteAbtriebswellen)}].")
+        Return New GetriebeFeldFilter(feld, Function(g) erlaubteAbtriebswellen.Contains(DirectCast(GetriebeFeldEinstellungen.Instance.GetFeldEinstellung(GetriebeFeld.AusführungAbtriebswelle), FeldEinstellung(Of DriveControl.Entities.Getriebe)).OptionSelector.Invoke(g)) = RitzelVerwenden, $"Filterung der Ausführungsabtriebswelle auf [{String.Join(" / ", erlaubteAbtriebswellen)}].")
     End Function
 
     Public Sub FillDriveControlEntityInstance(driveControlEntityInstance As RitzelZahnstange) _
@@ -913,7 +913,7 @@ Public Class RitzelAuswahl
 
         ' Pinion and gearbox interface together form the lookup key used by SetZubehoer. Without a
         ' selected pinion, both are saved as Nothing.
-        zubehoerRitzelAuswahl.Ritzel = Ritzel?.Ritzel
+        zubehoerRitzelAuswahl.Ritzel = Ritzel?.mn
         zubehoerRitzelAuswahl.Schnittstelle_Getriebe = Ritzel?.Schnittstelle_Getriebe
 
         Return zubehoerRitzelAuswahl

@@ -214,7 +214,7 @@ Public Class RitzelTabelle
 
     Private Sub RitzelTabelle_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
         If Not e.KeyCode = Keys.F1 Then Exit Sub
-        Main.gApp.OeffneNORROVIOHilfe(Main.gApp.GetHilfeSeite(GetActiveControl(Me)), Nothing)
+        Main.gApp.OeffneNORROVIOHilfe(Main.gApp.GetHilfeSeite(Application.GetActiveControl(Me)), Nothing)
     End Sub
 
     Private Sub Me_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -145,7 +145,7 @@ Namespace UI.UnitTesting
 
             ' With no rows there is nothing to check, so the test run is skipped.
             If Me.TestFileRadGridView.Rows.Count = 0 Then
-                Manager.MessageBoxManager.Show("In dem angegebenen Pfad befinden sich keine geeigneten Dateien.",
+                DriveControl.Manager.MessageBoxManager.Show("In dem angegebenen Pfad befinden sich keine geeigneten Dateien.",
                             MsgBoxStyle.Information, "NORROVIO")
                 Exit Sub
             End If
@@ -208,7 +208,7 @@ Namespace UI.UnitTesting
         Private Sub UnitTesting_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
             ' Only asks when a cell was edited. Cancel keeps the window open.
             If Me._changed Then
-                Select Case Manager.MessageBoxManager.Show("Änderungen übernehmen?", MsgBoxStyle.Question Or MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore, "NORROVIO")
+                Select Case DriveControl.Manager.MessageBoxManager.Show("Änderungen übernehmen?", MsgBoxStyle.Question Or MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore, "NORROVIO")
                     Case MsgBoxResult.Yes
                         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                         ' Überschreiben

@@ -31,10 +31,6 @@ Namespace UI.Zubehoer
     ''' type it serialises (matched against the Zubehoer entity's type).
     ''' </summary>
     Event ValueChanged As EventHandler
-    Property RegelstreckenGuid As Guid
-    Property Getriebe As DriveControl.Entities.Getriebe
-    Property Motor As DriveControl.Entities.Motor
-    Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen
     Property LetzteKalkulation As Manager.RegelstreckeKalkuliertEventArgs
     ReadOnly Property UnterstuetzerZubehoerTyp As Type
 

@@ -45,6 +45,13 @@ Namespace V5.Regelstrecke
         ''' </summary>
         Public MustOverride ReadOnly Property LastTyp As LastTyp
 
+        ''' <summary>
+        ''' This object as the load type T; any other type throws InvalidCastException.
+        ''' </summary>
+        Public Function ConvertTo(Of T As LastObjekt)() As T
+            Return DirectCast(Me, T)
+        End Function
+
     End Class
 
 End Namespace

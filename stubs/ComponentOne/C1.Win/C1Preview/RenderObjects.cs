@@ -234,6 +234,13 @@ namespace C1.C1Preview
             return item;
         }
 
+        public ParagraphText AddText(string text, Font font)
+        {
+            var item = AddText(text);
+            item.Style.Font = font;
+            return item;
+        }
+
         public int Add(ParagraphText item)
         {
             item.Style.Parent = () => _owner.Style;

@@ -294,12 +294,12 @@ Public Class Dynamik
 
         Dim ergebnis As New Dictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
 
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.MaxAbtriebsdrehzahl)), {Me.n2_TechnischerWert})
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.MittlereAbtriebsdrehzahl)), {Me.n2_TechnischerWert})
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.MaxAbtriebsdrehmoment)), {Me.alpha_TechnischerWert})
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.MittleresAbtriebsdrehmoment7)), {Me.alpha_TechnischerWert})
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.MittlereAxialkraft)), {Me.n2_TechnischerWert})
-        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(LastenAusgabe.ThermischeAuslastung)), {Me.n2_TechnischerWert, Me.t_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MaxAbtriebsdrehzahl)), {Me.n2_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MittlereAbtriebsdrehzahl)), {Me.n2_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MaxAbtriebsdrehmoment)), {Me.alpha_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MittleresAbtriebsdrehmoment7)), {Me.alpha_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MittlereAxialkraft)), {Me.n2_TechnischerWert})
+        ergebnis.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.ThermischeAuslastung)), {Me.n2_TechnischerWert, Me.t_TechnischerWert})
 
         Return ergebnis
 

@@ -11,10 +11,6 @@ Namespace UI.Last.Controls
 
         Event ValueChanged As EventHandler(Of LastControlValueChangedEventArgs)
 
-        Property Getriebe As DriveControl.Entities.Getriebe
-        Property Motor As DriveControl.Entities.Motor
-        Property Umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen
-        Property RegelstreckenGuid As Guid
         Property LetzteKalkulation As Manager.RegelstreckeKalkuliertEventArgs
 
         ''' <summary>

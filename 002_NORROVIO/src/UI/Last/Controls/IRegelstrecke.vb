@@ -38,6 +38,7 @@ Namespace UI.Controls
     Property Guid As Guid
     Property Titel As String
     Property Kommentar As String
+    Property SchrittmotorSchrittzahl As Double?
     Property Getriebe As DriveControl.Entities.Getriebe
     Property Motor As DriveControl.Entities.Motor
     Property SonderAbtriebswelle As DriveControl.Regelstrecke.Getriebe.SonderAbtriebswelle

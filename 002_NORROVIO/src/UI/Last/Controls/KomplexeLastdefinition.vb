@@ -80,7 +80,7 @@ Namespace UI.Last.Controls
             Cursor.Current = Cursors.WaitCursor
 
             Dim saveLast = Me.GetLast()
-            Using dlg As New Global.KomplexeLastDefinition(Me.KomplexeLast, Me.GetNorrovioApps(), Me.PositionCheckingTool, Me.GetDriveControlEntity)
+            Using dlg As New Global.NORROVIO.UI.Last.KomplexeLastDefinition(Me.KomplexeLast, Me.GetNorrovioApps(), Me.PositionCheckingTool, Me.GetDriveControlEntity)
                 Select Case dlg.ShowDialog(Me)
                     Case Windows.Forms.DialogResult.OK
                         RaiseEvent ValueChanged(sender, LastControlValueChangedEventArgs.Empty)

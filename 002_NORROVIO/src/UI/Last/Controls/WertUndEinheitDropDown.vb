@@ -106,6 +106,26 @@ Partial Public Class WertUndEinheitDropDown
         End If
     End Sub
 
+    ''' <summary>
+    ''' The Maß of the chosen value (column Mass of the value table); Undefiniert without a choice.
+    ''' </summary>
+    Public ReadOnly Property MassID As DriveControl.Einheiten.Maß
+        Get
+            Dim row = WerteRadMultiColumnComboBox.SelectedItem
+            If row Is Nothing Then Return DriveControl.Einheiten.Maß.Undefiniert
+            Return CType(row.Cells(KomplexeLastTabellenManager.MassName).Value, DriveControl.Einheiten.Maß)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Offers the units of the chosen value's Maß.
+    ''' </summary>
+    Private Sub WerteRadDropDownList_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        EinheitenRadDropDownList.DisplayMember = "Einheit"
+        EinheitenRadDropDownList.ValueMember = "Einheit"
+        EinheitenRadDropDownList.DataSource = DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheiten(MassID)
+    End Sub
+
     Public Function GetEinheitUndMaß() As EinheitUndMaß
         ' The raw text is passed on even when it is not one of the listed values.
         Return New EinheitUndMaß(ColumnIndex, MassID, Einheit, WerteRadMultiColumnComboBox.Text)

@@ -580,7 +580,7 @@ Namespace UI.Manager.Applikation
                         ' application X exclude only b.
                         Dim exklusiveEintraege = exklusiveRegeln.Where(Function(applikation) applikation.Key <> _applikation).SelectMany(Function(exklusivRegeln) exklusivRegeln.Value).Distinct().ToArray()
 
-                        Yield New GetriebeFeldFilter(getriebeFeld, Function(getriebe) Not exklusiveEintraege.Contains(CType(GetriebeFeldEinstellungen.Instance.GetFeldEinstellung(getriebeFeld), FeldEinstellung(Of Getriebe)).OptionSelector(getriebe)), $"Ausschluss der Abtriebswelle Prioregeln [{String.Join(", ", exklusiveEintraege)}]")
+                        Yield New GetriebeFeldFilter(getriebeFeld, Function(getriebe) Not exklusiveEintraege.Contains(CType(GetriebeFeldEinstellungen.Instance.GetFeldEinstellung(getriebeFeld), FeldEinstellung(Of DriveControl.Entities.Getriebe)).OptionSelector(getriebe)), $"Ausschluss der Abtriebswelle Prioregeln [{String.Join(", ", exklusiveEintraege)}]")
                 End Select
             End Function
 

@@ -15,8 +15,8 @@ Namespace UI.Manager.Applikation
 
         Public Sub New(control As T, container As CollapsiblePanel)
             ' Both arguments are checked before any field is set.
-            Check4ArgumentNull(control, NameOf(control), Nothing)
-            Check4ArgumentNull(container, NameOf(container), Nothing)
+            control.Check4ArgumentNull(NameOf(control), Nothing)
+            container.Check4ArgumentNull(NameOf(container), Nothing)
 
             _Container = container
             _Control = control

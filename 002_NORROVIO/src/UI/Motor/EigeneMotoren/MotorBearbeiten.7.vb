@@ -154,9 +154,9 @@ Partial Public Class MotorBearbeiten
 		If Me.Motor Is Nothing OrElse Me.Motor.MotorenNr = 0 OrElse _motorKopie Then
 			Dim dbMotor As NORROVIO.DriveControl.Entities.Motor = NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository.GetMotor(New MotorKey(HerstellerTextBox.Text, BaureiheTextBox.Text, GrundtypTextBox.Text, SpezialtypTextbox.Text, motorDaten.Nennspannung, motorDaten.Spannungstyp))
 			Dim currentMotorkey As New MotorKey(HerstellerTextBox.Text, BaureiheTextBox.Text, GrundtypTextBox.Text, SpezialtypTextbox.Text, motorDaten.Nennspannung, motorDaten.Spannungstyp)
-			' A second lookup over the user's own motors compares all six key fields. Nennspannung
+			' A second lookup over the user's own motors compares all six key fields. Spannung
 			' uses exact Double equality.
-			Dim isDuplicateEigenermotor As Boolean = NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository.GetEigeneMotoren().Any(Function(m) m.Hersteller = currentMotorkey.Hersteller AndAlso m.Baureihe = currentMotorkey.Baureihe AndAlso m.GrundTyp = currentMotorkey.GrundTyp AndAlso m.SpezialTyp = currentMotorkey.SpezialTyp AndAlso m.Nennspannung = currentMotorkey.Nennspannung AndAlso m.Spannungstyp = currentMotorkey.Spannungstyp)
+			Dim isDuplicateEigenermotor As Boolean = NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository.GetEigeneMotoren().Any(Function(m) m.Hersteller = currentMotorkey.Hersteller AndAlso m.Baureihe = currentMotorkey.Baureihe AndAlso m.GrundTyp = currentMotorkey.GrundTyp AndAlso m.SpezialTyp = currentMotorkey.SpezialTyp AndAlso m.Spannung = currentMotorkey.Spannung AndAlso m.Spannungstyp = currentMotorkey.Spannungstyp)
 			If dbMotor IsNot Nothing OrElse isDuplicateEigenermotor Then
 				' Returns False for a duplicate even when no message is shown.
 				If showMessageBox Then NORROVIO.DriveControl.Manager.MessageBoxManager.Show(Main.gApp.Language.Text("NORROVIO_MotorBereitsVorhanden"), MsgBoxStyle.Exclamation, "NORROVIO")

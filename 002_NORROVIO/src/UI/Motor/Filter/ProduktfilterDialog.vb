@@ -325,6 +325,32 @@ Namespace UI.Motor.Filter
             End Select
         End Function
 
+        Private Function GetAusgewaehlteMotortypen() As Motortyp()
+            Select Case True
+                Case MotortypAlleRadRadioButton.IsChecked
+                    Return New Motortyp() {Motortyp.Servomotor, Motortyp.Schrittmotor}
+                Case ServomotorenRadRadioButton.IsChecked
+                    Return New Motortyp() {Motortyp.Servomotor}
+                Case SchrittmotorenRadRadioButton.IsChecked
+                    Return New Motortyp() {Motortyp.Schrittmotor}
+                Case Else
+                    Throw New UnknownControlStateException("Ungültige Auswahl für den Motortyp!")
+            End Select
+        End Function
+
+        Private Function GetAusgewaehlteMotorauslegungen() As Motorauslegung()
+            Select Case True
+                Case MotorauslegungAlleRadRadioButton.IsChecked
+                    Return New Motorauslegung() {Motorauslegung.Nenndatenauslegung, Motorauslegung.Kennlinienauslegung}
+                Case MotorauslegungNenndatenRadRadioButton.IsChecked
+                    Return New Motorauslegung() {Motorauslegung.Nenndatenauslegung}
+                Case MotorauslegungKennlinieRadRadioButton.IsChecked
+                    Return New Motorauslegung() {Motorauslegung.Kennlinienauslegung}
+                Case Else
+                    Throw New UnknownControlStateException("Ungültige Auswahl für die Motorauslegung!")
+            End Select
+        End Function
+
         ''' <summary>
         ''' One checkbox per distinct manufacturer, sorted by name. The grid is filled column by
         ''' column: after RowCount rows the next column starts. With 14 manufacturers and 3 rows,

@@ -112,10 +112,10 @@ Public Class AllgemeinerLastfallEntity
     ''' IstLastfall123.
     ''' </summary>
     Protected Overrides Iterator Function GetApplikationsAbhaengigeLastControlTypen(lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) As IEnumerable(Of System.Type)
-        Yield GetType(Controls.Applikationsdaten)
+        Yield GetType(Applikationsdaten)
 
         If IstLastfall123(lastfall) Then
-            Yield GetType(Controls.Last)
+            Yield GetType(Last)
         End If
     End Function
 End Class

@@ -133,24 +133,24 @@ Public Class Applikationsdaten
     ''' </summary>
     Private Function GetTechnischerWertKalkulationsErgebnisKeysMapping() As IDictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
         Dim mapping As New Dictionary(Of KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(DriveControl.Regelstrecke.Last.Applikation.MaxAbtriebsdrehmoment)),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MaxAbtriebsdrehmoment)),
                     {Me.Alpha_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(DriveControl.Regelstrecke.Last.Applikation.MittleresAbtriebsdrehmoment7)),
-                    {Me.Alpha_TechnischerWert})
-
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(DriveControl.Regelstrecke.Last.Applikation.MaxRadialkraft)),
-                    {Me.Alpha_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(DriveControl.Regelstrecke.Last.Applikation.MittlereRadialkraft)),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MittleresAbtriebsdrehmoment7)),
                     {Me.Alpha_TechnischerWert})
 
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(DriveControl.Regelstrecke.Last.Applikation.MaxAxialkraft)),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MaxRadialkraft)),
                     {Me.Alpha_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(DriveControl.Regelstrecke.Last.Applikation.MittlereAxialkraft)),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MittlereRadialkraft)),
+                    {Me.Alpha_TechnischerWert})
+
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MaxAxialkraft)),
+                    {Me.Alpha_TechnischerWert})
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MittlereAxialkraft)),
                     {Me.A_TechnischerWert})
 
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(DriveControl.Regelstrecke.Last.Applikation.DynWellenauslastung)),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "DynWellenauslastung"),
                     {Me.A_TechnischerWert})
-        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(DriveControl.Regelstrecke.Last.Applikation.StatWellenauslastung)),
+        mapping.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, "StatWellenauslastung"),
                     {Me.A_TechnischerWert})
 
         Return mapping

@@ -125,13 +125,13 @@ Partial Public Class Last
     Private Function GetTechnischerWertKalkulationsErgebnisKeysMapping() As IDictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of UI.Controls.IHighlightErgebnisHover))
         Dim dict = New Dictionary(Of DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of UI.Controls.IHighlightErgebnisHover))
 
-        dict.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(DriveControl.Entities.Ergebnisse.Abtriebsseite.MaxAbtriebsdrehmoment)), {TP_TechnischerWert, J2_TechnischerWert, mexz_TechnischerWert, Rer_TechnischerWert})
+        dict.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MaxAbtriebsdrehmoment)), {TP_TechnischerWert, J2_TechnischerWert, mexz_TechnischerWert, Rer_TechnischerWert})
         ' The keys given as string literals must match the result names exactly. Unlike the NameOf
         ' keys, the compiler does not check them.
         dict.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittleresAbtriebsdrehmoment7"), {TP_TechnischerWert, J2_TechnischerWert, mexz_TechnischerWert, Rer_TechnischerWert})
-        dict.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(DriveControl.Entities.Ergebnisse.Abtriebsseite.MaxRadialkraft)), {mexz_TechnischerWert, Rer_TechnischerWert})
+        dict.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MaxRadialkraft)), {mexz_TechnischerWert, Rer_TechnischerWert})
         dict.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittlereRadialkraft"), {mexz_TechnischerWert, Rer_TechnischerWert})
-        dict.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(DriveControl.Entities.Ergebnisse.Abtriebsseite.MaxAxialkraft)), {mexz_TechnischerWert, Rer_TechnischerWert})
+        dict.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MaxAxialkraft)), {mexz_TechnischerWert, Rer_TechnischerWert})
 
         Return dict
     End Function

@@ -126,18 +126,18 @@ Public Class Lastausgleich
         ' m<sub>C</sub>. Dictionary.Add throws on a repeated key, so every key must differ.
         result.Add(
             New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
-                                           NameOf(DriveControl.Entities.KalkulationsErgebnisItems.Last.
+                                           NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.
                                                MaxAbtriebsdrehmoment)), {MC_TechnischerWert})
         result.Add(
             New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
-                                                NameOf(DriveControl.Entities.KalkulationsErgebnisItems.Last.
+                                                NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.
                                                     MittleresAbtriebsdrehmoment7)), {MC_TechnischerWert})
         result.Add(New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
-                                           NameOf(DriveControl.Entities.KalkulationsErgebnisItems.Last.
+                                           NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.
                                                MaxRadialkraft)), {MC_TechnischerWert})
         result.Add(
             New DriveControl.Entities.KalkulationsErgebnisKey(DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation,
-                                                NameOf(DriveControl.Entities.KalkulationsErgebnisItems.Last.
+                                                NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.
                                                     MittlereRadialkraft)), {MC_TechnischerWert})
         Return result
 

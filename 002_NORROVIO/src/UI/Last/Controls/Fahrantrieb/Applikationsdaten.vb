@@ -251,7 +251,7 @@ Public Class Applikationsdaten
             form.FahrantriebTyp = Me.Typ
             form.Nr = Me.Nr
             form.Nrg = Me.Nrg
-            form.TALROTIARadVerwenden = Me.GetDriveControlEntity.FensaniaRadVerwenden
+            form.NGVRadVerwenden = Me.GetDriveControlEntity.FensaniaRadVerwenden
             If form.ShowDialog(Me) = DialogResult.OK Then
                 NR_UpDownListMitLabel.SelectedValue = form.Nr
                 NRG_UpDownListMitLabel.SelectedValue = form.Nrg
@@ -270,7 +270,7 @@ Public Class Applikationsdaten
     ''' </summary>
     Private Sub Typ_UpDownComboBox_SelectedValueChanged(sender As Object, e As EventArgs) Handles Typ_UpDownListMitLabel.SelectedValueChanged
         If Me.IsDesignTime(Me.DesignMode) Then Exit Sub
-        Dim typ As Regelstrecke.Last.Einstellungen.FahrantriebTyp
+        Dim typ As DriveControl.Regelstrecke.Last.Einstellungen.FahrantriebTyp
         If Typ_UpDownListMitLabel.SelectedValue Is Nothing Then Exit Sub
         typ = Typ_UpDownListMitLabel.SelectedValue
         ' Contact force is only editable for the Bremse type. DruckObjekte uses the same Enabled
@@ -630,7 +630,7 @@ Public Class Applikationsdaten
     Public ReadOnly Property ZugeordneteLastfälle As IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
         Get
             ' The panel applies to every load case.
-            Return Tools.GetEnumValues(Of Regelstrecke.Last.Einstellungen.Lastfall)()
+            Return Tools.GetEnumValues(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall)()
         End Get
     End Property
 

@@ -93,7 +93,7 @@ Namespace UI.Last.Controls.Fahrantrieb
 
         Protected Overrides Function GetNORROVIOApplicationDefaults() As DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApplicationDefaults
 
-            Dim dd As New Einstellungen.NORROVIOApplicationDefaults With {
+            Dim dd As New DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApplicationDefaults With {
                 .Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Fahrantrieb,
                 .Name = "Fahrantrieb",
                 .KurzerName = "FAntrieb",
@@ -102,7 +102,7 @@ Namespace UI.Last.Controls.Fahrantrieb
                 .Bewegungstyp = BewegungsTyp.Rotation
             }
 
-            Dim sd As New Einstellungen.DatenDefaults("m",
+            Dim sd As New DriveControl.Regelstrecke.Last.Einstellungen.DatenDefaults("m",
                                                       "m",
                                                       Maß.Masse,
                                                       "norrovio_TTLastmasse",
@@ -113,7 +113,7 @@ Namespace UI.Last.Controls.Fahrantrieb
 
             dd.ZusatzDatenDefaults.Add(sd)
 
-            sd = New Einstellungen.DatenDefaults("Fp",
+            sd = New DriveControl.Regelstrecke.Last.Einstellungen.DatenDefaults("Fp",
                                                   "F<sub>P</sub>",
                                                   Maß.Kraft,
                                                   "norrovio_RZS_Fp",
@@ -124,7 +124,7 @@ Namespace UI.Last.Controls.Fahrantrieb
             dd.ZusatzDatenDefaults.Add(sd)
 
             ' Unlike the other inputs, this one is created without a screen tip.
-            sd = New Einstellungen.DatenDefaults("Fz",
+            sd = New DriveControl.Regelstrecke.Last.Einstellungen.DatenDefaults("Fz",
                                                   "F<sub>Z</sub>",
                                                   Maß.Kraft,
                                                   "norrovio_RZS_Fz") With {
@@ -132,7 +132,7 @@ Namespace UI.Last.Controls.Fahrantrieb
                                                   .ZentripetalkraftRechnerButtonAnzeigen = True}
             dd.ZusatzDatenDefaults.Add(sd)
 
-            sd = New Einstellungen.DatenDefaults("Alpha",
+            sd = New DriveControl.Regelstrecke.Last.Einstellungen.DatenDefaults("Alpha",
                                                   "α",
                                                   Maß.Winkel,
                                                   "norrovio_Walpha",

@@ -95,10 +95,10 @@ Public Class Lastausgleich
     ''' </summary>
     Private Function GetTechnischerWertKalkulationsErgebnisKeysMapping() As IDictionary(Of NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of NORROVIO.UI.Controls.IHighlightErgebnisHover))
         Dim mapping = New Dictionary(Of NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of NORROVIO.UI.Controls.IHighlightErgebnisHover))
-        mapping.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb.MaxAbtriebsdrehmoment)), {Me.MC_TechnischerWert})
-        mapping.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb.MittleresAbtriebsdrehmoment7)), {Me.MC_TechnischerWert})
-        mapping.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb.MaxRadialkraft)), {Me.MC_TechnischerWert})
-        mapping.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb.MittlereRadialkraft)), {Me.MC_TechnischerWert})
+        mapping.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MaxAbtriebsdrehmoment)), {Me.MC_TechnischerWert})
+        mapping.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MittleresAbtriebsdrehmoment7)), {Me.MC_TechnischerWert})
+        mapping.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MaxRadialkraft)), {Me.MC_TechnischerWert})
+        mapping.Add(New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MittlereRadialkraft)), {Me.MC_TechnischerWert})
         Return mapping
     End Function
 

@@ -25,7 +25,7 @@ Partial Class Applikationsdaten
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.TableLayoutPanel1 = New Telerik.WinControls.UI.DoubleBufferedTableLayoutPanel()
-        Me.RiementypControl = New NORROVIO.UI.Last.Controls.Riemen.Riementyp()
+        Me.RiementypControl = New NORROVIO.UI.Last.Controls.Riementyp()
         Me.A_TechnischerWert = New NORROVIO.UI.Controls.TechnischerWert()
         Me.BerechneAButton = New Telerik.WinControls.UI.RadButton()
         Me.D1_TechnischerWert = New NORROVIO.UI.Controls.TechnischerWert()

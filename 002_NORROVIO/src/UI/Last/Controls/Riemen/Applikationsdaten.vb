@@ -655,14 +655,14 @@ Public Class Applikationsdaten
 
     Public ReadOnly Property ZugeordneteApplikationen As System.Collections.Generic.IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Applikation) Implements ILastSteuerelement.ZugeordneteApplikationen
         Get
-            Return New Einstellungen.Applikation() {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Riemen}
+            Return New DriveControl.Regelstrecke.Last.Einstellungen.Applikation() {DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Riemen}
         End Get
     End Property
 
     Public ReadOnly Property ZugeordneteLastfälle As System.Collections.Generic.IEnumerable(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) Implements ILastSteuerelement.ZugeordneteLastfälle
         Get
             ' The panel is offered for every load case.
-            Return Tools.GetEnumValues(Of Einstellungen.Lastfall)()
+            Return Tools.GetEnumValues(Of DriveControl.Regelstrecke.Last.Einstellungen.Lastfall)()
         End Get
     End Property
 

@@ -84,11 +84,11 @@ Namespace UI.Last.Controls.RitzelZahnstange
         End Function
 
         Protected Overrides Iterator Function GetApplikationsAbhaengigeLastControlTypen(lastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall) As IEnumerable(Of Type)
-            Yield GetType(UI.ApplikationsCalcs.Applikationsdaten)
+            Yield GetType(Applikationsdaten)
             ' The load panel is offered only for load cases where IstLastfall123 is true. The
             ' other two panels are always shown.
-            If IstLastfall123(lastfall) Then Yield GetType(UI.ApplikationsCalcs.Last)
-            Yield GetType(UI.ApplikationsCalcs.Lastausgleich)
+            If IstLastfall123(lastfall) Then Yield GetType(Last)
+            Yield GetType(Lastausgleich)
         End Function
 
     End Class

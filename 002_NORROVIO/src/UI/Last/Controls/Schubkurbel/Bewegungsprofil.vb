@@ -243,8 +243,8 @@ Namespace UI.Last.Controls.Schubkurbel
 
             ' Both radial force results highlight the start angle field, and no other field is
             ' linked to a result.
-            dict.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(KalkulationsErgebnisItem.MaxRadialkraft)), New IHighlightErgebnisHover() {Me.AlphaS_TechnischerWert})
-            dict.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(KalkulationsErgebnisItem.MittlereRadialkraft)), New IHighlightErgebnisHover() {Me.AlphaS_TechnischerWert})
+            dict.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MaxRadialkraft)), New IHighlightErgebnisHover() {Me.AlphaS_TechnischerWert})
+            dict.Add(New KalkulationsErgebnisKey(KalkulationsErgebnisItemGruppe.Applikation, NameOf(NORROVIO.Calc.Ergebnisse.Berechnungsergebnisse.MittlereRadialkraft)), New IHighlightErgebnisHover() {Me.AlphaS_TechnischerWert})
 
             Return dict
         End Function

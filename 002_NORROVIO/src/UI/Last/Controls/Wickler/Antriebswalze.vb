@@ -110,19 +110,19 @@ Public Class Antriebswalze
             If Not _letzteKalkulation?.Regelstrecke Is Nothing Then
                 Select Case Me.GetNorrovioApps().AppType
                     Case DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Kontaktwickler
-                        Select Case Me.GetDriveControlEntity(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler).WickelArt
-                            Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Band
+                        Select Case Me.GetDriveControlEntity.WickelArt
+                            Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                                 ScreenTipExtender1.SetScreenTipImage(DA_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Durchmesser_Antriebswalze)
                                 ScreenTipExtender1.SetScreenTipImage(JA_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Massentraegheit_Antriebswalze)
                                 ScreenTipExtender1.SetScreenTipImage(MA_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Masse_Antriebswalze)
-                            Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.Spule
+                            Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eSpule
                                 ScreenTipExtender1.SetScreenTipImage(DA_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Durchmesser_Antriebswalze)
                                 ScreenTipExtender1.SetScreenTipImage(JA_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Massentraegheit_Antriebswalze)
                                 ScreenTipExtender1.SetScreenTipImage(MA_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Spule_Masse_Antriebswalze)
                             Case Else
                                 ' Any winding type other than Band or Spule throws here. A new
                                 ' eWickelArt value needs its own set of images in this Select.
-                                Throw New PELNOVAN.Tools.UnhandledEnumValueException(Me.GetDriveControlEntity(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler).WickelArt)
+                                Throw New PELNOVAN.Tools.UnhandledEnumValueException(Me.GetDriveControlEntity.WickelArt)
                         End Select
                 End Select
             End If

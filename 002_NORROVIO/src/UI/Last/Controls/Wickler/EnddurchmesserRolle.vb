@@ -111,7 +111,7 @@ Partial Public Class EnddurchmesserRolle
 
     <Browsable(False), [ReadOnly](True)> Public Property DAuswahl As DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl
         Get
-            Dim value As Einstellungen.WicklerEnddurchmesserAuswahl
+            Dim value As DriveControl.Regelstrecke.Last.Einstellungen.WicklerEnddurchmesserAuswahl
             ' Dn1 is tested first, so it wins if both buttons are checked. If neither is checked,
             ' this getter throws.
             Select Case True
