@@ -158,7 +158,7 @@ Public Class Tools
 
     Public Shared Function GetReleaseinformationenDateiname() As String
         Dim languageIso = Main.gApp.Language.TwoLetterIsoLanguageName().ToLower()
-        Return $"{Nova.Tools.GetExePath()}Help\News_{languageIso}.pdf"
+        Return System.IO.Path.Combine(Nova.Tools.GetExePath(), "Help", $"News_{languageIso}.pdf")
     End Function
 
     Public Shared Function GetHelpfileName() As String

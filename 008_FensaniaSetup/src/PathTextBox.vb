@@ -115,7 +115,7 @@ Public Class PathTextBox
                     End If
                 End If
             Catch ex As Exception
-                Dim eh As New Nova.Utility.ExceptionHandler(ex)
+                Dim eh As New ExceptionHandler(ex)
                 eh.Publish()
             Finally
                 ' Resets the guard even after an exception.

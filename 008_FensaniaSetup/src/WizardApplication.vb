@@ -26,7 +26,7 @@ Public Class WizardApplication
         ' Only these LCIDs keep the current UI culture; any other falls back to 1031. This runs
         ' after the steps are added, so the setter re-texts every step.
         Select Case Thread.CurrentThread.CurrentUICulture.LCID
-            Case 4, 1031, 1033, 1034, 1036, 1040
+            Case 4, 1031, 1033, 1034, 3082, 1036, 1040
                 UICulture = Thread.CurrentThread.CurrentUICulture
             Case Else
                 UICulture = New CultureInfo(1031)
@@ -66,7 +66,7 @@ Public Class WizardApplication
         Select Case Thread.CurrentThread.CurrentUICulture.LCID
             Case 1031
                 Return My.Resources.DE.ResourceManager
-            Case 1034
+            Case 1034, 3082
                 Return My.Resources.ES.ResourceManager
             Case 1036
                 Return My.Resources.FR.ResourceManager
@@ -90,7 +90,7 @@ Public Class WizardApplication
 
     Public Shared Function SelfCopyPath() As String
         ' This is lowercased because IsSelfCopy compares it with a lowercased assembly location.
-        Return Tools.AddDirSep(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)).ToLower & "fensania\uninst\"
+        Return Tools.AddDirSep(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)).ToLower & "fensania" & Path.DirectorySeparatorChar & "uninst" & Path.DirectorySeparatorChar
     End Function
 
     Public Shared Function IsUninstall() As Boolean
@@ -115,7 +115,7 @@ Public Class WizardApplication
             If LoadedAssembly.Location.ToLower.StartsWith(ExePath) Then File.Copy(LoadedAssembly.Location, SelfCopyPath & Path.GetFileName(LoadedAssembly.Location), True)
         Next
         Dim StartInfo As New ProcessStartInfo With {
-            .FileName = SelfCopyPath & "ncpsetup.exe",
+            .FileName = SelfCopyPath & Path.GetFileName(Assembly.GetEntryAssembly.Location),
             .WorkingDirectory = SelfCopyPath,
             .Arguments = "-u",
             .UseShellExecute = False

@@ -31,7 +31,7 @@ Public Class frmSetupWelcome
         cboLanguage.Items.Add(New NorrovioLanguage(New System.Globalization.CultureInfo(1033))) ' English
         cboLanguage.Items.Add(New NorrovioLanguage(New System.Globalization.CultureInfo(1040))) ' Italian
         cboLanguage.Items.Add(New NorrovioLanguage(New System.Globalization.CultureInfo(1036))) ' French
-        cboLanguage.Items.Add(New NorrovioLanguage(New System.Globalization.CultureInfo(1034))) ' Spain
+        cboLanguage.Items.Add(New NorrovioLanguage(New System.Globalization.CultureInfo(3082))) ' Spain (Mono knows no 1034)
         cboLanguage.Items.Add(New NorrovioLanguage(New System.Globalization.CultureInfo(4))) ' Simplified Chinese
         cboLanguage.Items.Add(New NorrovioLanguage(New System.Globalization.CultureInfo(1055))) ' Turkish
 

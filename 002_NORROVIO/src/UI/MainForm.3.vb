@@ -42,6 +42,10 @@ Namespace UI
             Logger.Trace("Fenster {0} wird initialisiert...", NameOf(MainForm))
 
             InitializeComponent()
+            ' Mono's Form has no DpiChanged event (nor its handler type), so Me_DpiChanged is attached
+            ' through reflection where the event exists.
+            Dim dpiChangedEvent = GetType(Form).GetEvent("DpiChanged")
+            dpiChangedEvent?.AddEventHandler(Me, [Delegate].CreateDelegate(dpiChangedEvent.EventHandlerType, Me, GetType(MainForm).GetMethod(NameOf(Me_DpiChanged), System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)))
 
             _startApplikationBeimErstenStart = startApplikation
             _dateiPfadBeimErstenStart = dateiPfad
@@ -269,7 +273,7 @@ Namespace UI
             End Using
         End Sub
 
-        Private Sub Me_DpiChanged(sender As Object, e As DpiChangedEventArgs) Handles MyBase.DpiChanged
+        Private Sub Me_DpiChanged(sender As Object, e As EventArgs)
             Skalierung.SetSkalierungsFaktor(Me.GetScalingFactor())
             MeldungenGridView.ScaleGridView()
             Ergebnisse.Scale(Skalierung.SkalierungsFaktor)

@@ -150,13 +150,13 @@ Partial Class MainForm
         '
         'ApplikationRibbonTab
         '
-        Me.ApplikationRibbonTab.Items.AddRange(New Telerik.WinControls.RadItem() {Me.ApplikationRibbonBarGroup})
+        Me.ApplikationRibbonTab.Items.AddRange(New Telerik.WinControls.RadItem() {Me.ApplikationRibbonBarGroup, Me.SonderwelleRechnerRadButtonElement, Me.JsonExportRadButtonElement})
         Me.ApplikationRibbonTab.Name = "ApplikationRibbonTab"
         Me.ApplikationRibbonTab.Text = "Applikation"
         '
         'ApplikationRibbonBarGroup
         '
-        Me.ApplikationRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.ApplikationAllgemeinerLastfallToggleButton, Me.ApplikationDrehtischToggleButton, Me.ApplikationSpindelToggleButton, Me.ApplikationRitzelZahnstangeToggleButton, Me.ApplikationRiemenToggleButton, Me.ApplikationFörderbandToggleButton, Me.ApplikationSchubkurbelToggleButton, Me.ApplikationZentrumswicklerToggleButton, Me.ApplikationKontaktwicklerToggleButton, Me.ApplikationFahrantriebToggleButton, Me.SonderwelleRechnerRadButtonElement, Me.JsonExportRadButtonElement})
+        Me.ApplikationRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.ApplikationAllgemeinerLastfallToggleButton, Me.ApplikationDrehtischToggleButton, Me.ApplikationSpindelToggleButton, Me.ApplikationRitzelZahnstangeToggleButton, Me.ApplikationRiemenToggleButton, Me.ApplikationFörderbandToggleButton, Me.ApplikationSchubkurbelToggleButton, Me.ApplikationZentrumswicklerToggleButton, Me.ApplikationKontaktwicklerToggleButton, Me.ApplikationFahrantriebToggleButton})
         Me.ApplikationRibbonBarGroup.Name = "ApplikationRibbonBarGroup"
         Me.ApplikationAllgemeinerLastfallToggleButton.Name = "ApplikationAllgemeinerLastfallToggleButton"
         Me.ApplikationDrehtischToggleButton.Name = "ApplikationDrehtischToggleButton"

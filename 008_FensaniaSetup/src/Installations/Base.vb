@@ -49,7 +49,7 @@ Public MustInherit Class Base
 #Region "Public Properties"
     Public ReadOnly Property ProgramExe() As String
         Get
-            Return "norrovio.exe"
+            Return "NORROVIO.exe"
         End Get
     End Property
 
@@ -118,7 +118,9 @@ Public MustInherit Class Base
         Dim WSHShell As IWshRuntimeLibrary.IWshShell3 = New IWshShell_ClassClass()
         Dim Prop As Object = "AllUsersDesktop"
         'Alle Desktopshortcuts vom NORROVIO überprüfen
-        For Each strFile As String In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "*.lnk")
+        ' Mono names ~/Desktop even where it does not exist.
+        Dim desktopDir As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
+        For Each strFile As String In If(Directory.Exists(desktopDir), Directory.GetFiles(desktopDir, "*.lnk"), New String() {})
             shortCut = WSHShell.CreateShortcut(strFile)
             If shortCut.TargetPath = linkDesktop.Reference.FullName Then File.Delete(shortCut.FullName)
         Next
@@ -136,7 +138,7 @@ Public MustInherit Class Base
 
     ''' <summary>
     ''' Links .rsd to the ProgID Name under HKCR. The open command is
-    ''' "&lt;InstallLocation&gt;norrovio.exe "%1"" and the icon is the first one in NORROVIO.ico. Any failure
+    ''' "&lt;InstallLocation&gt;NORROVIO.exe "%1"" and the icon is the first one in NORROVIO.ico. Any failure
     ''' is ignored so setup is not stopped.
     ''' </summary>
     Public Overrides Sub Register()

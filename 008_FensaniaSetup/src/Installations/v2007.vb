@@ -35,7 +35,7 @@ Public Class v2007
         programTask = New SetupTask("program")
         ' Program files are copied non-recursively from the Temp folder. A "setup" subfolder there
         ' is added as an exclusion.
-        programTask.Source = New DirectoryInfo(Nova.Tools.AddDirSep(Environment.GetEnvironmentVariable("Temp")))
+        programTask.Source = New DirectoryInfo(Nova.Tools.AddDirSep(Path.GetTempPath()))
         programTask.Install = True
         programTask.MustInstall = True
         programTask.Recursive = False
@@ -69,7 +69,7 @@ Public Class v2007
 
     ''' <summary>
     ''' Paths are built by appending to InstallLocation, which ends with a separator, e.g.
-    ''' "...\NORROVIO\" &amp; "norrovio.exe".
+    ''' "...\NORROVIO\" &amp; "NORROVIO.exe".
     ''' </summary>
     Private Sub LoadLocationSettings()
         Dim task As SetupTask
@@ -113,7 +113,7 @@ Public Class v2007
         Select Case lcid
             Case 1031
                 Return New System.IO.FileInfo(String.Format("{0}NORROVIO_de.pdf", strPath))
-            Case 1034
+            Case 1034, 3082
                 Return New System.IO.FileInfo(String.Format("{0}NORROVIO_es.pdf", strPath))
             Case 1036
                 Return New System.IO.FileInfo(String.Format("{0}NORROVIO_fr.pdf", strPath))

@@ -36,18 +36,18 @@ Namespace Nova
 
         Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "NovaConfig" & Guid.NewGuid().ToString("N"))
         Private ReadOnly _exeConfig As String = Path.Combine(_dir, "Tool.exe.config")
-        Private ReadOnly _oldXdg As String() = {Environment.GetEnvironmentVariable("XDG_CONFIG_HOME"), Environment.GetEnvironmentVariable("XDG_DATA_HOME")}
+        Private ReadOnly _oldXdg As String() = {System.Environment.GetEnvironmentVariable("XDG_CONFIG_HOME"), System.Environment.GetEnvironmentVariable("XDG_DATA_HOME")}
 
         Public Sub New()
             Directory.CreateDirectory(_dir)
             File.WriteAllText(_exeConfig, ExeConfig)
-            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(_dir, "roaming"))
-            Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(_dir, "local"))
+            System.Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(_dir, "roaming"))
+            System.Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(_dir, "local"))
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", _oldXdg(0))
-            Environment.SetEnvironmentVariable("XDG_DATA_HOME", _oldXdg(1))
+            System.Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", _oldXdg(0))
+            System.Environment.SetEnvironmentVariable("XDG_DATA_HOME", _oldXdg(1))
             Directory.Delete(_dir, True)
         End Sub
 

@@ -45,7 +45,7 @@ Namespace NovaWeb
         End Function
 
         Public Function ReportError(message As String, logFolder As String) As String
-            Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & logFolder)
+            System.Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & logFolder)
             Dim handler As New Global.Nova.Web.Modules.GlobalExceptionHandler
             handler.Init(New HttpApplication)
             handler.LogException(New InvalidOperationException(message))

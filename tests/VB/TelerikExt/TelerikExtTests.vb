@@ -74,7 +74,7 @@ Namespace TelerikExt
         Private Shared Function CloseNextMessageBox() As Timer
             Dim timer As New Timer With {.Interval = 200}
             AddHandler timer.Tick, Sub()
-                                       Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name.Contains("MessageBox"))
+                                       Dim box = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name.Contains("MessageBox"))
                                        If box IsNot Nothing Then
                                            timer.Stop()
                                            box.Close()

@@ -86,6 +86,17 @@ Partial Public Class Regelstrecke
 
         Logger.Trace($"{NameOf(Regelstrecke)} wird initialisiert...")
         InitializeComponent()
+        ' The option drop-downs of the designer, one per gearbox option field.
+        _getriebeEigenschaften = New Lazy(Of IReadOnlyDictionary(Of NORROVIO.Lib.Filter.Auswahl.GetriebeFeld, GetriebeEigenschaft))(
+            Function() New Dictionary(Of NORROVIO.Lib.Filter.Auswahl.GetriebeFeld, GetriebeEigenschaft) From {
+                {NORROVIO.Lib.Filter.Auswahl.GetriebeFeld.Verdrehspiel, GetriebeEigenschaftenVerdrehspiel},
+                {NORROVIO.Lib.Filter.Auswahl.GetriebeFeld.Schmierung, GetriebeEigenschaftenSchmierung},
+                {NORROVIO.Lib.Filter.Auswahl.GetriebeFeld.Oberfläche, GetriebeEigenschaftenOberfläche},
+                {NORROVIO.Lib.Filter.Auswahl.GetriebeFeld.AusführungAbtriebswelle, GetriebeEigenschaftenAusführungAbtriebswelle},
+                {NORROVIO.Lib.Filter.Auswahl.GetriebeFeld.AusführungAbtriebsflansch, GetriebeEigenschaftenAusführungAbtriebsflansch},
+                {NORROVIO.Lib.Filter.Auswahl.GetriebeFeld.Antriebssystem, GetriebeEigenschaftenAntriebssystem},
+                {NORROVIO.Lib.Filter.Auswahl.GetriebeFeld.DurchmesserSpannsystem, GetriebeEigenschaftenDurchmesserSpannsystem},
+                {NORROVIO.Lib.Filter.Auswahl.GetriebeFeld.AusführungAntrieb, GetriebeEigenschaftenAusführungAntrieb}})
         Guid = Guid.NewGuid()
         ' AutoPopDelay is in milliseconds, so tooltips stay for 30 seconds.
         _tooltip = New RadToolTip With {.AutoPopDelay = 30000}

@@ -296,7 +296,9 @@ Namespace UI.Manager.Applikation
         End Sub
 
         Public Sub Init(ByVal regelstreckeEntity As Serialization.V5.Regelstrecke.Regelstrecke, language As Nova.Web.Language.V2.Language, regelstreckenGuid As Guid, getriebe As DriveControl.Entities.Getriebe, umgebungsbedingungen As DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, motor As DriveControl.Entities.Motor)
-            Init(regelstreckeEntity?.Lastfall, regelstreckeEntity?.Last, language, regelstreckenGuid, getriebe, umgebungsbedingungen, motor)
+            ' A new design comes without an entity (RegelstreckeRegistrieren passes Nothing); it starts
+            ' with the default Lastfall instead of failing on the empty Nullable.
+            Init(If(regelstreckeEntity?.Lastfall, DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KonstDrehzahl), regelstreckeEntity?.Last, language, regelstreckenGuid, getriebe, umgebungsbedingungen, motor)
         End Sub
 
         Public Sub InitZubehoere(ByVal regelstreckeEntity As Serialization.V5.Regelstrecke.Regelstrecke)
