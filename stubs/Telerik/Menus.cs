@@ -13,7 +13,7 @@ namespace Telerik.WinControls.UI
     public class RadMenuItemBase : RadButtonItem
     {
         private readonly RadItemOwnerCollection _items;
-        public RadMenuItemBase() { _items = new RadItemOwnerCollection(this); }
+        public RadMenuItemBase() { _items = new RadItemOwnerCollection(this); Children.Add(new Telerik.WinControls.Primitives.ImagePrimitive()); }
         public RadItemOwnerCollection Items { get { return _items; } }
         public bool HasChildren { get { return _items.Count > 0; } }
         public bool IsChecked { get; set; }
