@@ -8,6 +8,7 @@ Namespace Extensions
 
 		<Extension()>
 		Public Function ToMagickImage(image As Image) As MagickImage
+			MagickNativeLoader.Load()
 			Dim magickImage As New MagickImage
 			' Reads from a new Bitmap copy, so the source image is not changed.
 			magickImage.Read(New Bitmap(image))

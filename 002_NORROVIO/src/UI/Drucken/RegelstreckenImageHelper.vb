@@ -17,6 +17,7 @@ Public Class RegelstreckenImageHelper
 
     Public Function GetRegelstreckenImage(ByVal control As Control) As Image
         ' Transparent canvas, 900 by 95 pixels. Pixels placed past these bounds are cut off.
+        MagickNativeLoader.Load()
         Dim bild As New MagickImage(MagickColors.Transparent, 900, 95)
         ' The base goes down first because each Over composite paints on top of what is already
         ' there, so every part and gauge covers the base.

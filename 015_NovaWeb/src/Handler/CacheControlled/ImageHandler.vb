@@ -130,6 +130,7 @@ Public Class ImageHandler
     Public Shared Function GetSizedImage(originalImage As Drawing.Image, targetWidth As Integer, targetHeight As Integer, ByRef pbIsTransparentGif As Boolean) As Drawing.Image
         ' The source is copied into a new Bitmap for ImageMagick, and the scaled result comes back
         ' as a JPEG-encoded bitmap.
+        ImageMagick.MagickNativeLoader.Load()
         Dim magickImage As New ImageMagick.MagickImage
         magickImage.Read(New Drawing.Bitmap(originalImage))
         magickImage.Scale(CUInt(targetWidth), CUInt(targetHeight))
