@@ -41,6 +41,30 @@ Namespace NovaWeb
         End Sub
 
         <Fact>
+        Public Sub ImageHandlerScalesImage()
+            Using scaled = Drawing.Image.FromFile(_web.Remote.Request("image", "images/photo.png", "scalingName=small", Nothing)(3))
+                Assert.Equal(New Drawing.Size(100, 50), scaled.Size)
+            End Using
+            ' Sizes from the query are taken when web.config lists them ("thumb"), else refused.
+            Using scaled = Drawing.Image.FromFile(_web.Remote.Request("image", "images/photo.png", "width=40&height=20", Nothing)(3))
+                Assert.Equal(New Drawing.Size(40, 20), scaled.Size)
+            End Using
+            Assert.Throws(Of Exception)(Function() _web.Remote.Request("image", "images/photo.png", "height=33", Nothing))
+        End Sub
+
+        <Fact>
+        Public Sub PasswordResetTokenIsCreatedCheckedAndConsumed()
+            Dim token = _web.Remote.CreateResetToken("reset@example.org", 10)
+            Assert.True(_web.Remote.ResetTokenIsValid(token))
+            Assert.Equal((True, "reset@example.org"), _web.Remote.ResetPassword(token, "new!pass2"))
+            Assert.True(_web.Remote.ValidateUser("reset@example.org", "new!pass2"))
+            ' Used once only; an expired token is no better.
+            Assert.False(_web.Remote.ResetTokenIsValid(token))
+            Assert.Throws(Of InvalidOperationException)(Function() _web.Remote.ResetPassword(token, "new!pass3"))
+            Assert.False(_web.Remote.ResetTokenIsValid(_web.Remote.CreateResetToken("reset@example.org", 0)))
+        End Sub
+
+        <Fact>
         Public Sub ExceptionModuleReportsError()
             Dim log = _web.Remote.ReportError("Testfehler 4711", Path.Combine(_web.Root, "eventlog"))
             Assert.Contains("Testfehler 4711", log)

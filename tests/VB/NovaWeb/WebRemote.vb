@@ -5,12 +5,18 @@ Imports System.Web.Hosting
 Imports System.Web.Security
 Imports System.Web.Configuration
 Imports Nova.Web.Handler.CacheControlled
+Imports Mono.Data.Sqlite
 Imports Nova.Web.Language.V2
+Imports Nova.Web.PasswordReset
 
 Namespace NovaWeb
     ''' <summary>Runs the jobs inside the WebDomain and hands plain values back.</summary>
     Public Class WebRemote
         Inherits MarshalByRefObject
+
+        Shared Sub New()
+            SqliteFunction.RegisterFunction(GetType(CaseSensitiveCollation))
+        End Sub
 
         Private Shared ReadOnly Property ConnectionString As String
             Get
@@ -41,8 +47,37 @@ Namespace NovaWeb
             Finally
                 HttpContext.Current = Nothing
             End Try
-            Return {CStr(wr.Status), wr.Header("ETag"), wr.Header("Cache-Control")}
+            Return {CStr(wr.Status), wr.Header("ETag"), wr.Header("Cache-Control"), wr.Header("X-File")}
         End Function
+
+        Public Function CreateResetToken(user As String, minutes As Integer) As String
+            Return ResetService.CreateToken(user, minutes)
+        End Function
+
+        Public Function ResetTokenIsValid(token As String) As Boolean
+            Return ResetService.TokenIsValid(token)
+        End Function
+
+        Public Function ResetPassword(token As String, password As String) As (Boolean, String)
+            Return ResetService.ResetPassword(token, password)
+        End Function
+
+        Private Shared _resetService As PasswordResetService
+
+        ''' <summary>
+        ''' Outside SQL Server a DBObject takes Nova's Jet path (MSysRelationships, @@IDENTITY), so the
+        ''' service reads the example's database through the Jet stand-in, on an open connection.
+        ''' </summary>
+        Private Shared ReadOnly Property ResetService As PasswordResetService
+            Get
+                If _resetService Is Nothing Then
+                    Dim df As New Global.Nova.Utility.DataFactory(New JetEngine.JetConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(HttpRuntime.AppDomainAppPath, "App_Data", "NovaWeb.db")))
+                    df.Connection.Open()
+                    _resetService = New PasswordResetService(df, Membership.Provider)
+                End If
+                Return _resetService
+            End Get
+        End Property
 
         Public Function ReportError(message As String, logFolder As String) As String
             System.Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & logFolder)
@@ -51,6 +86,15 @@ Namespace NovaWeb
             handler.LogException(New InvalidOperationException(message))
             Return String.Join(vbLf, Directory.GetFiles(logFolder, "*", SearchOption.AllDirectories).Select(Function(f) File.ReadAllText(f)))
         End Function
+
+        ''' <summary>SQL Server's case-sensitive collation that PasswordResetToken.GetByToken names, for SQLite.</summary>
+        <SqliteFunction(Name:="SQL_Latin1_General_CP1_CS_AS", FuncType:=FunctionType.Collation)>
+        Private Class CaseSensitiveCollation
+            Inherits SqliteFunction
+            Public Overrides Function Compare(param1 As String, param2 As String) As Integer
+                Return String.CompareOrdinal(param1, param2)
+            End Function
+        End Class
 
         Private Class TestRequest
             Inherits SimpleWorkerRequest

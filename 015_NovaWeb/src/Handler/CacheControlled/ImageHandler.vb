@@ -216,7 +216,7 @@ Public Class ImageHandler
             If objScaling Is Nothing Then
                 ' Only sizes listed in configuration can be produced from query values, which
                 ' bounds the number of scaled variants.
-                If Not ImageSection.Scalings.IsValidScaling(lngHeight, lngWidth) Then
+                If Not ImageSection.Scalings.IsValidScaling(lngWidth, lngHeight) Then
                     Throw New Exception("Die angedorderte Skalierung H: " & lngHeight & " W: " & lngWidth & vbNewLine & "Ist nicht in der web.config definiert. Und kann somit nicht erzeugt werden")
                 End If
             Else
