@@ -163,7 +163,7 @@ Public Class Tools
 
     Public Shared Function GetHelpfileName() As String
         Dim languageIso = Main.gApp.Language.TwoLetterIsoLanguageName().ToLower()
-        Return $"{Nova.Tools.GetExePath()}Help\NORROVIO_{languageIso}.pdf"
+        Return System.IO.Path.Combine(Nova.Tools.GetExePath(), "Help", $"NORROVIO_{languageIso}.pdf")
     End Function
 
     Public Shared Sub ZuletztVerwendetEntfernen(pfad As String)

@@ -1,6 +1,7 @@
 ' Stand-in for the NuGet package Magick.NET.SystemDrawing (not served here): the System.Drawing
 ' bridges that ImageHandler and 002 call on a MagickImage, Read(Bitmap), ToBitmap() and ToBitmap(ImageFormat).
-' They pass the picture through an encoded stream (PNG in, the named format out).
+' They pass the picture through an encoded stream (PNG in, the named format out; PNG as 32-bit RGBA, so
+' transparency survives: a plain PNG of a transparent canvas comes back from libgdiplus as black 1-bit).
 Imports System.Drawing
 Imports System.Drawing.Imaging
 Imports System.IO
@@ -25,7 +26,7 @@ Namespace Global.ImageMagick
         <Extension>
         Public Function ToBitmap(image As MagickImage, format As ImageFormat) As Bitmap
             Dim stream As New MemoryStream
-            image.Write(stream, If(format.Equals(ImageFormat.Jpeg), MagickFormat.Jpeg, If(format.Equals(ImageFormat.Gif), MagickFormat.Gif, If(format.Equals(ImageFormat.Bmp), MagickFormat.Bmp, MagickFormat.Png))))
+            image.Write(stream, If(format.Equals(ImageFormat.Jpeg), MagickFormat.Jpeg, If(format.Equals(ImageFormat.Gif), MagickFormat.Gif, If(format.Equals(ImageFormat.Bmp), MagickFormat.Bmp, MagickFormat.Png32))))
             stream.Position = 0
             Return New Bitmap(stream)
         End Function

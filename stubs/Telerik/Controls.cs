@@ -53,25 +53,32 @@ namespace Telerik.WinControls.UI
         public TextImageRelation TextImageRelation { get { return _element.TextImageRelation; } set { _element.TextImageRelation = value; } }
         public bool BorderVisible { get { return _element.BorderVisible; } set { _element.BorderVisible = value; Invalidate(); } }
 
+        private object[] _preferredKey;
+        private Size _preferred;
+
+        /// <summary>Size of image and text; kept until one of the values it rests on changes, since nested
+        /// table layouts ask for it many times over.</summary>
         public override Size GetPreferredSize(Size proposedSize)
         {
-            using (Graphics g = CreateGraphics())
-            {
-                Size s = RadPaint.PreferredImageAndText(g, Image, null, Text, Font, DisplayStyle.ImageAndText, Image != null && !string.IsNullOrEmpty(Text) ? TextImageRelation.ImageBeforeText : TextImageRelation.Overlay);
-                if (TextWrap && MaximumSize.Width > 0)
-                    s = TextRenderer.MeasureText(g, Text, Font, new Size(MaximumSize.Width - Padding.Horizontal, int.MaxValue), TextFormatFlags.WordBreak | TextFormatFlags.NoPrefix);
-                s = new Size(s.Width + Padding.Horizontal + 2, s.Height + Padding.Vertical + 2);
-                if (MaximumSize.Width > 0) s.Width = Math.Min(s.Width, MaximumSize.Width);
-                if (MaximumSize.Height > 0) s.Height = Math.Min(s.Height, MaximumSize.Height);
-                return new Size(Math.Max(s.Width, MinimumSize.Width), Math.Max(s.Height, MinimumSize.Height));
-            }
+            string text = RadPaint.PlainText(Text);
+            var key = new object[] { text, Font, Image, TextWrap, MaximumSize, MinimumSize, Padding };
+            if (_preferredKey != null && _preferredKey.SequenceEqual(key)) return _preferred;
+            Graphics g = RadPaint.MeasureGraphics;
+            Size s = RadPaint.PreferredImageAndText(g, Image, null, text, Font, DisplayStyle.ImageAndText, Image != null && !string.IsNullOrEmpty(text) ? TextImageRelation.ImageBeforeText : TextImageRelation.Overlay);
+            if (TextWrap && MaximumSize.Width > 0)
+                s = TextRenderer.MeasureText(g, text, Font, new Size(MaximumSize.Width - Padding.Horizontal, int.MaxValue), TextFormatFlags.WordBreak | TextFormatFlags.NoPrefix);
+            s = new Size(s.Width + Padding.Horizontal + 2, s.Height + Padding.Vertical + 2);
+            if (MaximumSize.Width > 0) s.Width = Math.Min(s.Width, MaximumSize.Width);
+            if (MaximumSize.Height > 0) s.Height = Math.Min(s.Height, MaximumSize.Height);
+            _preferredKey = key;
+            return _preferred = new Size(Math.Max(s.Width, MinimumSize.Width), Math.Max(s.Height, MinimumSize.Height));
         }
 
         protected override void OnPaint(PaintEventArgs e)
         {
             base.OnPaint(e);
             Rectangle r = new Rectangle(Padding.Left + 1, Padding.Top + 1, Width - Padding.Horizontal - 2, Height - Padding.Vertical - 2);
-            RadPaint.DrawImageAndText(e.Graphics, r, Image, null, Text, Font, ForeColor, DisplayStyle.ImageAndText, ImageAlignment,
+            RadPaint.DrawImageAndText(e.Graphics, r, Image, null, RadPaint.PlainText(Text), Font, ForeColor, DisplayStyle.ImageAndText, ImageAlignment,
                 TextAlignment, Image != null && !string.IsNullOrEmpty(Text) ? TextImageRelation.ImageBeforeText : TextImageRelation.Overlay,
                 TextWrap || !AutoSize, Enabled);
             if (BorderVisible) ControlPaint.DrawBorder(e.Graphics, ClientRectangle, SystemColors.ControlDark, ButtonBorderStyle.Solid);
@@ -155,11 +162,8 @@ namespace Telerik.WinControls.UI
 
         public override Size GetPreferredSize(Size proposedSize)
         {
-            using (Graphics g = CreateGraphics())
-            {
-                Size s = RadPaint.PreferredImageAndText(g, Image, ImagePrimitiveOf(), Text, Font, DisplayStyle, TextImageRelation);
-                return new Size(s.Width + Padding.Horizontal + 12, s.Height + Padding.Vertical + 8);
-            }
+            Size s = RadPaint.PreferredImageAndText(RadPaint.MeasureGraphics, Image, ImagePrimitiveOf(), Text, Font, DisplayStyle, TextImageRelation);
+            return new Size(s.Width + Padding.Horizontal + 12, s.Height + Padding.Vertical + 8);
         }
 
         internal ImagePrimitive ImagePrimitiveOf() { return _element.ImagePrimitive; }
@@ -810,7 +814,9 @@ namespace Telerik.WinControls.UI
         public int LargeTickFrequency { get; set; }
         public TrackBarSnapModes SnapMode { get; set; }
         public int SnapFrequency { get; set; } = 1;
-        public TrackBarRangeMode TrackBarMode { get; set; }
+        private TrackBarRangeMode _mode;
+        /// <summary>A range-mode bar starts with one range over the whole scale, which callers move by Ranges.First().</summary>
+        public TrackBarRangeMode TrackBarMode { get { return _mode; } set { _mode = value; if (value == TrackBarRangeMode.Range && Ranges.Count == 0) Ranges.Add(new TrackBarRange(Minimum, Maximum)); } }
         public bool ShowButtons { get; set; }
         public bool ShowSlideArea { get; set; } = true;
         public TrackBarLabelStyle LabelStyle { get; set; }

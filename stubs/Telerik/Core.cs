@@ -404,7 +404,8 @@ namespace Telerik.WinControls
         public static readonly RadProperty TextProperty = RadProperty.Register("Text", typeof(string), typeof(RadItem), "");
 
         public virtual string Text { get { return (string)GetValue(TextProperty) ?? ""; } set { SetValue(TextProperty, value ?? ""); OnTextChanged(EventArgs.Empty); } }
-        public string ToolTipText { get; set; }
+        private string _toolTipText;
+        public string ToolTipText { get { return _toolTipText; } set { _toolTipText = value; OnPropertyChanged("ToolTipText"); } }
         public string AccessibleName { get; set; }
         public string AccessibleDescription { get; set; }
         public AccessibleRole AccessibleRole { get; set; }
@@ -606,7 +607,8 @@ namespace Telerik.WinControls
         public static void RegisterTheme(RadThemeComponentBase theme) { ThemeResolutionService.Register(theme.ThemeName); }
     }
 
-    /// <summary>Stand-in for the display DPI queries (reads the DPI from a screen-sized graphics) and SendMessage.</summary>
+    /// <summary>Stand-in for the display DPI queries and SendMessage. GetMonitorDpi gives the monitor's scale factor
+    /// (DPI / 96, so 1 at 96 DPI), which the callers multiply sizes by.</summary>
     public static class NativeMethods
     {
         public enum DpiType { Effective = 0, Angular = 1, Raw = 2 }
@@ -616,11 +618,11 @@ namespace Telerik.WinControls
             try
             {
                 using (var g = Graphics.FromHwnd(IntPtr.Zero))
-                    return new SizeF(g.DpiX, g.DpiY);
+                    return new SizeF(g.DpiX / 96f, g.DpiY / 96f);
             }
             catch (Exception)
             {
-                return new SizeF(96, 96);
+                return new SizeF(1, 1);
             }
         }
 

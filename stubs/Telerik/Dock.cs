@@ -123,7 +123,8 @@ namespace Telerik.WinControls.UI.Docking
         public AllowedDockState AllowedDockState { get; set; } = AllowedDockState.All;
         public ToolStripCaptionButtons ToolCaptionButtons { get; set; } = ToolStripCaptionButtons.All;
         public DocumentStripButtons DocumentButtons { get; set; } = DocumentStripButtons.All;
-        public DockWindowCloseAction CloseAction { get; set; } = DockWindowCloseAction.CloseAndDispose;
+        /// <summary>Tool windows are hidden when closed (Show brings them back); documents are disposed.</summary>
+        public DockWindowCloseAction CloseAction { get; set; } = DockWindowCloseAction.Hide;
         public Size DefaultFloatingSize { get; set; } = new Size(300, 300);
         public Image Image { get; set; }
         public string ToolTipText { get; set; }
@@ -175,7 +176,7 @@ namespace Telerik.WinControls.UI.Docking
 
     public class DocumentWindow : DockWindow
     {
-        public DocumentWindow() { SetState(DockState.TabbedDocument); }
+        public DocumentWindow() { SetState(DockState.TabbedDocument); CloseAction = DockWindowCloseAction.CloseAndDispose; }
         public DocumentWindow(string text) : this() { Text = text; }
     }
 
@@ -186,7 +187,7 @@ namespace Telerik.WinControls.UI.Docking
         public HostWindow(Control content) : this(content, DockType.ToolWindow) { }
         public HostWindow(Control content, DockType type)
         {
-            if (type == DockType.Document) SetState(DockState.TabbedDocument);
+            if (type == DockType.Document) { SetState(DockState.TabbedDocument); CloseAction = DockWindowCloseAction.CloseAndDispose; }
             LoadContent(content);
         }
 
@@ -232,6 +233,23 @@ namespace Telerik.WinControls.UI.Docking
 
         public DockWindow SelectedTab { get { return ActiveWindow; } set { ActiveWindow = value; } }
 
+        /// <summary>A strip at a side takes its absolute width (left, right) or height (top, bottom); in Fill mode,
+        /// or where that is more than there is room for, the room the document container's minimum and the
+        /// other side strips leave.</summary>
+        internal override void OnSizeInfoChanged()
+        {
+            var dock = Parent as RadDock;
+            if (dock == null || Dock == DockStyle.Fill || Dock == DockStyle.None) return;
+            bool sideways = Dock == DockStyle.Left || Dock == DockStyle.Right;
+            int wanted = sideways ? SizeInfo.AbsoluteSize.Width : SizeInfo.AbsoluteSize.Height;
+            int others = dock.Controls.OfType<DockTabStrip>().Where(t => t != this && t.DockWindows.Any(w => w.DockState != DockState.Hidden) && (t.Dock == Dock || (sideways ? t.Dock == DockStyle.Left || t.Dock == DockStyle.Right : t.Dock == DockStyle.Top || t.Dock == DockStyle.Bottom))).Sum(t => sideways ? t.Width + 4 : t.Height + 4);
+            Size min = dock.MainDocumentContainer.SizeInfo.MinimumSize;
+            int room = (sideways ? dock.Width - min.Width : dock.Height - min.Height) - others - 4;
+            if (SizeInfo.SizeMode == SplitPanelSizeMode.Fill || wanted > room) wanted = room;
+            if (wanted <= 0) return;
+            if (sideways) Width = Math.Max(100, wanted); else Height = Math.Max(60, wanted);
+        }
+
         protected override void OnControlAdded(ControlEventArgs e)
         {
             base.OnControlAdded(e);
@@ -276,9 +294,17 @@ namespace Telerik.WinControls.UI.Docking
                 foreach (var w in DockWindows)
                 {
                     if (w.DockState == DockState.Hidden || w.TabStripItem.Visibility != ElementVisibility.Visible) continue;
-                    var b = new RadioButton { Appearance = Appearance.Button, Text = w.Text, AutoSize = true, Checked = w == active, FlatStyle = FlatStyle.Flat, Margin = new Padding(0, 0, 2, 0) };
+                    var b = new RadioButton { Appearance = Appearance.Button, Text = w.Text, AutoSize = true, Checked = w == active, FlatStyle = FlatStyle.Flat, Margin = new Padding(0, 0, 2, 0), MinimumSize = new Size(24, 20) };
+                    Image image = w.TabStripItem.Image ?? w.TabStripItem.SvgImage?.Render() ?? w.Image;
+                    if (image != null) { b.Image = image; b.TextImageRelation = TextImageRelation.ImageBeforeText; }
                     DockWindow captured = w;
-                    b.Click += (s, e) => { if (DockManager != null) DockManager.ActiveWindow = captured; else ActiveWindow = captured; };
+                    b.Click += (s, e) =>
+                    {
+                        if (DockManager != null) DockManager.ActiveWindow = captured; else ActiveWindow = captured;
+                        // The tab's item raises its Click (the "+" tab of the callers adds a window on it).
+                        captured.TabStripItem.PerformClick();
+                        if (IsHandleCreated) BeginInvoke((MethodInvoker)UpdateTabs);
+                    };
                     b.MouseUp += (s, e) => { if (e.Button == MouseButtons.Right && DockManager != null) DockManager.GetService<ContextMenuService>().DisplayMenu(captured, b, e.Location); };
                     _tabs.Controls.Add(b);
                     if (w == active && (w.ToolCaptionButtons & ToolStripCaptionButtons.Close) != 0 && w.DockType == DockType.ToolWindow)
@@ -316,6 +342,13 @@ namespace Telerik.WinControls.UI.Docking
         public DocumentContainer(RadDock dockManager) { DockManager = dockManager; }
         protected override bool ArrangesPanels { get { return false; } }
         public RadDock DockManager { get; internal set; }
+
+        /// <summary>A document strip fills the container.</summary>
+        protected override void OnControlAdded(ControlEventArgs e)
+        {
+            base.OnControlAdded(e);
+            if (e.Control is DockTabStrip strip) { strip.Dock = DockStyle.Fill; strip.DockManager = strip.DockManager ?? DockManager; }
+        }
     }
 
     public class DockWindowCollection : IEnumerable<DockWindow>
@@ -584,6 +617,8 @@ namespace Telerik.WinControls.UI.Docking
                     new XAttribute("Kind", w is HostWindow ? "Host" : w is DocumentWindow ? "Document" : "Tool"),
                     new XAttribute("State", w.DockState),
                     new XAttribute("Position", w.Position),
+                    new XAttribute("CaptionButtons", w.ToolCaptionButtons),
+                    new XAttribute("AllowedStates", w.AllowedDockState),
                     new XAttribute("Width", strip?.Width ?? 0),
                     new XAttribute("Height", strip?.Height ?? 0)));
             }
@@ -607,6 +642,10 @@ namespace Telerik.WinControls.UI.Docking
                 DockWindow window = kind == "Host" ? new HostWindow() : (DockWindow)new ToolWindow();
                 window.Name = name;
                 window.Text = (string)x.Attribute("Text");
+                ToolStripCaptionButtons buttons;
+                if (Enum.TryParse((string)x.Attribute("CaptionButtons"), out buttons)) window.ToolCaptionButtons = buttons;
+                AllowedDockState allowed;
+                if (Enum.TryParse((string)x.Attribute("AllowedStates"), out allowed)) window.AllowedDockState = allowed;
                 DockPosition pos;
                 Enum.TryParse((string)x.Attribute("Position"), out pos);
                 DockWindow(window, pos);

@@ -172,6 +172,8 @@ namespace Telerik.WinControls.UI
         {
             _items = new RadListDataItemCollection(this);
             _textBox = new RadDropDownTextBoxElement(new RadTextBoxItem(textBox));
+            // As in the real element, the border comes first among the children.
+            Children.Add(new Primitives.BorderPrimitive());
             Children.Add(_textBox);
             EditableElement = new RadDropDownListEditableAreaElement(this);
             Children.Add(EditableElement);
@@ -256,7 +258,7 @@ namespace Telerik.WinControls.UI
             }
         }
 
-        public string DisplayMember { get { return _displayMember; } set { _displayMember = value ?? ""; if (IsBound) Rebind(); } }
+        public string DisplayMember { get { return _displayMember; } set { if (_displayMember == (value ?? "")) return; _displayMember = value ?? ""; if (IsBound) Rebind(); } }
 
         private string _formatString = "";
 
@@ -274,7 +276,7 @@ namespace Telerik.WinControls.UI
         public RadListElement ListElement { get; } = new RadListElement();
         /// <summary>The pop-up of the list; its Width, when set while the pop-up opens, is the list's width.</summary>
         public DropDownPopupForm Popup { get; } = new DropDownPopupForm();
-        public string ValueMember { get { return _valueMember; } set { _valueMember = value ?? ""; if (IsBound) Rebind(); } }
+        public string ValueMember { get { return _valueMember; } set { if (_valueMember == (value ?? "")) return; _valueMember = value ?? ""; if (IsBound) Rebind(); } }
 
         private void Rebind()
         {
@@ -398,6 +400,8 @@ namespace Telerik.WinControls.UI
                     if (Equals(v, value) || (v != null && value != null && Convert.ToString(v) == Convert.ToString(value) && (IsNumeric(v) == IsNumeric(value))))
                     { idx = i; break; }
                 }
+                // A value no item holds leaves the selection as it is (the MTR calculator's shape list relies on it).
+                if (idx < 0 && value != null) return;
                 SelectedIndex = idx;
             }
         }

@@ -341,11 +341,10 @@ namespace Telerik.WinControls.UI
 {
     using Telerik.WinControls.UI.SplashScreen;
 
-    /// <summary>Shows a splash form on its own UI thread until Close is called.</summary>
+    /// <summary>Shows a splash form until Close is called. The form is shown and drawn at once on the calling UI
+    /// thread (Mono's Windows Forms does not take a second UI thread well); it stays up while the caller works on.</summary>
     public static class RadSplashScreenManager
     {
-        private static Thread _thread;
-
         public static Form SplashInstance { get; private set; }
         public static bool TopMost { get; set; } = true;
         public static bool IsSplashOpened { get { return SplashInstance != null && !SplashInstance.IsDisposed && SplashInstance.Visible; } }
@@ -356,21 +355,11 @@ namespace Telerik.WinControls.UI
 
         public static void Show(Type formType)
         {
-            var ready = new ManualResetEvent(false);
-            _thread = new Thread(() =>
-            {
-                Form form = (Form)Activator.CreateInstance(formType);
-                form.TopMost = TopMost;
-                SplashInstance = form;
-                SplashCreated?.Invoke(null, new SplashFormEventArgs(form));
-                form.Shown += (s, e) => ready.Set();
-                form.FormClosed += (s, e) => ready.Set();
-                Application.Run(form);
-            });
-            _thread.IsBackground = true;
-            _thread.SetApartmentState(ApartmentState.STA);
-            _thread.Start();
-            ready.WaitOne(5000);
+            Form form = (Form)Activator.CreateInstance(formType);
+            SplashCreated?.Invoke(null, new SplashFormEventArgs(form));
+            Show(form);
+            form.Refresh();
+            Application.DoEvents();
         }
 
         public static void Show(Form form)

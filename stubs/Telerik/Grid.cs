@@ -551,6 +551,13 @@ namespace Telerik.WinControls.UI
                 {
                     try { return pd.GetValue(_dataBoundItem); } catch (Exception) { return null; }
                 }
+                if (dc.IsFieldNamePath)
+                {
+                    // A dotted FieldName ("Getriebe.Serie") reads the sub-property of a property.
+                    object o = _dataBoundItem;
+                    foreach (var part in dc.FieldName.Split('.')) o = o == null ? null : TypeDescriptor.GetProperties(o).Find(part, true)?.GetValue(o);
+                    return o;
+                }
             }
             object v;
             return _values.TryGetValue(column, out v) ? v : null;

@@ -229,10 +229,14 @@ namespace Telerik.WinControls.UI
 
     public class SplitPanelSizeInfo
     {
-        public Telerik.WinControls.UI.Docking.SplitPanelSizeMode SizeMode { get; set; }
+        private Telerik.WinControls.UI.Docking.SplitPanelSizeMode _sizeMode;
+        private Size _absoluteSize;
+        internal Action Changed;
+
+        public Telerik.WinControls.UI.Docking.SplitPanelSizeMode SizeMode { get { return _sizeMode; } set { _sizeMode = value; Changed?.Invoke(); } }
         public SizeF RelativeRatio { get; set; }
         public SizeF AbsoluteSize2 { get; set; }
-        public Size AbsoluteSize { get; set; }
+        public Size AbsoluteSize { get { return _absoluteSize; } set { _absoluteSize = value; Changed?.Invoke(); } }
         public Size SplitterCorrection { get; set; }
         public Size MinimumSize { get; set; }
         public Size MaximumSize { get; set; }
@@ -245,7 +249,11 @@ namespace Telerik.WinControls.UI
         public SplitPanel()
         {
             SetStyle(ControlStyles.ContainerControl, true);
+            SizeInfo.Changed = OnSizeInfoChanged;
         }
+
+        /// <summary>Called when the absolute size or the size mode changes.</summary>
+        internal virtual void OnSizeInfoChanged() { }
 
         public SplitPanelSizeInfo SizeInfo { get; } = new SplitPanelSizeInfo();
         public bool Collapsed { get; set; }

@@ -279,7 +279,7 @@ namespace Telerik.WinControls
                 else ControlPaint.DrawImageDisabled(g, new Bitmap(image, imgRect.Size), imgRect.X, imgRect.Y, Color.Transparent);
             }
             if (showText)
-                TextRenderer.DrawText(g, text, font, textRect, enabled ? color : SystemColors.GrayText, Flags(textAlign, wrap));
+                TextRenderer.DrawText(g, text, font, textRect, enabled ? color : SystemColors.GrayText, Flags(textAlign, wrap || text.IndexOf('\n') >= 0));
         }
 
         public static Size PreferredImageAndText(Graphics g, Image image, ImagePrimitive primitive, string text, Font font, DisplayStyle style, TextImageRelation relation)
@@ -295,5 +295,19 @@ namespace Telerik.WinControls
         }
 
         public static Color Or(Color c, Color fallback) { return c.IsEmpty ? fallback : c; }
+
+        private static Graphics _measure;
+
+        /// <summary>A graphics to measure text with, so that measuring creates no window handle.</summary>
+        public static Graphics MeasureGraphics { get { return _measure ?? (_measure = Graphics.FromImage(new Bitmap(1, 1))); } }
+
+        /// <summary>The text of an HTML-like label ("&lt;html&gt;a&lt;br&gt;b") as plain lines: line breaks kept, other tags dropped.</summary>
+        public static string PlainText(string text)
+        {
+            if (string.IsNullOrEmpty(text) || !text.StartsWith("<html>", StringComparison.OrdinalIgnoreCase)) return text;
+            string s = System.Text.RegularExpressions.Regex.Replace(text, @"<br\s*/?>", "\n", System.Text.RegularExpressions.RegexOptions.IgnoreCase);
+            s = System.Text.RegularExpressions.Regex.Replace(s, "<[^>]*>", "");
+            return System.Net.WebUtility.HtmlDecode(s).Replace('\u00a0', ' ');
+        }
     }
 }

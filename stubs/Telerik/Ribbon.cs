@@ -190,8 +190,12 @@ namespace Telerik.WinControls.UI
         public bool EnableKeyboardNavigation { get; set; }
         public bool CollapseRibbonOnTabDoubleClick { get; set; } = true;
         public bool Expanded { get; set; } = true;
-        public RibbonLayout LayoutMode { get; set; }
-        public int SimplifiedHeight { get; set; }
+        private RibbonLayout _layoutMode;
+        private int _simplifiedHeight = 100;
+
+        /// <summary>Simplified: the groups' items in one row, the ribbon SimplifiedHeight high.</summary>
+        public RibbonLayout LayoutMode { get { return _layoutMode; } set { _layoutMode = value; ScheduleRebuild(); } }
+        public int SimplifiedHeight { get { return _simplifiedHeight; } set { _simplifiedHeight = value; ScheduleRebuild(); } }
         public bool QuickAccessToolbarBelowRibbon { get; set; }
         public bool ApplicationMenuStyle { get; set; }
 
@@ -267,6 +271,7 @@ namespace Telerik.WinControls.UI
                     _selected = _tabs.OfType<RibbonTab>().FirstOrDefault(t => t.IsSelected && t.Visibility == ElementVisibility.Visible)
                         ?? _tabs.OfType<RibbonTab>().FirstOrDefault(t => t.Visibility == ElementVisibility.Visible);
                 }
+                if (_layoutMode == RibbonLayout.Simplified && _simplifiedHeight > 0) Height = Math.Max(_tabStrip.Height + 40, _simplifiedHeight);
                 _itemControls.Clear();
                 DisposeChildren(_tabStrip);
                 DisposeChildren(_groupPanel);
@@ -309,11 +314,12 @@ namespace Telerik.WinControls.UI
 
         private Control CreateGroup(RadRibbonBarGroup group)
         {
-            int height = Math.Max(60, Height - _tabStrip.Height - 8);
+            bool simplified = _layoutMode == RibbonLayout.Simplified;
+            int height = Math.Max(simplified ? 30 : 60, Height - _tabStrip.Height - 8);
             var box = new TableLayoutPanel { Height = height, AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, Margin = new Padding(0, 0, 4, 0), ColumnCount = 1, RowCount = 2 };
             box.ColumnStyles.Add(new ColumnStyle(SizeType.AutoSize));
-            box.RowStyles.Add(new RowStyle(SizeType.Absolute, height - 20));
-            box.RowStyles.Add(new RowStyle(SizeType.Absolute, 18));
+            box.RowStyles.Add(new RowStyle(SizeType.Absolute, simplified ? height : height - 20));
+            box.RowStyles.Add(new RowStyle(SizeType.Absolute, simplified ? 0 : 18));
             var items = new FlowLayoutPanel { AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, WrapContents = false, Margin = new Padding(0) };
             AddItems(items, group.Items);
             box.Controls.Add(items, 0, 0);
@@ -387,7 +393,8 @@ namespace Telerik.WinControls.UI
                 bool showImage = bi.Image != null && bi.DisplayStyle != DisplayStyle.Text && bi.DisplayStyle != DisplayStyle.None;
                 bool showText = bi.DisplayStyle != DisplayStyle.Image && bi.DisplayStyle != DisplayStyle.None;
                 bb.Image = showImage ? ScaledImage(bi.Image) : null;
-                bb.Text = showText ? bi.Text : "";
+                // Image-only ribbon buttons (no text of their own) show their tool tip text as caption.
+                bb.Text = !showText ? "" : !string.IsNullOrEmpty(bi.Text) ? bi.Text : bi.ToolTipText ?? "";
                 bb.TextImageRelation = bi.TextImageRelation == TextImageRelation.Overlay && showImage && showText ? TextImageRelation.ImageBeforeText : bi.TextImageRelation;
                 bb.ImageAlign = ContentAlignment.MiddleCenter;
                 if (!string.IsNullOrEmpty(bi.ToolTipText)) { _tips.SetToolTip(bb, bi.ToolTipText); }

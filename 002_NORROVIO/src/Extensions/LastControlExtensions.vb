@@ -20,7 +20,7 @@ Namespace Extensions
 		) As TDriveControlEntity
 			' CType of Nothing gives Nothing for reference types and the default for value types.
 			' An object of another type throws InvalidCastException.
-			Return CType(lastControl.GetDriveControlEntity(), TDriveControlEntity)
+			Return CType(DirectCast(lastControl, ILastControl).GetDriveControlEntity(), TDriveControlEntity)
 		End Function
 
 		<Extension>

@@ -205,6 +205,7 @@ Namespace UI
             SetTranslations()
             SetZuletztVerwendeteRegelstrecken()
 
+            gApp.LadeHelpNaviControls()
             gApp.AddHelpMenuStrip(Me)
 
             Logger.Trace($"Load-Event von {NameOf(MainForm)} wurde verarbeitet.")

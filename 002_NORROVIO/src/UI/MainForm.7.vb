@@ -243,7 +243,7 @@ Namespace UI
             Cursor.Current = Cursors.WaitCursor
             ' The null-conditional chain passes Nothing as operating duration when no calculation
             ' has run yet.
-            Using rechnerForm As New EnergieRechner(Me._regelstreckenManager.AktuelleRegelstrecke.LetzteKalkulation?.LastBerechnungsErgebnis.AppLast.Betriebsdauer, Me._regelstreckenManager.AktuelleRegelstrecke.Calc.MittlereGetriebeVerlustleistung)
+            Using rechnerForm As New EnergieRechner(Me._regelstreckenManager.AktuelleRegelstrecke.LetzteKalkulation?.LastBerechnungsErgebnis.AppLast.Betriebsdauer, Me._regelstreckenManager.AktuelleRegelstrecke.Calc?.MittlereGetriebeVerlustleistung)
                 rechnerForm.ShowDialog(Me)
             End Using
         End Sub

@@ -4,8 +4,8 @@ Partial Class MainForm
     ''' <summary>
     ''' Creates the main window: the ribbon with its tabs, groups and buttons, the application menu,
     ''' the dock with the document container and tab strip (holding the "+" tab), the desktop alert
-    ''' and the update worker. Texts, images and tool tips are set later by SetTranslations and
-    ''' InitRibbon* (MainForm.5.vb); the tool windows are added in MainForm.6.vb.
+    ''' and the update worker. The ribbon images are set here; texts and tool tips later by SetTranslations
+    ''' and InitRibbon* (MainForm.5.vb); the tool windows are added in MainForm.6.vb.
     ''' </summary>
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
@@ -124,17 +124,24 @@ Partial Class MainForm
         Me.DateiOptionenRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.NeuButton, Me.ÖffnenButton, Me.HinzuladenButton, Me.SpeichernButton, Me.TitelUndKommentarButton})
         Me.DateiOptionenRibbonBarGroup.Name = "DateiOptionenRibbonBarGroup"
         Me.NeuButton.Name = "NeuButton"
+        Me.NeuButton.Image = My.Resources.Res_Ribbon.Regelstrecke_Neu
         Me.ÖffnenButton.Name = "ÖffnenButton"
+        Me.ÖffnenButton.Image = My.Resources.Res_Ribbon.Regelstrecke_Oeffnen
         Me.HinzuladenButton.Name = "HinzuladenButton"
+        Me.HinzuladenButton.Image = My.Resources.Res_Ribbon.Regelstrecke_Hinzuladen
         Me.SpeichernButton.Name = "SpeichernButton"
+        Me.SpeichernButton.Image = My.Resources.Res_Ribbon.Regelstrecke_Speichern
         Me.TitelUndKommentarButton.Name = "TitelUndKommentarButton"
+        Me.TitelUndKommentarButton.Image = My.Resources.Res_Ribbon.Regelstrecke_Kommentar
         '
         'RegelstreckenfunktionenRibbonBarGroup
         '
         Me.RegelstreckenfunktionenRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.AuslegungDuplizierenButton, Me.AuslegungVergleichenButton})
         Me.RegelstreckenfunktionenRibbonBarGroup.Name = "RegelstreckenfunktionenRibbonBarGroup"
         Me.AuslegungDuplizierenButton.Name = "AuslegungDuplizierenButton"
+        Me.AuslegungDuplizierenButton.Image = My.Resources.Res_Ribbon.Regelstrecke_Kopieren
         Me.AuslegungVergleichenButton.Name = "AuslegungVergleichenButton"
+        Me.AuslegungVergleichenButton.Image = My.Resources.Res_Ribbon.Tools_Regelstreckenvergleich
         '
         'ProjektinformationenRadRibbonBarGroup
         '
@@ -159,17 +166,29 @@ Partial Class MainForm
         Me.ApplikationRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.ApplikationAllgemeinerLastfallToggleButton, Me.ApplikationDrehtischToggleButton, Me.ApplikationSpindelToggleButton, Me.ApplikationRitzelZahnstangeToggleButton, Me.ApplikationRiemenToggleButton, Me.ApplikationFörderbandToggleButton, Me.ApplikationSchubkurbelToggleButton, Me.ApplikationZentrumswicklerToggleButton, Me.ApplikationKontaktwicklerToggleButton, Me.ApplikationFahrantriebToggleButton})
         Me.ApplikationRibbonBarGroup.Name = "ApplikationRibbonBarGroup"
         Me.ApplikationAllgemeinerLastfallToggleButton.Name = "ApplikationAllgemeinerLastfallToggleButton"
+        Me.ApplikationAllgemeinerLastfallToggleButton.Image = My.Resources.Res_Ribbon.Applikationen_Umschalter_AllgemeineLast
         Me.ApplikationDrehtischToggleButton.Name = "ApplikationDrehtischToggleButton"
+        Me.ApplikationDrehtischToggleButton.Image = My.Resources.Res_Ribbon.Applikationen_Umschalter_Drehtisch
         Me.ApplikationSpindelToggleButton.Name = "ApplikationSpindelToggleButton"
+        Me.ApplikationSpindelToggleButton.Image = My.Resources.Res_Ribbon.Applikationen_Umschalter_Spindel
         Me.ApplikationRitzelZahnstangeToggleButton.Name = "ApplikationRitzelZahnstangeToggleButton"
+        Me.ApplikationRitzelZahnstangeToggleButton.Image = My.Resources.Res_Ribbon.Applikationen_Umschalter_RitzelZahnstange
         Me.ApplikationRiemenToggleButton.Name = "ApplikationRiemenToggleButton"
+        Me.ApplikationRiemenToggleButton.Image = My.Resources.Res_Ribbon.Applikationen_Umschalter_Riemen
         Me.ApplikationFörderbandToggleButton.Name = "ApplikationFörderbandToggleButton"
+        Me.ApplikationFörderbandToggleButton.Image = My.Resources.Res_Ribbon.Applikationen_Umschalter_Förderband
         Me.ApplikationSchubkurbelToggleButton.Name = "ApplikationSchubkurbelToggleButton"
+        Me.ApplikationSchubkurbelToggleButton.Image = My.Resources.Res_Ribbon.Applikationen_Umschalter_Schubkurbel
         Me.ApplikationZentrumswicklerToggleButton.Name = "ApplikationZentrumswicklerToggleButton"
+        Me.ApplikationZentrumswicklerToggleButton.Image = My.Resources.Res_Ribbon.Applikationen_Umschalter_Zentrumswickler
         Me.ApplikationKontaktwicklerToggleButton.Name = "ApplikationKontaktwicklerToggleButton"
+        Me.ApplikationKontaktwicklerToggleButton.Image = My.Resources.Res_Ribbon.Applikationen_Umschalter_Kontaktwickler
         Me.ApplikationFahrantriebToggleButton.Name = "ApplikationFahrantriebToggleButton"
+        Me.ApplikationFahrantriebToggleButton.Image = My.Resources.Res_Ribbon.Applikationen_Umschalter_Fahrantrieb
         Me.SonderwelleRechnerRadButtonElement.Name = "SonderwelleRechnerRadButtonElement"
+        Me.SonderwelleRechnerRadButtonElement.Image = My.Resources.Res_Ribbon.Tools_Sonderwellenrechner
         Me.JsonExportRadButtonElement.Name = "JsonExportRadButtonElement"
+        Me.JsonExportRadButtonElement.Image = My.Resources.Res_Ribbon.Tools_JsonExport
         '
         'ToolsRibbonTab
         '
@@ -182,11 +201,17 @@ Partial Class MainForm
         Me.RechnerRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.LeistungsrechnerButton, Me.EinheitenrechnerButton, Me.MassenträgheitsrechnerButton, Me.EnergierechnerButton, Me.PositionsRechnerButton, Me.UnitTestingButton})
         Me.RechnerRibbonBarGroup.Name = "RechnerRibbonBarGroup"
         Me.LeistungsrechnerButton.Name = "LeistungsrechnerButton"
+        Me.LeistungsrechnerButton.Image = My.Resources.Res_Ribbon.Tools_Leistungsrechner
         Me.EinheitenrechnerButton.Name = "EinheitenrechnerButton"
+        Me.EinheitenrechnerButton.Image = My.Resources.Res_Ribbon.Tools_Einheitenrechner
         Me.MassenträgheitsrechnerButton.Name = "MassenträgheitsrechnerButton"
+        Me.MassenträgheitsrechnerButton.Image = My.Resources.Res_Ribbon.Tools_Massenträgheitsrechner
         Me.EnergierechnerButton.Name = "EnergierechnerButton"
+        Me.EnergierechnerButton.Image = My.Resources.Res_Ribbon.Tools_Energierechner
         Me.PositionsRechnerButton.Name = "PositionsRechnerButton"
+        Me.PositionsRechnerButton.Image = My.Resources.Res_Ribbon.Tools_Positioniergenauigkeit
         Me.UnitTestingButton.Name = "UnitTestingButton"
+        Me.UnitTestingButton.Image = My.Resources.Res_Ribbon.UnitTest
         '
         'DokumentationRibbonTab
         '
@@ -199,8 +224,11 @@ Partial Class MainForm
         Me.DokumentationRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.RegelstreckeDokumentierenButton, Me.BestellanfrageGetriebeButton, Me.CadPdfButton})
         Me.DokumentationRibbonBarGroup.Name = "DokumentationRibbonBarGroup"
         Me.RegelstreckeDokumentierenButton.Name = "RegelstreckeDokumentierenButton"
+        Me.RegelstreckeDokumentierenButton.Image = My.Resources.Res_Ribbon.Dokumentation_RegelstreckeDokumentieren
         Me.BestellanfrageGetriebeButton.Name = "BestellanfrageGetriebeButton"
+        Me.BestellanfrageGetriebeButton.Image = My.Resources.Res_Ribbon.Dokumentation_Bestellanfrage
         Me.CadPdfButton.Name = "CadPdfButton"
+        Me.CadPdfButton.Image = My.Resources.Res_Ribbon.Dokumentation_CAD_PDF
         '
         'EinstellungenRibbonTab
         '
@@ -213,11 +241,16 @@ Partial Class MainForm
         Me.EinstellungenRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.AllgemeinButton, Me.SpracheButton, Me.EinheitenButton, Me.BenutzerversionButton, Me.EigeneMotorenButton, Me.StandardFensterAnordnungButton})
         Me.EinstellungenRibbonBarGroup.Name = "EinstellungenRibbonBarGroup"
         Me.AllgemeinButton.Name = "AllgemeinButton"
+        Me.AllgemeinButton.Image = My.Resources.Res_Ribbon.Einstellungen_Allgemein
         Me.SpracheButton.Name = "SpracheButton"
         Me.EinheitenButton.Name = "EinheitenButton"
+        Me.EinheitenButton.Image = My.Resources.Res_Ribbon.Einstellungen_Einheiten
         Me.BenutzerversionButton.Name = "BenutzerversionButton"
+        Me.BenutzerversionButton.Image = My.Resources.Res_Ribbon.Einstellungen_Benutzerversion
         Me.EigeneMotorenButton.Name = "EigeneMotorenButton"
+        Me.EigeneMotorenButton.Image = My.Resources.Res_Ribbon.Einstellungen_Eigene_Motoren
         Me.StandardFensterAnordnungButton.Name = "StandardFensterAnordnungButton"
+        Me.StandardFensterAnordnungButton.Image = My.Resources.Res_Ribbon.Einstellungen_Standard_Fenster
         '
         'FensaniaRibbonTab
         '
@@ -230,6 +263,7 @@ Partial Class MainForm
         Me.KatalogePdfRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.KatalogePDFDropDownButton})
         Me.KatalogePdfRibbonBarGroup.Name = "KatalogePdfRibbonBarGroup"
         Me.KatalogePDFDropDownButton.Name = "KatalogePDFDropDownButton"
+        Me.KatalogePDFDropDownButton.Image = My.Resources.Res_Ribbon.Fensania_Katalog
         '
         'LizenzierungRibbonTab
         '
@@ -242,7 +276,9 @@ Partial Class MainForm
         Me.LizenzierungRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.LizenzierungsformularButton, Me.OnlineUpdateButton})
         Me.LizenzierungRibbonBarGroup.Name = "LizenzierungRibbonBarGroup"
         Me.LizenzierungsformularButton.Name = "LizenzierungsformularButton"
+        Me.LizenzierungsformularButton.Image = My.Resources.Res_Ribbon.Lizenzierung_Formular
         Me.OnlineUpdateButton.Name = "OnlineUpdateButton"
+        Me.OnlineUpdateButton.Image = My.Resources.Res_Ribbon.Lizenzierung_Onlineupdate
         '
         'HilfeRibbonTab
         '
@@ -255,23 +291,35 @@ Partial Class MainForm
         Me.HomepageKontaktRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.HomepageButton, Me.KontaktButton})
         Me.HomepageKontaktRibbonBarGroup.Name = "HomepageKontaktRibbonBarGroup"
         Me.HomepageButton.Name = "HomepageButton"
+        Me.HomepageButton.Image = My.Resources.Res_Ribbon.Fensania_Homepage
         Me.KontaktButton.Name = "KontaktButton"
+        Me.KontaktButton.Image = My.Resources.Res_Ribbon.Fensania_Kontakt
         '
         'HilfeRibbonBarGroup
         '
         Me.HilfeRibbonBarGroup.Items.AddRange(New Telerik.WinControls.RadItem() {Me.HilfeButton, Me.InfoButton, Me.ReleaseInformationenButton, Me.TemplatesOeffnenRadButtonElement})
         Me.HilfeRibbonBarGroup.Name = "HilfeRibbonBarGroup"
         Me.HilfeButton.Name = "HilfeButton"
+        Me.HilfeButton.Image = My.Resources.Res_Ribbon.Hilfe_Hilfe
         Me.InfoButton.Name = "InfoButton"
+        Me.InfoButton.Image = My.Resources.Res_Ribbon.Hilfe_Info
         Me.ReleaseInformationenButton.Name = "ReleaseInformationenButton"
+        Me.ReleaseInformationenButton.Image = My.Resources.Res_Ribbon.Hilfe_Releaseinformationen
         Me.TemplatesOeffnenRadButtonElement.Name = "TemplatesOeffnenRadButtonElement"
+        Me.TemplatesOeffnenRadButtonElement.Image = My.Resources.Res_Ribbon.Hilfe_Template
         Me.RadButtonElement1.Name = "RadButtonElement1"
         Me.NeuesProjektMenuItem.Name = "NeuesProjektMenuItem"
+        Me.NeuesProjektMenuItem.Image = My.Resources.Res_Ribbon.Projekt_Neu
         Me.ProjektÖffnenMenuItem.Name = "ProjektÖffnenMenuItem"
+        Me.ProjektÖffnenMenuItem.Image = My.Resources.Res_Ribbon.Regelstrecke_Oeffnen
         Me.ProjektSchließenMenuItem.Name = "ProjektSchließenMenuItem"
+        Me.ProjektSchließenMenuItem.Image = My.Resources.Res_Ribbon.Regelstrecke_Schliessen
         Me.SpeichernMenuItem.Name = "SpeichernMenuItem"
+        Me.SpeichernMenuItem.Image = My.Resources.Res_Ribbon.Regelstrecke_Speichern
         Me.SpeichernUnterMenuItem.Name = "SpeichernUnterMenuItem"
+        Me.SpeichernUnterMenuItem.Image = My.Resources.Res_Ribbon.Regelstrecke_Speichern_unter
         Me.NORROVIOBeendenMenuItem.Name = "NORROVIOBeendenMenuItem"
+        Me.NORROVIOBeendenMenuItem.Image = My.Resources.Res_Ribbon.Regelstrecke_Programm_Beenden
         Me.ZuletztVerwendetHeaderItem.Name = "ZuletztVerwendetHeaderItem"
         '
         'Dock

@@ -121,6 +121,7 @@ Public Class KomplexeLastFall
 
     Public Sub New()
         ZeitIntervalle = New Zeitverlauf.ZeitIntervallCollection
+        ChartSettings = New DriveControl.UI.Last.ChartSettings
     End Sub
 
 #End Region
@@ -158,47 +159,146 @@ Public Class KomplexeLastFall
 
 #Region "Export Last"
     ''' <summary>
-    ''' Export Zeitsegmente
+    ''' Export Zeitsegmente: je Einzelsegment (Bewegungen in ihre Phasen geteilt) POS, Bezeichnung,
+    ''' Dauer T, Weg S, Anfangs- und Endgeschwindigkeit, mittlere Beschleunigung a, größter Ruck r
+    ''' und je Zusatzdatum der Wert am Anfang und am Ende (Spalten nach GetGridColName).
     ''' </summary>
     ''' <param name="zusatzdatenDefaults"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function GetExportZeitSegmenteTabelle(ByVal zusatzdatenDefaults As List(Of Einstellungen.DatenDefaults)) As DataTable
-        ' Returns Nothing rather than an empty DataTable, so callers must test the result before
-        ' reading Rows.
-        Return Nothing
+        Dim table = ErstelleZeitSegmenteTabelle(zusatzdatenDefaults)
+        Dim defaults = If(zusatzdatenDefaults, New List(Of Einstellungen.DatenDefaults))
+        For Each segment In ZeitIntervalle.SelectMany(Function(z) z.AlsEinzelsegmente())
+            Dim abschnitte = segment.ZeitSegmente
+            Dim dauer = abschnitte.Sum(Function(z) z.tG)
+            Dim vA = If(abschnitte.Length = 0, segment.StartGeschwindigkeit, abschnitte(0).vA)
+            Dim vE = If(abschnitte.Length = 0, segment.EndGeschwindigkeit, abschnitte(abschnitte.Length - 1).Calc_v(abschnitte(abschnitte.Length - 1).tG))
+            Dim row = table.NewRow()
+            row("POS") = table.Rows.Count + 1 : row("Bezeichnung") = segment.Beschreibung : row("T") = dauer
+            row("S") = abschnitte.Sum(Function(z) z.Calc_s(z.tG)) : row("vA") = vA : row("vE") = vE
+            row("a") = If(dauer > 0, (vE - vA) / dauer, 0) : row("r") = segment.RuckMax
+            For i = 0 To Math.Min(defaults.Count, segment.ZusatzDatenList.Count) - 1
+                row(GetGridColName(defaults(i), Zeitverlauf.Zeitpunkt.Start)) = segment(i).StartWert
+                row(GetGridColName(defaults(i), Zeitverlauf.Zeitpunkt.Ende)) = segment(i).EndWert
+            Next
+            table.Rows.Add(row)
+        Next
+        Return table
     End Function
 
     Private Function ErstelleZeitSegmenteTabelle(ByVal zusatzdatenDefaults As List(Of Einstellungen.DatenDefaults)) As DataTable
-        Return Nothing
+        Dim table As New DataTable("Zeitsegmente")
+        table.Columns.Add("POS", GetType(Integer))
+        table.Columns.Add("Bezeichnung", GetType(String))
+        For Each name In {"T", "S", "vA", "vE", "a", "r"}
+            table.Columns.Add(name, GetType(Double))
+        Next
+        table.Merge(ErstelleZusatzdatenTabelle(zusatzdatenDefaults))
+        Return table
     End Function
 
 #End Region
 
 #Region "Export Zeitpunkte"
     ''' <summary>
-    ''' Export Zeitpunkte
+    ''' Export Zeitpunkte: alle dblZeitSchritt Sekunden über das Lastspiel und an jeder
+    ''' Abschnittsgrenze POS, Zeit T, Lage S seit Zyklusbeginn, v, a, r und je Zusatzdatum sein Wert
+    ''' (Spalte mit dem Namen des Zusatzdatums).
     ''' </summary>
     ''' <param name="zusatzdatenDefaults"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function GetExportZeitPunkteTabelle(ByVal dblZeitSchritt As Double, ByVal zusatzdatenDefaults As List(Of Einstellungen.DatenDefaults)) As DataTable
-        Return Nothing
+        Dim table = ErstelleZeitPunkteTabelle(zusatzdatenDefaults)
+        Dim defaults = If(zusatzdatenDefaults, New List(Of Einstellungen.DatenDefaults))
+        For Each punkt In Abtastpunkte(dblZeitSchritt)
+            Dim row = table.NewRow()
+            row("POS") = table.Rows.Count + 1 : row("T") = punkt.t : row("S") = punkt.s
+            row("v") = punkt.abschnitt.Calc_v(punkt.tAbschnitt) : row("a") = punkt.abschnitt.Calc_a(punkt.tAbschnitt) : row("r") = punkt.abschnitt.Calc_r(punkt.tAbschnitt)
+            For i = 0 To Math.Min(defaults.Count, punkt.segment.ZusatzDatenList.Count) - 1
+                row(defaults(i).Name) = punkt.segment(i).WertBei(punkt.tSegment)
+            Next
+            table.Rows.Add(row)
+        Next
+        Return table
     End Function
 
     ''' <summary>
-    ''' dblZeitSchritt is not read. A step of 0 or below gives the same Nothing result.
+    ''' Lineare Segmentierung: das Lastspiel in Stücke von dblZeitSchritt Sekunden (zusätzlich an
+    ''' den Abschnittsgrenzen geteilt) mit Anfangszeit t, Anfangs- und Endgeschwindigkeit und den
+    ''' Werten der Zusatzdaten an Anfang und Ende jedes Stücks.
     ''' </summary>
     Public Function GetExportLineareZeitSegmenteTabelle(ByVal dblZeitSchritt As Double, ByVal norrovioApps As Einstellungen.NORROVIOApps) As DataTable
-        Return Nothing
+        Dim defaults = If(norrovioApps?.CurrentAppDefaults?.ZusatzDatenDefaults, New List(Of Einstellungen.DatenDefaults))
+        Dim vA = LastGridColumnsHelper.GetGeschwindigkeitSpaltenname(Me, Zeitverlauf.Zeitpunkt.Start)
+        Dim vE = LastGridColumnsHelper.GetGeschwindigkeitSpaltenname(Me, Zeitverlauf.Zeitpunkt.Ende)
+        Dim table As New DataTable("LineareSegmente")
+        table.Columns.Add("POS", GetType(Integer))
+        table.Columns.Add("t", GetType(Double))
+        table.Columns.Add(vA, GetType(Double))
+        table.Columns.Add(vE, GetType(Double))
+        table.Merge(ErstelleZusatzdatenTabelle(defaults))
+        Dim punkte = Abtastpunkte(dblZeitSchritt).ToList()
+        For k = 1 To punkte.Count - 1
+            Dim a = punkte(k - 1), b = punkte(k)
+            ' Ein Stück liegt in einem Abschnitt; der Sprung zum nächsten Abschnitt ist keins.
+            If b.abschnitt IsNot a.abschnitt OrElse b.t <= a.t Then Continue For
+            Dim row = table.NewRow()
+            row("POS") = table.Rows.Count + 1 : row("t") = a.t
+            row(vA) = a.abschnitt.Calc_v(a.tAbschnitt) : row(vE) = b.abschnitt.Calc_v(b.tAbschnitt)
+            For i = 0 To Math.Min(defaults.Count, a.segment.ZusatzDatenList.Count) - 1
+                row(GetGridColName(defaults(i), Zeitverlauf.Zeitpunkt.Start)) = a.segment(i).WertBei(a.tSegment)
+                row(GetGridColName(defaults(i), Zeitverlauf.Zeitpunkt.Ende)) = b.segment(i).WertBei(b.tSegment)
+            Next
+            table.Rows.Add(row)
+        Next
+        Return table
     End Function
 
     Private Function ErstelleZeitPunkteTabelle(ByVal zusatzdatenDefaults As List(Of Einstellungen.DatenDefaults)) As DataTable
-        Return Nothing
+        Dim table As New DataTable("Zeitpunkte")
+        table.Columns.Add("POS", GetType(Integer))
+        For Each name In {"T", "S", "v", "a", "r"}
+            table.Columns.Add(name, GetType(Double))
+        Next
+        For Each zusatz In If(zusatzdatenDefaults, New List(Of Einstellungen.DatenDefaults))
+            table.Columns.Add(zusatz.Name, GetType(Double))
+        Next
+        Return table
     End Function
 
     Private Function ErstelleZusatzdatenTabelle(ByVal zusatzdatenDefaults As List(Of Einstellungen.DatenDefaults)) As DataTable
-        Return Nothing
+        Dim table As New DataTable
+        For Each zusatz In If(zusatzdatenDefaults, New List(Of Einstellungen.DatenDefaults))
+            table.Columns.Add(GetGridColName(zusatz, Zeitverlauf.Zeitpunkt.Start), GetType(Double))
+            table.Columns.Add(GetGridColName(zusatz, Zeitverlauf.Zeitpunkt.Ende), GetType(Double))
+        Next
+        Return table
+    End Function
+
+    ''' <summary>
+    ''' Die Zeitpunkte 0, schritt, 2·schritt, ... des Lastspiels und Anfang und Ende jedes
+    ''' Abschnitts, mit der Lage s seit Zyklusbeginn, dem Einzelsegment und dem Abschnitt und den
+    ''' Zeiten darin. Ohne positiven Schritt nur die Abschnittsgrenzen.
+    ''' </summary>
+    Private Iterator Function Abtastpunkte(schritt As Double) As IEnumerable(Of (t As Double, s As Double, segment As Zeitverlauf.EinzelSegment, tSegment As Double, abschnitt As Zeitverlauf.ZeitSegment, tAbschnitt As Double))
+        Dim tStart As Double = 0, sStart As Double = 0, naechster As Double = 0
+        For Each segment In ZeitIntervalle.SelectMany(Function(z) z.AlsEinzelsegmente())
+            Dim tSegment As Double = 0
+            For Each abschnitt In segment.ZeitSegmente
+                Dim zeiten As New SortedSet(Of Double) From {0, abschnitt.tG}
+                While schritt > 0 AndAlso naechster < tStart + abschnitt.tG - 0.0000001
+                    If naechster > tStart Then zeiten.Add(naechster - tStart)
+                    naechster += schritt
+                End While
+                For Each t In zeiten
+                    Yield (tStart + t, sStart + abschnitt.Calc_s(t), segment, tSegment + t, abschnitt, t)
+                Next
+                tStart += abschnitt.tG : tSegment += abschnitt.tG
+                sStart += abschnitt.Calc_s(abschnitt.tG)
+            Next
+        Next
     End Function
 #End Region
 
@@ -270,7 +370,12 @@ Public Class KomplexeLastFall
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function KraefteFzFsOK() As Boolean
-        ' Always True, so Fz and Fs never count as opposing here.
+        ' Beim Wickler mindert Fs die Zugkraft Fz; an keinem Segmentanfang oder -ende darf Fs größer sein.
+        Dim fz = CInt(Zeitverlauf.ZeitIntervall.WicklerZDType.eFz), fs = CInt(Zeitverlauf.ZeitIntervall.WicklerZDType.eFs)
+        For Each segment In ZeitIntervalle.SelectMany(Function(z) z.AlsEinzelsegmente())
+            If segment.ZusatzDatenList.Count <= Math.Max(fz, fs) Then Continue For
+            If segment(fs).StartWert > segment(fz).StartWert OrElse segment(fs).EndWert > segment(fz).EndWert Then Return False
+        Next
         Return True
     End Function
 End Class

@@ -25,12 +25,9 @@ Namespace Calc
     Public Class KalkulationsKernTests
         Inherits [Lib].Katalog
 
-        Private Shared Function Rechne(tp As Double) As KalkulationsKern
-            Dim getriebe = Repositories.Current.GetriebeRepository.GetGetriebe("NP090-5-1B")
-            getriebe.cT2_Dynamik = 0
-            Dim apps As New NORROVIOApps(Applikation.Allgemein)
+                Private Shared Function Rechne(tp As Double) As KalkulationsKern
             Dim daten As New Betriebsdaten With {.Betriebsdauer = 20000.0 * 3600}
-            Dim last As New NORROVIOAllgemeineLast(apps, New AllgemeineLast.AllgemeineLast, daten)
+            Dim last As New NORROVIOAllgemeineLast(New NORROVIOApps(Applikation.Allgemein), New AllgemeineLast.AllgemeineLast, daten)
             For Each abschnitt In {({0.0, 600, 1, tp, 1000}), ({600.0, 600, 2, tp, 1000}), ({0.0, 0, 1, 0, 0})}
                 Dim segment As New EinzelSegment(New List(Of DatenDefaults)) With {.StartGeschwindigkeit = abschnitt(0), .EndGeschwindigkeit = abschnitt(1), .Zeit = abschnitt(2)}
                 segment.App_Allglast_Zusatzdata(ZeitIntervall.AllgLastZDType.eJ2).SetConstValues = 1000
@@ -39,12 +36,19 @@ Namespace Calc
                 segment.Calculate()
                 last.CalcLastFall.ZeitIntervalle.Add(segment)
             Next
+            Return Rechne(last, daten)
+        End Function
+
+        ''' <summary>AppLast and KalkulationsKern as LastfallManagerBase.BerechneLast and RegelstreckenManager.BerechneErgebnisse join them.</summary>
+        Private Shared Function Rechne(last As BasicAppLast, daten As Betriebsdaten) As KalkulationsKern
+            Dim getriebe = Repositories.Current.GetriebeRepository.GetGetriebe("NP090-5-1B")
+            getriebe.cT2_Dynamik = 0
             last.CreateCalculationLast()
             last.BerechneBetriebsDauerDaten()
             Dim appLast As New AppLast With {.ZeitPunkteData = last.ZeitPunkteData, .Abs_n_max = last.Abs_n_max, .Abs_nv_MU0_max = last.Abs_nv_MU0_max,
                 .TotalZeit = last.CalcLastFall.TotalZeit, .GesamtZeit = last.CalcLastFall.GesamtZeit, .Betriebsdauer = daten.Betriebsdauer, .Angriffspunkt = last.Angriffspunkt}
             Dim elemente As New RegelstreckeVerbindungselemente With {.GetriebeLast = New DurchgehendeWelle With {.C = 0}, .MotorGetriebe = New DurchgehendeWelle With {.C = 0}}
-            Dim regelstrecke As New Global.NORROVIO.DriveControl.Regelstrecke.Regelstrecke(appLast, elemente, New Umgebungsbedingungen.Umgebungsbedingungen, Nothing, apps)
+            Dim regelstrecke As New Global.NORROVIO.DriveControl.Regelstrecke.Regelstrecke(appLast, elemente, New Umgebungsbedingungen.Umgebungsbedingungen, Nothing, last.CalcLastFall.NORROVIOApps)
             regelstrecke.Getriebe = If(getriebe.FensaniaGetriebe, New FensaniaGetriebe(getriebe))
             Dim kern As New KalkulationsKern(regelstrecke, False)
             kern.DoNewCalculation(False)
@@ -69,6 +73,104 @@ Namespace Calc
             Assert.Empty(Rechne(20).MeldungenErmitteln())
 
             Assert.Contains("Getriebe_MaxAbtriebsdrehmomentUeberschritten", Rechne(200).MeldungenErmitteln().Select(Function(m) m.Meldungscode))
+        End Sub
+
+        ''' <summary>
+        ''' Cycle: 1 s from 0 to v, 1 s at v, 1 s pause without load; load values as in LastpunktTests.
+        ''' T2max = Tp + J·α at the end of the run-up (α = 2π·n/60 per s), utilisation T2max/160;
+        ''' n1max = 5·n, utilisation n1max/5000. Bearing A carries Fr·83/55: P_m = (Σ P³·n·t / Σ n·t)^⅓
+        ''' over run-up (mean n/2) and travel (n), n_m = n/2 over the 3 s, L10h = (17800/P_m)³·10⁶/(60·n_m)
+        ''' up to 100000 h (too little radial load in the cases given 100000):
+        ''' Ritzel m 200: Tp 103.263, J 0.531316, α 20: T2 113.889; Fr = (Tp + 0.526316·α)/0.05/cos 20° =
+        '''   2421.84, then 2197.81 → P_m 3436.86, L10 24246.7 h.  Riemen Fv 3000: T2 4 + 0.006·80,
+        '''   P 4527.27, n_m 381.972 → 2651.96 h.  Förderband FV 1500, v 5 m/s: T2 32.7 + 1.12111·50,
+        '''   P 2263.64, n_m 238.732 → 33945.1 h.  Fahrantrieb: T2 4.905 + 5.01·10.472, P 3701.05, n_m 50
+        '''   → 37082.2 h.  Drehtisch T2 10 + 0.05·62.832, Spindel 0.263578 + 3.40724e-4·62.832, Schubkurbel
+        '''   21.0193 + 0.1·6.2832, Zentrumswickler (D 0.103134) 80·D/2 + 0.02·2/D, Kontaktwickler 2 + 0.007·40.
+        ''' </summary>
+        Public Shared Iterator Function Anwendungen() As IEnumerable(Of Object())
+            ' T2max, n1max and L10h of bearing A for Drehtisch, Spindel, Ritzel, Riemen, Förderband,
+            ' Schubkurbel, Zentrums- and Kontaktwickler, Fahrantrieb (the order of LastpunktTests).
+            Dim erwartet = {({13.1416, 3000, 100000}), ({0.284986, 3000, 100000}), ({113.889, 954.930, 24246.7}), ({4.48, 3819.72, 2651.96}), ({88.7556, 2387.32, 33945.1}),
+                ({21.6476, 300, 100000}), ({4.5132, 925.912, 100000}), ({2.28, 1909.86, 100000}), ({57.3696, 500, 37082.2})}
+            For Each fall In Load.LastpunktTests.Faelle().Skip(1).Select(Function(f, i) f.Take(4).Concat({erwartet(i)}).ToArray())
+                Select Case CType(fall(0), Type).Name
+                    Case NameOf(NORROVIORitzelZahnstange) : fall(2) = New Double() {200.0, 0}
+                    Case NameOf(NORROVIORiemen) : CType(fall(1), Riemen.Riemen).Fv = 3000
+                    Case NameOf(NORROVIOFoerderband) : CType(fall(1), Foerderband.Foerderband).FV = 1500 : fall(3) = 5.0
+                End Select
+                Yield fall
+            Next
+        End Function
+
+        <Theory>
+        <MemberData(NameOf(Anwendungen))>
+        Public Sub DoNewCalculation_GivesTorqueSpeedUtilisationAndBearingLifeOfEachApplication(typ As Type, entity As Object, zusatz As Double(), v As Double, wert As Double())
+            Dim daten As New Betriebsdaten With {.Betriebsdauer = 20000.0 * 3600}
+            Dim last = DirectCast(Activator.CreateInstance(typ, New NORROVIOApps(Applikation.Allgemein), entity, daten), BasicAppLast)
+            For Each abschnitt In {({0.0, v}), ({v, v}), ({0.0, 0.0})}
+                Dim segment As New EinzelSegment(New List(Of DatenDefaults)) With {.Zeit = 1, .StartGeschwindigkeit = abschnitt(0), .EndGeschwindigkeit = abschnitt(1)}
+                For i = 0 To zusatz.Length - 1
+                    segment(i).SetConstValues = If(abschnitt(1) = 0, 0, zusatz(i))
+                Next
+                segment.Calculate()
+                last.CalcLastFall.ZeitIntervalle.Add(segment)
+            Next
+
+            Dim werte = Rechne(last, daten).Ergebnisse.Werte
+
+            Assert.Equal(wert(0), werte.MaxAbtriebsdrehmoment.Wert, 3)
+            Assert.Equal(wert(0), werte.MaxAbtriebsdrehmoment.Auslastung * 1.6, 3)
+            Assert.Equal(wert(1), werte.MaxAntriebsDrehzahl.Wert, 2)
+            Assert.Equal(wert(1), werte.MaxAntriebsDrehzahl.Auslastung * 50, 2)
+            Assert.Equal(wert(2), werte.L10AbtriebswelleA.Wert / 3600, 1)
+        End Sub
+
+        ''' <summary>
+        ''' DIN 743 at notch 3 of NP090's shaft (d 22, 30 mm behind the flange between bearings at 28
+        ''' and 83, K 1.6/1.5/1.7, 42CrMo4 at d 22: σB 964.04, σS 714.73): Fr 1000 at the flange gives
+        ''' Mb = 1000·28·(83 − 30)/55 = 26.98 Nm, σb = 32·Mb/(π·22³) = 25.81; run-up T 26.2832 gives
+        ''' τ = 12.57 (no reversal: τa = τm = 6.285). Sf = 1/√((25.81/(1.2·714.73))² + (12.57/(1.2·714.73/√3))²)
+        ''' = 25.40. σbWK = 0.5·964.04/1.5 = 321.35, τWK = 0.3·964.04/1.7 = 170.13, ψ = σWK/(2σB − σWK):
+        ''' σbADK = 321.35 − 0.2·√3·6.285 = 319.17, τADK = 170.13 − 0.09678·6.285 = 169.52,
+        ''' Sd = 1/√((25.81/319.17)² + (6.285/169.52)²) = 11.24; the result takes the smaller of DIN and FKM.
+        ''' </summary>
+        <Fact>
+        Public Sub DoNewCalculation_GivesTheShaftSafetyAfterDin743()
+            Dim kern = Rechne(20)
+
+            Assert.Equal(25.399, kern.FestigkeitsrechnerDIN.Sf3, 3)
+            Assert.Equal(11.240, kern.FestigkeitsrechnerDIN.Sd, 3)
+            Assert.Equal(Math.Min(11.240, kern.FestigkeitsrechnerFKM.Sd), kern.Ergebnisse.Werte.DynamischeWellensicherheit.Wert, 3)
+            Assert.Equal(0.0, kern.FestigkeitsrechnerDIN.Sp)
+        End Sub
+
+        ''' <summary>
+        ''' 005's utilisation filter over two gearboxes with the results GetriebeTabelle computes for
+        ''' each: NP060-5-1A (T2Max = Min(P60 60, T2Wellen 96) = 60) fails a design of T2max 66.28 (110.5 %) that NP090-5-1B
+        ''' (160) carries at 41.4 %; a shaft safety demand above NP090's drops it as well.
+        ''' </summary>
+        <Fact>
+        Public Sub GetriebeAuslastungsfilter_KeepsTheGearboxesWithinTheLimits()
+            Dim kern = Rechne(60)
+            Dim getriebe = {"NP060-5-1A", "NP090-5-1B"}.Select(Function(n) Repositories.Current.GetriebeRepository.GetGetriebe(n)).ToList()
+            For Each g In getriebe
+                g.FensaniaGetriebe = If(g.FensaniaGetriebe, New FensaniaGetriebe(g))
+                kern.DrehmomentRechner.Getriebe = g.FensaniaGetriebe
+                kern.DrehmomentRechner.Auslastungsfilter = True
+                kern.DrehmomentRechner.GetriebeDatenEinlesen()
+                kern.DrehmomentRechner.CalcGetriebeAuslastung()
+                g.DrehmomentGetriebeErgebnis = New Global.NORROVIO.DriveControl.Entities.BerechnetesDrehmomentGetriebeErgebnis With {.A_TMax = kern.DrehmomentRechner.DrehmomentGetriebe.A_TMax}
+            Next
+            Dim args As New Global.NORROVIO.Lib.Filter.Getriebefilter.GetriebeAuslastungsfilterArgs With {.AuslastungMaxAbtriebsdrehmomentAktiv = True, .AuslastungMaxAbtriebsdrehmoment = 100, .WellensicherheitAktiv = True, .Wellensicherheit = 1}
+
+            Using filter As New Global.NORROVIO.Lib.Filter.Getriebefilter.GetriebeAuslastungsfilterManager(getriebe, args, kern, 0) With {.FilterAktiv = True}
+                Assert.Equal({"NP090-5-1B"}, filter.VerfuegbareGetriebe.Select(Function(g) g.Produktschluessel))
+                Assert.Equal(41.4, getriebe(1).DrehmomentGetriebeErgebnis.A_TMax * 100, 1)
+
+                filter.FilterArgs = New Global.NORROVIO.Lib.Filter.Getriebefilter.GetriebeAuslastungsfilterArgs With {.WellensicherheitAktiv = True, .Wellensicherheit = getriebe(1).Berechnungswerte.AbtWS + 0.01}
+                Assert.Empty(filter.VerfuegbareGetriebe.Where(Function(g) g.Produktschluessel = "NP090-5-1B"))
+            End Using
         End Sub
 
         ''' <summary>

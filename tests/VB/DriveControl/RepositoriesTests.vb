@@ -77,7 +77,23 @@ Namespace DriveControl
         Public Sub MotorRepository_RejectsUpdateOfAMotorNotInTheCustomerDatabase()
             Dim katalogMotor = Repositories.Current.MotorRepository.GetNORROVIOMotoren().First()
 
-            Assert.Throws(Of ArgumentException)(Sub() Repositories.Current.MotorRepository.UpdateMotor(katalogMotor))
+                        Assert.Throws(Of ArgumentException)(Sub() Repositories.Current.MotorRepository.UpdateMotor(katalogMotor))
+        End Sub
+
+        ''' <summary>
+        ''' A message text as the messages grid gets it (Meldung.GetMeldungsText(gApp.Language)), the
+        ''' language created as Application.Init does over the shipped Translations (Meldung_code);
+        ''' parameters replace their keys. A code the Meldungen table lacks is refused.
+        ''' </summary>
+        <Fact>
+        Public Sub Meldung_GivesItsTextFromTheTranslations()
+            Dim language = Global.Nova.Web.Language.V2.Language.Create(New Global.Nova.Web.Language.V2.Setting With {.ConnectionString = _katalog.Connection.ConnectionString, .Name = "SPC_Meldungen",
+                .AutoAddMissingSPC = False, .CachingEnabled = True, .TableName = "Translations", .PrimaryField = "LanguageCode"})
+            language.TwoLetterIsoLanguageNames = {"DE"}
+
+            Assert.Equal("Die Last wird im Reversierbetrieb gefahren.", New Global.NORROVIO.DriveControl.Regelstrecke.Meldungen.Meldung("Last_Reversierbetrieb").GetMeldungsText(language))
+            Assert.Equal("Das maximale Abtriebsdrehmoment des Getriebes ist überschritten (T2max).", New Global.NORROVIO.DriveControl.Regelstrecke.Meldungen.Meldung("Getriebe_MaxAbtriebsdrehmomentUeberschritten", "%T2%", "T2max").GetMeldungsText(language))
+            Assert.Throws(Of Global.NORROVIO.DriveControl.Regelstrecke.Meldungen.MeldungFehltException)(Function() New Global.NORROVIO.DriveControl.Regelstrecke.Meldungen.Meldung("Getriebe_Unbekannt"))
         End Sub
 
     End Class

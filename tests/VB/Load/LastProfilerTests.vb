@@ -52,6 +52,50 @@ Namespace Load
     End Class
 
     ''' <summary>
+    ''' The export tables of the load definition for a run-up from 0 to 600 1/min in 2 s with Tp
+    ''' from 10 to 30, then 1 s at 600 with Tp 30: per segment T, S (600·2/2 = 600), vA, vE, a = 300
+    ''' and Tp at start and end; every 0.5 s and at the segment border the point values (T 1: v 300,
+    ''' S 150, Tp 20); in 1 s pieces start and end speed and Tp of each piece.
+    ''' </summary>
+    Public Class KomplexeLastFallTests
+
+        <Fact>
+        Public Sub Export_GivesSegmentsPointsAndLinearPieces()
+            Dim defaults As New List(Of DatenDefaults) From {New DatenDefaults("Tp", "Tp", Global.NORROVIO.DriveControl.Einheiten.Maß.Drehmoment, "")}
+            Dim last As New Global.NORROVIO.Load.KomplexeLastFall With {.NORROVIOApps = New NORROVIOApps(Applikation.Allgemein)}
+            For Each abschnitt In {({0.0, 600, 2, 10, 30}), ({600.0, 600, 1, 30, 30})}
+                Dim segment As New EinzelSegment(defaults) With {.StartGeschwindigkeit = abschnitt(0), .EndGeschwindigkeit = abschnitt(1), .Zeit = abschnitt(2)}
+                segment(0).StartWert = abschnitt(3) : segment(0).EndWert = abschnitt(4)
+                segment.Calculate()
+                last.AddZeitintervall(segment, Nothing)
+            Next
+
+            Dim segmente = last.GetExportZeitSegmenteTabelle(defaults)
+            Assert.Equal({2.0, 600, 0, 600, 300, 10, 30}, {"T", "S", "vA", "vE", "a", "Tp_Start", "Tp_Ende"}.Select(Function(c) CDbl(segmente.Rows(0)(c))))
+            Dim punkte = last.GetExportZeitPunkteTabelle(0.5, defaults)
+            Assert.Equal({0, 0.5, 1, 1.5, 2, 2, 2.5, 3}, punkte.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("T"))))
+            Assert.Equal({1.0, 150, 300, 20}, {"T", "S", "v", "Tp"}.Select(Function(c) CDbl(punkte.Rows(2)(c))))
+            Dim stuecke = last.GetExportLineareZeitSegmenteTabelle(1, last.NORROVIOApps)
+            Assert.Equal(3, stuecke.Rows.Count)
+            Assert.Equal({1.0, 300, 600}, {"t", "vA", "vE"}.Select(Function(c) CDbl(stuecke.Rows(1)(c))))
+        End Sub
+
+        ''' <summary>A winder's reduction Fs may not exceed its tension Fz (message Wickler_ZugkraftreduzierungGroesserZugkraft).</summary>
+        <Fact>
+        Public Sub KraefteFzFsOK_RefusesAReductionAboveTheTension()
+            Dim last As New Global.NORROVIO.Load.KomplexeLastFall
+            Dim segment As New EinzelSegment(New List(Of DatenDefaults))
+            segment(0).SetConstValues = 100 : segment(1).SetConstValues = 20
+            last.AddZeitintervall(segment, Nothing)
+            Assert.True(last.KraefteFzFsOK())
+
+            segment(1).EndWert = 120
+            Assert.False(last.KraefteFzFsOK())
+        End Sub
+
+    End Class
+
+    ''' <summary>
     ''' Each load case over one cycle: 1 s from 0 to v, then 1 s at v; checked at the start of the
     ''' constant part (g = 9.81, lengths in mm, inertias in kgcm² as the entities hold them):
     ''' Allgemein   v 600 1/min, J 100, Tp 20, Fr 500          → n 600, Tp 20, J 0.01

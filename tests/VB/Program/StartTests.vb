@@ -18,7 +18,7 @@ Namespace Program
         Private Shared ReadOnly Lizenzdatei As String = License.GetLizenzdateiPfad()
 
         ''' <summary>Main.Init() once, on freshly built databases; the dialogs need its language texts.</summary>
-        Private Shared ReadOnly Gestartet As New Lazy(Of Boolean)(
+        Friend Shared ReadOnly Gestartet As New Lazy(Of Boolean)(
             Function()
                 For Each name In {"NORROVIO.dat", "NORROVIOCustomer.mdb"}
                     File.Delete(Path.Combine(Ordner, name))

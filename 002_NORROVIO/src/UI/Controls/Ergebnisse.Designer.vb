@@ -156,7 +156,7 @@ Partial Class Ergebnisse
         Me.DynamikFaktorErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.DynamikFaktorErgebnisItem.BackColor = System.Drawing.Color.White
         Me.DynamikFaktorErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.DynamikFaktorErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.DynamikFaktorErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.DynamikFaktorErgebnisItem.Location = New System.Drawing.Point(0, 649)
         Me.DynamikFaktorErgebnisItem.Name = "DynamikFaktorErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.DynamikFaktorErgebnisItem, Nothing)
@@ -330,7 +330,7 @@ Partial Class Ergebnisse
         Me.MaxAbtriebsdrehmomentErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MaxAbtriebsdrehmomentErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MaxAbtriebsdrehmomentErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MaxAbtriebsdrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.MaxAbtriebsdrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.MaxAbtriebsdrehmomentErgebnisItem.Location = New System.Drawing.Point(0, 274)
         Me.MaxAbtriebsdrehmomentErgebnisItem.Name = "MaxAbtriebsdrehmomentErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MaxAbtriebsdrehmomentErgebnisItem, Nothing)
@@ -345,7 +345,7 @@ Partial Class Ergebnisse
         Me.MidAbtriebsdrehmomentErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MidAbtriebsdrehmomentErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MidAbtriebsdrehmomentErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MidAbtriebsdrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.MidAbtriebsdrehmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.MidAbtriebsdrehmomentErgebnisItem.Location = New System.Drawing.Point(0, 299)
         Me.MidAbtriebsdrehmomentErgebnisItem.Name = "MidAbtriebsdrehmomentErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MidAbtriebsdrehmomentErgebnisItem, Nothing)
@@ -360,7 +360,7 @@ Partial Class Ergebnisse
         Me.MaxAbtriebsdrehzahlErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MaxAbtriebsdrehzahlErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MaxAbtriebsdrehzahlErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MaxAbtriebsdrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.MaxAbtriebsdrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.MaxAbtriebsdrehzahlErgebnisItem.Location = New System.Drawing.Point(0, 324)
         Me.MaxAbtriebsdrehzahlErgebnisItem.Name = "MaxAbtriebsdrehzahlErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MaxAbtriebsdrehzahlErgebnisItem, Nothing)
@@ -375,7 +375,7 @@ Partial Class Ergebnisse
         Me.MidAbtriebsdrehzahlErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MidAbtriebsdrehzahlErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MidAbtriebsdrehzahlErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MidAbtriebsdrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.MidAbtriebsdrehzahlErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.MidAbtriebsdrehzahlErgebnisItem.Location = New System.Drawing.Point(0, 349)
         Me.MidAbtriebsdrehzahlErgebnisItem.Name = "MidAbtriebsdrehzahlErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MidAbtriebsdrehzahlErgebnisItem, Nothing)
@@ -390,7 +390,7 @@ Partial Class Ergebnisse
         Me.MaxRadialkraftErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MaxRadialkraftErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MaxRadialkraftErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MaxRadialkraftErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.MaxRadialkraftErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.MaxRadialkraftErgebnisItem.Location = New System.Drawing.Point(0, 374)
         Me.MaxRadialkraftErgebnisItem.Name = "MaxRadialkraftErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MaxRadialkraftErgebnisItem, Nothing)
@@ -405,7 +405,7 @@ Partial Class Ergebnisse
         Me.MidRadialkfraftErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MidRadialkfraftErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MidRadialkfraftErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MidRadialkfraftErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.MidRadialkfraftErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.MidRadialkfraftErgebnisItem.Location = New System.Drawing.Point(0, 399)
         Me.MidRadialkfraftErgebnisItem.Name = "MidRadialkfraftErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MidRadialkfraftErgebnisItem, Nothing)
@@ -420,7 +420,7 @@ Partial Class Ergebnisse
         Me.MaxAxialkraftErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MaxAxialkraftErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MaxAxialkraftErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MaxAxialkraftErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.MaxAxialkraftErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.MaxAxialkraftErgebnisItem.Location = New System.Drawing.Point(0, 424)
         Me.MaxAxialkraftErgebnisItem.Name = "MaxAxialkraftErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MaxAxialkraftErgebnisItem, Nothing)
@@ -435,7 +435,7 @@ Partial Class Ergebnisse
         Me.MidAxialkraftErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.MidAxialkraftErgebnisItem.BackColor = System.Drawing.Color.White
         Me.MidAxialkraftErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MidAxialkraftErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.MidAxialkraftErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.MidAxialkraftErgebnisItem.Location = New System.Drawing.Point(0, 449)
         Me.MidAxialkraftErgebnisItem.Name = "MidAxialkraftErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.MidAxialkraftErgebnisItem, Nothing)
@@ -450,7 +450,7 @@ Partial Class Ergebnisse
         Me.GetriebeLebensdauerErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.GetriebeLebensdauerErgebnisItem.BackColor = System.Drawing.Color.White
         Me.GetriebeLebensdauerErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GetriebeLebensdauerErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.GetriebeLebensdauerErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.GetriebeLebensdauerErgebnisItem.Location = New System.Drawing.Point(0, 474)
         Me.GetriebeLebensdauerErgebnisItem.Name = "GetriebeLebensdauerErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.GetriebeLebensdauerErgebnisItem, Nothing)
@@ -465,7 +465,7 @@ Partial Class Ergebnisse
         Me.AuslastungsgradZyklusmomentErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.AuslastungsgradZyklusmomentErgebnisItem.BackColor = System.Drawing.Color.White
         Me.AuslastungsgradZyklusmomentErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.AuslastungsgradZyklusmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.AuslastungsgradZyklusmomentErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.AuslastungsgradZyklusmomentErgebnisItem.Location = New System.Drawing.Point(0, 499)
         Me.AuslastungsgradZyklusmomentErgebnisItem.Name = "AuslastungsgradZyklusmomentErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.AuslastungsgradZyklusmomentErgebnisItem, Nothing)
@@ -480,7 +480,7 @@ Partial Class Ergebnisse
         Me.LagerSicherheitErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.LagerSicherheitErgebnisItem.BackColor = System.Drawing.Color.White
         Me.LagerSicherheitErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.LagerSicherheitErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.LagerSicherheitErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.LagerSicherheitErgebnisItem.Location = New System.Drawing.Point(0, 524)
         Me.LagerSicherheitErgebnisItem.Name = "LagerSicherheitErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.LagerSicherheitErgebnisItem, Nothing)
@@ -495,7 +495,7 @@ Partial Class Ergebnisse
         Me.DynamischeWellensicherheitErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.DynamischeWellensicherheitErgebnisItem.BackColor = System.Drawing.Color.White
         Me.DynamischeWellensicherheitErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.DynamischeWellensicherheitErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.DynamischeWellensicherheitErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.DynamischeWellensicherheitErgebnisItem.Location = New System.Drawing.Point(0, 549)
         Me.DynamischeWellensicherheitErgebnisItem.Name = "DynamischeWellensicherheitErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.DynamischeWellensicherheitErgebnisItem, Nothing)
@@ -510,7 +510,7 @@ Partial Class Ergebnisse
         Me.StatischeWellensicherheitErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.StatischeWellensicherheitErgebnisItem.BackColor = System.Drawing.Color.White
         Me.StatischeWellensicherheitErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.StatischeWellensicherheitErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.StatischeWellensicherheitErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.StatischeWellensicherheitErgebnisItem.Location = New System.Drawing.Point(0, 574)
         Me.StatischeWellensicherheitErgebnisItem.Name = "StatischeWellensicherheitErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.StatischeWellensicherheitErgebnisItem, Nothing)
@@ -525,7 +525,7 @@ Partial Class Ergebnisse
         Me.SicherheitPassfederErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.SicherheitPassfederErgebnisItem.BackColor = System.Drawing.Color.White
         Me.SicherheitPassfederErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.SicherheitPassfederErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.SicherheitPassfederErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.SicherheitPassfederErgebnisItem.Location = New System.Drawing.Point(0, 599)
         Me.SicherheitPassfederErgebnisItem.Name = "SicherheitPassfederErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.SicherheitPassfederErgebnisItem, Nothing)
@@ -540,7 +540,7 @@ Partial Class Ergebnisse
         Me.ThermischeAuslastungErgebnisItem.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.ThermischeAuslastungErgebnisItem.BackColor = System.Drawing.Color.White
         Me.ThermischeAuslastungErgebnisItem.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ThermischeAuslastungErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation
+        Me.ThermischeAuslastungErgebnisItem.ErgebnisItemGruppe = NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Getriebe
         Me.ThermischeAuslastungErgebnisItem.Location = New System.Drawing.Point(0, 624)
         Me.ThermischeAuslastungErgebnisItem.Name = "ThermischeAuslastungErgebnisItem"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.ThermischeAuslastungErgebnisItem, Nothing)

@@ -423,7 +423,7 @@ Namespace UI.Rechner
             Me.TraegheitTechnischerWert.EinheitenID = 0
             Me.TraegheitTechnischerWert.LabelWidth = 60
             Me.TraegheitTechnischerWert.Location = New System.Drawing.Point(3, 218)
-            Me.TraegheitTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Leistung
+            Me.TraegheitTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Trägheit
             Me.TraegheitTechnischerWert.Maximum = Nothing
             Me.TraegheitTechnischerWert.Minimum = Nothing
             Me.TraegheitTechnischerWert.Name = "TraegheitTechnischerWert"

@@ -59,6 +59,7 @@ Public Class ZentripetalkraftRechner
         MasseLastTechnischerWert.KalkWert = _masseLast
         MasseFahrzeugTechnischerWert.KalkWert = _masseFahrzeug
         GeschwindigkeitTechnischerWert.KalkWert = _geschwindigkeit
+        GeschwindigkeitTechnischerWert.KalkWert = _geschwindigkeit
 
         Me.SetDefaultIcon
 

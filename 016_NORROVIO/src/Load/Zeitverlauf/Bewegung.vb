@@ -72,6 +72,8 @@ Public Class Bewegung
         MyBase.New()
         m_HiddenSolvers = zusatzdatenDefaults
         ZusatzDatenList = zusatzdatenListe
+        ' Eine neue Bewegung zeigt ihre vier Phasen (noch ohne Dauer) schon vor der ersten Berechnung.
+        malSegemente = Enumerable.Range(0, AnzahlIntervalle).Select(Function(i) New ZeitSegment).ToList()
     End Sub
 
     Public Property ZusatzDatenList As List(Of BewegungZusatzDatenItem)

@@ -940,11 +940,17 @@ Namespace Load.Zeitverlauf
         ''' verkürzt.Die beschleunigende Bewegung ist also genau so lang, wie die konstante</remarks>
         Public Sub SplitMove(index As Integer, beschleunigungBeschreibung As String, konstFahrtBeschreibung As String, _
                              bremsenBeschreibung As String, konstGeschwindigkeitBeschreibung As String)
-
+            Dim bewegung = TryCast(Me(index), Bewegung)
+            If bewegung Is Nothing Then Return
+            RemoveAt(index)
+            InsertRange(index, bewegung.GetEinzelSegmente(beschleunigungBeschreibung, konstFahrtBeschreibung, bremsenBeschreibung, konstGeschwindigkeitBeschreibung))
         End Sub
 
         Public Sub SplitAllMoves(beschleunigungBeschreibung As String, konstFahrtBeschreibung As String, _
                                  bremsenBeschreibung As String, konstGeschwindigkeitBeschreibung As String)
+            For index As Integer = Count - 1 To 0 Step -1
+                SplitMove(index, beschleunigungBeschreibung, konstFahrtBeschreibung, bremsenBeschreibung, konstGeschwindigkeitBeschreibung)
+            Next
         End Sub
 
 #End Region
@@ -984,7 +990,7 @@ Namespace Load.Zeitverlauf
         ''' <returns>Namen des Typs</returns>
         ''' <remarks></remarks>
         Public Shared Function GetZeitintervallNameSprachcode(typ As ZeitintervallProfiltyp) As String
-            Return Nothing
+            Return "norrovio_Profiltyp_" & typ.ToString()
         End Function
 
         ''' <summary>
@@ -994,7 +1000,7 @@ Namespace Load.Zeitverlauf
         ''' <returns>Namen des Typs</returns>
         ''' <remarks></remarks>
         Public Shared Function GetZeitintervallKurzerNameSprachcode(typ As ZeitintervallProfiltyp) As String
-            Return Nothing
+            Return "norrovio_ProfiltypKurz_" & typ.ToString()
         End Function
 
         ''' <summary>
@@ -1007,7 +1013,7 @@ Namespace Load.Zeitverlauf
         ''' <remarks></remarks>
         Public Shared Function GetProfiltypen(zeitintervallTyp As ZeitintervallTyp, norrovioApps As NORROVIOApplicationDefaults) As List(Of Profiltyp)
 
-            Return Nothing
+            Return GetAlleProfiltypen().Select(Function(t) New Profiltyp With {.Name = GetZeitintervallNameSprachcode(t), .Typ = t}).ToList()
 
         End Function
 
@@ -1018,12 +1024,13 @@ Namespace Load.Zeitverlauf
         ''' <remarks></remarks>
         Public Shared Function GetBeschleunigungsRegeln() As List(Of BeschlRegel)
 
-            Return Nothing
+            Return [Enum].GetValues(GetType(Beschleunigungsregel)).Cast(Of Beschleunigungsregel)() _
+                .Select(Function(r) New BeschlRegel With {.Name = "norrovio_Beschleunigungsregel_" & r.ToString(), .Typ = r}).ToList()
 
         End Function
 
         Private Shared Function GetAlleProfiltypen() As ZeitintervallProfiltyp()
-            Return Nothing
+            Return CType([Enum].GetValues(GetType(ZeitintervallProfiltyp)), ZeitintervallProfiltyp())
         End Function
 
 
@@ -1067,7 +1074,7 @@ Namespace Load.Zeitverlauf
 #End Region
 
         Public Overrides Function ToString() As String
-            Return Nothing
+            Return Name
         End Function
     End Structure
 
@@ -1089,7 +1096,7 @@ Namespace Load.Zeitverlauf
         Public Typ As Beschleunigungsregel
 
         Public Overrides Function ToString() As String
-            Return Nothing
+            Return Name
         End Function
 
     End Structure

@@ -308,7 +308,88 @@ Namespace NORROVIO.Calc.Core
                 .Messuhr0 = ErstelleMessuhr0(punkte),
                 .Messuhren = Enumerable.Range(1, 5).Select(Function(m) ErstelleMessuhr(m)).ToList(),
                 .Produktschlüssel = Regelstrecke.Getriebe?.ProductKey()}
+            BerechneWellenfestigkeit(segmente, abtrieb)
             FuelleErgebnisse(punkte)
+        End Sub
+
+        ''' <summary>
+        ''' Wellenfestigkeit nach DIN 743 und FKM mit der Last am Getriebeabtrieb.
+        ''' </summary>
+        Private Sub BerechneWellenfestigkeit(segmente As sSegmentMittelWerte(), abtrieb As ZeitPunktDataStructure())
+            Dim k = DynamikFaktorRechner.Faktor
+            Dim frMax = abtrieb.Select(Function(p) Math.Abs(p.Fr)).DefaultIfEmpty(0).Max()
+            Dim faMax = abtrieb.Select(Function(p) Math.Abs(p.Fa)).DefaultIfEmpty(0).Max()
+            Dim wechsel = CLng(Lastwechsel(abtrieb))
+            Dim dauer = Zyklusdauer(abtrieb)
+            Dim zyklen = If(dauer > 0, CLng(Math.Min(Regelstrecke.AppLast.Betriebsdauer / dauer, Long.MaxValue / 2)), 0L)
+            FestigkeitsrechnerDIN.Getriebe = Regelstrecke.Getriebe
+            FestigkeitsrechnerDIN.InputLastprofilerData(segmente, frMax, Mittel(abtrieb, Function(p) p.Fr, 10 / 3, True), faMax, Mittel(abtrieb, Function(p) p.Fa, 10 / 3, True), 1, wechsel, zyklen,
+                m_TMmax(2), Mittel(abtrieb, Function(p) p.Tp, 10 / 3, True), Mittel(abtrieb, Function(p) p.n, 1, False), Mittel(Messpunkt(3), Function(p) p.n, 1, False), Ergebnisse.Messuhr0.Ed.Wert, k)
+            FestigkeitsrechnerFKM.Getriebe = Regelstrecke.Getriebe
+            FestigkeitsrechnerFKM.InputLastprofilerData(segmente, frMax, faMax, m_TMmax(2), wechsel, k)
+            If Regelstrecke.Getriebe Is Nothing Then Return
+            FestigkeitsrechnerDIN.BerechneFestigkeit()
+            FestigkeitsrechnerFKM.BerechneFestigkeit()
+        End Sub
+
+        ''' <summary>
+        ''' Thermik mit dem UmgebungsRechner: mittlere Verlustleistung aus dem Verlustmoment Tv(n1, T2)
+        ''' über das Lastspiel, erwartete Getriebetemperatur ϑU + Pv/QL mit dem Wärmeleitwert QL der
+        ''' Baureihe, thermische Sicherheit (ϑzul − ϑU)/(ϑ − ϑU) mit ϑzul = TemperaturGetriebe und die
+        ''' Schmierstoffgebrauchsdauer bei ϑ in °C. Ohne Leitwert bleibt die Thermik leer.
+        ''' </summary>
+        Private Sub FuelleThermik(w As Berechnungsergebnisse)
+            Dim umgebung = Regelstrecke.Umgebung
+            If umgebung Is Nothing Then Return
+            UmgebungsRechner.ReadGetriebe(Regelstrecke.Getriebe)
+            UmgebungsRechner.ReadUmgebung(umgebung)
+            Dim leitwert = Regelstrecke.Getriebe.Verluste.QL
+            If leitwert <= 0 Then Return
+            Dim verlust = Messpunkt(3).Zip(Messpunkt(2), Function(an, ab) New ZeitPunktDataStructure With {.segment = an.segment, .t = an.t,
+                .Tp = UmgebungsRechner.BerechneVerlustmoment_Tv(Math.Abs(an.n), Math.Abs(ab.Tp)) * Math.Abs(an.n) * Math.PI / 30}).ToArray()
+            Dim temperatur = umgebung.TemperaturUmgebung + Mittel(verlust, Function(p) p.Tp, 1, False) / leitwert
+            Dim erwaermung = temperatur - umgebung.TemperaturUmgebung
+            Dim sicherheit = If(erwaermung > 0, (umgebung.TemperaturGetriebe - umgebung.TemperaturUmgebung) / erwaermung, 0)
+            Dim TH = KalkulationsErgebnisItemGruppe.Thermik, GR = KalkulationsErgebnisItemGruppe.Getriebe
+            w.ErwarteteGetriebetemperatur = Item(TH, KalkulationsErgebnisKey.ThermikErwarteteGetriebetemperatur, temperatur, Maß.Temperatur)
+            w.Schmierstoffgebrauchsdauer1 = Item(TH, KalkulationsErgebnisKey.ThermikSchmierstoffgebrauchsdauer1, Regelstrecke.Getriebe.Calc_LhOil_Untergrenze(temperatur - 273.15) * 3600, Maß.Lebensdauer)
+            w.Schmierstoffgebrauchsdauer2 = Item(TH, KalkulationsErgebnisKey.ThermikSchmierstoffgebrauchsdauer2, Regelstrecke.Getriebe.Calc_LhOil_Obergrenze(temperatur - 273.15) * 3600, Maß.Lebensdauer)
+            If sicherheit > 0 Then
+                w.ThermischeSicherheit = Item(GR, KalkulationsErgebnisKey.GetriebeThermischeSicherheit, sicherheit, Maß.Wirkungsgrad)
+                w.ThermischeAuslastung = Item(GR, KalkulationsErgebnisKey.GetriebeThermischeAuslastung, 1 / sicherheit, Maß.Wirkungsgrad, 100 / sicherheit)
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' Die Wellensicherheiten: dynamisch und statisch das Kleinere aus DIN 743 und FKM, je Kerbe
+        ''' nach DIN mit den Auslastungen beider Verfahren; die Passfedersicherheit nach DIN.
+        ''' </summary>
+        Private Sub FuelleWellenfestigkeit(w As Berechnungsergebnisse)
+            Dim din = FestigkeitsrechnerDIN, fkm = FestigkeitsrechnerFKM
+            Dim kleinste = Function(a As Double, b As Double) If(a > 0 AndAlso b > 0, Math.Min(a, b), Math.Max(a, b))
+            Dim sd = kleinste(din.Sd, fkm.Sd), sf = kleinste(din.Sf, fkm.Sf)
+            Dim GR = KalkulationsErgebnisItemGruppe.Getriebe, DW = KalkulationsErgebnisItemGruppe.DynamischeWellensicherheit, SW = KalkulationsErgebnisItemGruppe.StatischeWellensicherheit
+            Dim prozent = Function(s As Double) FestigkeitsRechnerDIN.Kehrwert(s) * 100
+            If sd > 0 Then
+                w.DynamischeWellensicherheit = Item(GR, KalkulationsErgebnisKey.GetriebeDynWellensicherheit, sd, Maß.Wirkungsgrad)
+                w.DynamischeWellenauslastung = Item(GR, KalkulationsErgebnisKey.GetriebeDynWellenauslastung, prozent(sd) / 100, Maß.Wirkungsgrad, prozent(sd))
+                w.DynamischeWellenauslastungAd1 = Item(DW, KalkulationsErgebnisKey.DynamischeWellensicherheitDynWellenauslastung1, din.Ad1, Maß.Wirkungsgrad, din.Ad1 * 100)
+                w.DynamischeWellenauslastungAd2 = Item(DW, KalkulationsErgebnisKey.DynamischeWellensicherheitDynWellenauslastung2, din.Ad2, Maß.Wirkungsgrad, din.Ad2 * 100)
+                w.DynamischeWellenauslastungAd3 = Item(DW, KalkulationsErgebnisKey.DynamischeWellensicherheitDynWellenauslastung3, din.Ad3, Maß.Wirkungsgrad, din.Ad3 * 100)
+                w.DynamischeWellenauslastungAd1DIN = Item(DW, KalkulationsErgebnisKey.DynamischeWellensicherheitDynWellenauslastung1DIN, din.Ad1, Maß.Wirkungsgrad, din.Ad1 * 100)
+                w.DynamischeWellenauslastungAd1FKM = Item(DW, KalkulationsErgebnisKey.DynamischeWellensicherheitDynWellenauslastung1FKM, prozent(fkm.Sd) / 100, Maß.Wirkungsgrad, prozent(fkm.Sd))
+            End If
+            If sf > 0 Then
+                w.StatischeWellensicherheit = Item(GR, KalkulationsErgebnisKey.GetriebeStatWellensicherheit, sf, Maß.Wirkungsgrad)
+                w.StatischeWellenauslastung = Item(GR, KalkulationsErgebnisKey.GetriebeStatWellenauslastung, prozent(sf) / 100, Maß.Wirkungsgrad, prozent(sf))
+                w.StatischeWellenauslastungAf1 = Item(SW, KalkulationsErgebnisKey.StatischeWellensicherheitStatWellenauslastung1, din.Af1, Maß.Wirkungsgrad, din.Af1 * 100)
+                w.StatischeWellenauslastungAf2 = Item(SW, KalkulationsErgebnisKey.StatischeWellensicherheitStatWellenauslastung2, din.Af2, Maß.Wirkungsgrad, din.Af2 * 100)
+                w.StatischeWellenauslastungAf3 = Item(SW, KalkulationsErgebnisKey.StatischeWellensicherheitStatWellenauslastung3, din.Af3, Maß.Wirkungsgrad, din.Af3 * 100)
+            End If
+            If din.Sp > 0 Then
+                w.SicherheitPassfeder = Item(GR, KalkulationsErgebnisKey.GetriebePassfederSicherheit, din.Sp, Maß.Wirkungsgrad)
+                w.AuslastungPassfeder = Item(GR, KalkulationsErgebnisKey.GetriebePassfederAuslastung, prozent(din.Sp) / 100, Maß.Wirkungsgrad, prozent(din.Sp))
+            End If
         End Sub
 
         Private Function ErstelleMessuhr(index As Integer) As Messuhr
@@ -366,7 +447,7 @@ Namespace NORROVIO.Calc.Core
 
             w.Gesamtzeit = Item(AP, KalkulationsErgebnisKey.ApplikationGesamtzeit, Regelstrecke.AppLast.TotalZeit, Maß.Zeit)
             w.Zykluszeit = Item(AP, KalkulationsErgebnisKey.ApplikationZykluszeit, Ergebnisse.Messuhr0.Tcyc.Wert, Maß.Zeit)
-            w.Einschaltdauer = Item(AP, KalkulationsErgebnisKey.ApplikationEinschaltdauer, Ergebnisse.Messuhr0.Ed.Wert, Maß.Anzahl)
+            w.Einschaltdauer = Item(AP, KalkulationsErgebnisKey.ApplikationEinschaltdauer, Ergebnisse.Messuhr0.Ed.Wert / 100, Maß.Wirkungsgrad)
             w.MaxDrehzahl = Item(AP, KalkulationsErgebnisKey.ApplikationMaxAntriebsdrehzahl, m1.Nmax.Wert, Maß.Drehzahl)
             w.MittlereDrehzahl = Item(AP, KalkulationsErgebnisKey.ApplikationMittlereDrehzahl, m1.Nm.Wert, Maß.Drehzahl)
             w.MaxDrehmoment = Item(AP, KalkulationsErgebnisKey.ApplikationMaxAbtriebsdrehmoment, m1.Tmax.Wert, Maß.Drehmoment)
@@ -386,12 +467,13 @@ Namespace NORROVIO.Calc.Core
             w.MittlereAntriebsDrehzahl = Item(MO, KalkulationsErgebnisKey.MotorMittlereDrehzahl, m3.Nm.Wert, Maß.Drehzahl, Prozent(m3.Nm.Wert, dg.Kennfeld.n1D))
             w.MaxAntriebsdrehmoment = Item(MO, KalkulationsErgebnisKey.MotorMaxAbtriebsdrehmoment, m5.Tmax.Wert, Maß.Drehmoment, Prozent(m5.Tmax.Wert, If(motor?.Max_Drehmoment, 0)))
             w.MittleresAntriebsdrehmoment = Item(MO, KalkulationsErgebnisKey.MotorMittleresDrehmoment2, m5.Tm1.Wert, Maß.Drehmoment, Prozent(m5.Tm1.Wert, If(motor?.Nenndrehmoment, 0)))
-            w.Lambda = Item(MO, KalkulationsErgebnisKey.MotorLambda, m5.Lambda.Wert, Maß.Anzahl, Prozent(m5.Lambda.Wert, Regelstrecke.LambdaMax))
-            w.DynamikFaktor = Item(GR, KalkulationsErgebnisKey.GetriebeDynamikFaktor, k, Maß.Anzahl)
+            w.Lambda = Item(MO, KalkulationsErgebnisKey.MotorLambda, m5.Lambda.Wert, Maß.Dimensionslos, Prozent(m5.Lambda.Wert, Regelstrecke.LambdaMax))
+            w.DynamikFaktor = Item(GR, KalkulationsErgebnisKey.GetriebeDynamikFaktor, k, Maß.Dimensionslos)
             w.Eigenfrequenz = Item(KalkulationsErgebnisItemGruppe.Zusatzinformationen, KalkulationsErgebnisKey.Eigenfrequenz, DynamikFaktorRechner.f0 * 60, Maß.Eigenfrequenz)
-            w.LastwechselProZyklus = Item(KalkulationsErgebnisItemGruppe.Zusatzinformationen, KalkulationsErgebnisKey.LastwechselProZyklus, Lastwechsel(abtrieb), Maß.Anzahl)
+            w.LastwechselProZyklus = Item(KalkulationsErgebnisItemGruppe.Zusatzinformationen, KalkulationsErgebnisKey.LastwechselProZyklus, Lastwechsel(abtrieb), Maß.Dimensionslos)
 
-            Dim MA = KalkulationsErgebnisItemGruppe.MittleresAbtriebsmoment
+            ' Die Mittelwerte zeigt das Expertenfenster unter den Zusatzinformationen (wie Einheitensystem).
+            Dim MA = KalkulationsErgebnisItemGruppe.Zusatzinformationen
             w.MittleresDrehmoment1 = Item(MA, KalkulationsErgebnisKey.MittleresAbtriebsmomentMittleresDrehmoment1, m2.Tm1.Wert, Maß.Drehmoment)
             w.MittleresDrehmoment2 = Item(MA, KalkulationsErgebnisKey.MittleresAbtriebsmomentMittleresDrehmoment2, m2.Tm2.Wert, Maß.Drehmoment)
             w.MittleresAbtriebsdrehmoment3 = Item(MA, KalkulationsErgebnisKey.MittleresAbtriebsmomentMittleresDrehmoment3, Mittel(abtrieb, Function(p) p.Tp, 3, True), Maß.Drehmoment)
@@ -408,17 +490,25 @@ Namespace NORROVIO.Calc.Core
                 w.L10AbtriebswelleA_MittlereDrehzahl = Item(LA, KalkulationsErgebnisKey.AbtriebswellenlagerungLagerA_MittlereDrehzahl, lr.mL10hA_MittlereDrehzahl, Maß.Drehzahl)
                 w.L10AbtriebswelleA_MittlereRadialkraft = Item(LA, KalkulationsErgebnisKey.AbtriebswellenlagerungLagerA_MittlereRadialkraft, lr.mL10hA_MittlereRadialkraft, Maß.Kraft)
                 w.L10AbtriebswelleA_MittlereAxialkraft = Item(LA, KalkulationsErgebnisKey.AbtriebswellenlagerungLagerA_MittlereAxialkraft, lr.mL10hA_MittlereAxialkraft, Maß.Kraft)
-                w.L10AbtriebswelleA_S0 = Item(LA, KalkulationsErgebnisKey.AbtriebswellenlagerungLagerA_S0, lr.mL10hA_S0, Maß.Anzahl, Prozent(lr.mL10hA_S0grenz, lr.mL10hA_S0))
+                w.L10AbtriebswelleA_S0 = Item(LA, KalkulationsErgebnisKey.AbtriebswellenlagerungLagerA_S0, lr.mL10hA_S0, Maß.Dimensionslos, Prozent(lr.mL10hA_S0grenz, lr.mL10hA_S0))
                 w.L10AbtriebswelleB = Item(LA, KalkulationsErgebnisKey.AbtriebswellenlagerungLagerB_Lebensdauer, lr.mL10hB * 3600, Maß.Lebensdauer, GetLebensdauerAuslastung(lr.mL10hB, Regelstrecke.AppLast.Betriebsdauer) * 100)
                 w.L10AbtriebswelleB_MittlereDrehzahl = Item(LA, KalkulationsErgebnisKey.AbtriebswellenlagerungLagerB_MittlereDrehzahl, lr.mL10hB_MittlereDrehzahl, Maß.Drehzahl)
                 w.L10AbtriebswelleB_MittlereRadialkraft = Item(LA, KalkulationsErgebnisKey.AbtriebswellenlagerungLagerB_MittlereRadialkraft, lr.mL10hB_MittlereRadialkraft, Maß.Kraft)
                 w.L10AbtriebswelleB_MittlereAxialkraft = Item(LA, KalkulationsErgebnisKey.AbtriebswellenlagerungLagerB_MittlereAxialkraft, lr.mL10hB_MittlereAxialkraft, Maß.Kraft)
-                w.L10AbtriebswelleB_S0 = Item(LA, KalkulationsErgebnisKey.AbtriebswellenlagerungLagerB_S0, lr.mL10hB_S0, Maß.Anzahl, Prozent(lr.mL10hB_S0grenz, lr.mL10hB_S0))
+                w.L10AbtriebswelleB_S0 = Item(LA, KalkulationsErgebnisKey.AbtriebswellenlagerungLagerB_S0, lr.mL10hB_S0, Maß.Dimensionslos, Prozent(lr.mL10hB_S0grenz, lr.mL10hB_S0))
                 Dim lagerAuslastung = GetLebensdauerAuslastung(lr.mL10h, Regelstrecke.AppLast.Betriebsdauer) * 100
-                w.LagerAuslastung = Item(GR, KalkulationsErgebnisKey.GetriebeLagerAuslastung, lagerAuslastung, Maß.Anzahl, lagerAuslastung)
-                w.LagerSicherheit = Item(GR, KalkulationsErgebnisKey.GetriebeLagerSicherheit, If(erforderlich > 0, lr.mL10h / erforderlich, 0), Maß.Anzahl)
-                w.Systemauslastung = Item(GR, KalkulationsErgebnisKey.GetriebeSystemauslastung, Systemauslastung(), Maß.Anzahl, Systemauslastung())
-                w.SystemSicherheit = Item(GR, KalkulationsErgebnisKey.GetriebeSystemsicherheit, If(Systemauslastung() > 0, 100 / Systemauslastung(), 0), Maß.Anzahl)
+                w.LagerAuslastung = Item(GR, KalkulationsErgebnisKey.GetriebeLagerAuslastung, lagerAuslastung / 100, Maß.Wirkungsgrad, lagerAuslastung)
+                w.LagerSicherheit = Item(GR, KalkulationsErgebnisKey.GetriebeLagerSicherheit, If(erforderlich > 0, lr.mL10h / erforderlich, 0), Maß.Wirkungsgrad)
+                w.Systemauslastung = Item(GR, KalkulationsErgebnisKey.GetriebeSystemauslastung, Systemauslastung() / 100, Maß.Wirkungsgrad, Systemauslastung())
+                w.SystemSicherheit = Item(GR, KalkulationsErgebnisKey.GetriebeSystemsicherheit, If(Systemauslastung() > 0, 100 / Systemauslastung(), 0), Maß.Wirkungsgrad)
+                FuelleWellenfestigkeit(w)
+                FuelleThermik(w)
+                Dim VZ = KalkulationsErgebnisItemGruppe.Verzahnung
+                Dim stufe As DriveControl.Core.Werte.Verzahnungsstufe = Nothing
+                If dg.Stufen.TryGetValue(DriveControl.Enums.Planetenstufe.PlanetenStufe1, stufe) Then w.VerzahnungPlanetenstufe1_Lebensdauer = Item(VZ, KalkulationsErgebnisKey.VerzahnungPlanetenstufe1_Lebensdauer, stufe.Lh * 3600, Maß.Lebensdauer, stufe.A_Lh * 100)
+                If dg.Stufen.TryGetValue(DriveControl.Enums.Planetenstufe.PlanetenStufe2, stufe) Then w.VerzahnungPlanetenstufe2_Lebensdauer = Item(VZ, KalkulationsErgebnisKey.VerzahnungPlanetenstufe2_Lebensdauer, stufe.Lh * 3600, Maß.Lebensdauer, stufe.A_Lh * 100)
+                If dg.Stufen.TryGetValue(DriveControl.Enums.Planetenstufe.PlanetenStufe3, stufe) Then w.VerzahnungPlanetenstufe3_Lebensdauer = Item(VZ, KalkulationsErgebnisKey.VerzahnungPlanetenstufe3_Lebensdauer, stufe.Lh * 3600, Maß.Lebensdauer, stufe.A_Lh * 100)
+                If dg.Stufen.TryGetValue(DriveControl.Enums.Planetenstufe.WinkelStufe, stufe) Then w.VerzahnungWinkelstufe_Lebensdauer = Item(VZ, KalkulationsErgebnisKey.VerzahnungWinkelstufe_Lebensdauer, stufe.Lh * 3600, Maß.Lebensdauer, stufe.A_Lh * 100)
             End If
         End Sub
 

@@ -1,6 +1,6 @@
 // Stands in for ComponentOne C1.C1Preview.C1PrintDocument (not served): a document that keeps its render
 // objects (body, page header, footer, watermark), lays them out onto pages on Generate, and prints those pages
-// through System.Drawing.Printing. Own code written from the callers.
+// through System.Drawing.Printing (each page as a picture of it). Own code written from the callers.
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -167,9 +167,27 @@ namespace C1.C1Preview
                 pd.QueryPageSettings += (s, e) => e.PageSettings.Landscape = toPrint[index].Layout.PageSettings.Landscape;
                 pd.PrintPage += (s, e) =>
                 {
-                    var g = e.Graphics;
-                    g.PageUnit = GraphicsUnit.Pixel;
-                    toPrint[index].Draw(new GraphicsCanvas(g, g.DpiX / 25.4, -e.PageSettings.HardMarginX * 0.254, -e.PageSettings.HardMarginY * 0.254));
+                    // Each page goes to the printer as one picture of it: Mono's printer Graphics puts text at
+                    // other places than lines and pictures, so the page is drawn onto a bitmap first.
+                    const float dpi = 150;
+                    var page = toPrint[index];
+                    var size = page.SizeMm;
+                    using (var bmp = new Bitmap((int)Math.Ceiling(size.Width / 25.4 * dpi), (int)Math.Ceiling(size.Height / 25.4 * dpi)))
+                    {
+                        bmp.SetResolution(dpi, dpi);
+                        using (var bg = Graphics.FromImage(bmp))
+                        {
+                            bg.Clear(Color.White);
+                            page.Draw(new GraphicsCanvas(bg, dpi / 25.4));
+                        }
+                        // a landscape page on a sheet the printer keeps upright is turned onto it, as a driver does
+                        bool turn = size.Width > size.Height && e.PageBounds.Width < e.PageBounds.Height;
+                        if (turn) bmp.RotateFlip(RotateFlipType.Rotate270FlipNone);
+                        var g = e.Graphics;
+                        g.PageUnit = GraphicsUnit.Millimeter;
+                        g.DrawImage(bmp, (float)(-e.PageSettings.HardMarginX * 0.254), (float)(-e.PageSettings.HardMarginY * 0.254),
+                            turn ? size.Height : size.Width, turn ? size.Width : size.Height);
+                    }
                     index++;
                     e.HasMorePages = index < toPrint.Count;
                 };
@@ -267,20 +285,25 @@ namespace C1.C1Preview
                 _pages.Add(_page);
                 _ctx = new LayoutContext(_doc, Math.Max(10, bottom - top), _groups);
                 bool first = _page.Number == 1;
+                // what a layout change's layout leaves unset (null) comes from the document's default layout
+                var deflt = _doc.PageLayouts.Default;
+                var watermark = layout.Watermark ?? deflt.Watermark;
+                var header = layout.PageHeader ?? deflt.PageHeader;
+                var footerObj = layout.PageFooter ?? deflt.PageFooter;
 
-                if (layout.Watermark != null) AddFixed(layout.Watermark, 0, size.Width);
+                if (watermark != null) AddFixed(watermark, 0, size.Width);
 
-                if (layout.PageHeader != null && (!first || _doc.PageLayouts.PrintHeaderOnFirstPage))
+                if (header != null && (!first || _doc.PageLayouts.PrintHeaderOnFirstPage))
                 {
-                    foreach (var b in layout.PageHeader.Layout(_ctx, _left, _width))
+                    foreach (var b in header.Layout(_ctx, _left, _width))
                     {
                         foreach (var p in b.Prims) _page.Prims.Add(p.Moved(top));
                         top += b.Height;
                     }
                 }
-                if (layout.PageFooter != null && (!first || _doc.PageLayouts.PrintFooterOnFirstPage))
+                if (footerObj != null && (!first || _doc.PageLayouts.PrintFooterOnFirstPage))
                 {
-                    var footer = layout.PageFooter.Layout(_ctx, _left, _width);
+                    var footer = footerObj.Layout(_ctx, _left, _width);
                     double h = 0;
                     foreach (var b in footer) h += b.Height;
                     double fy = bottom - h;

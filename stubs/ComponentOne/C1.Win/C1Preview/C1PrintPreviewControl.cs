@@ -359,7 +359,7 @@ namespace C1.Win.C1Preview
         private object _document;
         private readonly ListBox _navigation = new ListBox { Name = "outlinePage", Dock = DockStyle.Left, Width = 120, Visible = false, IntegralHeight = false };
         private readonly StatusStrip _status = new StatusStrip { Name = "statusBar", Visible = false };
-        private readonly ToolStripStatusLabel _statusLabel = new ToolStripStatusLabel();
+        private readonly ToolStripStatusLabel _statusLabel = new ToolStripStatusLabel { Name = "lblStatus" };
 
         public C1PrintPreviewControl()
         {

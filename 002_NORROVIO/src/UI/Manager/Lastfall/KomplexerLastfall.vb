@@ -76,8 +76,8 @@ Namespace UI.Manager.Lastfall
         Protected Overrides Function IstReservierbetrieb(appLast As AppLast) As Boolean
             Dim zeitPunkteData As ZeitPunktDataStructure() = appLast.ZeitPunkteData
 
-            ' An empty point array fails at the next line with an index of -1.
             Dim _anzahlZeitpunkte = zeitPunkteData.Count
+            If _anzahlZeitpunkte = 0 Then Return False
             ' The last point's time is taken as the profile duration, which assumes the points are
             ' sorted by t.
             Dim _zeitWerteZb = zeitPunkteData(_anzahlZeitpunkte - 1).t

@@ -61,8 +61,8 @@ Partial Class Lastausgleich
         Me.ScreenTipExtender.SetScreenTipTextCode(Me.BerechneMButton, "NORROVIO_Massenträgheitsrechner")
         Me.BerechneMButton.Size = New System.Drawing.Size(20, 20)
         Me.BerechneMButton.TabIndex = 2
-        CType(CType(Me.BerechneMButton.GetChildAt(0), Global.Telerik.WinControls.UI.RadButtonElement).GetChildAt(0), Global.Telerik.WinControls.UI.RadButtonItem).Image = My.Resources.Res_Rechner.MassentraegheitsRechner
-        CType(CType(Me.BerechneMButton.GetChildAt(0), Global.Telerik.WinControls.UI.RadButtonElement).GetChildAt(0), Global.Telerik.WinControls.UI.RadButtonItem).ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
+        CType(Me.BerechneMButton.GetChildAt(0), Global.Telerik.WinControls.UI.RadButtonItem).Image = My.Resources.Res_Rechner.MassentraegheitsRechner
+        CType(Me.BerechneMButton.GetChildAt(0), Global.Telerik.WinControls.UI.RadButtonItem).ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         CType(Me.BerechneMButton.GetChildAt(0).GetChildAt(1).GetChildAt(0), Global.Telerik.WinControls.Primitives.ImagePrimitive).ImageLayout = System.Windows.Forms.ImageLayout.Zoom
         CType(Me.BerechneMButton.GetChildAt(0).GetChildAt(1).GetChildAt(0), Global.Telerik.WinControls.Primitives.ImagePrimitive).ImageScaling = Global.Telerik.WinControls.Enumerations.ImageScaling.SizeToFit
         CType(Me.BerechneMButton.GetChildAt(0).GetChildAt(1).GetChildAt(0), Global.Telerik.WinControls.Primitives.ImagePrimitive).MaxSize = New System.Drawing.Size(16, 16)

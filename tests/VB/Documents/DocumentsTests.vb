@@ -1,0 +1,212 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Text.RegularExpressions
+Imports System.Windows.Forms
+Imports NORROVIO.UI
+Imports NORROVIO.UI.Controls
+Imports NORROVIO.UI.Manager
+Imports NORROVIO.Tests.Tools.Programm
+
+Namespace Documents
+
+    ''' <summary>
+    ''' The document jobs of a design (issue 18, item 2) after Main.Init(): the documentation through its
+    ''' dialog, the print preview and the PDF export, the order request, the CAD request file and the JSON
+    ''' export. The design is a control registered with the program's RegelstreckenManager, calculated
+    ''' for a chosen motor and gearbox; the modal previews are handled from a timer inside their loop.
+    ''' </summary>
+    Public Class DocumentsTests
+        Implements IDisposable
+
+        Private ReadOnly _manager As RegelstreckenManager
+        Private ReadOnly _strecke As Regelstrecke
+        Private ReadOnly _fenster As New Form With {.Width = 1280, .Height = 900}
+        Private ReadOnly _ordner As String = Path.Combine(Path.GetTempPath(), "norrovio-doc-" & Guid.NewGuid().ToString("N"))
+
+        Public Sub New()
+            Starten()
+            Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen = False
+            Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen = False
+            _manager = New RegelstreckenManager(Global.NORROVIO.Main.gApp.Language)
+            _strecke = New Regelstrecke With {.Dock = DockStyle.Fill}
+            _fenster.Controls.Add(_strecke)
+            _fenster.Show()
+            _manager.RegelstreckeRegistrieren(_strecke)
+            _strecke.Motor = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository.GetMotor(1001)
+            _strecke.Getriebe = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebe("NP060-5-1A")
+            Directory.CreateDirectory(_ordner)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _manager.Dispose()
+            _fenster.Dispose()
+            Directory.Delete(_ordner, True)
+        End Sub
+
+        ''' <summary>Runs <paramref name="ausloeser"/>, which opens a modal form of type T; <paramref name="imDialog"/> gets that form, then it closes. Message boxes on the way are answered.</summary>
+        Private Shared Sub Modal(Of T As Form)(ausloeser As Action, imDialog As Action(Of T))
+            Dim erledigt = False
+            Dim fehler As Exception = Nothing
+            Using timer As New Timer With {.Interval = 200}
+                AddHandler timer.Tick,
+                    Sub()
+                        Dim offen = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+                        offen.FirstOrDefault(Function(f) f.GetType().Name.Contains("MessageBox"))?.Close()
+                        Dim dialog = offen.OfType(Of T)().FirstOrDefault()
+                        If dialog Is Nothing OrElse erledigt Then Return
+                        erledigt = True
+                        ' Later, so this tick ends and the next ones can answer a message box the step opens.
+                        dialog.BeginInvoke(Sub()
+                                               Try
+                                                   imDialog(dialog)
+                                               Catch ex As Exception
+                                                   fehler = ex
+                                               Finally
+                                                   dialog.Close()
+                                               End Try
+                                           End Sub)
+                    End Sub
+                timer.Start()
+                ausloeser()
+            End Using
+            Assert.True(erledigt, $"{GetType(T).Name} did not open")
+            If fehler IsNot Nothing Then Throw New Exception(fehler.Message, fehler)
+        End Sub
+
+        Private Shared Function Rufe(o As Object, name As String, ParamArray args() As Object) As Object
+            Return o.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, args)
+        End Function
+
+        ''' <summary>The documentation dialog filled as the ribbon's button fills it.</summary>
+        Private Function Dokumentation() As DokumentationRegelstreckeForm
+            Dim schluessel = _strecke.Calc.Ergebnisse.Produktschlüssel
+            Dim form As New DokumentationRegelstreckeForm With {
+                .BestellAnfrageBezeichnung = If(_strecke.Motor Is Nothing, "", New Global.NORROVIO.BestellAnfrage(_strecke.Motor, _strecke.Getriebe, schluessel, Nothing).AnfrageBezeichnung),
+                .GetriebeBestellAnfrageBezeichnung = Global.NORROVIO.BestellAnfrage.GetGetriebeBezeichnung(schluessel),
+                .KalkulationsKern = _strecke.Calc,
+                .NorrovioApps = _strecke.LetzteKalkulation.LastBerechnungsErgebnis.NorrovioApps,
+                .KomplexeLast = _strecke.GetKomplexeLastWennAktiv(),
+                .DrucksteuerElemente = _strecke.GetPrintableControls(),
+                .Meldungen = _strecke.MeldungenErmitteln().ToList(),
+                .Verbindungselemente = _strecke.Verbindungselemente}
+            form.Show()
+            Return form
+        End Function
+
+        ''' <summary>OK in the documentation dialog, then "create PDF" in the preview (the file named by the document, no file dialog).</summary>
+        Private Function DokumentationAlsPdf(pdf As String) As C1.C1Preview.C1PrintDocument
+            Dim dokument As C1.C1Preview.C1PrintDocument = Nothing
+            Using form = Dokumentation()
+                Modal(Of Global.Nova.UI.Printing.frmPreView)(
+                    Sub() Feld(Of Telerik.WinControls.UI.RadButton)(form, "OkRadButton").PerformClick(),
+                    Sub(vorschau)
+                        dokument = vorschau.Document
+                        dokument.DocumentInfo.UserData("ShowPDFSaveFileDialog") = "False"
+                        dokument.DocumentInfo.UserData("PDFPathAndFileName") = Path.ChangeExtension(pdf, Nothing)
+                        Rufe(vorschau, "cmdCreatePDF_Click", vorschau, EventArgs.Empty)
+                    End Sub)
+            End Using
+            Return dokument
+        End Function
+
+        Private Shared Function PdfSeiten(pdf As String) As Integer
+            Dim inhalt = File.ReadAllText(pdf, System.Text.Encoding.GetEncoding(28591))
+            Assert.StartsWith("%PDF-", inhalt)
+            Return Regex.Matches(inhalt, "/Type /Page\b(?!s)").Count
+        End Function
+
+        <Fact>
+        Public Sub Dokumentation_ShowsThePagesOfTheDesign_AndExportsThemAsPdf()
+            Dim pdf = Path.Combine(_ordner, "Doku.pdf")
+
+            Dim dokument = DokumentationAlsPdf(pdf)
+
+            Assert.True(dokument.PageCount >= 10, $"{dokument.PageCount} pages")
+            Assert.Equal(dokument.PageCount, PdfSeiten(pdf))
+        End Sub
+
+        <Fact>
+        Public Sub Dokumentation_WithoutAMotor_LeavesTheMotorChapterOut()
+            Dim mitMotor = DokumentationAlsPdf(Path.Combine(_ordner, "mit.pdf")).PageCount
+            _strecke.Motor = Nothing
+            _manager.NeuBerechnen(False)
+
+            Dim ohneMotor = DokumentationAlsPdf(Path.Combine(_ordner, "ohne.pdf")).PageCount
+
+            Assert.True(ohneMotor < mitMotor, $"{ohneMotor} pages without, {mitMotor} with a motor")
+        End Sub
+
+        ''' <summary>The order request dialog as the ribbon's button fills it, with quantities and remarks typed in.</summary>
+        Private Function Bestellanfrage(bemerkung As String, ParamArray staffeln() As String) As BestellAnfrageForm
+            Dim anfrage As New Global.NORROVIO.BestellAnfrage(_strecke.Motor, _strecke.Getriebe, _strecke.Calc.Ergebnisse.Produktschlüssel, Nothing)
+            Dim form As New BestellAnfrageForm With {.AnfrageBezeichnung = anfrage.AnfrageBezeichnung, .MotorHinweis = anfrage.MotorHinweis}
+            form.Show()
+            For i = 0 To staffeln.Length - 1
+                Feld(Of Control)(form, $"txtPos{i + 1}").Text = staffeln(i)
+            Next
+            Feld(Of Control)(form, "txtBemerkungen").Text = bemerkung
+            Return form
+        End Function
+
+        <Fact>
+        Public Sub Bestellanfrage_PrintsTheRequestWithItsQuantities_ButNotWithRemarksOver200Characters()
+            Using form = Bestellanfrage("Bitte mit Schmierung F", "10", "50")
+                Dim seiten = 0
+                Modal(Of Global.Nova.UI.Printing.frmPreView)(
+                    Sub() Feld(Of Telerik.WinControls.UI.RadButton)(form, "OkRadButton").PerformClick(),
+                    Sub(vorschau) seiten = vorschau.Document.PageCount)
+                Assert.Equal({"10", "50"}, form.Staffeln.Cast(Of String)())
+                Assert.True(seiten >= 1)
+            End Using
+
+            Using form = Bestellanfrage(New String("x"c, 201), "10")
+                Feld(Of Telerik.WinControls.UI.RadButton)(form, "OkRadButton").PerformClick()
+                Assert.Empty(form.Staffeln)
+                Assert.DoesNotContain(System.Windows.Forms.Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is Global.Nova.UI.Printing.frmPreView)
+            End Using
+        End Sub
+
+        Private Function CadDaten() As CadDatenForm
+            Dim form As New CadDatenForm With {
+                .Motor = _strecke.Motor, .Getriebe = _strecke.Getriebe, .Produktschluessel = _strecke.VollständigerProduktschlüssel,
+                .LicUserdata = New Global.NORROVIO.Activation.License, .Zubehoer = Enumerable.Empty(Of Global.NORROVIO.UI.Zubehoer.IZubehoer)()}
+            form.Show()
+            Return form
+        End Function
+
+        <Fact>
+        Public Sub CadDaten_WritesTheRequestFileWithItsChecksum_IntoAnExistingFolderOnly()
+            Global.NORROVIO.Main.gApp.Environment.Config.CadFilePath = _ordner
+            Using form = CadDaten()
+                Feld(Of Telerik.WinControls.UI.RadButton)(form, "DateiSpeichernButton").PerformClick()
+            End Using
+            Dim datei = Assert.Single(Directory.GetFiles(_ordner, "*.txt"))
+            Dim inhalt = File.ReadAllText(datei)
+            Assert.Contains("Gearbox: Code#" & _strecke.VollständigerProduktschlüssel & vbCrLf, inhalt)
+            Assert.Contains("Motor: Manufacturer#Muster Antriebe", inhalt)
+            Assert.Matches("\r\nHash: Code#\S+$", inhalt)
+
+            Dim fehlt = Path.Combine(_ordner, "fehlt")
+            Global.NORROVIO.Main.gApp.Environment.Config.CadFilePath = fehlt
+            Using form = CadDaten()
+                Feld(Of Telerik.WinControls.UI.RadButton)(form, "DateiSpeichernButton").PerformClick()
+            End Using
+            Assert.False(Directory.Exists(fehlt))
+        End Sub
+
+        <Fact>
+        Public Sub JsonExport_CopiesTheGearboxRequestOfTheLastCalculation()
+            Clipboard.Clear()
+            Using form As New JsonExportForm(_strecke, _manager.ApplikationsManager.GetSerializedLast())
+                form.Show()
+                Feld(Of Telerik.WinControls.UI.RadRadioButton)(form, "GetriebeKalkulationRadRadioButton").IsChecked = True
+                Feld(Of Telerik.WinControls.UI.RadButton)(form, "InZwischenablageKopierenRadButton").PerformClick()
+            End Using
+
+            Dim json = Newtonsoft.Json.Linq.JObject.Parse(Clipboard.GetText())
+            Assert.Contains(json.Descendants().OfType(Of Newtonsoft.Json.Linq.JValue)(), Function(v) v.ToString() = _strecke.Getriebe.Serie)
+        End Sub
+
+    End Class
+
+End Namespace

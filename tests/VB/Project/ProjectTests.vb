@@ -1,0 +1,352 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Windows.Forms
+Imports NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen
+Imports NORROVIO.UI
+Imports V4 = NORROVIO.Serialization.V4.Regelstrecke
+
+Namespace Project
+
+    ''' <summary>
+    ''' The main window's project jobs (files, designs, undo, compare, closing) through its own menu
+    ''' handlers, shortcuts and managers, behind Main.Init() as the program joins them. One window
+    ''' serves all tests, as in the program; each test starts a new project. Its questions and file
+    ''' dialogs are answered from a timer inside their modal loop, as a user would.
+    ''' </summary>
+    Public Class ProjectTests
+
+        Private Shared ReadOnly Ordner As String = AppContext.BaseDirectory
+        Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly
+
+        Private Shared ReadOnly Fenster As New Lazy(Of MainForm)(
+            Function()
+                If Global.NORROVIO.DriveControl.Repositories.Repositories.Current Is Nothing Then
+                    For Each name In {"NORROVIO.dat", "NORROVIOCustomer.mdb"}
+                        If Not File.Exists(Path.Combine(Ordner, name)) Then DriveControl.RepositoriesTests.Datenbank(Ordner, name)
+                    Next
+                    Global.NORROVIO.Main.Init()
+                End If
+                ' As Sub Main does: questions are shown (and answered here), not suppressed.
+                Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen = True
+                Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen = True
+                Global.NORROVIO.Main.gApp.Environment.Config.ReleaseinformationenAnzeigen = False
+                Dim f As New MainForm()
+                Dim gezeigt = False
+                AddHandler f.Shown, Sub() gezeigt = True
+                f.Show()
+                Do Until gezeigt
+                    Windows.Forms.Application.DoEvents()
+                Loop
+                Return f
+            End Function)
+
+        Private ReadOnly _f As MainForm = Fenster.Value
+
+        Public Sub New()
+            Taste(Keys.Control Or Keys.Shift Or Keys.N)
+        End Sub
+
+#Region "Helpers"
+
+        Private Shared Function Mitglied(o As Object, name As String) As Object
+            Dim t = o.GetType()
+            Do
+                Dim p = t.GetProperty(name, Flags)
+                If p IsNot Nothing Then Return p.GetValue(o)
+                Dim f = t.GetField(name, Flags)
+                If f IsNot Nothing Then Return f.GetValue(o)
+                t = t.BaseType
+            Loop
+        End Function
+
+        Private Shared Function Rufe(o As Object, name As String, ParamArray args() As Object) As Object
+            Dim t = o.GetType()
+            Do
+                Dim m = t.GetMethods(Flags).FirstOrDefault(Function(x) x.Name = name AndAlso x.GetParameters().Length = args.Length)
+                If m IsNot Nothing Then
+                    Try
+                        Return m.Invoke(o, args)
+                    Catch ex As TargetInvocationException
+                        ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+                    End Try
+                End If
+                t = t.BaseType
+            Loop
+        End Function
+
+        Private Shared Function Alle(c As Control) As IEnumerable(Of Control)
+            Return c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(Alle(k)))
+        End Function
+
+        Private Shared Function Finde(c As Control, name As String) As Control
+            Return Alle(c).First(Function(k) k.Name = name)
+        End Function
+
+        Private Sub Klick(element As String)
+            Rufe(Mitglied(_f, element), "PerformClick")
+        End Sub
+
+        Private Sub Taste(tasten As Keys)
+            Rufe(_f, "OnKeyDown", New KeyEventArgs(tasten))
+        End Sub
+
+        Private ReadOnly Property Manager As UI.Manager.RegelstreckenManager
+            Get
+                Return _f.RegelstreckenManager
+            End Get
+        End Property
+
+        Private ReadOnly Property Titel As String()
+            Get
+                Return Manager.RegistrierteRegelstrecken.Select(Function(r) r.Titel).OrderBy(Function(t) t).ToArray()
+            End Get
+        End Property
+
+        ''' <summary>Types a value into a field of the current design and leaves it.</summary>
+        Private Sub Eingabe(feld As String, text As String)
+            Dim box = Finde(CType(Manager.AktuelleRegelstrecke, Control), feld)
+            If TypeOf box IsNot UI.Controls.TechnischerWertTextBox Then box = Finde(box, "WertTextBox")
+            box.Text = text
+            Rufe(box, "EndEdit")
+        End Sub
+
+        Private Function Wert(feld As String) As Double
+            Return CDbl(Mitglied(Finde(CType(Manager.AktuelleRegelstrecke, Control), feld), "Wert"))
+        End Function
+
+        ''' <summary>Answers the next dialog of the given form type from a timer tick inside its modal loop.</summary>
+        Private Shared Sub Beantworte(formTyp As String, antwort As Action(Of Form))
+            Dim timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick,
+                Sub()
+                    ' Not from inside a DoEvents of the dialog's own Load.
+                    If New StackTrace().ToString().Contains("DoEvents") Then Return
+                    Dim f = Windows.Forms.Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.IsHandleCreated AndAlso x.Visible AndAlso x.GetType().Name = formTyp)
+                    If f Is Nothing Then Return
+                    timer.Dispose()
+                    ' Posted, so the answer runs inside the dialog's own message loop.
+                    f.BeginInvoke(New Action(Sub() antwort(f)))
+                End Sub
+            timer.Start()
+        End Sub
+
+        Private Shared Sub DateiAngeben(pfad As String)
+            Beantworte("DialogForm",
+                Sub(f)
+                    Alle(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
+                    f.AcceptButton.PerformClick()
+                End Sub)
+        End Sub
+
+        ''' <summary>Answers a message box (Mono's) with the given button; returns its text afterwards.</summary>
+        Private Shared Function Frage(knopf As String) As Func(Of String)
+            Dim text As String = Nothing
+            Beantworte("MessageBoxForm",
+                Sub(f)
+                    text = String.Join(" ", Alle(f).Select(Function(c) c.Text)) & f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)?.GetValue(f)?.ToString()
+                    Alle(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = knopf).PerformClick()
+                End Sub)
+            Return Function() text
+        End Function
+
+        Private Shared Sub Druecke(f As Form, knopf As String)
+            Rufe(Finde(f, knopf), "PerformClick")
+        End Sub
+
+        Private Sub Fallenlassen(datei As String)
+            Rufe(_f, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {datei}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        End Sub
+
+        Private Shared Function Datei(name As String) As String
+            Dim pfad = Path.Combine(Ordner, "Projekt", name)
+            Directory.CreateDirectory(Path.GetDirectoryName(pfad))
+            File.Delete(pfad)
+            Return pfad
+        End Function
+
+#End Region
+
+        <Fact>
+        Public Sub ApplicationMenu_SaveAsCloseAndOpen_KeepTheDesignsAndTheirValues()
+            Assert.Single(Manager.RegistrierteRegelstrecken)
+            Taste(Keys.Control Or Keys.N)
+            Eingabe("KATextBox", "1.5")
+            Dim pfad = Datei("Zwei.rsdx")
+
+            DateiAngeben(pfad)
+            Klick("SpeichernUnterMenuItem")
+            Assert.Equal(pfad, _f.Dateiname)
+            Assert.False(Manager.UngespeicherteRegelstreckenVorhanden)
+            Klick("ProjektSchließenMenuItem")
+            Assert.Empty(Manager.RegistrierteRegelstrecken)
+            DateiAngeben(pfad)
+            Klick("ProjektÖffnenMenuItem")
+
+            Assert.Equal({"Design 1", "Design 2"}, Titel)
+            Assert.Equal("Design 2", Manager.AktuelleRegelstrecke.Titel)
+            Assert.Equal(1.5, Wert("KATextBox"))
+            Assert.Equal(pfad, _f.Dateiname)
+        End Sub
+
+        <Fact>
+        Public Sub AnOlderFile_OpensUpgraded_AndANewerOneIsRefused()
+            Dim welle = Function() New V4.VerbindungselementTypen.DurchgehendeWelle With {.MassenträgheitGesamtsystem = New V4.TechnischerWert With {.Wert = 0.1, .EinheitenID = 2}, .Verdrehsteifigkeit = New V4.TechnischerWert With {.EinheitenID = 2}}
+            Dim grad = Function(wert As Double) New V4.TechnischerWert With {.Wert = wert, .EinheitenID = 2}
+            Dim alt As New V4.Regelstrecke With {.Titel = "Spindel alt", .Kommentar = "aus V4", .Applikation = Applikation.Spindel, .Lastfall = Lastfall.Dreieckbetrieb,
+                .Verbindungselemente = New V4.Verbindungselemente(welle(), welle()),
+                .Umgebungsbedingungen = New V4.Umgebungsbedingungen With {.TemperaturUmgebung = grad(20), .TemperaturGetriebe = grad(40), .GetriebeStarttemperatur = grad(20), .Aufstellhöhe = New V4.TechnischerWert With {.EinheitenID = 1}}}
+            Dim v4 = Datei("Alt.rsdx")
+            File.WriteAllText(v4, Serialization.RegelstreckenLoaderTests.AlsXml(New V4.NORROVIOData(New List(Of V4.Regelstrecke) From {alt})))
+
+            Rufe(_f, "DateiLaden", v4)
+            Assert.Equal({"Spindel alt"}, Titel)
+            Assert.Equal("aus V4", Manager.AktuelleRegelstrecke.Kommentar)
+            Assert.Equal(Applikation.Spindel, Manager.ApplikationsManager.Applikation)
+
+            ' A file of a later version is named in a message and opens nothing.
+            Dim neu = Datei("Neu.rsdx")
+            File.WriteAllText(neu, File.ReadAllText(v4).Replace("FileVersion=""4""", "FileVersion=""6"""))
+            Rufe(_f, "DateiLaden", neu)
+            Assert.Empty(Manager.RegistrierteRegelstrecken)
+            Assert.Null(_f.Dateiname)
+        End Sub
+
+        <Fact>
+        Public Sub ADamagedFile_IsReportedAsAnError()
+            Dim kaputt = Datei("Kaputt.rsdx")
+            File.WriteAllText(kaputt, "<?xml version=""1.0""?><NORROVIOData FileVersion=""5""><Regelstrecken><Regel")
+
+            Assert.Throws(Of Xml.XmlException)(Sub() Rufe(_f, "DateiLaden", kaputt))
+        End Sub
+
+        <Fact>
+        Public Sub DroppedProject_AddsItsDesigns_AndAFileOfAnotherTypeIsRefused()
+            Dim pfad = Datei("Drop.rsdx")
+            Eingabe("KATextBox", "2")
+            _f.Dateiname = pfad
+            Klick("SpeichernMenuItem")
+
+            Beantworte("ProjektDragDropRadMessageBox", Sub(f) Druecke(f, "RegelstreckeHinzuladenRadButton"))
+            Beantworte("RegelstreckeHinzuladenForm",
+                Sub(f)
+                    Alle(f).OfType(Of CheckedListBox)().Single().SetItemChecked(0, True)
+                    Druecke(f, "UebernehmenRadButton")
+                End Sub)
+            Fallenlassen(pfad)
+            Assert.Equal(2, Manager.RegistrierteRegelstrecken.Count())
+            Assert.Equal(2.0, Wert("KATextBox"))
+
+            Dim notiz = Datei("Notiz.txt")
+            File.WriteAllText(notiz, "kein Projekt")
+            Dim meldung = Frage("OK")
+            Fallenlassen(notiz)
+            Assert.Contains(Global.NORROVIO.Main.gApp.Language.Text("Msg_DragDrop_FalschesDateiformat"), meldung())
+            Assert.Equal(2, Manager.RegistrierteRegelstrecken.Count())
+        End Sub
+
+        <Fact>
+        Public Sub Designs_NewDuplicateInformationAndClose()
+            Rufe(Mitglied(Mitglied(_f, "AddTabDocumentWindow"), "TabStripItem"), "PerformClick")
+            Klick("AuslegungDuplizierenButton")
+
+            Dim kopie = $"Design 2 ({Global.NORROVIO.Main.gApp.Language.Text("NORROVIO_Kopie")})"
+            Assert.Equal({"Design 1", "Design 2", kopie}, Titel)
+            Assert.Equal(kopie, Manager.AktuelleRegelstrecke.Titel)
+
+            Dim ersteller As String = Nothing
+            Beantworte("ProjektInformationen",
+                Sub(f)
+                    ersteller = Finde(f, "ErstellerValueLabel").Text
+                    f.Close()
+                End Sub)
+            Klick("ProjektInformationenRadButtonElement")
+            Dim p = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.ProjektRepository.Projekt
+            Assert.Equal(Activation.License.GetFullName(p.ErstellAnrede, p.ErstellTitel, p.ErstellerVorname, p.ErstellerNachname), ersteller)
+
+            Dim fenster = CType(Manager.AktuelleRegelstrecke, Control).Parent
+            Frage("Yes")
+            Rufe(Mitglied(_f, "Dock"), "CloseWindow", fenster)
+            Assert.Equal({"Design 1", "Design 2"}, Titel)
+        End Sub
+
+        <Fact>
+        Public Sub AnEleventhDesign_IsRefused()
+            For i = 2 To 10
+                Taste(Keys.Control Or Keys.N)
+            Next
+            Assert.Equal(10, Manager.RegistrierteRegelstrecken.Count())
+
+            Taste(Keys.Control Or Keys.N)
+            Rufe(Mitglied(Mitglied(_f, "AddTabDocumentWindow"), "TabStripItem"), "PerformClick")
+            Assert.Equal(10, Manager.RegistrierteRegelstrecken.Count())
+            Assert.False(CBool(Mitglied(Mitglied(_f, "NeuButton"), "Enabled")))
+        End Sub
+
+        <Fact>
+        Public Sub UndoAndRedo_OfAValueAndOfTheApplication()
+            Eingabe("KATextBox", "1.5")
+            Rufe(Mitglied(_f, "ApplikationDrehtischToggleButton"), "set_ToggleState", Telerik.WinControls.Enumerations.ToggleState.On)
+            Assert.Equal(Applikation.Drehtisch, Manager.ApplikationsManager.Applikation)
+
+            Taste(Keys.Control Or Keys.Z)
+            Assert.Equal(Applikation.Allgemein, Manager.ApplikationsManager.Applikation)
+            Assert.Equal(1.5, Wert("KATextBox"))
+            Taste(Keys.Control Or Keys.Z)
+            Assert.Equal(1.0, Wert("KATextBox"))
+            Assert.False(Manager.RueckgaengigVerfuegbar)
+
+            Taste(Keys.Control Or Keys.Y)
+            Assert.Equal(1.5, Wert("KATextBox"))
+            Taste(Keys.Control Or Keys.Y)
+            Assert.Equal(Applikation.Drehtisch, Manager.ApplikationsManager.Applikation)
+            Assert.False(Manager.WiederholenVerfuegbar)
+        End Sub
+
+        <Fact>
+        Public Sub Compare_ShowsTheResultsOfTwoDesigns()
+            Taste(Keys.Control Or Keys.N)
+            Eingabe("t_TechnischerWert", "1")
+            Eingabe("n2_TechnischerWert", "1000")
+            Dim seiten As String() = Nothing
+            Dim ergebnisse As New List(Of Object())
+            Beantworte("Regelstreckenvergleich",
+                Sub(f)
+                    seiten = {Finde(f, "Auslegung1DropDown").Text, Finde(f, "Auslegung2DropDown").Text}
+                    For Each seite In {"Regelstreckenergebnisse1", "Regelstreckenergebnisse2"}
+                        ergebnisse.Add(CType(Mitglied(Finde(f, seite), "Ergebnisse"), IEnumerable).Cast(Of Object)().Select(Function(e) Mitglied(e, "Wert")).ToArray())
+                    Next
+                    Druecke(f, "SchliessenButton")
+                End Sub)
+            Klick("AuslegungVergleichenButton")
+
+            Assert.Equal({"Design 2", "Design 1"}, seiten)
+            Assert.NotEmpty(ergebnisse(0))
+            Assert.NotEqual(ergebnisse(0), ergebnisse(1))
+        End Sub
+
+        <Fact>
+        Public Sub Closing_AsksToSaveAChangedProject_AndKeepsTheLayout()
+            Eingabe("KATextBox", "3")
+            Dim layout = CStr(Rufe(_f, "GetLayoutDateipfad"))
+            File.Delete(layout)
+
+            Dim meldung = Frage("Cancel")
+            Dim abbrechen As New FormClosingEventArgs(CloseReason.UserClosing, False)
+            Rufe(_f, "OnFormClosing", abbrechen)
+            Assert.True(abbrechen.Cancel)
+            Assert.Contains(Global.NORROVIO.Main.gApp.Language.Text("norrovio_FrageDateiSpeichern"), meldung())
+            Assert.False(File.Exists(layout))
+
+            Frage("No")
+            Dim schliessen As New FormClosingEventArgs(CloseReason.UserClosing, False)
+            Rufe(_f, "OnFormClosing", schliessen)
+            Assert.False(schliessen.Cancel)
+            Assert.True(File.Exists(layout))
+            ' The monitor's DPI is kept: the next start (LoadToolWindows) restores the layout only when it matches.
+            Assert.Equal(Telerik.WinControls.NativeMethods.GetMonitorDpi(Screen.FromControl(_f), Telerik.WinControls.NativeMethods.DpiType.Effective), Global.NORROVIO.Main.gApp.Environment.Config.ZuletztVerwendeterMonitorDpi)
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,211 @@
+Imports System.Windows.Forms
+Imports NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen
+Imports NORROVIO.UI.Controls
+Imports NORROVIO.UI.Manager
+Imports NORROVIO.Tests.Tools.Programm
+
+Namespace Selection
+
+    ''' <summary>
+    ''' The selection and load jobs of a design tab (issue 17) after Main.Init(): a design control
+    ''' registered with the program's RegelstreckenManager, and the dialogs its buttons open, driven
+    ''' through their own handlers. Message boxes stay suppressed here (logged, answered OK).
+    ''' </summary>
+    Public Class SelectionTests
+        Implements IDisposable
+
+        Private ReadOnly _manager As RegelstreckenManager
+        Private ReadOnly _strecke As Regelstrecke
+        Private ReadOnly _fenster As New Form With {.Width = 1280, .Height = 900}
+        Private ReadOnly _meldungen As Boolean = Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen
+
+        Public Sub New()
+            Starten()
+            Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen = False
+            _manager = New RegelstreckenManager(Global.NORROVIO.Main.gApp.Language)
+            _strecke = New Regelstrecke With {.Dock = DockStyle.Fill}
+            _fenster.Controls.Add(_strecke)
+            _fenster.Show()
+            _manager.RegelstreckeRegistrieren(_strecke)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _manager.Dispose()
+            _fenster.Dispose()
+            Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen = _meldungen
+        End Sub
+
+        Private Shared Function Getriebe(produktschluessel As String) As Global.NORROVIO.DriveControl.Entities.Getriebe
+            Return Global.NORROVIO.DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebe().Single(Function(g) g.Produktschluessel = produktschluessel)
+        End Function
+
+        Private Shared Sub Klicken(form As Control, knopf As String)
+            Feld(Of Telerik.WinControls.UI.RadButton)(form, knopf).PerformClick()
+        End Sub
+
+        <Fact>
+        Public Sub Applikation_DieZehnLastfaelle_WechselnDieLasteingabeUndRechnenNeu()
+            For Each applikation As Applikation In [Enum].GetValues(GetType(Applikation))
+                _manager.ApplikationWechseln(applikation)
+
+                Assert.Equal(applikation, _manager.ApplikationsManager.Applikation)
+                Dim controls = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Select(Function(c) c.GetType().Name).ToArray()
+                Assert.Contains("Einsatzdauer", controls)
+                Assert.Contains("Applikationsdaten", controls)
+                Assert.True(_strecke.Kalkuliert)
+            Next
+        End Sub
+
+        <Fact>
+        Public Sub Fahrantrieb_Radanordnung_WirdUebernommen_OhneAuswahlBleibtSieUnveraendert()
+            Using form As New Global.NORROVIO.UI.Last.FahrantriebsAnzahlAntriebsRaederAuswahlForm With {.FahrantriebTyp = FahrantriebTyp.Direkt, .Nr = 2, .Nrg = 2}
+                form.Show()
+                Feld(Of Telerik.WinControls.UI.RadRadioButton)(form, "Direkt24RadRadioButton").IsChecked = True
+                Klicken(form, "UebernehmenRadButton")
+                Assert.Equal({2, 4}, {form.Nr, form.Nrg})
+            End Using
+            ' Without a checked arrangement the dialog closes and hands back what it was given.
+            Using form As New Global.NORROVIO.UI.Last.FahrantriebsAnzahlAntriebsRaederAuswahlForm With {.FahrantriebTyp = FahrantriebTyp.Direkt, .Nr = 2, .Nrg = 4}
+                form.Show()
+                For Each knopf In Alle(form).OfType(Of Telerik.WinControls.UI.RadRadioButton)()
+                    knopf.IsChecked = False
+                Next
+                Klicken(form, "UebernehmenRadButton")
+                Assert.Equal({2, 4}, {form.Nr, form.Nrg})
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Getriebe_Auswahl_RechnetNeuUndZeigtSeineTechnischenDaten()
+            _strecke.Getriebe = Getriebe("NP090-5-1B")
+
+            Assert.Equal("NP090-5-1B", _strecke.LetzteKalkulation.KalkulationsKern.DrehmomentRechner.Getriebe.Getriebe.Produktschluessel)
+            Dim t2max = _strecke.Calc.DrehmomentRechner.DrehmomentGetriebe.T2Max
+            Assert.True(t2max > 0)
+            Assert.Equal(t2max, Feld(Of TechnischerWert)(_strecke, "TechnischeDatenGetriebe_T2max").KalkWert, 3)
+        End Sub
+
+        <Fact>
+        Public Sub Ergebnisse_NachLasteingabeUndGetriebewahl_ZeigenNeueWerteUndMeldungen()
+            _strecke.Getriebe = Getriebe("NP090-5-1B")
+            Dim controls = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)().ToArray()
+            Dim dynamik = controls.Single(Function(c) c.GetType().Name = "Dynamik")
+            Eingeben(Feld(Of Control)(controls.Single(Function(c) c.GetType().Name = "Last"), "TP_TechnischerWert"), "150")
+            Eingeben(Feld(Of Control)(dynamik, "n2_TechnischerWert"), "300")
+            Eingeben(Feld(Of Control)(dynamik, "t_TechnischerWert"), "2")
+
+            Dim kern = _strecke.LetzteKalkulation.KalkulationsKern
+            Assert.True(kern.ApplikationDefiniert)
+            Assert.Equal(150, kern.Ergebnisse.Werte.MaxAbtriebsdrehmoment.Wert, 3)
+            Assert.Contains(_manager.MeldungenErmitteln(), Function(m) m.Meldungscode = "Getriebe_LebensdauerUnterschritten")
+        End Sub
+
+        <Fact>
+        Public Sub Getriebe_ProduktfilterAufEineSerie_OhneSerieIstNichtsZuUebernehmen()
+            Using filter As New Global.NORROVIO.UI.Getriebe.Filter.Produktfilter(_strecke.GetriebefilterManager)
+                filter.Show()
+                Dim serien = Feld(Of List(Of GetriebeserieImageCheckBox))(filter, "_getriebeserienCheckBoxen")
+                serien.Single(Function(s) s.Text = "NW").Checked = False
+                Klicken(filter, "ÜbernehmenButton")
+                Assert.All(_strecke.GetriebefilterManager.VerfügbareGetriebe, Sub(g) Assert.Equal("NP", g.Serie))
+
+                Klicken(filter, "KeineGetriebeButton")
+                Assert.Empty(_strecke.GetriebefilterManager.Produktfilter.VerfügbareGetriebe)
+                Assert.False(Feld(Of Telerik.WinControls.UI.RadButton)(filter, "ÜbernehmenButton").Enabled)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Motor_Produktfilter_NachHersteller_OhneHerstellerIstNichtsZuUebernehmen_UndDieWahlRechnetNeu()
+            Dim manager As New Global.NORROVIO.Lib.Filter.Motorenfilter.MotorenfilterManager(1)
+            Using filter As New Global.NORROVIO.UI.Motor.Filter.Produktfilter(manager)
+                filter.Show()
+                Dim hersteller = Alle(Feld(Of Control)(filter, "HerstellerTableLayout")).OfType(Of Telerik.WinControls.UI.RadCheckBox)().ToArray()
+                hersteller.Single(Function(h) h.Text = "Beispielwerk").Checked = False
+                Assert.All(manager.VerfügbareMotoren, Sub(m) Assert.Equal("Muster Antriebe", m.Hersteller))
+
+                Klicken(filter, "KeineHerstellerButton")
+                Assert.Empty(manager.VerfügbareMotoren)
+                Assert.False(Feld(Of Telerik.WinControls.UI.RadButton)(filter, "ÜbernehmenButton").Enabled)
+            End Using
+
+            Dim motor = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository.GetMotoren().First(Function(m) m.Hersteller = "Muster Antriebe")
+            ' As the motor table hands its choice over.
+            _strecke.GetType().GetMethod("SetMotor", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(Global.NORROVIO.DriveControl.Entities.Motor), GetType(Boolean), GetType(Boolean)}, Nothing).Invoke(_strecke, {motor, False, True})
+            Assert.Same(motor, _strecke.Motor)
+            Assert.Same(motor, _strecke.LetzteKalkulation.Regelstrecke.Motor)
+            Assert.Equal(motor.Nenndrehmoment, Feld(Of TechnischerWert)(_strecke, "TechnischeDatenMotor_TN").KalkWert, 3)
+        End Sub
+
+        <Fact>
+        Public Sub EigenerMotor_OhneHerstellerNichtGespeichert_SonstAngelegtGeaendertUndGeloescht()
+            Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository
+            Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Servomotor, New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True})
+                form.Show()
+                Feld(Of Telerik.WinControls.UI.RadRadioButton)(form, "NenndatenauslegungRadRadioButton").IsChecked = True
+                Feld(Of Telerik.WinControls.UI.RadRadioButton)(form, "FlanschtypB5RadRadioButton").IsChecked = True
+                Feld(Of Telerik.WinControls.UI.RadDropDownList)(form, "SpannungstypServomotorRadDropDownList").SelectedIndex = 0
+                Feld(Of Telerik.WinControls.UI.RadDropDownList)(form, "GewindeMotorMontageRadDropDownList").SelectedIndex = 0
+                For Each wert In {("Servomotor_TNenn", "2"), ("Servomotor_TMax", "6"), ("Servomotor_T0", "2"), ("Servomotor_J", "1"), ("Servomotor_nNenn", "3000"),
+                                  ("Servomotor_nMax", "6000"), ("Servomotor_m", "2"), ("Servomotor_U", "400"), ("DLochkreis", "75"), ("NutzbareMotorwellenlaenge", "28"),
+                                  ("DMotorwelle", "14"), ("DZentrierbund", "60"), ("DurchmesserVierkantmass", "70"), ("Zentrierbundlaenge", "3"), ("Motorwellenlaenge", "30"), ("Motorgehaeuselaenge", "150")}
+                    Eingeben(Feld(Of Control)(form, wert.Item1 & "_TechnischerWert"), wert.Item2)
+                Next
+                For Each eintrag In {("BaureiheTextBox", "EB"), ("GrundtypTextBox", "EB70"), ("SpezialtypTextbox", "S1")}
+                    Feld(Of Control)(form, eintrag.Item1).Text = eintrag.Item2
+                Next
+
+                Klicken(form, "SpeichernButton")
+                Assert.False(form.MotorGespeichert)
+
+                Feld(Of Control)(form, "HerstellerTextBox").Text = "Eigenbau"
+                Klicken(form, "SpeichernButton")
+                Assert.True(form.MotorGespeichert)
+            End Using
+
+            Dim eigener = repository.GetEigeneMotoren().Single(Function(m) m.Hersteller = "Eigenbau")
+            Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Servomotor, eigener)
+                form.Show()
+                Eingeben(Feld(Of Control)(form, "Servomotor_m_TechnischerWert"), "4")
+                Klicken(form, "SpeichernButton")
+            End Using
+            Assert.Equal(4, repository.GetEigeneMotoren().Single(Function(m) m.Hersteller = "Eigenbau").Masse, 3)
+
+            repository.DeleteMotor(eigener)
+            Assert.DoesNotContain(repository.GetEigeneMotoren(), Function(m) m.Hersteller = "Eigenbau")
+        End Sub
+
+        <Fact>
+        Public Sub Verbindungselement_ZahnradUndRiemen_WirkungsgradUeber100WirdBegrenzt()
+            Using form As New Global.NORROVIO.UI.Verbindungselemente.VerbindungselementFenster(Getriebe("NP090-5-1B")) With {.Verbindungselement = _strecke.Verbindungselemente.MotorGetriebe}
+                form.Show()
+                Feld(Of Telerik.WinControls.UI.RadDropDownList)(form, "VerbindungselementeDropDown").SelectedValue = Global.NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.VerbindungselementTyp.Riemenstufe
+                Dim riemen = Feld(Of Control)(form, "Riemenstufe")
+                Eingeben(Feld(Of Control)(riemen, "DM1_TechnischerWert"), "50")
+                Eingeben(Feld(Of Control)(riemen, "DM2_TechnischerWert"), "100")
+                Eingeben(Feld(Of Control)(riemen, "Eta_TechnischerWert"), "150")
+                Klicken(form, "ÜbernehmenButton")
+
+                Dim stufe = Assert.IsType(Of Global.NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe)(form.Verbindungselement)
+                Assert.Equal({50.0, 100.0, 100.0}, {stufe.d01, stufe.d02, stufe.ni})
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Umgebung_TemperaturAusserhalbDerGrenzen_WirdBegrenztUebernommen()
+            Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.bad = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}
+                form.Show()
+                ' In K or in °C, both inputs lie beyond the limits -40 °C and 60 °C.
+                Dim temperatur = Feld(Of TechnischerWert)(form, "ThetaU_TechnischerWert")
+                Eingeben(temperatur, "-100")
+                Assert.Equal(233.15, temperatur.KalkWert, 2)
+                Eingeben(temperatur, "500")
+                Assert.Equal(333.15, temperatur.KalkWert, 2)
+                Klicken(form, "ÜbernehmenButton")
+                Assert.Equal(333.15, form.bad.TemperaturUmgebung, 2)
+            End Using
+        End Sub
+
+    End Class
+
+End Namespace

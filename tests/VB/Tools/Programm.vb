@@ -1,0 +1,57 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+
+Namespace Tools
+
+    ''' <summary>NORROVIO's tools, settings, help and update jobs after Main.Init(), as the start tests join the program.</summary>
+    Friend Module Programm
+
+        ''' <summary>
+        ''' One Main.Init() per process (a second one finds the database connection open): the start
+        ''' tests' own, which builds the databases first. Tests with repositories of their own leave
+        ''' Repositories.Current cleared; then the program's are made again on Init's connections.
+        ''' </summary>
+        Friend Sub Starten()
+            Dim gestartet = CType(GetType(Program.StartTests).GetField("Gestartet", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Lazy(Of Boolean))
+            Assert.True(gestartet.Value)
+            If Global.NORROVIO.DriveControl.Repositories.Repositories.Current Is Nothing Then
+                Dim app = Global.NORROVIO.Main.gApp
+                Dim repositories As New Global.NORROVIO.DriveControl.Repositories.Repositories(app.DataFactory, app.DataFactoryCustomer)
+                Global.NORROVIO.DriveControl.Repositories.Repositories.Current = repositories
+                ' As Main.Init loads them.
+                repositories.GetriebeRepository.FensaniaGetriebeLaden = Global.NORROVIO.CommandLine.FensaniaGetriebeLaden
+                repositories.GetriebeRepository.GetriebeInitialisieren()
+                repositories.GetriebeRepository.GetGetriebeBaureihen()
+                repositories.GetriebeRepository.GetGetriebe()
+                repositories.MotorRepository.GetMotoren()
+            End If
+        End Sub
+
+        ''' <summary>A form's designer field (Friend WithEvents) or private member.</summary>
+        Friend Function Feld(Of T)(objekt As Object, name As String) As T
+            Dim flags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+            Dim eigenschaft = objekt.GetType().GetProperty(name, flags)
+            Return CType(If(eigenschaft IsNot Nothing, eigenschaft.GetValue(objekt), objekt.GetType().GetField(name, flags).GetValue(objekt)), T)
+        End Function
+
+        ''' <summary>Types <paramref name="text"/> into a value field and leaves it, as a user does.</summary>
+        Friend Sub Eingeben(feld As Control, text As String)
+            Dim box = If(TypeOf feld Is Global.NORROVIO.UI.Controls.TechnischerWertTextBox, feld, Alle(feld).OfType(Of Global.NORROVIO.UI.Controls.TechnischerWertTextBox)().First())
+            box.Text = text
+            DirectCast(box, Global.NORROVIO.UI.Controls.TechnischerWertTextBox).EndEdit()
+        End Sub
+
+        Friend Function Alle(c As Control) As IEnumerable(Of Control)
+            Return c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(Alle(k)))
+        End Function
+
+        ''' <summary>A two-page PDF, enough for the PDF viewer stand-in to load and page.</summary>
+        Friend Sub PdfSchreiben(pfad As String)
+            Directory.CreateDirectory(Path.GetDirectoryName(pfad))
+            File.WriteAllText(pfad, "%PDF-1.4" & vbLf & "1 0 obj << /Type /Pages /Count 2 >> endobj" & vbLf & "2 0 obj << /Type /Page >> endobj" & vbLf & "3 0 obj << /Type /Page >> endobj" & vbLf & "%%EOF")
+        End Sub
+
+    End Module
+
+End Namespace

@@ -1,0 +1,76 @@
+Imports System.Windows.Forms
+Imports NORROVIO.Lib.Rechner
+Imports NORROVIO.Serialization.FileLoader
+Imports NORROVIO.UI.Controls
+Imports NORROVIO.UI.Rechner
+Imports Mtr = NORROVIO.Serialization.V5.MassentraegheitsRechner
+
+Namespace Tools
+
+    ''' <summary>The calculator forms where they add to 005's formulas (which RechnerTests covers).</summary>
+    Public Class RechnerFormTests
+
+        <Fact>
+        Public Sub Leistungsrechner_FillsTheUncheckedField_OnlyFromExactlyTwoInputs()
+            Starten()
+            Using f As New LeistungsRechner()
+                Dim leistung = Feld(Of TechnischerWertMitCheckBox)(f, "LeistungTechnischerWertMitCheckBox")
+                Dim drehzahl = Feld(Of TechnischerWertMitCheckBox)(f, "DrehzahlTechnischerWertMitCheckBox")
+                Dim moment = Feld(Of TechnischerWertMitCheckBox)(f, "DrehmomentTechnischerWertMitCheckBox")
+                leistung.Checked = True : drehzahl.Checked = True : moment.Checked = False
+                leistung.KalkWert = 1.5 : drehzahl.KalkWert = -3000
+                Feld(Of Telerik.WinControls.UI.RadButton)(f, "BerechnenButton").PerformClick()
+                ' The speed counts by its magnitude.
+                Assert.Equal(RechnerLogikModul.BerechneLeistungsRechnerDrehmoment(1.5, 3000), moment.KalkWert, 4)
+
+                ' With one input left the result stays as it was.
+                leistung.Checked = False : drehzahl.KalkWert = 10
+                Feld(Of Telerik.WinControls.UI.RadButton)(f, "BerechnenButton").PerformClick()
+                Assert.Equal(RechnerLogikModul.BerechneLeistungsRechnerDrehmoment(1.5, 3000), moment.KalkWert, 4)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Zentripetalkraftrechner_TakesTheSpeedItIsOpenedWith()
+            Starten()
+            Using f As New ZentripetalkraftRechner(100, 400, 2)
+                f.Show()
+                Dim radius = Feld(Of TechnischerWert)(f, "KurvenradiusTechnischerWert")
+                Eingeben(radius, "10")
+                Feld(Of Telerik.WinControls.UI.RadButton)(f, "UebernehmenRadButton").PerformClick()
+
+                Assert.Equal(DialogResult.OK, f.DialogResult)
+                Assert.Equal(RechnerLogikModul.BerechneZentripetalkraft(2, radius.KalkWert, 400, 100), f.Zentripetalkraft, 6)
+                Assert.NotEqual(0.0, f.Zentripetalkraft)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Massentraegheitsrechner_AddsBodiesButNoMasslessOne_AndTheSystemSurvivesAnMtrxFile()
+            Starten()
+            Using f As New MassentraegheitsRechner(True, False)
+                f.Show()
+                Feld(Of Telerik.WinControls.UI.RadDropDownList)(f, "KoerperFormenDropDown").SelectedValue = Global.NORROVIO.DriveControl.Rechner.Mtr.Enums.Koerperform.HorizontalerZylinder
+                Dim zylinder = Feld(Of Control)(f, "ZylinderControl")
+                Eingeben(Feld(Of Control)(zylinder, "AussendurchmesserTechnischerWert"), "100")
+                Eingeben(Feld(Of Control)(zylinder, "LaengeTechnischerWert"), "50")
+                Dim masse = Feld(Of TechnischerWert)(f, "MasseTechnischerWert").KalkWert
+                Feld(Of Telerik.WinControls.UI.RadButton)(f, "KoerperHinzufuegenButton").PerformClick()
+                Eingeben(Feld(Of Control)(zylinder, "LaengeTechnischerWert"), "0")
+                Feld(Of Telerik.WinControls.UI.RadButton)(f, "KoerperHinzufuegenButton").PerformClick()
+
+                Assert.True(masse > 0)
+                Assert.Single(f.GesamtSystem.EinzelkoerperListe)
+                Assert.Equal(1.0, f.GesamtSystem.Entity.Masse / masse, 9)
+
+                ' Saved and opened as the calculator's save and open buttons do.
+                Dim xml = GesamtsystemLoader.Instance.ToXML(New Mtr.NORROVIOData(Mtr.GesamtSystem.AusEntitaetEinlesen(f.GesamtSystem.Entity)))
+                Dim geoeffnet = New Global.NORROVIO.Lib.Rechner.Mtr.Gesamtsystem(GesamtsystemLoader.Instance.FromXml("system", xml).GesamtSystem?.InEntitaetLaden)
+                geoeffnet.Berechne()
+                Assert.Equal(1.0, geoeffnet.Entity.Masse / masse, 9)
+            End Using
+        End Sub
+
+    End Class
+
+End Namespace
