@@ -13,7 +13,7 @@ Namespace Program
         <Fact>
         Public Sub EveryFormAndUserControl_IsCreatedAndDisposedWithoutAnException()
             ' Main.Init() once per test run: the start tests' one, unless another test has already run it.
-            If Global.NORROVIO.DriveControl.Repositories.Repositories.Current Is Nothing Then Assert.True(StartTests.Gestartet.Value)
+            Tools.Programm.Starten()
 
             Dim typen = {GetType(Global.NORROVIO.UI.MainForm).Assembly, Assembly.Load("NORROVIO.Lib"), Assembly.Load("Nova.WinForms.TelerikExt")} _
                 .SelectMany(Function(a) a.GetTypes()) _

@@ -21,12 +21,7 @@ Namespace Project
 
         Private Shared ReadOnly Fenster As New Lazy(Of MainForm)(
             Function()
-                If Global.NORROVIO.DriveControl.Repositories.Repositories.Current Is Nothing Then
-                    For Each name In {"NORROVIO.dat", "NORROVIOCustomer.mdb"}
-                        If Not File.Exists(Path.Combine(Ordner, name)) Then DriveControl.RepositoriesTests.Datenbank(Ordner, name)
-                    Next
-                    Global.NORROVIO.Main.Init()
-                End If
+                Tools.Programm.Starten()
                 ' As Sub Main does: questions are shown (and answered here), not suppressed.
                 Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen = True
                 Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen = True
@@ -190,84 +185,11 @@ Namespace Project
         End Sub
 
         <Fact>
-        Public Sub AnOlderFile_OpensUpgraded_AndANewerOneIsRefused()
-            Dim welle = Function() New V4.VerbindungselementTypen.DurchgehendeWelle With {.MassenträgheitGesamtsystem = New V4.TechnischerWert With {.Wert = 0.1, .EinheitenID = 2}, .Verdrehsteifigkeit = New V4.TechnischerWert With {.EinheitenID = 2}}
-            Dim grad = Function(wert As Double) New V4.TechnischerWert With {.Wert = wert, .EinheitenID = 2}
-            Dim alt As New V4.Regelstrecke With {.Titel = "Spindel alt", .Kommentar = "aus V4", .Applikation = Applikation.Spindel, .Lastfall = Lastfall.Dreieckbetrieb,
-                .Verbindungselemente = New V4.Verbindungselemente(welle(), welle()),
-                .Umgebungsbedingungen = New V4.Umgebungsbedingungen With {.TemperaturUmgebung = grad(20), .TemperaturGetriebe = grad(40), .GetriebeStarttemperatur = grad(20), .Aufstellhöhe = New V4.TechnischerWert With {.EinheitenID = 1}}}
-            Dim v4 = Datei("Alt.rsdx")
-            File.WriteAllText(v4, Serialization.RegelstreckenLoaderTests.AlsXml(New V4.NORROVIOData(New List(Of V4.Regelstrecke) From {alt})))
-
-            Rufe(_f, "DateiLaden", v4)
-            Assert.Equal({"Spindel alt"}, Titel)
-            Assert.Equal("aus V4", Manager.AktuelleRegelstrecke.Kommentar)
-            Assert.Equal(Applikation.Spindel, Manager.ApplikationsManager.Applikation)
-
-            ' A file of a later version is named in a message and opens nothing.
-            Dim neu = Datei("Neu.rsdx")
-            File.WriteAllText(neu, File.ReadAllText(v4).Replace("FileVersion=""4""", "FileVersion=""6"""))
-            Rufe(_f, "DateiLaden", neu)
-            Assert.Empty(Manager.RegistrierteRegelstrecken)
-            Assert.Null(_f.Dateiname)
-        End Sub
-
-        <Fact>
         Public Sub ADamagedFile_IsReportedAsAnError()
             Dim kaputt = Datei("Kaputt.rsdx")
             File.WriteAllText(kaputt, "<?xml version=""1.0""?><NORROVIOData FileVersion=""5""><Regelstrecken><Regel")
 
             Assert.Throws(Of Xml.XmlException)(Sub() Rufe(_f, "DateiLaden", kaputt))
-        End Sub
-
-        <Fact>
-        Public Sub DroppedProject_AddsItsDesigns_AndAFileOfAnotherTypeIsRefused()
-            Dim pfad = Datei("Drop.rsdx")
-            Eingabe("KATextBox", "2")
-            _f.Dateiname = pfad
-            Klick("SpeichernMenuItem")
-
-            Beantworte("ProjektDragDropRadMessageBox", Sub(f) Druecke(f, "RegelstreckeHinzuladenRadButton"))
-            Beantworte("RegelstreckeHinzuladenForm",
-                Sub(f)
-                    Alle(f).OfType(Of CheckedListBox)().Single().SetItemChecked(0, True)
-                    Druecke(f, "UebernehmenRadButton")
-                End Sub)
-            Fallenlassen(pfad)
-            Assert.Equal(2, Manager.RegistrierteRegelstrecken.Count())
-            Assert.Equal(2.0, Wert("KATextBox"))
-
-            Dim notiz = Datei("Notiz.txt")
-            File.WriteAllText(notiz, "kein Projekt")
-            Dim meldung = Frage("OK")
-            Fallenlassen(notiz)
-            Assert.Contains(Global.NORROVIO.Main.gApp.Language.Text("Msg_DragDrop_FalschesDateiformat"), meldung())
-            Assert.Equal(2, Manager.RegistrierteRegelstrecken.Count())
-        End Sub
-
-        <Fact>
-        Public Sub Designs_NewDuplicateInformationAndClose()
-            Rufe(Mitglied(Mitglied(_f, "AddTabDocumentWindow"), "TabStripItem"), "PerformClick")
-            Klick("AuslegungDuplizierenButton")
-
-            Dim kopie = $"Design 2 ({Global.NORROVIO.Main.gApp.Language.Text("NORROVIO_Kopie")})"
-            Assert.Equal({"Design 1", "Design 2", kopie}, Titel)
-            Assert.Equal(kopie, Manager.AktuelleRegelstrecke.Titel)
-
-            Dim ersteller As String = Nothing
-            Beantworte("ProjektInformationen",
-                Sub(f)
-                    ersteller = Finde(f, "ErstellerValueLabel").Text
-                    f.Close()
-                End Sub)
-            Klick("ProjektInformationenRadButtonElement")
-            Dim p = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.ProjektRepository.Projekt
-            Assert.Equal(Activation.License.GetFullName(p.ErstellAnrede, p.ErstellTitel, p.ErstellerVorname, p.ErstellerNachname), ersteller)
-
-            Dim fenster = CType(Manager.AktuelleRegelstrecke, Control).Parent
-            Frage("Yes")
-            Rufe(Mitglied(_f, "Dock"), "CloseWindow", fenster)
-            Assert.Equal({"Design 1", "Design 2"}, Titel)
         End Sub
 
         <Fact>

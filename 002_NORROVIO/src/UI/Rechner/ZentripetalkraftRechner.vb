@@ -59,7 +59,6 @@ Public Class ZentripetalkraftRechner
         MasseLastTechnischerWert.KalkWert = _masseLast
         MasseFahrzeugTechnischerWert.KalkWert = _masseFahrzeug
         GeschwindigkeitTechnischerWert.KalkWert = _geschwindigkeit
-        GeschwindigkeitTechnischerWert.KalkWert = _geschwindigkeit
 
         Me.SetDefaultIcon
 

@@ -940,7 +940,7 @@ Namespace Load.Zeitverlauf
         ''' verkürzt.Die beschleunigende Bewegung ist also genau so lang, wie die konstante</remarks>
         Public Sub SplitMove(index As Integer, beschleunigungBeschreibung As String, konstFahrtBeschreibung As String, _
                              bremsenBeschreibung As String, konstGeschwindigkeitBeschreibung As String)
-            Dim bewegung = TryCast(Me(index), Bewegung)
+            Dim bewegung As Bewegung = TryCast(Me(index), Bewegung)
             If bewegung Is Nothing Then Return
             RemoveAt(index)
             InsertRange(index, bewegung.GetEinzelSegmente(beschleunigungBeschreibung, konstFahrtBeschreibung, bremsenBeschreibung, konstGeschwindigkeitBeschreibung))
