@@ -149,6 +149,10 @@ Namespace Project
             Rufe(Finde(f, knopf), "PerformClick")
         End Sub
 
+        Private Sub Fallenlassen(datei As String)
+            Rufe(_f, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {datei}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        End Sub
+
         Private Shared Function Datei(name As String) As String
             Dim pfad = Path.Combine(Ordner, "Projekt", name)
             Directory.CreateDirectory(Path.GetDirectoryName(pfad))

@@ -13,7 +13,8 @@ Namespace Tools
         ''' Repositories.Current cleared; then the program's are made again on Init's connections.
         ''' </summary>
         Friend Sub Starten()
-            Assert.True(Program.StartTests.Gestartet.Value)
+            Dim gestartet = CType(GetType(Program.StartTests).GetField("Gestartet", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Lazy(Of Boolean))
+            Assert.True(gestartet.Value)
             If Global.NORROVIO.DriveControl.Repositories.Repositories.Current Is Nothing Then
                 Dim app = Global.NORROVIO.Main.gApp
                 Dim repositories As New Global.NORROVIO.DriveControl.Repositories.Repositories(app.DataFactory, app.DataFactoryCustomer)
