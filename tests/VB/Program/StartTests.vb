@@ -32,7 +32,8 @@ Namespace Program
 
         <Fact>
         Public Sub Init_LoadsTheShippedGearboxesAndMotors_AndTheTextsAnswerInGermanAndEnglish()
-            Assert.True(Gestartet.Value)
+            ' Main.Init once per process; repositories cleared by other tests are loaded again as Init loads them.
+            Tools.Programm.Starten()
 
             Dim repositories = Global.NORROVIO.DriveControl.Repositories.Repositories.Current
             Assert.NotEmpty(repositories.GetriebeRepository.GetGetriebe())

@@ -15,6 +15,7 @@ Namespace Project
     ''' dialogs are answered from a timer inside their modal loop, as a user would.
     ''' </summary>
     Public Class ProjectTests
+        Implements IDisposable
 
         Private Shared ReadOnly Ordner As String = AppContext.BaseDirectory
         Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly
@@ -39,7 +40,14 @@ Namespace Project
         Private ReadOnly _f As MainForm = Fenster.Value
 
         Public Sub New()
+            Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen = True
+            Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen = True
             Taste(Keys.Control Or Keys.Shift Or Keys.N)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen = False
+            Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen = False
         End Sub
 
 #Region "Helpers"

@@ -15,6 +15,10 @@ Namespace Tools
         Friend Sub Starten()
             Dim gestartet = CType(GetType(Program.StartTests).GetField("Gestartet", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Lazy(Of Boolean))
             Assert.True(gestartet.Value)
+            ' Unattended, as the program's own unit testing runs: boxes are logged, not shown. Tests
+            ' that answer boxes from a timer switch them on for themselves.
+            Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen = False
+            Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen = False
             If Global.NORROVIO.DriveControl.Repositories.Repositories.Current Is Nothing Then
                 Dim app = Global.NORROVIO.Main.gApp
                 Dim repositories As New Global.NORROVIO.DriveControl.Repositories.Repositories(app.DataFactory, app.DataFactoryCustomer)
