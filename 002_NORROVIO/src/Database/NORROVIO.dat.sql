@@ -1315,7 +1315,12 @@ CREATE TABLE [Languages] (
 );
 INSERT INTO [Languages] ([LngID], [SprachCode], [HomepageLink], [ActivationLink], [CADUploadLink], [URLLanguagePart], [Sort], [Activ], [NewsLink], [TDFLink]) VALUES
     ('DE', 'Sprache_DE', 'https://www.norrovio.example/de', 'https://www.norrovio.example/de/aktivierung', 'https://www.norrovio.example/de/cad', 'de', 1, 1, 'https://www.norrovio.example/de/news', 'https://www.norrovio.example/de/tdf'),
-    ('EN', 'Sprache_EN', 'https://www.norrovio.example/en', 'https://www.norrovio.example/en/activation', 'https://www.norrovio.example/en/cad', 'en', 2, 1, 'https://www.norrovio.example/en/news', 'https://www.norrovio.example/en/tdf');
+    ('EN', 'Sprache_EN', 'https://www.norrovio.example/en', 'https://www.norrovio.example/en/activation', 'https://www.norrovio.example/en/cad', 'en', 2, 1, 'https://www.norrovio.example/en/news', 'https://www.norrovio.example/en/tdf'),
+    ('IT', 'Sprache_IT', 'https://www.norrovio.example/it', 'https://www.norrovio.example/it/attivazione', 'https://www.norrovio.example/it/cad', 'it', 3, 1, 'https://www.norrovio.example/it/news', 'https://www.norrovio.example/it/tdf'),
+    ('FR', 'Sprache_FR', 'https://www.norrovio.example/fr', 'https://www.norrovio.example/fr/activation', 'https://www.norrovio.example/fr/cad', 'fr', 4, 1, 'https://www.norrovio.example/fr/news', 'https://www.norrovio.example/fr/tdf'),
+    ('ES', 'Sprache_ES', 'https://www.norrovio.example/es', 'https://www.norrovio.example/es/activacion', 'https://www.norrovio.example/es/cad', 'es', 5, 1, 'https://www.norrovio.example/es/news', 'https://www.norrovio.example/es/tdf'),
+    ('CN', 'Sprache_CN', 'https://www.norrovio.example/cn', 'https://www.norrovio.example/cn/activation', 'https://www.norrovio.example/cn/cad', 'cn', 6, 1, 'https://www.norrovio.example/cn/news', 'https://www.norrovio.example/cn/tdf'),
+    ('TR', 'Sprache_TR', 'https://www.norrovio.example/tr', 'https://www.norrovio.example/tr/aktivasyon', 'https://www.norrovio.example/tr/cad', 'tr', 7, 1, 'https://www.norrovio.example/tr/news', 'https://www.norrovio.example/tr/tdf');
 
 -- LaenderListe: 004 Entities/ShortTable_Objects.vb class Land; 002 CadDatenForm.vb (Englisch, Deutsch by LandID)
 CREATE TABLE [LaenderListe] (
@@ -1495,9 +1500,19 @@ CREATE TABLE [Translations] (
     [LanguageCode] TEXT(100) NOT NULL,
     [DE] MEMO,
     [EN] MEMO,
+    [IT] MEMO,
+    [FR] MEMO,
+    [ES] MEMO,
+    [CN] MEMO,
+    [TR] MEMO,
     [CreateDate] DATETIME
 );
 CREATE UNIQUE INDEX [Translations_idx_languageCode] ON [Translations] ([LanguageCode]);
+INSERT INTO [Translations] ([LanguageCode], [DE], [EN], [IT]) VALUES ('Sprache_IT', 'Italienisch', 'Italian', 'Italiano');
+INSERT INTO [Translations] ([LanguageCode], [DE], [EN], [FR]) VALUES ('Sprache_FR', 'Französisch', 'French', 'Français');
+INSERT INTO [Translations] ([LanguageCode], [DE], [EN], [ES]) VALUES ('Sprache_ES', 'Spanisch', 'Spanish', 'Español');
+INSERT INTO [Translations] ([LanguageCode], [DE], [EN], [CN]) VALUES ('Sprache_CN', 'Chinesisch', 'Chinese', '中文');
+INSERT INTO [Translations] ([LanguageCode], [DE], [EN], [TR]) VALUES ('Sprache_TR', 'Türkisch', 'Turkish', 'Türkçe');
 INSERT INTO [Translations] ([LanguageCode], [DE], [EN]) VALUES
     ('Aktivierung_DatenAendern', 'Daten ändern', 'Change data'),
     ('Aktivierung_EMailWiederholen', 'E-Mail-Adresse wiederholen', 'Repeat e-mail address'),

@@ -27,6 +27,9 @@ Namespace Program
                 ' Main copies the customer template into Customer\ only when no copy is there yet.
                 File.Delete(Global.NORROVIO.Main.gApp.Environment.Config.ConnectionStringCustomer.DataSource)
                 Global.NORROVIO.Main.Init()
+                ' Sub Main handles UI-thread exceptions; without a handler Mono ends with Application.Exit,
+                ' closing the windows other tests keep open. Here they are printed.
+                AddHandler Windows.Forms.Application.ThreadException, Sub(s, e) Console.WriteLine(e.Exception)
                 Return True
             End Function)
 

@@ -77,6 +77,8 @@ Namespace Tools
                     For Each ziel In {"DE", "EN"}
                         Using s As New Sprache()
                             s.Show()
+                            ' Each language named in its own language, as the shipped data holds all seven.
+                            Assert.Equal("Deutsch", Feld(Of RadRadioButton)(s, "DeutschRadioButton").Text)
                             Feld(Of RadRadioButton)(s, If(ziel = "DE", "DeutschRadioButton", "EnglischRadioButton")).IsChecked = True
                             Feld(Of RadButton)(s, "ÜbernehmenButton").PerformClick()
                         End Using
