@@ -151,9 +151,8 @@ Public Class Tools
 
     Public Shared Function GetMeldungsdetailsDateiname() As String
         Dim languageIso = Main.gApp.Language.TwoLetterIsoLanguageName().ToLower()
-        ' GetExePath is concatenated directly, so it must end with a separator. For "DE" this
-        ' gives Help\Msg_de.ngx.
-        Return $"{Nova.Tools.GetExePath()}Help\Msg_{languageIso}.ngx"
+        ' For "DE" this gives Help\Msg_de.ngx beside the program.
+        Return System.IO.Path.Combine(Nova.Tools.GetExePath(), "Help", $"Msg_{languageIso}.ngx")
     End Function
 
     Public Shared Function GetReleaseinformationenDateiname() As String

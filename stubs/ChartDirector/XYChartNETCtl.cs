@@ -201,7 +201,8 @@ namespace XYChartNet
 
         public ProfileSettings Profile(int index) => _profiles[index];
         public Axis XAxis(int index) => _xAxes[index];
-        public Axis YAxis(int index) => _yAxes[index];
+        /// <summary>A Y scale; one past those set up is a hidden scale (the gauge chart counts the visible scales 1 to NumYScales).</summary>
+        public Axis YAxis(int index) => index < _yAxes.Count ? _yAxes[index] : new Axis { Scale = { Visible = false } };
         public Stack YStack(int index) => _stacks[index];
 
         /// <summary>The samples: row n holds each profile's n-th point, profile i in columns 2i (x) and 2i+1 (y).</summary>

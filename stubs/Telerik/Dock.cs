@@ -370,6 +370,8 @@ namespace Telerik.WinControls.UI.Docking
     {
         private readonly DockWindowCollection _windows;
         private DockWindow _active;
+        // Windows in the order they were last activated: closing the active window activates the one before it.
+        private readonly List<DockWindow> _activated = new List<DockWindow>();
         private int _transactions;
 
         private readonly ContextMenuService _contextMenuService = new ContextMenuService();
@@ -456,6 +458,8 @@ namespace Telerik.WinControls.UI.Docking
             _active = window;
             if (window != null)
             {
+                _activated.Remove(window);
+                _activated.Add(window);
                 if (window.DockState == DockState.Hidden) ChangeState(window, window is DocumentWindow ? DockState.TabbedDocument : DockState.Docked);
                 if (window.TabStrip != null) window.TabStrip.ActiveWindow = window;
             }
@@ -587,7 +591,13 @@ namespace Telerik.WinControls.UI.Docking
         {
             DockTabStrip strip = window.TabStrip;
             strip?.Controls.Remove(window);
-            if (_active == window) _active = null;
+            _activated.Remove(window);
+            if (_active == window)
+            {
+                _active = null;
+                DockWindow before = _activated.LastOrDefault(w => w.TabStrip == strip);
+                if (before != null) ActivateWindow(before);
+            }
             if (strip is ToolTabStrip && !strip.DockWindows.Any())
             {
                 foreach (var splitter in Controls.OfType<Splitter>().Where(s => s.Dock == strip.Dock).Take(1).ToList()) { Controls.Remove(splitter); splitter.Dispose(); }

@@ -119,7 +119,8 @@ namespace Telerik.Windows.Documents.Spreadsheet.FormatProviders.TextBased.Csv
     {
         public bool HasHeaderRow { get; set; }
         public Encoding Encoding { get; set; } = Encoding.UTF8;
-        public char Delimiter { get; set; } = ',';
+        // As the library: the list separator of the current culture.
+        public char Delimiter { get; set; } = System.Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator[0];
         public char Quote { get; set; } = '"';
     }
 

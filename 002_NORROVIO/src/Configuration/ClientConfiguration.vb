@@ -280,6 +280,7 @@ Namespace Configuration
 			End Get
 			Set(ByVal value As Einheitensystem)
 				UserUnitSettings.Einheitensystem = value
+				_config.LevelChanged(GetConfigurationLevelId())
 			End Set
 		End Property
 
@@ -311,6 +312,7 @@ Namespace Configuration
 						UserUnitSettings.Elements.Add(New UserUnitElement() With {.MassID = unit.Key, .EinheitenID = unit.Value})
 					Next unit
 				End If
+				_config.LevelChanged(GetConfigurationLevelId())
 			End Set
 		End Property
 
@@ -329,6 +331,7 @@ Namespace Configuration
 				If value IsNot Nothing Then
 					RecentFiles.Elements.AddRange(From dateiName In value.ToArray() Select New RecentFileElement() With {.Dateiname = dateiName})
 				End If
+				_config.LevelChanged(GetConfigurationLevelId())
 			End Set
 		End Property
 

@@ -388,22 +388,22 @@ CREATE TABLE [Getriebe_Abtrieb] (
     [Rev] LONG
 );
 INSERT INTO [Getriebe_Abtrieb] ([Abtrieb_typ], [Abtrieb_bg], [Abtrieb_stufentyp], [Abtrieb_op_abf], [Abtrieb_op_abw], [Abtrieb_lager_a], [Lager_a_korrektur], [Abtrieb_lager_b], [Lager_b_korrektur], [Abtrieb_anordnung], [Abtrieb_lager_b_a], [Abtrieb_la], [Abtrieb_lb], [Abtrieb_Mk_max], [Abtrieb_Fa_max], [Abtrieb_Fv], [Abtrieb_material], [Abtrieb_l3], [Abtrieb_l4], [abtrieb_l5], [Abtrieb_l6], [Abtrieb_b1], [Abtrieb_k1_lk], [Abtrieb_k1_FKM_ID], [Abtrieb_k1_DIN_ID], [Abtrieb_k2_lk], [Abtrieb_k2_FKM_ID], [Abtrieb_k2_DIN_ID], [Abtrieb_k2_rz], [Abtrieb_k3_lk], [Abtrieb_k3_FKM_ID], [Abtrieb_k3_DIN_ID], [Abtrieb_k3_intern], [Abtrieb_dr], [Abtrieb_Rm], [Abtrieb_Re], [Passfeder_korrektur], [Abtrieb_t1], [Abtrieb_r], [D3_OP8], [D4_OP8], [R_OP8], [Kerbart_Pos2], [DSS], [Rev]) VALUES
-    ('NP', 60, 1.0, '1', 'A', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NP', 60, 1.0, '1', 'B', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NP', 60, 2.0, '1', 'A', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NP', 60, 2.0, '1', 'B', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NP', 90, 1.0, '1', 'A', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NP', 90, 1.0, '1', 'B', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NP', 90, 2.0, '1', 'A', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NP', 90, 2.0, '1', 'B', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NW', 60, 1.0, '1', 'A', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NW', 60, 1.0, '1', 'B', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NW', 60, 2.0, '1', 'A', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NW', 60, 2.0, '1', 'B', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NW', 90, 1.0, '1', 'A', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NW', 90, 1.0, '1', 'B', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NW', 90, 2.0, '1', 'A', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
-    ('NW', 90, 2.0, '1', 'B', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 10.0, 12.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1);
+    ('NP', 60, 1.0, '1', 'A', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 28.0, 20.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NP', 60, 1.0, '1', 'B', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 28.0, 20.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NP', 60, 2.0, '1', 'A', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 28.0, 20.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NP', 60, 2.0, '1', 'B', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 28.0, 20.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NP', 90, 1.0, '1', 'A', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 36.0, 28.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NP', 90, 1.0, '1', 'B', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 36.0, 28.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NP', 90, 2.0, '1', 'A', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 36.0, 28.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NP', 90, 2.0, '1', 'B', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 36.0, 28.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NW', 60, 1.0, '1', 'A', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 28.0, 20.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NW', 60, 1.0, '1', 'B', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 28.0, 20.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NW', 60, 2.0, '1', 'A', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 28.0, 20.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NW', 60, 2.0, '1', 'B', '6005', 1.0, '32008X', 1.0, 'O', 40.0, 20.0, 60.0, 150.0, 2500.0, 0.0, '42CrMo4', 28.0, 20.0, 14.0, 16.0, 5.0, 8.0, 1.0, 1.0, 18.0, 2.0, 2.0, 6.3, 30.0, 2.0, 2.0, 0, 16.0, 1000.0, 750.0, 1.0, 3.0, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NW', 90, 1.0, '1', 'A', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 36.0, 28.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NW', 90, 1.0, '1', 'B', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 36.0, 28.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NW', 90, 2.0, '1', 'A', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 36.0, 28.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1),
+    ('NW', 90, 2.0, '1', 'B', '6008', 1.0, '32010X', 1.0, 'O', 55.0, 28.0, 83.0, 400.0, 4800.0, 0.0, '42CrMo4', 36.0, 28.0, 14.0, 16.0, 6.0, 8.0, 3.0, 3.0, 18.0, 4.0, 4.0, 6.3, 30.0, 4.0, 4.0, 0, 22.0, 1000.0, 750.0, 1.0, 3.5, 0.4, 0.0, 0.0, 0.0, 'Absatz', 'DSS1', 1);
 
 -- Getriebe_Planet: 004 Entities/GetriebePlanet.vb
 CREATE TABLE [Getriebe_Planet] (
@@ -3143,4 +3143,65 @@ INSERT INTO [Translations] ([LanguageCode], [DE], [EN]) VALUES
     ('norrovio_ProfiltypKurz_Polynom7Ordnung', 'Polynom 7', 'Polynomial 7'),
     ('norrovio_Beschleunigungsregel_Manuell', 'Manuell', 'Manual'),
     ('norrovio_Beschleunigungsregel_Regel_1_2', 'Dreieck (1/2 - 1/2)', 'Triangle (1/2 - 1/2)'),
-    ('norrovio_Beschleunigungsregel_Regel_1_3', 'Trapez (1/3 - 1/3 - 1/3)', 'Trapezoid (1/3 - 1/3 - 1/3)');
+    ('norrovio_Beschleunigungsregel_Regel_1_3', 'Trapez (1/3 - 1/3 - 1/3)', 'Trapezoid (1/3 - 1/3 - 1/3)'),
+    ('NORROVIO_MTRDateiname', 'Massenträgheitssystem', 'Inertia system'),
+    ('norrovio_LPD', 'Lastprofil', 'Load profile'),
+    ('norrovio_RegelstreckenTest', 'Auslegungstest', 'Design test'),
+    ('norrovio_Messuhr', 'Messuhr', 'Gauge');
+
+-- The gauge places the main window and the documentation open (MessuhrGrafikAufrufsort: Messuhr0..5, Getriebe 8, Motor 10,
+-- AlleMessuhren 11, GetriebeKennfeld 12) with their curves; MUID is KalkulationsKern's measuring point (0 the load, 1 load side,
+-- 2 gearbox output, 3 gearbox input, 4 motor side of the coupling, 5 motor)
+INSERT OR IGNORE INTO [MessuhrenOrte] ([MUID], [MUType], [Sort], [Sprachcode]) VALUES
+    (0, 1, 0, 'Messuhr_Ort_Last'),
+    (3, 1, 3, 'Messuhr_Ort_Antrieb'),
+    (4, 1, 4, 'Messuhr_Ort_Motorwelle'),
+    (5, 2, 5, 'Messuhr_Ort_Motor');
+INSERT OR IGNORE INTO [MessuhrenParameter] ([ParameterID], [Sprachcode], [SprachcodeLegende], [Farbe], [Sort]) VALUES
+    (9, 'Messuhr_Radialkraft', 'Messuhr_Radialkraft_Legende', '0,128,0', 3),
+    (18, 'Messuhr_Zyklus', 'Messuhr_Zyklus_Legende', '255,0,0', 4),
+    (19, 'Messuhr_Effektivpunkt', 'Messuhr_Effektivpunkt_Legende', '128,0,128', 5),
+    (20, 'Messuhr_Nennkennlinie', 'Messuhr_Nennkennlinie_Legende', '0,128,0', 6),
+    (21, 'Messuhr_Maximalkennlinie', 'Messuhr_Maximalkennlinie_Legende', '0,0,255', 7),
+    (22, 'Messuhr_Zykluskennlinie', 'Messuhr_Zykluskennlinie_Legende', '0,128,0', 8),
+    (24, 'Messuhr_GetriebeZyklus', 'Messuhr_Zyklus_Legende', '255,0,0', 9),
+    (25, 'Messuhr_Betriebspunkt', 'Messuhr_Betriebspunkt_Legende', '128,0,128', 10);
+INSERT OR IGNORE INTO [MessuhrenKurven] ([KurvenID], [MUOID], [ParameterID], [Index]) VALUES
+    (5, 0, 2, 1), (6, 0, 5, 2), (7, 1, 9, 3), (8, 3, 2, 1), (9, 3, 5, 2), (10, 4, 2, 1), (11, 4, 5, 2), (12, 5, 2, 1), (13, 5, 5, 2),
+    (14, 5, 21, 1), (15, 5, 20, 2), (16, 5, 18, 3), (17, 5, 19, 4),
+    (18, 3, 21, 1), (19, 3, 22, 2), (20, 3, 24, 3), (21, 3, 25, 4);
+INSERT OR IGNORE INTO [MessuhrenAufrufsorte] ([AufrufsID], [Sprachcode], [DiagrammCount], [KurvenFilter]) VALUES
+    (0, 'Messuhr_Ort_Last', 2, 'MessuhrenOrte.MUID = 0'),
+    (3, 'Messuhr_Ort_Antrieb', 2, 'MessuhrenOrte.MUID = 3 AND MessuhrenKurven.ParameterID < 18'),
+    (4, 'Messuhr_Ort_Motorwelle', 2, 'MessuhrenOrte.MUID = 4'),
+    (5, 'Messuhr_Ort_Motor', 2, 'MessuhrenOrte.MUID = 5 AND MessuhrenKurven.ParameterID < 18'),
+    (8, 'Messuhr_Ort_Getriebe', 2, 'MessuhrenOrte.MUID IN (2, 3) AND MessuhrenKurven.ParameterID < 18'),
+    (10, 'Messuhr_Ort_Motor', 1, 'MessuhrenOrte.MUID = 5 AND MessuhrenKurven.ParameterID >= 18'),
+    (11, 'Messuhr_Ort_Alle', 3, 'MessuhrenKurven.ParameterID < 18'),
+    (12, 'Messuhr_Ort_Kennfeld', 1, 'MessuhrenOrte.MUID = 3 AND MessuhrenKurven.ParameterID >= 18');
+INSERT OR IGNORE INTO [MessuhrenSettings] ([AufrufsOrtID], [KurvenIndex], [KurvenID]) VALUES
+    (0, 1, 5), (0, 2, 6), (3, 1, 8), (3, 2, 9), (4, 1, 10), (4, 2, 11), (5, 1, 12), (5, 2, 13), (8, 1, 3), (8, 2, 4),
+    (10, 1, 14), (10, 2, 15), (10, 3, 16), (10, 4, 17), (11, 1, 5), (11, 2, 6), (11, 3, 3), (11, 4, 4), (11, 5, 12), (11, 6, 13),
+    (12, 1, 18), (12, 2, 19), (12, 3, 20), (12, 4, 21);
+INSERT OR IGNORE INTO [Translations] ([LanguageCode], [DE], [EN]) VALUES
+    ('Messuhr_Ort_Last', 'Last', 'Load'),
+    ('Messuhr_Ort_Antrieb', 'Antrieb', 'Input'),
+    ('Messuhr_Ort_Motorwelle', 'Motorwelle', 'Motor shaft'),
+    ('Messuhr_Ort_Getriebe', 'Getriebe', 'Gearbox'),
+    ('Messuhr_Ort_Alle', 'Alle Messuhren', 'All gauges'),
+    ('Messuhr_Ort_Kennfeld', 'Getriebekennfeld', 'Gearbox map'),
+    ('Messuhr_Radialkraft', 'Radialkraft', 'Radial force'),
+    ('Messuhr_Radialkraft_Legende', 'Fr', 'Fr'),
+    ('Messuhr_Zyklus', 'Zyklus', 'Cycle'),
+    ('Messuhr_Zyklus_Legende', 'Zyklus', 'Cycle'),
+    ('Messuhr_Effektivpunkt', 'Effektivpunkt', 'RMS point'),
+    ('Messuhr_Effektivpunkt_Legende', 'Eff.', 'RMS'),
+    ('Messuhr_Nennkennlinie', 'Nennkennlinie', 'Rated curve'),
+    ('Messuhr_Nennkennlinie_Legende', 'TN', 'TN'),
+    ('Messuhr_Maximalkennlinie', 'Maximalkennlinie', 'Maximum curve'),
+    ('Messuhr_Maximalkennlinie_Legende', 'Tmax', 'Tmax'),
+    ('Messuhr_Zykluskennlinie', 'Zykluskennlinie', 'Cycle curve'),
+    ('Messuhr_Zykluskennlinie_Legende', 'T2Z', 'T2Z'),
+    ('Messuhr_GetriebeZyklus', 'Getriebezyklus', 'Gearbox cycle'),
+    ('Messuhr_Betriebspunkt', 'Betriebspunkt', 'Operating point'),
+    ('Messuhr_Betriebspunkt_Legende', 'BP', 'OP');

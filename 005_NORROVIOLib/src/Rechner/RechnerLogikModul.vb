@@ -45,11 +45,11 @@ Public Module RechnerLogikModul
     ''' Vergleicht getriebeabhängig, ob der Kraftangriffspunkt zulässig ist, und gibt bei irregulärem Wert eine entsprechende Meldung aus.
     ''' </summary>
     ''' <param name="getriebe">Zu vergleichendes Getriebe.</param>
-    ''' <param name="kraftangriffspunktInMeter">Kraftangriffpunkt in Meter.</param>
+    ''' <param name="kraftangriffspunktInMeter">Kraftangriffpunkt in der Kalkulationseinheit der Länge.</param>
     ''' <returns>Meldung bei Falschberechnung.</returns>
     Public Function VerleicheKraftangriffspunktMitGetriebe(ByVal getriebe As DriveControl.Entities.Getriebe, ByVal kraftangriffspunktInMeter As Double) As CommentedValue(Of Boolean)
         ' The gearbox limits l3 and l4 are compared in millimetres.
-        Dim kraftangriffspunktInMillimeter As Double = kraftangriffspunktInMeter * 1000
+        Dim kraftangriffspunktInMillimeter As Double = kraftangriffspunktInMeter * KalkFaktor(Maß.Länge) * 1000
 
         ' Without a gearbox, or with a flange shaft, there is no shaft geometry to check, so the
         ' point is always accepted.
@@ -85,9 +85,10 @@ Public Module RechnerLogikModul
 
     Public Function BerechneEnergieRechnerKosten(ByVal betriebsDauer As Double, ByVal verlustLeistung As Double, ByVal energiePreis As Double, ByVal zielEinheit As DriveControl.Entities.Einheit) As Double
 
-        ' The product is taken as a value in the calculation unit of energy and converted to
-        ' zielEinheit. It is then multiplied by the price per that unit.
-        Dim verlustEnergie As Double = betriebsDauer * verlustLeistung
+        ' Time and power come in their calculation units; their product is turned into the
+        ' calculation unit of energy and converted to zielEinheit. It is then multiplied by the
+        ' price per that unit.
+        Dim verlustEnergie As Double = betriebsDauer * KalkFaktor(Maß.Zeit) * verlustLeistung * KalkFaktor(Maß.Leistung) / KalkFaktor(Maß.Energie)
 
         Dim verlustEnergieInkWh As TechnischerWert = DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(New TechnischerWert(verlustEnergie, Einheitensystem.Instance.GetKalkEinheit(Maß.Energie), Maß.Energie), zielEinheit, Maß.Energie)
 
@@ -103,10 +104,10 @@ Public Module RechnerLogikModul
 
         Else
             ''Hinweis: Nur in diesem einen Punkt wird die Drehzahl nicht in UproMin dargestellt, sondern in Hertz --> 2 Mal Umrechnen!
-            drehZahl = GradProSekZuHertz(drehZahl)
+            drehZahl = KalkDrehzahlZuHertz(drehZahl)
 
-            ' Leistung 1000 at 10 Hz after conversion gives 1000 / (2π · 10) ≈ 15.92.
-            drehMoment = LeistungsFaktor * leistung / drehZahl
+            ' The power is taken in W: 1000 W at 10 Hz after conversion gives 1000 / (2π · 10) ≈ 15.92 Nm.
+            drehMoment = LeistungsFaktor * leistung * KalkFaktor(Maß.Leistung) / drehZahl
 
         End If
 
@@ -125,7 +126,7 @@ Public Module RechnerLogikModul
         Else
             ' Only the magnitude is converted back, so the result has no sign even for negative
             ' power or torque.
-            drehZahl = HertzZuGradProSek(LeistungsFaktor * leistung / drehMoment)
+            drehZahl = HertzZuKalkDrehzahl(LeistungsFaktor * leistung * KalkFaktor(Maß.Leistung) / drehMoment)
 
         End If
 
@@ -135,20 +136,29 @@ Public Module RechnerLogikModul
     Public Function BerechneLeistungsRechnerLeistung(ByVal drehMoment As Double, ByVal drehZahl As Double) As Double
 
         ''Hinweis: Nur in diesem einen Punkt wird die Drehzahl nicht in UproMin dargestellt, sondern in Hertz --> 2 Mal Umrechnen!
-        drehZahl = GradProSekZuHertz(drehZahl)
+        drehZahl = KalkDrehzahlZuHertz(drehZahl)
 
-        ' A product needs no zero guard. Torque 15.92 at 10 Hz gives back about 1000.
-        Return drehMoment * drehZahl / LeistungsFaktor
+        ' A product needs no zero guard. Torque 15.92 at 10 Hz gives back about 1000 W, returned
+        ' in the calculation unit of power.
+        Return drehMoment * drehZahl / LeistungsFaktor / KalkFaktor(Maß.Leistung)
     End Function
 
-    Private Function GradProSekZuHertz(ByVal gradProSek As Double) As Double
+    Private Function KalkDrehzahlZuHertz(ByVal kalkDrehzahl As Double) As Double
         ' Math.Abs drops the direction of rotation. Both conversion helpers work on magnitudes
         ' only.
-        Return Einheitensystem.Instance.Umrechnen(GetDrehzahlTechnischerWert(Math.Abs(gradProSek), Einheitensystem.Instance.DrehzahlGradProSekunde), Einheitensystem.Instance.DrehzahlHertz, Maß.Drehzahl).Wert
+        Return Einheitensystem.Instance.Umrechnen(GetDrehzahlTechnischerWert(Math.Abs(kalkDrehzahl), Einheitensystem.Instance.GetKalkEinheit(Maß.Drehzahl)), Einheitensystem.Instance.DrehzahlHertz, Maß.Drehzahl).Wert
     End Function
 
-    Private Function HertzZuGradProSek(ByVal hertz As Double) As Double
-        Return Einheitensystem.Instance.Umrechnen(GetDrehzahlTechnischerWert(Math.Abs(hertz), Einheitensystem.Instance.DrehzahlHertz), Einheitensystem.Instance.DrehzahlGradProSekunde, Maß.Drehzahl).Wert
+    Private Function HertzZuKalkDrehzahl(ByVal hertz As Double) As Double
+        Return Einheitensystem.Instance.Umrechnen(GetDrehzahlTechnischerWert(Math.Abs(hertz), Einheitensystem.Instance.DrehzahlHertz), Einheitensystem.Instance.GetKalkEinheit(Maß.Drehzahl), Maß.Drehzahl).Wert
+    End Function
+
+    ''' <summary>
+    ''' The SI value of one calculation unit of a measure (its a1), e.g. 1000 for kW or 0.001 for mm.
+    ''' The formulas here work in SI units; callers hand in and get back calculation-unit values.
+    ''' </summary>
+    Private Function KalkFaktor(ByVal maß As Maß) As Double
+        Return Einheitensystem.Instance.GetKalkEinheit(maß).a1
     End Function
 
     Private Function GetDrehzahlTechnischerWert(ByVal drehZahl As Double, ByVal einheit As DriveControl.Entities.Einheit) As TechnischerWert
@@ -175,9 +185,9 @@ Public Module RechnerLogikModul
             Throw New DivideByZeroException("Der Cosinus des eingegebenen Winkels würde zu einer Division durch 0 führen!")
         End If
 
-        ' Teeth times module, over the cosine of the angle, divided by 1000. 20 teeth, module 2
-        ' and angle 0 give 0.04.
-        Dim teilDurchm As Double = ((zaehneZahl * zahnradModul) / (1000 * (Math.Cos(winkel * GradBogenlaengeFaktor))))
+        ' Teeth times module (mm), over the cosine of the angle, divided by 1000 into metres and
+        ' returned in the calculation unit of length. 20 teeth, module 2 and angle 0 give 0.04 m.
+        Dim teilDurchm As Double = ((zaehneZahl * zahnradModul) / (1000 * (Math.Cos(winkel * GradBogenlaengeFaktor)))) / KalkFaktor(Maß.Länge)
 
         Return teilDurchm
 

@@ -19,8 +19,9 @@ Public Class Configuration
     ' ReSharper disable once FieldCanBeMadeReadOnly.Local
     Private mConfigurations As Dictionary(Of ConfigurationLevelID, System.Configuration.Configuration)
     Private Const AppAllUserSettingsName As String = "appAllUserSettings"
-    ' Levels written since the files were opened. Only these are saved: Mono's System.Configuration
-    ' empties a section that was read but not changed when it saves the file.
+    ' Levels written since the files were opened, through a setting or by a caller that changed a
+    ' section of Configurations (LevelChanged). Only these are saved: Mono's System.Configuration
+    ' empties a section that was read but not changed when it saves the file in Minimal mode.
     Private ReadOnly mChangedLevels As New HashSet(Of ConfigurationLevelID)
 
 #End Region
@@ -306,18 +307,27 @@ Public Class Configuration
 
     ''' <summary>
     ''' Each level is saved to its own file. Minimal writes only the values that differ from
-    ''' inherited ones.
+    ''' inherited ones, but Mono then drops the sections of a level that were read and not changed,
+    ''' so the level files are written Full (also the values they inherit from the application file).
     ''' </summary>
     Public Sub SaveConfiguration()
-        If mChangedLevels.Contains(ConfigurationLevelID.AppAllUser) Then mConfigurations(ConfigurationLevelID.AppAllUser).Save(ConfigurationSaveMode.Minimal)
-        If mChangedLevels.Contains(ConfigurationLevelID.UserLocal) Then mConfigurations(ConfigurationLevelID.UserLocal).Save(ConfigurationSaveMode.Minimal)
-        If mChangedLevels.Contains(ConfigurationLevelID.UserRoaming) Then mConfigurations(ConfigurationLevelID.UserRoaming).Save(ConfigurationSaveMode.Minimal)
-        If mChangedLevels.Contains(ConfigurationLevelID.AllUser) Then mConfigurations(ConfigurationLevelID.AllUser).Save(ConfigurationSaveMode.Minimal)
+        If mChangedLevels.Contains(ConfigurationLevelID.AppAllUser) Then mConfigurations(ConfigurationLevelID.AppAllUser).Save(ConfigurationSaveMode.Full)
+        If mChangedLevels.Contains(ConfigurationLevelID.UserLocal) Then mConfigurations(ConfigurationLevelID.UserLocal).Save(ConfigurationSaveMode.Full)
+        If mChangedLevels.Contains(ConfigurationLevelID.UserRoaming) Then mConfigurations(ConfigurationLevelID.UserRoaming).Save(ConfigurationSaveMode.Full)
+        If mChangedLevels.Contains(ConfigurationLevelID.AllUser) Then mConfigurations(ConfigurationLevelID.AllUser).Save(ConfigurationSaveMode.Full)
         If mChangedLevels.Contains(ConfigurationLevelID.Application) Then mConfigurations(ConfigurationLevelID.Application).Save(ConfigurationSaveMode.Minimal)
         ' Reopening replaces every Configuration in the dictionary, so objects taken from
         ' Configurations before the save are no longer the ones this instance reads and writes.
         ' Passing False keeps templates from being written here.
         Me.OpenConfiguration(False)
+    End Sub
+
+    ''' <summary>
+    ''' Tells that a section of the given level was changed through <see cref="Configurations"/>,
+    ''' so that <see cref="SaveConfiguration"/> writes that level.
+    ''' </summary>
+    Public Sub LevelChanged(ByVal penLevel As ConfigurationLevelID)
+        mChangedLevels.Add(penLevel)
     End Sub
 
 #End Region

@@ -5,8 +5,10 @@ Imports Entities = NORROVIO.DriveControl.Rechner.Mtr.Entities
 
 Namespace [Lib]
 
-    ''' <summary>The calculators behind 002's UI/Rechner forms and the mass-inertia calculator.</summary>
+    ''' <summary>The calculators behind 002's UI/Rechner forms and the mass-inertia calculator, in the shipped calculation units (mm, kg, kgcm²).</summary>
+    <Collection("Repositories")>
     Public Class RechnerTests
+        Inherits Katalog
 
         <Fact>
         Public Sub Kraftangriffspunkt_AddsTheSecondLengthWholeOrHalved()
@@ -17,39 +19,39 @@ Namespace [Lib]
 
         <Fact>
         Public Sub Teilkreis_FromTeethModuleAndHelixAngle()
-            ' d = z · m / cos β in metres: 20 · 2 mm / cos 20° = 40 / 0.9396926 mm = 0.0425671 m.
-            Assert.Equal(0.0425671, RechnerLogikModul.BerechneTeilkreisRechnerDurchmesser(20, 20, 2), 7)
+            ' d = z · m / cos β: 20 · 2 mm / cos 20° = 40 / 0.9396926 mm = 42.5671 mm.
+            Assert.Equal(42.5671, RechnerLogikModul.BerechneTeilkreisRechnerDurchmesser(20, 20, 2), 4)
             ' Module and diametral pitch convert by 25.4 / x both ways: 25.4 / 2 = 12.7.
             Assert.Equal(12.7, RechnerLogikModul.BerechneTeilkreisRechnerModulOderDiametralPitch(2), 10)
             Assert.Equal(0.0, RechnerLogikModul.BerechneTeilkreisRechnerModulOderDiametralPitch(0))
         End Sub
 
         ''' <summary>
-        ''' Steel cuboid 0.1 x 0.2 x 0.2 m on the axis: V = 0.004 m³, m = 0.004 · 7850 = 31.4 kg,
-        ''' J = m · (0.2² + 0.2²) / 12 = 31.4 · 0.0066667 = 0.2093333 kgm², centre at 0.1 / 2 = 0.05 m.
-        ''' A body of 2 kg and 0.1 kgm² entered directly, 0.5 m off the axis, starting at 0.3 m:
-        ''' J = 0.1 + 2 · 0.5² = 0.6 kgm², centre 0.3 m.
-        ''' Together: m = 33.4 kg, J = 0.8093333 kgm², centre (31.4 · 0.05 + 2 · 0.3) / 33.4 = 0.0649701 m,
-        ''' substitute radius 2 · 0.5 / 33.4 = 0.0299401 m at 0°.
+        ''' Steel cuboid 100 x 200 x 200 mm on the axis: V = 0.004 m³, m = 0.004 · 7850 = 31.4 kg,
+        ''' J = m · (0.2² + 0.2²) / 12 = 31.4 · 0.0066667 = 0.2093333 kgm², centre at 100 / 2 = 50 mm.
+        ''' A body of 2 kg and 1000 kgcm² entered directly, 500 mm off the axis, starting at 300 mm:
+        ''' J = 0.1 + 2 · 0.5² = 0.6 kgm², centre 300 mm.
+        ''' Together: m = 33.4 kg, J = 0.8093333 kgm² = 8093.333 kgcm², centre (31.4 · 50 + 2 · 300) / 33.4 = 64.9701 mm,
+        ''' substitute radius 2 · 500 / 33.4 = 29.9401 mm at 0°.
         ''' </summary>
         <Fact>
         Public Sub Gesamtsystem_SumsTwoBodies()
             Dim quader As New Entities.EinzelKoerper With {
-                .Koerperform = Koerperform.Quader, .Koerper = New Entities.Quader With {.Laenge = 0.1, .Hoehe = 0.2, .Tiefe = 0.2},
+                .Koerperform = Koerperform.Quader, .Koerper = New Entities.Quader With {.Laenge = 100, .Hoehe = 200, .Tiefe = 200},
                 .Material = MaterialProvider.Finde(Material.Stahl), .Anzahl = 1, .Vorzeichen = Vorzeichen.Positiv,
                 .RaeumlicheVerteilung = RaeumlicheVerteilung.AufEinemPunkt}
             Dim allgemein As New Entities.EinzelKoerper With {
-                .Koerper = New Entities.AllgemeineKoerperForm With {.Masse = 2, .Traegheit = 0.1},
-                .Anzahl = 1, .Vorzeichen = Vorzeichen.Positiv, .AchsenAbstand = 0.5, .AbweichenderStartpunkt = 0.3,
+                .Koerper = New Entities.AllgemeineKoerperForm With {.Masse = 2, .Traegheit = 1000},
+                .Anzahl = 1, .Vorzeichen = Vorzeichen.Positiv, .AchsenAbstand = 500, .AbweichenderStartpunkt = 300,
                 .RaeumlicheVerteilung = RaeumlicheVerteilung.AufEinemPunkt}
             Dim entity As New Entities.Gesamtsystem With {.EinzelkoerperListe = New List(Of Entities.EinzelKoerper) From {quader, allgemein}}
 
             Dim system As New Gesamtsystem(entity)
 
             Assert.Equal(33.4, entity.Masse, 7)
-            Assert.Equal(0.8093333, entity.Traegheit, 7)
-            Assert.Equal(0.0649701, entity.Schwerpunkt, 7)
-            Assert.Equal(0.0299401, entity.ErsatzRadius, 7)
+            Assert.Equal(8093.333, entity.Traegheit, 3)
+            Assert.Equal(64.9701, entity.Schwerpunkt, 4)
+            Assert.Equal(29.9401, entity.ErsatzRadius, 4)
             Assert.Equal(0.0, entity.ErsatzWinkel)
             Assert.Equal(2, system.EinzelkoerperListe.Count)
         End Sub
@@ -87,12 +89,12 @@ Namespace [Lib]
 
         <Fact>
         Public Sub Leistung_FromTorqueAndSpeed()
-            ' 3600 °/s = 10 revolutions per second = 10 Hz; P = 2π · T · f = 2π · 10 Nm · 10 Hz = 628.31853 W,
+            ' 600 1/min = 10 Hz; P = 2π · T · f = 2π · 10 Nm · 10 Hz = 628.31853 W = 0.6283185 kW,
             ' and back: T = P / (2π · f) = 10 Nm.
-            Assert.Equal(628.31853, RechnerLogikModul.BerechneLeistungsRechnerLeistung(10, 3600), 5)
-            Assert.Equal(10.0, RechnerLogikModul.BerechneLeistungsRechnerDrehmoment(628.31853, 3600), 5)
+            Assert.Equal(0.6283185, RechnerLogikModul.BerechneLeistungsRechnerLeistung(10, 600), 7)
+            Assert.Equal(10.0, RechnerLogikModul.BerechneLeistungsRechnerDrehmoment(0.6283185, 600), 4)
             ' A standing shaft gives torque 0 instead of dividing by zero.
-            Assert.Equal(0.0, RechnerLogikModul.BerechneLeistungsRechnerDrehmoment(628.31853, 0))
+            Assert.Equal(0.0, RechnerLogikModul.BerechneLeistungsRechnerDrehmoment(0.6283185, 0))
         End Sub
 
     End Class

@@ -48,6 +48,14 @@ Namespace Project
         Public Sub Dispose() Implements IDisposable.Dispose
             Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen = False
             Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen = False
+            ' An answer not used by this test must not answer another test's dialog.
+            For Each t In Antworten
+                t.Dispose()
+            Next
+            Antworten.Clear()
+            Dim f = Fehler
+            Fehler = Nothing
+            If f IsNot Nothing Then ExceptionDispatchInfo.Capture(f).Throw()
         End Sub
 
 #Region "Helpers"
@@ -118,9 +126,16 @@ Namespace Project
             Return CDbl(Mitglied(Finde(CType(Manager.AktuelleRegelstrecke, Control), feld), "Wert"))
         End Function
 
-        ''' <summary>Answers the next dialog of the given form type from a timer tick inside its modal loop.</summary>
+        Private Shared ReadOnly Antworten As New List(Of Timer)
+        Private Shared Fehler As Exception
+
+        ''' <summary>
+        ''' Answers the next dialog of the given form type from a timer tick inside its modal loop. A
+        ''' failing answer closes the dialog (the test would wait on it) and fails the test in Dispose.
+        ''' </summary>
         Private Shared Sub Beantworte(formTyp As String, antwort As Action(Of Form))
             Dim timer As New Timer With {.Interval = 100}
+            Antworten.Add(timer)
             AddHandler timer.Tick,
                 Sub()
                     ' Not from inside a DoEvents of the dialog's own Load.
@@ -129,7 +144,15 @@ Namespace Project
                     If f Is Nothing Then Return
                     timer.Dispose()
                     ' Posted, so the answer runs inside the dialog's own message loop.
-                    f.BeginInvoke(New Action(Sub() antwort(f)))
+                    f.BeginInvoke(New Action(
+                        Sub()
+                            Try
+                                antwort(f)
+                            Catch ex As Exception
+                                Fehler = If(Fehler, ex)
+                                f.Close()
+                            End Try
+                        End Sub))
                 End Sub
             timer.Start()
         End Sub
@@ -161,6 +184,14 @@ Namespace Project
             Rufe(_f, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {datei}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
         End Sub
 
+        ''' <summary>Ticks the first designs of the add-from-file dialog, as a user clicks them.</summary>
+        Private Shared Sub Ankreuzen(f As Form, anzahl As Integer)
+            Dim liste = Alle(f).OfType(Of CheckedListBox)().First()
+            For i = 0 To anzahl - 1
+                liste.SetItemChecked(i, True)
+            Next
+        End Sub
+
         Private Shared Function Datei(name As String) As String
             Dim pfad = Path.Combine(Ordner, "Projekt", name)
             Directory.CreateDirectory(Path.GetDirectoryName(pfad))
@@ -187,6 +218,9 @@ Namespace Project
             Klick("ProjektÖffnenMenuItem")
 
             Assert.Equal({"Design 1", "Design 2"}, Titel)
+            ' The designs are written in the manager's order, which need not be the tabs' order: Design 2's tab is chosen.
+            Dim dock = Mitglied(_f, "Dock")
+            Rufe(dock, "ActivateWindow", CType(Mitglied(dock, "DockWindows"), IEnumerable).Cast(Of Control)().First(Function(w) w.Text.StartsWith("Design 2")))
             Assert.Equal("Design 2", Manager.AktuelleRegelstrecke.Titel)
             Assert.Equal(1.5, Wert("KATextBox"))
             Assert.Equal(pfad, _f.Dateiname)
@@ -275,6 +309,118 @@ Namespace Project
             Assert.True(File.Exists(layout))
             ' The monitor's DPI is kept: the next start (LoadToolWindows) restores the layout only when it matches.
             Assert.Equal(Telerik.WinControls.NativeMethods.GetMonitorDpi(Screen.FromControl(_f), Telerik.WinControls.NativeMethods.DpiType.Effective), Global.NORROVIO.Main.gApp.Environment.Config.ZuletztVerwendeterMonitorDpi)
+        End Sub
+
+        <Fact>
+        Public Sub RecentFiles_HoldASavedProject_AfterTheConfigurationIsReadAgain()
+            Dim pfad = Datei("Zuletzt.rsdx")
+            Global.NORROVIO.Main.gApp.Environment.Config.ReleaseinformationenAnzeigen = False
+            DateiAngeben(pfad)
+            Klick("SpeichernUnterMenuItem")
+            Klick("ProjektSchließenMenuItem")
+            Dim eintrag = CType(Mitglied(Mitglied(_f, "Ribbon"), "StartMenuRightColumnItems"), IEnumerable).Cast(Of Object)().First(Function(m) pfad.Equals(Mitglied(m, "Tag")))
+            Rufe(eintrag, "PerformClick")
+            Assert.Equal(pfad, _f.Dateiname)
+
+            ' As the next start reads them: the list, and a setting saved before in the same file.
+            Dim gelesen As New Global.NORROVIO.Configuration.ClientConfiguration()
+            Assert.Equal(pfad, gelesen.ZuletztVerwendeteDateien.ToArray().First())
+            Assert.False(gelesen.ReleaseinformationenAnzeigen)
+        End Sub
+
+        <Fact>
+        Public Sub AnOlderFile_IsOpenedAndUpgraded()
+            Dim wert = Function(w As Double) New V4.TechnischerWert With {.Wert = w, .EinheitenID = 2}
+            Dim welle = Function() New V4.VerbindungselementTypen.DurchgehendeWelle With {.MassenträgheitGesamtsystem = wert(0.1), .Verdrehsteifigkeit = wert(0)}
+            Dim alt As New V4.Regelstrecke With {.Titel = "Spindel alt", .Kommentar = "aus V4", .Applikation = Applikation.Spindel, .Last = New List(Of V4.LastObjekt),
+                .Verbindungselemente = New V4.Verbindungselemente(welle(), welle()),
+                .Umgebungsbedingungen = New V4.Umgebungsbedingungen With {.TemperaturUmgebung = wert(20), .TemperaturGetriebe = wert(40), .GetriebeStarttemperatur = wert(20), .Aufstellhöhe = wert(0)}}
+            Dim pfad = Datei("Alt.rsdx")
+            File.WriteAllText(pfad, Global.NORROVIO.Tests.Serialization.RegelstreckenLoaderTests.AlsXml(New V4.NORROVIOData(New List(Of V4.Regelstrecke) From {alt})))
+
+            DateiAngeben(pfad)
+            Taste(Keys.Control Or Keys.O)
+
+            Assert.Equal({"Spindel alt"}, Titel)
+            Assert.Equal("aus V4", Manager.AktuelleRegelstrecke.Kommentar)
+            Assert.Equal(Applikation.Spindel, Manager.ApplikationsManager.Applikation)
+            Assert.Equal(pfad, _f.Dateiname)
+        End Sub
+
+        <Fact>
+        Public Sub ADroppedProject_IsAddedOrOpenedAsANewProject()
+            Dim pfad = Datei("Abgelegt.rsdx")
+            Taste(Keys.Control Or Keys.N)
+            DateiAngeben(pfad)
+            Klick("SpeichernUnterMenuItem")
+            Taste(Keys.Control Or Keys.Shift Or Keys.N)
+
+            Beantworte("ProjektDragDropRadMessageBox", Sub(f) Druecke(f, "RegelstreckeHinzuladenRadButton"))
+            Beantworte("RegelstreckeHinzuladenForm", Sub(f)
+                                                         Ankreuzen(f, 1)
+                                                         Druecke(f, "UebernehmenRadButton")
+                                                     End Sub)
+            Fallenlassen(pfad)
+            Assert.Equal({"Design 1", "Design 1"}, Titel)
+            Assert.Null(_f.Dateiname)
+
+            Beantworte("ProjektDragDropRadMessageBox", Sub(f) Druecke(f, "NeuesProjektRadButton"))
+            Fallenlassen(pfad)
+            Assert.Equal({"Design 1", "Design 2"}, Titel)
+            Assert.Equal(pfad, _f.Dateiname)
+
+            Dim meldung = Frage("OK")
+            Fallenlassen(Datei("Notiz.txt"))
+            Assert.Contains(Global.NORROVIO.Main.gApp.Language.Text("Msg_DragDrop_FalschesDateiformat"), meldung())
+            Assert.Equal(2, Manager.RegistrierteRegelstrecken.Count())
+        End Sub
+
+        <Fact>
+        Public Sub DesignsFromAFile_AreAddedUpToTheFreeSlots()
+            Dim pfad = Datei("Quelle.rsdx")
+            Taste(Keys.Control Or Keys.N)
+            DateiAngeben(pfad)
+            Klick("SpeichernUnterMenuItem")
+            For i = 3 To 9
+                Taste(Keys.Control Or Keys.N)
+            Next
+
+            Beantworte("RegelstreckeHinzuladenForm", Sub(f)
+                                                         DateiAngeben(pfad)
+                                                         Druecke(f, "BrowseAusgewaehlteDateiRadButton")
+                                                         ' One slot is free: the second tick is refused.
+                                                         Ankreuzen(f, 2)
+                                                         Druecke(f, "UebernehmenRadButton")
+                                                     End Sub)
+            Klick("HinzuladenButton")
+
+            Assert.Equal(10, Manager.RegistrierteRegelstrecken.Count())
+            Assert.Equal("Design 1", Manager.AktuelleRegelstrecke.Titel)
+        End Sub
+
+        <Fact>
+        Public Sub UndoAndRedo_OfAChosenGearbox()
+            CType(Finde(CType(Manager.AktuelleRegelstrecke, Control), "GetriebeBaureiheDropDown"), UI.Controls.UpDownComboBox).SelectedValue = "NW"
+            Assert.Equal("NW060-5-2A", Manager.AktuelleRegelstrecke.Getriebe.Produktschluessel)
+
+            Taste(Keys.Control Or Keys.Z)
+            Assert.Null(Manager.AktuelleRegelstrecke.Getriebe)
+            Taste(Keys.Control Or Keys.Y)
+            Assert.Equal("NW060-5-2A", Manager.AktuelleRegelstrecke.Getriebe.Produktschluessel)
+        End Sub
+
+        <Fact>
+        Public Sub ClosingTheCurrentDesignsTab_MakesTheDesignBeforeItCurrent()
+            Taste(Keys.Control Or Keys.N)
+            Taste(Keys.Control Or Keys.N)
+            Dim dock = Mitglied(_f, "Dock")
+
+            Frage("Yes")
+            Rufe(dock, "CloseWindow", Mitglied(dock, "ActiveWindow"))
+
+            Assert.Equal({"Design 1", "Design 2"}, Titel)
+            Assert.Equal("Design 2", Manager.AktuelleRegelstrecke?.Titel)
+            Assert.Contains(CType(Manager.AktuelleRegelstrecke, Control), CType(Mitglied(dock, "ActiveWindow"), Control).Controls.Cast(Of Control)())
         End Sub
 
     End Class

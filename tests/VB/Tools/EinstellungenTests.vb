@@ -67,9 +67,6 @@ Namespace Tools
         Public Sub Sprache_SwitchingTheLanguage_RelabelsAnOpenWindow()
             Starten()
             Dim vorher = Konfiguration.Sprache
-            For Each iso In {"de", "en"}
-                PdfSchreiben(Path.Combine(AppContext.BaseDirectory, "Help", $"NORROVIO_{iso}.pdf"))
-            Next
             Try
                 Using hilfe As New PdfViewerTelerik(False, False, Global.NORROVIO.Tools.GetHelpfileName(), "Ribbon_Hilfe")
                     hilfe.Show()

@@ -14,7 +14,6 @@ Namespace Tools
         <Fact>
         Public Sub Kontexthilfe_OpensTheHelpPdfAtThePageHelpNaviListsForTheControl()
             Starten()
-            PdfSchreiben(Global.NORROVIO.Tools.GetHelpfileName())
             Dim app = Global.NORROVIO.Main.gApp
             app.LadeHelpNaviControls()
             Using f As New Form With {.Name = "MotorBearbeiten"}, eingabe As New TextBox With {.Name = "Typ"}
@@ -27,12 +26,28 @@ Namespace Tools
                 Dim hilfe = Global.NORROVIO.Main.HilfePdfViewer
                 Assert.True(hilfe.Visible)
                 Assert.Equal(20, hilfe.SeitenZahl)
-                Assert.NotNull(Feld(Of RadPdfViewer)(hilfe, "PDFViewer").Document)
+                ' The shipped help PDF has the page.
+                Assert.Equal(20, Feld(Of RadPdfViewer)(hilfe, "PDFViewer").PdfViewerElement.CurrentPage.PageNo)
                 hilfe.Dispose()
             End Using
             ' A control that HelpNavi does not know opens the first page.
             Using fremd As New Form With {.Name = "Unbekannt"}
                 Assert.Equal(1, app.GetHilfeSeite(fremd))
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Releaseinformationen_AndMessageDetails_OpenTheShippedHelpFiles()
+            Starten()
+            ' As the first start shows the release notes.
+            Using news As New Global.NORROVIO.UI.PdfViewerTelerik(True, False, Global.NORROVIO.Tools.GetReleaseinformationenDateiname(), "Ribbon_Releaseinformationen")
+                news.Show()
+                Assert.NotNull(Feld(Of RadPdfViewer)(news, "PDFViewer").Document)
+            End Using
+            ' As a double-click on a result message opens its page of the message details.
+            Using details As New Global.NORROVIO.UI.PdfViewerTelerik(False, True, Global.NORROVIO.Tools.GetMeldungsdetailsDateiname(), "") With {.SeitenZahl = 42}
+                details.Show()
+                Assert.Equal(42, Feld(Of RadPdfViewer)(details, "PDFViewer").PdfViewerElement.CurrentPage.PageNo)
             End Using
         End Sub
 

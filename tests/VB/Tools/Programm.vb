@@ -50,12 +50,6 @@ Namespace Tools
             Return c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(Alle(k)))
         End Function
 
-        ''' <summary>A two-page PDF, enough for the PDF viewer stand-in to load and page.</summary>
-        Friend Sub PdfSchreiben(pfad As String)
-            Directory.CreateDirectory(Path.GetDirectoryName(pfad))
-            File.WriteAllText(pfad, "%PDF-1.4" & vbLf & "1 0 obj << /Type /Pages /Count 2 >> endobj" & vbLf & "2 0 obj << /Type /Page >> endobj" & vbLf & "3 0 obj << /Type /Page >> endobj" & vbLf & "%%EOF")
-        End Sub
-
     End Module
 
 End Namespace

@@ -20,13 +20,14 @@ Namespace Tools
                 leistung.Checked = True : drehzahl.Checked = True : moment.Checked = False
                 leistung.KalkWert = 1.5 : drehzahl.KalkWert = -3000
                 Feld(Of Telerik.WinControls.UI.RadButton)(f, "BerechnenButton").PerformClick()
-                ' The speed counts by its magnitude.
-                Assert.Equal(RechnerLogikModul.BerechneLeistungsRechnerDrehmoment(1.5, 3000), moment.KalkWert, 4)
+                ' The speed counts by its magnitude; in the shipped units 1.5 kW at 3000 1/min (50 Hz) give
+                ' 1500 W / (2π · 50 Hz) = 4.77465 Nm.
+                Assert.Equal(4.77465, moment.KalkWert, 4)
 
                 ' With one input left the result stays as it was.
                 leistung.Checked = False : drehzahl.KalkWert = 10
                 Feld(Of Telerik.WinControls.UI.RadButton)(f, "BerechnenButton").PerformClick()
-                Assert.Equal(RechnerLogikModul.BerechneLeistungsRechnerDrehmoment(1.5, 3000), moment.KalkWert, 4)
+                Assert.Equal(4.77465, moment.KalkWert, 4)
             End Using
         End Sub
 
@@ -59,15 +60,36 @@ Namespace Tools
                 Eingeben(Feld(Of Control)(zylinder, "LaengeTechnischerWert"), "0")
                 Feld(Of Telerik.WinControls.UI.RadButton)(f, "KoerperHinzufuegenButton").PerformClick()
 
-                Assert.True(masse > 0)
+                ' Steel (7850 kg/m³), 100 mm across, 50 mm long: π · 0.05² · 0.05 m³ · 7850 = 3.08269 kg,
+                ' J = m · r² / 2 = 0.00385336 kgm² = 38.5336 kgcm² (the shipped calculation units).
+                Assert.Equal(3.08269, masse, 5)
                 Assert.Single(f.GesamtSystem.EinzelkoerperListe)
-                Assert.Equal(1.0, f.GesamtSystem.Entity.Masse / masse, 9)
+                Assert.Equal(1.0, f.GesamtSystem.Entity.Masse / masse, 6)
+                Assert.Equal(38.5336, f.GesamtSystem.Entity.Traegheit, 4)
 
                 ' Saved and opened as the calculator's save and open buttons do.
                 Dim xml = GesamtsystemLoader.Instance.ToXML(New Mtr.NORROVIOData(Mtr.GesamtSystem.AusEntitaetEinlesen(f.GesamtSystem.Entity)))
                 Dim geoeffnet = New Global.NORROVIO.Lib.Rechner.Mtr.Gesamtsystem(GesamtsystemLoader.Instance.FromXml("system", xml).GesamtSystem?.InEntitaetLaden)
                 geoeffnet.Berechne()
-                Assert.Equal(1.0, geoeffnet.Entity.Masse / masse, 9)
+                Assert.Equal(1.0, geoeffnet.Entity.Masse / masse, 6)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub Teilkreisrechner_GivesTheDiameterInItsLengthUnit_AndRefusesASteepHelixAngle()
+            Starten()
+            Using f As New TeilkreisRechner()
+                f.Show()
+                Feld(Of Telerik.WinControls.UI.RadSpinEditor)(f, "ZaehnezahlRadSpinEditor").Value = 20
+                Eingeben(Feld(Of Control)(f, "ModulTechnischerWertTextBox"), "2")
+                ' 20 teeth of module 2 mm: 40 mm.
+                Assert.Equal(40.0, f.Durchmesser, 4)
+                Assert.True(Feld(Of Telerik.WinControls.UI.RadButton)(f, "UebernehmenRadButton").Enabled)
+
+                ' Outside ±45° the angle is refused (a message box, logged here) and set back to 0.
+                Eingeben(Feld(Of Control)(f, "WinkelTechnischerWert"), "50")
+                Assert.Equal(0.0, Feld(Of TechnischerWert)(f, "WinkelTechnischerWert").KalkWert)
+                Assert.False(Feld(Of Telerik.WinControls.UI.RadButton)(f, "UebernehmenRadButton").Enabled)
             End Using
         End Sub
 

@@ -212,13 +212,10 @@ Partial Public Class Regelstrecke
     Public Property Getriebe As DriveControl.Entities.Getriebe Implements IRegelstrecke.Getriebe
 
         Set(Value As DriveControl.Entities.Getriebe)
-            ' An unchanged gearbox is ignored, except when a calculation exists and the
-            ' application is Sonderanwendung; then the event is raised again. Because of AndAlso,
-            ' Applikation is read only when LetzteKalkulation is set.
-            If EqualityComparer(Of DriveControl.Entities.Getriebe).Default.Equals(_getriebe, Value) AndAlso Not (Me.LetzteKalkulation IsNot Nothing AndAlso
-                Applikation = DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein) Then Return
-            ' Despite its name, this flag compares gearboxes by default equality. It is False on
-            ' the Sonderanwendung re-raise path, so handlers can tell a real change from a repeat.
+            ' An unchanged gearbox is ignored. (The event was raised again for a calculated design of
+            ' the application Sonderanwendung, which this version's Applikation enum does not have.)
+            If EqualityComparer(Of DriveControl.Entities.Getriebe).Default.Equals(_getriebe, Value) Then Return
+            ' Despite its name, this flag compares gearboxes by default equality.
             Dim motorWurdeGewechselt As Boolean = Not EqualityComparer(Of DriveControl.Entities.Getriebe).Default.Equals(_getriebe, Value)
             _getriebe = Value
 

@@ -381,7 +381,7 @@ Partial Public Class Regelstrecke
             If Calc IsNot Nothing Then
                 ' Gearbox data is read in again only when the gearbox actually changed. Without
                 ' Calc the torque and speed fields are not updated here.
-                If Not Calc.DrehmomentRechner.Getriebe.Equals(getriebe.FensaniaGetriebe) Then
+                If Not Equals(Calc.DrehmomentRechner.Getriebe, getriebe.FensaniaGetriebe) Then
                     Calc.DrehmomentRechner.Getriebe = getriebe.FensaniaGetriebe
                     Calc.DrehmomentRechner.GetriebeDatenEinlesen()
                 End If

@@ -353,7 +353,9 @@ Partial Public Class TechnischerWert
     <Global.System.ComponentModel.DefaultValue(False)>
     Public Property [ReadOnly]() As Boolean
         Get
-            Return Not WertTextBox.Enabled
+            ' Read from TabStop, which the setter writes with it: Enabled also reads False while a
+            ' parent is disabled (the owner form during a modal dialog under Mono).
+            Return Not WertTextBox.TabStop
         End Get
         Set(value As Boolean)
             WertTextBox.Enabled = Not value

@@ -78,14 +78,14 @@ Public Class KraftangriffspunktRechner
                 ' Only the first assignment is guarded. L4 is still empty here, so no
                 ' recalculation may run yet. The unguarded L4 assignment below then raises
                 ' ValueChanged and computes once with both values.
-                Abstand_m_TechnischerWert.KalkWert = (.Abtrieb_l3 - .Abtrieb_l4) / 1000 ' L3 - L4
+                Abstand_m_TechnischerWert.Wert(Einheiten.Einheitensystem.Instance.LaengeMM) = .Abtrieb_l3 - .Abtrieb_l4 ' L3 - L4
             Finally
                 _changeIntern = tmpChange
             End Try
 
-            ' Source values are scaled by 1/1000. For example, l3 = 120 and l4 = 80 give m = 0.04
-            ' and L4 = 0.08.
-            Wellenlaenge_L4_TechnischerWert.KalkWert = .Abtrieb_l4 / 1000 'L4
+            ' The catalogue gives l3 and l4 in mm. For example, l3 = 120 and l4 = 80 give m = 40 mm
+            ' and L4 = 80 mm.
+            Wellenlaenge_L4_TechnischerWert.Wert(Einheiten.Einheitensystem.Instance.LaengeMM) = .Abtrieb_l4 'L4
         End With
 
         Return True

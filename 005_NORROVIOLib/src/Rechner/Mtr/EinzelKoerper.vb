@@ -108,6 +108,9 @@ Namespace Rechner.Mtr
     Public Sub Berechne()
       ' Must run first: Volumen and RadialFaktorFuerTraegheit are read below.
       Me.Koerper.Berechne()
+      ' Lengths, mass and inertia are in their calculation units and the density in kg/m³; the
+      ' formulas work in m, kg and kgm², so each term is scaled by the units' SI factors.
+      Dim laenge = KalkFaktor(DriveControl.Einheiten.Maß.Länge), masse = KalkFaktor(DriveControl.Einheiten.Maß.Masse), traegheit = KalkFaktor(DriveControl.Einheiten.Maß.Trägheit)
       Dim masseEinzeln As Double
       If Me.Entity.Koerperform = NORROVIO.DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit Then
         ' The general shape takes mass and inertia as entered per body and adds the parallel-axis
@@ -117,17 +120,22 @@ Namespace Rechner.Mtr
         masseEinzeln = koerper2.Entity.Masse
         BerechneErsatzRadiusUndWinkel(masseEinzeln)
         Me.Entity.Masse = masseEinzeln * Me.Entity.Anzahl
-        Me.Entity.Traegheit = koerper2.Entity.Traegheit * Me.Entity.Anzahl + Me.Entity.Masse * (Me.Entity.AchsenAbstand ^ 2)
+        Me.Entity.Traegheit = koerper2.Entity.Traegheit * Me.Entity.Anzahl + Me.Entity.Masse * masse * (Me.Entity.AchsenAbstand * laenge) ^ 2 / traegheit
       Else
         ' Example: Volumen 0.001 and Dichte 7850 give 7.85 per body. With RadialFaktor 0.01, a 0.2
         ' and Anzahl 2: Masse 15.7, Traegheit 15.7·(0.01 + 0.04) = 0.785.
-        masseEinzeln = Me.Koerper.Volumen * Dichte
+        masseEinzeln = Me.Koerper.Volumen * laenge ^ 3 * Dichte / masse
         BerechneErsatzRadiusUndWinkel(masseEinzeln)
         Me.Entity.Masse = masseEinzeln * Me.Entity.Anzahl
-        Me.Entity.Traegheit = Me.Entity.Masse * (Me.Koerper.RadialFaktorFuerTraegheit + Me.Entity.AchsenAbstand ^ 2)
+        Me.Entity.Traegheit = Me.Entity.Masse * masse * (Me.Koerper.RadialFaktorFuerTraegheit + Me.Entity.AchsenAbstand ^ 2) * laenge ^ 2 / traegheit
       End If
     End Sub
 
+
+    ''' <summary>The SI value of one calculation unit of a measure (its a1).</summary>
+    Private Shared Function KalkFaktor(maß As DriveControl.Einheiten.Maß) As Double
+      Return DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(maß).a1
+    End Function
 
     ''' <summary>
     ''' Copies every entity field with a cloned shape, then recalculates, so the copied results are

@@ -136,7 +136,7 @@ Public Class Bewegung
         Dim kopie = DirectCast(MemberwiseClone(), Bewegung)
         kopie.malSegemente = New List(Of ZeitSegment)(ZeitSegmente)
         kopie.ZusatzDatenList = If(ZusatzDatenList, New List(Of BewegungZusatzDatenItem)).Select(
-            Function(z) New BewegungZusatzDatenItem With {.IsConst = z.IsConst, .SegmenteZusatzDaten = z.SegmenteZusatzDaten.Select(Function(s) s.Clone()).ToArray()}).ToList()
+            Function(z) New BewegungZusatzDatenItem With {.IsConst = z.IsConst, .SegmenteZusatzDaten = z.SegmenteZusatzDaten.Select(Function(s) s?.Clone()).ToArray()}).ToList()
         Return kopie
     End Function
 
@@ -156,7 +156,7 @@ Public Class Bewegung
                 .InputType = ZeitWegGeschwEingabetyp.ZeitGeschwindigkeit,
                 .Zeit = zs.tG, .StartGeschwindigkeit = zs.vA, .EndGeschwindigkeit = zs.vE}
             For index As Integer = 0 To If(ZusatzDatenList, New List(Of BewegungZusatzDatenItem)).Count - 1
-                einzel(index) = ZusatzDatenList(index).SegmenteZusatzDaten(phase).Clone()
+                einzel(index) = ZusatzDatenList(index).SegmenteZusatzDaten(phase + 1).Clone()
             Next
             einzel.Calculate()
             result.Add(einzel)
@@ -226,7 +226,7 @@ Public Class Bewegung
         Dim dauern = {ta, tc, td, Pause}
         For Each item In If(ZusatzDatenList, New List(Of BewegungZusatzDatenItem))
             For phase As Integer = 0 To AnzahlIntervalle - 1
-                item.SegmenteZusatzDaten(phase).DauerInSekunden = dauern(phase)
+                item.SegmenteZusatzDaten(phase + 1).DauerInSekunden = dauern(phase)
             Next
         Next
         Return True
@@ -283,76 +283,76 @@ Public Class Bewegung
 
     Public Property App_Allglast_Zusatzdata(ByVal Index As AllgLastZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
-            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
-            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase) = value
         End Set
     End Property
 
     Public Property App_RitzelZahnstange_Zusatzdata(ByVal Index As RitzelZahnstangeZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
-            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
-            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase) = value
         End Set
     End Property
     Public Property App_Drehtisch_Zusatzdata(ByVal Index As DrehtischZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
-            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
-            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase) = value
         End Set
     End Property
 
     Public Property App_Spindel_Zusatzdata(ByVal Index As SpindelZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
-            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
-            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase) = value
         End Set
     End Property
     Public Property App_Riemen_Zusatzdata(ByVal Index As RiemenZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
-            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
-            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase) = value
         End Set
     End Property
     Public Property App_Foerderband_Zusatzdata(ByVal Index As FoerderbandZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
-            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
-            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase) = value
         End Set
     End Property
     Public Property App_Schubkurbel_Zusatzdata(ByVal Index As SchubkurbelZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
-            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
-            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase) = value
         End Set
     End Property
     Public Property App_Wickler_Zusatzdata(ByVal Index As WicklerZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
-            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
-            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase) = value
         End Set
     End Property
     Public Property App_Fahrantrieb_Zusatzdata(ByVal Index As FahrantriebZDType, ByVal Phase As Integer) As SegmentZusatzDatenItem
         Get
-            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1)
+            Return ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase)
         End Get
         Set(ByVal value As SegmentZusatzDatenItem)
-            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase - 1) = value
+            ZusatzDatenItem(CInt(Index)).SegmenteZusatzDaten(Phase) = value
         End Set
     End Property
 End Class

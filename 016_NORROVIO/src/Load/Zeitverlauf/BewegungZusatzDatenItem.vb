@@ -15,7 +15,8 @@ Public Class BewegungZusatzDatenItem
 
     Public Sub New()
         MyBase.New()
-        SegmenteZusatzDaten = Enumerable.Range(0, Bewegung.AnzahlIntervalle).Select(Function(i) New SegmentZusatzDatenItem).ToArray()
+        ' Slots 1 to 4 hold the phases; slot 0 stays empty, as the callers and the file formats keep it.
+        SegmenteZusatzDaten = Enumerable.Range(0, Bewegung.AnzahlIntervalle + 1).Select(Function(i) If(i = 0, Nothing, New SegmentZusatzDatenItem)).ToArray()
     End Sub
 
     Public Property SegmenteZusatzDaten As SegmentZusatzDatenItem()

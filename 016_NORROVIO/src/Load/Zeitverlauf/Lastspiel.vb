@@ -55,6 +55,8 @@ Namespace Load.Zeitverlauf
             m_ZusatzdatenInitialisiert = True
             ' Ein neues Segment ist eine Rampe; Pause (0) muss ausdrücklich gesetzt werden.
             ProfileType = ZeitintervallProfiltyp.Linear
+            ' Wie eine neue Bewegung zeigt es seinen (noch leeren) Abschnitt schon vor der ersten Berechnung.
+            malSegemente = New List(Of ZeitSegment) From {New ZeitSegment}
         End Sub
 
 

@@ -1,0 +1,158 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports NORROVIO.DriveControl.Regelstrecke.Last.AppLast
+Imports NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen
+Imports NORROVIO.Load
+Imports NORROVIO.Load.Zeitverlauf
+Imports NORROVIO.UI.Last
+Imports NORROVIO.Tests.Tools.Programm
+
+Namespace Selection
+
+    ''' <summary>
+    ''' The complex load definition of a design (issue 17, job 2), opened on the load of a design's
+    ''' complex load case as its button opens it: segments and a move edited and deleted through the
+    ''' dialog's own handlers (modal dialogs answered from a timer), its chart, and the segment CSV import.
+    ''' </summary>
+    Public Class KomplexeLastTests
+        Implements IDisposable
+
+        Private ReadOnly _manager As Global.NORROVIO.UI.Manager.RegelstreckenManager
+        Private ReadOnly _fenster As New Form With {.Width = 1280, .Height = 900}
+        Private ReadOnly _apps As NORROVIOApps
+        Private ReadOnly _definition As KomplexeLastDefinition
+        Private ReadOnly _meldungen As Boolean = Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen
+        Private ReadOnly _datei As String = Path.Combine(Path.GetTempPath(), "norrovio-komplexelast-" & Guid.NewGuid().ToString("N") & ".csv")
+
+        Public Sub New()
+            Starten()
+            _manager = New Global.NORROVIO.UI.Manager.RegelstreckenManager(Global.NORROVIO.Main.gApp.Language)
+            Dim strecke As New Global.NORROVIO.UI.Controls.Regelstrecke With {.Dock = DockStyle.Fill}
+            _fenster.Controls.Add(strecke)
+            _fenster.Show()
+            _manager.RegelstreckeRegistrieren(strecke)
+            _manager.LastfallWechseln(Lastfall.KomplexeLast)
+            Dim control = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").OfType(Of Global.NORROVIO.UI.Last.Controls.KomplexeLastdefinition)().Single()
+            _apps = Global.NORROVIO.Extensions.LastControlExtensions.GetNorrovioApps(control)
+            _definition = New KomplexeLastDefinition(control.KomplexeLast, _apps, control.PositionCheckingTool, Global.NORROVIO.Extensions.LastControlExtensions.GetDriveControlEntity(control))
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen = _meldungen
+            _definition.Dispose()
+            _manager.Dispose()
+            _fenster.Dispose()
+            File.Delete(_datei)
+        End Sub
+
+        Private Shared Function Aufruf(objekt As Object, name As String, ParamArray argumente As Object()) As Object
+            Return objekt.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic, Nothing, argumente.Select(Function(a) If(a Is Nothing, GetType(Object), a.GetType())).ToArray(), Nothing).Invoke(objekt, argumente)
+        End Function
+
+        Private Shared Sub Klicken(form As Control, knopf As String)
+            Feld(Of Telerik.WinControls.UI.RadButton)(form, knopf).PerformClick()
+        End Sub
+
+        ''' <summary>
+        ''' Runs a handler that opens modal dialogs. A timer hands each new one to the answer (posted,
+        ''' so the timer keeps answering the boxes it opens); one still open a second later is
+        ''' cancelled, then answered No (a "save changes?" question), so nothing waits for a user.
+        ''' </summary>
+        Private Shared Sub Modal(handler As Action, antwort As Action(Of Form))
+            Dim runden = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToDictionary(Function(f) f, Function(f) -1)
+            Dim fehler As Exception = Nothing
+            Using timer As New Timer With {.Interval = 100}
+                AddHandler timer.Tick, Sub()
+                                           For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToArray()
+                                               Dim runde As Integer = 0
+                                               runden.TryGetValue(f, runde)
+                                               If runde < 0 Then Continue For
+                                               runden(f) = runde + 1
+                                               Dim dialog = f
+                                               If runde = 0 Then
+                                                   dialog.BeginInvoke(New Action(Sub()
+                                                                                     Try
+                                                                                         antwort(dialog)
+                                                                                     Catch ex As Exception
+                                                                                         fehler = If(fehler, ex)
+                                                                                     End Try
+                                                                                 End Sub))
+                                               ElseIf runde = 10 OrElse runde = 20 Then
+                                                   Dim ergebnis = If(runde = 10, DialogResult.Cancel, DialogResult.No)
+                                                   dialog.BeginInvoke(New Action(Sub() dialog.DialogResult = ergebnis))
+                                               End If
+                                           Next
+                                       End Sub
+                timer.Start()
+                handler()
+            End Using
+            If fehler IsNot Nothing Then Throw New InvalidOperationException("Dialog", fehler)
+        End Sub
+
+        ''' <summary>Two segments named as the program names new ones, the second with a process torque.</summary>
+        Private Function Segmente() As KomplexeLastFall
+            Dim last = _definition.KomplexeLast
+            ' Bound to the design's applications, as the load control binds its load (SetLast).
+            last.NORROVIOApps = _apps
+            Dim name = Global.NORROVIO.Main.gApp.Language.Text("norrovio_Segment")
+            Dim anfahren = last.AddNewSegment(_apps, name, Nothing)
+            anfahren.Zeit = 2 : anfahren.EndGeschwindigkeit = 100 : anfahren.Calculate()
+            Dim bremsen = last.AddNewSegment(_apps, name, Nothing)
+            bremsen.Zeit = 1 : bremsen.StartGeschwindigkeit = 100 : bremsen(1).StartWert = 5 : bremsen(1).EndWert = 8 : bremsen.Calculate()
+            Return last
+        End Function
+
+        Private Function Bewegung(last As KomplexeLastFall) As Global.NORROVIO.Load.Zeitverlauf.Bewegung
+            Dim hub = last.AddNewBewegung(_apps, "Hub", Nothing)
+            hub.BeschlRegel = Beschleunigungsregel.Regel_1_3 : hub.InputType = ZeitWegGeschwEingabetyp.ZeitWeg
+            hub.Zeit = 3 : hub.Weg = 200 : hub.Pause = 0.5 : hub.Calculate()
+            Return hub
+        End Function
+
+        <Fact>
+        Public Sub SegmentUndBewegung_BearbeitenUndLoeschen_TabelleUndDiagrammFolgen()
+            Dim last = Segmente()
+            Bewegung(last)
+            _definition.Show()
+            Dim grid = Feld(Of Telerik.WinControls.UI.RadGridView)(_definition, "LastRadGridView")
+            Assert.Equal(6, grid.Rows.Count)
+
+            grid.Rows(0).IsCurrent = True
+            Modal(Sub() Aufruf(_definition, "mnuEdit_Click", Nothing, EventArgs.Empty),
+                  Sub(f)
+                      Eingeben(Feld(Of Control)(f, "SegmentZeit_TechnischerWert"), "3")
+                      Eingeben(Feld(Of Control)(f, "SegmentRuckProzentual_TechnischerWert"), "50")
+                      Klicken(f, "UebernehmenButton")
+                  End Sub)
+            Assert.Equal(3, last.ZeitIntervalle(0).Zeit, 6)
+            ' The chart's speed profile ends with the cycle: 3 + 1 + 3 + 0.5 s.
+            Aufruf(_definition, "tsbTwoGraphs_Click", Nothing, EventArgs.Empty)
+            Dim daten = Feld(Of XYChartNet.XYChartNETCtl)(_definition, "XyChart").ChartData
+            Assert.Equal(7.5, Enumerable.Range(0, daten.GetLength(0)).Max(Function(i) daten(i, 0)), 6)
+
+            ' The move's last phase selected: deleting asks, and removes the whole move.
+            grid.Rows(5).IsCurrent = True
+            Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen = True
+            Modal(Sub() Aufruf(_definition, "mnuLoeschen_Click", Nothing, EventArgs.Empty), Sub(f) f.DialogResult = DialogResult.Yes)
+            Assert.Equal(2, last.ZeitIntervalle.Count)
+            Assert.Equal(2, grid.Rows.Count)
+        End Sub
+
+        <Fact>
+        Public Sub BeschaedigteCsv_WirdNichtUebernommen()
+            File.WriteAllText(_datei, "t;n_a" & vbCrLf & "s;1/min" & vbCrLf & "eins;x#?" & vbCrLf)
+            Dim last = Segmente()
+
+            Using import As New SegmenteZeitpunkteImportIndividuell(last, False)
+                import.Show()
+                Aufruf(import, "LoadCSVFile", _datei)
+                Assert.Equal(0, Feld(Of Telerik.WinControls.UI.RadGridView)(import, "LastRadGridView").Rows.Count)
+                Assert.False(Feld(Of Telerik.WinControls.UI.RadButton)(import, "ÜbernehmenButton").Enabled)
+            End Using
+            Assert.Equal(2, last.ZeitIntervalle.Count)
+        End Sub
+
+    End Class
+
+End Namespace
