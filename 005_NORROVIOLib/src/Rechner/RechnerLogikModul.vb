@@ -157,7 +157,7 @@ Public Module RechnerLogikModul
     ''' The SI value of one calculation unit of a measure (its a1), e.g. 1000 for kW or 0.001 for mm.
     ''' The formulas here work in SI units; callers hand in and get back calculation-unit values.
     ''' </summary>
-    Private Function KalkFaktor(ByVal maß As Maß) As Double
+    Friend Function KalkFaktor(ByVal maß As Maß) As Double
         Return Einheitensystem.Instance.GetKalkEinheit(maß).a1
     End Function
 

@@ -110,7 +110,7 @@ Namespace Rechner.Mtr
       Me.Koerper.Berechne()
       ' Lengths, mass and inertia are in their calculation units and the density in kg/m³; the
       ' formulas work in m, kg and kgm², so each term is scaled by the units' SI factors.
-      Dim laenge = KalkFaktor(DriveControl.Einheiten.Maß.Länge), masse = KalkFaktor(DriveControl.Einheiten.Maß.Masse), traegheit = KalkFaktor(DriveControl.Einheiten.Maß.Trägheit)
+      Dim laenge = RechnerLogikModul.KalkFaktor(DriveControl.Einheiten.Maß.Länge), masse = RechnerLogikModul.KalkFaktor(DriveControl.Einheiten.Maß.Masse), traegheit = RechnerLogikModul.KalkFaktor(DriveControl.Einheiten.Maß.Trägheit)
       Dim masseEinzeln As Double
       If Me.Entity.Koerperform = NORROVIO.DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit Then
         ' The general shape takes mass and inertia as entered per body and adds the parallel-axis
@@ -131,11 +131,6 @@ Namespace Rechner.Mtr
       End If
     End Sub
 
-
-    ''' <summary>The SI value of one calculation unit of a measure (its a1).</summary>
-    Private Shared Function KalkFaktor(maß As DriveControl.Einheiten.Maß) As Double
-      Return DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(maß).a1
-    End Function
 
     ''' <summary>
     ''' Copies every entity field with a cloned shape, then recalculates, so the copied results are
