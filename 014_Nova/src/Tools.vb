@@ -1437,6 +1437,20 @@ Public Class Tools
 
 #End Region
 
+#Region "StartLink()"
+
+    ''' <summary>
+    ''' Opens a web address, mailto link or document with the system's default program, as
+    ''' Process.Start(target) does on Windows. Mono's shell execute no longer hands these to
+    ''' xdg-open, so on Unix xdg-open is started with the target.
+    ''' </summary>
+    Public Shared Function StartLink(target As String) As Process
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Return Process.Start(New ProcessStartInfo("xdg-open", """" & target & """") With {.UseShellExecute = False})
+        Return Process.Start(target)
+    End Function
+
+#End Region
+
 #Region "GetDirSize"
 
     ''' <summary>

@@ -1327,6 +1327,11 @@ namespace Telerik.WinControls.UI
         private int _updateCount;
         private bool _syncing;
         private bool _columnsDirty = true;
+        // The filter row: its cells come from the CreateCell handlers; a drop-down among their children
+        // shows as a ComboBox in a strip above the grid, under its column.
+        private readonly Panel _filterStrip = new Panel { Dock = DockStyle.Top, Height = 24, Visible = false };
+        private readonly Dictionary<GridViewDataColumn, GridCellElement> _filterCells = new Dictionary<GridViewDataColumn, GridCellElement>();
+        private bool _filterCellsPending;
 
         public RadGridView()
         {
@@ -1370,6 +1375,9 @@ namespace Telerik.WinControls.UI
             _grid.DoubleClick += (s, e) => OnDoubleClick(e);
             _grid.DataError += (s, e) => e.ThrowException = false;
             Controls.Add(_grid);
+            Controls.Add(_filterStrip);
+            _grid.ColumnWidthChanged += (s, e) => PlaceFilterBoxes();
+            _grid.Scroll += (s, e) => { if (e.ScrollOrientation == ScrollOrientation.HorizontalScroll) PlaceFilterBoxes(); };
             Size = new Size(240, 150);
         }
 
@@ -1743,6 +1751,85 @@ namespace Telerik.WinControls.UI
                 ApplyReadOnly();
             }
             finally { _syncing = false; }
+            if ((_template.EnableFiltering && _template.ShowFilteringRow) || _filterCells.Count > 0) ScheduleFilterCells();
+        }
+
+        /// <summary>As the grid's layout pass does, the filter cells are made after the current handler (which binds the data) is done.</summary>
+        private void ScheduleFilterCells()
+        {
+            if (_filterCellsPending) return;
+            _filterCellsPending = true;
+            if (IsHandleCreated) BeginInvoke(new Action(CreateFilterCells));
+        }
+
+        private void CreateFilterCells()
+        {
+            if (!_filterCellsPending || IsDisposed) return;
+            _filterCellsPending = false;
+            foreach (var old in _filterCells.Values) old.Dispose();
+            _filterCells.Clear();
+            foreach (var old in _filterStrip.Controls.Cast<Control>().ToList()) old.Dispose();
+            if (_template.EnableFiltering && _template.ShowFilteringRow)
+            {
+                var rowElement = new GridFilterRowElement { GridControl = this, RowInfo = MasterView.TableFilteringRow };
+                BeginUpdate();
+                try
+                {
+                    foreach (GridViewDataColumn col in _shownColumns.Where(c => c.IsVisible))
+                    {
+                        var create = new GridViewCreateCellEventArgs(rowElement, col, col.GetCellType(rowElement.RowInfo));
+                        CreateCell?.Invoke(this, create);
+                        if (create.CellElement == null) continue;
+                        _filterCells[col] = create.CellElement;
+                        var list = create.CellElement.FindDescendant<RadDropDownListElement>();
+                        if (list != null) _filterStrip.Controls.Add(FilterBox(list, col));
+                    }
+                }
+                finally { EndUpdate(); }
+            }
+            _filterStrip.Visible = _filterStrip.Controls.Count > 0;
+            PlaceFilterBoxes();
+        }
+
+        /// <summary>A ComboBox kept in step with the filter cell's drop-down both ways.</summary>
+        private ComboBox FilterBox(RadDropDownListElement list, GridViewDataColumn col)
+        {
+            var box = new ComboBox { DropDownStyle = ComboBoxStyle.DropDownList, Tag = col };
+            bool sync = false;
+            Action show = () =>
+            {
+                sync = true;
+                try
+                {
+                    var texts = list.Items.Select(i => (object)i.Text).ToArray();
+                    if (!box.Items.Cast<object>().SequenceEqual(texts)) { box.Items.Clear(); box.Items.AddRange(texts); }
+                    box.SelectedIndex = list.SelectedIndex;
+                }
+                finally { sync = false; }
+            };
+            list.SelectedIndexChanged += (s, e) => show();
+            list.ItemsChangedInternal += (s, e) => show();
+            box.SelectedIndexChanged += (s, e) =>
+            {
+                if (sync) return;
+                BeginUpdate();
+                try { list.SelectedIndex = box.SelectedIndex; }
+                finally { EndUpdate(); }
+            };
+            show();
+            return box;
+        }
+
+        private void PlaceFilterBoxes()
+        {
+            if (_filterStrip.Controls.Count == 0) return;
+            int x = (_grid.RowHeadersVisible ? _grid.RowHeadersWidth : 0) - _grid.HorizontalScrollingOffset;
+            foreach (var dc in _grid.Columns.Cast<DataGridViewColumn>().Where(c => c.Visible).OrderBy(c => c.DisplayIndex))
+            {
+                var box = _filterStrip.Controls.Cast<Control>().FirstOrDefault(c => c.Tag == dc.Tag);
+                box?.SetBounds(x + 1, 1, dc.Width - 2, _filterStrip.Height - 2);
+                x += dc.Width;
+            }
         }
 
         private void ApplyReadOnly()
@@ -1871,7 +1958,9 @@ namespace Telerik.WinControls.UI
             var key = Tuple.Create(row, (GridViewColumn)col);
             GridCellElement el;
             if (!_customCells.TryGetValue(key, out el)) return;
-            e.PaintBackground(e.ClipBounds, (e.State & DataGridViewElementStates.Selected) != 0);
+            // Mono hands a cell of a selected row no Selected state, so that row's white text would vanish.
+            bool selected = (e.State & DataGridViewElementStates.Selected) != 0 || _grid.Rows[e.RowIndex].Selected;
+            using (var b = new SolidBrush(selected ? e.CellStyle.SelectionBackColor : e.CellStyle.BackColor)) e.Graphics.FillRectangle(b, e.CellBounds);
             Rectangle r = new Rectangle(e.CellBounds.X + 2, e.CellBounds.Y + 2, e.CellBounds.Width - 5, e.CellBounds.Height - 5);
             bool drewText = false;
             foreach (RadElement child in el.Children)
@@ -1998,6 +2087,7 @@ namespace Telerik.WinControls.UI
         protected override void OnHandleCreated(EventArgs e)
         {
             base.OnHandleCreated(e);
+            if (_filterCellsPending) BeginInvoke(new Action(CreateFilterCells));
             RefreshView();
         }
 

@@ -39,7 +39,7 @@ Public Class AddressNova
    End Property
 
    Private Shared Sub Open(target As String)
-      If Not String.IsNullOrEmpty(target) Then Process.Start(target)
+      If Not String.IsNullOrEmpty(target) Then Nova.Tools.StartLink(target)
    End Sub
 
 End Class

@@ -3204,4 +3204,7 @@ INSERT OR IGNORE INTO [Translations] ([LanguageCode], [DE], [EN]) VALUES
     ('Messuhr_Zykluskennlinie_Legende', 'T2Z', 'T2Z'),
     ('Messuhr_GetriebeZyklus', 'Getriebezyklus', 'Gearbox cycle'),
     ('Messuhr_Betriebspunkt', 'Betriebspunkt', 'Operating point'),
-    ('Messuhr_Betriebspunkt_Legende', 'BP', 'OP');
+    ('Messuhr_Betriebspunkt_Legende', 'BP', 'OP'),
+    ('norrovio_WGetriebeLast', 'Übertragungselement Getriebe - Last', 'Transmission element gearbox - load'),
+    ('norrovio_WBeschrMG', 'Übertragungselement zwischen Motor und Getriebe', 'Transmission element between motor and gearbox'),
+    ('norrovio_WBeschrGL', 'Übertragungselement zwischen Getriebe und Last', 'Transmission element between gearbox and load');

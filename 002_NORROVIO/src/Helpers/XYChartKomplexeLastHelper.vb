@@ -788,6 +788,10 @@ Public Class XYChartKomplexeLastHelper
         faktor(2) = Einheiten.Einheitensystem.Instance.GetKalkEinheit(einheit(2)).a1
         faktor(3) = Einheiten.Einheitensystem.Instance.GetKalkEinheit(einheit(3)).a1
         faktor(4) = Einheiten.Einheitensystem.Instance.GetKalkEinheit(einheit(4)).a1
+        ' Die Kurven zeigen Weg, Beschleunigung und Ruck der Zeitsegmente (in 1/min·s, 1/min/s ... bzw. m, m/s²).
+        For i = 1 To 4
+            faktor(i) *= Load.LastGridColumnsHelper.GetSegmentFaktor(norrovioApps.CurrentAppDefaults.Bewegungstyp, einheit(i))
+        Next
 
         With xychart
             ' The time axis is rescaled the same way as the Y axes.

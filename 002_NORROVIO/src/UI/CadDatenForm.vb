@@ -172,18 +172,14 @@ Public Class CadDatenForm
         Dim v_pp = gApp.Language.TwoLetterIsoLanguageName
         ' Single throws unless exactly one language entry matches the current code.
         Dim sprache As Language = Repositories.Repositories.Current.DropDownsRepository.GetLanguages(v_pp).Single(Function(l) l.LngID = v_pp)
-        Process.Start(sprache.CADUploadLink)
+        Nova.Tools.StartLink(sprache.CADUploadLink)
     End Sub
 
     Private Sub EMailAnButton_Click(sender As Object, e As EventArgs) Handles EMailAnButton.Click
         Cursor.Current = Cursors.WaitCursor
-        Using p As New Process
-            ' The address comes from the hidden link label, which also supplies the address shown
-            ' on the e-mail button.
-            p.StartInfo.FileName = "mailto:" & EMailAdresseLinkLabel.Text
-            p.StartInfo.UseShellExecute = True
-            p.StartInfo.RedirectStandardOutput = False
-            p.Start()
+        ' The address comes from the hidden link label, which also supplies the address shown
+        ' on the e-mail button.
+        Using p = Nova.Tools.StartLink("mailto:" & EMailAdresseLinkLabel.Text)
         End Using
     End Sub
 

@@ -43,7 +43,7 @@ Public Class Kontakt
     Private Sub EMailLabel_Click(sender As Object, e As EventArgs) Handles EMailLabel.Click
 
         Cursor.Current = Cursors.WaitCursor
-        Process.Start($"mailto:{EMailLabel.Text}")
+        Nova.Tools.StartLink($"mailto:{EMailLabel.Text}")
     End Sub
 
     Private Sub Kontakt_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -145,7 +145,7 @@ Namespace UI
         Private Sub GetriebeSerieClicked(sender As Object, e As EventArgs)
             Cursor.Current = Cursors.WaitCursor
             ' The sender must be a RadMenuItem with a non-null Tag, which is started as a process.
-            Process.Start(CType(sender, RadMenuItem).Tag.ToString())
+            Nova.Tools.StartLink(CType(sender, RadMenuItem).Tag.ToString())
         End Sub
 
         Private Sub ContextMenuService_ContextMenuDisplaying(sender As Object, e As ContextMenuDisplayingEventArgs)

@@ -488,9 +488,9 @@ Namespace UI
         Private Sub HomepageButton_Click(sender As Object, e As EventArgs) Handles HomepageButton.Click
             Cursor.Current = Cursors.WaitCursor
 
-            ' The link depends on the current UI language. Process.Start hands it to the system's
+            ' The link depends on the current UI language. StartLink hands it to the system's
             ' default handler.
-            Process.Start(Repositories.Repositories.Current.DropDownsRepository.GetLanguage(Main.gApp.Language.TwoLetterIsoLanguageName).HomepageLink)
+            Nova.Tools.StartLink(Repositories.Repositories.Current.DropDownsRepository.GetLanguage(Main.gApp.Language.TwoLetterIsoLanguageName).HomepageLink)
         End Sub
 
 #End Region

@@ -28,6 +28,15 @@ Public Class KomplexeLastFall
         Return zusatzdaten.Name & "_" & zeitpunkt.ToString()
     End Function
 
+    ''' <summary>
+    ''' Spalte eines Zusatzdatums in der Zeitpunkte-Tabelle: sein Name, außer wo eine Grundspalte
+    ''' (T, S, v, a, r; Spaltennamen ohne Groß-/Kleinschreibung) so heißt, etwa das Prozessmoment T
+    ''' des allgemeinen Lastfalls: dann der Name nach GetGridColName zum Start.
+    ''' </summary>
+    Public Shared Function GetZeitpunkteColName(ByVal zusatzdaten As Einstellungen.DatenDefaults) As String
+        Return If({"T", "S", "v", "a", "r"}.Contains(zusatzdaten.Name, StringComparer.OrdinalIgnoreCase), GetGridColName(zusatzdaten, Zeitverlauf.Zeitpunkt.Start), zusatzdaten.Name)
+    End Function
+
 
     ''' <summary>
     ''' Konvertiert ein Maß von einem Maß aufs andere, Normalweise h entspricht der Getriebeübersetzung
@@ -169,6 +178,7 @@ Public Class KomplexeLastFall
     Public Function GetExportZeitSegmenteTabelle(ByVal zusatzdatenDefaults As List(Of Einstellungen.DatenDefaults)) As DataTable
         Dim table = ErstelleZeitSegmenteTabelle(zusatzdatenDefaults)
         Dim defaults = If(zusatzdatenDefaults, New List(Of Einstellungen.DatenDefaults))
+        Dim k = SegmentFaktoren()
         For Each segment In ZeitIntervalle.SelectMany(Function(z) z.AlsEinzelsegmente())
             Dim abschnitte = segment.ZeitSegmente
             Dim dauer = abschnitte.Sum(Function(z) z.tG)
@@ -176,8 +186,8 @@ Public Class KomplexeLastFall
             Dim vE = If(abschnitte.Length = 0, segment.EndGeschwindigkeit, abschnitte(abschnitte.Length - 1).Calc_v(abschnitte(abschnitte.Length - 1).tG))
             Dim row = table.NewRow()
             row("POS") = table.Rows.Count + 1 : row("Bezeichnung") = segment.Beschreibung : row("T") = dauer
-            row("S") = abschnitte.Sum(Function(z) z.Calc_s(z.tG)) : row("vA") = vA : row("vE") = vE
-            row("a") = If(dauer > 0, (vE - vA) / dauer, 0) : row("r") = segment.RuckMax
+            row("S") = abschnitte.Sum(Function(z) z.Calc_s(z.tG)) * k.s : row("vA") = vA : row("vE") = vE
+            row("a") = If(dauer > 0, (vE - vA) / dauer, 0) * k.a : row("r") = segment.RuckMax * k.r
             For i = 0 To Math.Min(defaults.Count, segment.ZusatzDatenList.Count) - 1
                 row(GetGridColName(defaults(i), Zeitverlauf.Zeitpunkt.Start)) = segment(i).StartWert
                 row(GetGridColName(defaults(i), Zeitverlauf.Zeitpunkt.Ende)) = segment(i).EndWert
@@ -204,7 +214,7 @@ Public Class KomplexeLastFall
     ''' <summary>
     ''' Export Zeitpunkte: alle dblZeitSchritt Sekunden über das Lastspiel und an jeder
     ''' Abschnittsgrenze POS, Zeit T, Lage S seit Zyklusbeginn, v, a, r und je Zusatzdatum sein Wert
-    ''' (Spalte mit dem Namen des Zusatzdatums).
+    ''' (Spalte nach GetZeitpunkteColName).
     ''' </summary>
     ''' <param name="zusatzdatenDefaults"></param>
     ''' <returns></returns>
@@ -212,12 +222,13 @@ Public Class KomplexeLastFall
     Public Function GetExportZeitPunkteTabelle(ByVal dblZeitSchritt As Double, ByVal zusatzdatenDefaults As List(Of Einstellungen.DatenDefaults)) As DataTable
         Dim table = ErstelleZeitPunkteTabelle(zusatzdatenDefaults)
         Dim defaults = If(zusatzdatenDefaults, New List(Of Einstellungen.DatenDefaults))
+        Dim k = SegmentFaktoren()
         For Each punkt In Abtastpunkte(dblZeitSchritt)
             Dim row = table.NewRow()
-            row("POS") = table.Rows.Count + 1 : row("T") = punkt.t : row("S") = punkt.s
-            row("v") = punkt.abschnitt.Calc_v(punkt.tAbschnitt) : row("a") = punkt.abschnitt.Calc_a(punkt.tAbschnitt) : row("r") = punkt.abschnitt.Calc_r(punkt.tAbschnitt)
+            row("POS") = table.Rows.Count + 1 : row("T") = punkt.t : row("S") = punkt.s * k.s
+            row("v") = punkt.abschnitt.Calc_v(punkt.tAbschnitt) : row("a") = punkt.abschnitt.Calc_a(punkt.tAbschnitt) * k.a : row("r") = punkt.abschnitt.Calc_r(punkt.tAbschnitt) * k.r
             For i = 0 To Math.Min(defaults.Count, punkt.segment.ZusatzDatenList.Count) - 1
-                row(defaults(i).Name) = punkt.segment(i).WertBei(punkt.tSegment)
+                row(GetZeitpunkteColName(defaults(i))) = punkt.segment(i).WertBei(punkt.tSegment)
             Next
             table.Rows.Add(row)
         Next
@@ -256,6 +267,16 @@ Public Class KomplexeLastFall
         Return table
     End Function
 
+    ''' <summary>
+    ''' Die Faktoren von Weg, Beschleunigung und Ruck der Zeitsegmente in die Recheneinheiten, in
+    ''' denen die Exportspalten sie zeigen (LastGridColumnsHelper.GetSegmentFaktor).
+    ''' </summary>
+    Private Function SegmentFaktoren() As (s As Double, a As Double, r As Double)
+        Dim typ = NORROVIOApps.CurrentAppDefaults.Bewegungstyp
+        Dim manager As New BewegungstypManager(typ)
+        Return (LastGridColumnsHelper.GetSegmentFaktor(typ, manager.GetMaßIDWeg), LastGridColumnsHelper.GetSegmentFaktor(typ, manager.GetMaßIDBeschleunigung), LastGridColumnsHelper.GetSegmentFaktor(typ, manager.GetMaßIDRuck))
+    End Function
+
     Private Function ErstelleZeitPunkteTabelle(ByVal zusatzdatenDefaults As List(Of Einstellungen.DatenDefaults)) As DataTable
         Dim table As New DataTable("Zeitpunkte")
         table.Columns.Add("POS", GetType(Integer))
@@ -263,7 +284,7 @@ Public Class KomplexeLastFall
             table.Columns.Add(name, GetType(Double))
         Next
         For Each zusatz In If(zusatzdatenDefaults, New List(Of Einstellungen.DatenDefaults))
-            table.Columns.Add(zusatz.Name, GetType(Double))
+            table.Columns.Add(GetZeitpunkteColName(zusatz), GetType(Double))
         Next
         Return table
     End Function

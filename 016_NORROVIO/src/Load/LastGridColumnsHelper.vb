@@ -27,5 +27,16 @@ Public Class LastGridColumnsHelper
         Return If(linear, "v", "n") & If(zeitpunkt = Zeitpunkt.Start, "A", "E")
     End Function
 
+    ''' <summary>
+    ''' Faktor von einer Größe der Zeitsegmente in die Recheneinheit von maß: die Segmente rechnen
+    ''' mit der Geschwindigkeit in ihrer Recheneinheit (1/min bzw. m/s) und in Sekunden, den Weg
+    ''' also in 1/min·s bzw. m, die Beschleunigung in 1/min/s bzw. m/s². Mit den ausgelieferten
+    ''' Recheneinheiten 6 für ° und 1000 für mm, 2π/60 für rad/s² und rad/s³.
+    ''' </summary>
+    Public Shared Function GetSegmentFaktor(ByVal bewegungstyp As BewegungsTyp, ByVal maß As DriveControl.Einheiten.Maß) As Double
+        Dim geschwindigkeit = New DriveControl.Regelstrecke.Last.BewegungstypManager(bewegungstyp).GetMaßIDGeschwindigkeit()
+        Return DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(geschwindigkeit).a1 / DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(maß).a1
+    End Function
+
 End Class
 End Namespace

@@ -53,14 +53,16 @@ Namespace Load
 
     ''' <summary>
     ''' The export tables of the load definition for a run-up from 0 to 600 1/min in 2 s with Tp
-    ''' from 10 to 30, then 1 s at 600 with Tp 30: per segment T, S (600·2/2 = 600), vA, vE, a = 300
-    ''' and Tp at start and end; every 0.5 s and at the segment border the point values (T 1: v 300,
-    ''' S 150, Tp 20); in 1 s pieces start and end speed and Tp of each piece.
+    ''' from 10 to 30, then 1 s at 600 with Tp 30: per segment T, S (10 U/s·2 s/2 = 10 U = 3600°), vA,
+    ''' vE, a = 300 1/min/s = 10π rad/s² and Tp at start and end; every 0.5 s and at the segment
+    ''' border the point values (T 1: v 300, S 900°, Tp 20); in 1 s pieces start and end speed and Tp
+    ''' of each piece.
     ''' </summary>
     Public Class KomplexeLastFallTests
 
         <Fact>
         Public Sub Export_GivesSegmentsPointsAndLinearPieces()
+            Tools.Programm.Starten()
             Dim defaults As New List(Of DatenDefaults) From {New DatenDefaults("Tp", "Tp", Global.NORROVIO.DriveControl.Einheiten.Maß.Drehmoment, "")}
             Dim last As New Global.NORROVIO.Load.KomplexeLastFall With {.NORROVIOApps = New NORROVIOApps(Applikation.Allgemein)}
             For Each abschnitt In {({0.0, 600, 2, 10, 30}), ({600.0, 600, 1, 30, 30})}
@@ -71,10 +73,10 @@ Namespace Load
             Next
 
             Dim segmente = last.GetExportZeitSegmenteTabelle(defaults)
-            Assert.Equal({2.0, 600, 0, 600, 300, 10, 30}, {"T", "S", "vA", "vE", "a", "Tp_Start", "Tp_Ende"}.Select(Function(c) CDbl(segmente.Rows(0)(c))))
+            Assert.Equal({2.0, 3600, 0, 600, 31.4159, 10, 30}, {"T", "S", "vA", "vE", "a", "Tp_Start", "Tp_Ende"}.Select(Function(c) Math.Round(CDbl(segmente.Rows(0)(c)), 4)))
             Dim punkte = last.GetExportZeitPunkteTabelle(0.5, defaults)
             Assert.Equal({0, 0.5, 1, 1.5, 2, 2, 2.5, 3}, punkte.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("T"))))
-            Assert.Equal({1.0, 150, 300, 20}, {"T", "S", "v", "Tp"}.Select(Function(c) CDbl(punkte.Rows(2)(c))))
+            Assert.Equal({1.0, 900, 300, 20}, {"T", "S", "v", "Tp"}.Select(Function(c) Math.Round(CDbl(punkte.Rows(2)(c)), 4)))
             Dim stuecke = last.GetExportLineareZeitSegmenteTabelle(1, last.NORROVIOApps)
             Assert.Equal(3, stuecke.Rows.Count)
             Assert.Equal({1.0, 300, 600}, {"t", "vA", "vE"}.Select(Function(c) CDbl(stuecke.Rows(1)(c))))

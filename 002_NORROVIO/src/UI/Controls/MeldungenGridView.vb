@@ -182,7 +182,7 @@ Public Class MeldungenGridView
         Dim tdfLink = language.GetTdfLink(produktschluessel)
 
         ' Only the returned Process object is disposed. The started program keeps running.
-        Using Process.Start(tdfLink)
+        Using Nova.Tools.StartLink(tdfLink)
         End Using
     End Sub
 

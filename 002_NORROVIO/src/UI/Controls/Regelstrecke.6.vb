@@ -185,9 +185,9 @@ Partial Public Class Regelstrecke
             ' The stored link holds a "/de/" segment that is replaced by the chosen language. A
             ' link without that segment opens unchanged.
             link = link.Replace("/de/", sprache.URLLanguagePart)
-            ' Using disposes only the Process object. Process.Start may return Nothing, which
+            ' Using disposes only the Process object. StartLink may return Nothing, which
             ' Using accepts.
-            Using p = Process.Start(link)
+            Using p = Nova.Tools.StartLink(link)
             End Using
         End If
     End Sub

@@ -182,7 +182,7 @@ Partial Class LastSegment
 		End If
 
 		SegmentZeit_TechnischerWert.KalkWert = EinzelSegment.Zeit
-		SegmentWeg_TechnischerWert.KalkWert = EinzelSegment.Weg
+		SegmentWeg_TechnischerWert.KalkWert = EinzelSegment.Weg * WegFaktor
 		SegmentStartGeschwindigkeit_TechnischerWert.KalkWert = EinzelSegment.StartGeschwindigkeit
 		SegmentEndGeschwindigkeit_TechnischerWert.KalkWert = EinzelSegment.EndGeschwindigkeit
 		SegmentBeschlMax_TechnischerWert.KalkWert = EinzelSegment.BeschleunigungMax
@@ -209,7 +209,7 @@ Partial Class LastSegment
 		End If
 
 		ZeitBewegung_TechnischerWert.KalkWert = Bewegung.Zeit
-		WegBewegung_TechnischerWert.KalkWert = Bewegung.Weg
+		WegBewegung_TechnischerWert.KalkWert = Bewegung.Weg * WegFaktor
 
 		' ReadOnly is set from _bewegungStartEndeReadOnly on every load, before the value is
 		' written.
@@ -227,8 +227,8 @@ Partial Class LastSegment
 		BeschleunigungsregelBewegungDropDown.SetNullableValue(Of Zeitverlauf.BeschlRegel)(New Zeitverlauf.BeschlRegel With {.Name = Main.gApp.Language.Text(Bewegung.GetBeschleunigungsregelNameSprachcode(_bewBeschlRegel)), .Typ = _bewBeschlRegel})
 
 		RuckBewegungCheckBox.Checked = CBool(Bewegung.MitRuck)
-		BeschleunigungBewegungAbsolut_TechnischerWert.KalkWert = Bewegung.AnfangsBeschleinigung
-		BremsenBewegungAbsolut_TechnischerWert.KalkWert = Bewegung.EndBeschleinigung
+		BeschleunigungBewegungAbsolut_TechnischerWert.KalkWert = Bewegung.AnfangsBeschleinigung * BeschlFaktor
+		BremsenBewegungAbsolut_TechnischerWert.KalkWert = Bewegung.EndBeschleinigung * BeschlFaktor
 
 		' This runs after both acceleration values are in their inputs and before the jerk values
 		' are loaded.

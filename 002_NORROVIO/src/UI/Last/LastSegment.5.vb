@@ -261,7 +261,7 @@ Partial Public Class LastSegment
                     EinzelSegment.RuckInputType = RuckEingabetyp.absolut
                 End If
                 EinzelSegment.Zeit = SegmentZeit_TechnischerWert.KalkWert
-                EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
+                EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert / WegFaktor
                 EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                 EinzelSegment.EndGeschwindigkeit = SegmentEndGeschwindigkeit_TechnischerWert.KalkWert
                 EinzelSegment.BeschleunigungMax = SegmentBeschlMax_TechnischerWert.KalkWert
@@ -300,12 +300,12 @@ Partial Public Class LastSegment
                     Bewegung.EndRuckInputType = RuckEingabetyp.absolut
                 End If
                 Bewegung.Zeit = ZeitBewegung_TechnischerWert.KalkWert
-                Bewegung.Weg = WegBewegung_TechnischerWert.KalkWert
+                Bewegung.Weg = WegBewegung_TechnischerWert.KalkWert / WegFaktor
                 Bewegung.StartGeschwindigkeit = GeschwindkeitStartBewegung_TechnischerWert.KalkWert
                 Bewegung.MaxGeschwindigkeit = GeschwindigkeitMaxBewegung_TechnischerWert.KalkWert
                 Bewegung.EndGeschwindigkeit = GeschwindigkeitEndeBewegung_TechnischerWert.KalkWert
-                Bewegung.AnfangsBeschleinigung = BeschleunigungBewegungAbsolut_TechnischerWert.KalkWert
-                Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert
+                Bewegung.AnfangsBeschleinigung = BeschleunigungBewegungAbsolut_TechnischerWert.KalkWert / BeschlFaktor
+                Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert / BeschlFaktor
                 ' The percentages are converted with the same unit as in the status check, so the
                 ' stored value matches the checked 0 to 100 range.
                 Bewegung.AnfangsSKurveProz = Einheitensystem.Instance.Umrechnen(RuckStartProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert

@@ -35,7 +35,7 @@ Partial Public Class LastSegment
 
                 ElseIf SegmentWegCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
                     EinzelSegment.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
-                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
+                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert / WegFaktor
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                     EinzelSegment.EndGeschwindigkeit = SegmentEndGeschwindigkeit_TechnischerWert.KalkWert
 
@@ -45,7 +45,7 @@ Partial Public Class LastSegment
                     ' Zeit_Weg writes only the start speed, because the end speed follows from
                     ' time and distance.
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
-                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
+                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert / WegFaktor
 
                 End If
 
@@ -77,7 +77,7 @@ Partial Public Class LastSegment
 
                 ElseIf SegmentWegCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
                     EinzelSegment.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
-                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
+                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert / WegFaktor
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                     EinzelSegment.EndGeschwindigkeit = SegmentEndGeschwindigkeit_TechnischerWert.KalkWert
 
@@ -85,7 +85,7 @@ Partial Public Class LastSegment
                     EinzelSegment.InputType = ZeitWegGeschwEingabetyp.ZeitWeg
                     EinzelSegment.Zeit = SegmentZeit_TechnischerWert.KalkWert
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
-                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
+                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert / WegFaktor
 
                 End If
 
@@ -132,7 +132,7 @@ Partial Public Class LastSegment
 
                 ElseIf SegmentWegCheckBox.Checked And SegmentGeschwindigkeitCheckBox.Checked Then
                     EinzelSegment.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
-                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
+                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert / WegFaktor
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
                     EinzelSegment.EndGeschwindigkeit = SegmentEndGeschwindigkeit_TechnischerWert.KalkWert
 
@@ -140,7 +140,7 @@ Partial Public Class LastSegment
                     EinzelSegment.InputType = ZeitWegGeschwEingabetyp.ZeitWeg
                     EinzelSegment.Zeit = SegmentZeit_TechnischerWert.KalkWert
                     EinzelSegment.StartGeschwindigkeit = SegmentStartGeschwindigkeit_TechnischerWert.KalkWert
-                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert
+                    EinzelSegment.Weg = SegmentWeg_TechnischerWert.KalkWert / WegFaktor
 
                 End If
                 ' Here MitRuck is written after the inputs and no jerk value is written, unlike
@@ -244,26 +244,26 @@ Partial Public Class LastSegment
                 Bewegung.StartGeschwindigkeit = GeschwindkeitStartBewegung_TechnischerWert.KalkWert
                 Bewegung.MaxGeschwindigkeit = GeschwindigkeitMaxBewegung_TechnischerWert.KalkWert
                 Bewegung.EndGeschwindigkeit = GeschwindigkeitEndeBewegung_TechnischerWert.KalkWert
-                Bewegung.AnfangsBeschleinigung = BeschleunigungBewegungAbsolut_TechnischerWert.KalkWert
-                Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert
+                Bewegung.AnfangsBeschleinigung = BeschleunigungBewegungAbsolut_TechnischerWert.KalkWert / BeschlFaktor
+                Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert / BeschlFaktor
 
             ElseIf WegBewegungCheckBox.Checked And GeschwindigkeitBewegungCheckBox.Checked Then
                 Bewegung.InputType = ZeitWegGeschwEingabetyp.WegGeschwindigkeit
-                Bewegung.Weg = WegBewegung_TechnischerWert.KalkWert
+                Bewegung.Weg = WegBewegung_TechnischerWert.KalkWert / WegFaktor
                 Bewegung.StartGeschwindigkeit = GeschwindkeitStartBewegung_TechnischerWert.KalkWert
                 Bewegung.MaxGeschwindigkeit = GeschwindigkeitMaxBewegung_TechnischerWert.KalkWert
                 Bewegung.EndGeschwindigkeit = GeschwindigkeitEndeBewegung_TechnischerWert.KalkWert
-                Bewegung.AnfangsBeschleinigung = BeschleunigungBewegungAbsolut_TechnischerWert.KalkWert
-                Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert
+                Bewegung.AnfangsBeschleinigung = BeschleunigungBewegungAbsolut_TechnischerWert.KalkWert / BeschlFaktor
+                Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert / BeschlFaktor
 
             ElseIf ZeitBewegungCheckBox.Checked And WegBewegungCheckBox.Checked Then
                 Bewegung.InputType = ZeitWegGeschwEingabetyp.ZeitWeg
                 Bewegung.Zeit = ZeitBewegung_TechnischerWert.KalkWert
                 Bewegung.StartGeschwindigkeit = GeschwindkeitStartBewegung_TechnischerWert.KalkWert
                 Bewegung.EndGeschwindigkeit = GeschwindigkeitEndeBewegung_TechnischerWert.KalkWert
-                Bewegung.AnfangsBeschleinigung = BeschleunigungBewegungAbsolut_TechnischerWert.KalkWert
-                Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert
-                Bewegung.Weg = WegBewegung_TechnischerWert.KalkWert
+                Bewegung.AnfangsBeschleinigung = BeschleunigungBewegungAbsolut_TechnischerWert.KalkWert / BeschlFaktor
+                Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert / BeschlFaktor
+                Bewegung.Weg = WegBewegung_TechnischerWert.KalkWert / WegFaktor
             End If
 
 

@@ -352,6 +352,27 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 		SegmentRuckMax_TechnischerWert.Init(bewegungstypManager.GetMaßIDRuck(), Main.gApp.Language.Text("norrovio_lblSegBeschlMax"), 0, True)
 	End Sub
 
+	''' <summary>
+	''' Weg und Beschleunigung der Zeitintervalle rechnen in der Recheneinheit der Geschwindigkeit
+	''' und in s (1/min·s, 1/min/s bzw. m, m/s²); die Felder zeigen Recheneinheiten von Weg und
+	''' Beschleunigung (LastGridColumnsHelper.GetSegmentFaktor).
+	''' </summary>
+	Private Function SegmentFaktor(maß As Func(Of BewegungstypManager, Maß)) As Double
+		Return Global.NORROVIO.Load.LastGridColumnsHelper.GetSegmentFaktor(NorrovioApps.CurrentAppDefaults.Bewegungstyp, maß(New BewegungstypManager(NorrovioApps.CurrentAppDefaults.Bewegungstyp)))
+	End Function
+
+	Private ReadOnly Property WegFaktor As Double
+		Get
+			Return SegmentFaktor(Function(m) m.GetMaßIDWeg())
+		End Get
+	End Property
+
+	Private ReadOnly Property BeschlFaktor As Double
+		Get
+			Return SegmentFaktor(Function(m) m.GetMaßIDBeschleunigung())
+		End Get
+	End Property
+
 	Private Sub InitTechnischeWertControlsBewegung()
 		ZeitBewegung_TechnischerWert.Init(Maß.Zeit, "", 0, True)
 		Dim bewegungstypManager As New BewegungstypManager(NorrovioApps.CurrentAppDefaults.Bewegungstyp)

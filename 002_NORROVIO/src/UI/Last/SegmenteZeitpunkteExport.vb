@@ -184,8 +184,8 @@ Public Class SegmenteZeitpunkteExport
                     AddTechnischerWertColumn(zusatzdaten, Zeitverlauf.Zeitpunkt.Ende)
                 Case ExcelExportModus.Zeitpunkte
                     ' In point mode the column is keyed by the plain name, with no start/end
-                    ' variant.
-                    Dim fieldName = zusatzdaten.Name
+                    ' variant, unless a base column has that name (see GetZeitpunkteColName).
+                    Dim fieldName = KomplexeLastFall.GetZeitpunkteColName(zusatzdaten)
                     Dim header = GetGridColumnHeader(Zeitverlauf.Zeitpunkt.Start, zusatzdaten)
                     LastRadGridView.Columns.Add(GridColumnsHelper.GetGridTechnischerWertColumn(fieldName, header, 60,
                                                                                                zusatzdaten.MassID))

@@ -280,7 +280,7 @@ Namespace UI.Rechner
             Me.AbweichenderStartpunktGesamtTechnischerWert.LabelWidth = 60
             Me.AbweichenderStartpunktGesamtTechnischerWert.Location = New System.Drawing.Point(0, 283)
             Me.AbweichenderStartpunktGesamtTechnischerWert.Margin = New System.Windows.Forms.Padding(0)
-            Me.AbweichenderStartpunktGesamtTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
+            Me.AbweichenderStartpunktGesamtTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
             Me.AbweichenderStartpunktGesamtTechnischerWert.Maximum = Nothing
             Me.AbweichenderStartpunktGesamtTechnischerWert.Minimum = Nothing
             Me.AbweichenderStartpunktGesamtTechnischerWert.Name = "AbweichenderStartpunktGesamtTechnischerWert"
@@ -494,7 +494,7 @@ Namespace UI.Rechner
             Me.AchsenAbstandTechnischerWert.EinheitenID = 0
             Me.AchsenAbstandTechnischerWert.LabelWidth = 60
             Me.AchsenAbstandTechnischerWert.Location = New System.Drawing.Point(3, 110)
-            Me.AchsenAbstandTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
+            Me.AchsenAbstandTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
             Me.AchsenAbstandTechnischerWert.Maximum = Nothing
             Me.AchsenAbstandTechnischerWert.Minimum = Nothing
             Me.AchsenAbstandTechnischerWert.Name = "AchsenAbstandTechnischerWert"
@@ -795,7 +795,7 @@ Namespace UI.Rechner
             Me.AbweichenderStartpunktEKTechnischerWert.LabelWidth = 60
             Me.AbweichenderStartpunktEKTechnischerWert.Location = New System.Drawing.Point(3, 289)
             Me.AbweichenderStartpunktEKTechnischerWert.Margin = New System.Windows.Forms.Padding(3, 3, 0, 3)
-            Me.AbweichenderStartpunktEKTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
+            Me.AbweichenderStartpunktEKTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
             Me.AbweichenderStartpunktEKTechnischerWert.Maximum = Nothing
             Me.AbweichenderStartpunktEKTechnischerWert.Minimum = Nothing
             Me.AbweichenderStartpunktEKTechnischerWert.Name = "AbweichenderStartpunktEKTechnischerWert"
@@ -819,7 +819,7 @@ Namespace UI.Rechner
             Me.VerteilungsWinkelTechnischerWert.LabelWidth = 60
             Me.VerteilungsWinkelTechnischerWert.Location = New System.Drawing.Point(3, 262)
             Me.VerteilungsWinkelTechnischerWert.Margin = New System.Windows.Forms.Padding(3, 3, 0, 3)
-            Me.VerteilungsWinkelTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Geschwindigkeit
+            Me.VerteilungsWinkelTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Winkel
             Me.VerteilungsWinkelTechnischerWert.Maximum = Nothing
             Me.VerteilungsWinkelTechnischerWert.Minimum = Nothing
             Me.VerteilungsWinkelTechnischerWert.Name = "VerteilungsWinkelTechnischerWert"
@@ -844,7 +844,7 @@ Namespace UI.Rechner
             Me.StartWinkelTechnischerWert.LabelWidth = 60
             Me.StartWinkelTechnischerWert.Location = New System.Drawing.Point(3, 235)
             Me.StartWinkelTechnischerWert.Margin = New System.Windows.Forms.Padding(3, 3, 0, 3)
-            Me.StartWinkelTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Geschwindigkeit
+            Me.StartWinkelTechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Winkel
             Me.StartWinkelTechnischerWert.Maximum = Nothing
             Me.StartWinkelTechnischerWert.Minimum = Nothing
             Me.StartWinkelTechnischerWert.Name = "StartWinkelTechnischerWert"

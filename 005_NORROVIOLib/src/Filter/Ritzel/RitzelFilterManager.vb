@@ -109,6 +109,7 @@ Public Class RitzelFilterManager
         Produktfilter.Reset()
         Spaltenfilter.Reset()
         Auslastungsfilter.Reset()
+        Auslastungsfilter.FilterAktiv = False
         Geometrieabgleich.FilterAktiv = False
     End Sub
 

@@ -1,0 +1,176 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen
+Imports NORROVIO.DriveControl.Regelstrecke.Verbindungselemente
+Imports NORROVIO.UI.Controls
+Imports NORROVIO.UI.Manager
+Imports NORROVIO.UI.Ritzel
+Imports NORROVIO.Tests.Tools.Programm
+
+Namespace Selection
+
+    ''' <summary>
+    ''' The pinion choice, the transmission elements and the expert results of a design (issue 17,
+    ''' jobs 6 and 7): a design registered with the program's RegelstreckenManager, its pinion
+    ''' selector and the dialogs its pictures and buttons open (answered from a timer).
+    ''' </summary>
+    Public Class RitzelUndVerbindungTests
+        Implements IDisposable
+
+        Private ReadOnly _manager As RegelstreckenManager
+        Private ReadOnly _strecke As Regelstrecke
+        Private ReadOnly _fenster As New Form With {.Width = 1280, .Height = 900}
+        Private _fehler As Exception
+
+        Public Sub New()
+            Starten()
+            _manager = New RegelstreckenManager(Global.NORROVIO.Main.gApp.Language)
+            _strecke = New Regelstrecke With {.Dock = DockStyle.Fill}
+            _fenster.Controls.Add(_strecke)
+            _fenster.Show()
+            _manager.RegelstreckeRegistrieren(_strecke)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _manager.Dispose()
+            _fenster.Dispose()
+        End Sub
+
+        Private ReadOnly Property Ritzelauswahl As RitzelAuswahl
+            Get
+                Return Alle(_strecke).OfType(Of RitzelAuswahl)().Single()
+            End Get
+        End Property
+
+        Private Function LastControl(typ As String) As Control
+            Return Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)().Single(Function(c) c.GetType().Name = typ)
+        End Function
+
+        ''' <summary>A rack and pinion with a process force, the pinion taken from the catalogue.</summary>
+        Private Sub RitzelVerwenden(kraft As String)
+            _manager.ApplikationWechseln(Applikation.RitzelZahnstange)
+            Eingeben(Feld(Of Control)(LastControl("Last"), "M_TechnischerWert"), "100")
+            Eingeben(Feld(Of Control)(LastControl("Last"), "FP_TechnischerWert"), kraft)
+            Eingeben(Feld(Of Control)(LastControl("Dynamik"), "n2_TechnischerWert"), "1")
+            Eingeben(Feld(Of Control)(LastControl("Dynamik"), "t_TechnischerWert"), "2")
+            Feld(Of Telerik.WinControls.UI.RadCheckBox)(Ritzelauswahl, "VerwendenCheckBox").Checked = True
+        End Sub
+
+        ''' <summary>A general load of 50 Nm at 300 1/min on the gearbox NP090-5-1B.</summary>
+        Private Sub Allgemein()
+            _manager.ApplikationWechseln(Applikation.Allgemein)
+            _strecke.Getriebe = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebe().Single(Function(g) g.Produktschluessel = "NP090-5-1B")
+            Eingeben(Feld(Of Control)(LastControl("Last"), "TP_TechnischerWert"), "50")
+            Eingeben(Feld(Of Control)(LastControl("Dynamik"), "n2_TechnischerWert"), "300")
+            Eingeben(Feld(Of Control)(LastControl("Dynamik"), "t_TechnischerWert"), "2")
+        End Sub
+
+        ''' <summary>Runs a handler that opens a modal dialog of type T; a timer posts the answer into its loop, and cancels it if it is still open.</summary>
+        Private Sub Modal(Of T As Form)(handler As Action, antwort As Action(Of T))
+            Dim runde = 0
+            Using timer As New Timer With {.Interval = 100}
+                AddHandler timer.Tick, Sub()
+                                           Dim dialog = System.Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                           If dialog Is Nothing Then Return
+                                           runde += 1
+                                           If runde = 1 Then
+                                               dialog.BeginInvoke(New Action(Sub()
+                                                                                 Try
+                                                                                     antwort(dialog)
+                                                                                 Catch ex As Exception
+                                                                                     _fehler = If(_fehler, ex)
+                                                                                     dialog.DialogResult = DialogResult.Cancel
+                                                                                 End Try
+                                                                             End Sub))
+                                           ElseIf runde = 30 Then
+                                               dialog.DialogResult = DialogResult.Cancel
+                                           End If
+                                       End Sub
+                timer.Start()
+                handler()
+            End Using
+            If _fehler IsNot Nothing Then Throw New InvalidOperationException("Dialog", _fehler)
+        End Sub
+
+        <Fact>
+        Public Sub Ritzel_AusDemKatalogGewaehlt_RechnetDieAuslegungNeu()
+            RitzelVerwenden("1000")
+            ' T = F·d/2 with the pitch diameter of the chosen pinion (mm).
+            Assert.Equal("PK1", Ritzelauswahl.Ritzel.Ritzel_Typ)
+            Assert.Equal(1000 * 42.441 / 2000, _strecke.Calc.Ergebnisse.Werte.MaxDrehmoment.Wert, 3)
+
+            Feld(Of UpDownComboBox)(Ritzelauswahl, "RitzelTypUpDownComboBox").SelectedValue = "PM1"
+            Assert.Equal(3.0, Ritzelauswahl.Ritzel.Modul)
+            Assert.Equal(1000 * 63.662 / 2000, _strecke.Calc.Ergebnisse.Werte.MaxDrehmoment.Wert, 3)
+        End Sub
+
+        <Fact>
+        Public Sub RitzelTabelle_AuslastungsfilterOhneZeile_NichtsZuUebernehmen_ZuruecksetzenZeigtAlle()
+            RitzelVerwenden("20000")
+            Dim zeilen As New List(Of Integer)
+            Modal(Of RitzelTabelle)(Sub() Feld(Of Telerik.WinControls.UI.RadButton)(Ritzelauswahl, "RitzelTabelleOeffnenRadButton").PerformClick(),
+                Sub(tabelle)
+                    Dim grid = Feld(Of Telerik.WinControls.UI.RadGridView)(tabelle, "RitzelRadGridView")
+                    zeilen.Add(grid.Rows.Count)
+                    ' Neither pinion carries the torque of 20 kN on its pitch circle.
+                    Feld(Of FilterToggleButton)(tabelle, "AuslastungsfilterToggleButton").IsToggled = True
+                    zeilen.Add(grid.Rows.Count)
+                    Feld(Of Telerik.WinControls.UI.RadButton)(tabelle, "RitzelUebernehmenButton").PerformClick()
+                    Assert.Equal(DialogResult.None, tabelle.DialogResult)
+                    Feld(Of Telerik.WinControls.UI.RadButton)(tabelle, "FilterZuruecksetzenButton").PerformClick()
+                    zeilen.Add(grid.Rows.Count)
+                    tabelle.DialogResult = DialogResult.Cancel
+                End Sub)
+
+            Assert.Equal({2, 0, 2}, zeilen)
+            Assert.Equal("PK1", Ritzelauswahl.Ritzel.Ritzel_Typ)
+        End Sub
+
+        <Fact>
+        Public Sub Verbindungselement_ZahnradstufeZwischenMotorUndGetriebe_RechnetNeu()
+            Allgemein()
+            Dim motorMoment = _strecke.Calc.Ergebnisse.Werte.MaxAntriebsdrehmoment.Wert
+
+            Modal(Of Global.NORROVIO.UI.Verbindungselemente.VerbindungselementFenster)(
+                Sub() _strecke.GetType().GetMethod("VerbindungselementMotorGetriebePictureBox_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_strecke, {Nothing, EventArgs.Empty}),
+                Sub(form)
+                    Feld(Of Telerik.WinControls.UI.RadDropDownList)(form, "VerbindungselementeDropDown").SelectedValue = VerbindungselementTyp.Zahnradstufe
+                    Dim stufe = Feld(Of Control)(form, "Stirnradstufe")
+                    ' A diameter of 0 is not taken (0.1 instead); then 50 and 100.
+                    Eingeben(Feld(Of Control)(stufe, "DM1_TechnischerWert"), "0")
+                    Assert.Equal(0.1, Feld(Of TechnischerWert)(stufe, "DM1_TechnischerWert").KalkWert, 6)
+                    Eingeben(Feld(Of Control)(stufe, "DM1_TechnischerWert"), "50")
+                    Eingeben(Feld(Of Control)(stufe, "DM2_TechnischerWert"), "100")
+                    Eingeben(Feld(Of Control)(stufe, "Eta_TechnischerWert"), "95")
+                    Feld(Of Telerik.WinControls.UI.RadButton)(form, "ÜbernehmenButton").PerformClick()
+                End Sub)
+
+            Dim zahnradstufe = Assert.IsType(Of Zahnradstufe)(_strecke.Verbindungselemente.MotorGetriebe)
+            Assert.Equal({50.0, 100.0, 95.0}, {zahnradstufe.d01, zahnradstufe.d02, zahnradstufe.ni})
+            ' The motor turns twice as fast through the stage, so it needs half the torque over η.
+            Assert.Equal(motorMoment / 2 / 0.95, _strecke.Calc.Ergebnisse.Werte.MaxAntriebsdrehmoment.Wert, 3)
+        End Sub
+
+        <Fact>
+        Public Sub Expertenergebnisse_Lagerdaten_ZeigenDieWerteDerNeuenAuslegung()
+            Allgemein()
+            Eingeben(Feld(Of Control)(LastControl("Last"), "FR_TechnischerWert"), "2000")
+            Using experten As New ExpertenErgebnisse
+                _fenster.Controls.Add(experten)
+                ' As the main window hands the results over (SetErgebnisControls).
+                experten.Ergebnisse = _strecke.Calc.Ergebnisse.Werte.GetAll().Select(Function(e) e.ToDriveControl).ToList()
+                experten.GetType().GetMethod("ErgebnisItemInfoButton_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(experten, {Feld(Of Object)(experten, "L10AbtriebswelleAErgebnisItem"), EventArgs.Empty})
+
+                Using lagerdaten = System.Windows.Forms.Application.OpenForms.OfType(Of Global.NORROVIO.UI.LagerDaten)().Single()
+                    Dim zeilen = Feld(Of Control)(lagerdaten, "TableLayoutPanel1").Controls.OfType(Of ErgebnisItem)().Select(Function(i) i.bab).ToArray()
+                    Assert.Equal({"LagerA_MittlereDrehzahl", "LagerA_MittlereRadialkraft", "LagerA_MittlereAxialkraft", "LagerA_S0"}, zeilen.Select(Function(z) z.Key.Name))
+                    Dim radialkraft = _strecke.Calc.Ergebnisse.Werte.L10AbtriebswelleA_MittlereRadialkraft.Wert
+                    Assert.True(radialkraft > 0)
+                    Assert.Equal(radialkraft, zeilen(1).Wert, 3)
+                End Using
+            End Using
+        End Sub
+
+    End Class
+
+End Namespace
