@@ -20,7 +20,6 @@ Namespace Selection
         Private ReadOnly _manager As RegelstreckenManager
         Private ReadOnly _strecke As Regelstrecke
         Private ReadOnly _fenster As New Form With {.Width = 1280, .Height = 900}
-        Private _fehler As Exception
 
         Public Sub New()
             Starten()
@@ -65,33 +64,6 @@ Namespace Selection
             Eingeben(Feld(Of Control)(LastControl("Dynamik"), "t_TechnischerWert"), "2")
         End Sub
 
-        ''' <summary>Runs a handler that opens a modal dialog of type T; a timer posts the answer into its loop, and cancels it if it is still open.</summary>
-        Private Sub Modal(Of T As Form)(handler As Action, antwort As Action(Of T))
-            Dim runde = 0
-            Using timer As New Timer With {.Interval = 100}
-                AddHandler timer.Tick, Sub()
-                                           Dim dialog = System.Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
-                                           If dialog Is Nothing Then Return
-                                           runde += 1
-                                           If runde = 1 Then
-                                               dialog.BeginInvoke(New Action(Sub()
-                                                                                 Try
-                                                                                     antwort(dialog)
-                                                                                 Catch ex As Exception
-                                                                                     _fehler = If(_fehler, ex)
-                                                                                     dialog.DialogResult = DialogResult.Cancel
-                                                                                 End Try
-                                                                             End Sub))
-                                           ElseIf runde = 30 Then
-                                               dialog.DialogResult = DialogResult.Cancel
-                                           End If
-                                       End Sub
-                timer.Start()
-                handler()
-            End Using
-            If _fehler IsNot Nothing Then Throw New InvalidOperationException("Dialog", _fehler)
-        End Sub
-
         <Fact>
         Public Sub Ritzel_AusDemKatalogGewaehlt_RechnetDieAuslegungNeu()
             RitzelVerwenden("1000")
@@ -108,8 +80,9 @@ Namespace Selection
         Public Sub RitzelTabelle_AuslastungsfilterOhneZeile_NichtsZuUebernehmen_ZuruecksetzenZeigtAlle()
             RitzelVerwenden("20000")
             Dim zeilen As New List(Of Integer)
-            Modal(Of RitzelTabelle)(Sub() Feld(Of Telerik.WinControls.UI.RadButton)(Ritzelauswahl, "RitzelTabelleOeffnenRadButton").PerformClick(),
-                Sub(tabelle)
+            Modal(Sub() Feld(Of Telerik.WinControls.UI.RadButton)(Ritzelauswahl, "RitzelTabelleOeffnenRadButton").PerformClick(),
+                Sub(f)
+                    Dim tabelle = DirectCast(f, RitzelTabelle)
                     Dim grid = Feld(Of Telerik.WinControls.UI.RadGridView)(tabelle, "RitzelRadGridView")
                     zeilen.Add(grid.Rows.Count)
                     ' Neither pinion carries the torque of 20 kN on its pitch circle.
@@ -131,8 +104,7 @@ Namespace Selection
             Allgemein()
             Dim motorMoment = _strecke.Calc.Ergebnisse.Werte.MaxAntriebsdrehmoment.Wert
 
-            Modal(Of Global.NORROVIO.UI.Verbindungselemente.VerbindungselementFenster)(
-                Sub() _strecke.GetType().GetMethod("VerbindungselementMotorGetriebePictureBox_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_strecke, {Nothing, EventArgs.Empty}),
+            Modal(Sub() _strecke.GetType().GetMethod("VerbindungselementMotorGetriebePictureBox_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_strecke, {Nothing, EventArgs.Empty}),
                 Sub(form)
                     Feld(Of Telerik.WinControls.UI.RadDropDownList)(form, "VerbindungselementeDropDown").SelectedValue = VerbindungselementTyp.Zahnradstufe
                     Dim stufe = Feld(Of Control)(form, "Stirnradstufe")

@@ -32,6 +32,42 @@ Namespace Tools
             End If
         End Sub
 
+        ''' <summary>
+        ''' Runs a handler that opens modal dialogs. A timer hands each new one to the answer (posted,
+        ''' so the timer keeps answering the boxes it opens); one still open a second later is
+        ''' cancelled, then answered No (a "save changes?" question), so nothing waits for a user.
+        ''' </summary>
+        Friend Sub Modal(handler As Action, antwort As Action(Of Form))
+            Dim runden = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToDictionary(Function(f) f, Function(f) -1)
+            Dim fehler As Exception = Nothing
+            Using timer As New Timer With {.Interval = 100}
+                AddHandler timer.Tick, Sub()
+                                           For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToArray()
+                                               Dim runde As Integer = 0
+                                               runden.TryGetValue(f, runde)
+                                               If runde < 0 Then Continue For
+                                               runden(f) = runde + 1
+                                               Dim dialog = f
+                                               If runde = 0 Then
+                                                   dialog.BeginInvoke(New Action(Sub()
+                                                                                     Try
+                                                                                         antwort(dialog)
+                                                                                     Catch ex As Exception
+                                                                                         fehler = If(fehler, ex)
+                                                                                     End Try
+                                                                                 End Sub))
+                                               ElseIf runde = 10 OrElse runde = 20 Then
+                                                   Dim ergebnis = If(runde = 10, DialogResult.Cancel, DialogResult.No)
+                                                   dialog.BeginInvoke(New Action(Sub() dialog.DialogResult = ergebnis))
+                                               End If
+                                           Next
+                                       End Sub
+                timer.Start()
+                handler()
+            End Using
+            If fehler IsNot Nothing Then Throw New InvalidOperationException("Dialog", fehler)
+        End Sub
+
         ''' <summary>A form's designer field (Friend WithEvents) or private member.</summary>
         Friend Function Feld(Of T)(objekt As Object, name As String) As T
             Dim flags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
