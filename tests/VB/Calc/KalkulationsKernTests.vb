@@ -68,6 +68,25 @@ Namespace Calc
             Assert.Equal(27.42, werte.Lebensdauer.Auslastung, 2)
         End Sub
 
+        ''' <summary>
+        ''' A rack whose pinion filter left no pinion keeps d = 0, because RitzelAuswahl writes d only
+        ''' for a chosen pinion: the speed is infinite and the run-up torque J·α is 0·∞ = NaN. The
+        ''' calculation still ends (the load changes skip NaN).
+        ''' </summary>
+        <Fact>
+        Public Sub DoNewCalculation_EndsForARackWithoutPinionDiameter()
+            Dim daten As New Betriebsdaten With {.Betriebsdauer = 20000.0 * 3600}
+            Dim last As New NORROVIORitzelZahnstange(New NORROVIOApps(Applikation.Allgemein), New RitzelZahnstange.RitzelZahnstange With {.FensaniaRitzelVerwenden = True}, daten)
+            For Each abschnitt In {({0.0, 1}), ({1.0, 1})}
+                Dim segment As New EinzelSegment(New List(Of DatenDefaults)) With {.Zeit = 1, .StartGeschwindigkeit = abschnitt(0), .EndGeschwindigkeit = abschnitt(1)}
+                segment(0).SetConstValues = 20
+                segment.Calculate()
+                last.CalcLastFall.ZeitIntervalle.Add(segment)
+            Next
+
+            Assert.True(Double.IsPositiveInfinity(Rechne(last, daten).Ergebnisse.Werte.MaxAbtriebsdrehzahl.Wert))
+        End Sub
+
         <Fact>
         Public Sub MeldungenErmitteln_ReportsALoadAboveTheGearboxRating()
             Assert.Empty(Rechne(20).MeldungenErmitteln())

@@ -123,7 +123,11 @@ Namespace NORROVIO.Calc.Core
         Public Shared Function Reduziere(t As Double, n As Double, i As Double, eta As Double, Optional tr As Double = 0) As Double
             Dim treibend = t * n >= 0
             Dim result = If(treibend, t / (i * eta), t * eta / i)
-            Return result + tr * If(n = 0, Math.Sign(t), Math.Sign(n))
+            If tr = 0 Then Return result
+            Dim richtung = If(n = 0, t, n)
+            ' Ohne bestimmte Drehrichtung (NaN, etwa bei einem Ritzel ohne Durchmesser) bleibt das
+            ' Reibmoment unbestimmt.
+            Return result + If(Double.IsNaN(richtung), Double.NaN, tr * Math.Sign(richtung))
         End Function
 
         ''' <summary>
@@ -514,7 +518,7 @@ Namespace NORROVIO.Calc.Core
 
         ''' <summary>Anzahl der Vorzeichenwechsel des Abtriebsmoments im Lastspiel.</summary>
         Private Shared Function Lastwechsel(punkte As ZeitPunktDataStructure()) As Double
-            Dim vorzeichen = punkte.Select(Function(p) Math.Sign(Math.Round(p.Tp, 9))).Where(Function(s) s <> 0).ToArray()
+            Dim vorzeichen = punkte.Where(Function(p) Not Double.IsNaN(p.Tp)).Select(Function(p) Math.Sign(Math.Round(p.Tp, 9))).Where(Function(s) s <> 0).ToArray()
             Return Enumerable.Range(1, Math.Max(vorzeichen.Length - 1, 0)).Count(Function(i) vorzeichen(i) <> vorzeichen(i - 1))
         End Function
 
