@@ -178,7 +178,7 @@ Public Class KomplexeLastFall
     Public Function GetExportZeitSegmenteTabelle(ByVal zusatzdatenDefaults As List(Of Einstellungen.DatenDefaults)) As DataTable
         Dim table = ErstelleZeitSegmenteTabelle(zusatzdatenDefaults)
         Dim defaults = If(zusatzdatenDefaults, New List(Of Einstellungen.DatenDefaults))
-        Dim k = SegmentFaktoren()
+        Dim k = LastGridColumnsHelper.GetSegmentFaktoren(NORROVIOApps.CurrentAppDefaults.Bewegungstyp)
         For Each segment In ZeitIntervalle.SelectMany(Function(z) z.AlsEinzelsegmente())
             Dim abschnitte = segment.ZeitSegmente
             Dim dauer = abschnitte.Sum(Function(z) z.tG)
@@ -222,7 +222,7 @@ Public Class KomplexeLastFall
     Public Function GetExportZeitPunkteTabelle(ByVal dblZeitSchritt As Double, ByVal zusatzdatenDefaults As List(Of Einstellungen.DatenDefaults)) As DataTable
         Dim table = ErstelleZeitPunkteTabelle(zusatzdatenDefaults)
         Dim defaults = If(zusatzdatenDefaults, New List(Of Einstellungen.DatenDefaults))
-        Dim k = SegmentFaktoren()
+        Dim k = LastGridColumnsHelper.GetSegmentFaktoren(NORROVIOApps.CurrentAppDefaults.Bewegungstyp)
         For Each punkt In Abtastpunkte(dblZeitSchritt)
             Dim row = table.NewRow()
             row("POS") = table.Rows.Count + 1 : row("T") = punkt.t : row("S") = punkt.s * k.s
@@ -265,16 +265,6 @@ Public Class KomplexeLastFall
             table.Rows.Add(row)
         Next
         Return table
-    End Function
-
-    ''' <summary>
-    ''' Die Faktoren von Weg, Beschleunigung und Ruck der Zeitsegmente in die Recheneinheiten, in
-    ''' denen die Exportspalten sie zeigen (LastGridColumnsHelper.GetSegmentFaktor).
-    ''' </summary>
-    Private Function SegmentFaktoren() As (s As Double, a As Double, r As Double)
-        Dim typ = NORROVIOApps.CurrentAppDefaults.Bewegungstyp
-        Dim manager As New BewegungstypManager(typ)
-        Return (LastGridColumnsHelper.GetSegmentFaktor(typ, manager.GetMaßIDWeg), LastGridColumnsHelper.GetSegmentFaktor(typ, manager.GetMaßIDBeschleunigung), LastGridColumnsHelper.GetSegmentFaktor(typ, manager.GetMaßIDRuck))
     End Function
 
     Private Function ErstelleZeitPunkteTabelle(ByVal zusatzdatenDefaults As List(Of Einstellungen.DatenDefaults)) As DataTable

@@ -38,5 +38,11 @@ Public Class LastGridColumnsHelper
         Return DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(geschwindigkeit).a1 / DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(maß).a1
     End Function
 
+    ''' <summary>GetSegmentFaktor für Weg, Beschleunigung und Ruck des Bewegungstyps.</summary>
+    Public Shared Function GetSegmentFaktoren(ByVal bewegungstyp As BewegungsTyp) As (s As Double, a As Double, r As Double)
+        Dim manager As New DriveControl.Regelstrecke.Last.BewegungstypManager(bewegungstyp)
+        Return (GetSegmentFaktor(bewegungstyp, manager.GetMaßIDWeg), GetSegmentFaktor(bewegungstyp, manager.GetMaßIDBeschleunigung), GetSegmentFaktor(bewegungstyp, manager.GetMaßIDRuck))
+    End Function
+
 End Class
 End Namespace

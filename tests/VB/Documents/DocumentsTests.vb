@@ -27,11 +27,8 @@ Namespace Documents
             Starten()
             Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen = False
             Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen = False
-            _manager = New RegelstreckenManager(Global.NORROVIO.Main.gApp.Language)
-            _strecke = New Regelstrecke With {.Dock = DockStyle.Fill}
-            _fenster.Controls.Add(_strecke)
-            _fenster.Show()
-            _manager.RegelstreckeRegistrieren(_strecke)
+            _strecke = New Regelstrecke
+            _manager = Entwurf(_fenster, _strecke)
             _strecke.Motor = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository.GetMotor(1001)
             _strecke.Getriebe = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebe("NP060-5-1A")
             Directory.CreateDirectory(_ordner)

@@ -12,7 +12,7 @@ Namespace Selection
     ''' The complex load definition's export and files (issue 17, job 2) on the general load case of a
     ''' design: the time points export, and .lpdx files saved and opened in the dialog that the load
     ''' control's button opens with the design's applications. Each modal dialog is answered from a
-    ''' timer inside its modal loop; one without an answer is closed (Abort) and fails the test.
+    ''' timer inside its modal loop (Tools.Programm.Modal); one without an answer fails the test.
     ''' </summary>
     Public Class KomplexeLastDateiTests
         Implements IDisposable
@@ -22,15 +22,10 @@ Namespace Selection
         Private ReadOnly _control As Global.NORROVIO.UI.Last.Controls.KomplexeLastdefinition
         Private ReadOnly _datei As String = Path.Combine(Path.GetTempPath(), "norrovio-" & Guid.NewGuid().ToString("N") & ".lpdx")
         Private ReadOnly _antworten As New Dictionary(Of String, Action(Of Form))
-        Private _fehler As Exception
 
         Public Sub New()
             Starten()
-            _manager = New Global.NORROVIO.UI.Manager.RegelstreckenManager(Global.NORROVIO.Main.gApp.Language)
-            Dim strecke As New Global.NORROVIO.UI.Controls.Regelstrecke With {.Dock = DockStyle.Fill}
-            _fenster.Controls.Add(strecke)
-            _fenster.Show()
-            _manager.RegelstreckeRegistrieren(strecke)
+            _manager = Entwurf(_fenster, New Global.NORROVIO.UI.Controls.Regelstrecke)
             _manager.ApplikationWechseln(Applikation.Allgemein)
             _manager.LastfallWechseln(Lastfall.KomplexeLast)
             _control = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").OfType(Of Global.NORROVIO.UI.Last.Controls.KomplexeLastdefinition)().Single()
@@ -42,27 +37,9 @@ Namespace Selection
             File.Delete(_datei)
         End Sub
 
+        ''' <summary>Answers each dialog by its type's name; one without an answer fails the test.</summary>
         Private Sub Modal(handler As Action)
-            Dim gesehen As New HashSet(Of Form)
-            Using timer As New Timer With {.Interval = 100}
-                AddHandler timer.Tick, Sub()
-                                           For Each dialog In Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso gesehen.Add(f)).ToArray()
-                                               Dim antwort As Action(Of Form) = Nothing
-                                               If Not _antworten.TryGetValue(dialog.GetType().Name, antwort) Then antwort = Sub(f) Throw New InvalidOperationException("Dialog ohne Antwort: " & f.GetType().Name & " " & f.Text)
-                                               dialog.BeginInvoke(New Action(Sub()
-                                                                                 Try
-                                                                                     antwort(dialog)
-                                                                                 Catch ex As Exception
-                                                                                     _fehler = If(_fehler, ex)
-                                                                                     dialog.DialogResult = DialogResult.Abort
-                                                                                 End Try
-                                                                             End Sub))
-                                           Next
-                                       End Sub
-                timer.Start()
-                handler()
-            End Using
-            If _fehler IsNot Nothing Then Throw New InvalidOperationException("Dialog", _fehler)
+            Tools.Programm.Modal(handler, Sub(f) _antworten(f.GetType().Name)(f))
         End Sub
 
         ''' <summary>Opens the load definition with the load control's button, runs the steps in it, then Apply.</summary>

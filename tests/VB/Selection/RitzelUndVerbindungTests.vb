@@ -23,11 +23,8 @@ Namespace Selection
 
         Public Sub New()
             Starten()
-            _manager = New RegelstreckenManager(Global.NORROVIO.Main.gApp.Language)
-            _strecke = New Regelstrecke With {.Dock = DockStyle.Fill}
-            _fenster.Controls.Add(_strecke)
-            _fenster.Show()
-            _manager.RegelstreckeRegistrieren(_strecke)
+            _strecke = New Regelstrecke
+            _manager = Entwurf(_fenster, _strecke)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose

@@ -27,11 +27,8 @@ Namespace Selection
 
         Public Sub New()
             Starten()
-            _manager = New Global.NORROVIO.UI.Manager.RegelstreckenManager(Global.NORROVIO.Main.gApp.Language)
-            _strecke = New Global.NORROVIO.UI.Controls.Regelstrecke With {.Dock = DockStyle.Fill}
-            _fenster.Controls.Add(_strecke)
-            _fenster.Show()
-            _manager.RegelstreckeRegistrieren(_strecke)
+            _strecke = New Global.NORROVIO.UI.Controls.Regelstrecke
+            _manager = Entwurf(_fenster, _strecke)
             _manager.LastfallWechseln(Lastfall.KomplexeLast)
             Dim control = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").OfType(Of Global.NORROVIO.UI.Last.Controls.KomplexeLastdefinition)().Single()
             _apps = Global.NORROVIO.Extensions.LastControlExtensions.GetNorrovioApps(control)

@@ -33,6 +33,19 @@ Namespace Tools
         End Sub
 
         ''' <summary>
+        ''' A design tab as the main window joins it: the Regelstrecke filling a shown window, registered
+        ''' with a new RegelstreckenManager.
+        ''' </summary>
+        Friend Function Entwurf(fenster As Form, strecke As Global.NORROVIO.UI.Controls.Regelstrecke) As Global.NORROVIO.UI.Manager.RegelstreckenManager
+            Dim manager As New Global.NORROVIO.UI.Manager.RegelstreckenManager(Global.NORROVIO.Main.gApp.Language)
+            strecke.Dock = DockStyle.Fill
+            fenster.Controls.Add(strecke)
+            fenster.Show()
+            manager.RegelstreckeRegistrieren(strecke)
+            Return manager
+        End Function
+
+        ''' <summary>
         ''' Runs a handler that opens modal dialogs. A timer hands each new one to the answer (posted,
         ''' so the timer keeps answering the boxes it opens); one still open a second later is
         ''' cancelled, then answered No (a "save changes?" question), so nothing waits for a user.

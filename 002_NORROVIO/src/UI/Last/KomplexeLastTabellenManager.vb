@@ -358,10 +358,7 @@ Public Class KomplexeLastTabellenManager
         Dim intervallCounter, segmentCounter As Integer
         Dim t0 As Double
         ' Weg, Beschleunigung und Ruck der Segmente in die Recheneinheiten der Spalten (S in ° bzw. mm).
-        Dim manager As New BewegungstypManager(_norrovioApps.CurrentAppDefaults.Bewegungstyp)
-        Dim kS = LastGridColumnsHelper.GetSegmentFaktor(_norrovioApps.CurrentAppDefaults.Bewegungstyp, manager.GetMaßIDWeg)
-        Dim kA = LastGridColumnsHelper.GetSegmentFaktor(_norrovioApps.CurrentAppDefaults.Bewegungstyp, manager.GetMaßIDBeschleunigung)
-        Dim kR = LastGridColumnsHelper.GetSegmentFaktor(_norrovioApps.CurrentAppDefaults.Bewegungstyp, manager.GetMaßIDRuck)
+        Dim k = LastGridColumnsHelper.GetSegmentFaktoren(_norrovioApps.CurrentAppDefaults.Bewegungstyp)
 
         For Each intervall As ZeitIntervall In _komplexeLast.ZeitIntervalle
 
@@ -383,11 +380,11 @@ Public Class KomplexeLastTabellenManager
                 zeitIntervallRow("T0") = t0
                 zeitIntervallRow("T") = segment.tG
                 zeitIntervallRow("Tf") = t0 + segment.tG
-                zeitIntervallRow("S") = segment.s * kS
+                zeitIntervallRow("S") = segment.s * k.s
                 zeitIntervallRow("vA") = segment.vA
                 zeitIntervallRow("vE") = segment.vE
-                zeitIntervallRow("a") = segment.aE * kA
-                zeitIntervallRow("r") = segment.r * kR
+                zeitIntervallRow("a") = segment.aE * k.a
+                zeitIntervallRow("r") = segment.r * k.r
                 t0 += segment.tG
 
                 zeitSegmentCounter += 1

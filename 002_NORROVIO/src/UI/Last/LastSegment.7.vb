@@ -357,19 +357,21 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 	''' und in s (1/min·s, 1/min/s bzw. m, m/s²); die Felder zeigen Recheneinheiten von Weg und
 	''' Beschleunigung (LastGridColumnsHelper.GetSegmentFaktor).
 	''' </summary>
-	Private Function SegmentFaktor(maß As Func(Of BewegungstypManager, Maß)) As Double
-		Return Global.NORROVIO.Load.LastGridColumnsHelper.GetSegmentFaktor(NorrovioApps.CurrentAppDefaults.Bewegungstyp, maß(New BewegungstypManager(NorrovioApps.CurrentAppDefaults.Bewegungstyp)))
-	End Function
+	Private ReadOnly Property SegmentFaktoren As (s As Double, a As Double, r As Double)
+		Get
+			Return Global.NORROVIO.Load.LastGridColumnsHelper.GetSegmentFaktoren(NorrovioApps.CurrentAppDefaults.Bewegungstyp)
+		End Get
+	End Property
 
 	Private ReadOnly Property WegFaktor As Double
 		Get
-			Return SegmentFaktor(Function(m) m.GetMaßIDWeg())
+			Return SegmentFaktoren.s
 		End Get
 	End Property
 
 	Private ReadOnly Property BeschlFaktor As Double
 		Get
-			Return SegmentFaktor(Function(m) m.GetMaßIDBeschleunigung())
+			Return SegmentFaktoren.a
 		End Get
 	End Property
 

@@ -168,7 +168,7 @@ Partial Public Class LastSegment
             yScaleFacs(4) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.WinkelRuck).a1
         End If
         ' Die Kurven zeigen Weg, Beschleunigung und Ruck der Zeitsegmente (in 1/min·s, 1/min/s ... bzw. m, m/s²).
-        yScaleFacs(1) *= WegFaktor : yScaleFacs(3) *= BeschlFaktor : yScaleFacs(4) *= SegmentFaktor(Function(m) m.GetMaßIDRuck())
+        yScaleFacs(1) *= WegFaktor : yScaleFacs(3) *= BeschlFaktor : yScaleFacs(4) *= SegmentFaktoren.r
         ' Each factor is the GetKalkEinheit a1 divided by the a1 of the field's shown unit. With
         ' a1 = 1 for the calculation unit and a1 = 0.001 for the shown unit, the factor is 1000. A
         ' shown unit with a1 of 0 gives an infinite factor. The time axis follows
@@ -313,7 +313,7 @@ Partial Public Class LastSegment
             yScaleFacs(3) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.WinkelBeschleunigung).a1
             yScaleFacs(4) = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.WinkelRuck).a1
         End If
-        yScaleFacs(1) *= WegFaktor : yScaleFacs(3) *= BeschlFaktor : yScaleFacs(4) *= SegmentFaktor(Function(m) m.GetMaßIDRuck())
+        yScaleFacs(1) *= WegFaktor : yScaleFacs(3) *= BeschlFaktor : yScaleFacs(4) *= SegmentFaktoren.r
         ' Same ratio as for segments, but taken from the motion fields. Changing a unit on a
         ' segment field does not affect this chart.
         XYChart.XAxis(0).Scale.ScaleFactor = DriveControl.Einheiten.Einheitensystem.Instance.GetKalkEinheit(NORROVIO.DriveControl.Einheiten.Maß.Zeit).a1 / ZeitBewegung_TechnischerWert.Einheit.a1
