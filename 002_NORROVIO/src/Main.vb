@@ -200,7 +200,7 @@ Public Module Main
                 Using frm = New StartBildschirm()
                     If frm.ShowDialog() <> DialogResult.OK Then Exit Sub
                     ' Without a file path a new project starts with the chosen application, or
-                    ' Hebezeug when none was chosen.
+                    ' Allgemein when none was chosen.
                     If String.IsNullOrEmpty(frm.DateiPfad) Then
                         initialApplikation = frm.GewaehlteApplikation.GetValueOrDefault(NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Allgemein)
                     Else

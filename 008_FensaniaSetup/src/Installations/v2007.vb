@@ -108,7 +108,7 @@ Public Class v2007
     ''' </summary>
     Private Function GetHilfePfad(ByVal lcid As Integer) As System.IO.FileInfo
         Dim strPath As String
-        strPath = String.Format("{0}{1}\", Me.InstallLocation, HilfeVerzeichnisName)
+        strPath = String.Format("{0}{1}{2}", Me.InstallLocation, HilfeVerzeichnisName, Path.DirectorySeparatorChar)
 
         Select Case lcid
             Case 1031

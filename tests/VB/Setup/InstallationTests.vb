@@ -37,6 +37,16 @@ Namespace Setup
             End Try
         End Sub
 
+        <Fact>
+        Public Sub HelpLinkNamesThePdfInTheInstalledHelpFolder()
+            Dim inst = NewInstallation()
+
+            Dim help = inst.Items.Links("link_help").Reference
+
+            Assert.Equal(Path.Combine(inst.InstallLocation, "Help"), help.DirectoryName)
+            Assert.StartsWith("NORROVIO_", help.Name)
+        End Sub
+
     End Class
 
 End Namespace
