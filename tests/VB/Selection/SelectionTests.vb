@@ -188,6 +188,29 @@ Namespace Selection
             End Using
         End Sub
 
+        ''' <summary>The path s2 of the simple load case in the calculation units ° and mm: 100 1/min or 0.5 m/s over 1 s (issue 28).</summary>
+        <Fact>
+        Public Sub Dynamik_WegAusZeitUndGeschwindigkeit_InGradUndMillimeter()
+            For Each fall In {(Applikation.Allgemein, 100.0, 600.0), (Applikation.RitzelZahnstange, 0.5, 500.0)}
+                _manager.ApplikationWechseln(fall.Item1)
+                Dim dynamik = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)().Single(Function(c) c.GetType().Name = "Dynamik")
+                Eingeben(Feld(Of Control)(dynamik, "n2_TechnischerWert"), CStr(fall.Item2))
+                Eingeben(Feld(Of Control)(dynamik, "t_TechnischerWert"), "1")
+                Assert.Equal(fall.Item3, Feld(Of TechnischerWertMitCheckBox)(dynamik, "s2_TechnischerWert").KalkWert, 3)
+            Next
+        End Sub
+
+        ''' <summary>The dialog shows the model's default temperatures (kelvin) in °C (issue 28).</summary>
+        <Fact>
+        Public Sub Umgebung_Vorgaben_InGradCelsius()
+            Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.bad = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}
+                form.Show()
+                Dim felder = {"ThetaGU_TechnischerWert", "ThetaU_TechnischerWert"}.Select(Function(n) Feld(Of TechnischerWert)(form, n)).ToArray()
+                Assert.Equal({90.0, 20.0}, felder.Select(Function(f) Math.Round(f.Wert, 3)))
+                Assert.All(felder, Sub(f) Assert.Equal("°C", f.Einheit.Einheit))
+            End Using
+        End Sub
+
         <Fact>
         Public Sub Umgebung_TemperaturAusserhalbDerGrenzen_WirdBegrenztUebernommen()
             Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.bad = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}

@@ -140,7 +140,7 @@ Public Class Dynamik
     End Sub
 
     Private Sub SetKalkWert_S2(wert As Double)
-        s2_TechnischerWert.KalkWert = wert
+        s2_TechnischerWert.KalkWert = wert * LastGridColumnsHelper.GetSegmentFaktoren(Me.GetNorrovioApps.CurrentAppDefaults.Bewegungstyp).s
     End Sub
 #End Region
 
