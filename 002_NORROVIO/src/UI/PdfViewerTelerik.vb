@@ -140,12 +140,12 @@ Public Class PdfViewerTelerik
     End Sub
 
     ''' <summary>
-    ''' Closing is always cancelled and the form is only hidden, so the instance and its page number
-    ''' stay reusable. The "don't show again" choice is saved only when the checkbox is shown and
-    ''' checked.
+    ''' Closing is cancelled for a form shown non-modally, which is only hidden, so the instance and
+    ''' its page number stay reusable. A modal one closes, so ShowDialog enables again the windows it
+    ''' disabled. The "don't show again" choice is saved only when the checkbox is shown and checked.
     ''' </summary>
     Private Sub Me_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
-        e.Cancel = True
+        e.Cancel = Not Me.Modal
         If NichtMehrAnzeigenCheckBox.Visible AndAlso NichtMehrAnzeigenCheckBox.Checked Then
             gApp.Environment.Config.ReleaseinformationenAnzeigen = False
             gApp.Environment.Config.Save()

@@ -423,6 +423,13 @@ Namespace Project
             Assert.Contains(CType(Manager.AktuelleRegelstrecke, Control), CType(Mitglied(dock, "ActiveWindow"), Control).Controls.Cast(Of Control)())
         End Sub
 
+        <Fact>
+        Public Sub TheReleaseNotes_LeaveTheMainWindowUsable_AfterTheyClose()
+            Beantworte("PdfViewerTelerik", Sub(f) Druecke(f, "SchließenButton"))
+            Klick("ReleaseInformationenButton")
+            Assert.True(_f.Enabled)
+        End Sub
+
     End Class
 
 End Namespace
