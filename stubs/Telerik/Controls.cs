@@ -193,7 +193,11 @@ namespace Telerik.WinControls.UI
         }
     }
 
-    public class RadButton : RadButtonBase { }
+    public class RadButton : RadButtonBase
+    {
+        /// <summary>A button made in code without a Size gets a button's size, as Telerik's does.</summary>
+        protected override Size DefaultSize { get { return new Size(110, 24); } }
+    }
 
     public class RadRepeatButton : RadButtonBase { }
 

@@ -66,7 +66,7 @@ Public Class RegelstreckentexteBearbeiten
         If Not String.IsNullOrEmpty(Me.Kommentar) AndAlso Not Me.Kommentar.StartsWith("{\rtf1") Then
             Me.Kommentar = FormatAsRTF(Me.Kommentar)
         End If
-        KommentarRichTextBox.Rtf = Me.Kommentar
+        KommentarRichTextBox.Rtf = Me.Kommentar & ""
     End Sub
 
     Private Sub WriteData()

@@ -430,6 +430,27 @@ Namespace Project
             Assert.True(_f.Enabled)
         End Sub
 
+        <Fact>
+        Public Sub TitleAndComment_OfADesignWithoutComment_AreSaved()
+            Assert.Null(Manager.AktuelleRegelstrecke.Kommentar)
+            Beantworte("RegelstreckentexteBearbeiten",
+                Sub(f)
+                    Assert.Equal("", Finde(f, "KommentarRichTextBox").Text)
+                    Finde(f, "TitelTextBox").Text = "Achse X"
+                    Finde(f, "KommentarRichTextBox").Text = "checked"
+                    Druecke(f, "UebernehmenButton")
+                End Sub)
+            ' An exception in the dialog's Load reaches the UI thread's handler, as Sub Main's reports it.
+            Dim fehler As Exception = Nothing
+            Dim melden As Threading.ThreadExceptionEventHandler = Sub(s, e) fehler = e.Exception
+            AddHandler Windows.Forms.Application.ThreadException, melden
+            Klick("TitelUndKommentarButton")
+            RemoveHandler Windows.Forms.Application.ThreadException, melden
+            Assert.Null(fehler)
+            Assert.Equal("Achse X", Manager.AktuelleRegelstrecke.Titel)
+            Assert.Contains("checked", Manager.AktuelleRegelstrecke.Kommentar)
+        End Sub
+
     End Class
 
 End Namespace

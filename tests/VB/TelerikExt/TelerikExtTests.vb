@@ -168,6 +168,30 @@ Namespace TelerikExt
             End Using
         End Sub
 
+        ''' <summary>The start's "update available" box as MainForm builds it: OK and the "Update now" element made buttons in code.</summary>
+        <Fact>
+        Public Sub FormMessageShowsItsCodeMadeButtonsAndHandsOnTheirClicks()
+            Dim jetzt As New RadButtonElement("Update now")
+            Dim geklickt = False
+            AddHandler jetzt.Click, Sub() geklickt = True
+            Using box As New Global.NORROVIO.UI.Common.FormMessage("Update", "A new version is available.", Nothing, False, New Drawing.Size(300, 135))
+                box.AddCustomButton(jetzt, 1)
+                Dim antwort As DialogResult
+                Tools.Programm.Modal(Sub() antwort = box.ShowDialog(),
+                    Sub(f)
+                        For Each knopf In Tools.Programm.Alle(f).OfType(Of RadButton)()
+                            ' Its text fits, and it lies inside the window.
+                            Assert.True(knopf.Width >= knopf.GetPreferredSize(Drawing.Size.Empty).Width AndAlso knopf.Height >= 20, knopf.Text & " " & knopf.Size.ToString())
+                            Assert.True(f.ClientRectangle.Contains(f.RectangleToClient(knopf.RectangleToScreen(knopf.ClientRectangle))), knopf.Text)
+                        Next
+                        Tools.Programm.Alle(f).OfType(Of RadButton)().Single(Function(k) k.Text = "Update now").PerformClick()
+                        Tools.Programm.Alle(f).OfType(Of RadButton)().Single(Function(k) k.Text = "OK").PerformClick()
+                    End Sub)
+                Assert.True(geklickt)
+                Assert.Equal(DialogResult.OK, antwort)
+            End Using
+        End Sub
+
     End Class
 
 End Namespace
