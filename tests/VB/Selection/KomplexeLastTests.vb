@@ -21,6 +21,7 @@ Namespace Selection
         Private ReadOnly _manager As Global.NORROVIO.UI.Manager.RegelstreckenManager
         Private ReadOnly _fenster As New Form With {.Width = 1280, .Height = 900}
         Private ReadOnly _apps As NORROVIOApps
+        Private ReadOnly _control As Global.NORROVIO.UI.Last.Controls.KomplexeLastdefinition
         Private ReadOnly _definition As KomplexeLastDefinition
         Private ReadOnly _meldungen As Boolean = Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen
         Private ReadOnly _datei As String = Path.Combine(Path.GetTempPath(), "norrovio-komplexelast-" & Guid.NewGuid().ToString("N") & ".csv")
@@ -29,9 +30,9 @@ Namespace Selection
             Starten()
             _manager = Entwurf(_fenster, New Global.NORROVIO.UI.Controls.Regelstrecke)
             _manager.LastfallWechseln(Lastfall.KomplexeLast)
-            Dim control = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").OfType(Of Global.NORROVIO.UI.Last.Controls.KomplexeLastdefinition)().Single()
-            _apps = Global.NORROVIO.Extensions.LastControlExtensions.GetNorrovioApps(control)
-            _definition = New KomplexeLastDefinition(control.KomplexeLast, _apps, control.PositionCheckingTool, Global.NORROVIO.Extensions.LastControlExtensions.GetDriveControlEntity(control))
+            _control = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").OfType(Of Global.NORROVIO.UI.Last.Controls.KomplexeLastdefinition)().Single()
+            _apps = Global.NORROVIO.Extensions.LastControlExtensions.GetNorrovioApps(_control)
+            _definition = New KomplexeLastDefinition(_control.KomplexeLast, _apps, _control.PositionCheckingTool, Global.NORROVIO.Extensions.LastControlExtensions.GetDriveControlEntity(_control))
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -97,6 +98,33 @@ Namespace Selection
             Modal(Sub() Aufruf(_definition, "mnuLoeschen_Click", Nothing, EventArgs.Empty), Sub(f) f.DialogResult = DialogResult.Yes)
             Assert.Equal(2, last.ZeitIntervalle.Count)
             Assert.Equal(2, grid.Rows.Count)
+        End Sub
+
+        ''' <summary>
+        ''' Issue 29: the design's load button opens the definition with File > Import enabled, and a
+        ''' CSV file of two segments imported through it replaces the move.
+        ''' </summary>
+        <Fact>
+        Public Sub ImportUeberDieLastdefinition_ErsetztDieSegmente()
+            File.WriteAllText(_datei, "t,n_a,n_e" & vbCrLf & "s,1/min,1/min" & vbCrLf & "2,0,100" & vbCrLf & "3,100,40" & vbCrLf)
+            Bewegung(_control.KomplexeLast)
+            Dim import As Boolean
+            Modal(Sub() Klicken(_control, "LastdefinitionButton"),
+                  Sub(f)
+                      If TypeOf f Is KomplexeLastDefinition Then
+                          import = Feld(Of ToolStripMenuItem)(f, "mnuImport").Enabled
+                          Feld(Of ToolStripMenuItem)(f, "mnuImport").PerformClick()
+                          Klicken(f, "UebernehmenButton")
+                      ElseIf TypeOf f Is SegmenteZeitpunkteImportIndividuell Then
+                          Aufruf(f, "LoadCSVFile", _datei)
+                          Klicken(f, "ÜbernehmenButton")
+                      End If
+                  End Sub)
+            Assert.True(import)
+            Dim segmente = _control.KomplexeLast.ZeitIntervalle.Cast(Of EinzelSegment)().ToList()
+            Assert.Equal({2.0, 3.0}, segmente.Select(Function(s) s.Zeit))
+            Assert.Equal({0.0, 100.0}, segmente.Select(Function(s) Math.Round(s.StartGeschwindigkeit, 6)))
+            Assert.Equal({100.0, 40.0}, segmente.Select(Function(s) Math.Round(s.EndGeschwindigkeit, 6)))
         End Sub
 
         <Fact>

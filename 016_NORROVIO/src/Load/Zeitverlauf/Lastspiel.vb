@@ -1044,9 +1044,10 @@ Namespace Load.Zeitverlauf
         ''' <returns>Information zu dem Bewegungstyp: Siehe Eigenschaften von stBewegungsTyp</returns>
         ''' <remarks></remarks>
         Public Shared Function BewegungTyp(pAppType As Applikation, pLastSeite As NORROVIOApps.eLastDynamikSeiten) As stBewegungsTyp
-            ' Nothing for a structure type gives its default value, so this result has
-            ' StartEndGeschindigkeitReadonly and BewegungAufloesbar both False.
-            Return Nothing
+            ' Every application's move keeps the data of its four phases (Bewegung.App_..._Zusatzdata)
+            ' and is calculated as its single segments (AlsEinzelsegmente), so on either load side it
+            ' can be split.
+            Return New stBewegungsTyp With {.BewegungAufloesbar = True}
         End Function
 #End Region
 

@@ -224,6 +224,7 @@ Namespace UI.Last.Controls
                 End If
 
                 Me.KomplexeLast.NORROVIOApps = Me.GetNorrovioApps
+                Me.KomplexeLast.BewegungAuflösbar = Zeitverlauf.ZeitProfile.BewegungTyp(Me.GetNorrovioApps.AppType, Me.GetNorrovioApps.CurrentAppDefaults.LastDynamikSeite).BewegungAufloesbar
             End Set
         End Property
 
@@ -242,6 +243,7 @@ Namespace UI.Last.Controls
             ' matching UnterstuetzerLastTyp.
             Me.KomplexeLast = DirectCast(last, LastObjekte.KomplexeLast.KomplexeLast).ToDriveControl(norrovioApps)
             Me.KomplexeLast.NORROVIOApps = norrovioApps
+            Me.KomplexeLast.BewegungAuflösbar = Zeitverlauf.ZeitProfile.BewegungTyp(norrovioApps.AppType, norrovioApps.CurrentAppDefaults.LastDynamikSeite).BewegungAufloesbar
         End Sub
 
         Sub SetDefaults() Implements ILastSteuerelement.SetDefaults
