@@ -220,6 +220,8 @@ namespace Telerik.WinControls.UI.Docking
         }
 
         public RadDock DockManager { get; internal set; }
+        // The splitter beside a side strip (RadDock.DockWindow adds the two together).
+        internal Splitter Splitter;
         public virtual DockType DockType { get { return DockType.ToolWindow; } }
         protected virtual bool ScaleChildren { get { return true; } }
         public bool TabStripVisible { get; set; } = true;
@@ -517,7 +519,7 @@ namespace Telerik.WinControls.UI.Docking
             strip.Dock = side;
             if (side == DockStyle.Left || side == DockStyle.Right) strip.Width = Math.Max(150, Math.Min(300, Width / 4));
             else strip.Height = Math.Max(100, Math.Min(250, Height / 4));
-            var splitter = new Splitter { Dock = side, Width = 4, Height = 4 };
+            var splitter = strip.Splitter = new Splitter { Dock = side, Width = 4, Height = 4 };
             Controls.Add(splitter);
             Controls.Add(strip);
             splitter.BringToFront();
@@ -527,7 +529,9 @@ namespace Telerik.WinControls.UI.Docking
             MainDocumentContainer.BringToFront();
             window.Position = position;
             window.SetState(DockState.Docked);
+            DockTabStrip before = window.TabStrip;
             AddToStrip(window, strip);
+            RemoveIfEmpty(before);
         }
 
         public void DockWindow(DockWindow window, DockTabStrip strip, DockPosition position) { AddToStrip(window, strip); }
@@ -562,7 +566,7 @@ namespace Telerik.WinControls.UI.Docking
                 strip.UpdateTabs();
                 bool anyVisible = strip.DockWindows.Any(w => w.DockState != DockState.Hidden);
                 if (!(strip is DocumentTabStrip)) strip.Visible = anyVisible;
-                foreach (var splitter in Controls.OfType<Splitter>().Where(s => s.Dock == strip.Dock)) splitter.Visible = anyVisible || !(strip is ToolTabStrip);
+                if (strip.Splitter != null) strip.Splitter.Visible = anyVisible || !(strip is ToolTabStrip);
             }
             DockStateChanged?.Invoke(this, new DockWindowEventArgs(window));
         }
@@ -598,12 +602,18 @@ namespace Telerik.WinControls.UI.Docking
                 DockWindow before = _activated.LastOrDefault(w => w.TabStrip == strip);
                 if (before != null) ActivateWindow(before);
             }
+            RemoveIfEmpty(strip);
+            DockWindowRemoved?.Invoke(this, new DockWindowEventArgs(window));
+        }
+
+        /// <summary>A side strip left without windows goes, with its splitter.</summary>
+        private void RemoveIfEmpty(DockTabStrip strip)
+        {
             if (strip is ToolTabStrip && !strip.DockWindows.Any())
             {
-                foreach (var splitter in Controls.OfType<Splitter>().Where(s => s.Dock == strip.Dock).Take(1).ToList()) { Controls.Remove(splitter); splitter.Dispose(); }
+                strip.Splitter?.Dispose();
                 Controls.Remove(strip);
             }
-            DockWindowRemoved?.Invoke(this, new DockWindowEventArgs(window));
         }
 
         public void BeginTransactionBlock() { _transactions++; SuspendLayout(); }

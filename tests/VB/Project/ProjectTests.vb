@@ -451,6 +451,38 @@ Namespace Project
             Assert.Contains("checked", Manager.AktuelleRegelstrecke.Kommentar)
         End Sub
 
+        <Fact>
+        Public Sub HelpTemplates_OpenEachShippedTemplateAsADesign_AndShowItsHelp()
+            Dim vorlagen = Directory.GetFiles(Global.NORROVIO.Main.gApp.GetHelpTemplatePath(), "*.rsdx")
+            Assert.NotEmpty(vorlagen)
+            For Each vorlage In vorlagen
+                Dim hilfe = {"_DE.pdf", "_EN.pdf"}.Select(Function(s) Path.ChangeExtension(vorlage, Nothing) & s).ToArray()
+                Assert.All(hilfe, Sub(h) Assert.True(File.Exists(h), h))
+
+                DateiAngeben(vorlage)
+                Klick("TemplatesOeffnenRadButtonElement")
+
+                Assert.Equal({Path.GetFileNameWithoutExtension(vorlage)}, Titel)
+                Assert.NotNull(Manager.AktuelleRegelstrecke.Getriebe)
+                Dim viewer = Global.NORROVIO.Main.HilfePdfViewer
+                Assert.Contains(viewer.Dokument, hilfe)
+                Assert.NotNull(Tools.Programm.Feld(Of Telerik.WinControls.UI.RadPdfViewer)(viewer, "PDFViewer").Document)
+                viewer.Dispose()
+            Next
+        End Sub
+
+        <Fact>
+        Public Sub DefaultWindows_AfterAToolWindowWasClosed_LeaveTheDesignAreaAtItsSize()
+            Dim dock = CType(Mitglied(_f, "Dock"), Telerik.WinControls.UI.Docking.RadDock)
+            Klick("StandardFensterAnordnungButton")
+            Dim groesse = dock.MainDocumentContainer.Size
+
+            CType(Mitglied(_f, "MessuhrenGrafikToolWindow"), Telerik.WinControls.UI.Docking.DockWindow).Close()
+            Klick("StandardFensterAnordnungButton")
+
+            Assert.Equal(groesse, dock.MainDocumentContainer.Size)
+        End Sub
+
     End Class
 
 End Namespace
