@@ -522,7 +522,7 @@ namespace Telerik.WinControls.UI
             Control content = CreatePopupContent();
             if (content == null) return;
             _popup?.Dispose();
-            _popup = new ToolStripDropDown { Padding = Padding.Empty, AutoClose = true };
+            _popup = new Popup { Padding = Padding.Empty, AutoClose = true };
             var host = new ToolStripControlHost(content) { Padding = Padding.Empty, Margin = Padding.Empty, AutoSize = false, Size = content.Size };
             _popup.Items.Add(host);
             _popup.Closed += (s, e) => AfterPopupClosed();
@@ -530,6 +530,17 @@ namespace Telerik.WinControls.UI
         }
 
         public void ClosePopup() { _popup?.Close(); }
+
+        /// <summary>
+        /// Mono's ToolStripDropDown takes the keyboard when shown and gives it back when dismissed (Escape, a click
+        /// outside its bounds), not when closed after a choice in its list; an item click gives it back. Otherwise the
+        /// keys typed next are dropped while the clicks that focus a field fall where the list lay (d_M1 under the
+        /// transmission element's type list kept its 0.1 mm).
+        /// </summary>
+        private sealed class Popup : ToolStripDropDown
+        {
+            protected override void OnClosed(ToolStripDropDownClosedEventArgs e) { OnItemClicked(new ToolStripItemClickedEventArgs(null)); base.OnClosed(e); }
+        }
 
         public override Color BackColor { get { return base.BackColor; } set { base.BackColor = value; Box.BackColor = value; } }
         public override Color ForeColor { get { return base.ForeColor; } set { base.ForeColor = value; Box.ForeColor = value; } }

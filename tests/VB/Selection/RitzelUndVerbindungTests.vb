@@ -120,6 +120,50 @@ Namespace Selection
             Assert.Equal(motorMoment / 2 / 0.95, _strecke.Calc.Ergebnisse.Werte.MaxAntriebsdrehmoment.Wert, 3)
         End Sub
 
+        ''' <summary>
+        ''' A belt stage d_M1 50, d_M2 100 (i 2, η 95 %) between motor and gearbox (issue 34): the motor
+        ''' turns twice as fast and needs half the torque over η.
+        ''' </summary>
+        <Fact>
+        Public Sub Verbindungselement_RiemenstufeZwischenMotorUndGetriebe_AendertDrehzahlUndMoment()
+            Allgemein()
+            Dim werte = _strecke.Calc.Ergebnisse.Werte
+            Dim vorher = {werte.MaxAntriebsDrehzahl.Wert, werte.MittlereAntriebsDrehzahl.Wert, werte.MaxAntriebsdrehmoment.Wert}
+
+            Modal(Sub() _strecke.GetType().GetMethod("VerbindungselementMotorGetriebePictureBox_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(_strecke, {Nothing, EventArgs.Empty}),
+                Sub(form)
+                    Feld(Of Telerik.WinControls.UI.RadDropDownList)(form, "VerbindungselementeDropDown").SelectedValue = VerbindungselementTyp.Riemenstufe
+                    Dim stufe = Feld(Of Control)(form, "Riemenstufe")
+                    Eingeben(Feld(Of Control)(stufe, "DM1_TechnischerWert"), "50")
+                    Eingeben(Feld(Of Control)(stufe, "DM2_TechnischerWert"), "100")
+                    Eingeben(Feld(Of Control)(stufe, "Eta_TechnischerWert"), "95")
+                    Feld(Of Telerik.WinControls.UI.RadButton)(form, "ÜbernehmenButton").PerformClick()
+                End Sub)
+
+            werte = _strecke.Calc.Ergebnisse.Werte
+            Assert.Equal({2 * vorher(0), 2 * vorher(1)}, {werte.MaxAntriebsDrehzahl.Wert, werte.MittlereAntriebsDrehzahl.Wert})
+            Assert.Equal(vorher(2) / 2 / 0.95, werte.MaxAntriebsdrehmoment.Wert, 3)
+        End Sub
+
+        ''' <summary>
+        ''' The environment conditions reach the thermal check (issue 34): 40 °C instead of 20 °C ambient
+        ''' leave 50 instead of 70 K up to the gearbox's 90 °C for the same heating, so the thermal
+        ''' utilisation grows by 70/50.
+        ''' </summary>
+        <Fact>
+        Public Sub Umgebungsbedingungen_HoehereUmgebungstemperatur_ErhoehtDieThermischeAuslastung()
+            Allgemein()
+            Dim auslastung = _strecke.Calc.Ergebnisse.Werte.ThermischeAuslastung.Auslastung
+
+            Modal(Sub() Feld(Of Telerik.WinControls.UI.RadButton)(_strecke, "UmgebungsbedingungenButton").PerformClick(),
+                Sub(form)
+                    Eingeben(Feld(Of Control)(form, "ThetaU_TechnischerWert"), "40")
+                    Feld(Of Telerik.WinControls.UI.RadButton)(form, "ÜbernehmenButton").PerformClick()
+                End Sub)
+
+            Assert.Equal(auslastung * 70 / 50, _strecke.Calc.Ergebnisse.Werte.ThermischeAuslastung.Auslastung, 6)
+        End Sub
+
         <Fact>
         Public Sub Expertenergebnisse_Lagerdaten_ZeigenDieWerteDerNeuenAuslegung()
             Allgemein()
