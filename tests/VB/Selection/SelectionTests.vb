@@ -40,6 +40,21 @@ Namespace Selection
             Feld(Of Telerik.WinControls.UI.RadButton)(form, knopf).PerformClick()
         End Sub
 
+        ''' <summary>A servo motor's rated values and geometry in the motor editor, flange B5, all but the maker.</summary>
+        Private Shared Sub ServomotorAusfuellen(form As Control)
+            Feld(Of Telerik.WinControls.UI.RadRadioButton)(form, "FlanschtypB5RadRadioButton").IsChecked = True
+            Feld(Of Telerik.WinControls.UI.RadDropDownList)(form, "SpannungstypServomotorRadDropDownList").SelectedIndex = 0
+            Feld(Of Telerik.WinControls.UI.RadDropDownList)(form, "GewindeMotorMontageRadDropDownList").SelectedIndex = 0
+            For Each wert In {("Servomotor_TNenn", "2"), ("Servomotor_TMax", "6"), ("Servomotor_T0", "2"), ("Servomotor_J", "1"), ("Servomotor_nNenn", "3000"),
+                              ("Servomotor_nMax", "6000"), ("Servomotor_m", "2"), ("Servomotor_U", "400"), ("DLochkreis", "75"), ("NutzbareMotorwellenlaenge", "28"),
+                              ("DMotorwelle", "14"), ("DZentrierbund", "60"), ("DurchmesserVierkantmass", "70"), ("Zentrierbundlaenge", "3"), ("Motorwellenlaenge", "30"), ("Motorgehaeuselaenge", "150")}
+                Eingeben(Feld(Of Control)(form, wert.Item1 & "_TechnischerWert"), wert.Item2)
+            Next
+            For Each eintrag In {("BaureiheTextBox", "EB"), ("GrundtypTextBox", "EB70"), ("SpezialtypTextbox", "S1")}
+                Feld(Of Control)(form, eintrag.Item1).Text = eintrag.Item2
+            Next
+        End Sub
+
         <Fact>
         Public Sub Applikation_DieZehnLastfaelle_WechselnDieLasteingabeUndRechnenNeu()
             For Each applikation As Applikation In [Enum].GetValues(GetType(Applikation))
@@ -140,17 +155,7 @@ Namespace Selection
             Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Servomotor, New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True})
                 form.Show()
                 Feld(Of Telerik.WinControls.UI.RadRadioButton)(form, "NenndatenauslegungRadRadioButton").IsChecked = True
-                Feld(Of Telerik.WinControls.UI.RadRadioButton)(form, "FlanschtypB5RadRadioButton").IsChecked = True
-                Feld(Of Telerik.WinControls.UI.RadDropDownList)(form, "SpannungstypServomotorRadDropDownList").SelectedIndex = 0
-                Feld(Of Telerik.WinControls.UI.RadDropDownList)(form, "GewindeMotorMontageRadDropDownList").SelectedIndex = 0
-                For Each wert In {("Servomotor_TNenn", "2"), ("Servomotor_TMax", "6"), ("Servomotor_T0", "2"), ("Servomotor_J", "1"), ("Servomotor_nNenn", "3000"),
-                                  ("Servomotor_nMax", "6000"), ("Servomotor_m", "2"), ("Servomotor_U", "400"), ("DLochkreis", "75"), ("NutzbareMotorwellenlaenge", "28"),
-                                  ("DMotorwelle", "14"), ("DZentrierbund", "60"), ("DurchmesserVierkantmass", "70"), ("Zentrierbundlaenge", "3"), ("Motorwellenlaenge", "30"), ("Motorgehaeuselaenge", "150")}
-                    Eingeben(Feld(Of Control)(form, wert.Item1 & "_TechnischerWert"), wert.Item2)
-                Next
-                For Each eintrag In {("BaureiheTextBox", "EB"), ("GrundtypTextBox", "EB70"), ("SpezialtypTextbox", "S1")}
-                    Feld(Of Control)(form, eintrag.Item1).Text = eintrag.Item2
-                Next
+                ServomotorAusfuellen(form)
 
                 Klicken(form, "SpeichernButton")
                 Assert.False(form.MotorGespeichert)
@@ -170,6 +175,37 @@ Namespace Selection
 
             repository.DeleteMotor(eigener)
             Assert.DoesNotContain(repository.GetEigeneMotoren(), Function(m) m.Hersteller = "Eigenbau")
+        End Sub
+
+        <Fact>
+        Public Sub EigeneMotoren_NeuerMotor_StehtNachDemSpeichernGleichInDerTabelle()
+            ' As Settings > Own motors opens the table.
+            Dim manager As New Global.NORROVIO.Lib.Filter.Motorenfilter.MotorenfilterManager(1)
+            manager.Produktfilter.FilterArgs = Global.NORROVIO.Lib.Filter.Motorenfilter.MotorenProduktfilterManager.GetNurEigeneMotorenEinstellungen()
+            Using tabelle As New Global.NORROVIO.UI.Motor.MotorenTabelle(Nothing, manager, Nothing, True)
+                tabelle.Show()
+                Modal(Sub() Klicken(tabelle, "NeuerMotorButton"),
+                    Sub(form)
+                        If TypeOf form Is Global.NORROVIO.UI.Motor.EigeneMotoren.MotortypAuswahl Then
+                            Klicken(form, "ServomotorRadButton")
+                            Return
+                        End If
+                        ServomotorAusfuellen(form)
+                        ' The editor's default design, from the characteristic curves, which no catalogue motor has.
+                        For Each wert In {("Cont1n", "1000"), ("Cont2n", "3000"), ("Cont0T", "2"), ("Cont1T", "1.8"), ("Wicklungstemperaturdifferenz", "100"), ("Servomotor_Max1n", "1000"), ("Servomotor_Max2n", "6000"), ("Servomotor_Max0T", "6"), ("Servomotor_Max1T", "5")}
+                            Eingeben(Feld(Of Control)(form, wert.Item1 & "_TechnischerWert"), wert.Item2)
+                        Next
+                        Feld(Of Control)(form, "HerstellerTextBox").Text = "Neubau"
+                        Klicken(form, "SpeichernButton")
+                        form.Close()
+                    End Sub)
+
+                Dim zeilen = Feld(Of Telerik.WinControls.UI.RadGridView)(tabelle, "MotorenRadGridView").Rows.Select(Function(r) Feld(Of Global.NORROVIO.DriveControl.Entities.Motor)(r.DataBoundItem, "Motor").Hersteller)
+                Assert.Contains("Neubau", zeilen)
+                Assert.EndsWith("1 / 1", Feld(Of Control)(tabelle, "AnzahlMotorenLabel").Text)
+            End Using
+            Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository
+            repository.DeleteMotor(repository.GetEigeneMotoren().Single(Function(m) m.Hersteller = "Neubau"))
         End Sub
 
         <Fact>

@@ -116,9 +116,8 @@ Namespace Filter.Motorenfilter
 				Case MotorGetriebeChangeToken.Hinzugefügt
 					_alleMotoren.Add(e.Motor)
 
-					' A new manufacturer is added to the filter so the added motor is not hidden
-					' straight away. The other arrays are not extended, so the motor can still be
-					' excluded by them.
+					' A new manufacturer, flange type, motor type and design are added to the filter
+					' so the added motor is not hidden straight away.
 					Dim argsHersteller = FilterArgs.Hersteller.ToList()
 
 					If Not argsHersteller.Contains(e.Motor.Hersteller) Then
@@ -126,6 +125,9 @@ Namespace Filter.Motorenfilter
 					End If
 
 					FilterArgs.Hersteller = argsHersteller.ToArray()
+					FilterArgs.Montagearten = FilterArgs.Montagearten.Union({e.Motor.Flanschtyp}).ToArray()
+					FilterArgs.Motortypen = FilterArgs.Motortypen.Union({CType(e.Motor.Motortyp, Motortyp)}).ToArray()
+					FilterArgs.Motorauslegungen = FilterArgs.Motorauslegungen.Union({CType(e.Motor.Motorauslegung, Motorauslegung)}).ToArray()
 
 				' The list is unchanged. Only the re-filter below runs.
 				Case MotorGetriebeChangeToken.Bearbeitet
