@@ -126,7 +126,7 @@ Namespace Database
                 Schreiben(datenStrom, verwuerfelt)
             End Using
 
-            Assert.Equal(8, katalog.Executer("SELECT COUNT(*) FROM Getriebe WHERE Kennung = @Kennung", New With {.Kennung = "A"}).ToInteger)
+            Assert.Equal(10, katalog.Executer("SELECT COUNT(*) FROM Getriebe WHERE Kennung = @Kennung", New With {.Kennung = "A"}).ToInteger)
             katalog.Connection.Close()
         End Sub
 

@@ -42,9 +42,10 @@ Namespace Selection
             Return Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)().Single(Function(c) c.GetType().Name = typ)
         End Function
 
-        ''' <summary>A rack and pinion with a process force, the pinion taken from the catalogue.</summary>
-        Private Sub RitzelVerwenden(kraft As String)
+        ''' <summary>A rack and pinion with a process force, on a catalogue gearbox if one is named, the pinion taken from the catalogue.</summary>
+        Private Sub RitzelVerwenden(kraft As String, Optional getriebe As String = Nothing)
             _manager.ApplikationWechseln(Applikation.RitzelZahnstange)
+            If getriebe IsNot Nothing Then _strecke.Getriebe = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebe().Single(Function(g) g.Produktschluessel = getriebe)
             Eingeben(Feld(Of Control)(LastControl("Last"), "M_TechnischerWert"), "100")
             Eingeben(Feld(Of Control)(LastControl("Last"), "FP_TechnischerWert"), kraft)
             Eingeben(Feld(Of Control)(LastControl("Dynamik"), "n2_TechnischerWert"), "1")
@@ -69,8 +70,30 @@ Namespace Selection
             Assert.Equal(1000 * 42.441 / 2000, _strecke.Calc.Ergebnisse.Werte.MaxDrehmoment.Wert, 3)
 
             Feld(Of UpDownComboBox)(Ritzelauswahl, "RitzelTypUpDownComboBox").SelectedValue = "PM1"
-            Assert.Equal(3.0, Ritzelauswahl.Ritzel.Modul)
-            Assert.Equal(1000 * 63.662 / 2000, _strecke.Calc.Ergebnisse.Werte.MaxDrehmoment.Wert, 3)
+            Assert.Equal(1.5, Ritzelauswahl.Ritzel.Modul)
+            Assert.Equal(1000 * 38.197 / 2000, _strecke.Calc.Ergebnisse.Werte.MaxDrehmoment.Wert, 3)
+        End Sub
+
+        <Fact>
+        Public Sub Ritzel_AufEinemKataloggetriebe_AusDerTabelleGewaehlt_RechnetNeu()
+            RitzelVerwenden("1000", "NP060-5-1A")
+            ' The pinion goes on the gearbox's variant whose output takes one.
+            Assert.True(Feld(Of Telerik.WinControls.UI.RadCheckBox)(Ritzelauswahl, "VerwendenCheckBox").Enabled)
+            Assert.Equal("NP060-5-1M", _strecke.Getriebe.Produktschluessel)
+
+            Dim typen As New List(Of String)
+            Modal(Sub() Feld(Of Telerik.WinControls.UI.RadButton)(Ritzelauswahl, "RitzelTabelleOeffnenRadButton").PerformClick(),
+                Sub(f)
+                    Dim grid = Feld(Of Telerik.WinControls.UI.RadGridView)(f, "RitzelRadGridView")
+                    typen.AddRange(grid.ChildRows.Select(Function(r) Feld(Of Global.NORROVIO.DriveControl.Entities.Ritzel)(r.DataBoundItem, "Ritzel").Ritzel_Typ))
+                    grid.ChildRows.Single(Function(r) Feld(Of Global.NORROVIO.DriveControl.Entities.Ritzel)(r.DataBoundItem, "Ritzel").Ritzel_Typ = "PM2").IsCurrent = True
+                    Feld(Of Telerik.WinControls.UI.RadButton)(f, "RitzelUebernehmenButton").PerformClick()
+                End Sub)
+
+            ' The pinions of the gearbox's interface NP060-A.
+            Assert.Equal({"PK1", "PM1", "PM2"}, typen.OrderBy(Function(t) t))
+            Assert.Equal("PM2", Ritzelauswahl.Ritzel.Ritzel_Typ)
+            Assert.Equal(1000 * 53.052 / 2000, _strecke.Calc.Ergebnisse.Werte.MaxDrehmoment.Wert, 3)
         End Sub
 
         <Fact>
@@ -82,7 +105,7 @@ Namespace Selection
                     Dim tabelle = DirectCast(f, RitzelTabelle)
                     Dim grid = Feld(Of Telerik.WinControls.UI.RadGridView)(tabelle, "RitzelRadGridView")
                     zeilen.Add(grid.Rows.Count)
-                    ' Neither pinion carries the torque of 20 kN on its pitch circle.
+                    ' No pinion carries the torque of 20 kN on its pitch circle.
                     Feld(Of FilterToggleButton)(tabelle, "AuslastungsfilterToggleButton").IsToggled = True
                     zeilen.Add(grid.Rows.Count)
                     Feld(Of Telerik.WinControls.UI.RadButton)(tabelle, "RitzelUebernehmenButton").PerformClick()
@@ -92,7 +115,7 @@ Namespace Selection
                     tabelle.DialogResult = DialogResult.Cancel
                 End Sub)
 
-            Assert.Equal({2, 0, 2}, zeilen)
+            Assert.Equal({4, 0, 4}, zeilen)
             Assert.Equal("PK1", Ritzelauswahl.Ritzel.Ritzel_Typ)
         End Sub
 
