@@ -1746,6 +1746,9 @@ namespace Telerik.WinControls.UI
                     _grid.Columns.Add(dc);
                 }
                 _grid.ColumnHeadersVisible = _template.ShowColumnHeaders;
+                // Filled columns never scroll sideways (as in RadGridView); Mono rounds their widths up past the view, and
+                // its horizontal bar would then toggle the vertical one, which resizes the columns, on every paint.
+                _grid.ScrollBars = _template.AutoSizeColumnsMode == GridViewAutoSizeColumnsMode.Fill ? ScrollBars.Vertical : ScrollBars.Both;
                 _grid.AllowUserToResizeColumns = _template.AllowColumnResize;
                 _grid.AllowUserToOrderColumns = _template.AllowColumnReorder;
                 ApplyReadOnly();
