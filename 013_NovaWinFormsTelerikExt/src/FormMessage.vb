@@ -33,11 +33,12 @@ Public Class FormMessage
 
     ''' <summary>
     ''' Shows the element as a button of the button row at the given position (the OK button is at
-    ''' 0); clicking it clicks the element.
+    ''' 0); clicking it ends the box as OK does and, once the box is hidden and its owner enabled
+    ''' again, clicks the element.
     ''' </summary>
     Public Sub AddCustomButton(button As RadButtonElement, index As Integer)
-        Dim customButton = New RadButton With {.Text = button.Text, .Enabled = button.Enabled}
-        AddHandler customButton.Click, Sub() button.PerformClick()
+        Dim customButton = New RadButton With {.Text = button.Text, .Enabled = button.Enabled, .DialogResult = DialogResult.OK}
+        AddHandler customButton.Click, Sub() AddHandler VisibleChanged, Sub() button.PerformClick()
         _buttonPanel.Controls.Add(customButton)
         _buttonPanel.Controls.SetChildIndex(customButton, index)
     End Sub

@@ -192,6 +192,23 @@ Namespace TelerikExt
             End Using
         End Sub
 
+        ''' <summary>"Update now" as MainForm's handler uses it: the element's click closes the box's owner.</summary>
+        <Fact>
+        Public Sub FormMessageCustomButtonEndsTheBoxSoItsElementCanCloseTheOwner()
+            Using owner As New Form With {.ShowInTaskbar = False}
+                owner.Show()
+                Dim jetzt As New RadButtonElement("Update now")
+                AddHandler jetzt.Click, Sub() owner.Close()
+                Using box As New Global.NORROVIO.UI.Common.FormMessage("Update", "A new version is available.", Nothing, False, New Drawing.Size(300, 135))
+                    box.AddCustomButton(jetzt, 1)
+                    Tools.Programm.Modal(Sub() box.ShowDialog(owner),
+                        Sub(f) Tools.Programm.Alle(f).OfType(Of RadButton)().Single(Function(k) k.Text = "Update now").PerformClick())
+                    Assert.False(box.Visible)
+                    Assert.True(owner.IsDisposed)
+                End Using
+            End Using
+        End Sub
+
     End Class
 
 End Namespace
