@@ -236,6 +236,35 @@ Namespace Selection
             Next
         End Sub
 
+        ''' <summary>A typed s2 in ° and mm reaches the calculation: 600 ° over 1 s give 100 1/min, 1000 mm over 2 s 0.5 m/s (issue 40).</summary>
+        <Fact>
+        Public Sub Dynamik_GeschwindigkeitAusZeitUndWeg_InGradUndMillimeter()
+            For Each fall In {(Applikation.Allgemein, "600", "1", 100.0), (Applikation.RitzelZahnstange, "1000", "2", 0.5)}
+                _manager.ApplikationWechseln(fall.Item1)
+                Dim dynamik = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)().Single(Function(c) c.GetType().Name = "Dynamik")
+                Feld(Of TechnischerWertMitCheckBox)(dynamik, "n2_TechnischerWert").Checked = False
+                Feld(Of TechnischerWertMitCheckBox)(dynamik, "s2_TechnischerWert").Checked = True
+                Eingeben(Feld(Of Control)(dynamik, "s2_TechnischerWert"), fall.Item2)
+                Eingeben(Feld(Of Control)(dynamik, "t_TechnischerWert"), fall.Item3)
+                Assert.Equal(fall.Item4, Feld(Of TechnischerWertMitCheckBox)(dynamik, "n2_TechnischerWert").KalkWert, 3)
+            Next
+        End Sub
+
+        ''' <summary>The triangle move's α2 in rad/s²: 1 s and 100 1/min show 20.94, and typed back with t it gives 100 1/min again (issue 40).</summary>
+        <Fact>
+        Public Sub Dynamik_Dreieckbetrieb_Alpha2InRadProSekundeQuadrat()
+            _manager.LastfallWechseln(Lastfall.Dreieckbetrieb)
+            Dim dynamik = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)().Single(Function(c) c.GetType().Name = "Dynamik")
+            Dim n2 = Feld(Of TechnischerWertMitCheckBox)(dynamik, "n2_TechnischerWert"), alpha2 = Feld(Of TechnischerWertMitCheckBox)(dynamik, "alpha_TechnischerWert")
+            Eingeben(n2, "100")
+            Eingeben(Feld(Of Control)(dynamik, "t_TechnischerWert"), "1")
+            Assert.Equal(20.944, alpha2.KalkWert, 3)
+            n2.Checked = False
+            alpha2.Checked = True
+            Eingeben(alpha2, "20.944")
+            Assert.Equal(100.0, n2.KalkWert, 2)
+        End Sub
+
         ''' <summary>The dialog shows the model's default temperatures (kelvin) in °C (issue 28).</summary>
         <Fact>
         Public Sub Umgebung_Vorgaben_InGradCelsius()

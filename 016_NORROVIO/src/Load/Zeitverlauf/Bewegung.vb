@@ -208,6 +208,7 @@ Public Class Bewegung
                     Zeit = Weg / (v * k)
             End Select
             ta = Zeit * anteil
+            AnfangsBeschleinigung = If(ta > 0, v / ta, 0) ' the rule's ramp, as the load controls show it
             td = ta
             tc = Zeit - ta - td
         End If

@@ -132,7 +132,7 @@ Public Class Dynamik
     End Sub
 
     Private Sub SetKalkWert_alpha2(wert As Double)
-        alpha_TechnischerWert.KalkWert = wert
+        alpha_TechnischerWert.KalkWert = wert * SegmentFaktoren.a
     End Sub
 
     Private Sub SetKalkWert_n2(wert As Double)
@@ -140,8 +140,16 @@ Public Class Dynamik
     End Sub
 
     Private Sub SetKalkWert_S2(wert As Double)
-        s2_TechnischerWert.KalkWert = wert * LastGridColumnsHelper.GetSegmentFaktoren(Me.GetNorrovioApps.CurrentAppDefaults.Bewegungstyp).s
+        s2_TechnischerWert.KalkWert = wert * SegmentFaktoren.s
     End Sub
+
+    ''' <summary>
+    ''' The segments' path and acceleration (1/min·s or m, 1/min/s or m/s²) to the fields' units (° or mm,
+    ''' rad/s² or m/s²), for the motion type the fields were switched to (known before the first calculation too).
+    ''' </summary>
+    Private Function SegmentFaktoren() As (s As Double, a As Double, r As Double)
+        Return LastGridColumnsHelper.GetSegmentFaktoren(If(s2_TechnischerWert.MassID = Einheiten.Maß.Weg, BewegungsTyp.Linear, BewegungsTyp.Rotation))
+    End Function
 #End Region
 
 #Region "Dynamik"
@@ -462,8 +470,8 @@ Public Class Dynamik
         driveControlEntityInstance.Dynamikauswahl = Me.Dynamikauswahl
         driveControlEntityInstance.t = t.GetKalkWert
         driveControlEntityInstance.n2 = n2.GetKalkWert
-        driveControlEntityInstance.s2 = s2.GetKalkWert
-        driveControlEntityInstance.alpha2 = alpha2.GetKalkWert
+        driveControlEntityInstance.s2 = s2.GetKalkWert / SegmentFaktoren.s
+        driveControlEntityInstance.alpha2 = alpha2.GetKalkWert / SegmentFaktoren.a
 
     End Sub
 
