@@ -177,6 +177,22 @@ Namespace Selection
             Assert.DoesNotContain(repository.GetEigeneMotoren(), Function(m) m.Hersteller = "Eigenbau")
         End Sub
 
+        ''' <summary>A new motor as the table's New motor makes it, only its head data filled in (issue 42).</summary>
+        <Fact>
+        Public Sub EigenerMotor_NeuNurKopfdaten_WirdMitFlanschB5Gespeichert()
+            Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Servomotor, New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True})
+                form.Show()
+                For Each eintrag In {("HerstellerTextBox", "RecheckB"), ("BaureiheTextBox", "RB"), ("GrundtypTextBox", "RB70"), ("SpezialtypTextbox", "X1")}
+                    Feld(Of Control)(form, eintrag.Item1).Text = eintrag.Item2
+                Next
+                Klicken(form, "SpeichernButton")
+            End Using
+            Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository
+            Dim motor = repository.GetEigeneMotoren().Single(Function(m) m.Hersteller = "RecheckB")
+            repository.DeleteMotor(motor)
+            Assert.Equal("B5", motor.Flanschtyp)
+        End Sub
+
         <Fact>
         Public Sub EigeneMotoren_NeuerMotor_StehtNachDemSpeichernGleichInDerTabelle()
             ' As Settings > Own motors opens the table.

@@ -213,10 +213,10 @@ Partial Public Class MotorBearbeiten
 		DZentrierbund_TechnischerWert.TechnischerWertControl.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.DZentrierbund, "DZentrierbund")
 		DurchmesserVierkantmass_TechnischerWert.TechnischerWertControl.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.DurchmesserVierkantmaß, "DurchmesserVierkantmaß")
 
-		' Only "B5" and "B14" are recognized. Any other value leaves the radio buttons and the
-		' thread text as they were before this call. The thread list shows the thread column that
-		' matches the flange type.
-		If Me.Motor.Flanschtyp = "B5" Then
+		' Only "B5" and "B14" are recognized; a motor without a flange type (a new one) gets B5, as
+		' an empty form does. Any other value leaves the radio buttons and the thread text as they
+		' were before this call. The thread list shows the thread column that matches the flange type.
+		If Me.Motor.Flanschtyp = "B5" OrElse String.IsNullOrEmpty(Me.Motor.Flanschtyp) Then
 			FlanschtypB5RadRadioButton.IsChecked = True
 			GewindeMotorMontageRadDropDownList.Text = Me.Motor.GewindeMotormontageB5
 		ElseIf Me.Motor.Flanschtyp = "B14" Then
