@@ -131,6 +131,9 @@ namespace Telerik.WinControls.UI
 
         protected override void OnClick(EventArgs e)
         {
+            // Mono's mouse-up raises Click before it releases the mouse capture; a Click handler that throws would
+            // leave the capture here and send every later click in the window to this button.
+            Capture = false;
             if (DialogResult != DialogResult.None)
             {
                 Form form = FindForm();

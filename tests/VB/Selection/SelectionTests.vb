@@ -193,6 +193,24 @@ Namespace Selection
             Assert.Equal("B5", motor.Flanschtyp)
         End Sub
 
+        ''' <summary>
+        ''' Save clicked with the mouse, as Mono delivers it (button down, button up), throws for a flange type the
+        ''' editor doesn't know; the button then holds no mouse capture, to which Mono sends every later click (issue 42).
+        ''' </summary>
+        <Fact>
+        Public Sub EigenerMotor_SpeichernWirft_DerKnopfBehaeltDieMausNicht()
+            Dim motor As New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True, .Flanschtyp = "B3", .Hersteller = "Flansch B3", .Baureihe = "F", .GrundTyp = "F70", .SpezialTyp = "X1"}
+            Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Servomotor, motor)
+                form.Show()
+                Dim speichern = Feld(Of Telerik.WinControls.UI.RadButton)(form, "SpeichernButton")
+                Dim wndProc = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                wndProc.Invoke(speichern, {Message.Create(speichern.Handle, &H201, New IntPtr(1), New IntPtr(&H50005))})
+                Dim fehler = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() wndProc.Invoke(speichern, {Message.Create(speichern.Handle, &H202, IntPtr.Zero, New IntPtr(&H50005))}))
+                Assert.IsType(Of Global.Nova.UI.UnknownControlStateException)(fehler.InnerException)
+                Assert.False(speichern.Capture)
+            End Using
+        End Sub
+
         <Fact>
         Public Sub EigeneMotoren_NeuerMotor_StehtNachDemSpeichernGleichInDerTabelle()
             ' As Settings > Own motors opens the table.
