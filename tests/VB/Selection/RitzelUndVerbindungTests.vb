@@ -187,6 +187,28 @@ Namespace Selection
             Assert.Equal(auslastung * 70 / 50, _strecke.Calc.Ergebnisse.Werte.ThermischeAuslastung.Auslastung, 6)
         End Sub
 
+        ''' <summary>
+        ''' The environment dialog as the button shows it (issue 41): at least its designed size, Apply and
+        ''' Cancel inside its client area; the altitude, held in m, shows 100 m by default and a typed 1000 m
+        ''' is stored as 1000.
+        ''' </summary>
+        <Fact>
+        Public Sub Umgebungsbedingungen_KnoepfeSichtbar_AufstellhoeheInMetern()
+            Modal(Sub() Feld(Of Telerik.WinControls.UI.RadButton)(_strecke, "UmgebungsbedingungenButton").PerformClick(),
+                Sub(form)
+                    Assert.True(form.Width >= form.MinimumSize.Width AndAlso form.Height >= form.MinimumSize.Height, form.Size.ToString())
+                    For Each knopf In {"ÜbernehmenButton", "AbbrechenButton"}.Select(Function(n) Feld(Of Control)(form, n))
+                        Assert.True(form.ClientRectangle.Contains(form.RectangleToClient(knopf.RectangleToScreen(knopf.ClientRectangle))), knopf.Name)
+                    Next
+                    Dim hoehe = Feld(Of TechnischerWert)(form, "H_TechnischerWert")
+                    Assert.Equal((100.0, "m"), (hoehe.Wert, hoehe.Einheit.Einheit))
+                    Eingeben(hoehe, "1000")
+                    Feld(Of Telerik.WinControls.UI.RadButton)(form, "ÜbernehmenButton").PerformClick()
+                End Sub)
+
+            Assert.Equal(1000.0, _strecke.Umgebungsbedingungen.Aufstellhöhe)
+        End Sub
+
         <Fact>
         Public Sub Expertenergebnisse_Lagerdaten_ZeigenDieWerteDerNeuenAuslegung()
             Allgemein()

@@ -26,6 +26,9 @@ Public Class LabelTextBoxControl
         ' the second layout row takes no vertical space.
         LayoutTextBox.AutoSize = False
         LayoutTextBox.Height = 0
+        ' Mono keeps every text box at least at its font height, so the helper is hidden instead;
+        ' its width is the value box's with margins, so the column keeps its width.
+        LayoutTextBox.Visible = False
     End Sub
 
     <DefaultValue(DefaultBezeichnungLabelMinWidth)>

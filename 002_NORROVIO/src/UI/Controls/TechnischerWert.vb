@@ -82,6 +82,9 @@ Partial Public Class TechnischerWert
         ' ignored.
         LayoutTextBox.AutoSize = False
         LayoutTextBox.Height = 0
+        ' Mono keeps every text box at least at its font height, so the helper is hidden instead;
+        ' its width is the value box's with margins, so the column keeps its width.
+        LayoutTextBox.Visible = False
         ' Hidden rather than collapsed, so the checkbox still reserves its column width.
         LayoutCheckBox.ButtonElement.Visibility = Telerik.WinControls.ElementVisibility.Hidden
 

@@ -77,6 +77,9 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
         LayoutTextBox.AutoSize = False
         ' A height of 0 keeps the second row from taking up vertical space.
         LayoutTextBox.Height = 0
+        ' Mono keeps every text box at least at its font height, so the helper is hidden instead;
+        ' its width is the value box's with margins, so the column keeps its width.
+        LayoutTextBox.Visible = False
 
         ' The repository is not queried in the designer.
         If Not Me.IsDesignTime(Me.DesignMode) Then

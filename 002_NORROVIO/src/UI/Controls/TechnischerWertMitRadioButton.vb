@@ -26,6 +26,9 @@ Partial Public Class TechnischerWertMitRadioButton
         ' font-based height and ignores Height 0.
         Me.LayoutTextBox.AutoSize = False
         Me.LayoutTextBox.Height = 0
+        ' Mono keeps every text box at least at its font height, so the helper is hidden instead;
+        ' its width is the value box's with margins, so the column keeps its width.
+        Me.LayoutTextBox.Visible = False
         ' Loading the units needs the repositories, which are only used outside design time.
         If Not Me.IsDesignTime(Me.DesignMode) Then
             Me.SetDropDownDataSource()

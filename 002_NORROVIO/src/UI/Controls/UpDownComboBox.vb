@@ -26,6 +26,9 @@ Public Class UpDownComboBox
         ' zero height is ignored.
         LayoutTextBox.AutoSize = False
         LayoutTextBox.Height = 0
+        ' Mono keeps every text box at least at its font height, so the helper is hidden instead;
+        ' its width is the drop-down's with margins, so the column keeps its width.
+        LayoutTextBox.Visible = False
         ' This is removed again in Me_Disposed, so language changes never reach a disposed
         ' control.
         AddHandler Application.SpracheGeändert, AddressOf SetTranslations

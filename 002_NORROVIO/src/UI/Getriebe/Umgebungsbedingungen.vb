@@ -15,6 +15,8 @@ Public Class Umgebungsbedingungen
     Private Const ThetaSMaxNeu As Double = 333.15
     Private Const ThetaSMinNeu As Double = 233.15
 
+    ' In m, as the model holds the altitude; the field's Maß.Länge calculates in mm, so the
+    ' altitude is read, written and limited through LaengeM.
     Private Const HMaxNeu As Integer = 8000
     Private Const HMinNeu As Integer = 0
 
@@ -49,6 +51,8 @@ Public Class Umgebungsbedingungen
         Else
             Width = 234
         End If
+        ' Windows keeps a form within its MinimumSize (380 x 204) when its width is set lower, Mono does not.
+        Width = Math.Max(Width, MinimumSize.Width)
         Me.SetDefaultIcon()
         SetTranslations()
         ReadData()
@@ -96,7 +100,7 @@ Public Class Umgebungsbedingungen
             ' wrote into Umgebung.
             If i = 1 Then
                 testBedingung.TemperaturGetriebe = Thetag
-                testBedingung.Aufstellhöhe = H_TechnischerWert.KalkWert
+                testBedingung.Aufstellhöhe = Einheitensystem.Instance.Umrechnen(H_TechnischerWert.bac, Einheitensystem.Instance.LaengeM, Maß.Länge).Wert
                 testBedingung.GetriebeStarttemperatur = ThetaS_TechnischerWert.KalkWert
                 testBedingung.TemperaturUmgebung = ThetaU_TechnischerWert.KalkWert
             Else
@@ -133,7 +137,7 @@ Public Class Umgebungsbedingungen
         ThetaS_TechnischerWert.Maximum = ThetaSMaxNeu
         ThetaS_TechnischerWert.Minimum = ThetaSMinNeu
 
-        H_TechnischerWert.Maximum = HMaxNeu
+        H_TechnischerWert.Maximum = Einheitensystem.Instance.Umrechnen(HMaxNeu, Einheitensystem.Instance.LaengeM, Einheitensystem.Instance.GetKalkEinheit(Maß.Länge))
         H_TechnischerWert.Minimum = HMinNeu
 
         ThetaU_TechnischerWert.Maximum = ThetaUMaxNeu
@@ -163,7 +167,7 @@ Public Class Umgebungsbedingungen
         ThetaS_TechnischerWert.KalkWert = bad.GetriebeStarttemperatur
         ' Start temperature counts as "same as ambient" only on exact equality.
         ThetaS_TechnischerWert.Checked = bad.TemperaturUmgebung.Equals(bad.GetriebeStarttemperatur)
-        H_TechnischerWert.KalkWert = bad.Aufstellhöhe
+        H_TechnischerWert.Wert(Einheitensystem.Instance.LaengeM) = bad.Aufstellhöhe
 
     End Sub
 
@@ -174,7 +178,7 @@ Public Class Umgebungsbedingungen
         testBedingung.TemperaturGetriebe = ThetaGU_TechnischerWert.KalkWert
         testBedingung.TemperaturUmgebung = ThetaU_TechnischerWert.KalkWert
         testBedingung.GetriebeStarttemperatur = ThetaS_TechnischerWert.KalkWert
-        testBedingung.Aufstellhöhe = H_TechnischerWert.KalkWert
+        testBedingung.Aufstellhöhe = Einheitensystem.Instance.Umrechnen(H_TechnischerWert.bac, Einheitensystem.Instance.LaengeM, Maß.Länge).Wert
         bad = testBedingung
     End Sub
 
