@@ -16,6 +16,14 @@ namespace Telerik.WinControls.UI
     public class DoubleBufferedTableLayoutPanel : TableLayoutPanel
     {
         public DoubleBufferedTableLayoutPanel() { DoubleBuffered = true; }
+
+        /// <summary>Mono's table layout, measuring an auto-sized table against a proposed width, gives the spare width to its last
+        /// column (Windows Forms does so only when laying out), so a pair of drop-downs first in a flow row took the whole row.</summary>
+        public override Size GetPreferredSize(Size proposedSize)
+        {
+            Size size = base.GetPreferredSize(proposedSize);
+            return AutoSize ? new Size(Math.Min(size.Width, base.GetPreferredSize(Size.Empty).Width), size.Height) : size;
+        }
     }
 
     public class DoubleBufferedFlowLayoutPanel : FlowLayoutPanel

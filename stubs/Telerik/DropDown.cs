@@ -720,7 +720,9 @@ namespace Telerik.WinControls.UI
             {
                 if (_syncing) return;
                 OnTextChanged(e);
-                if (AutoFilter) ApplyAutoFilter(Box.Text);
+                // The auto filter follows typed text; a read-only box (a drop-down list) is never typed in, so a text the
+                // program shows there (an unlisted name) leaves the list's rows to choose from.
+                if (AutoFilter && !Box.ReadOnly) ApplyAutoFilter(Box.Text);
                 if (_style == RadDropDownStyle.DropDown)
                 {
                     var match = _editor.MasterTemplate.Rows.FirstOrDefault(r => string.Equals(DisplayOf(r), Box.Text, StringComparison.CurrentCultureIgnoreCase));

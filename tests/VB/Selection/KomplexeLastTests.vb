@@ -127,6 +127,32 @@ Namespace Selection
             Assert.Equal({100.0, 40.0}, segmente.Select(Function(s) Math.Round(s.EndGeschwindigkeit, 6)))
         End Sub
 
+        ''' <summary>
+        ''' Issue 39: a CSV file of five columns whose headers name no quantity gets five value and unit
+        ''' drop-downs side by side within the import dialog, each about as wide as its preview column,
+        ''' and the value list of each offers every quantity to map its column by hand.
+        ''' </summary>
+        <Fact>
+        Public Sub FuenfSpalten_JedeSpalteHatIhreAuswahlImDialog()
+            File.WriteAllText(_datei, "Zeit,Anfang,Ende,Moment1,Moment2" & vbCrLf & "s,1/min,1/min,Nm,Nm" & vbCrLf & "2,0,100,5,8" & vbCrLf)
+            Using import As New SegmenteZeitpunkteImportIndividuell(Segmente(), False)
+                import.Show()
+                Aufruf(import, "LoadCSVFile", _datei)
+                Dim paare = Feld(Of Control)(import, "WertUndEinheitenFlowLayoutPanel").Controls.Cast(Of Control)().ToList()
+                Dim spalten = Feld(Of Telerik.WinControls.UI.RadGridView)(import, "LastRadGridView").Columns
+                Dim dialog = import.RectangleToScreen(import.ClientRectangle)
+                Assert.Equal(5, paare.Count)
+                For i = 0 To 4
+                    Dim r = paare(i).RectangleToScreen(paare(i).ClientRectangle)
+                    Assert.True(dialog.Contains(r), r.ToString())
+                    Assert.InRange(r.Width, spalten(i).Width \ 2, spalten(i).Width * 3 \ 2)
+                    If i > 0 Then Assert.True(r.Left >= paare(i - 1).RectangleToScreen(paare(i - 1).ClientRectangle).Right)
+                    Dim werte = Feld(Of Telerik.WinControls.UI.RadMultiColumnComboBox)(paare(i), "WerteRadMultiColumnComboBox").EditorControl
+                    Assert.Equal(werte.MasterTemplate.Rows.Count, werte.ChildRows.Count)
+                Next
+            End Using
+        End Sub
+
         <Fact>
         Public Sub BeschaedigteCsv_WirdNichtUebernommen()
             File.WriteAllText(_datei, "t;n_a" & vbCrLf & "s;1/min" & vbCrLf & "eins;x#?" & vbCrLf)
