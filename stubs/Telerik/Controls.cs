@@ -142,6 +142,8 @@ namespace Telerik.WinControls.UI
             // Mono's mouse-up raises Click before it releases the mouse capture; a Click handler that throws would
             // leave the capture here and send every later click in the window to this button.
             Capture = false;
+            // A hidden or collapsed button element takes no clicks (a layout placeholder keeps its space only).
+            if (!_element.IsVisible) return;
             if (DialogResult != DialogResult.None)
             {
                 Form form = FindForm();
@@ -184,6 +186,7 @@ namespace Telerik.WinControls.UI
         protected override void OnPaint(PaintEventArgs e)
         {
             base.OnPaint(e);
+            if (!_element.IsVisible) return;
             Graphics g = e.Graphics;
             Rectangle r = ClientRectangle;
             if (_element.ButtonFillElement.Visibility == ElementVisibility.Visible)
@@ -281,6 +284,7 @@ namespace Telerik.WinControls.UI
         protected override void OnPaint(PaintEventArgs e)
         {
             e.Graphics.Clear(BackColor.A == 0 && Parent != null ? Parent.BackColor : BackColor);
+            if (!ButtonElement.IsVisible) return;
             int box = 13;
             int y = (Height - box) / 2;
             ButtonState state = ToggleState == ToggleState.On ? ButtonState.Checked : ButtonState.Normal;

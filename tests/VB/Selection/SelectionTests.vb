@@ -310,6 +310,29 @@ Namespace Selection
             End Using
         End Sub
 
+        ''' <summary>
+        ''' Only θS shows a check box (task 53): θGU, θU and h keep TechnischerWert's hidden layout check
+        ''' box as a gap, not drawn and taking no click.
+        ''' </summary>
+        <Fact>
+        Public Sub Umgebung_NurThetaSZeigtEineCheckBox()
+            Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.bad = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}
+                form.Show()
+                Dim boxen = {"ThetaGU", "ThetaU", "ThetaS", "H"}.Select(Function(n) Feld(Of Telerik.WinControls.UI.RadCheckBox)(Feld(Of Control)(form, n & "_TechnischerWert"), If(n = "ThetaS", "CheckBox", "LayoutCheckBox"))).ToArray()
+                Assert.Equal({False, False, True, False}, boxen.Select(AddressOf Gezeichnet))
+                boxen(1).PerformClick()
+                Assert.False(boxen(1).Checked)
+            End Using
+        End Sub
+
+        ''' <summary>Whether a control draws anything but its background.</summary>
+        Private Shared Function Gezeichnet(box As Control) As Boolean
+            Using bild As New System.Drawing.Bitmap(box.Width, box.Height)
+                box.DrawToBitmap(bild, New System.Drawing.Rectangle(0, 0, box.Width, box.Height))
+                Return Enumerable.Range(0, bild.Width * bild.Height).Any(Function(i) bild.GetPixel(i Mod bild.Width, i \ bild.Width) <> bild.GetPixel(0, 0))
+            End Using
+        End Function
+
         <Fact>
         Public Sub Umgebung_TemperaturAusserhalbDerGrenzen_WirdBegrenztUebernommen()
             Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.bad = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}
