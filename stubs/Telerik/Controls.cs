@@ -701,6 +701,9 @@ namespace Telerik.WinControls.UI
         {
             SetStyle(ControlStyles.Selectable, true);
             _spin.Dock = DockStyle.Fill;
+            // Mono's NumericUpDown docks its text box (Fill) before its arrows (Right), so the box runs on under
+            // the arrows and right-aligned digits hide there; docked after them, it ends where they begin.
+            _spin.Controls.OfType<TextBox>().First().BringToFront();
             Controls.Add(_spin);
             _spin.ValueChanged += (s, e) => { _isNull = false; OnValueChanged(e); };
             _spin.KeyDown += (s, e) => OnKeyDown(e);

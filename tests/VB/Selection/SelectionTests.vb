@@ -299,6 +299,16 @@ Namespace Selection
             Assert.Equal(100.0, n2.KalkWert, 2)
         End Sub
 
+        ''' <summary>ED of the operating life shows its 100 %: the spin box's text ends where its arrows begin, so right-aligned digits don't hide under them (task 51).</summary>
+        <Fact>
+        Public Sub Einsatzdauer_ED_ZeigtSeinenWertNebenDenPfeilen()
+            Dim einsatz = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)().Single(Function(c) c.GetType().Name = "Einsatzdauer")
+            Dim spin = Alle(Feld(Of Control)(einsatz, "EinschaltdauerSpinEditor")).OfType(Of NumericUpDown)().Single()
+            Dim text = spin.Controls.OfType(Of TextBox)().Single(), pfeile = spin.Controls.Cast(Of Control)().Single(Function(c) c IsNot text)
+            Assert.Equal("100", text.Text)
+            Assert.True(text.Right <= pfeile.Left, $"text {text.Bounds}, arrows {pfeile.Bounds}")
+        End Sub
+
         ''' <summary>The dialog shows the model's default temperatures (kelvin) in °C (issue 28).</summary>
         <Fact>
         Public Sub Umgebung_Vorgaben_InGradCelsius()
