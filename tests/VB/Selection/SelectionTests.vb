@@ -211,6 +211,21 @@ Namespace Selection
             End Using
         End Sub
 
+        ''' <summary>
+        ''' Each value field of the Geometry tab shows its motor column's name beside a value box (task 52).
+        ''' </summary>
+        <Fact>
+        Public Sub EigenerMotor_GeometrieFelderZeigenIhreNamen()
+            Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Servomotor, New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True})
+                form.Show()
+                Feld(Of TabControl)(form, "MotorenTabControl").SelectedTab = Feld(Of TabPage)(form, "GeometrieTabPage")
+                Dim wert = Feld(Of TechnischerWertMitInfoButton)(form, "DLochkreis_TechnischerWert").TechnischerWertControl
+                Assert.Equal(Global.NORROVIO.Main.gApp.Language.Text("Spalte_DLochkreis"), wert.Bezeichnung)
+                Assert.True(Feld(Of Control)(wert, "BezeichnungLabel").Visible)
+                Assert.True(Feld(Of Control)(wert, "WertTextBox").Width >= 50)
+            End Using
+        End Sub
+
         <Fact>
         Public Sub EigeneMotoren_NeuerMotor_StehtNachDemSpeichernGleichInDerTabelle()
             ' As Settings > Own motors opens the table.

@@ -106,6 +106,14 @@ Partial Public Class MotorBearbeiten
         FlanschtypB14RadRadioButton.Text = Main.gApp.Language.Text("norrovio_MotorflanschB14")
         GeometrieEinheitLabel.Text = Main.gApp.Language.Text("NORROVIO_Druck_Einheit")
         FlanschtypLabel.Text = Main.gApp.Language.Text("NORROVIO_Motor_Flansch")
+        ' The geometry fields' wrapper hides its inner label, so each shows its motor column's caption here.
+        For Each geometrie In {(DLochkreis_TechnischerWert, "DLochkreis"), (Zentrierbundansatz_TechnischerWert, "Zentrierbundansatz"), (NutzbareMotorwellenlaenge_TechnischerWert, "NutzbareMotorwellenlänge"), (DurchmesserVierkantmass_TechnischerWert, "DurchmesserVierkantmaß"), (DMotorwelle_TechnischerWert, "DMotorwelle"), (DZentrierbund_TechnischerWert, "DZentrierbund"), (Zentrierbundlaenge_TechnischerWert, "Zentrierbundlänge"), (Motorwellenlaenge_TechnischerWert, "Motorwellenlänge"), (Motorgehaeuselaenge_TechnischerWert, "Motorgehäuselänge")}
+            geometrie.Item1.TechnischerWertControl.Bezeichnung = Main.gApp.Language.Text(GetSpaltenSprachcode(MotorenTabellenName, geometrie.Item2))
+            geometrie.Item1.TechnischerWertControl.BezeichnungAnzeigen = True
+            ' Beside its caption the field keeps the 100 pixels it is capped at in New (a wider minimum lifts the cap).
+            Dim bezeichnung = geometrie.Item1.TechnischerWertControl.BezeichnungLabel
+            geometrie.Item1.MinimumSize = New Size(bezeichnung.PreferredSize.Width + bezeichnung.Margin.Horizontal + 100, 0)
+        Next
 
         MotorartTabPage.Text = Main.gApp.Language.Text("norrovio_Motorart")
         NenndatenSchrittmotorTabPage.Text = Main.gApp.Language.Text("norrovio_Nenndaten")
