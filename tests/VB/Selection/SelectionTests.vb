@@ -226,6 +226,18 @@ Namespace Selection
             End Using
         End Sub
 
+        ''' <summary>The fifth altitude's load factor is laid out as the four above it: same width, no unit list.</summary>
+        <Fact>
+        Public Sub EigenerMotor_AufstellhoeheFuenfterLastfaktor_WieDieAnderen()
+            Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Servomotor, New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True})
+                form.Show()
+                Feld(Of TabControl)(form, "MotorenTabControl").SelectedTab = Feld(Of TabPage)(form, "AufstellhoeheTabPage")
+                Dim vierter = Feld(Of TechnischerWert)(form, "AufstellhoeheLastfaktor_3_TechnischerWert")
+                Dim fuenfter = Feld(Of TechnischerWert)(form, "AufstellhoeheLastfaktor_4_TechnischerWert")
+                Assert.Equal(Feld(Of Control)(vierter, "WertTextBox").Bounds, Feld(Of Control)(fuenfter, "WertTextBox").Bounds)
+            End Using
+        End Sub
+
         <Fact>
         Public Sub EigeneMotoren_NeuerMotor_StehtNachDemSpeichernGleichInDerTabelle()
             ' As Settings > Own motors opens the table.

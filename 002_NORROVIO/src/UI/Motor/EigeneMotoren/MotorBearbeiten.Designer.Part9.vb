@@ -14,6 +14,9 @@ Partial Class MotorBearbeiten
         Me.AufstellhoeheLastfaktor_4_TechnischerWert.BezeichnungAnzeigen = False
         Me.AufstellhoeheLastfaktor_4_TechnischerWert.Dock = System.Windows.Forms.DockStyle.Fill
         Me.AufstellhoeheLastfaktor_4_TechnischerWert.EinheitenDropDownAnzeigen = False
+        Me.AufstellhoeheLastfaktor_4_TechnischerWert.EinheitenDropDownCollapsed = True
+        Me.AufstellhoeheLastfaktor_4_TechnischerWert.EinheitenID = New Integer?(CType(0, Integer))
+        Me.AufstellhoeheLastfaktor_4_TechnischerWert.EnableLayoutWhitespace = False
         Me.AufstellhoeheLastfaktor_4_TechnischerWert.LabelWidth = 86
         Me.AufstellhoeheLastfaktor_4_TechnischerWert.Location = New System.Drawing.Point(227, 166)
         Me.AufstellhoeheLastfaktor_4_TechnischerWert.MassID = DriveControl.Einheiten.Maß.Wirkungsgrad
