@@ -40,6 +40,9 @@ Namespace Project
         Private ReadOnly _f As MainForm = Fenster.Value
 
         Public Sub New()
+            ' The window may have been made by an earlier class (MeldungslisteTests), and a class with repositories of
+            ' its own since have cleared Repositories.Current.
+            Tools.Programm.Starten()
             Global.NORROVIO.DriveControl.Manager.MessageBoxManager.MsgBoxAnzeigen = True
             Global.NORROVIO.Helpers.MessageBoxHelper.MsgBoxAnzeigen = True
             Taste(Keys.Control Or Keys.Shift Or Keys.N)
