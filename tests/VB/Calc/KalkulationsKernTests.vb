@@ -25,7 +25,7 @@ Namespace Calc
     Public Class KalkulationsKernTests
         Inherits [Lib].Katalog
 
-                Private Shared Function Rechne(tp As Double) As KalkulationsKern
+                Private Shared Function Rechne(tp As Double, Optional jWelle As Double = 0) As KalkulationsKern
             Dim daten As New Betriebsdaten With {.Betriebsdauer = 20000.0 * 3600}
             Dim last As New NORROVIOAllgemeineLast(New NORROVIOApps(Applikation.Allgemein), New AllgemeineLast.AllgemeineLast, daten)
             For Each abschnitt In {({0.0, 600, 1, tp, 1000}), ({600.0, 600, 2, tp, 1000}), ({0.0, 0, 1, 0, 0})}
@@ -36,18 +36,18 @@ Namespace Calc
                 segment.Calculate()
                 last.CalcLastFall.ZeitIntervalle.Add(segment)
             Next
-            Return Rechne(last, daten)
+            Return Rechne(last, daten, jWelle)
         End Function
 
         ''' <summary>AppLast and KalkulationsKern as LastfallManagerBase.BerechneLast and RegelstreckenManager.BerechneErgebnisse join them.</summary>
-        Private Shared Function Rechne(last As BasicAppLast, daten As Betriebsdaten) As KalkulationsKern
+        Private Shared Function Rechne(last As BasicAppLast, daten As Betriebsdaten, Optional jWelle As Double = 0) As KalkulationsKern
             Dim getriebe = Repositories.Current.GetriebeRepository.GetGetriebe("NP090-5-1B")
             getriebe.cT2_Dynamik = 0
             last.CreateCalculationLast()
             last.BerechneBetriebsDauerDaten()
             Dim appLast As New AppLast With {.ZeitPunkteData = last.ZeitPunkteData, .Abs_n_max = last.Abs_n_max, .Abs_nv_MU0_max = last.Abs_nv_MU0_max,
                 .TotalZeit = last.CalcLastFall.TotalZeit, .GesamtZeit = last.CalcLastFall.GesamtZeit, .Betriebsdauer = daten.Betriebsdauer, .Angriffspunkt = last.Angriffspunkt}
-            Dim elemente As New RegelstreckeVerbindungselemente With {.GetriebeLast = New DurchgehendeWelle With {.C = 0}, .MotorGetriebe = New DurchgehendeWelle With {.C = 0}}
+            Dim elemente As New RegelstreckeVerbindungselemente With {.GetriebeLast = New DurchgehendeWelle With {.C = 0, .Jk = jWelle}, .MotorGetriebe = New DurchgehendeWelle With {.C = 0}}
             Dim regelstrecke As New Global.NORROVIO.DriveControl.Regelstrecke.Regelstrecke(appLast, elemente, New Umgebungsbedingungen.Umgebungsbedingungen, Nothing, last.CalcLastFall.NORROVIOApps)
             regelstrecke.Getriebe = If(getriebe.FensaniaGetriebe, New FensaniaGetriebe(getriebe))
             Dim kern As New KalkulationsKern(regelstrecke, False)
@@ -66,6 +66,15 @@ Namespace Calc
             Assert.Equal(72934.2, werte.L10AbtriebswelleA.Wert / 3600, 1)
             Assert.Equal(72934.2, werte.Lebensdauer.Wert / 3600, 1)
             Assert.Equal(27.42, werte.Lebensdauer.Auslastung, 2)
+        End Sub
+
+        ''' <summary>A through shaft of 3 kgcm² between load and gearbox adds 0.0003 kgm² to the 0.1 of the load, and 0.0003·62.83 Nm to T2max.</summary>
+        <Fact>
+        Public Sub DoNewCalculation_CountsATransmissionElementsInertiaInKgcm2()
+            Dim kern = Rechne(20, 3)
+
+            Assert.Equal(0.1003, kern.Messuhr2Jmax, 6)
+            Assert.Equal(26.3020, kern.Ergebnisse.Werte.MaxAbtriebsdrehmoment.Wert, 4)
         End Sub
 
         ''' <summary>

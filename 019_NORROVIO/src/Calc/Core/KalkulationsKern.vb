@@ -144,6 +144,9 @@ Namespace NORROVIO.Calc.Core
             Dim etaG = If(g Is Nothing, 1, Faktor(g.Wirkungsgrad))
             Dim jG = If(g Is Nothing, 0, BerechneMassenträgheit(g, Regelstrecke.Motor, Regelstrecke.SonderAbtriebswelle) / 10000)
             Dim jMotor = If(mitMotor AndAlso Regelstrecke.Motor IsNot Nothing, Regelstrecke.Motor.Massenträgheitsmoment / 10000, 0)
+            ' Die Verbindungselemente halten ihre Massenträgheit in kgcm².
+            Dim jGL1 = If(gl?.CalcJ1, 0) / 10000, jGL2 = If(gl?.CalcJ2, 0) / 10000
+            Dim jMG1 = If(mg?.CalcJ1, 0) / 10000, jMG2 = If(mg?.CalcJ2, 0) / 10000
             Dim result(5)() As ZeitPunktDataStructure
             For m = 1 To 5
                 result(m) = New ZeitPunktDataStructure(punkte.Length - 1) {}
@@ -151,13 +154,13 @@ Namespace NORROVIO.Calc.Core
             For k = 0 To punkte.Length - 1
                 Dim p = punkte(k)
                 Dim p1 = p
-                p1.J = p.J + If(gl?.CalcJ2, 0)
+                p1.J = p.J + jGL2
                 p1.Tp = p.Tp + p1.J * p.alpha
                 result(1)(k) = p1
                 Dim p2 = p
                 p2.n = p.n * iGL : p2.alpha = p.alpha * iGL
-                p2.J = p1.J / iGL ^ 2 + If(gl?.CalcJ1, 0)
-                p2.Tp = Reduziere(p1.Tp, p.n, iGL, etaGL, trGL) + If(gl?.CalcJ1, 0) * p2.alpha
+                p2.J = p1.J / iGL ^ 2 + jGL1
+                p2.Tp = Reduziere(p1.Tp, p.n, iGL, etaGL, trGL) + jGL1 * p2.alpha
                 result(2)(k) = p2
                 Dim p3 = p2
                 p3.n = p2.n * iG : p3.alpha = p2.alpha * iG
@@ -166,8 +169,8 @@ Namespace NORROVIO.Calc.Core
                 result(3)(k) = p3
                 Dim p4 = p3
                 p4.n = p3.n * iMG : p4.alpha = p3.alpha * iMG
-                p4.J = (p3.J + If(mg?.CalcJ2, 0)) / iMG ^ 2 + If(mg?.CalcJ1, 0)
-                p4.Tp = Reduziere(p3.Tp + If(mg?.CalcJ2, 0) * p3.alpha, p3.n, iMG, etaMG, trMG) + If(mg?.CalcJ1, 0) * p4.alpha
+                p4.J = (p3.J + jMG2) / iMG ^ 2 + jMG1
+                p4.Tp = Reduziere(p3.Tp + jMG2 * p3.alpha, p3.n, iMG, etaMG, trMG) + jMG1 * p4.alpha
                 result(4)(k) = p4
                 Dim p5 = p4
                 p5.Tp = p4.Tp + jMotor * p4.alpha
