@@ -238,6 +238,34 @@ Namespace Selection
             End Using
         End Sub
 
+        ''' <summary>A saved own motor's five installation altitudes (m) show again in the editor and survive a second Save (issue 46).</summary>
+        <Fact>
+        Public Sub EigenerMotor_Aufstellhoehen_ZeigenSichWiederUndBleibenBeimZweitenSpeichern()
+            Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository
+            Dim motor As New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True}
+            For Each durchgang In {1, 2}
+                Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Servomotor, motor)
+                    form.Show()
+                    For i = 0 To 4
+                        Dim hoehe = Feld(Of TechnischerWert)(form, $"Aufstellhoehe_{i}_TechnischerWert")
+                        If durchgang = 1 Then
+                            Eingeben(hoehe, CStr(1000 * (i + 1)))
+                            Eingeben(Feld(Of Control)(form, $"AufstellhoeheLastfaktor_{i}_TechnischerWert"), CStr(100 - 5 * i))
+                        Else
+                            Assert.Equal(1000.0 * (i + 1), hoehe.Wert)
+                        End If
+                    Next
+                    For Each eintrag In {("HerstellerTextBox", "Hoehenmotor"), ("BaureiheTextBox", "HM"), ("GrundtypTextBox", "HM70"), ("SpezialtypTextbox", "X1")}
+                        Feld(Of Control)(form, eintrag.Item1).Text = eintrag.Item2
+                    Next
+                    Klicken(form, "SpeichernButton")
+                End Using
+                motor = repository.GetEigeneMotoren().Single(Function(m) m.Hersteller = "Hoehenmotor")
+            Next
+            repository.DeleteMotor(motor)
+            Assert.Equal({1000.0, 2000.0, 3000.0, 4000.0, 5000.0}, {motor.Aufstellhöhe_0, motor.Aufstellhöhe_1, motor.Aufstellhöhe_2, motor.Aufstellhöhe_3, motor.Aufstellhöhe_4})
+        End Sub
+
         <Fact>
         Public Sub EigeneMotoren_NeuerMotor_StehtNachDemSpeichernGleichInDerTabelle()
             ' As Settings > Own motors opens the table.

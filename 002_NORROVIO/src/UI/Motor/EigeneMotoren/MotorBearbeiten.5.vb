@@ -173,11 +173,13 @@ Partial Public Class MotorBearbeiten
 
 		' Control names are spelled without umlauts, while the motor properties and column names
 		' keep them. The string must match the property spelling, not the control name.
-		Aufstellhoehe_0_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.Aufstellhöhe_0, "Aufstellhöhe_0")
-		Aufstellhoehe_1_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.Aufstellhöhe_1, "Aufstellhöhe_1")
-		Aufstellhoehe_2_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.Aufstellhöhe_2, "Aufstellhöhe_2")
-		Aufstellhoehe_3_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.Aufstellhöhe_3, "Aufstellhöhe_3")
-		Aufstellhoehe_4_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.Aufstellhöhe_4, "Aufstellhöhe_4")
+		' The altitude fields have no Maß, so KalkWert would store nothing there: the stored metres
+		' go in as the field's number, which is how WriteAufstellhoehe reads them back.
+		Aufstellhoehe_0_TechnischerWert.bac = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_0, Aufstellhoehe_0_TechnischerWert.bac.Einheit, Einheiten.Maß.Undefiniert)
+		Aufstellhoehe_1_TechnischerWert.bac = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_1, Aufstellhoehe_1_TechnischerWert.bac.Einheit, Einheiten.Maß.Undefiniert)
+		Aufstellhoehe_2_TechnischerWert.bac = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_2, Aufstellhoehe_2_TechnischerWert.bac.Einheit, Einheiten.Maß.Undefiniert)
+		Aufstellhoehe_3_TechnischerWert.bac = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_3, Aufstellhoehe_3_TechnischerWert.bac.Einheit, Einheiten.Maß.Undefiniert)
+		Aufstellhoehe_4_TechnischerWert.bac = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_4, Aufstellhoehe_4_TechnischerWert.bac.Einheit, Einheiten.Maß.Undefiniert)
 
 		AufstellhoeheLastfaktor_0_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.AufstellhöheLastfaktor_0, "AufstellhöheLastfaktor_0")
 		AufstellhoeheLastfaktor_1_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.AufstellhöheLastfaktor_1, "AufstellhöheLastfaktor_1")
