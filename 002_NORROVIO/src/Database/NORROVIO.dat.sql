@@ -29,8 +29,8 @@ CREATE TABLE [Getriebe_Baureihen] (
     PRIMARY KEY ([Serie])
 );
 INSERT INTO [Getriebe_Baureihen] ([Serie], [Link], [Getriebetyp_PF], [Sortierung], [MDA], [Getriebelinie_PF], [Schmierstoff], [Viskositaet], [PrioRegel], [Grafik_Produktfilter], [Beschreibung_Produktfilter], [Geraeusch], [Grenzlebensdauer_Kunde], [Grenzlebensdauer_Experte], [VorzugVerdrehspiel], [VorzugSchmierung], [VorzugAbtriebswelle], [VorzugAntrieb], [Neues_Thermikmodell], [Spanntyp]) VALUES
-    ('NP', 'https://www.norrovio.example/getriebe/np', 'KA', 1, 1, 'Economy', 'Fett', 'ISO VG 220', 'A;B;C;M', 'np.png', 'Baureihe_NP_Beschreibung', 'l', 20000, 30000, '1', 'F', 'A', '1', 1, 'SK'),
-    ('NW', 'https://www.norrovio.example/getriebe/nw', 'W', 2, 1, 'Precision', 'Oel', 'ISO VG 150', 'A;B;C;K', 'nw.png', 'Baureihe_NW_Beschreibung', 'sl', 20000, 30000, '1', 'O', 'A', '1', 1, 'SK');
+    ('NP', 'https://www.norrovio.example/getriebe/np', 'KA', 1, 1, 'Economy', 'Fett', 'ISO VG 220', 'A;B;C;M', 'np.png', 'Baureihe_NP_Beschreibung', 'l', 20000, 30000, '1', 'S', 'A', 'A', 1, 'SK'),
+    ('NW', 'https://www.norrovio.example/getriebe/nw', 'W', 2, 1, 'Precision', 'Oel', 'ISO VG 150', 'A;B;C;K', 'nw.png', 'Baureihe_NW_Beschreibung', 'sl', 20000, 30000, '1', 'S', 'A', 'A', 1, 'SK');
 
 -- Getriebe: 004 Entities/Getriebe.vb (Dapper) and the identical structure of Getriebe_Benutzer in 002 DBUpdate/Update_1_01_GetriebeBenutzerAnlegen.vb; Kennung filters the edition (GetriebeRepository.GetGültigeGetriebekennungen: A customer, V sales agent, I internal, S internal in expert mode)
 CREATE TABLE [Getriebe] (

@@ -128,6 +128,40 @@ Namespace Selection
         End Sub
 
         <Fact>
+        Public Sub Getriebe_Vorzugsoptionen_ZeigtDieStandardoptionen_UndUebernimmtDieGewaehlten()
+            Using manager As New Global.NORROVIO.Lib.Filter.Getriebefilter.GetriebefilterManager(0, True),
+                  filter As New Global.NORROVIO.UI.Getriebe.Filter.Vorzugsoptionenfilter(manager)
+                ' As the gearbox table's toggle switches the filter on before it opens the dialog.
+                manager.StandardgetriebeFilter.FilterAktiv = True
+                filter.Show()
+                ' The standard options (all but the clamping system), which the shipped series' preferred options match.
+                Assert.Equal({True, True, True, False, True}, {"VerdrehspielCheckBox", "SchmierungCheckBox", "AbtriebswelleRadCheckBox", "SpannsystemRadCheckBox", "AusfuehrungAntriebRadCheckBox"}.Select(Function(n) Feld(Of Telerik.WinControls.UI.RadCheckBox)(filter, n).Checked))
+                Dim anzahl = Feld(Of Control)(filter, "AnzahlGetriebeLabel")
+                Assert.NotEqual("0", anzahl.Text)
+                Dim standard = anzahl.Text
+
+                Feld(Of Telerik.WinControls.UI.RadCheckBox)(filter, "AbtriebswelleRadCheckBox").Checked = False
+                Klicken(filter, "UebernehmenButton")
+                Assert.False(manager.StandardgetriebeFilter.FilterArgs.Abtriebswelle)
+                Assert.True(manager.StandardgetriebeFilter.FilterArgs.Schmierung)
+                Assert.Equal(manager.VerfügbareGetriebe.Count.ToString(), anzahl.Text)
+                Assert.True(CInt(anzahl.Text) > CInt(standard))
+
+                ' Shown as the table shows it, a box ticked and the dialog closed by its title bar: the applied options stay.
+                Modal(Sub()
+                          Using zweiter As New Global.NORROVIO.UI.Getriebe.Filter.Vorzugsoptionenfilter(manager)
+                              zweiter.ShowDialog()
+                          End Using
+                      End Sub,
+                      Sub(dialog)
+                          Feld(Of Telerik.WinControls.UI.RadCheckBox)(dialog, "AbtriebswelleRadCheckBox").Checked = True
+                          dialog.Close()
+                      End Sub)
+                Assert.False(manager.StandardgetriebeFilter.FilterArgs.Abtriebswelle)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub Motor_Produktfilter_NachHersteller_OhneHerstellerIstNichtsZuUebernehmen_UndDieWahlRechnetNeu()
             Dim manager As New Global.NORROVIO.Lib.Filter.Motorenfilter.MotorenfilterManager(1)
             Using filter As New Global.NORROVIO.UI.Motor.Filter.Produktfilter(manager)

@@ -40,7 +40,7 @@ Public Class Vorzugsoptionenfilter
         InitializeComponent()
         Me.SetDefaultIcon()
 
-        FilterManager = filterManager
+        Me.FilterManager = filterManager
 
         ' Add any initialization after the InitializeComponent() call.
         _startFilterArgs = filterManager.StandardgetriebeFilter.FilterArgs
@@ -65,7 +65,7 @@ Public Class Vorzugsoptionenfilter
 
         FilterManager.StandardgetriebeFilter.FilterArgs = GetFilterArgs()
 
-        ' A non-Cancel result skips the restore in FormClosing, so the arguments written above
+        ' The OK result skips the restore in FormClosing, so the arguments written above
         ' stay in force.
         DialogResult = Windows.Forms.DialogResult.OK
     End Sub
@@ -111,14 +111,14 @@ Public Class Vorzugsoptionenfilter
     End Sub
 
     ''' <summary>
-    ''' Every box change has already written to the live filter. If the dialog ends with Cancel, the
+    ''' Every box change has already written to the live filter. If the dialog ends without OK, the
     ''' arguments captured at construction are written back, whether it ends through AbbrechenButton
-    ''' (its designer DialogResult is Cancel) or another close path that leaves Cancel.
+    ''' (its designer DialogResult is Cancel) or the title bar's close box (under Mono still None here).
     ''' </summary>
     Private Sub Me_FormClosing(ByVal sender As Object, ByVal e As Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing        'ADirRef 17855 Ticket# 20200930 131
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor                  'ADirRef 17855 (7842)
         ' cancel ?
-        If DialogResult = Windows.Forms.DialogResult.Cancel Then
+        If DialogResult <> Windows.Forms.DialogResult.OK Then
             ' reset to original settings
             FilterManager.StandardgetriebeFilter.FilterArgs = _startFilterArgs
         End If
