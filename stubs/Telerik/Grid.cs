@@ -2094,10 +2094,27 @@ namespace Telerik.WinControls.UI
             RefreshView();
         }
 
-        /// <summary>A DataGridView with double buffering.</summary>
+        /// <summary>
+        /// A DataGridView with double buffering. Mono re-binds its rows as its window or binding context is made, moving the
+        /// current cell off and back to the first row; the grid hears of that once, after it, not of the two moves.
+        /// </summary>
         private class InnerDataGridView : DataGridView
         {
+            private int _binding;
             public InnerDataGridView() { DoubleBuffered = true; }
+
+            protected override void OnHandleCreated(EventArgs e) { Rebind(() => base.OnHandleCreated(e)); }
+            protected override void OnBindingContextChanged(EventArgs e) { Rebind(() => base.OnBindingContextChanged(e)); }
+
+            private void Rebind(Action rebind)
+            {
+                _binding++;
+                try { rebind(); }
+                finally { _binding--; }
+                base.OnCurrentCellChanged(EventArgs.Empty);
+            }
+
+            protected override void OnCurrentCellChanged(EventArgs e) { if (_binding == 0) base.OnCurrentCellChanged(e); }
         }
     }
 }

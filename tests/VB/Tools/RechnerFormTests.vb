@@ -46,6 +46,33 @@ Namespace Tools
             End Using
         End Sub
 
+        ''' <summary>A system of one body given by its mass (400 kg) and inertia (20 kgcm²), as a load panel keeps it.</summary>
+        Private Shared Function EinKoerper() As Global.NORROVIO.Lib.Rechner.Mtr.Gesamtsystem
+            Dim system As New Global.NORROVIO.Lib.Rechner.Mtr.Gesamtsystem(Nothing)
+            system.EinzelkoerperHinzufuegen(New Global.NORROVIO.Lib.Rechner.Mtr.Einzelkoerper(New Global.NORROVIO.DriveControl.Rechner.Mtr.Entities.EinzelKoerper With {
+                .Anzahl = 1, .Vorzeichen = Global.NORROVIO.DriveControl.Rechner.Mtr.Enums.Vorzeichen.Positiv, .RaeumlicheVerteilung = Global.NORROVIO.DriveControl.Rechner.Mtr.Enums.RaeumlicheVerteilung.AufEinemPunkt,
+                .Material = Global.NORROVIO.Lib.Rechner.Mtr.MaterialProvider.Finde(Global.NORROVIO.DriveControl.Rechner.Mtr.Enums.Material.Stahl),
+                .Koerper = New Global.NORROVIO.DriveControl.Rechner.Mtr.Entities.AllgemeineKoerperForm With {.Masse = 400, .Traegheit = 20}}))
+            system.Berechne()
+            Return system
+        End Function
+
+        <Fact>
+        Public Sub Massentraegheitsrechner_OpensAgainWithItsBody()
+            Starten()
+            Using f As New MassentraegheitsRechner(False, True)
+                f.GesamtSystem = EinKoerper()
+                ' An exception while the window is made reaches the UI thread's handler, as Sub Main's reports it.
+                Dim fehler As Exception = Nothing
+                Dim melden As Threading.ThreadExceptionEventHandler = Sub(s, e) fehler = If(fehler, e.Exception)
+                AddHandler System.Windows.Forms.Application.ThreadException, melden
+                f.Show()
+                RemoveHandler System.Windows.Forms.Application.ThreadException, melden
+                Assert.Null(fehler)
+                Assert.Equal(Global.NORROVIO.DriveControl.Rechner.Mtr.Enums.Koerperform.AllgemeineTraegheit, Feld(Of Telerik.WinControls.UI.RadDropDownList)(f, "KoerperFormenDropDown").SelectedValue)
+            End Using
+        End Sub
+
         <Fact>
         Public Sub Massentraegheitsrechner_AddsBodiesButNoMasslessOne_AndTheSystemSurvivesAnMtrxFile()
             Starten()
