@@ -74,6 +74,19 @@ Namespace Tools
         End Sub
 
         <Fact>
+        Public Sub Fahrantrieb_MF_TakesTheMassOfTheCalculatorsSystem()
+            Starten()
+            Using fenster As New Form, daten As New Global.NORROVIO.UI.Last.Controls.Fahrantrieb.Applikationsdaten()
+                fenster.Controls.Add(daten)
+                fenster.Show()
+                GetType(Global.NORROVIO.UI.Last.Controls.Fahrantrieb.Applikationsdaten).GetField("_massenTraegheitGesamtsystemMf", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(daten, EinKoerper())
+                Modal(Sub() Feld(Of Telerik.WinControls.UI.RadButton)(daten, "BerechneMFButton").PerformClick(),
+                      Sub(d) Feld(Of Telerik.WinControls.UI.RadButton)(d, "UebernehmenButton").PerformClick())
+                Assert.Equal(400.0, Feld(Of TechnischerWert)(daten, "MF_TechnischerWert").KalkWert)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub Massentraegheitsrechner_AddsBodiesButNoMasslessOne_AndTheSystemSurvivesAnMtrxFile()
             Starten()
             Using f As New MassentraegheitsRechner(True, False)

@@ -331,7 +331,7 @@ Public Class Applikationsdaten
             If rechner.ShowDialog(Me) = DialogResult.OK Then
                 Cursor.Current = Cursors.WaitCursor
                 system = rechner.GesamtSystem
-                tw.KalkWert = system.Entity.Traegheit
+                tw.KalkWert = If(tw Is MF_TechnischerWert, system.Entity.Masse, system.Entity.Traegheit)
                 RaiseValueChanged()
             End If
         End Using
