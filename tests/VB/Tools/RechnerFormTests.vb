@@ -32,17 +32,16 @@ Namespace Tools
         End Sub
 
         <Fact>
-        Public Sub Zentripetalkraftrechner_TakesTheSpeedItIsOpenedWith()
+        Public Sub Zentripetalkraftrechner_GivesMassTimesSpeedSquaredOverTheRadiusInMetres()
             Starten()
-            Using f As New ZentripetalkraftRechner(100, 400, 2)
+            Using f As New ZentripetalkraftRechner(250, 50, 100)
                 f.Show()
-                Dim radius = Feld(Of TechnischerWert)(f, "KurvenradiusTechnischerWert")
-                Eingeben(radius, "10")
+                Eingeben(Feld(Of TechnischerWert)(f, "KurvenradiusTechnischerWert"), "1000")
                 Feld(Of Telerik.WinControls.UI.RadButton)(f, "UebernehmenRadButton").PerformClick()
 
+                ' 300 kg at 100 m/s on a curve of 1000 mm (1 m): 300 · 100² / 1 = 3,000,000 N.
                 Assert.Equal(DialogResult.OK, f.DialogResult)
-                Assert.Equal(RechnerLogikModul.BerechneZentripetalkraft(2, radius.KalkWert, 400, 100), f.Zentripetalkraft, 6)
-                Assert.NotEqual(0.0, f.Zentripetalkraft)
+                Assert.Equal(3000000.0, f.Zentripetalkraft, 3)
             End Using
         End Sub
 
