@@ -76,7 +76,7 @@ Partial Class Applikationsdaten
         Me.R_TechnischerWert.EinheitenID = New Integer?(0)
         Me.R_TechnischerWert.LabelWidth = 19
         Me.R_TechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Me.R_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
+        Me.R_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.R_TechnischerWert.Maximum = Nothing
         Me.R_TechnischerWert.Minimum = Nothing
         Me.R_TechnischerWert.Name = "R_TechnischerWert"
@@ -118,7 +118,7 @@ Partial Class Applikationsdaten
         Me.A_TechnischerWert.EinheitenID = New Integer?(0)
         Me.A_TechnischerWert.LabelWidth = 19
         Me.A_TechnischerWert.Location = New System.Drawing.Point(3, 3)
-        Me.A_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
+        Me.A_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Länge
         Me.A_TechnischerWert.Maximum = Nothing
         Me.A_TechnischerWert.Minimum = Nothing
         Me.A_TechnischerWert.Name = "A_TechnischerWert"
