@@ -133,6 +133,29 @@ Namespace Documents
             Assert.True(ohneMotor < mitMotor, $"{ohneMotor} pages without, {mitMotor} with a motor")
         End Sub
 
+        ''' <summary>The design picture's PDF buttons show their one preview window again and again: each time its own strip
+        ''' (print, create PDF) is the first row and the preview's strips (page view, navigation, zoom, text) the second,
+        ''' side by side, all inside the tool strip panel.</summary>
+        <Fact>
+        Public Sub PdfButtonsOfTheDesign_ShowThePreviewEachTimeWithItsToolStripsWhole()
+            For Each knopf In {"PDFMotorButton", "PDFGetriebeButton", "PDFMotorButton"}
+                Modal(Of Global.Nova.UI.Printing.frmPreView)(
+                    Sub() Feld(Of Telerik.WinControls.UI.RadButton)(_strecke, knopf).PerformClick(),
+                    Sub(vorschau)
+                        Dim panel = Feld(Of C1.Win.C1Preview.C1PrintPreviewControl)(vorschau, "PreviewControl").TopToolStripPanel
+                        Dim nova = panel.Controls("ToolStripNOVA")
+                        Assert.Equal(New System.Drawing.Point(3, 0), nova.Location)
+                        Dim links = 3
+                        For Each name In {"pageStrip", "navigationStrip", "zoomStrip", "textStrip"}
+                            Dim leiste = panel.Controls(name)
+                            Assert.Equal(New System.Drawing.Point(links, nova.Bottom), leiste.Location)
+                            Assert.True(leiste.Bottom <= panel.Height, $"{name} ends at {leiste.Bottom}, the panel at {panel.Height}")
+                            links = leiste.Right
+                        Next
+                    End Sub)
+            Next
+        End Sub
+
         ''' <summary>The order request dialog as the ribbon's button fills it, with quantities and remarks typed in.</summary>
         Private Function Bestellanfrage(bemerkung As String, ParamArray staffeln() As String) As BestellAnfrageForm
             Dim anfrage As New Global.NORROVIO.BestellAnfrage(_strecke.Motor, _strecke.Getriebe, _strecke.Calc.Ergebnisse.Produktschlüssel, Nothing)

@@ -354,6 +354,35 @@ namespace C1.Win.C1Preview
         }
     }
 
+    /// <summary>
+    /// The tool strip panel as Windows Forms lays it out: each strip stays in the row its Location names, the strips of
+    /// a row side by side in their own width (the last ones narrowed to the panel, their items in the overflow), rows one
+    /// under the other, the panel as high as its rows. (Mono's panel keeps the rows of its first layout and puts a strip
+    /// added later into its last row.)
+    /// </summary>
+    internal sealed class RowsToolStripPanel : ToolStripPanel
+    {
+        protected override void OnLayout(LayoutEventArgs e)
+        {
+            SuspendLayout();
+            int top = 0;
+            foreach (var row in Controls.Cast<Control>().GroupBy(c => c.Top).OrderBy(r => r.Key).ToList())
+            {
+                int left = RowMargin.Left, height = 0;
+                foreach (var strip in row.OrderBy(c => c.Left).ToList())
+                {
+                    var size = strip.GetPreferredSize(Size.Empty);
+                    strip.Bounds = new Rectangle(left, top, Math.Min(size.Width, Width - left), size.Height);
+                    left = strip.Right;
+                    height = Math.Max(height, strip.Height);
+                }
+                top += height;
+            }
+            Height = top;
+            ResumeLayout(false);
+        }
+    }
+
     public class C1PrintPreviewControl : UserControl, ISupportInitialize
     {
         private object _document;
@@ -363,7 +392,7 @@ namespace C1.Win.C1Preview
 
         public C1PrintPreviewControl()
         {
-            TopToolStripPanel = new ToolStripPanel { Name = "TopToolStripPanel", Dock = DockStyle.Top };
+            TopToolStripPanel = new RowsToolStripPanel { Name = "TopToolStripPanel", Dock = DockStyle.Top, AutoSize = false };
             PreviewPane = new C1PreviewPane { Name = "previewPane", Dock = DockStyle.Fill };
             ToolBars = new PreviewToolBars();
             _status.Items.Add(_statusLabel);
