@@ -1143,7 +1143,7 @@ INSERT INTO [Masse] ([MassID], [MassBezeichnung], [LanguageCode], [Physikalische
     (30, 'Dimensionslos', 'Mass_30', 6, 1, 1),
     (31, 'Schleifenindex', 'Mass_31', 21, 1, 1);
 
--- TabellenSpalten: 004 Entities/Tabellenspalte.vb; TabellenspaltenRepository (TabellenName Getriebe/Motoren/Ritzel/Rad, ORDER BY Seq); 002 MotorBearbeiten.7.vb (SpcCaption by TabellenName and FeldnameDB)
+-- TabellenSpalten: 004 Entities/Tabellenspalte.vb; TabellenspaltenRepository (TabellenName Getriebe/Motoren/Ritzel/Rad, ORDER BY Seq); 002 MotorBearbeiten.7.vb (SpcCaption by TabellenName and FeldnameDB); the gearbox's Verdrehspiel is an angle in ′ (MassID 6, EinheitenID 7), as the design panel and the gearbox documentation read it
 CREATE TABLE [TabellenSpalten] (
     [TabellenName] TEXT(20),
     [FeldnameEntity] TEXT(50),
@@ -1167,7 +1167,7 @@ INSERT INTO [TabellenSpalten] ([TabellenName], [FeldnameEntity], [FeldnameDB], [
     ('Getriebe', 'Getriebe.Baugroesse', 'Baugroesse', 3, 'Spalte_Baugroesse', NULL, 0, 1, 23, 80, 3, 'Spalte_Baugroesse', 1, 1),
     ('Getriebe', 'Getriebe.Uebersetzung', 'Uebersetzung', 4, 'Spalte_Uebersetzung', NULL, 1, 1, 23, 80, 3, 'Spalte_Uebersetzung', 1, 1),
     ('Getriebe', 'Getriebe.T2Not', 'T2Not', 5, 'Spalte_T2Not', NULL, 1, 1, 18, 80, 3, 'Spalte_T2Not', 1, 1),
-    ('Getriebe', 'Getriebe.Verdrehspiel', 'Verdrehspiel', 6, 'Spalte_Verdrehspiel', NULL, 1, 1, 12, 80, 3, 'Spalte_Verdrehspiel', 1, 1),
+    ('Getriebe', 'Getriebe.Verdrehspiel', 'Verdrehspiel', 6, 'Spalte_Verdrehspiel', NULL, 1, 1, 6, 80, 3, 'Spalte_Verdrehspiel', 1, 7),
     ('Getriebe', 'Getriebe.J1', 'J1', 7, 'Spalte_J1', NULL, 1, 0, 17, 80, 3, 'Spalte_J1', 0, 2),
     ('Getriebe', 'Getriebe.Masse', 'Masse', 8, 'Spalte_Masse', NULL, 1, 0, 9, 80, 3, 'Spalte_Masse', 0, 1),
     ('Getriebe', 'Getriebe.Wirkungsgrad', 'Wirkungsgrad', 9, 'Spalte_Wirkungsgrad', NULL, 1, 0, 7, 80, 3, 'Spalte_Wirkungsgrad', 0, 3),

@@ -156,6 +156,19 @@ Namespace Documents
             Next
         End Sub
 
+        ''' <summary>NP090's catalogue backlash, 6 arcmin, in the gearbox documentation: φ &lt; 0.1 ° in the configured angle unit.</summary>
+        <Fact>
+        Public Sub GetriebeDokumentation_PrintsTheCatalogueBacklashInArcmin()
+            _strecke.Getriebe = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebe("NP090-5-1B")
+            _manager.NeuBerechnen(False)
+            Dim texte As New List(Of String)
+            Modal(Of Global.Nova.UI.Printing.frmPreView)(
+                Sub() Feld(Of Telerik.WinControls.UI.RadButton)(_strecke, "PDFGetriebeButton").PerformClick(),
+                Sub(vorschau) texte.AddRange(vorschau.Document.Body.Children.OfType(Of C1.C1Preview.RenderTable)().SelectMany(Function(t) t.Cells).Select(Function(c) c.Text)))
+
+            Assert.Contains("< 0.1 °", texte)
+        End Sub
+
         ''' <summary>The order request dialog as the ribbon's button fills it, with quantities and remarks typed in.</summary>
         Private Function Bestellanfrage(bemerkung As String, ParamArray staffeln() As String) As BestellAnfrageForm
             Dim anfrage As New Global.NORROVIO.BestellAnfrage(_strecke.Motor, _strecke.Getriebe, _strecke.Calc.Ergebnisse.Produktschlüssel, Nothing)
