@@ -156,6 +156,18 @@ Namespace Documents
             Next
         End Sub
 
+        ''' <summary>The preview's page box shows the current page's number in the box's 40 px.</summary>
+        <Fact>
+        Public Sub Vorschau_ShowsThePageNumberInItsPageBox()
+            Modal(Of Global.Nova.UI.Printing.frmPreView)(
+                Sub() Feld(Of Telerik.WinControls.UI.RadButton)(_strecke, "PDFMotorButton").PerformClick(),
+                Sub(vorschau)
+                    Dim seite = Feld(Of C1.Win.C1Preview.C1PrintPreviewControl)(vorschau, "PreviewControl").ToolBars.Navigation.PageNo
+                    Assert.Equal("1", seite.Text)
+                    Assert.Equal(40, seite.TextBox.Width)
+                End Sub)
+        End Sub
+
         ''' <summary>NP090's catalogue backlash, 6 arcmin, in the gearbox documentation: φ &lt; 0.1 ° in the configured angle unit.</summary>
         <Fact>
         Public Sub GetriebeDokumentation_PrintsTheCatalogueBacklashInArcmin()

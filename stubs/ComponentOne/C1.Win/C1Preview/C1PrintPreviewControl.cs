@@ -43,7 +43,8 @@ namespace C1.Win.C1Preview
         public ToolStripButton GoFirst { get; } = new ToolStripButton("|<") { Name = "btnGoFirst", ToolTipText = "First Page" };
         public ToolStripButton GoPrev { get; } = new ToolStripButton("<") { Name = "btnGoPrev", ToolTipText = "Previous Page" };
         public ToolStripLabel PageLabel { get; } = new ToolStripLabel("Page") { Name = "lblPage" };
-        public ToolStripTextBox PageNo { get; } = new ToolStripTextBox { Name = "txtPageNo", Size = new Size(40, 25) };
+        // Windows Forms keeps a tool strip text box as wide as it is made; Mono sizes it to its text unless held at a minimum.
+        public ToolStripTextBox PageNo { get; } = new ToolStripTextBox { Name = "txtPageNo", Size = new Size(40, 25), TextBox = { MinimumSize = new Size(40, 0) } };
         public ToolStripLabel OfPages { get; } = new ToolStripLabel("of 0") { Name = "lblOfPages" };
         public ToolStripButton GoNext { get; } = new ToolStripButton(">") { Name = "btnGoNext", ToolTipText = "Next Page" };
         public ToolStripButton GoLast { get; } = new ToolStripButton(">|") { Name = "btnGoLast", ToolTipText = "Last Page" };
