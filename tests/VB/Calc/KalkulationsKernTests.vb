@@ -25,8 +25,8 @@ Namespace Calc
     Public Class KalkulationsKernTests
         Inherits [Lib].Katalog
 
-                Private Shared Function Rechne(tp As Double, Optional jWelle As Double = 0) As KalkulationsKern
-            Dim daten As New Betriebsdaten With {.Betriebsdauer = 20000.0 * 3600}
+                Private Shared Function Rechne(tp As Double, Optional jWelle As Double = 0, Optional ka As Double = 0) As KalkulationsKern
+            Dim daten As New Betriebsdaten With {.Betriebsdauer = 20000.0 * 3600, .AnwendungsFaktorKa = ka}
             Dim last As New NORROVIOAllgemeineLast(New NORROVIOApps(Applikation.Allgemein), New AllgemeineLast.AllgemeineLast, daten)
             For Each abschnitt In {({0.0, 600, 1, tp, 1000}), ({600.0, 600, 2, tp, 1000}), ({0.0, 0, 1, 0, 0})}
                 Dim segment As New EinzelSegment(New List(Of DatenDefaults)) With {.StartGeschwindigkeit = abschnitt(0), .EndGeschwindigkeit = abschnitt(1), .Zeit = abschnitt(2)}
@@ -46,7 +46,7 @@ Namespace Calc
             last.CreateCalculationLast()
             last.BerechneBetriebsDauerDaten()
             Dim appLast As New AppLast With {.ZeitPunkteData = last.ZeitPunkteData, .Abs_n_max = last.Abs_n_max, .Abs_nv_MU0_max = last.Abs_nv_MU0_max,
-                .TotalZeit = last.CalcLastFall.TotalZeit, .GesamtZeit = last.CalcLastFall.GesamtZeit, .Betriebsdauer = daten.Betriebsdauer, .Angriffspunkt = last.Angriffspunkt}
+                .TotalZeit = last.CalcLastFall.TotalZeit, .GesamtZeit = last.CalcLastFall.GesamtZeit, .Betriebsdauer = daten.Betriebsdauer, .AnwendungsFaktorKa = daten.AnwendungsFaktorKa, .Angriffspunkt = last.Angriffspunkt}
             Dim elemente As New RegelstreckeVerbindungselemente With {.GetriebeLast = New DurchgehendeWelle With {.C = 0, .Jk = jWelle}, .MotorGetriebe = New DurchgehendeWelle With {.C = 0}}
             Dim regelstrecke As New Global.NORROVIO.DriveControl.Regelstrecke.Regelstrecke(appLast, elemente, New Umgebungsbedingungen.Umgebungsbedingungen, Nothing, last.CalcLastFall.NORROVIOApps)
             regelstrecke.Getriebe = If(getriebe.FensaniaGetriebe, New FensaniaGetriebe(getriebe))
@@ -94,6 +94,22 @@ Namespace Calc
             Next
 
             Assert.True(Double.IsPositiveInfinity(Rechne(last, daten).Ergebnisse.Werte.MaxAbtriebsdrehzahl.Wert))
+        End Sub
+
+        ''' <summary>
+        ''' K_A 1.5 on the gearbox's load torques at Tp 150: A_TZ rises by 1.5 and the gearing's life,
+        ''' here the gearbox life, falls by 1.5^6.6 (Wöhler exponent k1); the torque shown stays.
+        ''' </summary>
+        <Fact>
+        Public Sub DoNewCalculation_RatesTheGearboxLoadWithTheApplicationFactor()
+            Dim ohne = Rechne(150)
+            Dim mit = Rechne(150, ka:=1.5)
+            Dim dg = ohne.DrehmomentRechner.DrehmomentGetriebe
+
+            Assert.Equal(dg.A_TZ * 1.5, mit.DrehmomentRechner.DrehmomentGetriebe.A_TZ, 9)
+            Assert.Equal(ohne.Ergebnisse.Werte.MaxAbtriebsdrehmoment.Wert, mit.Ergebnisse.Werte.MaxAbtriebsdrehmoment.Wert, 9)
+            Assert.Equal(dg.MinimalVerzahnungslebensdauer, ohne.Ergebnisse.Werte.Lebensdauer.Wert / 3600, 6)
+            Assert.Equal(dg.MinimalVerzahnungslebensdauer / 1.5 ^ 6.6, mit.Ergebnisse.Werte.Lebensdauer.Wert / 3600, 6)
         End Sub
 
         <Fact>

@@ -115,10 +115,19 @@ Namespace Load
     '''             J = 10·0.1²
     ''' Zentrumswickler Dwk 100, s 1 mm, Jwk 200, Fz 100, Fs 20, v 1 m/s: after 0.5 m
     '''             D = √(0.1² + 4·0.001·0.5/π) = 0.103134, n = 60/(π·D) = 185.182, Tp = 80·D/2
-    ''' Kontaktwickler DT 50, JT 20, Jwk 200, s 0: n = 60/(π·0.05), Tp = 80·0.025,
-    '''             J = 0.002 + 0.02·(0.05/0.1)²
+    ''' Kontaktwickler over its drive roller Da 50, Ja 20, Jwk 200, s 0: n = 60/(π·0.05),
+    '''             Tp = 80·0.025, J = 0.002 + 0.02·(0.05/0.1)²
     ''' Fahrantrieb 100 1/min, d_r 200, n_r 2, n_rg 2, J_r 100, mi_R 0.01, m 1000:
     '''             Tp = 1000·g·0.01·0.1/2 = 4.905, J = 1000·0.1²/2 + 0.01, Fr = 1000·g/4 = 2452.5
+    ''' With counterweights and further inertias (Zusatzeingaben):
+    ''' Fahrantrieb as above, mc 200, α 30°, J_rg 50 at d_rg 100:
+    '''             Tp = (800·g·sin 30° + 1000·g·0.01·cos 30°)·0.1/2, J = 1200·0.1²/2 + 0.01 + 2·0.005·2²/2
+    ''' Förderband as above, Js 50: J = 0.015 + 100·0.01/0.9;  Riemen as above, Js 20: J = 0.006 + 0.002
+    ''' Spindel as above, α 90°, mC 30: Tp = (20·g + 100)·h/0.9, J = 2e-4 + 80·h²/0.9
+    ''' Schubkurbel as above, mA 5, JA 50, lA 100, dA 90°: at φ = 270° Tp = 21.0193 + 5·g·0.1·cos 360°,
+    '''             J = 0.005 + 5·0.1² + 0.1
+    ''' Kontaktwickler as above, nT 2 transport rollers DT 25, JT 5, mA 10: J = 0.007 + 2·0.0005·2²,
+    '''             Fr = 80 + 10·g
     ''' </summary>
     Public Class LastpunktTests
 
@@ -132,12 +141,22 @@ Namespace Load
             Yield {GetType(NORROVIOFoerderband), New Foerderband.Foerderband With {.d = 200, .JT = 100, .Mi = 0.3, .Eta = 0.9, .FV = 1000}, New Double() {100.0, 0}, 1.0, 95.4930, 32.7, 1.12111, 1000.0}
             Yield {GetType(NORROVIOSchubkurbel), New Schubkurbel.Schubkurbel With {.lk = 100, .Ls = 400, .AlphaS = 90}, New Double() {10.0, 200}, 60.0, 60.0, 21.0193, 0.1, 0.0}
             Yield {GetType(NORROVIOWickler), New Wickler.Wickler With {.WicklerBau = w, .Bewegung = BewegungsTyp.Linear, .Dwk = 100, .s = 1, .Jwk = 200}, New Double() {100.0, 20}, 1.0, 185.182, 4.12536, 0.02, 80.0}
-            Yield {GetType(NORROVIOWickler), New Wickler.Wickler With {.WicklerBau = Wickler.Wickler.eWicklerBauType.eKontaktwickler, .Bewegung = BewegungsTyp.Linear, .Dwk = 100, .DT = 50, .JT = 20, .Jwk = 200}, New Double() {100.0, 20}, 1.0, 381.972, 2.0, 0.007, 80.0}
+            Yield {GetType(NORROVIOWickler), New Wickler.Wickler With {.WicklerBau = Wickler.Wickler.eWicklerBauType.eKontaktwickler, .Bewegung = BewegungsTyp.Linear, .Dwk = 100, .Da = 50, .Ja = 20, .Jwk = 200}, New Double() {100.0, 20}, 1.0, 381.972, 2.0, 0.007, 80.0}
             Yield {GetType(NORROVIOFahrantrieb), New Fahrantrieb.Fahrantrieb With {.d_r = 200, .n_r = 2, .n_rg = 2, .J_r = 100, .mi_R = 0.01}, New Double() {1000.0, 0, 0, 0}, 100.0, 100.0, 4.905, 5.01, 2452.5}
+        End Function
+
+        Public Shared Iterator Function Zusatzeingaben() As IEnumerable(Of Object())
+            Yield {GetType(NORROVIOFahrantrieb), New Fahrantrieb.Fahrantrieb With {.d_r = 200, .n_r = 2, .n_rg = 2, .J_r = 100, .mi_R = 0.01, .mc = 200, .d_rg = 100, .J_rg = 50}, New Double() {1000.0, 0, 0, 30}, 100.0, 100.0, 200.448, 6.03, 2123.93}
+            Yield {GetType(NORROVIOFoerderband), New Foerderband.Foerderband With {.d = 200, .JT = 100, .Js = 50, .Mi = 0.3, .Eta = 0.9, .FV = 1000}, New Double() {100.0, 0}, 1.0, 95.493, 32.7, 1.12611, 1000.0}
+            Yield {GetType(NORROVIORiemen), New Riemen.Riemen With {.d1 = 50, .d2 = 100, .J1 = 10, .J2 = 40, .Js = 20, .Fv = 300}, New Double() {160.0, 8}, 2.0, 763.944, 4.0, 0.008, 300.0}
+            Yield {GetType(NORROVIOSpindel), New Spindel.Spindel With {.P = 10, .Js = 2, .Mi = 0.1, .mT = 10, .Eta = 0.9, .Alpha = 90, .mC = 30}, New Double() {40.0, 100}, 600.0, 600.0, 0.523797, 0.000425158, 0.0}
+            Yield {GetType(NORROVIOSchubkurbel), New Schubkurbel.Schubkurbel With {.lk = 100, .Ls = 400, .AlphaS = 90, .mA = 5, .JA = 50, .lA = 100, .dA = 90}, New Double() {10.0, 200}, 60.0, 60.0, 25.9243, 0.155, 0.0}
+            Yield {GetType(NORROVIOWickler), New Wickler.Wickler With {.WicklerBau = Wickler.Wickler.eWicklerBauType.eKontaktwickler, .Bewegung = BewegungsTyp.Linear, .Dwk = 100, .Da = 50, .Ja = 20, .Jwk = 200, .nT = 2, .DT = 25, .JT = 5, .mA = 10}, New Double() {100.0, 20}, 1.0, 381.972, 2.0, 0.011, 178.1}
         End Function
 
         <Theory>
         <MemberData(NameOf(Faelle))>
+        <MemberData(NameOf(Zusatzeingaben))>
         Public Sub ZeitPunkteData_ReduceTheLoadToTheDriveShaft(typ As Type, entity As Object, zusatz As Double(), v As Double, n As Double, tp As Double, j As Double, fr As Double)
             Dim last = DirectCast(Activator.CreateInstance(typ, New NORROVIOApps(Applikation.Allgemein), entity, New Betriebsdaten), BasicAppLast)
             For Each ende In {v, v}

@@ -112,6 +112,22 @@ Namespace Selection
             Assert.Contains(_manager.MeldungenErmitteln(), Function(m) m.Meldungscode = "Getriebe_LebensdauerUnterschritten")
         End Sub
 
+        ''' <summary>The surface winder runs over its drive roller D_A: 1 m/s at D_A 50 mm, F_Z 100 N on it.</summary>
+        <Fact>
+        Public Sub Kontaktwickler_DieAntriebswalze_GibtDrehzahlUndMomentDerLast()
+            _manager.ApplikationWechseln(Applikation.Kontaktwickler)
+            Dim controls = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)().ToArray()
+            Dim dynamik = controls.Single(Function(c) c.GetType().Name = "Dynamik")
+            Eingeben(Feld(Of Control)(dynamik, "t_TechnischerWert"), "1")
+            Eingeben(Feld(Of Control)(dynamik, "n2_TechnischerWert"), "1")
+            Eingeben(Feld(Of Control)(controls.Single(Function(c) c.GetType().Name = "Last"), "Fz_TechnischerWert"), "100")
+            Eingeben(Feld(Of Control)(controls.Single(Function(c) c.GetType().Name = "Antriebswalze"), "DA_TechnischerWert"), "50")
+
+            Dim werte = _strecke.LetzteKalkulation.KalkulationsKern.Ergebnisse.Werte
+            Assert.Equal(60 / (Math.PI * 0.05), werte.MaxDrehzahl.Wert, 3)
+            Assert.Equal(2.5, werte.MaxDrehmoment.Wert, 6)
+        End Sub
+
         <Fact>
         Public Sub Getriebe_ProduktfilterAufEineSerie_OhneSerieIstNichtsZuUebernehmen()
             Using filter As New Global.NORROVIO.UI.Getriebe.Filter.Produktfilter(_strecke.GetriebefilterManager)

@@ -52,8 +52,9 @@ Public Class NORROVIOFahrantrieb
 
     ''' <summary>
     ''' Fahrantrieb (Raddrehzahl) mit Rad d_r (mm) und n_r angetriebenen Rädern, die sich die Last
-    ''' teilen: F = m·g·(sin α + mi_R·cos α) + Fp + F_f, Tp = F·r/(η·n_r),
-    ''' J = m·r²/(η·n_r) + J_r; die Radlast m·g·cos α/(n_r + n_rg) belastet die Welle radial.
+    ''' teilen, mit der Ausgleichsmasse mc als Gegengewicht: F = (m − mc)·g·sin α + m·g·mi_R·cos α
+    ''' + Fp + F_f, Tp = F·r/(η·n_r), J = (m + mc)·r²/(η·n_r) + J_r + n_rg·J_rg·(d_r/d_rg)²/(η·n_r)
+    ''' (die n_rg mitlaufenden Räder d_rg); die Radlast m·g·cos α/(n_r + n_rg) belastet die Welle radial.
     ''' </summary>
     Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As EinzelSegment, t As Double, v As Double, a As Double, s As Double)
         Dim e = Entitaet
@@ -62,11 +63,11 @@ Public Class NORROVIOFahrantrieb
         Dim antriebe = Math.Max(1, e.n_r)
         Dim m = Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.em, t)
         Dim neigung = Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.Alpha, t) * Math.PI / 180
-        Dim f = m * g * (Math.Sin(neigung) + e.mi_R * Math.Cos(neigung)) + Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.eFp, t) + e.F_f
+        Dim f = (m - e.mc) * g * Math.Sin(neigung) + m * g * e.mi_R * Math.Cos(neigung) + Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.eFp, t) + e.F_f
         punkt.n = v
         punkt.alpha = a * 2 * Math.PI / 60
         punkt.Tp = f * r / (eta * antriebe)
-        punkt.J = m * r ^ 2 / (eta * antriebe) + e.J_r / 10000
+        punkt.J = (m + e.mc) * r ^ 2 / (eta * antriebe) + e.J_r / 10000 + If(e.d_rg > 0, e.n_rg * e.J_rg / 10000 * (e.d_r / e.d_rg) ^ 2 / (eta * antriebe), 0)
         punkt.Fr = m * g * Math.Cos(neigung) / Math.Max(1, e.n_r + e.n_rg)
         punkt.Fa = Math.Abs(Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.eFz, t)) / antriebe
         punkt.vL = v * 2 * Math.PI / 60 * r : punkt.aL = punkt.alpha * r : punkt.sL = s * 2 * Math.PI / 60 * r : punkt.Radius = r

@@ -58,7 +58,8 @@ Public Class NORROVIORiemen
     ''' <summary>
     ''' Riementrieb (Riemengeschwindigkeit v) von der Antriebsscheibe d1 auf die Lastscheibe d2
     ''' (mm): n = v·60/(π·d1); mit k = d1/d2 ist Tp = Tp,Last·k/η und
-    ''' J = J1 + (J2 + JL)·k²/η + mR·(d1/2)²; die Vorspannkraft Fv belastet die Welle radial.
+    ''' J = J1 + (J2 + JL)·k²/η + mR·(d1/2)² + Js (Js des Riemens); die Vorspannkraft Fv belastet
+    ''' die Welle radial.
     ''' </summary>
     Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As EinzelSegment, t As Double, v As Double, a As Double, s As Double)
         Dim e = Entitaet
@@ -68,7 +69,7 @@ Public Class NORROVIORiemen
         punkt.n = v * 60 / (2 * Math.PI * r1)
         punkt.alpha = a / r1
         punkt.Tp = Zusatzwert(segment, ZeitIntervall.RiemenZDType.eTp, t) * k / eta
-        punkt.J = e.J1 / 10000 + (e.J2 + Zusatzwert(segment, ZeitIntervall.RiemenZDType.eJL, t)) / 10000 * k ^ 2 / eta + e.mR * r1 ^ 2
+        punkt.J = e.J1 / 10000 + (e.J2 + Zusatzwert(segment, ZeitIntervall.RiemenZDType.eJL, t)) / 10000 * k ^ 2 / eta + e.mR * r1 ^ 2 + e.Js / 10000
         punkt.Fr = e.Fv
         punkt.sL = s : punkt.vL = v : punkt.aL = a : punkt.Radius = r1
     End Sub

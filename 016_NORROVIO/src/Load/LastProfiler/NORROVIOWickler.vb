@@ -89,9 +89,12 @@ Public Class NORROVIOWickler
     ''' Wickler (Materialgeschwindigkeit v bei Linearbewegung, sonst Drehzahl der Rolle): die Rolle
     ''' wächst beim Aufwickeln vom Kern Dwk, beim Abwickeln schrumpft sie von Dend, mit der
     ''' Materialstärke s (mm) über die gewickelte Länge L: D² = D0² ± 4·s·L/π. Die Rolle der Breite b
-    ''' und Dichte Roh hat J = Jwk + π·Roh·b·(D⁴ − Dwk⁴)/32. Zentrumswickler: Tp = (Fz − Fs)·D/2/η,
-    ''' J = J_Rolle/η; Kontaktwickler über die Kontaktwalze DT: Tp = (Fz − Fs)·DT/2/η,
-    ''' J = JT + J_Rolle·(DT/D)²/η. Die Zugkraft belastet die Welle radial.
+    ''' und Dichte Roh hat J = Jwk + π·Roh·b·(D⁴ − Dwk⁴)/32; die nT Transportrollen DT laufen mit dem
+    ''' Material: J_T = nT·JT·(D_an/DT)² an der Antriebswelle mit dem Durchmesser D_an.
+    ''' Zentrumswickler (D_an = D): Tp = (Fz − Fs)·D/2/η, J = (J_Rolle + J_T)/η; Kontaktwickler über
+    ''' die Antriebswalze Da (D_an = Da): Tp = (Fz − Fs)·Da/2/η, J = Ja + (J_Rolle·(Da/D)² + J_T)/η.
+    ''' Die Zugkraft und beim Kontaktwickler das Gewicht mA·g der Antriebswalze belasten die Welle
+    ''' radial.
     ''' </summary>
     Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As Zeitverlauf.EinzelSegment, t As Double, v As Double, a As Double, s As Double)
         Dim e = Entitaet
@@ -105,14 +108,16 @@ Public Class NORROVIOWickler
                    Math.Sqrt(Math.Max(ende ^ 2 - 4 * staerke * Math.Abs(laenge) / Math.PI, kern ^ 2)))
         Dim jRolle = e.Jwk / 10000 + Math.PI * e.Roh * e.b / 1000 * (d ^ 4 - kern ^ 4) / 32
         Dim zug = Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.WicklerZDType.eFz), t) - Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.WicklerZDType.eFs), t)
-        Dim antrieb = If(e.WicklerBau = Global.NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWicklerBauType.eKontaktwickler AndAlso e.DT > 0, e.DT / 1000, d)
+        Dim kontakt = e.WicklerBau = Global.NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWicklerBauType.eKontaktwickler AndAlso e.Da > 0
+        Dim antrieb = If(kontakt, e.Da / 1000, d)
+        Dim rollen = If(e.DT > 0, e.nT * e.JT / 10000 * (antrieb * 1000 / e.DT) ^ 2, 0)
         Dim vMaterial = If(e.Bewegung = BewegungsTyp.Linear, v, v / 60 * Math.PI * kern)
         Dim aMaterial = If(e.Bewegung = BewegungsTyp.Linear, a, a / 60 * Math.PI * kern)
         punkt.n = vMaterial * 60 / (Math.PI * antrieb)
         punkt.alpha = 2 * aMaterial / antrieb
         punkt.Tp = zug * antrieb / 2 / eta
-        punkt.J = If(antrieb = d, jRolle / eta, e.JT / 10000 + jRolle * (antrieb / d) ^ 2 / eta)
-        punkt.Fr = Math.Abs(zug)
+        punkt.J = If(kontakt, e.Ja / 10000, 0) + (jRolle * (antrieb / d) ^ 2 + rollen) / eta
+        punkt.Fr = Math.Abs(zug) + If(kontakt, e.mA * g, 0)
         punkt.sL = laenge : punkt.vL = vMaterial : punkt.aL = aMaterial : punkt.Radius = d / 2
     End Sub
 

@@ -307,7 +307,9 @@ Namespace Load.LastProfiler
         ''' Kurbel (Drehzahl der Kurbel, Startwinkel AlphaS in °) mit Schieber der Masse m + ms, Last
         ''' F = (m + ms)·g·sin α + Fs längs der Schubrichtung. Mit x' = dx/dφ und x'' = d²x/dφ²:
         ''' Tp = (F·x' + (m + ms)·x'·x''·ω²)/η und J = Jk + (m + ms)·x'²/η, so dass Tp + J·α dem
-        ''' Moment an der Kurbel entspricht.
+        ''' Moment an der Kurbel entspricht. Die Ausgleichsmasse mA (Trägheit JA) im Abstand lA (mm)
+        ''' unter dem Winkel dA (°) zur Kurbel dreht mit ihr: Tp + mA·g·lA·cos(φ + dA + α),
+        ''' J + JA + mA·lA².
         ''' </summary>
         Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As Zeitverlauf.EinzelSegment, t As Double, v As Double, a As Double, s As Double)
             Dim e = Entitaet
@@ -321,8 +323,8 @@ Namespace Load.LastProfiler
             Dim omega = v * 2 * Math.PI / 60
             punkt.n = v
             punkt.alpha = a * 2 * Math.PI / 60
-            punkt.Tp = (f * x1 + m * x1 * x2 * omega ^ 2) / eta
-            punkt.J = e.Jk / 10000 + m * x1 ^ 2 / eta
+            punkt.Tp = (f * x1 + m * x1 * x2 * omega ^ 2) / eta + e.mA * g * e.lA / 1000 * Math.Cos(phi + (e.dA + e.Alpha) * Math.PI / 180)
+            punkt.J = (e.Jk + e.JA) / 10000 + e.mA * (e.lA / 1000) ^ 2 + m * x1 ^ 2 / eta
             punkt.sL = SchieberWeg(phi) : punkt.vL = x1 * omega : punkt.aL = x2 * omega ^ 2 + x1 * punkt.alpha
         End Sub
 
@@ -781,8 +783,8 @@ Namespace Load.LastProfiler
 
         ''' <summary>
         ''' Spindel (Drehzahl der Spindel) mit Steigung P (mm/U), Tisch mT und Last m, Neigung Alpha
-        ''' (°), Führungsreibwert Mi: F = (m + mT)·g·(sin α + Mi·cos α) + Fp, mit h = P/(2π):
-        ''' Tp = F·h/η, J = Js + (m + mT)·h²/η.
+        ''' (°), Führungsreibwert Mi und Gegengewicht mC: F = (m + mT − mC)·g·sin α + (m + mT)·g·Mi·cos α
+        ''' + Fp, mit h = P/(2π): Tp = F·h/η, J = Js + (m + mT + mC)·h²/η.
         ''' </summary>
         Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As Zeitverlauf.EinzelSegment, t As Double, v As Double, a As Double, s As Double)
             Dim e = Entitaet
@@ -790,11 +792,11 @@ Namespace Load.LastProfiler
             Dim h = e.P / 1000 / (2 * Math.PI)
             Dim m = Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SpindelZDType.em), t) + e.mT
             Dim alpha = e.Alpha * Math.PI / 180
-            Dim f = m * g * (Math.Sin(alpha) + e.Mi * Math.Cos(alpha)) + Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SpindelZDType.eFp), t)
+            Dim f = (m - e.mC) * g * Math.Sin(alpha) + m * g * e.Mi * Math.Cos(alpha) + Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SpindelZDType.eFp), t)
             punkt.n = v
             punkt.alpha = a * 2 * Math.PI / 60
             punkt.Tp = f * h / eta
-            punkt.J = e.Js / 10000 + m * h ^ 2 / eta
+            punkt.J = e.Js / 10000 + (m + e.mC) * h ^ 2 / eta
             punkt.vL = v * 2 * Math.PI / 60 * h : punkt.aL = punkt.alpha * h : punkt.sL = s * 2 * Math.PI / 60 * h : punkt.Radius = h
         End Sub
 

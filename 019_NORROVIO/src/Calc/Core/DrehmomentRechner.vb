@@ -13,11 +13,12 @@ Namespace NORROVIO.Calc.Core
     ''' - T2Max = kleinstes davon und T2Wellen, T2Z = T2Max·f1/f0, T2D = Min(T2Lager, T2Max·f2/f0)
     '''   mit den Faktoren der Wöhlerlinie der Oberfläche bei LWK0, LWK1, LWK2 Lastwechseln,
     ''' - oberhalb n1D sinken T2D und T2Z mit (n1D/n1)^(1/p) (Kennfeld),
-    ''' - Auslastungen A_TMax = T2max·Dynamikfaktor/T2Max, A_TZ gegen T2Z bei der mittleren
-    '''   Antriebsdrehzahl, A_nMax = n1max/n1Max (als Faktor), A_Lh in % der Lebensdauer,
-    ''' - Lebensdauer je Stufe nach der Wöhlerlinie: mit dem Moment Tm (Exponent k1, drehzahl- und
-    '''   zeitgewichtet) sind N = LWK1·(f1·T_Stufe/Tm)^k1 Lastwechsel zulässig, unter
-    '''   f2·T_Stufe dauerfest (MaxLebensdauer); Lh = N/(60·n_Stufe).
+    ''' - Auslastungen A_TMax = T2max·Dynamikfaktor·K_A/T2Max (K_A der Anwendungsfaktor der AppLast),
+    '''   A_TZ gegen T2Z bei der mittleren Antriebsdrehzahl, A_nMax = n1max/n1Max (als Faktor), A_Lh
+    '''   in % der Lebensdauer,
+    ''' - Lebensdauer je Stufe nach der Wöhlerlinie: mit dem Moment Tm·Dynamikfaktor·K_A (Tm mit
+    '''   Exponent k1, drehzahl- und zeitgewichtet) sind N = LWK1·(f1·T_Stufe/Tm)^k1 Lastwechsel
+    '''   zulässig, unter f2·T_Stufe dauerfest (MaxLebensdauer); Lh = N/(60·n_Stufe).
     ''' </summary>
     Public Class DrehmomentRechner
 
@@ -138,7 +139,9 @@ Namespace NORROVIO.Calc.Core
                 dg.MinimalVerzahnungslebensdauer = m_MaxLebensdauer
                 Return
             End If
-            Dim t2max = punkte.Max(Function(p) Math.Abs(p.Tp)) * m_Dynamikfaktor
+            Dim ka = m_Kern.Regelstrecke.AppLast.AnwendungsFaktorKa
+            Dim faktor = m_Dynamikfaktor * If(ka > 0, ka, 1)
+            Dim t2max = punkte.Max(Function(p) Math.Abs(p.Tp)) * faktor
             Dim n2max = punkte.Max(Function(p) Math.Abs(p.n))
             Dim n2m = KalkulationsKern.Mittel(punkte, Function(p) p.n, 1, False)
             Dim n1m = n2m * g.Uebersetzung
@@ -150,7 +153,7 @@ Namespace NORROVIO.Calc.Core
                 Dim w = stufe.Woehlerlinie
                 If w Is Nothing Then Continue For
                 Dim tStufe = stufe.T_max * stufe.i_ab
-                Dim tm = KalkulationsKern.Mittel(punkte, Function(p) p.Tp, w.k(0), True) * m_Dynamikfaktor
+                Dim tm = KalkulationsKern.Mittel(punkte, Function(p) p.Tp, w.k(0), True) * faktor
                 Dim nStufe = n2m * stufe.i_ab
                 stufe.A_T = t2max / (w.f(0) * tStufe)
                 stufe.A_D = tm / (w.f(2) * tStufe)

@@ -153,6 +153,8 @@ Public Class Antriebswalze
 
     Public Sub FillDriveControlEntityInstance(driveControlEntityInstance As NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler) Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler).FillDriveControlEntityInstance
         With driveControlEntityInstance
+            ' Only the surface winder has this panel (ZugeordneteApplikationen).
+            .WicklerBau = NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWicklerBauType.eKontaktwickler
             .Da = DA.GetKalkWert
             .Ja = JA.GetKalkWert
             .mA = MA.GetKalkWert
