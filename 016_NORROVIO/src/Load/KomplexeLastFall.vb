@@ -25,7 +25,7 @@ Public Class KomplexeLastFall
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function GetGridColName(ByVal zusatzdaten As Einstellungen.DatenDefaults, ByVal zeitpunkt As Zeitverlauf.Zeitpunkt) As String
-        Return zusatzdaten.Name & "_" & zeitpunkt.ToString()
+        Return zusatzdaten.Name & If(zeitpunkt = Zeitverlauf.Zeitpunkt.Start, Einstellungen.NORROVIOApplicationDefaults.AnfangKuerzel, Einstellungen.NORROVIOApplicationDefaults.EndeKuerzel)
     End Function
 
     ''' <summary>

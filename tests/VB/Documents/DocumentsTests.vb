@@ -181,6 +181,23 @@ Namespace Documents
             Assert.Contains("< 0.1 °", texte)
         End Sub
 
+        ''' <summary>A complex load's time-interval table leaves out the current I and shows the process torque T at start and end.</summary>
+        <Fact>
+        Public Sub Dokumentation_KomplexeLast_ZeigtDieZeitintervalltabelle()
+            _manager.LastfallWechseln(Global.NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Lastfall.KomplexeLast)
+            Dim control = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").OfType(Of Global.NORROVIO.UI.Last.Controls.KomplexeLastdefinition)().Single()
+            Dim segment = control.KomplexeLast.AddNewSegment(Global.NORROVIO.Extensions.LastControlExtensions.GetNorrovioApps(control), "Anfahren", Nothing)
+            segment.Zeit = 2 : segment.EndGeschwindigkeit = 100 : segment(1).StartWert = 10 : segment(1).EndWert = 30 : segment.Calculate()
+            _manager.NeuBerechnen(False)
+
+            Dim dokument = DokumentationAlsPdf(Path.Combine(_ordner, "Last.pdf"))
+
+            Dim tabelle = dokument.Body.Children.OfType(Of C1.C1Preview.RenderTable)().Single(Function(t) t.Cells(0, 0).Text = "Pos.")
+            Dim zellen = Function(r As Integer) Enumerable.Range(0, tabelle.Cols.Count).Select(Function(i) tabelle.Cells(r, i).Text)
+            Assert.DoesNotContain(Nothing, zellen(0))
+            Assert.Equal({"0", "0", "10", "30", "0", "0", "0", "0"}, zellen(1).Skip(11))
+        End Sub
+
         ''' <summary>The order request dialog as the ribbon's button fills it, with quantities and remarks typed in.</summary>
         Private Function Bestellanfrage(bemerkung As String, ParamArray staffeln() As String) As BestellAnfrageForm
             Dim anfrage As New Global.NORROVIO.BestellAnfrage(_strecke.Motor, _strecke.Getriebe, _strecke.Calc.Ergebnisse.Produktschlüssel, Nothing)

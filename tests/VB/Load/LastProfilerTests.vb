@@ -73,7 +73,7 @@ Namespace Load
             Next
 
             Dim segmente = last.GetExportZeitSegmenteTabelle(defaults)
-            Assert.Equal({2.0, 3600, 0, 600, 31.4159, 10, 30}, {"T", "S", "vA", "vE", "a", "Tp_Start", "Tp_Ende"}.Select(Function(c) Math.Round(CDbl(segmente.Rows(0)(c)), 4)))
+            Assert.Equal({2.0, 3600, 0, 600, 31.4159, 10, 30}, {"T", "S", "vA", "vE", "a", "Tp_a", "Tp_e"}.Select(Function(c) Math.Round(CDbl(segmente.Rows(0)(c)), 4)))
             Dim punkte = last.GetExportZeitPunkteTabelle(0.5, defaults)
             Assert.Equal({0, 0.5, 1, 1.5, 2, 2, 2.5, 3}, punkte.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("T"))))
             Assert.Equal({1.0, 900, 300, 20}, {"T", "S", "v", "Tp"}.Select(Function(c) Math.Round(CDbl(punkte.Rows(2)(c)), 4)))
