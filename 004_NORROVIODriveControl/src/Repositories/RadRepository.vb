@@ -39,7 +39,7 @@ Public Class RadRepository
 
     ''' <summary>Every series and size that carries this wheel interface.</summary>
     Public Function GetRadSchnittstellen(schnittstelleGetriebe As String) As IEnumerable(Of RadSchnittstelle)
-        Return GetRadSchnittstellen.Where(Function(s) s.Schnittstelle_Getriebe = schnittstelleGetriebe).ToList
+        Return GetRadSchnittstellen().Where(Function(s) s.Schnittstelle_Getriebe = schnittstelleGetriebe).ToList
     End Function
 
     ''' <summary>The wheel interface of a gearbox series and size, or Nothing.</summary>

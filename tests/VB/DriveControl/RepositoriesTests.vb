@@ -74,6 +74,13 @@ Namespace DriveControl
         End Sub
 
         <Fact>
+        Public Sub RadRepository_GivesTheSeriesAndSizesOfAWheelInterface()
+            Dim schnittstellen = Repositories.Current.RadRepository.GetRadSchnittstellen("NP090-A")
+
+            Assert.Equal({("NP", 90)}, schnittstellen.Select(Function(s) (s.Serie, s.Baugroesse)))
+        End Sub
+
+        <Fact>
         Public Sub MotorRepository_RejectsUpdateOfAMotorNotInTheCustomerDatabase()
             Dim katalogMotor = Repositories.Current.MotorRepository.GetNORROVIOMotoren().First()
 

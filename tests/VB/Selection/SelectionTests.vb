@@ -68,6 +68,25 @@ Namespace Selection
             Next
         End Sub
 
+        ''' <summary>
+        ''' A travel drive of 1000 kg at 100 1/min on NP060-5-1A: "Use wheel" takes the gearbox's wheel
+        ''' (Laufrad 125, μ_R 0.1) into the design, T = m·g·μ_R·d_r/2/n_r (issue 49).
+        ''' </summary>
+        <Fact>
+        Public Sub Fahrantrieb_RadVerwenden_RechnetMitDemRadDesGetriebes()
+            _manager.ApplikationWechseln(Applikation.Fahrantrieb)
+            _strecke.Getriebe = Getriebe("NP060-5-1A")
+            Dim controls = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)().ToArray()
+            Eingeben(Feld(Of Control)(controls.Single(Function(c) c.GetType().Name = "Last"), "M_TechnischerWert"), "1000")
+            Eingeben(Feld(Of Control)(controls.Single(Function(c) c.GetType().Name = "Dynamik"), "n2_TechnischerWert"), "100")
+            Eingeben(Feld(Of Control)(controls.Single(Function(c) c.GetType().Name = "Dynamik"), "t_TechnischerWert"), "1")
+
+            Feld(Of Telerik.WinControls.UI.RadCheckBox)(Alle(_strecke).OfType(Of Global.NORROVIO.UI.Rad.RadAuswahl)().Single(), "VerwendenCheckBox").Checked = True
+
+            Assert.Equal(125, Feld(Of TechnischerWert)(controls.Single(Function(c) c.GetType().Name = "Applikationsdaten"), "DR_TechnischerWert").KalkWert, 3)
+            Assert.Equal(1000 * 9.81 * 0.1 * 0.0625 / 2, _strecke.Calc.Ergebnisse.Werte.MaxDrehmoment.Wert, 2)
+        End Sub
+
         <Fact>
         Public Sub Fahrantrieb_Radanordnung_WirdUebernommen_OhneAuswahlBleibtSieUnveraendert()
             Using form As New Global.NORROVIO.UI.Last.FahrantriebsAnzahlAntriebsRaederAuswahlForm With {.FahrantriebTyp = FahrantriebTyp.Direkt, .Nr = 2, .Nrg = 2}
