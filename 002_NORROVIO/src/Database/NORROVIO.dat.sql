@@ -1206,6 +1206,7 @@ INSERT INTO [TabellenSpalten] ([TabellenName], [FeldnameEntity], [FeldnameDB], [
     ('Motoren', 'Motor.Zentrierbundlänge', 'Zentrierbundlänge', 18, 'Spalte_Zentrierbundlaenge', NULL, 1, 0, 15, 80, 3, 'Spalte_Zentrierbundlaenge', 0, 3),
     ('Ritzel', 'Ritzel.J_Ritzel', 'J_Ritzel', 6, 'Spalte_JRitzel', NULL, 1, 0, 17, 80, 3, 'Spalte_JRitzel', 0, 2),
     ('Ritzel', 'Ritzel.Lastangriffspunkt_A', 'Lastangriffspunkt_A', 7, 'Spalte_LastangriffspunktA', NULL, 1, 0, 15, 80, 3, 'Spalte_LastangriffspunktA', 0, 3),
+    ('Ritzel', 'Ritzel.Schraegungswinkel', 'Schraegungswinkel', 8, 'Spalte_Schraegungswinkel', NULL, 0, 0, 6, 80, 3, 'Spalte_Schraegungswinkel', 0, 2),
     ('Rad', 'Lastangriff', 'Lastangriff', 4, 'Spalte_Lastangriff', NULL, 1, 0, 15, 80, 3, 'Spalte_Lastangriff', 0, 3),
     ('Rad', 'Massentraegheit', 'Massentraegheit', 5, 'Spalte_Massentraegheit', NULL, 1, 0, 17, 80, 3, 'Spalte_Massentraegheit', 0, 2),
     ('Motoren', 'Motor.As_1', 'As_1', 19, 'Spalte_As_1', NULL, 1, 0, 30, 80, 3, 'Spalte_As_1', 0, 1),

@@ -198,6 +198,25 @@ Namespace Documents
             Assert.Equal({"0", "0", "10", "30", "0", "0", "0", "0"}, zellen(1).Skip(11))
         End Sub
 
+        ''' <summary>
+        ''' A rack and pinion on NP060-5-1A with "Use pinion" ticked (the gearbox's pinion taken) documents
+        ''' its pinion page, which reads the chosen pinion and the units of its table's columns.
+        ''' </summary>
+        <Fact>
+        Public Sub Dokumentation_OfARackAndPinionWithItsPinion_ExportsThePdf()
+            _manager.ApplikationWechseln(Global.NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.RitzelZahnstange)
+            Dim controls = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)().ToArray()
+            Eingeben(Feld(Of Control)(controls.Single(Function(c) c.GetType().Name = "Last"), "M_TechnischerWert"), "100")
+            Eingeben(Feld(Of Control)(controls.Single(Function(c) c.GetType().Name = "Dynamik"), "n2_TechnischerWert"), "1")
+            Eingeben(Feld(Of Control)(controls.Single(Function(c) c.GetType().Name = "Dynamik"), "t_TechnischerWert"), "2")
+            Feld(Of Telerik.WinControls.UI.RadCheckBox)(Alle(_strecke).OfType(Of Global.NORROVIO.UI.Ritzel.RitzelAuswahl)().Single(), "VerwendenCheckBox").Checked = True
+            Dim pdf = Path.Combine(_ordner, "Ritzel.pdf")
+
+            Dim dokument = DokumentationAlsPdf(pdf)
+
+            Assert.Equal(dokument.PageCount, PdfSeiten(pdf))
+        End Sub
+
         ''' <summary>The order request dialog as the ribbon's button fills it, with quantities and remarks typed in.</summary>
         Private Function Bestellanfrage(bemerkung As String, ParamArray staffeln() As String) As BestellAnfrageForm
             Dim anfrage As New Global.NORROVIO.BestellAnfrage(_strecke.Motor, _strecke.Getriebe, _strecke.Calc.Ergebnisse.Produktschlüssel, Nothing)

@@ -87,10 +87,11 @@ Public Class NORROVIOFahrantrieb
 
     Public Property RadKalkulation As NORROVIO.DriveControl.Fahrantrieb.RadKalkulation
         Get
-            Return m_RadKalkulation
+            Return If(Entitaet.Rad Is Nothing, Nothing, New NORROVIO.DriveControl.Fahrantrieb.RadKalkulation(Entitaet.Rad, Entitaet.RadAnbaubar))
         End Get
         Set(value As NORROVIO.DriveControl.Fahrantrieb.RadKalkulation)
-            m_RadKalkulation = value
+            Entitaet.Rad = value?.Rad
+            Entitaet.RadAnbaubar = (value?.RadAnbaubar).GetValueOrDefault()
 
         End Set
     End Property

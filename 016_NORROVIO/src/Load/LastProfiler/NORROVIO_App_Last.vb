@@ -122,10 +122,11 @@ Namespace Load.LastProfiler
 
         Public Property RitzelKalkulation As RitzelKalkulation
             Get
-                Return m_RitzelKalkulation
+                Return If(Entitaet.Ritzel Is Nothing, Nothing, New RitzelKalkulation(Entitaet.Ritzel, Entitaet.RitzelAnbaubar))
             End Get
             Set(value As RitzelKalkulation)
-                m_RitzelKalkulation = value
+                Entitaet.Ritzel = value?.Ritzel
+                Entitaet.RitzelAnbaubar = (value?.RitzelAnbaubar).GetValueOrDefault()
             End Set
         End Property
 
