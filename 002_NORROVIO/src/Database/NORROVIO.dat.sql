@@ -1841,6 +1841,7 @@ INSERT INTO [Translations] ([LanguageCode], [DE], [EN]) VALUES
     ('Spalte_LastangriffspunktA', 'Lastangriffspunkt A', 'Load application point A'),
     ('Spalte_Lastangriff', 'Lastangriff', 'Load application'),
     ('Spalte_Massentraegheit', 'Massenträgheit', 'Mass inertia'),
+    ('Spalte_Schraegungswinkel', 'Schrägungswinkel', 'Helix angle'),
     ('Spalte_TmaxRitzel', 'Max. Drehmoment', 'Max. torque'),
     ('Spalte_Uebersetzung', 'Übersetzung', 'Ratio'),
     ('Spalte_Verdrehspiel', 'Verdrehspiel', 'Backlash'),
