@@ -168,7 +168,7 @@ Namespace Documents
                 End Sub)
         End Sub
 
-        ''' <summary>NP090's catalogue backlash, 6 arcmin, in the gearbox documentation: φ &lt; 0.1 ° in the configured angle unit.</summary>
+        ''' <summary>NP090's catalogue backlash, 6 arcmin, in the gearbox documentation: φ &lt; 0.1 ° in the configured angle unit; its drive system row is named so.</summary>
         <Fact>
         Public Sub GetriebeDokumentation_PrintsTheCatalogueBacklashInArcmin()
             _strecke.Getriebe = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebe("NP090-5-1B")
@@ -179,6 +179,7 @@ Namespace Documents
                 Sub(vorschau) texte.AddRange(vorschau.Document.Body.Children.OfType(Of C1.C1Preview.RenderTable)().SelectMany(Function(t) t.Cells).Select(Function(c) c.Text)))
 
             Assert.Contains("< 0.1 °", texte)
+            Assert.Contains("Drive system", texte)
         End Sub
 
         ''' <summary>A complex load's time-interval table leaves out the current I and shows the process torque T at start and end.</summary>

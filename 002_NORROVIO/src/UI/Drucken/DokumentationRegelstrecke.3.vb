@@ -165,7 +165,7 @@ Partial Public Class DokumentationRegelstrecke
       .Cells(6, 0).Text = Main.gApp.Language.Text("Regelstrecke_Oberfläche", False)
       .Cells(7, 0).Text = Main.gApp.Language.Text("Regelstrecke_AusführungAbtriebswelle", False)
       .Cells(8, 0).Text = Main.gApp.Language.Text("Regelstrecke_AusführungAbtriebsflansch", False)
-      .Cells(9, 0).Text = Main.gApp.Language.Text("Regelstrecke_DurchmesserSpannsystem", False)
+      .Cells(9, 0).Text = Main.gApp.Language.Text("Regelstrecke_Antriebssystem", False)
       .Cells(10, 0).Text = Main.gApp.Language.Text("Regelstrecke_DurchmesserSpannsystem", False)
       .Cells(11, 0).Text = Main.gApp.Language.Text("Regelstrecke_AusführungAntrieb", False)
 
