@@ -693,7 +693,7 @@ namespace Telerik.WinControls.UI
     /// <summary>A numeric editor hosting a NumericUpDown.</summary>
     public class RadSpinEditor : RadControl
     {
-        private readonly NumericUpDown _spin = new NumericUpDown { BorderStyle = BorderStyle.FixedSingle };
+        private readonly Spin _spin = new Spin { BorderStyle = BorderStyle.FixedSingle };
         private RadSpinElement _element;
         private bool _isNull;
 
@@ -706,11 +706,11 @@ namespace Telerik.WinControls.UI
             _spin.Controls.OfType<TextBox>().First().BringToFront();
             Controls.Add(_spin);
             _spin.ValueChanged += (s, e) => { _isNull = false; OnValueChanged(e); };
-            _spin.KeyDown += (s, e) => OnKeyDown(e);
+            _spin.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) _spin.EndEdit(); OnKeyDown(e); };
             _spin.KeyPress += (s, e) => OnKeyPress(e);
             _spin.KeyUp += (s, e) => OnKeyUp(e);
             _spin.TextChanged += (s, e) => OnTextChanged(e);
-            _spin.LostFocus += (s, e) => OnLostFocus(e);
+            _spin.LostFocus += (s, e) => { _spin.EndEdit(); OnLostFocus(e); };
             _element = new RadSpinElement(new RadTextBoxItem());
             RootElement.Children.Add(_element);
             Size = new Size(100, 20);
@@ -750,6 +750,10 @@ namespace Telerik.WinControls.UI
         public bool EnableNullValueInput { get; set; }
         public string NullableValueText { get; set; }
         public override string Text { get { return _spin.Text; } set { _spin.Text = value; } }
+
+        // Mono's NumericUpDown skips the check of the first edit after a check that left its text as it was, so a typed 0
+        // or an emptied box stayed shown; as on Windows, leaving the box (or Enter) checks it and shows the value used.
+        private sealed class Spin : NumericUpDown { public void EndEdit() { UserEdit = true; ValidateEditText(); } }
     }
 
     public class ValueChangingEventArgs : CancelEventArgs

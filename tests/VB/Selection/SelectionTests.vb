@@ -433,6 +433,26 @@ Namespace Selection
             Assert.True(text.Right <= pfeile.Left, $"text {text.Bounds}, arrows {pfeile.Bounds}")
         End Sub
 
+        ''' <summary>ED typed below its minimum shows and calculates 1 %; an emptied box shows the value in use again (issue 47).</summary>
+        <Fact>
+        Public Sub Einsatzdauer_ED_VerlassenZeigtDenGenutztenWert()
+            Dim controls = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)()
+            Dim einsatz = controls.Single(Function(c) c.GetType().Name = "Einsatzdauer"), dynamik = controls.Single(Function(c) c.GetType().Name = "Dynamik")
+            Dim spin = Feld(Of Telerik.WinControls.UI.RadSpinEditor)(einsatz, "EinschaltdauerSpinEditor"), text = Alle(spin).OfType(Of TextBox)().Single()
+            Eingeben(Feld(Of Control)(dynamik, "n2_TechnischerWert"), "100")
+            Eingeben(Feld(Of Control)(dynamik, "t_TechnischerWert"), "1")
+            Dim tippen = Function(eingabe As String)
+                             text.Focus()
+                             text.Text = eingabe
+                             Feld(Of Control)(einsatz, "KATextBox").Focus()
+                             Return (text.Text, spin.Value, _strecke.Calc.Ergebnisse.Werte.Einschaltdauer.Wert)
+                         End Function
+            tippen("60")
+            Assert.Equal(("1", 1D, 0.01), tippen("0"))
+            tippen("60")
+            Assert.Equal("60", tippen("").Item1)
+        End Sub
+
         ''' <summary>The dialog shows the model's default temperatures (kelvin) in °C (issue 28).</summary>
         <Fact>
         Public Sub Umgebung_Vorgaben_InGradCelsius()
