@@ -24,6 +24,42 @@ namespace Telerik.WinControls.UI
             Size size = base.GetPreferredSize(proposedSize);
             return AutoSize ? new Size(Math.Min(size.Width, base.GetPreferredSize(Size.Empty).Width), size.Height) : size;
         }
+
+        /// <summary>Windows Forms gives the height and width left over, when no Percent style takes them, to the last row and
+        /// column; Mono to the last one not Absolute. An Absolute last one is laid out as Percent here, taking the rest, unless
+        /// that leaves it less than its own size.</summary>
+        protected override void OnLayout(LayoutEventArgs levent)
+        {
+            base.OnLayout(levent);
+            var last = new[] { LastAbsolute(RowStyles, GetRowHeights().Length), LastAbsolute(ColumnStyles, GetColumnWidths().Length) }.Where(s => s != null).ToList();
+            if (last.Count == 0) return;
+            last.ForEach(s => s.SizeType = SizeType.Percent);
+            base.OnLayout(levent);
+            last.ForEach(s => s.SizeType = SizeType.Absolute);
+            if (last.Any(s => s is RowStyle r ? GetRowHeights().Last() < r.Height : GetColumnWidths().Last() < ((ColumnStyle)s).Width)) base.OnLayout(levent);
+        }
+
+        private static TableLayoutStyle LastAbsolute(TableLayoutStyleCollection styles, int count)
+        {
+            var used = styles.Cast<TableLayoutStyle>().Take(count).ToList();
+            return count > 0 && used.Count == count && used[count - 1].SizeType == SizeType.Absolute && used.All(s => s.SizeType != SizeType.Percent) ? used[count - 1] : null;
+        }
+
+        protected override ControlCollection CreateControlsInstance() { return new CellControls(this); }
+
+        /// <summary>Windows Forms sorts the controls given one cell so that (as the designers' locations show) the one added
+        /// last takes the cell and those added before it go on to the next free cells; Mono keeps the first in the cell.</summary>
+        private sealed class CellControls : TableLayoutControlCollection
+        {
+            public CellControls(TableLayoutPanel owner) : base(owner) { }
+
+            public override void Add(Control control, int column, int row)
+            {
+                Control taken = column < 0 || row < 0 ? null : this.Cast<Control>().FirstOrDefault(c => Container.GetCellPosition(c) == new TableLayoutPanelCellPosition(column, row));
+                base.Add(control, column, row);
+                if (taken != null) SetChildIndex(control, GetChildIndex(taken));
+            }
+        }
     }
 
     public class DoubleBufferedFlowLayoutPanel : FlowLayoutPanel

@@ -453,6 +453,16 @@ Namespace Selection
             Assert.Equal("60", tippen("").Item1)
         End Sub
 
+        ''' <summary>The travel drive's load compensation shows its m_C calculator button full-size right of its field, as designed (issue 48).</summary>
+        <Fact>
+        Public Sub Lastausgleich_RechnerknopfNebenSeinemFeld()
+            _manager.ApplikationWechseln(Applikation.Fahrantrieb)
+            Dim ausgleich = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)().Single(Function(c) c.GetType().Name = "Lastausgleich")
+            Dim knopf = Feld(Of Control)(ausgleich, "BerechneMButton"), wert = Feld(Of Control)(ausgleich, "MC_TechnischerWert")
+            Assert.True(knopf.Width >= 20, knopf.Bounds.ToString())
+            Assert.True(wert.Right <= knopf.Left, $"field {wert.Bounds}, button {knopf.Bounds}")
+        End Sub
+
         ''' <summary>The dialog shows the model's default temperatures (kelvin) in °C (issue 28).</summary>
         <Fact>
         Public Sub Umgebung_Vorgaben_InGradCelsius()

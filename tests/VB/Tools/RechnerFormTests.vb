@@ -31,6 +31,18 @@ Namespace Tools
             End Using
         End Sub
 
+        ''' <summary>The power calculator's last table row takes the height left over, so Calculate and Close show whole, in their designed order (issue 48).</summary>
+        <Fact>
+        Public Sub Leistungsrechner_ZeigtBerechnenUndSchliessenGanz()
+            Starten()
+            Using f As New LeistungsRechner()
+                f.Show()
+                Dim berechnen = Feld(Of Control)(f, "BerechnenButton"), schliessen = Feld(Of Control)(f, "SchliessenButton")
+                Assert.All({berechnen, schliessen}, Sub(b) Assert.True(b.Height >= 30, b.Bounds.ToString()))
+                Assert.True(berechnen.Right <= schliessen.Left, $"Calculate {berechnen.Bounds}, Close {schliessen.Bounds}")
+            End Using
+        End Sub
+
         <Fact>
         Public Sub Zentripetalkraftrechner_GivesMassTimesSpeedSquaredOverTheRadiusInMetres()
             Starten()
