@@ -19,25 +19,14 @@ Namespace Load
         End Function
 
         <Fact>
-        Public Sub RitzelZahnstange_GivesTheEntitysPinion()
-            Dim ritzel As New Ritzel With {.Ritzel_Typ = "PM2"}
-            Dim entity As New Global.NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange With {.FensaniaRitzelVerwenden = True, .Ritzel = ritzel, .RitzelAnbaubar = True}
+        Public Sub RitzelZahnstangeUndFahrantrieb_GebenDasRitzelUndDasRadIhrerEntitaet()
+            Dim ritzel As New Ritzel With {.Ritzel_Typ = "PM2"}, rad As New Rad With {.Benennung = "Laufrad 200"}
 
-            Dim kalkulation = Ergebnis(GetType(NORROVIORitzelZahnstange), Applikation.RitzelZahnstange, entity).AppLast.RitzelKalkulation
+            Dim ritzelKalkulation = Ergebnis(GetType(NORROVIORitzelZahnstange), Applikation.RitzelZahnstange, New Global.NORROVIO.DriveControl.Regelstrecke.Last.RitzelZahnstange.RitzelZahnstange With {.FensaniaRitzelVerwenden = True, .Ritzel = ritzel, .RitzelAnbaubar = True}).AppLast.RitzelKalkulation
+            Dim radKalkulation = Ergebnis(GetType(NORROVIOFahrantrieb), Applikation.Fahrantrieb, New Global.NORROVIO.DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb With {.FensaniaRadVerwenden = True, .Rad = rad, .RadAnbaubar = True}).AppLast.RadKalkulation
 
-            Assert.Same(ritzel, kalkulation.Ritzel)
-            Assert.True(kalkulation.RitzelAnbaubar)
-        End Sub
-
-        <Fact>
-        Public Sub Fahrantrieb_GivesTheEntitysWheel()
-            Dim rad As New Rad With {.Benennung = "Laufrad 200"}
-            Dim entity As New Global.NORROVIO.DriveControl.Regelstrecke.Last.Fahrantrieb.Fahrantrieb With {.FensaniaRadVerwenden = True, .Rad = rad, .RadAnbaubar = True}
-
-            Dim kalkulation = Ergebnis(GetType(NORROVIOFahrantrieb), Applikation.Fahrantrieb, entity).AppLast.RadKalkulation
-
-            Assert.Same(rad, kalkulation.Rad)
-            Assert.True(kalkulation.RadAnbaubar)
+            Assert.Equal((ritzel, True), (ritzelKalkulation.Ritzel, ritzelKalkulation.RitzelAnbaubar))
+            Assert.Equal((rad, True), (radKalkulation.Rad, radKalkulation.RadAnbaubar))
         End Sub
 
     End Class

@@ -90,8 +90,6 @@ Public Class NORROVIOFahrantrieb
             Return If(Entitaet.Rad Is Nothing, Nothing, New NORROVIO.DriveControl.Fahrantrieb.RadKalkulation(Entitaet.Rad, Entitaet.RadAnbaubar))
         End Get
         Set(value As NORROVIO.DriveControl.Fahrantrieb.RadKalkulation)
-            Entitaet.Rad = value?.Rad
-            Entitaet.RadAnbaubar = (value?.RadAnbaubar).GetValueOrDefault()
 
         End Set
     End Property

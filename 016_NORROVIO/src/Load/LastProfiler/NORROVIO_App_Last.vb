@@ -125,8 +125,6 @@ Namespace Load.LastProfiler
                 Return If(Entitaet.Ritzel Is Nothing, Nothing, New RitzelKalkulation(Entitaet.Ritzel, Entitaet.RitzelAnbaubar))
             End Get
             Set(value As RitzelKalkulation)
-                Entitaet.Ritzel = value?.Ritzel
-                Entitaet.RitzelAnbaubar = (value?.RitzelAnbaubar).GetValueOrDefault()
             End Set
         End Property
 
