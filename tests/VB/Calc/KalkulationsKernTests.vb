@@ -68,6 +68,16 @@ Namespace Calc
             Assert.Equal(27.42, werte.Lebensdauer.Auslastung, 2)
         End Sub
 
+        ''' <summary>
+        ''' The output passes (26.2832·300 + 20·600·2)·π/30 / 4 s = 834.74 W on average; at η 97 % the input
+        ''' takes 834.74/0.97 W, and 0.61 kgcm²·314.16 rad/s² at a mean 1500 1/min during the 1 s run-up
+        ''' (0.75 W on average): the gearbox loses 25.82 + 0.75 W = 0.02657 kW, the unit of the energy calculator's P_V.
+        ''' </summary>
+        <Fact>
+        Public Sub MittlereGetriebeVerlustleistung_IsTheDifferenceOfInputAndOutputPowerInKw()
+            Assert.Equal(0.02657, Rechne(20).MittlereGetriebeVerlustleistung, 5)
+        End Sub
+
         ''' <summary>A through shaft of 3 kgcm² between load and gearbox adds 0.0003 kgm² to the 0.1 of the load, and 0.0003·62.83 Nm to T2max.</summary>
         <Fact>
         Public Sub DoNewCalculation_CountsATransmissionElementsInertiaInKgcm2()

@@ -624,7 +624,7 @@ Namespace NORROVIO.Calc.Core
         End Function
 
         ''' <summary>
-        ''' Mittlere Verlustleistung des Getriebes über das Lastspiel in W: die Differenz der
+        ''' Mittlere Verlustleistung des Getriebes über das Lastspiel in kW: die Differenz der
         ''' Leistungen an Antrieb und Abtrieb im Zeitmittel.
         ''' </summary>
         Public ReadOnly Property MittlereGetriebeVerlustleistung As Double
@@ -632,7 +632,7 @@ Namespace NORROVIO.Calc.Core
                 Dim an = Messpunkt(3), ab = Messpunkt(2)
                 Dim verlust = an.Zip(ab, Function(a, b) New ZeitPunktDataStructure With {.segment = a.segment, .t = a.t, .n = a.n,
                     .Tp = Math.Abs(a.Tp * a.n - b.Tp * b.n) * Math.PI / 30}).ToArray()
-                Return Mittel(verlust, Function(p) p.Tp, 1, False)
+                Return Mittel(verlust, Function(p) p.Tp, 1, False) / 1000
             End Get
         End Property
 
