@@ -101,7 +101,7 @@ Namespace Load
     ''' Each load case over one cycle: 1 s from 0 to v, then 1 s at v; checked at the start of the
     ''' constant part (g = 9.81, lengths in mm, inertias in kgcm² as the entities hold them):
     ''' Allgemein   v 600 1/min, J 100, Tp 20, Fr 500          → n 600, Tp 20, J 0.01
-    ''' Drehtisch   η 0.8, J2 400, Mexz 5, Tp 3                → Tp (3+5)/0.8 = 10, J 0.04/0.8
+    ''' Drehtisch   η 0.8, J2 400, m 5, R 100, Tp 3, level    → Tp 3/0.8 = 3.75, J 0.04/0.8
     ''' Spindel     P 10, Js 2, Mi 0.1, mT 10, η 0.9, m 40, Fp 100, h = 0.01/2π:
     '''             Tp = (50·g·0.1 + 100)·h/0.9 = 0.263578, J = 2e-4 + 50·h²/0.9 = 3.40724e-4
     ''' Ritzel      d 100, Jr 50, α 90°, η 0.95, m 20, v 1 m/s: Tp = 20·g·0.05/0.95 = 10.3263,
@@ -128,13 +128,15 @@ Namespace Load
     '''             J = 0.005 + 5·0.1² + 0.1
     ''' Kontaktwickler as above, nT 2 transport rollers DT 25, JT 5, mA 10: J = 0.007 + 2·0.0005·2²,
     '''             Fr = 80 + 10·g
+    ''' Drehtisch   α 30°, start 30°, η 0.8, J2 21000, m 50, R 200, Tp 20, 30 1/min: the run-up turns
+    '''             90°, φ = 120°: Tp = (20 + 50·g·0.2·sin 30°·sin 120°)/0.8 = 78.0981, J = 2.1/0.8
     ''' </summary>
     Public Class LastpunktTests
 
         Public Shared Iterator Function Faelle() As IEnumerable(Of Object())
             Dim w = Wickler.Wickler.eWicklerBauType.eZentrumswickler
             Yield {GetType(NORROVIOAllgemeineLast), New AllgemeineLast.AllgemeineLast, New Double() {100.0, 20, 0, 500}, 600.0, 600.0, 20.0, 0.01, 500.0}
-            Yield {GetType(NORROVIODrehtisch), New Drehtisch.Drehtisch With {.Eta = 0.8}, New Double() {400.0, 5, 0, 3}, 600.0, 600.0, 10.0, 0.05, 0.0}
+            Yield {GetType(NORROVIODrehtisch), New Drehtisch.Drehtisch With {.Eta = 0.8}, New Double() {400.0, 5, 100, 3}, 600.0, 600.0, 3.75, 0.05, 0.0}
             Yield {GetType(NORROVIOSpindel), New Spindel.Spindel With {.P = 10, .Js = 2, .Mi = 0.1, .mT = 10, .Eta = 0.9}, New Double() {40.0, 100}, 600.0, 600.0, 0.263578, 0.000340724, 0.0}
             Yield {GetType(NORROVIORitzelZahnstange), New RitzelZahnstange.RitzelZahnstange With {.d = 100, .Jr = 50, .Alpha = 90, .Eta = 0.95}, New Double() {20.0, 0}, 1.0, 190.986, 10.3263, 0.0576316, 219.781}
             Yield {GetType(NORROVIORiemen), New Riemen.Riemen With {.d1 = 50, .d2 = 100, .J1 = 10, .J2 = 40, .Fv = 300}, New Double() {160.0, 8}, 2.0, 763.944, 4.0, 0.006, 300.0}
@@ -152,6 +154,7 @@ Namespace Load
             Yield {GetType(NORROVIOSpindel), New Spindel.Spindel With {.P = 10, .Js = 2, .Mi = 0.1, .mT = 10, .Eta = 0.9, .Alpha = 90, .mC = 30}, New Double() {40.0, 100}, 600.0, 600.0, 0.523797, 0.000425158, 0.0}
             Yield {GetType(NORROVIOSchubkurbel), New Schubkurbel.Schubkurbel With {.lk = 100, .Ls = 400, .AlphaS = 90, .mA = 5, .JA = 50, .lA = 100, .dA = 90}, New Double() {10.0, 200}, 60.0, 60.0, 25.9243, 0.155, 0.0}
             Yield {GetType(NORROVIOWickler), New Wickler.Wickler With {.WicklerBau = Wickler.Wickler.eWicklerBauType.eKontaktwickler, .Bewegung = BewegungsTyp.Linear, .Dwk = 100, .Da = 50, .Ja = 20, .Jwk = 200, .nT = 2, .DT = 25, .JT = 5, .mA = 10}, New Double() {100.0, 20}, 1.0, 381.972, 2.0, 0.011, 178.1}
+            Yield {GetType(NORROVIODrehtisch), New Drehtisch.Drehtisch With {.Eta = 0.8, .Neigung = 30, .StartWinkel = 30}, New Double() {21000.0, 50, 200, 20}, 30.0, 30.0, 78.0981, 2.625, 0.0}
         End Function
 
         <Theory>

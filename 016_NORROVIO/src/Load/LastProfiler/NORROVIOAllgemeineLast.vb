@@ -49,9 +49,13 @@ Namespace Load.LastProfiler
     End Class
 
     ''' <summary>
-    ''' Drehtisch: Drehzahl des Tisches, je Segment Massenträgheit J2 (kgcm²), externes Moment Mexz
-    ''' und Prozessmoment Tp (Nm) nach ZeitIntervall.DrehtischZDType; mit dem Wirkungsgrad Eta der
-    ''' Lagerung ist Tp = (Tp + Mexz)/η und J = J2/η.
+    ''' Drehtisch: Drehzahl des Tisches, je Segment Massenträgheit J2 (kgcm²), exzentrische Masse
+    ''' mExz (kg) mit dem Schwerpunkt im Ersatzradius R (mm) und Prozessmoment Tp (Nm) nach
+    ''' ZeitIntervall.DrehtischZDType. mExz dreht mit dem Tisch; beim Tischwinkel φ = Startwinkel +
+    ''' zurückgelegter Winkel (φ = 0: Schwerpunkt am tiefsten Punkt des um die Neigung α geneigten
+    ''' Tisches) wirkt ihr Schweremoment mExz·g·R·sin α·sin φ, beim waagrechten Tisch keines; ihre
+    ''' Trägheit steckt in J2. Mit dem Wirkungsgrad Eta der Lagerung ist
+    ''' Tp = (Tp + mExz·g·R·sin α·sin φ)/η und J = J2/η.
     ''' </summary>
     Public Class NORROVIODrehtisch
         Inherits BasicAppLast
@@ -83,11 +87,20 @@ Namespace Load.LastProfiler
             Return PositionInfos()
         End Function
 
+        Protected Overrides ReadOnly Property PunkteProSegment As Integer
+            Get
+                Return 24
+            End Get
+        End Property
+
         Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As EinzelSegment, t As Double, v As Double, a As Double, s As Double)
             MyBase.Lastpunkt(punkt, segment, t, v, a, s)
-            Dim eta = Wirkungsgrad(If(TryCast(ApplikationsdatenInput, Drehtisch.Drehtisch)?.Eta, 0))
+            Dim e = If(TryCast(ApplikationsdatenInput, Drehtisch.Drehtisch), New Drehtisch.Drehtisch)
+            Dim eta = Wirkungsgrad(e.Eta)
+            Dim phi = (e.StartWinkel + s * 6) * Math.PI / 180
+            Dim schwere = Zusatzwert(segment, ZeitIntervall.DrehtischZDType.emExz, t) * g * Zusatzwert(segment, ZeitIntervall.DrehtischZDType.eR, t) / 1000 * Math.Sin(e.Neigung * Math.PI / 180) * Math.Sin(phi)
             punkt.J = Zusatzwert(segment, ZeitIntervall.DrehtischZDType.eJ2, t) / 10000 / eta
-            punkt.Tp = (Zusatzwert(segment, ZeitIntervall.DrehtischZDType.eTp, t) + Zusatzwert(segment, ZeitIntervall.DrehtischZDType.emExz, t)) / eta
+            punkt.Tp = (Zusatzwert(segment, ZeitIntervall.DrehtischZDType.eTp, t) + schwere) / eta
         End Sub
 
     End Class

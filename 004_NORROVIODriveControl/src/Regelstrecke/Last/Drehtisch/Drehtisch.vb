@@ -9,7 +9,7 @@ Namespace Regelstrecke.Last.Drehtisch
         Public Property J2 As Double    'Massenträgheitsmoment'
         Public Property Eta As Double   'Wirkungsgrad
         Public Property X2 As Double    'Schwerpunktabstand zur Drehaxe bei angehobenen Wellzeugen
-        Public Property Mexz As Double 'Extern aufgebrachtes Moment
+        Public Property Mexz As Double 'Exzentrische Masse (kg), Schwerpunkt im Ersatzradius Y2
         Public Property Y2 As Double    'Schwerpunktabatsand zur X-Achse gemessen
         Public Property Tp As Double
         Public Property Neigung As Double
