@@ -47,16 +47,16 @@ Public Class KomplexeLastFall
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function UmrechnenNachGetriebeÜbersetzung(ByVal wert As Double, ByVal massID As Einheiten.Maß, ByVal getriebe As Entities.Getriebe) As Double
-        ' Speeds grow with the ratio on the way to the motor, torques shrink; other measures and a
-        ' missing gearbox leave the value unchanged.
+        ' From the motor side to the load side: speeds shrink with the ratio, torques grow; other
+        ' measures and a missing gearbox leave the value unchanged.
         If getriebe Is Nothing OrElse getriebe.Uebersetzung = 0 Then Return wert
         Select Case massID
             Case Einheiten.Maß.Drehzahl, Einheiten.Maß.Winkelbeschleunigung, Einheiten.Maß.Winkelruck, Einheiten.Maß.Winkel
-                Return wert * getriebe.Uebersetzung
-            Case Einheiten.Maß.Drehmoment
                 Return wert / getriebe.Uebersetzung
+            Case Einheiten.Maß.Drehmoment
+                Return wert * getriebe.Uebersetzung
             Case Einheiten.Maß.Trägheit
-                Return wert / getriebe.Uebersetzung ^ 2
+                Return wert * getriebe.Uebersetzung ^ 2
             Case Else
                 Return wert
         End Select

@@ -84,6 +84,20 @@ Namespace [Lib]
         End Sub
 
         <Fact>
+        Public Sub Importieren_BringsTheMotorsSpeedsThroughTheGearboxToTheLoad()
+            ' A motor trace of 1,000 1/min through a gearbox of ratio 5 runs the load at 200 1/min.
+            Dim manager As New CsvImportManager(Lesen("t,n_a,T_a" & vbCrLf & "s,1/min,Nm" & vbCrLf & "1,1000,6" & vbCrLf))
+            manager.GetDataTableMitEinheit()
+            Dim spalten = Zuordnung()
+            spalten(1) = New EinheitUndMaß(1, Maß.Drehzahl, Repositories.Current.EinheitRepository.GetEinheit(Maß.Drehzahl, 5S), "n_a")
+            Dim lastfall = NeuerLastfall()
+
+            manager.Importieren(True, lastfall, New Global.NORROVIO.DriveControl.Entities.Getriebe With {.Uebersetzung = 5}, Nothing, Nothing, Nothing, Nothing, spalten, "Segment", False, 0, False)
+
+            Assert.Equal(200.0, Math.Round(lastfall.ZeitIntervalle.Cast(Of EinzelSegment)().Single().StartGeschwindigkeit, 6))
+        End Sub
+
+        <Fact>
         Public Sub Importieren_RejectsAColumnNamedTwice()
             Dim manager As New CsvImportManager(Lesen("t,n_a,T_a" & vbCrLf & "s,Hz,Nm" & vbCrLf & "1,10,5" & vbCrLf))
             manager.GetDataTableMitEinheit()
