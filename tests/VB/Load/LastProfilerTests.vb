@@ -124,6 +124,10 @@ Namespace Load
     '''             Tp = (800·g·sin 30° + 1000·g·0.01·cos 30°)·0.1/2, J = 1200·0.1²/2 + 0.01 + 2·0.005·2²/2
     ''' Förderband as above, Js 50: J = 0.015 + 100·0.01/0.9;  Riemen as above, Js 20: J = 0.006 + 0.002
     ''' Spindel as above, α 90°, mC 30: Tp = (20·g + 100)·h/0.9, J = 2e-4 + 80·h²/0.9
+    ''' Spindel P 5, η 0.9, α 90°, m 100, friction torque Mr 0.5 Nm: Tp = 100·g·h/0.9 + 0.5 = 1.36739,
+    '''             J = 100·h²/0.9 (h = 0.005/2π)
+    ''' Ritzel d 53.05, η 0.95, α 90°, m 200, compensation force Fc 500 N: F = 200·g − 500 = 1462,
+    '''             Tp = 1462·0.026525/0.95 = 40.8206, J = 200·0.026525²/0.95, Fr = 1462/0.95/cos 20°
     ''' Schubkurbel as above, mA 5, JA 50, lA 100, dA 90°: at φ = 270° Tp = 21.0193 + 5·g·0.1·cos 360°,
     '''             J = 0.005 + 5·0.1² + 0.1
     ''' Kontaktwickler as above, nT 2 transport rollers DT 25, JT 5, mA 10: J = 0.007 + 2·0.0005·2²,
@@ -152,6 +156,8 @@ Namespace Load
             Yield {GetType(NORROVIOFoerderband), New Foerderband.Foerderband With {.d = 200, .JT = 100, .Js = 50, .Mi = 0.3, .Eta = 0.9, .FV = 1000}, New Double() {100.0, 0}, 1.0, 95.493, 32.7, 1.12611, 1000.0}
             Yield {GetType(NORROVIORiemen), New Riemen.Riemen With {.d1 = 50, .d2 = 100, .J1 = 10, .J2 = 40, .Js = 20, .Fv = 300}, New Double() {160.0, 8}, 2.0, 763.944, 4.0, 0.008, 300.0}
             Yield {GetType(NORROVIOSpindel), New Spindel.Spindel With {.P = 10, .Js = 2, .Mi = 0.1, .mT = 10, .Eta = 0.9, .Alpha = 90, .mC = 30}, New Double() {40.0, 100}, 600.0, 600.0, 0.523797, 0.000425158, 0.0}
+            Yield {GetType(NORROVIOSpindel), New Spindel.Spindel With {.P = 5, .Eta = 0.9, .Alpha = 90, .Mr = 0.5}, New Double() {100.0, 0}, 600.0, 600.0, 1.36739, 0.0000703619, 0.0}
+            Yield {GetType(NORROVIORitzelZahnstange), New RitzelZahnstange.RitzelZahnstange With {.d = 53.05, .Alpha = 90, .Eta = 0.95, .Fc = 500}, New Double() {200.0, 0}, 1.0, 360.011, 40.8206, 0.148121, 1637.71}
             Yield {GetType(NORROVIOSchubkurbel), New Schubkurbel.Schubkurbel With {.lk = 100, .Ls = 400, .AlphaS = 90, .mA = 5, .JA = 50, .lA = 100, .dA = 90}, New Double() {10.0, 200}, 60.0, 60.0, 25.9243, 0.155, 0.0}
             Yield {GetType(NORROVIOWickler), New Wickler.Wickler With {.WicklerBau = Wickler.Wickler.eWicklerBauType.eKontaktwickler, .Bewegung = BewegungsTyp.Linear, .Dwk = 100, .Da = 50, .Ja = 20, .Jwk = 200, .nT = 2, .DT = 25, .JT = 5, .mA = 10}, New Double() {100.0, 20}, 1.0, 381.972, 2.0, 0.011, 178.1}
             Yield {GetType(NORROVIODrehtisch), New Drehtisch.Drehtisch With {.Eta = 0.8, .Neigung = 30, .StartWinkel = 30}, New Double() {21000.0, 50, 200, 20}, 30.0, 30.0, 78.0981, 2.625, 0.0}

@@ -64,8 +64,8 @@ Namespace Load.LastProfiler
 
         ''' <summary>
         ''' Ritzel mit Teilkreisdurchmesser d (mm) auf der Zahnstange, Neigung Alpha (°), Reibwert Mi:
-        ''' F = (m + mC)·g·sin α + m·g·Mi·cos α + Fp (mC gleicht als Gegengewicht aus, mit negativem
-        ''' Vorzeichen), Tp = F·d/2/η, J = (m + mC)·(d/2)²/η + Jr; n = v·60/(π·d), α = a/(d/2).
+        ''' F = (m − mC)·g·sin α − Fc + m·g·Mi·cos α + Fp (Gegengewicht mC, Ausgleichskraft Fc in N),
+        ''' Tp = F·d/2/η, J = (m + mC)·(d/2)²/η + Jr; n = v·60/(π·d), α = a/(d/2).
         ''' Radialkraft auf die Welle die Zahnkraft Ft/cos 20°, Axialkraft Ft·tan β.
         ''' </summary>
         Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As Zeitverlauf.EinzelSegment, t As Double, v As Double, a As Double, s As Double)
@@ -75,7 +75,7 @@ Namespace Load.LastProfiler
             Dim m = Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.RitzelZahnstangeZDType.em), t)
             Dim fp = Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.RitzelZahnstangeZDType.eFp), t)
             Dim alpha = e.Alpha * Math.PI / 180
-            Dim f = (m - e.mC) * g * Math.Sin(alpha) + m * g * e.Mi * Math.Cos(alpha) + fp
+            Dim f = (m - e.mC) * g * Math.Sin(alpha) - e.Fc + m * g * e.Mi * Math.Cos(alpha) + fp
             punkt.n = v * 60 / (2 * Math.PI * r)
             punkt.alpha = a / r
             punkt.Tp = f * r / eta
@@ -783,7 +783,8 @@ Namespace Load.LastProfiler
         ''' <summary>
         ''' Spindel (Drehzahl der Spindel) mit Steigung P (mm/U), Tisch mT und Last m, Neigung Alpha
         ''' (°), Führungsreibwert Mi und Gegengewicht mC: F = (m + mT − mC)·g·sin α + (m + mT)·g·Mi·cos α
-        ''' + Fp, mit h = P/(2π): Tp = F·h/η, J = Js + (m + mT + mC)·h²/η.
+        ''' + Fp, mit h = P/(2π): Tp = F·h/η + Mr·sign(v) (Reibmoment Mr in Nm
+        ''' gegen die Bewegung), J = Js + (m + mT + mC)·h²/η.
         ''' </summary>
         Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As Zeitverlauf.EinzelSegment, t As Double, v As Double, a As Double, s As Double)
             Dim e = Entitaet
@@ -794,7 +795,7 @@ Namespace Load.LastProfiler
             Dim f = (m - e.mC) * g * Math.Sin(alpha) + m * g * e.Mi * Math.Cos(alpha) + Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SpindelZDType.eFp), t)
             punkt.n = v
             punkt.alpha = a * 2 * Math.PI / 60
-            punkt.Tp = f * h / eta
+            punkt.Tp = f * h / eta + e.Mr * Math.Sign(v)
             punkt.J = e.Js / 10000 + (m + e.mC) * h ^ 2 / eta
             punkt.vL = v * 2 * Math.PI / 60 * h : punkt.aL = punkt.alpha * h : punkt.sL = s * 2 * Math.PI / 60 * h : punkt.Radius = h
         End Sub
