@@ -122,6 +122,21 @@ Namespace Calc
             Assert.Equal(dg.MinimalVerzahnungslebensdauer / 1.5 ^ 6.6, mit.Ergebnisse.Werte.Lebensdauer.Wert / 3600, 6)
         End Sub
 
+        ''' <summary>A pinion of d0 53.05 mm, Tmax_Ritzel 100 and Tmax_Schnittstelle 80 Nm under T2max 26.2832: F_v,max = 2000·T2max/d0 (26.28 % of 2000·100/d0), Sr = 100/T2max, Ss = 80/T2max.</summary>
+        <Fact>
+        Public Sub DoNewCalculation_GivesThePinionsFeedForceAndSafeties()
+            Dim kern = Rechne(20)
+            kern.Regelstrecke.AppLast.RitzelKalkulation = New Global.NORROVIO.DriveControl.Ritzelzahnstange.RitzelKalkulation(New Global.NORROVIO.DriveControl.Entities.Ritzel With {.Waelzkreisdurchmesser = 53.05, .Tmax_Ritzel = 100, .Tmax_Schnittstelle = 80}, True)
+            kern.Regelstrecke.AppLast.FensaniaRitzelVerwenden = True
+            kern.DoNewCalculation(False)
+            Dim werte = kern.Ergebnisse.Werte
+
+            Assert.Equal(2000 * 26.2832 / 53.05, werte.RitzelMaxVorschubkraft.Wert, 2)
+            Assert.Equal(26.2832, werte.RitzelMaxVorschubkraft.Auslastung, 3)
+            Assert.Equal(100 / 26.2832, werte.RitzelSicherheitSr.Wert, 4)
+            Assert.Equal(80 / 26.2832, werte.RitzelSicherheitSs.Wert, 4)
+        End Sub
+
         <Fact>
         Public Sub MeldungenErmitteln_ReportsALoadAboveTheGearboxRating()
             Assert.Empty(Rechne(20).MeldungenErmitteln())

@@ -353,7 +353,7 @@ Partial Public Class DokumentationRegelstrecke
         table.Cells(3, 0).SpanCols = 2
         table.Cells(3, 0).RenderObject.Style.Spacing.Top = 3
 
-        table.Cells(4, 0).Text = Main.gApp.Language.Text("NORROVIO_Druck_LicName") & ":"
+        table.Cells(4, 0).Text = Main.gApp.Language.Text("NORROVIO_Druck_LicName")
         table.Cells(4, 0).RenderObject.Style.FontBold = True
         table.Cells(4, 1).Text = Activation.License.GetFullName(projekt.ErstellAnrede, projekt.ErstellTitel, projekt.ErstellerVorname, projekt.ErstellerNachname)
 
@@ -383,7 +383,7 @@ Partial Public Class DokumentationRegelstrecke
         table.Cells(3, 2).RenderObject.Style.FontBold = True
         table.Cells(3, 2).RenderObject.Style.Spacing.Top = 3
 
-        table.Cells(4, 2).Text = Main.gApp.Language.Text("NORROVIO_Druck_LicName") & ":"
+        table.Cells(4, 2).Text = Main.gApp.Language.Text("NORROVIO_Druck_LicName")
         table.Cells(4, 2).RenderObject.Style.FontBold = True
         table.Cells(4, 3).Text = Activation.License.GetFullName(projekt.GeaendertAnrede, projekt.GeaendertTitel, projekt.GeaendertVorname, projekt.GeaendertNachname)
 
@@ -406,12 +406,12 @@ Partial Public Class DokumentationRegelstrecke
             table.Cells(8, 3).Text = String.Format("{0} {1}", projekt.GeaendertDatum.ToLongDateString(), projekt.GeaendertDatum.ToShortTimeString())
         End If
 
-        table.Cells(9, 0).Text = Main.gApp.Language.Text("NORROVIO_Druck_Release") & ":"
+        table.Cells(9, 0).Text = Main.gApp.Language.Text("NORROVIO_Druck_Release")
         table.Cells(9, 0).RenderObject.Style.FontBold = True
-        ' The release date is the last write time of norrovio.exe in the program folder.
+        ' The release date is the last write time of NORROVIO.exe in the program folder.
         ' File.GetLastWriteTime does not throw when the file is missing but returns a fixed early
         ' date.
-        Dim date1 As Date = System.IO.File.GetLastWriteTime(System.IO.Path.Combine(GetExePath(), "norrovio.exe"))
+        Dim date1 As Date = System.IO.File.GetLastWriteTime(System.IO.Path.Combine(GetExePath(), "NORROVIO.exe"))
         table.Cells(9, 1).Text = String.Format("{0} {1} {2}", GetExeVersion().FileVersion, Main.gApp.Language.Text("NORROVIO_Druck_Vom"), date1.ToShortDateString())
         table.Cells(9, 0).RenderObject.Style.Spacing.Top = 3
         table.Cells(9, 1).RenderObject.Style.Spacing.Top = 3
@@ -431,7 +431,7 @@ Partial Public Class DokumentationRegelstrecke
         table.Cells(0, 1).RenderObject.Style.TextColor = NORROVIOColors.FensaniaGruen
         table.Cells(0, 1).RenderObject.Style.FontBold = True
 
-        table.Cells(1, 0).Text = Main.gApp.Language.Text("NORROVIO_Druck_FuerMotor") & ":"
+        table.Cells(1, 0).Text = Main.gApp.Language.Text("NORROVIO_Druck_FuerMotor")
         ' The null-conditional calls keep a missing motor from throwing, and the cell then holds
         ' only a space.
         table.Cells(1, 1).Text = String.Format("{0} {1}", _regelstrecke.Motor?.Hersteller, _regelstrecke.Motor?.Bezeichnung)
@@ -441,7 +441,7 @@ Partial Public Class DokumentationRegelstrecke
         If _regelstrecke.AppLast.FensaniaRitzelVerwenden Then
             table.Cells(3, 0).Text = Main.gApp.Language.Text("NORROVIO_Druck_Ritzel") & ":"
             ' A missing pinion calculation or pinion leaves the cell empty.
-            table.Cells(3, 1).Text = _regelstrecke.AppLast.RitzelKalkulation?.Ritzel?.mn
+            table.Cells(3, 1).Text = _regelstrecke.AppLast.RitzelKalkulation?.Ritzel?.Ritzel_Typ
         End If
         ' The wheel line appears only for the driven-axle application.
         If _norrovioApps.AppType = Applikation.Fahrantrieb AndAlso _regelstrecke.AppLast.FensaniaRadVerwenden Then

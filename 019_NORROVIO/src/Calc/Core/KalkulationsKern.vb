@@ -478,6 +478,14 @@ Namespace NORROVIO.Calc.Core
             w.DynamikFaktor = Item(GR, KalkulationsErgebnisKey.GetriebeDynamikFaktor, k, Maß.Dimensionslos)
             w.Eigenfrequenz = Item(KalkulationsErgebnisItemGruppe.Zusatzinformationen, KalkulationsErgebnisKey.Eigenfrequenz, DynamikFaktorRechner.f0 * 60, Maß.Eigenfrequenz)
             w.LastwechselProZyklus = Item(KalkulationsErgebnisItemGruppe.Zusatzinformationen, KalkulationsErgebnisKey.LastwechselProZyklus, Lastwechsel(abtrieb), Maß.Dimensionslos)
+            Dim ritzel = If(Regelstrecke.AppLast.FensaniaRitzelVerwenden, Regelstrecke.AppLast.RitzelKalkulation?.Ritzel, Nothing)
+            If ritzel IsNot Nothing Then
+                Dim RI = KalkulationsErgebnisItemGruppe.Ritzel, tMax = w.MaxAbtriebsdrehmoment.Wert
+                Dim fv = RitzelRechner.GetMaxVorschubKraft(tMax, ritzel.Waelzkreisdurchmesser)
+                w.RitzelMaxVorschubkraft = Item(RI, KalkulationsErgebnisKey.RitzelMaxVorschubkraft, fv, Maß.Kraft, Prozent(fv, RitzelRechner.GetMaxVorschubKraft(ritzel.Tmax_Ritzel, ritzel.Waelzkreisdurchmesser)))
+                w.RitzelSicherheitSr = Item(RI, KalkulationsErgebnisKey.RitzelSicherheitRitzel, If(tMax > 0, ritzel.Tmax_Ritzel / tMax, 0), Maß.Dimensionslos)
+                w.RitzelSicherheitSs = Item(RI, KalkulationsErgebnisKey.RitzelSicherheitSchnittstelle, If(tMax > 0, ritzel.Tmax_Schnittstelle / tMax, 0), Maß.Dimensionslos)
+            End If
 
             ' Die Mittelwerte zeigt das Expertenfenster unter den Zusatzinformationen (wie Einheitensystem).
             Dim MA = KalkulationsErgebnisItemGruppe.Zusatzinformationen
