@@ -154,13 +154,13 @@ Namespace Calc
         '''   2421.84, then 2197.81 → P_m 3436.86, L10 24246.7 h.  Riemen Fv 3000: T2 4 + 0.006·80,
         '''   P 4527.27, n_m 381.972 → 2651.96 h.  Förderband FV 1500, v 5 m/s: T2 32.7 + 1.12111·50,
         '''   P 2263.64, n_m 238.732 → 33945.1 h.  Fahrantrieb: T2 4.905 + 5.01·10.472, P 3701.05, n_m 50
-        '''   → 37082.2 h.  Drehtisch T2 10 + 0.05·62.832, Spindel 0.263578 + 3.40724e-4·62.832, Schubkurbel
+        '''   → 37082.2 h.  Drehtisch T2 3/0.8 + 0.05·62.832 (level table), Spindel 0.263578 + 3.40724e-4·62.832, Schubkurbel
         '''   21.0193 + 0.1·6.2832, Zentrumswickler (D 0.103134) 80·D/2 + 0.02·2/D, Kontaktwickler 2 + 0.007·40.
         ''' </summary>
         Public Shared Iterator Function Anwendungen() As IEnumerable(Of Object())
             ' T2max, n1max and L10h of bearing A for Drehtisch, Spindel, Ritzel, Riemen, Förderband,
             ' Schubkurbel, Zentrums- and Kontaktwickler, Fahrantrieb (the order of LastpunktTests).
-            Dim erwartet = {({13.1416, 3000, 100000}), ({0.284986, 3000, 100000}), ({113.889, 954.930, 24246.7}), ({4.48, 3819.72, 2651.96}), ({88.7556, 2387.32, 33945.1}),
+            Dim erwartet = {({6.8916, 3000, 100000}), ({0.284986, 3000, 100000}), ({113.889, 954.930, 24246.7}), ({4.48, 3819.72, 2651.96}), ({88.7556, 2387.32, 33945.1}),
                 ({21.6476, 300, 100000}), ({4.5132, 925.912, 100000}), ({2.28, 1909.86, 100000}), ({57.3696, 500, 37082.2})}
             For Each fall In Load.LastpunktTests.Faelle().Skip(1).Select(Function(f, i) f.Take(4).Concat({erwartet(i)}).ToArray())
                 Select Case CType(fall(0), Type).Name
