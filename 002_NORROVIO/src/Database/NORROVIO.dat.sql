@@ -927,10 +927,10 @@ CREATE TABLE [Ritzel] (
     [AnbaubarAn] TEXT(50)
 );
 INSERT INTO [Ritzel] ([Ritzel_Typ], [mn], [Schnittstelle_Getriebe], [Schnittstelle_Ritzel], [Schnittstelle_Norm], [Modul], [Zaehnezahl], [Schraegungswinkel], [Profilverschiebung], [Waelzkreisdurchmesser], [Lastangriffspunkt_A], [Gesamtbreite], [Verzahnungsbreite], [J_Ritzel], [Tmax_Ritzel], [Tmax_Schnittstelle], [AnbaubarAn]) VALUES
-    ('PK1', '2', 'NP060-A', 'R16', 'DIN 5480', 2.0, 20, 19.5283, 0.0, 42.441, 25.0, 30.0, 24.0, 4e-05, 60.0, 70.0, 'NP060'),
-    ('PM1', '1.5', 'NP060-A', 'R16', 'DIN 5480', 1.5, 24, 19.5283, 0.0, 38.197, 22.0, 28.0, 20.0, 2.5e-05, 45.0, 70.0, 'NP060'),
-    ('PM2', '2.5', 'NP060-A', 'R16', 'DIN 5480', 2.5, 20, 19.5283, 0.0, 53.052, 28.0, 34.0, 28.0, 9e-05, 85.0, 70.0, 'NP060'),
-    ('PM1', '3', 'NP090-A', 'R22', 'DIN 5480', 3.0, 20, 19.5283, 0.0, 63.662, 32.0, 40.0, 31.0, 0.00019, 180.0, 200.0, 'NP090');
+    ('PK1', '2', 'NP060-A', 'R16', 'DIN 5480', 2.0, 20, 19.5283, 0.0, 42.441, 25.0, 30.0, 24.0, 0.4, 60.0, 70.0, 'NP060'),
+    ('PM1', '1.5', 'NP060-A', 'R16', 'DIN 5480', 1.5, 24, 19.5283, 0.0, 38.197, 22.0, 28.0, 20.0, 0.25, 45.0, 70.0, 'NP060'),
+    ('PM2', '2.5', 'NP060-A', 'R16', 'DIN 5480', 2.5, 20, 19.5283, 0.0, 53.052, 28.0, 34.0, 28.0, 0.9, 85.0, 70.0, 'NP060'),
+    ('PM1', '3', 'NP090-A', 'R22', 'DIN 5480', 3.0, 20, 19.5283, 0.0, 63.662, 32.0, 40.0, 31.0, 1.9, 180.0, 200.0, 'NP090');
 
 -- Ritzel_Schnittstellen: 004 Entities/RitzelzahnstangeSchnittstelle.vb, RitzelRepository (ORDER BY Sortierung)
 CREATE TABLE [Ritzel_Schnittstellen] (
@@ -966,8 +966,8 @@ CREATE TABLE [Rad] (
     [Rollwiderstand] DOUBLE
 );
 INSERT INTO [Rad] ([Benennung], [Schnittstelle_Getriebe], [Durchmesser], [Lastangriff], [Massentraegheit], [Masse], [Reibkoeffizient], [Rollwiderstand]) VALUES
-    ('Laufrad 125', 'NP060-A', 125.0, 30.0, 0.0012, 2.1, 0.1, 0.5),
-    ('Laufrad 200', 'NP090-A', 200.0, 40.0, 0.0085, 5.3, 0.1, 0.6);
+    ('Laufrad 125', 'NP060-A', 125.0, 30.0, 12.0, 2.1, 0.1, 0.5),
+    ('Laufrad 200', 'NP090-A', 200.0, 40.0, 85.0, 5.3, 0.1, 0.6);
 
 -- Rad_Schnittstellen: 004 Entities/RadSchnittstelle.vb, RadRepository
 CREATE TABLE [Rad_Schnittstellen] (

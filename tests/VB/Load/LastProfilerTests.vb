@@ -123,6 +123,7 @@ Namespace Load
     ''' Fahrantrieb as above, mc 200, α 30°, J_rg 50 at d_rg 100:
     '''             Tp = (800·g·sin 30° + 1000·g·0.01·cos 30°)·0.1/2, J = 1200·0.1²/2 + 0.01 + 2·0.005·2²/2
     ''' Förderband as above, Js 50: J = 0.015 + 100·0.01/0.9;  Riemen as above, Js 20: J = 0.006 + 0.002
+    ''' Fahrantrieb as above, m 400 and vehicle m_F 600: as m 1000;  Förderband, mc 40: J = 0.01 + 140·0.01/0.9
     ''' Spindel as above, α 90°, mC 30: Tp = (20·g + 100)·h/0.9, J = 2e-4 + 80·h²/0.9
     ''' Spindel P 5, η 0.9, α 90°, m 100, friction torque Mr 0.5 Nm: Tp = 100·g·h/0.9 + 0.5 = 1.36739,
     '''             J = 100·h²/0.9 (h = 0.005/2π)
@@ -153,6 +154,8 @@ Namespace Load
 
         Public Shared Iterator Function Zusatzeingaben() As IEnumerable(Of Object())
             Yield {GetType(NORROVIOFahrantrieb), New Fahrantrieb.Fahrantrieb With {.d_r = 200, .n_r = 2, .n_rg = 2, .J_r = 100, .mi_R = 0.01, .mc = 200, .d_rg = 100, .J_rg = 50}, New Double() {1000.0, 0, 0, 30}, 100.0, 100.0, 200.448, 6.03, 2123.93}
+            Yield {GetType(NORROVIOFahrantrieb), New Fahrantrieb.Fahrantrieb With {.d_r = 200, .n_r = 2, .n_rg = 2, .J_r = 100, .mi_R = 0.01, .m_F = 600}, New Double() {400.0, 0, 0, 0}, 100.0, 100.0, 4.905, 5.01, 2452.5}
+            Yield {GetType(NORROVIOFoerderband), New Foerderband.Foerderband With {.d = 200, .JT = 100, .Mi = 0.3, .Eta = 0.9, .FV = 1000, .mc = 40}, New Double() {100.0, 0}, 1.0, 95.493, 32.7, 1.56556, 1000.0}
             Yield {GetType(NORROVIOFoerderband), New Foerderband.Foerderband With {.d = 200, .JT = 100, .Js = 50, .Mi = 0.3, .Eta = 0.9, .FV = 1000}, New Double() {100.0, 0}, 1.0, 95.493, 32.7, 1.12611, 1000.0}
             Yield {GetType(NORROVIORiemen), New Riemen.Riemen With {.d1 = 50, .d2 = 100, .J1 = 10, .J2 = 40, .Js = 20, .Fv = 300}, New Double() {160.0, 8}, 2.0, 763.944, 4.0, 0.008, 300.0}
             Yield {GetType(NORROVIOSpindel), New Spindel.Spindel With {.P = 10, .Js = 2, .Mi = 0.1, .mT = 10, .Eta = 0.9, .Alpha = 90, .mC = 30}, New Double() {40.0, 100}, 600.0, 600.0, 0.523797, 0.000425158, 0.0}

@@ -52,7 +52,7 @@ Public Class NORROVIOFahrantrieb
 
     ''' <summary>
     ''' Fahrantrieb (Raddrehzahl) mit Rad d_r (mm) und n_r angetriebenen Rädern, die sich die Last
-    ''' teilen, mit der Ausgleichsmasse mc als Gegengewicht: F = (m − mc)·g·sin α + m·g·mi_R·cos α
+    ''' teilen, m samt Fahrzeug m_F, mit Ausgleichsmasse mc: F = (m − mc)·g·sin α + m·g·mi_R·cos α
     ''' + Fp + F_f, Tp = F·r/(η·n_r), J = (m + mc)·r²/(η·n_r) + J_r + n_rg·J_rg·(d_r/d_rg)²/(η·n_r)
     ''' (die n_rg mitlaufenden Räder d_rg); die Radlast m·g·cos α/(n_r + n_rg) belastet die Welle radial.
     ''' </summary>
@@ -61,7 +61,7 @@ Public Class NORROVIOFahrantrieb
         Dim eta = Wirkungsgrad(e.Eta)
         Dim r = e.d_r / 2000
         Dim antriebe = Math.Max(1, e.n_r)
-        Dim m = Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.em, t)
+        Dim m = Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.em, t) + e.m_F
         Dim neigung = Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.Alpha, t) * Math.PI / 180
         Dim f = (m - e.mc) * g * Math.Sin(neigung) + m * g * e.mi_R * Math.Cos(neigung) + Zusatzwert(segment, ZeitIntervall.FahrantriebZDType.eFp, t) + e.F_f
         punkt.n = v

@@ -56,8 +56,8 @@ Public Class NORROVIOFoerderband
 
     ''' <summary>
     ''' Förderband (Bandgeschwindigkeit v) über die Trommel d (mm) mit Reibwert Mi des Bandes:
-    ''' F = m·g·Mi + Fp, Tp = F·d/2/η, J = JT + JA + Js + m·(d/2)²/η (Js des Riemens); die
-    ''' Vorspannkraft FV belastet die Welle radial.
+    ''' F = m·g·Mi + Fp, Tp = F·d/2/η, J = JT + JA + Js + (m + mc)·(d/2)²/η (Js des Riemens, mc die
+    ''' mitbewegte Ausgleichsmasse); die Vorspannkraft FV belastet die Welle radial.
     ''' </summary>
     Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As EinzelSegment, t As Double, v As Double, a As Double, s As Double)
         Dim e = Entitaet
@@ -68,7 +68,7 @@ Public Class NORROVIOFoerderband
         punkt.n = v * 60 / (2 * Math.PI * r)
         punkt.alpha = a / r
         punkt.Tp = f * r / eta
-        punkt.J = (e.JT + e.JA + e.Js) / 10000 + m * r ^ 2 / eta
+        punkt.J = (e.JT + e.JA + e.Js) / 10000 + (m + e.mc) * r ^ 2 / eta
         punkt.Fr = e.FV
         punkt.sL = s : punkt.vL = v : punkt.aL = a : punkt.Radius = r
     End Sub
