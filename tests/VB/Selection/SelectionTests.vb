@@ -262,6 +262,23 @@ Namespace Selection
             Assert.Equal("B5", motor.Flanschtyp)
         End Sub
 
+        ''' <summary>A continuous-curve torque of 2 Nm is stored as 2 Nm, not converted as a temperature (issue 62).</summary>
+        <Fact>
+        Public Sub EigenerMotor_DauerkennlinieDrehmoment_WirdInNmGespeichert()
+            Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Servomotor, New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True})
+                form.Show()
+                For Each eintrag In {("HerstellerTextBox", "Dauerkurve"), ("BaureiheTextBox", "DK"), ("GrundtypTextBox", "DK70"), ("SpezialtypTextbox", "X1")}
+                    Feld(Of Control)(form, eintrag.Item1).Text = eintrag.Item2
+                Next
+                Eingeben(Feld(Of Control)(form, "Cont0T_TechnischerWert"), "2")
+                Klicken(form, "SpeichernButton")
+            End Using
+            Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository
+            Dim motor = repository.GetEigeneMotoren().Single(Function(m) m.Hersteller = "Dauerkurve")
+            repository.DeleteMotor(motor)
+            Assert.Equal(2, motor.Cont_0T, 3)
+        End Sub
+
         ''' <summary>
         ''' Save clicked with the mouse, as Mono delivers it (button down, button up), throws for a flange type the
         ''' editor doesn't know; the button then holds no mouse capture, to which Mono sends every later click (issue 42).

@@ -259,7 +259,7 @@ Partial Class MotorBearbeiten
         Me.Cont0T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Cont0T_TechnischerWert.LabelWidth = 86
         Me.Cont0T_TechnischerWert.Location = New System.Drawing.Point(227, 48)
-        Me.Cont0T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
+        Me.Cont0T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Cont0T_TechnischerWert.Maximum = CType(1500.0R, Double?)
         Me.Cont0T_TechnischerWert.Minimum = Nothing
         Me.Cont0T_TechnischerWert.Name = "Cont0T_TechnischerWert"
@@ -284,7 +284,7 @@ Partial Class MotorBearbeiten
         Me.Cont1T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Cont1T_TechnischerWert.LabelWidth = 86
         Me.Cont1T_TechnischerWert.Location = New System.Drawing.Point(227, 75)
-        Me.Cont1T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
+        Me.Cont1T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Cont1T_TechnischerWert.Maximum = CType(1500.0R, Double?)
         Me.Cont1T_TechnischerWert.Minimum = Nothing
         Me.Cont1T_TechnischerWert.Name = "Cont1T_TechnischerWert"
@@ -309,7 +309,7 @@ Partial Class MotorBearbeiten
         Me.Cont2T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Cont2T_TechnischerWert.LabelWidth = 86
         Me.Cont2T_TechnischerWert.Location = New System.Drawing.Point(227, 102)
-        Me.Cont2T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
+        Me.Cont2T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Cont2T_TechnischerWert.Maximum = CType(1500.0R, Double?)
         Me.Cont2T_TechnischerWert.Minimum = Nothing
         Me.Cont2T_TechnischerWert.Name = "Cont2T_TechnischerWert"
@@ -334,7 +334,7 @@ Partial Class MotorBearbeiten
         Me.Cont3T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Cont3T_TechnischerWert.LabelWidth = 86
         Me.Cont3T_TechnischerWert.Location = New System.Drawing.Point(227, 129)
-        Me.Cont3T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
+        Me.Cont3T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Cont3T_TechnischerWert.Maximum = CType(1500.0R, Double?)
         Me.Cont3T_TechnischerWert.Minimum = Nothing
         Me.Cont3T_TechnischerWert.Name = "Cont3T_TechnischerWert"
@@ -359,7 +359,7 @@ Partial Class MotorBearbeiten
         Me.Cont4T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Cont4T_TechnischerWert.LabelWidth = 86
         Me.Cont4T_TechnischerWert.Location = New System.Drawing.Point(227, 156)
-        Me.Cont4T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
+        Me.Cont4T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Cont4T_TechnischerWert.Maximum = CType(1500.0R, Double?)
         Me.Cont4T_TechnischerWert.Minimum = Nothing
         Me.Cont4T_TechnischerWert.Name = "Cont4T_TechnischerWert"
@@ -384,7 +384,7 @@ Partial Class MotorBearbeiten
         Me.Cont5T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Cont5T_TechnischerWert.LabelWidth = 86
         Me.Cont5T_TechnischerWert.Location = New System.Drawing.Point(227, 183)
-        Me.Cont5T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
+        Me.Cont5T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Cont5T_TechnischerWert.Maximum = CType(1500.0R, Double?)
         Me.Cont5T_TechnischerWert.Minimum = Nothing
         Me.Cont5T_TechnischerWert.Name = "Cont5T_TechnischerWert"
@@ -409,7 +409,7 @@ Partial Class MotorBearbeiten
         Me.Cont6T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Cont6T_TechnischerWert.LabelWidth = 86
         Me.Cont6T_TechnischerWert.Location = New System.Drawing.Point(227, 210)
-        Me.Cont6T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
+        Me.Cont6T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Cont6T_TechnischerWert.Maximum = CType(1500.0R, Double?)
         Me.Cont6T_TechnischerWert.Minimum = Nothing
         Me.Cont6T_TechnischerWert.Name = "Cont6T_TechnischerWert"
@@ -434,7 +434,7 @@ Partial Class MotorBearbeiten
         Me.Cont7T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Cont7T_TechnischerWert.LabelWidth = 86
         Me.Cont7T_TechnischerWert.Location = New System.Drawing.Point(227, 237)
-        Me.Cont7T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
+        Me.Cont7T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Cont7T_TechnischerWert.Maximum = CType(1500.0R, Double?)
         Me.Cont7T_TechnischerWert.Minimum = Nothing
         Me.Cont7T_TechnischerWert.Name = "Cont7T_TechnischerWert"
@@ -459,7 +459,7 @@ Partial Class MotorBearbeiten
         Me.Cont8T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Cont8T_TechnischerWert.LabelWidth = 86
         Me.Cont8T_TechnischerWert.Location = New System.Drawing.Point(227, 264)
-        Me.Cont8T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
+        Me.Cont8T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Cont8T_TechnischerWert.Maximum = CType(1500.0R, Double?)
         Me.Cont8T_TechnischerWert.Minimum = Nothing
         Me.Cont8T_TechnischerWert.Name = "Cont8T_TechnischerWert"
@@ -484,7 +484,7 @@ Partial Class MotorBearbeiten
         Me.Cont9T_TechnischerWert.EnableLayoutWhitespace = False
         Me.Cont9T_TechnischerWert.LabelWidth = 86
         Me.Cont9T_TechnischerWert.Location = New System.Drawing.Point(227, 291)
-        Me.Cont9T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Temperatur
+        Me.Cont9T_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.Cont9T_TechnischerWert.Maximum = CType(1500.0R, Double?)
         Me.Cont9T_TechnischerWert.Minimum = Nothing
         Me.Cont9T_TechnischerWert.Name = "Cont9T_TechnischerWert"
