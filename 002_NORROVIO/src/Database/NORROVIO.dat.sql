@@ -2525,7 +2525,7 @@ INSERT OR IGNORE INTO [Translations] ([LanguageCode], [DE], [EN]) VALUES
     ('mot_Motortyp', 'Motortyp', 'Motor type'),
     ('norrovioGAF5', 'Gleichförmig', 'Uniform'),
     ('norrovioGAF6', 'Mäßige Stöße', 'Moderate shocks'),
-    ('norrovioMAF4', 'Starke Stöße', 'Heavy shocks'),
+    ('norrovioMAF4', 'Regelkennzahl Lambda', 'Control ratio lambda'),
     ('norrovio_Abbrechen', 'Abbrechen', 'Cancel'),
     ('norrovio_Abmessungen', 'Abmessungen', 'Dimensions'),
     ('norrovio_Abtriebswelle', 'Abtriebswelle', 'Output shaft'),

@@ -243,6 +243,20 @@ Namespace Calc
         End Sub
 
         ''' <summary>
+        ''' Motor BW60 K1 (0.32 kgcm²) and a through shaft of 3 kgcm² between motor and gearbox: the
+        ''' gearbox filter's λ counts the shaft in kgcm² as the calculation does (3/0.32 more, not 30000/0.32).
+        ''' </summary>
+        <Fact>
+        Public Sub GetriebeAuslastungsfilter_GetLambdaCountsATransmissionElementsInertiaInKgcm2()
+            Dim kern = Rechne(20)
+            kern.Regelstrecke.Motor = Repositories.Current.MotorRepository.GetMotoren().Single(Function(m) m.GrundTyp = "BW60" AndAlso m.SpezialTyp = "K1")
+            kern.Regelstrecke.VerbindungsElementMotorGetriebe = New DurchgehendeWelle With {.C = 0, .Jk = 3}
+            kern.DoNewCalculation(False)
+
+            Assert.Equal(kern.Ergebnisse.Werte.Lambda.Wert, Global.NORROVIO.Lib.Filter.Getriebefilter.GetriebeAuslastungsfilterManager.GetLambda(kern, kern.Regelstrecke.Getriebe.Getriebe), 6)
+        End Sub
+
+        ''' <summary>
         ''' Profile 2 shows the speed at gauge 2 (gearbox output, 1:1 behind the rigid shaft); profile
         ''' 1 is hidden. The chart gets the points over time, the export the speed every second.
         ''' </summary>

@@ -43,7 +43,7 @@ Namespace Filter.Getriebefilter
             If kalkulation.Regelstrecke.Motor Is Nothing Then
                 Return 0
             End If
-            Dim j2max = kalkulation.J2Max + kalkulation.Regelstrecke.VerbindungsElementGetriebeLast.CalcJ2 'Nullpunkt muss keine Rolle spielen
+            Dim j2max = kalkulation.J2Max + kalkulation.Regelstrecke.VerbindungsElementGetriebeLast.CalcJ2 / 10000 'Nullpunkt muss keine Rolle spielen
             Dim iSystem = kalkulation.Regelstrecke.VerbindungsElementGetriebeLast.CalcI * kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcI
             Dim JGetriebeKombiniert = KalkulationsKern.BerechneMassenträgheit(getriebe, kalkulation.Regelstrecke.Motor, kalkulation.Regelstrecke.SonderAbtriebswelle) / 10000
             Dim jMotor = kalkulation.Regelstrecke.Motor.Massenträgheitsmoment / 10000
@@ -51,9 +51,9 @@ Namespace Filter.Getriebefilter
             ' gearbox ratio 5, j2max counts as j2max/100. A motor inertia of zero gives infinity
             ' or NaN, which never passes the < test in the filter.
             Dim lambda As Double = ((j2max * (1.0 / (iSystem * getriebe.Uebersetzung) ^ 2) +
-                                        kalkulation.Regelstrecke.VerbindungsElementGetriebeLast.CalcJ1 * (1.0 / (kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcI * getriebe.Uebersetzung) ^ 2)) +
-                                       (JGetriebeKombiniert + kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcJ2) * (1.0 / kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcI) ^ 2 +
-                                       kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcJ1) / jMotor
+                                        kalkulation.Regelstrecke.VerbindungsElementGetriebeLast.CalcJ1 / 10000 * (1.0 / (kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcI * getriebe.Uebersetzung) ^ 2)) +
+                                       (JGetriebeKombiniert + kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcJ2 / 10000) * (1.0 / kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcI) ^ 2 +
+                                       kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcJ1 / 10000) / jMotor
             Return lambda
         End Function
 

@@ -234,14 +234,14 @@ Namespace Filter.Motorenfilter
 
                 'Lastseite: Reflektierte Drehmassen auf die Motorseite, Bezugsdrehzahl Motorseite
                 Dim JLast As Double = Kalkulation.J2Max
-                Dim J2elast As Double = Kalkulation.Regelstrecke.VerbindungsElementGetriebeLast.CalcJ2
+                Dim J2elast As Double = Kalkulation.Regelstrecke.VerbindungsElementGetriebeLast.CalcJ2 / 10000
                 Dim iLast As Double = Kalkulation.Regelstrecke.VerbindungsElementGetriebeLast.CalcI
                 Dim iMitte As Double = Kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcI
                 Dim iMittePaketwechsel As Double = Kalkulation.Regelstrecke.Getriebe.Getriebe.Uebersetzung
-                Dim J1elast As Double = Kalkulation.Regelstrecke.VerbindungsElementGetriebeLast.CalcJ1
+                Dim J1elast As Double = Kalkulation.Regelstrecke.VerbindungsElementGetriebeLast.CalcJ1 / 10000
                 Dim JGetriebe As Double = Kalkulation.Regelstrecke.Getriebe.Getriebe.J1 / 10000
-                Dim J2eMitte As Double = Kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcJ2
-                Dim J1eMitte As Double = Kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcJ1
+                Dim J2eMitte As Double = Kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcJ2 / 10000
+                Dim J1eMitte As Double = Kalkulation.Regelstrecke.VerbindungsElementMotorGetriebe.CalcJ1 / 10000
 
                 ' Each inertia is reflected to the motor side by dividing by the square of the
                 ' ratios between it and the motor. Example: iLast 2, iMitte 1 and
