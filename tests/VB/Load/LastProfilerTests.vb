@@ -135,6 +135,14 @@ Namespace Load
     '''             Fr = 80 + 10·g
     ''' Drehtisch   α 30°, start 30°, η 0.8, J2 21000, m 50, R 200, Tp 20, 30 1/min: the run-up turns
     '''             90°, φ = 120°: Tp = (20 + 50·g·0.2·sin 30°·sin 120°)/0.8 = 78.0981, J = 2.1/0.8
+    ''' Schubkurbel lk 100, Ls 400, start 45°, offset x 50, µ 0.2, rod ms 4 with Ss 100 from the pin, m 10,
+    '''             Fs 200, at φ = 225°: h = r·sin φ − x, X' = −r·sin φ − h·r·cos φ/√(L² − h²) = 0.0483283,
+    '''             X'' = 0.0786681, tan θ = h/√(L² − h²) = −0.316534; F = 10·X''·(2π)² + 200 + 0.2·(10·g + F·tan θ)
+    '''             = 235.752; rod centre G = pin + (X − pin)/4: G' = (0.0651151, −0.0530330),
+    '''             G'' = (0.0727000, 0.0530330): Tp = F·X' + 4·G'·G''·(2π)² + 4·g·GY' = 9.61591,
+    '''             J = 10·X'² + 4·|G'|² = 0.0515662
+    ''' Schubkurbel linear, start 90° (X0 = √(L² − r²) = 0.387298), v 0.1 m/s: after 0.05 m X = 0.337298,
+    '''             cos φ = (X² + r² − L²)/(2·r·X), φ = 122.484°, X' = −0.0727681, n = 0.1/|X'|·60/2π = 13.1229
     ''' </summary>
     Public Class LastpunktTests
 
@@ -164,6 +172,8 @@ Namespace Load
             Yield {GetType(NORROVIOSchubkurbel), New Schubkurbel.Schubkurbel With {.lk = 100, .Ls = 400, .AlphaS = 90, .mA = 5, .JA = 50, .lA = 100, .dA = 90}, New Double() {10.0, 200}, 60.0, 60.0, 25.9243, 0.155, 0.0}
             Yield {GetType(NORROVIOWickler), New Wickler.Wickler With {.WicklerBau = Wickler.Wickler.eWicklerBauType.eKontaktwickler, .Bewegung = BewegungsTyp.Linear, .Dwk = 100, .Da = 50, .Ja = 20, .Jwk = 200, .nT = 2, .DT = 25, .JT = 5, .mA = 10}, New Double() {100.0, 20}, 1.0, 381.972, 2.0, 0.011, 178.1}
             Yield {GetType(NORROVIODrehtisch), New Drehtisch.Drehtisch With {.Eta = 0.8, .Neigung = 30, .StartWinkel = 30}, New Double() {21000.0, 50, 200, 20}, 30.0, 30.0, 78.0981, 2.625, 0.0}
+            Yield {GetType(NORROVIOSchubkurbel), New Schubkurbel.Schubkurbel With {.lk = 100, .Ls = 400, .AlphaS = 45, .x = 50, .Mi = 0.2, .ms = 4, .Ss = 100}, New Double() {10.0, 200}, 60.0, 60.0, 9.61591, 0.0515662, 0.0}
+            Yield {GetType(NORROVIOSchubkurbel), New Schubkurbel.Schubkurbel With {.Bewegung = BewegungsTyp.Linear, .lk = 100, .Ls = 400, .AlphaS = 90}, New Double() {0.0, 0}, 0.1, 13.1229, 0.0, 0.0, 0.0}
         End Function
 
         <Theory>

@@ -293,38 +293,80 @@ Namespace Load.LastProfiler
         End Property
 
         ''' <summary>
-        ''' Weg des Schiebers über dem Kurbelwinkel φ bei Kurbelradius r = lk und Schubstangenlänge
-        ''' L = Ls (mm): x = r·cos φ + √(L² − r²·sin² φ), in m.
+        ''' Lage des Getriebes beim Kurbelwinkel φ, in m bzw. rad: Kurbeldrehpunkt im Ursprung, Kurbel
+        ''' r = lk, Schubstange L = Ls, Führung parallel zur Schubrichtung im Abstand x (Versatz, zur
+        ''' Kurbelseite oben positiv). Zapfenhöhe über der Führung h = r·sin φ − x; Schieberweg
+        ''' X = r·cos φ + √(L² − h²), Schwerpunkt der Schubstange im Abstand Ss vom Kurbelzapfen (GX, GY),
+        ''' ihr Winkel zur Führung θ = asin(h/L).
         ''' </summary>
-        Private Function SchieberWeg(phi As Double) As Double
-            Dim r = Entitaet.lk / 1000
-            Dim l = Entitaet.Ls / 1000
-            Return r * Math.Cos(phi) + Math.Sqrt(Math.Max(l ^ 2 - (r * Math.Sin(phi)) ^ 2, 0))
+        Private Function Lage(phi As Double) As Double()
+            Dim e = Entitaet
+            Dim r = e.lk / 1000, l = e.Ls / 1000, k = If(e.Ls > 0, e.Ss / e.Ls, 0)
+            Dim h = r * Math.Sin(phi) - e.x / 1000
+            Dim xs = r * Math.Cos(phi) + Math.Sqrt(Math.Max(l ^ 2 - h ^ 2, 0))
+            Return {xs, r * Math.Cos(phi) + k * (xs - r * Math.Cos(phi)), r * Math.Sin(phi) - k * h, If(l > 0, Math.Asin(Math.Max(-1, Math.Min(1, h / l))), 0)}
         End Function
 
         ''' <summary>
-        ''' Kurbel (Drehzahl der Kurbel, Startwinkel AlphaS in °) mit Schieber der Masse m + ms, Last
-        ''' F = (m + ms)·g·sin α + Fs längs der Schubrichtung. Mit x' = dx/dφ und x'' = d²x/dφ²:
-        ''' Tp = (F·x' + (m + ms)·x'·x''·ω²)/η und J = Jk + (m + ms)·x'²/η, so dass Tp + J·α dem
-        ''' Moment an der Kurbel entspricht. Die Ausgleichsmasse mA (Trägheit JA) im Abstand lA (mm)
-        ''' unter dem Winkel dA (°) zur Kurbel dreht mit ihr: Tp + mA·g·lA·cos(φ + dA + α),
-        ''' J + JA + mA·lA².
+        ''' Der Kurbelwinkel zum Schieberweg X (m) auf dem Ast σ (+1 Zapfen über, −1 unter der Geraden
+        ''' vom Drehpunkt zum Schieber): X·cos φ + x·sin φ = (X² + r² + x² − L²)/(2r), also
+        ''' φ = atan2(x, X) + σ·acos(…/√(X² + x²)); außerhalb des Hubs der nächste Totpunkt.
+        ''' </summary>
+        Private Function Kurbelwinkel(xs As Double, sigma As Integer) As Double
+            Dim r = Entitaet.lk / 1000, ex = Entitaet.x / 1000
+            Dim c = (xs ^ 2 + r ^ 2 + ex ^ 2 - (Entitaet.Ls / 1000) ^ 2) / (2 * r * Math.Sqrt(xs ^ 2 + ex ^ 2))
+            Return Math.Atan2(ex, xs) + sigma * Math.Acos(Math.Max(-1, Math.Min(1, c)))
+        End Function
+
+        ''' <summary>
+        ''' Rotation: die Bewegung ist die der Kurbel (n in 1/min), ab dem Winkel zur Startposition SL
+        ''' (mm) mit der Kurbel oben oder unten, wenn der Schieber SL erreicht, sonst ab αS. Linear: die
+        ''' Bewegung ist die des Schiebers (m, m/s), ab dem Weg X0 zu αS zum Kurbeldrehpunkt hin, auf dem
+        ''' Ast von αS; der Winkel, ω = Ẋ/X' und φ'' = (Ẍ − X''·ω²)/X' folgen daraus.
+        ''' Mit P' = dP/dφ, P'' = d²P/dφ² (numerisch) und der Neigung α:
+        ''' Schieber m: Stangenkraft längs der Führung F = m·Ẍ + m·g·sin α + Fs + µ·|N|·sign Ẋ mit der
+        ''' Normalkraft N = m·g·cos α + F·tan θ; Schubstange ms (Schwerpunkt G) und Js um G;
+        ''' Tp = (F·X' − m·X'²·φ'' + ms·(G'·G'')·ω² + Js·θ'·θ''·ω² + ms·g·(GX'·sin α + GY'·cos α))/η
+        ''' + mk·g·Sk·cos(φ + α), J = Jk + (m·X'² + ms·|G'|² + Js·θ'²)/η, so dass Tp + J·φ'' dem Moment
+        ''' an der Kurbel entspricht. Die Ausgleichsmasse mA (Trägheit JA) im Abstand lA (mm) unter dem
+        ''' Winkel dA (°) zur Kurbel dreht mit ihr: Tp + mA·g·lA·cos(φ + dA + α), J + JA + mA·lA².
+        ''' αS, SL und der Bereich posmin … posmax des Schiebers (mm) werden für die Anzeige gesetzt.
         ''' </summary>
         Protected Overrides Sub Lastpunkt(ByRef punkt As AppLast.ZeitPunktDataStructure, segment As Zeitverlauf.EinzelSegment, t As Double, v As Double, a As Double, s As Double)
             Dim e = Entitaet
             Dim eta = Wirkungsgrad(e.Eta)
-            Dim phi = (e.AlphaS + s * 6) * Math.PI / 180
+            Dim alpha = e.Alpha * Math.PI / 180
+            Dim phi0 = Kurbelwinkel(e.SL / 1000, If(e.Position = SchubkurbelPosition.Unten, -1, 1))
+            If e.Bewegung = BewegungsTyp.Linear OrElse Not Math.Abs(Lage(phi0)(0) - e.SL / 1000) < 0.000001 Then phi0 = e.AlphaS * Math.PI / 180
+            Dim phi = phi0 + s * Math.PI / 30, omega = v * Math.PI / 30, phi2 = a * Math.PI / 30
+            Dim sigma = If(Math.Sin(phi0 + 0.000001 - Math.Atan2(e.x / 1000, Lage(phi0)(0))) < 0, -1, 1)
+            If e.Bewegung = BewegungsTyp.Linear Then phi = Kurbelwinkel(Lage(phi0)(0) - s, sigma)
+            If Double.IsNaN(phi) Then phi = phi0
             Dim h = 0.0001
-            Dim x1 = (SchieberWeg(phi + h) - SchieberWeg(phi - h)) / (2 * h)
-            Dim x2 = (SchieberWeg(phi + h) - 2 * SchieberWeg(phi) + SchieberWeg(phi - h)) / h ^ 2
-            Dim m = Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SchubkurbelZDType.em), t) + e.ms
-            Dim f = m * g * Math.Sin(e.Alpha * Math.PI / 180) + Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SchubkurbelZDType.eFs), t)
-            Dim omega = v * 2 * Math.PI / 60
-            punkt.n = v
-            punkt.alpha = a * 2 * Math.PI / 60
-            punkt.Tp = (f * x1 + m * x1 * x2 * omega ^ 2) / eta + e.mA * g * e.lA / 1000 * Math.Cos(phi + (e.dA + e.Alpha) * Math.PI / 180)
-            punkt.J = (e.Jk + e.JA) / 10000 + e.mA * (e.lA / 1000) ^ 2 + m * x1 ^ 2 / eta
-            punkt.sL = SchieberWeg(phi) : punkt.vL = x1 * omega : punkt.aL = x2 * omega ^ 2 + x1 * punkt.alpha
+            Dim p = Lage(phi), pp = Lage(phi + h), pm = Lage(phi - h)
+            Dim d1 = p.Select(Function(w, i) (pp(i) - pm(i)) / (2 * h)).ToArray()
+            Dim d2 = p.Select(Function(w, i) (pp(i) - 2 * w + pm(i)) / h ^ 2).ToArray()
+            If e.Bewegung = BewegungsTyp.Linear Then
+                omega = If(Math.Abs(d1(0)) > 0.000000001, -v / d1(0), 0)
+                phi2 = If(Math.Abs(d1(0)) > 0.000000001, (-a - d2(0) * omega ^ 2) / d1(0), 0)
+            End If
+            Dim xd = d1(0) * omega, xdd = d2(0) * omega ^ 2 + d1(0) * phi2
+            Dim m = Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SchubkurbelZDType.em), t)
+            Dim f0 = m * xdd + m * g * Math.Sin(alpha) + Zusatzwert(segment, CInt(Zeitverlauf.ZeitIntervall.SchubkurbelZDType.eFs), t)
+            Dim f = f0
+            For i = 1 To 5
+                f = f0 + e.Mi * Math.Abs(m * g * Math.Cos(alpha) + f * Math.Tan(p(3))) * Math.Sign(If(xd <> 0, xd, xdd))
+            Next
+            Dim js = e.Js / 10000
+            Dim tMech = f * d1(0) - m * d1(0) ^ 2 * phi2 + (e.ms * (d1(1) * d2(1) + d1(2) * d2(2)) + js * d1(3) * d2(3)) * omega ^ 2 + e.ms * g * (d1(1) * Math.Sin(alpha) + d1(2) * Math.Cos(alpha))
+            punkt.n = omega * 30 / Math.PI
+            punkt.alpha = phi2
+            punkt.Tp = tMech / eta + e.mk * g * e.Sk / 1000 * Math.Cos(phi + alpha) + e.mA * g * e.lA / 1000 * Math.Cos(phi + (e.dA + e.Alpha) * Math.PI / 180)
+            punkt.J = (e.Jk + e.JA) / 10000 + e.mA * (e.lA / 1000) ^ 2 + (m * d1(0) ^ 2 + e.ms * (d1(1) ^ 2 + d1(2) ^ 2) + js * d1(3) ^ 2) / eta
+            punkt.sL = p(0) : punkt.vL = xd : punkt.aL = xdd
+            _AlphaS = phi0 * 180 / Math.PI : _Sl = Lage(phi0)(0) * 1000
+            _PosMin = If(punkt.t = 0, p(0) * 1000, Math.Min(_PosMin, p(0) * 1000))
+            _PosMax = If(punkt.t = 0, p(0) * 1000, Math.Max(_PosMax, p(0) * 1000))
         End Sub
 
 #Region "Properties"
@@ -348,18 +390,18 @@ Namespace Load.LastProfiler
         End Property
 
         ''' <summary>
-        ''' Beschreibt den Verstellbereich des Pendels
+        ''' Startwinkel der Kurbel in °
         ''' </summary>
         Public ReadOnly Property AlphaS As Double
 
         ''' <summary>
-        ''' Länge des Pendels in [m]
+        ''' Startposition des Schiebers in [mm]
         ''' </summary>
         Public ReadOnly Property Sl As Double
 
         ''' <summary>
-        ''' ReadOnly auto-property, assignable only in an instance constructor of this class and
-        ''' reading 0 until assigned. The same rule holds for PosMax, AlphaS and Sl.
+        ''' Kleinste Lage des Schiebers in [mm]. Lastpunkt setzt sie, PosMax, AlphaS und Sl bei jeder
+        ''' Berechnung; vor der ersten lesen sie 0.
         ''' </summary>
         Public ReadOnly Property PosMin As Double
 

@@ -95,7 +95,7 @@ Partial Class Bewegungsprofil
         Me.PosMax_TechnischerWert.EnableLayoutWhitespace = False
         Me.PosMax_TechnischerWert.LabelWidth = 44
         Me.PosMax_TechnischerWert.Location = New System.Drawing.Point(3, 136)
-        Me.PosMax_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
+        Me.PosMax_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Weg
         Me.PosMax_TechnischerWert.Maximum = Nothing
         Me.PosMax_TechnischerWert.Minimum = Nothing
         Me.PosMax_TechnischerWert.Name = "PosMax_TechnischerWert"
@@ -159,7 +159,7 @@ Partial Class Bewegungsprofil
         Me.SL_TechnischerWert.EinheitenID = CType(0, Integer)
         Me.SL_TechnischerWert.LabelWidth = 20
         Me.SL_TechnischerWert.Location = New System.Drawing.Point(3, 82)
-        Me.SL_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
+        Me.SL_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Weg
         Me.SL_TechnischerWert.Maximum = Nothing
         Me.SL_TechnischerWert.Minimum = Nothing
         Me.SL_TechnischerWert.Name = "SL_TechnischerWert"
@@ -184,7 +184,7 @@ Partial Class Bewegungsprofil
         Me.PosMin_TechnischerWert.EinheitenID = CType(0, Integer)
         Me.PosMin_TechnischerWert.EnableLayoutWhitespace = False
         Me.PosMin_TechnischerWert.Location = New System.Drawing.Point(3, 109)
-        Me.PosMin_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
+        Me.PosMin_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Weg
         Me.PosMin_TechnischerWert.Maximum = Nothing
         Me.PosMin_TechnischerWert.Minimum = Nothing
         Me.PosMin_TechnischerWert.Name = "PosMin_TechnischerWert"
