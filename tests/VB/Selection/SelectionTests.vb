@@ -246,36 +246,24 @@ Namespace Selection
             Assert.DoesNotContain(repository.GetEigeneMotoren(), Function(m) m.Hersteller = "Eigenbau")
         End Sub
 
-        ''' <summary>A new motor as the table's New motor makes it, only its head data filled in (issue 42).</summary>
+        ''' <summary>
+        ''' A new motor as the table's New motor makes it, only its head data and a continuous-curve torque of 2 Nm
+        ''' filled in (issue 42): it is stored with flange B5, and the torque as 2 Nm, not converted as a temperature.
+        ''' </summary>
         <Fact>
-        Public Sub EigenerMotor_NeuNurKopfdaten_WirdMitFlanschB5Gespeichert()
+        Public Sub EigenerMotor_NeuNurKopfdatenUndDauerkennlinie_WirdMitFlanschB5UndDrehmomentInNmGespeichert()
             Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Servomotor, New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True})
                 form.Show()
                 For Each eintrag In {("HerstellerTextBox", "RecheckB"), ("BaureiheTextBox", "RB"), ("GrundtypTextBox", "RB70"), ("SpezialtypTextbox", "X1")}
-                    Feld(Of Control)(form, eintrag.Item1).Text = eintrag.Item2
-                Next
-                Klicken(form, "SpeichernButton")
-            End Using
-            Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository
-            Dim motor = repository.GetEigeneMotoren().Single(Function(m) m.Hersteller = "RecheckB")
-            repository.DeleteMotor(motor)
-            Assert.Equal("B5", motor.Flanschtyp)
-        End Sub
-
-        ''' <summary>A continuous-curve torque of 2 Nm is stored as 2 Nm, not converted as a temperature (issue 62).</summary>
-        <Fact>
-        Public Sub EigenerMotor_DauerkennlinieDrehmoment_WirdInNmGespeichert()
-            Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Servomotor, New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True})
-                form.Show()
-                For Each eintrag In {("HerstellerTextBox", "Dauerkurve"), ("BaureiheTextBox", "DK"), ("GrundtypTextBox", "DK70"), ("SpezialtypTextbox", "X1")}
                     Feld(Of Control)(form, eintrag.Item1).Text = eintrag.Item2
                 Next
                 Eingeben(Feld(Of Control)(form, "Cont0T_TechnischerWert"), "2")
                 Klicken(form, "SpeichernButton")
             End Using
             Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository
-            Dim motor = repository.GetEigeneMotoren().Single(Function(m) m.Hersteller = "Dauerkurve")
+            Dim motor = repository.GetEigeneMotoren().Single(Function(m) m.Hersteller = "RecheckB")
             repository.DeleteMotor(motor)
+            Assert.Equal("B5", motor.Flanschtyp)
             Assert.Equal(2, motor.Cont_0T, 3)
         End Sub
 
