@@ -588,7 +588,7 @@ Namespace Load.Zeitverlauf
         Public enum DrehtischZDType
             'Intertiamoment
             eJ2
-            'Kopplungsmomente
+            'Exzentrische Masse (Schwerpunkt im Radius eR)
             emExz
             'Radien
             eR
