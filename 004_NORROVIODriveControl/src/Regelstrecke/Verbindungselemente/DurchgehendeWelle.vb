@@ -9,7 +9,7 @@ Public Class DurchgehendeWelle
     Inherits Verbindungselement
 
     ''' <summary>
-    ''' Massenträgheit [kgm2].
+    ''' Massenträgheit [kgcm²].
     ''' </summary>
     ''' <value></value>
     ''' <returns></returns>

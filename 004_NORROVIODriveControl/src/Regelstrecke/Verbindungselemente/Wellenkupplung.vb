@@ -8,7 +8,7 @@ Public Class Wellenkupplung
     Inherits Verbindungselement
 
     ''' <summary>
-    ''' Massenträgheit [kgm2].
+    ''' Massenträgheit [kgcm²].
     ''' </summary>
     ''' <value></value>
     ''' <returns></returns>

@@ -21,13 +21,13 @@ Public Class Zahnradstufe
     ''' <returns></returns>
     Public Property d02() As Double
     ''' <summary>
-    ''' Massenträgheit für Motor. [kgm2]
+    ''' Massenträgheit für Motor. [kgcm²]
     ''' </summary>
     ''' <value></value>
     ''' <returns></returns>
     Public Property J1() As Double
     ''' <summary>
-    ''' Massenträgheit für Last. [kgm2]
+    ''' Massenträgheit für Last. [kgcm²]
     ''' </summary>
     ''' <value></value>
     ''' <returns></returns>
