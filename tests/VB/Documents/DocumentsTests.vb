@@ -122,6 +122,19 @@ Namespace Documents
             Assert.Equal(dokument.PageCount, PdfSeiten(pdf))
         End Sub
 
+        ''' <summary>A belt stage between motor and gearbox prints each value in the configured unit it was converted into (issue 69).</summary>
+        <Fact>
+        Public Sub Dokumentation_PrintsATransmissionElementsValuesWithTheirConfiguredUnits()
+            _strecke.Verbindungselemente.MotorGetriebe = New Global.NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe With {.J1 = 3}
+            _manager.NeuBerechnen(False)
+
+            Dim dokument = DokumentationAlsPdf(Path.Combine(_ordner, "Riemen.pdf"))
+
+            Dim texte = dokument.Body.Children.OfType(Of C1.C1Preview.RenderArea)().SelectMany(Function(a) a.Children.OfType(Of C1.C1Preview.RenderTable)()).SelectMany(Function(t) t.Cells).Select(Function(c) c.Text).ToList()
+            Assert.Contains("3 kgcm²", texte)
+            Assert.Contains("3,437,747 Nm/arcmin", texte)
+        End Sub
+
         <Fact>
         Public Sub Dokumentation_WithoutAMotor_LeavesTheMotorChapterOut()
             Dim mitMotor = DokumentationAlsPdf(Path.Combine(_ordner, "mit.pdf")).PageCount
