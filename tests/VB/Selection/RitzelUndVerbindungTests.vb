@@ -134,18 +134,22 @@ Namespace Selection
                     Eingeben(Feld(Of Control)(stufe, "DM1_TechnischerWert"), "50")
                     Eingeben(Feld(Of Control)(stufe, "DM2_TechnischerWert"), "100")
                     Eingeben(Feld(Of Control)(stufe, "Eta_TechnischerWert"), "95")
+                    ' T_R is a torque and s a backlash (issue 72).
+                    Eingeben(Feld(Of Control)(stufe, "TR_TechnischerWert"), "2")
+                    Eingeben(Feld(Of Control)(stufe, "S_TechnischerWert"), "3")
+                    Assert.Equal({"Nm", "arcmin"}, {Feld(Of TechnischerWert)(stufe, "TR_TechnischerWert").Einheit.Einheit, Feld(Of TechnischerWert)(stufe, "S_TechnischerWert").Einheit.Einheit})
                     Feld(Of Telerik.WinControls.UI.RadButton)(form, "ÜbernehmenButton").PerformClick()
                 End Sub)
 
             Dim zahnradstufe = Assert.IsType(Of Zahnradstufe)(_strecke.Verbindungselemente.MotorGetriebe)
-            Assert.Equal({50.0, 100.0, 95.0}, {zahnradstufe.d01, zahnradstufe.d02, zahnradstufe.ni})
-            ' The motor turns twice as fast through the stage, so it needs half the torque over η.
-            Assert.Equal(motorMoment / 2 / 0.95, _strecke.Calc.Ergebnisse.Werte.MaxAntriebsdrehmoment.Wert, 3)
+            Assert.Equal({50.0, 100.0, 95.0, 2.0, 3.0}, {zahnradstufe.d01, zahnradstufe.d02, zahnradstufe.ni, zahnradstufe.Tr, zahnradstufe.s2})
+            ' The motor turns twice as fast through the stage, so it needs half the torque over η, and the friction torque T_R on top.
+            Assert.Equal(motorMoment / 2 / 0.95 + 2, _strecke.Calc.Ergebnisse.Werte.MaxAntriebsdrehmoment.Wert, 3)
         End Sub
 
         ''' <summary>
         ''' A belt stage d_M1 50, d_M2 100 (i 2, η 95 %) between motor and gearbox (issue 34): the motor
-        ''' turns twice as fast and needs half the torque over η.
+        ''' turns twice as fast and needs half the torque over η. Its backlash s 2 is held in arcmin, as the document reads it (issue 72).
         ''' </summary>
         <Fact>
         Public Sub Verbindungselement_RiemenstufeZwischenMotorUndGetriebe_AendertDrehzahlUndMoment()
@@ -160,9 +164,11 @@ Namespace Selection
                     Eingeben(Feld(Of Control)(stufe, "DM1_TechnischerWert"), "50")
                     Eingeben(Feld(Of Control)(stufe, "DM2_TechnischerWert"), "100")
                     Eingeben(Feld(Of Control)(stufe, "Eta_TechnischerWert"), "95")
+                    Eingeben(Feld(Of Control)(stufe, "S_TechnischerWert"), "2")
                     Feld(Of Telerik.WinControls.UI.RadButton)(form, "ÜbernehmenButton").PerformClick()
                 End Sub)
 
+            Assert.Equal(2.0, Assert.IsType(Of Riemenstufe)(_strecke.Verbindungselemente.MotorGetriebe).s2, 6)
             werte = _strecke.Calc.Ergebnisse.Werte
             Assert.Equal({2 * vorher(0), 2 * vorher(1)}, {werte.MaxAntriebsDrehzahl.Wert, werte.MittlereAntriebsDrehzahl.Wert})
             Assert.Equal(vorher(2) / 2 / 0.95, werte.MaxAntriebsdrehmoment.Wert, 3)

@@ -267,6 +267,29 @@ Namespace Selection
             Assert.Equal(2, motor.Cont_0T, 3)
         End Sub
 
+        ''' <summary>A stepper motor's T_Max and T_0 are torques (issue 72): typed in Nm, saved, and shown again in Nm.</summary>
+        <Fact>
+        Public Sub EigenerSchrittmotor_TMaxUndT0_InNmGespeichertUndWiederGezeigt()
+            Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository
+            Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Schrittmotor, New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True})
+                form.Show()
+                For Each eintrag In {("HerstellerTextBox", "Schrittbau"), ("BaureiheTextBox", "SB"), ("GrundtypTextBox", "SB42"), ("SpezialtypTextbox", "X1")}
+                    Feld(Of Control)(form, eintrag.Item1).Text = eintrag.Item2
+                Next
+                Eingeben(Feld(Of Control)(form, "Schrittmotor_TMax_TechnischerWert"), "1.2")
+                Eingeben(Feld(Of Control)(form, "Schrittmotor_T0_TechnischerWert"), "0.9")
+                Klicken(form, "SpeichernButton")
+            End Using
+            Dim motor = repository.GetEigeneMotoren().Single(Function(m) m.Hersteller = "Schrittbau")
+            repository.DeleteMotor(motor)
+            Using form As New Global.NORROVIO.UI.Motor.EigeneMotoren.MotorBearbeiten(False, Global.NORROVIO.DriveControl.Motortyp.Schrittmotor, motor)
+                form.Show()
+                Dim werte = {"Schrittmotor_TMax_TechnischerWert", "Schrittmotor_T0_TechnischerWert"}.Select(Function(name) Feld(Of TechnischerWert)(form, name)).ToList()
+                Assert.Equal({"Nm", "Nm"}, werte.Select(Function(w) w.Einheit.Einheit))
+                Assert.Equal({1.2, 0.9}, werte.Select(Function(w) w.Wert))
+            End Using
+        End Sub
+
         ''' <summary>
         ''' Save clicked with the mouse, as Mono delivers it (button down, button up), throws for a flange type the
         ''' editor doesn't know; the button then holds no mouse capture, to which Mono sends every later click (issue 42).

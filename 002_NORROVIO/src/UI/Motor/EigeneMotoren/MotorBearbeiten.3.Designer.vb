@@ -254,7 +254,7 @@ Partial Public Class MotorBearbeiten
         Schrittmotor_TMax_TechnischerWert.EnableLayoutWhitespace = False
         Schrittmotor_TMax_TechnischerWert.LabelWidth = 40
         Schrittmotor_TMax_TechnischerWert.Location = New System.Drawing.Point(3, 30)
-        Schrittmotor_TMax_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
+        Schrittmotor_TMax_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Schrittmotor_TMax_TechnischerWert.Maximum = Nothing
         Schrittmotor_TMax_TechnischerWert.Minimum = Nothing
         Schrittmotor_TMax_TechnischerWert.Name = "Schrittmotor_TMax_TechnischerWert"
@@ -276,7 +276,7 @@ Partial Public Class MotorBearbeiten
         Schrittmotor_T0_TechnischerWert.EnableLayoutWhitespace = False
         Schrittmotor_T0_TechnischerWert.LabelWidth = 40
         Schrittmotor_T0_TechnischerWert.Location = New System.Drawing.Point(3, 57)
-        Schrittmotor_T0_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
+        Schrittmotor_T0_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Schrittmotor_T0_TechnischerWert.Maximum = Nothing
         Schrittmotor_T0_TechnischerWert.Minimum = Nothing
         Schrittmotor_T0_TechnischerWert.Name = "Schrittmotor_T0_TechnischerWert"

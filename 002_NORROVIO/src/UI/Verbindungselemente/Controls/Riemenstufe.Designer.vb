@@ -347,12 +347,12 @@ Partial Class Riemenstufe
         Me.S_TechnischerWert.Bezeichnung = "s"
         Me.S_TechnischerWert.BorderHighlighted = False
         Me.S_TechnischerWert.BorderHighlightedTooltip = Nothing
-        Me.S_TechnischerWert.DefaultEinheitenID = New Short?(CType(7, Short))
+        Me.S_TechnischerWert.DefaultEinheitenID = Nothing
         Me.S_TechnischerWert.EinheitenDropDownEnabled = True
         Me.S_TechnischerWert.EinheitenID = New Integer?(0)
         Me.S_TechnischerWert.LabelWidth = 25
         Me.S_TechnischerWert.Location = New System.Drawing.Point(3, 246)
-        Me.S_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Winkel
+        Me.S_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Verdrehspiel
         Me.S_TechnischerWert.Maximum = Nothing
         Me.S_TechnischerWert.Minimum = Nothing
         Me.S_TechnischerWert.Name = "S_TechnischerWert"

@@ -331,7 +331,7 @@ Partial Public Class Riemenstufe
     End Property
 
     ''' <summary>
-    ''' Hole oder setze den Verdrehspielwinkel S der Riemenstufe in <see cref="Einheiten.Winkel.Radian"/>
+    ''' Hole oder setze den Verdrehspielwinkel S der Riemenstufe in arcmin
     ''' </summary>
     ''' <value></value>
     ''' <returns></returns>

@@ -112,7 +112,7 @@ Partial Class Stirnradstufe
         Me.TR_TechnischerWert.EinheitenID = New Integer?(0)
         Me.TR_TechnischerWert.LabelWidth = 25
         Me.TR_TechnischerWert.Location = New System.Drawing.Point(3, 165)
-        Me.TR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Zeit
+        Me.TR_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Drehmoment
         Me.TR_TechnischerWert.Maximum = Nothing
         Me.TR_TechnischerWert.Minimum = Nothing
         Me.TR_TechnischerWert.Name = "TR_TechnischerWert"
@@ -158,7 +158,7 @@ Partial Class Stirnradstufe
         Me.S_TechnischerWert.EinheitenID = New Integer?(0)
         Me.S_TechnischerWert.LabelWidth = 25
         Me.S_TechnischerWert.Location = New System.Drawing.Point(3, 219)
-        Me.S_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Kraft
+        Me.S_TechnischerWert.MassID = NORROVIO.DriveControl.Einheiten.Maß.Verdrehspiel
         Me.S_TechnischerWert.Maximum = Nothing
         Me.S_TechnischerWert.Minimum = Nothing
         Me.S_TechnischerWert.Name = "S_TechnischerWert"
