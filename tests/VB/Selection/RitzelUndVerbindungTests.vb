@@ -172,6 +172,11 @@ Namespace Selection
             werte = _strecke.Calc.Ergebnisse.Werte
             Assert.Equal({2 * vorher(0), 2 * vorher(1)}, {werte.MaxAntriebsDrehzahl.Wert, werte.MittlereAntriebsDrehzahl.Wert})
             Assert.Equal(vorher(2) / 2 / 0.95, werte.MaxAntriebsdrehmoment.Wert, 3)
+
+            ' Undo reads the design back from its serialized state, s as the backlash it was written as (issue 75).
+            Eingeben(Feld(Of Control)(LastControl("Last"), "TP_TechnischerWert"), "60")
+            _manager.Rueckgaengig()
+            Assert.Equal(2.0, Assert.IsType(Of Riemenstufe)(_strecke.Verbindungselemente.MotorGetriebe).s2, 6)
         End Sub
 
         ''' <summary>

@@ -107,7 +107,7 @@ Public MustInherit Class Verbindungselement
 		dcRiemenStufe.Tr = stufe.Reibmoment.ToDriveControl(Einheiten.Maß.Drehmoment).ToKalkWert().Wert
 		dcRiemenStufe.ni = Einheiten.Einheitensystem.Instance.Umrechnen(stufe.Wirkungsgrad.ToDriveControl(Einheiten.Maß.Wirkungsgrad),
 			Einheiten.Einheitensystem.Instance.WirkungsgradProzent, Einheiten.Maß.Wirkungsgrad).Wert
-		dcRiemenStufe.s2 = stufe.Verdrehspiel.ToDriveControl(Einheiten.Maß.Winkel).ToKalkWert().Wert
+		dcRiemenStufe.s2 = stufe.Verdrehspiel.ToDriveControl(Einheiten.Maß.Verdrehspiel).ToKalkWert().Wert
 		dcRiemenStufe.X2 = stufe.AxialerLastangriffspunkt.ToDriveControl(Einheiten.Maß.Länge).ToKalkWert().Wert
 		dcRiemenStufe.MassentraegheitGesamtsystemJM3 = stufe.MassentraegheitGesamtsystemJM3?.InEntitaetLaden()
 		dcRiemenStufe.MassentraegheitGesamtsystemJM4 = stufe.MassentraegheitGesamtsystemJM4?.InEntitaetLaden()
