@@ -16,6 +16,8 @@ namespace Nova.WinForms.BindingSource
     {
         private DBObjectList<TDbObject> _dbObjectList;
 
+        private readonly Dictionary<TPocoObject, TDbObject> _newDbObjects = new Dictionary<TPocoObject, TDbObject>();
+
         #region Properties
 
         /// <summary>
@@ -30,6 +32,7 @@ namespace Nova.WinForms.BindingSource
             set
             {
                 _dbObjectList = value;
+                _newDbObjects.Clear();
                 // Converts every DBO to a new POCO at once; later changes to the list are not
                 // reflected until DataSource is set again.
                 base.DataSource = GetPocos();
@@ -68,13 +71,16 @@ namespace Nova.WinForms.BindingSource
                 var id = GetPocoObjectIdByPropertyName(poco);
 
                 TDbObject dbo;
-                // Creates and adds a DBO for each new row on every call, so calling twice without
-                // reloading doubles the new rows.
+                // Creates and adds a DBO for each new row once and reuses it on later calls.
                 if (id == NewPocoObjectId)
                 {
-                    dbo = GetNewDbObject();
-                    dbo.NewRow(NewRowContext);
-                    _dbObjectList.Add(dbo);
+                    if (!_newDbObjects.TryGetValue(poco, out dbo))
+                    {
+                        dbo = GetNewDbObject();
+                        dbo.NewRow(NewRowContext);
+                        _dbObjectList.Add(dbo);
+                        _newDbObjects.Add(poco, dbo);
+                    }
                 }
                 else
                 {

@@ -82,6 +82,12 @@ namespace NORROVIO.Tests.NovaWinForms
             Assert.Equal(4, list.Count);
             Assert.True(list.Last().IsNewRow);
             Assert.Equal("Neu", list.Last().Name);
+
+            added.Name = "Neu 2";
+            source.SetDbObjectsFromPocoObjects();
+
+            Assert.Equal(4, list.Count);
+            Assert.Equal("Neu 2", list.Last().Name);
         }
 
         [Fact]
