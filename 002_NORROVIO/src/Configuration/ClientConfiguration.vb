@@ -548,7 +548,7 @@ Namespace Configuration
 			Get
 				Dim url As String
 				' Admin mode selects the test app ID.
-				If CommandLine.Adminmodus Then url = "http://onlineupdate.vendor.example/norrovio4/update.aspx?app=YOUR_UPDATE_APP_ID_TEST" Else url = "http://onlineupdate.vendor.example/norrovio4/update.aspx?app=YOUR_UPDATE_APP_ID"
+				If CommandLine.Adminmodus Then url = "https://onlineupdate.vendor.example/norrovio4/update.aspx?app=YOUR_UPDATE_APP_ID_TEST" Else url = "https://onlineupdate.vendor.example/norrovio4/update.aspx?app=YOUR_UPDATE_APP_ID"
 				' An appSettings key UpdateUrl replaces the whole address, e.g. with a local server's.
 				url = If(System.Configuration.ConfigurationManager.AppSettings("UpdateUrl"), url)
 				Return url
