@@ -329,6 +329,12 @@ Namespace Project
             Dim gelesen As New Global.NORROVIO.Configuration.ClientConfiguration()
             Assert.Equal(pfad, gelesen.ZuletztVerwendeteDateien.ToArray().First())
             Assert.False(gelesen.ReleaseinformationenAnzeigen)
+
+            ' An entry is removed by its file name, the collection's key.
+            Dim liste As New Global.NORROVIO.Configuration.RecentFiles.RecentFilesCollection()
+            liste.Add(New Global.NORROVIO.Configuration.RecentFiles.RecentFileElement With {.Dateiname = pfad})
+            liste.Remove(liste.AsList().First())
+            Assert.Empty(liste.AsList())
         End Sub
 
         <Fact>

@@ -43,7 +43,7 @@ Namespace Configuration.RecentFiles
             Next
         End Sub
         Public Sub Remove(ByVal item As RecentFileElement)
-            BaseRemove(item)
+            BaseRemove(GetElementKey(item))
         End Sub
         Public Sub Clear()
             BaseClear()
