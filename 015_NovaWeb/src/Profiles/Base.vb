@@ -340,8 +340,8 @@ Namespace Profiles
                 Dim strID As String = HttpUtility.UrlDecode(pstrID)
                 Dim lastPos As Integer = strID.IndexOf("#")
                 If pstrID.Length > 0 Then
-                    'prüfen ob die ID eine TimeStamp enthält
-                    If lastPos > -1 Then
+                    'prüfen ob die ID eine TimeStamp enthält (mit Salting wird nur die verschlüsselte ID angenommen)
+                    If lastPos > -1 AndAlso Not mbUseSalting Then
                         Dim strTimeStamp As String = strID.Substring(lastPos + 1)
                         Me.mdtTimeStamp = GetDateFromTimeStamp(strTimeStamp)
 
@@ -349,13 +349,13 @@ Namespace Profiles
                         SaltedID = strID.Substring(0, lastPos)
 
                         'prüfen ob der String eine GUID ist
-                    ElseIf IsValidGUID(pstrID) Then
+                    ElseIf Not mbUseSalting AndAlso IsValidGUID(pstrID) Then
                         If mbUseGuid Then
                             mID = New System.Guid(pstrID)
                         Else
                             mID = New System.Guid(pstrID).GetHashCode
                         End If
-                    ElseIf IsNumeric(pstrID) Then
+                    ElseIf Not mbUseSalting AndAlso IsNumeric(pstrID) Then
                         If mbUseGuid Then
                             Throw New InvalidOperationException
                         Else
@@ -363,7 +363,14 @@ Namespace Profiles
                         End If
                     Else
                         If mbUseSalting Then
-                            SaltedID = Decrypt(pstrID, Salt)
+                            'die entschlüsselte ID wird ungesalzen gelesen
+                            Dim strPlain As String = Decrypt(pstrID, Salt)
+                            mbUseSalting = False
+                            Try
+                                SaltedID = strPlain
+                            Finally
+                                mbUseSalting = True
+                            End Try
                         End If
                     End If
                 Else

@@ -65,6 +65,13 @@ Namespace NovaWeb
         End Sub
 
         <Fact>
+        Public Sub ProfileWithSaltingTakesOnlyItsEncryptedId()
+            Assert.Equal("4711", _web.Remote.ProfileID(True, _web.Remote.SaltedProfileID(4711)))
+            Assert.Equal("4711", _web.Remote.ProfileID(False, "4711"))
+            Assert.NotEqual("4711", _web.Remote.ProfileID(True, "4711"))
+        End Sub
+
+        <Fact>
         Public Sub ExceptionModuleReportsError()
             Dim log = _web.Remote.ReportError("Testfehler 4711", Path.Combine(_web.Root, "eventlog"))
             Assert.Contains("Testfehler 4711", log)

@@ -87,6 +87,36 @@ Namespace NovaWeb
             Return String.Join(vbLf, Directory.GetFiles(logFolder, "*", SearchOption.AllDirectories).Select(Function(f) File.ReadAllText(f)))
         End Function
 
+        ''' <summary>Sets a profile's id as its cookie brings it; gives the id taken, or the exception's type.</summary>
+        Public Function ProfileID(salting As Boolean, cookie As String) As String
+            HttpContext.Current = New HttpContext(New TestRequest("Default.aspx", "", Nothing))
+            Try
+                Dim profile As New TestProfile With {.UseSalting = salting}
+                profile.SaltedID = cookie
+                Return CStr(profile.ID)
+            Catch ex As Exception
+                Return ex.GetType().Name
+            Finally
+                HttpContext.Current = Nothing
+            End Try
+        End Function
+
+        ''' <summary>The encrypted id that a profile with salting writes into its cookie.</summary>
+        Public Function SaltedProfileID(id As Integer) As String
+            HttpContext.Current = New HttpContext(New TestRequest("Default.aspx", "", Nothing))
+            Try
+                Return New TestProfile With {.UseSalting = True, .ID = id}.SaltedID
+            Finally
+                HttpContext.Current = Nothing
+            End Try
+        End Function
+
+        Private Class TestProfile
+            Inherits Global.Nova.Web.Profiles.Base
+            Public Overrides Sub Initialize()
+            End Sub
+        End Class
+
         ''' <summary>SQL Server's case-sensitive collation that PasswordResetToken.GetByToken names, for SQLite.</summary>
         <SqliteFunction(Name:="SQL_Latin1_General_CP1_CS_AS", FuncType:=FunctionType.Collation)>
         Private Class CaseSensitiveCollation
