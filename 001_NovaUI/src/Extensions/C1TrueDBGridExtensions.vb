@@ -157,7 +157,7 @@ Public Module C1TrueDBGridExtensions
         ' Only split 0 is reordered. Other splits keep the position the grid gave the column.
         If iCurIndex <> pintIndex Then
             grid.Splits(0).DisplayColumns.RemoveAt(iCurIndex)
-            grid.Splits(0).DisplayColumns.Insert(pintIndex, splitcol)
+            grid.Splits(0).DisplayColumns.Insert(If(pintIndex = -1, grid.Splits(0).DisplayColumns.Count, pintIndex), splitcol)
         End If
         splitcol.Visible = True
         grid.Rebind(True)

@@ -75,6 +75,18 @@ Namespace NovaUI
             End Using
         End Sub
 
+        <Fact>
+        Public Sub InsertColumnAtMinusOneAppends()
+            Using grid As New C1TrueDBGrid
+                Dim table As New Data.DataTable
+                table.Columns.Add("A")
+                table.Columns.Add("B")
+                grid.SetDataBinding(table, "", False)
+                Dim added = grid.InsertColumn(-1, "C", "C", GetType(String))
+                Assert.Equal(2, grid.Splits(0).DisplayColumns.IndexOf(added))
+            End Using
+        End Sub
+
         ''' <summary>Names its own change event through one shared monitor control, as 002's value controls do.</summary>
         Private Class ValueBox
             Inherits Panel
