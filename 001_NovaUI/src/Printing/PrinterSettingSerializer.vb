@@ -233,20 +233,20 @@ Namespace Printing
 
          If (m <> IntPtr.Zero) Then
             Marshal.Copy(mbytDevMode, 0, m, mintDevModeSize)
-            mPrinterSettings.SetHdevmode(m)
+            mPrinterSettings.SetHdevmode(m_hsDevMode)
             Marshal.PtrToStructure(m, lDevMode)
          End If
-         GlobalUnlock(m)
+         GlobalUnlock(m_hsDevMode)
          GlobalFree(m_hsDevMode)
 
          Dim m_hsDevNames As IntPtr = GlobalAlloc(GMEM_MOVEABLE Or GMEM_ZEROINIT, mintDevNamesSize)
          n = GlobalLock(m_hsDevNames)
          If (n <> IntPtr.Zero) Then
             Marshal.Copy(mbytDevNames, 0, n, mintDevNamesSize)
-            mPrinterSettings.SetHdevnames(n)
+            mPrinterSettings.SetHdevnames(m_hsDevNames)
             Marshal.PtrToStructure(n, lDevNames)
          End If
-         GlobalUnlock(n)
+         GlobalUnlock(m_hsDevNames)
          GlobalFree(m_hsDevNames)
 
          ' Validity is recorded before the settings are replaced, so callers can still tell that
