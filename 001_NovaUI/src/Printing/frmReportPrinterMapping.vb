@@ -191,10 +191,13 @@ Public Class frmReportPrinterMapping
     End Function
 
     ''' <summary>
-    ''' Requires a printer name that is a key in mDruckerSchaechte. Unlike the other lookups, there
-    ''' is no guard here for empty or unknown names.
+    ''' An empty or not installed printer, like an unknown tray, gives 0.
     ''' </summary>
     Private Function GetDruckerschachtID(pstrDruckerName As String, pstrSourceName As String) As Integer
+        If mDruckerSchaechte(pstrDruckerName) Is Nothing Then
+            Return 0
+        End If
+
         For Each objPaperSource As PaperSource In CType(mDruckerSchaechte(pstrDruckerName), PrinterSettings.PaperSourceCollection)
             If objPaperSource.SourceName = pstrSourceName Then
                 Return objPaperSource.RawKind

@@ -59,6 +59,19 @@ Namespace NovaUI
         End Sub
 
         <Fact>
+        Public Sub TrayForAPrinterNotInstalledIsStoredAsNone()
+            Dim factory = NewDatabase()
+            factory.Executer("INSERT INTO ReportPrinterMapping (Report, ComputerName, PrinterName, PaperSource) VALUES ('Rechnung', 'PC2', 'Entfernt', 4)").NonQuery()
+            Using form As New frmReportPrinterMapping With {.MachineName = "PC2", .Factory = factory}
+                form.Show()
+                Dim grid = DirectCast(form.Controls("dgrFormularDruckerZuordnung"), C1.Win.C1TrueDBGrid.C1TrueDBGrid)
+                grid.Columns.Add(New C1.Win.C1TrueDBGrid.C1DataColumn("Druckerschacht", "Druckerschacht", GetType(String)))
+                grid(0, "Druckerschacht") = "Tray 1"
+                Assert.Equal(DBNull.Value, grid(0, "PaperSource"))
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub SerializerRefusesWhatItCannotStoreOrRead()
             Assert.Throws(Of FormatException)(Sub() PrinterSettingSerializer.FromBase64String("kein Base64!"))
             Using stream As New MemoryStream
