@@ -229,6 +229,48 @@ Namespace Documents
             Dim dokument = DokumentationAlsPdf(pdf)
 
             Assert.Equal(dokument.PageCount, PdfSeiten(pdf))
+
+            ' "Use pinion" ticked with no pinion chosen: the pinion page keeps its labels, without values (issue 80).
+            _strecke.Calc.Regelstrecke.AppLast.RitzelKalkulation = Nothing
+            Using form = Dokumentation()
+                Dim tabelle = CType(Rufe(form, "GetPrintDocument"), C1.C1Preview.C1PrintDocument).Body.Children.OfType(Of C1.C1Preview.RenderTable)().Single(Function(t) t.Cells(1, 0).Text = Global.NORROVIO.Main.gApp.Language.Text("Regelstrecke_Ritzel_RitzelTyp"))
+                Assert.Null(tabelle.Cells(1, 2).Text)
+            End Using
+        End Sub
+
+        ''' <summary>A travel drive with "Use wheel" ticked and no wheel chosen documents its wheel page without values (issue 80).</summary>
+        <Fact>
+        Public Sub Dokumentation_OfATravelDriveWithoutAChosenWheel_PrintsTheWheelPageWithoutValues()
+            _manager.ApplikationWechseln(Global.NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Fahrantrieb)
+            Feld(Of Telerik.WinControls.UI.RadCheckBox)(Alle(_strecke).OfType(Of Global.NORROVIO.UI.Rad.RadAuswahl)().Single(), "VerwendenCheckBox").Checked = True
+            _strecke.Calc.Regelstrecke.AppLast.RadKalkulation = Nothing
+            Using form = Dokumentation()
+                Dim tabellen = CType(Rufe(form, "GetPrintDocument"), C1.C1Preview.C1PrintDocument).Body.Children.OfType(Of C1.C1Preview.RenderTable)()
+                Dim rad = tabellen.Single(Function(t) t.Cells(7, 0).Text = Global.NORROVIO.Main.gApp.Language.Text("norrovio_lblFan_Rollwiderstand"))
+                Assert.Null(rad.Cells(1, 2).Text)
+            End Using
+        End Sub
+
+        ''' <summary>
+        ''' An angle gearbox's expert documentation (issue 80): the gearing table's WI row shows the angle stage, and each
+        ''' gauge's table fills its rows from the first one below its header.
+        ''' </summary>
+        <Fact>
+        Public Sub Dokumentation_OfAnAngleGearboxInExpertMode_PrintsTheAngleStageAndEachGaugeFromItsFirstRow()
+            _strecke.Getriebe = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebe("NW060-5-2A")
+            _manager.NeuBerechnen(False)
+            Using form = Dokumentation()
+                Feld(Of Telerik.WinControls.UI.RadRadioButton)(form, "ExpertenmodusRadRadioButton").IsChecked = True
+
+                Dim dokument = CType(Rufe(form, "GetPrintDocument"), C1.C1Preview.C1PrintDocument)
+
+                Dim tabellen = dokument.Body.Children.OfType(Of C1.C1Preview.RenderArea)().SelectMany(Function(a) a.Children.OfType(Of C1.C1Preview.RenderTable)()).ToList()
+                Dim verzahnung = tabellen.Single(Function(t) t.Cells(1, 0).Text = "Gearing planetary stage 1: service life")
+                Assert.Equal("Gearing angle stage: service life", verzahnung.Cells(3, 0).Text)
+                Dim messuhren = tabellen.Where(Function(t) t.Cells.Any(Function(c) c.Text = "Ratio")).ToList()
+                Assert.True(messuhren.Count >= 2)
+                Assert.All(messuhren, Sub(t) Assert.Equal("Mass moment of inertia", t.Cells(1, 0).Text))
+            End Using
         End Sub
 
         ''' <summary>The order request dialog as the ribbon's button fills it, with quantities and remarks typed in.</summary>

@@ -41,27 +41,29 @@ Partial Public Class DokumentationRegelstrecke
 
         ' Bild einfügen
         Dim bild As Bitmap
-        ' The image is chosen before the null check further down, which guards only the value
-        ' column.
-        Select Case _regelstrecke.AppLast.RitzelKalkulation.Ritzel.Ritzel_Typ
-            Case "PK1"
-                bild = My.Resources.Res_ScreenTips.Ritzeltyp_PK1
-            Case "PM1"
-                bild = My.Resources.Res_ScreenTips.Ritzeltyp_PM1
-            Case "PM2"
-                bild = My.Resources.Res_ScreenTips.Ritzeltyp_PM2
+        ' Without a pinion no type image is printed; the table below then shows only labels and
+        ' symbols.
+        If _regelstrecke.AppLast.RitzelKalkulation?.Ritzel IsNot Nothing Then
+            Select Case _regelstrecke.AppLast.RitzelKalkulation.Ritzel.Ritzel_Typ
+                Case "PK1"
+                    bild = My.Resources.Res_ScreenTips.Ritzeltyp_PK1
+                Case "PM1"
+                    bild = My.Resources.Res_ScreenTips.Ritzeltyp_PM1
+                Case "PM2"
+                    bild = My.Resources.Res_ScreenTips.Ritzeltyp_PM2
 
-            Case Else
-                ' Any pinion type other than PK1, PM1 or PM2 throws here, so no pinion page is
-                ' built and a new type needs both an image resource and a case.
-                Throw New Exception($"Unhandled Ritzel Typ: {_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Ritzel_Typ}")
-        End Select
+                Case Else
+                    ' Any pinion type other than PK1, PM1 or PM2 throws here, so no pinion page is
+                    ' built and a new type needs both an image resource and a case.
+                    Throw New Exception($"Unhandled Ritzel Typ: {_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Ritzel_Typ}")
+            End Select
 
-        Dim bildMagick As MagickImage = bild.ToMagickImage
-        ' Bild verkleinern
-        bildMagick.Scale(210UI, 131UI)
-        Dim renderbild As New RenderImage(bildMagick.ToBitmap())
-        Body.Children.Add(renderbild)
+            Dim bildMagick As MagickImage = bild.ToMagickImage
+            ' Bild verkleinern
+            bildMagick.Scale(210UI, 131UI)
+            Dim renderbild As New RenderImage(bildMagick.ToBitmap())
+            Body.Children.Add(renderbild)
+        End If
 
         overview = New RenderText()
         overview.Text = gApp.Language.Text("Regelstrecke_RitzelDaten")
@@ -79,16 +81,16 @@ Partial Public Class DokumentationRegelstrecke
             Dim ModulIDEinheit As Short = GetRitzelEinheitenId("Modul")
             ' DirectCast does no conversion, so Modul must already hold a Double. The unit ID
             ' comes from the string key, which must match the key used by GetRitzelEinheitenId.
-            Dim Getriebe_Aktueller_RitzelModul As TechnischerWert = CType(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Modul, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, ModulIDEinheit), Maß.Länge).ToAnzeigeWert()
+            Dim Getriebe_Aktueller_RitzelModul As TechnischerWert = CType(If(_regelstrecke.AppLast.RitzelKalkulation?.Ritzel?.Modul, 0), Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, ModulIDEinheit), Maß.Länge).ToAnzeigeWert()
 
             Dim WinkelIDEinheit As Short = GetRitzelEinheitenId("Schraegungswinkel")
-            Dim getriebe_Aktueller_RitzelSchraegungswinkel As TechnischerWert = CType(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Schraegungswinkel, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Winkel, WinkelIDEinheit), Maß.Winkel).ToAnzeigeWert()
+            Dim getriebe_Aktueller_RitzelSchraegungswinkel As TechnischerWert = CType(If(_regelstrecke.AppLast.RitzelKalkulation?.Ritzel?.Schraegungswinkel, 0), Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Winkel, WinkelIDEinheit), Maß.Winkel).ToAnzeigeWert()
             'Ritzel Waelzkreisdurchmesser
 
             Dim Waelzkreisdurchmesser_EinheitenID As Short = GetRitzelEinheitenId("Waelzkreisdurchmesser")
-            Dim Getriebe_Aktueller_Ritzel_Waelzkreisdurchmesser As TechnischerWert = CType(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Waelzkreisdurchmesser, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, Waelzkreisdurchmesser_EinheitenID), Maß.Länge).ToAnzeigeWert()
+            Dim Getriebe_Aktueller_Ritzel_Waelzkreisdurchmesser As TechnischerWert = CType(If(_regelstrecke.AppLast.RitzelKalkulation?.Ritzel?.Waelzkreisdurchmesser, 0), Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, Waelzkreisdurchmesser_EinheitenID), Maß.Länge).ToAnzeigeWert()
             Dim jritzelEinheitenID As Short = GetRitzelEinheitenId("J_Ritzel")
-            Dim _jAktueller_Ritzel As TechnischerWert = CType(_regelstrecke.AppLast.RitzelKalkulation.Ritzel.J_Ritzel, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Trägheit, jritzelEinheitenID), Maß.Trägheit).ToAnzeigeWert()
+            Dim _jAktueller_Ritzel As TechnischerWert = CType(If(_regelstrecke.AppLast.RitzelKalkulation?.Ritzel?.J_Ritzel, 0), Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Trägheit, jritzelEinheitenID), Maß.Trägheit).ToAnzeigeWert()
 
             ' Table layout: column 0 holds the label, column 1 the formula symbol, column 2 the
             ' value; rows start at 1.
@@ -145,7 +147,7 @@ Partial Public Class DokumentationRegelstrecke
 
             ' Labels and symbols are always printed; only the value column depends on a pinion
             ' being present.
-            If _regelstrecke.AppLast.RitzelKalkulation.Ritzel IsNot Nothing Then
+            If _regelstrecke.AppLast.RitzelKalkulation?.Ritzel IsNot Nothing Then
                 .Cells(1, 2).Text = _regelstrecke.AppLast.RitzelKalkulation.Ritzel.Ritzel_Typ
 
                 .Cells(2, 2).Text = String.Format("{0}", ZahlenformatManager.Instance.GetZahlMitEinheitFormatiert(Getriebe_Aktueller_RitzelModul))
@@ -213,15 +215,15 @@ Partial Public Class DokumentationRegelstrecke
         With table
             Dim _radDurchmesserUnitID_DrehstarrKraft As Short = GetRadEinheitenId("Durchmesser")
 
-            Dim aktuellesGetriebe_Aktueller_Rad_Durchmesser As TechnischerWert = CType(_regelstrecke.AppLast.RadKalkulation.Rad.Durchmesser, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, _radDurchmesserUnitID_DrehstarrKraft), Maß.Länge).ToAnzeigeWert()
+            Dim aktuellesGetriebe_Aktueller_Rad_Durchmesser As TechnischerWert = CType(If(_regelstrecke.AppLast.RadKalkulation?.Rad?.Durchmesser, 0), Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, _radDurchmesserUnitID_DrehstarrKraft), Maß.Länge).ToAnzeigeWert()
             Dim _LastangriffUnitID_DrehstarrKraft As Short = GetRadEinheitenId("Lastangriff")
-            Dim aktuellesGetriebe_Aktueller_Radlastangriff As TechnischerWert = CType(_regelstrecke.AppLast.RadKalkulation.Rad.Lastangriff, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, _LastangriffUnitID_DrehstarrKraft), Maß.Länge).ToAnzeigeWert()
+            Dim aktuellesGetriebe_Aktueller_Radlastangriff As TechnischerWert = CType(If(_regelstrecke.AppLast.RadKalkulation?.Rad?.Lastangriff, 0), Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Länge, _LastangriffUnitID_DrehstarrKraft), Maß.Länge).ToAnzeigeWert()
             Dim _radmassentraegheitUnitID_DrehstarrKraft As Short = GetRadEinheitenId("Massentraegheit")
             ' Inertia is converted with the moment-of-inertia dimension, not length, so its unit
             ' ID must belong to that dimension.
-            Dim aktuellesGetriebe_Aktueller_Radmassentraegheit As TechnischerWert = CType(_regelstrecke.AppLast.RadKalkulation.Rad.Massentraegheit, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Trägheit, _radmassentraegheitUnitID_DrehstarrKraft), Maß.Trägheit).ToAnzeigeWert()
+            Dim aktuellesGetriebe_Aktueller_Radmassentraegheit As TechnischerWert = CType(If(_regelstrecke.AppLast.RadKalkulation?.Rad?.Massentraegheit, 0), Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Trägheit, _radmassentraegheitUnitID_DrehstarrKraft), Maß.Trägheit).ToAnzeigeWert()
             Dim _radmasseUnitID As Short = GetRadEinheitenId("Masse")
-            Dim aktuellesGetriebe_Aktueller_Radmasse As TechnischerWert = CType(_regelstrecke.AppLast.RadKalkulation.Rad.Masse, Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Masse, _radmasseUnitID), Maß.Masse).ToAnzeigeWert()
+            Dim aktuellesGetriebe_Aktueller_Radmasse As TechnischerWert = CType(If(_regelstrecke.AppLast.RadKalkulation?.Rad?.Masse, 0), Double).ToTechnischerWert(NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(Maß.Masse, _radmasseUnitID), Maß.Masse).ToAnzeigeWert()
 
             .Cells(1, 0).Text = gApp.Language.Text("NORROVIO_Druck_Name")
             .Cells(2, 0).Text = gApp.Language.Text("norrovio_MTR_Durchmesser")
@@ -269,7 +271,7 @@ Partial Public Class DokumentationRegelstrecke
 
             ' Without a wheel, the value column stays empty and only labels and symbols are
             ' printed.
-            If _regelstrecke.AppLast.RadKalkulation.Rad IsNot Nothing Then
+            If _regelstrecke.AppLast.RadKalkulation?.Rad IsNot Nothing Then
 
                 .Cells(1, 2).Text = GetRadBenennung()
 

@@ -60,7 +60,7 @@ Namespace UI.Drucken
                     Case 3
                         FillErgebnis(table, Increment(reihe), GetFormattedParagraph("Lh<sub>PS3</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.VerzahnungPlanetenstufe3_Lebensdauer?.ToDriveControl()), Maß.Zeit, "h")
                     Case 4
-                        FillErgebnis(table, Increment(reihe), GetFormattedParagraph("Lh<sub>WI</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.VerzahnungPlanetenstufe1_Lebensdauer?.ToDriveControl()), Maß.Zeit, "h")
+                        FillErgebnis(table, Increment(reihe), GetFormattedParagraph("Lh<sub>WI</sub>"), GetErgebnisItemInStunden(_kalkulationsKern.Ergebnisse.Werte.VerzahnungWinkelstufe_Lebensdauer?.ToDriveControl()), Maß.Zeit, "h")
                 End Select
             Next
             DefiniereInnenabstandUndGridLines(table)

@@ -134,8 +134,8 @@ Namespace UI.Drucken
 
                 table = GetNewTable(NORROVIOColors.FensaniaHellGruen)
 
-                ' tableRowIndex is not reset for a new table, so row numbers carry on from the
-                ' previous table.
+                ' Each measuring point's table fills its rows from 1, below its header row.
+                tableRowIndex = 1
                 FillMessuhr(table, tableRowIndex, messuhr.J, DriveControl.Einheiten.Maß.Trägheit, "")
                 tableRowIndex += 1
                 FillMessuhr(table, tableRowIndex, messuhr.I, DriveControl.Einheiten.Maß.Undefiniert, "")
@@ -509,8 +509,8 @@ Namespace UI.Drucken
 
         Private Function GetRadBenennung() As String
             ' Swaps the untranslated language code inside the wheel name for its text in the
-            ' current language. The rest of the name is kept as it is.
-            Return _regelstrecke.AppLast.RadKalkulation.Rad.Benennung.Replace(Sprachcodes.Zubehoer_Rad.ToString(), gApp.Language.Text(Sprachcodes.Zubehoer_Rad.ToString()))
+            ' current language. The rest of the name is kept as it is; without a wheel it is Nothing.
+            Return _regelstrecke.AppLast.RadKalkulation?.Rad?.Benennung.Replace(Sprachcodes.Zubehoer_Rad.ToString(), gApp.Language.Text(Sprachcodes.Zubehoer_Rad.ToString()))
         End Function
 
         ''' <summary>
