@@ -462,8 +462,13 @@ namespace Telerik.WinControls.UI
     /// <summary>A text box with buttons on its sides.</summary>
     public class RadButtonTextBox : RadTextBox
     {
-        private readonly RadItemOwnerCollection _left = new RadItemOwnerCollection();
-        private readonly RadItemOwnerCollection _right = new RadItemOwnerCollection();
+        private readonly RadItemOwnerCollection _left, _right;
+        /// <summary>The side buttons are in this box's element tree, so their ElementTree names the box.</summary>
+        public RadButtonTextBox()
+        {
+            _left = new RadItemOwnerCollection(new RadElement { HostControl = this });
+            _right = new RadItemOwnerCollection(new RadElement { HostControl = this });
+        }
         public RadItemOwnerCollection LeftButtonItems { get { return _left; } }
         public RadItemOwnerCollection RightButtonItems { get { return _right; } }
     }

@@ -34,6 +34,58 @@ Namespace Program
             Assert.True(fehler.Count = 0, String.Join(vbNewLine, fehler))
         End Sub
 
+        ''' <summary>Label widths as the designer leaves them: set while the form is still hidden, or left at the declared default (issue 80).</summary>
+        <Fact>
+        Public Sub LabelWidth_SetBeforeTheFormShowsOrLeftAtItsDefault_GivesTheDesignedLabelWidth()
+            Tools.Programm.Starten()
+            Dim faktor = Math.Abs(Global.NORROVIO.DPI.Skalierung.SkalierungsFaktor.Width)
+            Using host As New Form(), wert As New Global.NORROVIO.UI.Controls.TechnischerWert(), box As New Global.NORROVIO.UI.Controls.LabelTextBoxControl()
+                host.Controls.Add(wert)
+                wert.LabelWidth = 50
+                Assert.True(wert.EnableLayoutWhitespace)
+                Assert.Equal(CInt(50 * faktor), Tools.Programm.Feld(Of Control)(wert, "BezeichnungLabel").MinimumSize.Width)
+                Assert.Equal(42, box.LabelWidth)
+                Assert.Equal(CInt((42 + CInt(21 * faktor)) * faktor), Tools.Programm.Feld(Of Control)(box, "BezeichnungLabel").MinimumSize.Width)
+            End Using
+        End Sub
+
+        ''' <summary>A printed Lambda bar (IstLambda) takes the Lambda colours: a Lambda above the yellow limit is red with white text at a load of 50 % (issue 80).</summary>
+        <Fact>
+        Public Sub DynamicProgressBar_IstLambda_ColoursByTheLambdaLimits()
+            Tools.Programm.Starten()
+            Dim gelb = Global.NORROVIO.Main.gApp.Environment.Config.LambdaWertGelb
+            Using bar As New Global.NORROVIO.UI.Controls.DynamicProgressBar() With {.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos, .IstLambda = True}
+                bar.ErgebnisItem = New Global.NORROVIO.DriveControl.Entities.KalkulationsErgebnis(gelb + 1, 50, "Ergebnis_Lambda", "", "Lambda", Global.NORROVIO.DriveControl.Einheiten.Maß.Dimensionslos, Global.NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Motor, "Lambda")
+                Assert.Equal(System.Drawing.Color.White, Tools.Programm.Feld(Of Control)(bar, "ProgressBar").ForeColor)
+            End Using
+        End Sub
+
+        ''' <summary>The calculator in a value box evaluates the typed text after the typing pause on the UI thread, as the timer's thread may touch no element (issue 80).</summary>
+        <Fact>
+        Public Sub CalculatorButton_AfterTheTypingPause_EvaluatesOnTheUiThread()
+            Tools.Programm.Starten()
+            Dim vorher = Threading.SynchronizationContext.Current
+            Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+            Try
+                Using host As New Form(), box As New Global.NORROVIO.UI.Controls.TechnischerWertTextBox()
+                    host.Controls.Add(box)
+                    host.Show()
+                    Dim rechner = Tools.Programm.Feld(Of Object)(box, "_calculatorDropDownButton")
+                    Dim threads As New Concurrent.ConcurrentQueue(Of Integer)
+                    AddHandler Tools.Programm.Feld(Of Telerik.WinControls.RadObject)(rechner, "_waitingBar").PropertyChanged, Sub() threads.Enqueue(Threading.Thread.CurrentThread.ManagedThreadId)
+                    Tools.Programm.Feld(Of Telerik.WinControls.UI.RadTextBoxElement)(rechner, "_calculationTextBox").Text = "1+2"
+                    Dim ende = DateTime.Now.AddSeconds(5)
+                    While threads.Count < 2 AndAlso DateTime.Now < ende
+                        System.Windows.Forms.Application.DoEvents()
+                        Threading.Thread.Sleep(10)
+                    End While
+                    Assert.Equal({Threading.Thread.CurrentThread.ManagedThreadId, Threading.Thread.CurrentThread.ManagedThreadId}, threads.ToArray())
+                End Using
+            Finally
+                Threading.SynchronizationContext.SetSynchronizationContext(vorher)
+            End Try
+        End Sub
+
     End Class
 
 End Namespace

@@ -175,6 +175,11 @@ Public Class CalculatorDropDownButtonElement : Inherits RadDropDownButtonElement
     ''' Runs once the typing pause passed to DelayedControlEventHandler has elapsed.
     ''' </summary>
     Private Async Sub DelayedTextChangedHandler_DelayedEvent(sender As Object, e As DelayedEventArgs) Handles _delayedTextChangedHandler.DelayedEvent
+        ' The timer raises this on a thread-pool thread, so it runs again on the UI thread.
+        If ElementTree.Control.InvokeRequired Then
+            ElementTree.Control.BeginInvoke(New EventHandler(Of DelayedEventArgs)(AddressOf DelayedTextChangedHandler_DelayedEvent), sender, e)
+            Return
+        End If
         CancelEvaluation()
         Await UpdateEvaluationResultAsync()
     End Sub

@@ -265,8 +265,8 @@ Public Class DynamicProgressBar
         End If
 
         ' Colours come from the result's own load and value, not from the rounded or clamped bar
-        ' value.
-        Dim barProperties As New ProgressBarControlProperties(Me.ErgebnisItem.Auslastung, Me.ErgebnisItem.Wert, AuslastungsbalkenTyp)
+        ' value. IstLambda colours by the Lambda rules.
+        Dim barProperties As New ProgressBarControlProperties(Me.ErgebnisItem.Auslastung, Me.ErgebnisItem.Wert, If(IstLambda, AuslastungsbalkenTyp.Lambda, AuslastungsbalkenTyp))
 
         ProgressBarExtensions.SetBarBackColor(ProgressBar.ProgressBarElement, barProperties.BarBackColor)
 

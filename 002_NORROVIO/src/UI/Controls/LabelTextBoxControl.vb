@@ -22,6 +22,8 @@ Public Class LabelTextBoxControl
         _isInDesignMode = (LicenseManager.UsageMode = LicenseUsageMode.Designtime) OrElse Me.DesignMode
 
         _bezeichnungAnzeigen = True
+        ' The designer leaves the declared default unwritten, so it is set here.
+        LabelWidth = DefaultBezeichnungLabelMinWidth
         ' AutoSize must be off first, or the height of 0 is replaced by the font height. With 0
         ' the second layout row takes no vertical space.
         LayoutTextBox.AutoSize = False

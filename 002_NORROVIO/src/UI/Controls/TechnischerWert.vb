@@ -41,6 +41,7 @@ Partial Public Class TechnischerWert
     Private _highlighted As Boolean
     Private _borderHighlighted As Boolean
     Private _labelWidth As Integer
+    Private _enableLayoutWhitespace As Boolean = True
     ''' <summary>
     ''' One shared instance serves all controls. Its handler takes the control from the sender.
     ''' </summary>
@@ -113,9 +114,11 @@ Partial Public Class TechnischerWert
     <ComponentModel.DefaultValue(True)>
     Public Property EnableLayoutWhitespace As Boolean
         Get
-            Return LayoutCheckBox.Visible
+            ' Kept in a field: the checkbox reads invisible while a parent is still hidden.
+            Return _enableLayoutWhitespace
         End Get
         Set(value As Boolean)
+            _enableLayoutWhitespace = value
             LayoutCheckBox.Visible = value
         End Set
     End Property
