@@ -176,9 +176,9 @@ Public Class XYChartKomplexeLastHelper
             ' The row offset comes from profile 1's count; active profiles all grow by the same
             ' amount, so one offset serves them. The last time in column 0 carries the time axis
             ' on from the previous interval.
-            lOffset = aPointCounts(1)
-            If aPointCounts(1) > 0 Then
-                lZusatzoffset = aDrawPointsTable(aPointCounts(1) - 1, 0)
+            lOffset = aPointCounts(0)
+            If aPointCounts(0) > 0 Then
+                lZusatzoffset = aDrawPointsTable(aPointCounts(0) - 1, 0)
             End If
             For j = 1 To l_iZusatzDatenCount
                 aPointCounts(j - 1) += l_iZusatzDatenProfilCount
@@ -326,9 +326,9 @@ Public Class XYChartKomplexeLastHelper
             If aDrawPointsTable Is Nothing Then ReDim aDrawPointsTable(svFunctionValuesCount - 1, 7)
 
             ' The offset and time continuation are the same as in AddDrawZusatzDataToPointArray.
-            lOffset = aPointCounts(1)
-            If aPointCounts(1) > 0 Then
-                lZusatzoffset = aDrawPointsTable(aPointCounts(1) - 1, 0)
+            lOffset = aPointCounts(0)
+            If aPointCounts(0) > 0 Then
+                lZusatzoffset = aDrawPointsTable(aPointCounts(0) - 1, 0)
             End If
             For j = 1 To l_iZusatzDatenCount
                 aPointCounts(j - 1) += svFunctionValuesCount

@@ -101,6 +101,30 @@ Namespace Selection
         End Sub
 
         ''' <summary>
+        ''' Issue 80: with one additional quantity, the additional-data chart puts each interval after
+        ''' the one before it, as it does with two: 2 + 1 s of segments and a 3.5 s move end at 6.5 s.
+        ''' </summary>
+        <Fact>
+        Public Sub ZusatzdatenDiagramm_MitEinerGroesse_ReihtDieIntervalleAneinander()
+            Dim last = Segmente()
+            Bewegung(last)
+            Dim zaehler As Integer() = Nothing
+            Dim tabelle(12, 7) As Double
+            For Each intervall In last.ZeitIntervalle
+                If TypeOf intervall Is EinzelSegment Then
+                    CType(intervall, EinzelSegment).ZusatzDatenList.RemoveRange(1, CType(intervall, EinzelSegment).ZusatzDatenList.Count - 1)
+                    Global.NORROVIO.Helpers.XYChartKomplexeLastHelper.AddEinzelSegmentZusatzDataToPointArray(intervall, zaehler, tabelle, 2)
+                Else
+                    CType(intervall, Global.NORROVIO.Load.Zeitverlauf.Bewegung).ZusatzDatenList.RemoveRange(1, CType(intervall, Global.NORROVIO.Load.Zeitverlauf.Bewegung).ZusatzDatenList.Count - 1)
+                    Global.NORROVIO.Helpers.XYChartKomplexeLastHelper.AddDrawZusatzDataToPointArray(intervall, zaehler, tabelle, 2)
+                End If
+            Next
+            Assert.Equal(12, zaehler(0))
+            Assert.Equal({0.0, 2.0, 2.0, 3.0, 3.0}, Enumerable.Range(0, 5).Select(Function(i) Math.Round(tabelle(i, 0), 6)))
+            Assert.Equal(6.5, tabelle(11, 0), 6)
+        End Sub
+
+        ''' <summary>
         ''' Issue 29: the design's load button opens the definition with File > Import enabled, and a
         ''' CSV file of two segments imported through it replaces the move.
         ''' </summary>
