@@ -86,7 +86,7 @@ Public Class BestellAnfrageForm
         End If
 
         If txtPos2.Text.Length = 0 Then
-            txtPos2.Enabled = False
+            txtPos2.Enabled = txtPos1.Text.Length > 0
             txtPos3.Text = Nothing
             txtPos3.Enabled = False
         End If
@@ -95,7 +95,7 @@ Public Class BestellAnfrageForm
     Private Sub txtPos3_TextChanged(sender As Object, e As EventArgs) Handles txtPos3.TextChanged
 
         If txtPos3.Text.Length = 0 Then
-            txtPos3.Enabled = False
+            txtPos3.Enabled = txtPos2.Text.Length > 0
         End If
     End Sub
 

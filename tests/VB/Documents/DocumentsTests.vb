@@ -303,6 +303,20 @@ Namespace Documents
             End Using
         End Sub
 
+        ''' <summary>Issue 80: a tier typed and deleted again leaves its box open for a new entry while the tier before it is filled.</summary>
+        <Fact>
+        Public Sub Bestellanfrage_GeloeschteStaffel_BleibtEingebbar()
+            Using form = Bestellanfrage("", "10", "50", "100")
+                Feld(Of Control)(form, "txtPos3").Text = ""
+                Assert.True(Feld(Of Control)(form, "txtPos3").Enabled)
+                Feld(Of Control)(form, "txtPos2").Text = ""
+                Assert.True(Feld(Of Control)(form, "txtPos2").Enabled)
+                Assert.False(Feld(Of Control)(form, "txtPos3").Enabled)
+                Feld(Of Control)(form, "txtPos1").Text = ""
+                Assert.False(Feld(Of Control)(form, "txtPos2").Enabled)
+            End Using
+        End Sub
+
         Private Function CadDaten() As CadDatenForm
             Dim form As New CadDatenForm With {
                 .Motor = _strecke.Motor, .Getriebe = _strecke.Getriebe, .Produktschluessel = _strecke.VollständigerProduktschlüssel,
