@@ -113,6 +113,7 @@ Public Class BestellAnfrageForm
         If txtBemerkungen.Text.Length > 200 Then
             DriveControl.Manager.MessageBoxManager.Show(Main.gApp.Language.Text("NORROVIO_Dialog_Textlaenge") & vbNewLine & Main.gApp.Language.Text("NORROVIO_Dialog_BemerkungAendern"),
                                     MsgBoxStyle.Exclamation, Main.gApp.Language.Text("NORROVIO_Dialog_TextlaengeVerkleinern"))
+            Me.DialogResult = DialogResult.None
             Return
         End If
 

@@ -299,6 +299,8 @@ Namespace Documents
             Using form = Bestellanfrage(New String("x"c, 201), "10")
                 Feld(Of Telerik.WinControls.UI.RadButton)(form, "OkRadButton").PerformClick()
                 Assert.Empty(form.Staffeln)
+                ' Issue 80: the dialog stays open with what was typed, so the remark can be shortened.
+                Assert.Equal(DialogResult.None, form.DialogResult)
                 Assert.DoesNotContain(System.Windows.Forms.Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is Global.Nova.UI.Printing.frmPreView)
             End Using
         End Sub
