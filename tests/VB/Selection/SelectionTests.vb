@@ -156,6 +156,18 @@ Namespace Selection
                 Klicken(filter, "ÜbernehmenButton")
                 Assert.All(_strecke.GetriebefilterManager.VerfügbareGetriebe, Sub(g) Assert.Equal("NP", g.Serie))
 
+                ' Issue 80: a thumb let go on an available backlash (6, 8, 10 arcmin) or ratio (5, 10, 25) keeps that value.
+                Dim loslassen = Sub(leiste As String, links As Boolean, wert As Single)
+                                    Dim bereich = Feld(Of Telerik.WinControls.UI.RadTrackBar)(filter, leiste).Ranges(0)
+                                    If links Then bereich.Start = wert Else bereich.End = wert
+                                    filter.GetType().GetMethod(leiste & "_MouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(filter, {Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+                                    Assert.Equal(wert, If(links, bereich.Start, bereich.End))
+                                End Sub
+                loslassen("VerdrehspielTrackBar", True, 8)
+                loslassen("VerdrehspielTrackBar", False, 8)
+                loslassen("ÜbersetzungTrackBar", True, 10)
+                loslassen("ÜbersetzungTrackBar", False, 10)
+
                 Klicken(filter, "KeineGetriebeButton")
                 Assert.Empty(_strecke.GetriebefilterManager.Produktfilter.VerfügbareGetriebe)
                 Assert.False(Feld(Of Telerik.WinControls.UI.RadButton)(filter, "ÜbernehmenButton").Enabled)

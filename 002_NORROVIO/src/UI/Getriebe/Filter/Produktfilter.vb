@@ -180,18 +180,18 @@ Partial Public Class Produktfilter
 
         Select Case regler
             Case Orientation.Left
-                ' The left thumb snaps up to the smallest available backlash above the rounded
+                ' The left thumb snaps up to the smallest available backlash at or above the rounded
                 ' position. With values {3, 5, 8} and the thumb at 4.4, min is 4 and the thumb
                 ' moves to 5.
-                value = Me.FilterManager.Produktfilter.AlleVerdrehspiele(ListSortDirection.Ascending).FirstOrDefault(Function(v) v > min)
+                value = Me.FilterManager.Produktfilter.AlleVerdrehspiele(ListSortDirection.Ascending).FirstOrDefault(Function(v) v >= min)
                 ' FirstOrDefault returns 0 when no value qualifies, so 0 leaves the thumb where it
                 ' is.
                 If value <> 0 Then VerdrehspielTrackBar.Ranges(0).Start = value
             Case Orientation.Right
-                ' The right thumb snaps down to the largest available backlash below the rounded
+                ' The right thumb snaps down to the largest available backlash at or below the rounded
                 ' position. With {3, 5, 8} and the thumb at 6.7, max is 7 and the thumb moves to
                 ' 5.
-                value = Me.FilterManager.Produktfilter.AlleVerdrehspiele(ListSortDirection.Descending).FirstOrDefault(Function(v) v < max)
+                value = Me.FilterManager.Produktfilter.AlleVerdrehspiele(ListSortDirection.Descending).FirstOrDefault(Function(v) v <= max)
                 If value <> 0 Then VerdrehspielTrackBar.Ranges(0).End = value
             ' Any orientation other than Left or Right raises an error instead of being ignored.
             Case Else : Throw New UnhandledEnumValueException(regler)
@@ -228,10 +228,10 @@ Partial Public Class Produktfilter
         Select Case regler
             Case Orientation.Left
                 ' Same snapping as for backlash, applied to the available ratios.
-                value = Me.FilterManager.Produktfilter.AlleÜbersetzungen(ListSortDirection.Ascending).FirstOrDefault(Function(o) o > min)
+                value = Me.FilterManager.Produktfilter.AlleÜbersetzungen(ListSortDirection.Ascending).FirstOrDefault(Function(o) o >= min)
                 If value <> 0 Then ÜbersetzungTrackBar.Ranges(0).Start = value
             Case Orientation.Right
-                value = Me.FilterManager.Produktfilter.AlleÜbersetzungen(ListSortDirection.Descending).FirstOrDefault(Function(o) o < max)
+                value = Me.FilterManager.Produktfilter.AlleÜbersetzungen(ListSortDirection.Descending).FirstOrDefault(Function(o) o <= max)
                 If value <> 0 Then ÜbersetzungTrackBar.Ranges(0).End = value
             Case Else : Throw New UnhandledEnumValueException(regler)
         End Select
