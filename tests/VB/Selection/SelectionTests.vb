@@ -230,6 +230,21 @@ Namespace Selection
             Assert.Equal(motor.Nenndrehmoment, Feld(Of TechnischerWert)(_strecke, "TechnischeDatenMotor_TN").KalkWert, 3)
         End Sub
 
+        ''' <summary>Issue 80: a design file's own motor that the database does not hold yet is stored and taken as an available motor.</summary>
+        <Fact>
+        Public Sub EigenerMotor_AusDerDateiNochNichtInDerDatenbank_IstVerfuegbar()
+            Dim motor As New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True, .Hersteller = "Dateibau", .Baureihe = "DB", .GrundTyp = "DB70", .SpezialTyp = "S1", .Spannung = 400, .Spannungstyp = "AC", .Flanschtyp = "B5", .Nenndrehmoment = 2}
+            Dim datei As New Global.NORROVIO.Serialization.V5.Regelstrecke.Regelstrecke With {.CustomerMotor = Global.NORROVIO.Serialization.V5.Regelstrecke.EigeneMotoren.CustomerMotor.FromDriveControl(motor)}
+            _strecke.GetType().GetMethod("SetMotor", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {datei.GetType(), GetType(Boolean), GetType(Boolean)}, Nothing).Invoke(_strecke, {datei, False, False})
+            Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository
+            Try
+                Assert.Contains(_strecke.Motor, Feld(Of Global.NORROVIO.Lib.Filter.Motorenfilter.MotorenfilterManager)(_strecke, "MotorenfilterManager").VerfügbareMotoren)
+                Assert.Equal(Drawing.Color.Black, Feld(Of Control)(_strecke, "MotorGrundtypDropDown").ForeColor)
+            Finally
+                repository.DeleteMotor(repository.GetEigeneMotoren().Single(Function(m) m.Hersteller = "Dateibau"))
+            End Try
+        End Sub
+
         <Fact>
         Public Sub EigenerMotor_OhneHerstellerNichtGespeichert_SonstAngelegtGeaendertUndGeloescht()
             Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository

@@ -182,6 +182,7 @@ Partial Public Class Regelstrecke
             Dim motorFromDb = DriveControl.Repositories.Repositories.Current.MotorRepository.GetMotor(key)
             If motorFromDb Is Nothing Then
                 DriveControl.Repositories.Repositories.Current.MotorRepository.InsertMotor(motor)
+                MotorenfilterManager.RefreshMotoren()
             Else
                 ' Takes MotorenNr from the stored record so that a later UpdateMotor targets that
                 ' record. Standard values are applied before the comparison so that fields the
