@@ -86,6 +86,39 @@ Namespace Program
             End Try
         End Sub
 
+        ''' <summary>The value boxes with a check box or radio button check a value given in another unit, and a unit choice, against their limits in that unit.</summary>
+        <Fact>
+        Public Sub TechnischerWertMitCheckBoxOderRadioButton_ConvertTheirLimitsToTheUnitOfAGivenValue()
+            Tools.Programm.Starten()
+            Dim einheiten = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheiten(Global.NORROVIO.DriveControl.Einheiten.Maß.Temperatur)
+            Dim kelvin = einheiten.First(Function(e) e.EinheitenID = 1), celsius = einheiten.First(Function(e) e.EinheitenID = 2)
+            For Each c As Object In {New Global.NORROVIO.UI.Controls.TechnischerWertMitCheckBox(), New Global.NORROVIO.UI.Controls.TechnischerWertMitRadioButton()}
+                Using CType(c, IDisposable)
+                    ' Shown in °C, limited to 233.15 K .. 333.15 K (the calculation unit): -40 °C .. 60 °C.
+                    c.DefaultEinheitenID = CType(2, Short?) : c.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Temperatur
+                    c.Maximum = 333.15 : c.Minimum = 233.15
+                    c.TechnischerWert = New Global.NORROVIO.DriveControl.Einheiten.TechnischerWert(300, kelvin, Global.NORROVIO.DriveControl.Einheiten.Maß.Temperatur)
+                    Dim box = Tools.Programm.Feld(Of Global.NORROVIO.UI.Controls.TechnischerWertTextBox)(c, "WertTextBox")
+                    Assert.Equal(300.0, box.Wert)
+                    Assert.Equal(333.15, box.Maximum.Value, 6)
+
+                    ' The user's choice of °C and then K.
+                    c.Einheit = celsius : c.Einheit = kelvin
+                    Assert.Equal(233.15, box.Minimum.Value, 6)
+                End Using
+            Next
+        End Sub
+
+        ''' <summary>A lone sign, which the box lets a user type to start a number, is read as 0 on a click into the box and when it is left.</summary>
+        <Fact>
+        Public Sub TechnischerWertTextBox_ReadsALoneSignAsZero()
+            Using box As New Global.NORROVIO.UI.Controls.TechnischerWertTextBox With {.Text = "+"}
+                GetType(Global.NORROVIO.UI.Controls.TechnischerWertTextBox).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {EventArgs.Empty})
+                box.EndEdit()
+                Assert.Equal(0.0, box.Wert)
+            End Using
+        End Sub
+
     End Class
 
 End Namespace

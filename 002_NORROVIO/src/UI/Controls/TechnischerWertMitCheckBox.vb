@@ -418,6 +418,9 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
     End Sub
 
     Private Sub SetMinMaxEinheitenAbhängig()
+        ' The old limits are cleared first, so a new minimum is not checked against the maximum in
+        ' the previous unit (233.15 K against 60 °C).
+        WertTextBox.SetMinMax(Nothing, Nothing)
         ' Without a selected unit the limits are passed on unconverted.
         If Me.IsDesignTime(Me.DesignMode) OrElse
            GetAusgewählteEinheit() Is Nothing Then
@@ -466,9 +469,12 @@ Public Class TechnischerWertMitCheckBox : Inherits NORROVIO.UI.Common.NorrovioCo
                 ' Resets the flag to False in any case instead of restoring it, so it must not run
                 ' where a caller needs the flag to stay set.
                 _changeIntern = True
-                WertTextBox.Wert = _technischerWert.Wert
-                ' Requires a non-Nothing Einheit on the value.
+                ' Requires a non-Nothing Einheit on the value. The selection handler skips this
+                ' selection, so the limits are converted here, before the value is checked against
+                ' them.
                 EinheitenDropDown.SelectedValue = _technischerWert.Einheit.EinheitenID
+                SetMinMaxEinheitenAbhängig()
+                WertTextBox.Wert = _technischerWert.Wert
             End If
         Finally
             _changeIntern = False

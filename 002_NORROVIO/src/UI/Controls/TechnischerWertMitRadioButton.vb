@@ -335,6 +335,9 @@ Partial Public Class TechnischerWertMitRadioButton
     ''' Setzt die gegebenen Maximal- und Minimalwerte nach der ausgewählten Einheit.
     ''' </summary>
     Private Sub SetMinMaxEinheitenAbhängig()
+        ' The old limits are cleared first, so a new minimum is not checked against the maximum in
+        ' the previous unit (233.15 K against 60 °C).
+        Me.WertTextBox.SetMinMax(Nothing, Nothing)
         ' With no unit selected, the limits are passed on unconverted, in the calculation unit.
         If Me.IsDesignTime(Me.DesignMode) OrElse Me.GetAusgewählteEinheit Is Nothing Then
             Me.WertTextBox.Minimum = Me._minimum
@@ -400,9 +403,11 @@ Partial Public Class TechnischerWertMitRadioButton
             ' exactly as stored.
             Me.ChangeIntern = True
 
-            Me.WertTextBox.Wert = Me._technischerWert.Wert
-            ' The dropdown handler skips this selection, so limits are not reconverted here.
+            ' The dropdown handler skips this selection, so the limits are reconverted here,
+            ' before the value is checked against them.
             Me.EinheitenDropDown.SelectedValue = Me._technischerWert.Einheit.EinheitenID
+            Me.SetMinMaxEinheitenAbhängig()
+            Me.WertTextBox.Wert = Me._technischerWert.Wert
 
         Finally
             Me.ChangeIntern = False

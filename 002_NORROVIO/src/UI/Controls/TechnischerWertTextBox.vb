@@ -227,7 +227,7 @@ Public Class TechnischerWertTextBox
         MyBase.OnClick(e)
 
         ' Selecting an empty or zero text lets the next keystroke replace it.
-        If String.IsNullOrEmpty(Text) OrElse Double.Parse(Text) = 0 Then
+        If String.IsNullOrEmpty(Text) OrElse GetAktuelleEingabe() = 0 Then
             SelectAll()
         End If
 
@@ -352,9 +352,10 @@ Public Class TechnischerWertTextBox
 
     Private Function GetAktuelleEingabe() As Double
 
-        ' Empty text counts as 0.
-        If String.IsNullOrEmpty(Text) Then Return 0
-        Return Double.Parse(Text, ZahlenformatManager.Instance.GetEffektivesZahlenFormat())
+        ' Empty text, and a lone sign as typed to start a number, counts as 0.
+        Dim zahlenFormat = ZahlenformatManager.Instance.GetEffektivesZahlenFormat()
+        If String.IsNullOrEmpty(Text) OrElse Text = zahlenFormat.PositiveSign OrElse Text = zahlenFormat.NegativeSign Then Return 0
+        Return Double.Parse(Text, zahlenFormat)
 
     End Function
 
