@@ -86,18 +86,19 @@ Namespace Program
             End Try
         End Sub
 
-        ''' <summary>The value boxes with a check box or radio button check a value given in another unit, and a unit choice, against their limits in that unit.</summary>
+        ''' <summary>The value boxes, also those with a check box or radio button, check a value given in another unit, and a unit choice, against their limits in that unit.</summary>
         <Fact>
-        Public Sub TechnischerWertMitCheckBoxOderRadioButton_ConvertTheirLimitsToTheUnitOfAGivenValue()
+        Public Sub TechnischerWertUndMitCheckBoxOderRadioButton_ConvertTheirLimitsToTheUnitOfAGivenValue()
             Tools.Programm.Starten()
             Dim einheiten = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheiten(Global.NORROVIO.DriveControl.Einheiten.Maß.Temperatur)
             Dim kelvin = einheiten.First(Function(e) e.EinheitenID = 1), celsius = einheiten.First(Function(e) e.EinheitenID = 2)
-            For Each c As Object In {New Global.NORROVIO.UI.Controls.TechnischerWertMitCheckBox(), New Global.NORROVIO.UI.Controls.TechnischerWertMitRadioButton()}
+            For Each c As Object In {New Global.NORROVIO.UI.Controls.TechnischerWert(), New Global.NORROVIO.UI.Controls.TechnischerWertMitCheckBox(), New Global.NORROVIO.UI.Controls.TechnischerWertMitRadioButton()}
                 Using CType(c, IDisposable)
                     ' Shown in °C, limited to 233.15 K .. 333.15 K (the calculation unit): -40 °C .. 60 °C.
                     c.DefaultEinheitenID = CType(2, Short?) : c.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Temperatur
                     c.Maximum = 333.15 : c.Minimum = 233.15
-                    c.TechnischerWert = New Global.NORROVIO.DriveControl.Einheiten.TechnischerWert(300, kelvin, Global.NORROVIO.DriveControl.Einheiten.Maß.Temperatur)
+                    Dim wert As New Global.NORROVIO.DriveControl.Einheiten.TechnischerWert(300, kelvin, Global.NORROVIO.DriveControl.Einheiten.Maß.Temperatur)
+                    If TypeOf c Is Global.NORROVIO.UI.Controls.TechnischerWert Then c.bac = wert Else c.TechnischerWert = wert
                     Dim box = Tools.Programm.Feld(Of Global.NORROVIO.UI.Controls.TechnischerWertTextBox)(c, "WertTextBox")
                     Assert.Equal(300.0, box.Wert)
                     Assert.Equal(333.15, box.Maximum.Value, 6)

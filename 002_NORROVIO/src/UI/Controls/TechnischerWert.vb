@@ -485,8 +485,11 @@ Partial Public Class TechnischerWert
             ' With the flag set, writing the box and dropdown raises neither ValueChanged nor
             ' EinheitChanged.
             _changeIntern = True
-            WertTextBox.Wert = _technischerWert.Wert
+            ' The selection handler skips this selection, so the limits are converted here, before
+            ' the value is checked against them.
             EinheitenDropDown.SelectedValue = _technischerWert.Einheit.EinheitenID
+            SetMinMaxEinheitenAbhängig()
+            WertTextBox.Wert = _technischerWert.Wert
         Finally
             _changeIntern = False
         End Try
