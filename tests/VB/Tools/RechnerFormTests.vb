@@ -57,6 +57,32 @@ Namespace Tools
             End Using
         End Sub
 
+        ''' <summary>
+        ''' Issue 82: in a movement row made constant after E2 was entered, the calculator's force goes to
+        ''' A1 and from there to every phase.
+        ''' </summary>
+        <Fact>
+        Public Sub Zentripetalkraftrechner_InAConstantMovementRow_FillsEveryPhase()
+            Starten()
+            Using fenster As New Form
+                Dim vorgaben As New Global.NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.DatenDefaults("Fz", "Fz", Global.NORROVIO.DriveControl.Einheiten.Maß.Kraft, "") With {.ZentripetalkraftRechnerButtonAnzeigen = True}
+                Dim zeile As New Global.NORROVIO.UI.Last.Controls.BewegungZusatzDatenRow(fenster, vorgaben, New Global.NORROVIO.Load.Zeitverlauf.BewegungZusatzDatenItem, Nothing)
+                AddHandler zeile.ZentripetalkraftDatenBenoetigt, Sub(s, e)
+                                                                      e.MasseLast = 250 : e.MasseFahrzeug = 50 : e.Geschwindigkeit = 100
+                                                                  End Sub
+                fenster.Show()
+                zeile.GetType().GetMethod("twcDataE2_Enter", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(zeile, {zeile, EventArgs.Empty})
+                Feld(Of Telerik.WinControls.UI.RadCheckBox)(zeile, "chkConst").Checked = True
+                Modal(Sub() Feld(Of Telerik.WinControls.UI.RadButton)(zeile, "RechnerButton").PerformClick(),
+                      Sub(f)
+                          Eingeben(Feld(Of TechnischerWert)(f, "KurvenradiusTechnischerWert"), "1000")
+                          Feld(Of Telerik.WinControls.UI.RadButton)(f, "UebernehmenRadButton").PerformClick()
+                      End Sub)
+                Dim daten = zeile.ZusatzDatenItem.SegmenteZusatzDaten
+                Assert.All({daten(1).StartWert, daten(2).EndWert, daten(4).EndWert}, Sub(w) Assert.Equal(3000000.0, w, 3))
+            End Using
+        End Sub
+
         ''' <summary>A system of one body given by its mass (400 kg) and inertia (20 kgcm²), as a load panel keeps it.</summary>
         Private Shared Function EinKoerper() As Global.NORROVIO.Lib.Rechner.Mtr.Gesamtsystem
             Dim system As New Global.NORROVIO.Lib.Rechner.Mtr.Gesamtsystem(Nothing)

@@ -211,10 +211,10 @@ Namespace UI.Last.Controls
         Private Sub RechnerButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RechnerButton.Click
             Cursor.Current = Cursors.WaitCursor
 
-            ' The target field is picked before any dialog opens, from the last field entered.
-            ' CurSelValueType must be Anfang or Ende and _activPhase must be 1 to 4, otherwise
-            ' GetTechnischenWert throws.
-            Dim cWert As UI.Controls.TechnischerWert = GetTechnischenWert(CurSelValueType, _activPhase)
+            ' The target field is picked before any dialog opens: A1 while the row is constant,
+            ' otherwise the last field entered. CurSelValueType must be Anfang or Ende and
+            ' _activPhase must be 1 to 4, otherwise GetTechnischenWert throws.
+            Dim cWert As UI.Controls.TechnischerWert = If(chkConst.Checked, twcDataA1, GetTechnischenWert(CurSelValueType, _activPhase))
 
             'mtr => Massenträgheitsmoment
             '09.02.2018 Vorerst wird nur Masse und Trägheit unterstützt Radius Start/Ende ist zu viel des guten
@@ -285,8 +285,8 @@ Namespace UI.Last.Controls
         End Sub
 
         ''' <summary>
-        ''' Only the phase is reset. CurSelValueType keeps its last value, so the next calculator
-        ''' result goes to phase 1 at that time point.
+        ''' Only the phase is reset. CurSelValueType keeps its last value, so outside constant mode
+        ''' the next calculator result goes to phase 1 at that time point.
         ''' </summary>
         Private Sub BewegungZusatzDatenRow_Leave(sender As Object, e As EventArgs) Handles Me.Leave
             _activPhase = 1
@@ -299,7 +299,7 @@ Namespace UI.Last.Controls
 
         Private Sub twcDataA2_Enter(sender As Object, e As EventArgs) Handles twcDataA2.Enter
             ' Read-only fields don't move the calculator target. In constant mode only A1 is
-            ' editable, so the target stays on the last writable field entered.
+            ' editable, and the calculators write to A1.
             If Not twcDataA2.ReadOnly Then
                 _activPhase = 2
                 CurSelValueType = Zeitpunkt.Start
@@ -475,7 +475,7 @@ Namespace UI.Last.Controls
 
                 _massenTraegheitGesamtsystem = gesamtSystem
                 Dim wert = GetMassenTraegheitsWert(Me._massenTraegheitGesamtsystem)
-                Dim cWert As UI.Controls.TechnischerWert = GetTechnischenWert(CurSelValueType, _activPhase)
+                Dim cWert As UI.Controls.TechnischerWert = If(chkConst.Checked, twcDataA1, GetTechnischenWert(CurSelValueType, _activPhase))
                 cWert.KalkWert = wert
                 If chkConst.Checked Then
                     SetConstData()
