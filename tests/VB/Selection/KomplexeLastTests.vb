@@ -78,6 +78,12 @@ Namespace Selection
             _definition.Show()
             Dim grid = Feld(Of Telerik.WinControls.UI.RadGridView)(_definition, "LastRadGridView")
             Assert.Equal(6, grid.Rows.Count)
+            ' Issue 82: cells without a value (an unbound column) in the move's rows merge as empty.
+            Dim leer As New Telerik.WinControls.UI.GridViewTextBoxColumn("Leer")
+            grid.Columns.Add(leer)
+            Aufruf(_definition, "MergeVertically", grid, {leer.Index})
+            Assert.Equal(Drawing.Color.Transparent, grid.Rows(5).Cells(leer.Index).Style.ForeColor)
+            grid.Columns.Remove(leer)
 
             grid.Rows(0).IsCurrent = True
             Modal(Sub() Aufruf(_definition, "mnuEdit_Click", Nothing, EventArgs.Empty),

@@ -181,7 +181,7 @@ Partial Public Class KomplexeLastDefinition
                         Dim _sourceCell As GridViewCellInfo = _firstRowOfCurrentPosition.Cells(_currentColIndex)
                         Dim _currentCell As GridViewCellInfo = _row.Cells(_currentColIndex)
 
-                        _cellValue = If(String.IsNullOrEmpty(_sourceCell.Value.ToString),
+                        _cellValue = If(String.IsNullOrEmpty(_sourceCell.Value?.ToString),
                                         If(_sourceCell Is Nothing OrElse _sourceCell.Value Is Nothing,
                                            String.Empty,
                                            _cellValue),
