@@ -183,6 +183,27 @@ Namespace Selection
             End Using
         End Sub
 
+        ''' <summary>
+        ''' Issue 82: the additional data dialog with a change, closed and kept open by Cancel to the save
+        ''' question, still hands an inertia calculator result to every interval.
+        ''' </summary>
+        <Fact>
+        Public Sub Zusatzdaten_SchliessenAbgebrochen_RechnerErreichtAlleIntervalle()
+            Dim last = Segmente()
+            Using edit As New ZusatzdatenEdit(last.ZeitIntervalle, _apps, last.ZeitIntervalle(0))
+                edit.Show()
+                Dim zeile = edit.Controls.OfType(Of Global.NORROVIO.UI.Last.Controls.SegmentZusatzDatenRow)().First(Function(r) r.ZusatzDatenDefaults.MassentraegheitsRechnerButtonAnzeigen)
+                Eingeben(zeile.StartDataTechnischerWertControl, "7")
+                Assert.True(edit.Changed)
+                Modal(Sub() edit.Close(), Sub(f) f.DialogResult = DialogResult.Cancel)
+                Assert.True(edit.Visible)
+                Modal(Sub() Klicken(zeile, "RechnerButton"), Sub(f) Klicken(f, "UebernehmenButton"))
+                Dim segmente = last.ZeitIntervalle.Cast(Of EinzelSegment)().ToList()
+                Assert.NotNull(segmente(0).Massentraegheitsrechner)
+                Assert.Same(segmente(0).Massentraegheitsrechner, segmente(1).Massentraegheitsrechner)
+            End Using
+        End Sub
+
         <Fact>
         Public Sub BeschaedigteCsv_WirdNichtUebernommen()
             File.WriteAllText(_datei, "t;n_a" & vbCrLf & "s;1/min" & vbCrLf & "eins;x#?" & vbCrLf)

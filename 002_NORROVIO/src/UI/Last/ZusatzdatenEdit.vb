@@ -224,6 +224,10 @@ Public Class ZusatzdatenEdit
                 Changed = False
             Case MsgBoxResult.Cancel
                 e.Cancel = True
+                ' The form stays open, so its rows report inertia calculator changes again.
+                For Each zusatzdatenRow As SegmentZusatzDatenRow In _massenTraegheitGeaendertEventSegment
+                    AddHandler zusatzdatenRow.MassenTraegheitRechnerGeaendert, AddressOf MassenTraegheitsRechnerGeaendertSegment
+                Next
         End Select
     End Sub
 
