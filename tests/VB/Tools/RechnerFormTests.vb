@@ -83,6 +83,26 @@ Namespace Tools
             End Using
         End Sub
 
+        <Fact>
+        Public Sub Kraftzerlegungsrechner_SplitsTheForce_AndAForceOfZeroLeavesNothingToApply()
+            Starten()
+            Using f As New KraftzerlegungsRechner(Nothing)
+                f.Show()
+                Eingeben(Feld(Of TechnischerWert)(f, "KraftTechnischerWert"), "10")
+                Eingeben(Feld(Of TechnischerWert)(f, "WinkelTechnischerWert"), "30")
+                ' 10 N at 30°: axial 10 · cos 30° = 8.66025 N, radial 10 · sin 30° = 5 N.
+                Assert.Equal(8.66025, f.AxialKraft, 5)
+                Assert.Equal(5.0, f.RadialKraft, 5)
+                Assert.True(Feld(Of Telerik.WinControls.UI.RadButton)(f, "UebernehmenRadButton").Enabled)
+
+                ' The force set back to 0 has no components, and nothing is left to apply.
+                Eingeben(Feld(Of TechnischerWert)(f, "KraftTechnischerWert"), "0")
+                Assert.Equal(0.0, f.AxialKraft, 5)
+                Assert.Equal(0.0, f.RadialKraft, 5)
+                Assert.False(Feld(Of Telerik.WinControls.UI.RadButton)(f, "UebernehmenRadButton").Enabled)
+            End Using
+        End Sub
+
         ''' <summary>A system of one body given by its mass (400 kg) and inertia (20 kgcm²), as a load panel keeps it.</summary>
         Private Shared Function EinKoerper() As Global.NORROVIO.Lib.Rechner.Mtr.Gesamtsystem
             Dim system As New Global.NORROVIO.Lib.Rechner.Mtr.Gesamtsystem(Nothing)

@@ -81,12 +81,9 @@ Public Class KraftzerlegungsRechner
     End Sub
 
     Private Sub EingabeTechnischerWert_ValueChanged(sender As Object, e As EventArgs) Handles KraftTechnischerWert.ValueChanged, WinkelTechnischerWert.ValueChanged
-        ' A zero force skips the calculation, so results and the Apply state keep their previous
-        ' values.
-        If (KraftTechnischerWert.Wert <> 0) Then
-            Cursor.Current = Cursors.WaitCursor
-            Berechne()
-        End If
+        ' A zero force is calculated too, so its zero results disable Apply.
+        Cursor.Current = Cursors.WaitCursor
+        Berechne()
     End Sub
 
 #End Region
