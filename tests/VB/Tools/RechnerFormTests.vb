@@ -172,6 +172,30 @@ Namespace Tools
             End Using
         End Sub
 
+        ''' <summary>The save dialog proposes a file name of today's date even where the date is written with slashes (English, British dates).</summary>
+        <Fact>
+        Public Sub Massentraegheitsrechner_ProposesADatedFileNameWithoutFolders()
+            Starten()
+            Dim sprache = Global.NORROVIO.Main.gApp.Language.TwoLetterIsoLanguageName, kultur = Threading.Thread.CurrentThread.CurrentCulture
+            Global.NORROVIO.Main.gApp.Language.TwoLetterIsoLanguageName = "EN"
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+            Try
+                Using f As New MassentraegheitsRechner(True, False)
+                    f.Show()
+                    Dim vorschlag As String = Nothing
+                    Modal(Sub() Feld(Of Telerik.WinControls.UI.RadButton)(f, "SystemSpeichernRadButton").PerformClick(),
+                          Sub(d)
+                              vorschlag = Alle(d).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text
+                              d.CancelButton.PerformClick()
+                          End Sub)
+                    Assert.StartsWith(Date.Today.ToString("dd-MM-yyyy") & "_", vorschlag)
+                End Using
+            Finally
+                Global.NORROVIO.Main.gApp.Language.TwoLetterIsoLanguageName = sprache
+                Threading.Thread.CurrentThread.CurrentCulture = kultur
+            End Try
+        End Sub
+
         <Fact>
         Public Sub Teilkreisrechner_GivesTheDiameterInItsLengthUnit_AndRefusesASteepHelixAngle()
             Starten()

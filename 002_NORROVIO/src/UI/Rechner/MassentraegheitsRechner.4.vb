@@ -41,9 +41,9 @@ Partial Public Class MassentraegheitsRechner
         Dim sprache = GetCurrentCultureInfo()
 
         Using sfd As New SaveFileDialog()
-            ' The default file name is the current date in the culture's short date pattern,
-            ' followed by the translated type name.
-            sfd.FileName = $"{DateTime.Now.ToString(sprache.DateTimeFormat.ShortDatePattern)}_{Main.gApp.Language.Text(GesamtsystemLoader.Instance.TypeLanguageCodeName)}"
+            ' The default file name is the current date in the culture's short date pattern, its
+            ' slashes turned into dashes, followed by the translated type name.
+            sfd.FileName = $"{DateTime.Now.ToString(sprache.DateTimeFormat.ShortDatePattern).Replace("/", "-")}_{Main.gApp.Language.Text(GesamtsystemLoader.Instance.TypeLanguageCodeName)}"
             sfd.Filter = GesamtsystemLoader.Instance.GetDateiSpeichernDialogFilter()
             ' The last writable extension is used as the default.
             sfd.DefaultExt = GesamtsystemLoader.Instance.WritableFileExtensions.Last
