@@ -116,6 +116,25 @@ Namespace Selection
             Assert.Equal(t2max, Feld(Of TechnischerWert)(_strecke, "TechnischeDatenGetriebe_T2max").KalkWert, 3)
         End Sub
 
+        ''' <summary>
+        ''' The special output shaft dialog for an active special shaft of NP060-5-1A (type A) stored with D3 20 mm
+        ''' and no key width shows the width for D3, 6 mm (issue 82).
+        ''' </summary>
+        <Fact>
+        Public Sub Getriebe_SonderabtriebswelleOhnePassfederbreite_ZeigtDieBreiteZuD3()
+            Dim np060 = Getriebe("NP060-5-1A")
+            Dim abtrieb = np060.FensaniaGetriebe.GetriebeAbtrieb
+            Dim kerbart = abtrieb.Kerbart_Pos2
+            ' An active special shaft takes notch type WA or WAF, which the catalogue rows here leave out; the shaft keeps a copy.
+            abtrieb.Kerbart_Pos2 = "WA"
+            Dim welle As New Global.NORROVIO.DriveControl.Regelstrecke.Getriebe.SonderAbtriebswelle(np060.FensaniaGetriebe) With {.D3 = 20, .B = 0, .Aktiv = True}
+            abtrieb.Kerbart_Pos2 = kerbart
+            Using form As New Global.NORROVIO.UI.Getriebe.Op8SonderabtriebswelleForm With {.Getriebe = np060, .Sonderwelle = welle}
+                form.Show()
+                Assert.Equal(6, Feld(Of TechnischerWert)(form, "BTechnischerWert").KalkWert, 3)
+            End Using
+        End Sub
+
         <Fact>
         Public Sub Ergebnisse_NachLasteingabeUndGetriebewahl_ZeigenNeueWerteUndMeldungen()
             _strecke.Getriebe = Getriebe("NP090-5-1B")

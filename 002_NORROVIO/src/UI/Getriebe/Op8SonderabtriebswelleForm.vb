@@ -186,6 +186,10 @@ Public Class Op8SonderabtriebswelleForm
             D4TechnischerWert.KalkWert = New TechnischerWert(Sonderwelle.D4, Einheitensystem.Instance.LaengeMM, _längenMaß).ToKalkWert.Wert
             RTechnischerWert.KalkWert = New TechnischerWert(Sonderwelle.R, Einheitensystem.Instance.LaengeMM, _längenMaß).ToKalkWert.Wert
             BTechnischerWert.KalkWert = New TechnischerWert(Sonderwelle.B, Einheitensystem.Instance.LaengeMM, _längenMaß).ToKalkWert.Wert
+            'Setzt Passfederbreite wenn sie Null ist
+            If Sonderwelle.B.Equals(0) Then
+                BerechneB()
+            End If
             WerkstoffDropDown.SelectedValue = Sonderwelle.Werkstoff
             ' If the stored material selects no entry, the gearbox's own output material is used
             ' instead.
@@ -215,11 +219,6 @@ Public Class Op8SonderabtriebswelleForm
     ''' the selected key.
     ''' </summary>
     Private Sub ReadData()
-
-        'Setzt Passfederbreite wenn sie Null ist
-        If Sonderwelle.B.Equals(0) Then
-            BerechneB()
-        End If
 
         LoadWellenauswahlDropDownList()
         ' Key 1 is chosen only when special shafts are allowed and the shaft is marked as special
