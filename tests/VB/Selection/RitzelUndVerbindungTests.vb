@@ -119,6 +119,24 @@ Namespace Selection
             Assert.Equal("PK1", Ritzelauswahl.Ritzel.Ritzel_Typ)
         End Sub
 
+        ''' <summary>
+        ''' The pinion load filter dialog opens on the limits it is given, one check box off unlike the designer's, and
+        ''' Standard brings back the defaults (issue 82).
+        ''' </summary>
+        <Fact>
+        Public Sub Auslastungsfilter_OeffnenUndStandard_ZeigenDieGrenzenDesManagers()
+            _manager.ApplikationWechseln(Applikation.RitzelZahnstange)
+            Dim filter = Ritzelauswahl.RitzelfilterManager.Auslastungsfilter
+            filter.FilterArgs = New Global.NORROVIO.Lib.Filter.Ritzel.RitzelAuslastungsfilterArgs With {.AuslastungDrehmomentRitzelAktiv = False, .AuslastungDrehmomentRitzel = 80, .AuslastungDrehmomentSchnittstelleAktiv = True, .AuslastungDrehmomentSchnittstelle = 90}
+            Dim grenzen = Function() $"{filter.FilterArgs.AuslastungDrehmomentRitzelAktiv} {filter.FilterArgs.AuslastungDrehmomentRitzel} {filter.FilterArgs.AuslastungDrehmomentSchnittstelleAktiv} {filter.FilterArgs.AuslastungDrehmomentSchnittstelle}"
+            Using dialog As New Auslastungsfilter(Ritzelauswahl.RitzelfilterManager, Nothing)
+                dialog.Show()
+                Assert.Equal("False 80 True 90", grenzen())
+                Feld(Of Telerik.WinControls.UI.RadButton)(dialog, "StandardButton").PerformClick()
+                Assert.Equal("True 100 True 100", grenzen())
+            End Using
+        End Sub
+
         <Fact>
         Public Sub Verbindungselement_ZahnradstufeZwischenMotorUndGetriebe_RechnetNeu()
             Allgemein()

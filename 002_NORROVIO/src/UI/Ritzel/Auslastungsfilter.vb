@@ -64,6 +64,7 @@ Public Partial Class Auslastungsfilter
     ''' values therefore reach no handler logic.
     ''' </summary>
     Private ReadOnly _formInitialized As Boolean
+    Private _changeIntern As Boolean
     ''' <summary>
     ''' These are the args in force when the dialog opened. Every cancelled close restores them.
     ''' </summary>
@@ -229,7 +230,7 @@ Public Partial Class Auslastungsfilter
                                                                            AuslastungMaxDrehmomentRitzelCheckBox.CheckStateChanged
 
         ' Ausschließen, dass fehlerhafte Eingaben ausgelöst werden, solang der Fenster noch nicht ganz initialisiert ist. 
-        If Not _formInitialized Then Exit Sub
+        If Not _formInitialized OrElse _changeIntern Then Exit Sub
 
         ' Wartecursor einschalten
         Cursor.Current = Cursors.WaitCursor
@@ -313,6 +314,10 @@ Public Partial Class Auslastungsfilter
     ''' </summary>
     Private Sub SetControls()
 
+        ' Setting the check boxes below raises CheckStateChanged. This flag stops FilterChanged
+        ' from building filter args out of half-loaded controls.
+        _changeIntern = True
+
         ' Maximalen Auslastung Drehmoment Ritzel
         Me.AuslastungMaxDrehmomentRitzelCheckBox.Checked = Me.FilterManager.Auslastungsfilter.FilterArgs.AuslastungDrehmomentRitzelAktiv
         Me.AuslastungMaxDrehmomentRitzelTextBox.Text = ZahlenformatManager.Instance.GetZahlFormatiert(Me.FilterManager.Auslastungsfilter.FilterArgs.AuslastungDrehmomentRitzel)
@@ -325,6 +330,8 @@ Public Partial Class Auslastungsfilter
 
         ' Ritzel in Ergebnismenge
         Me.AnzahlRitzelLabel.Text = Me.FilterManager.VerfuegbareRitzel.Count.ToString("#,##0")
+
+        _changeIntern = False
 
     End Sub
 
