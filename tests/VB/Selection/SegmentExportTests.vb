@@ -73,6 +73,7 @@ Namespace Selection
                                     Case "MessageBoxForm"
                                         Alle(dialog).OfType(Of Button)().First().PerformClick()
                                     Case "MessuhrenGrafikExcelExport"
+                                        Feld(Of Telerik.WinControls.UI.RadDropDownList)(dialog, "DezimaltrennzeichenDropDown").SelectedValue = Anderes
                                         Feld(Of Telerik.WinControls.UI.RadButton)(dialog, "ExportButton").PerformClick()
                                 End Select
                             End Sub))
@@ -91,8 +92,11 @@ Namespace Selection
             Return export
         End Function
 
-        Private Shared Function Felder(zeile As String) As String()
-            Return zeile.Split(Global.NORROVIO.Lib.Csv.Dezimaltrennzeichen.GetCsvSeparator(CChar(NumberFormatInfo.CurrentInfo.NumberDecimalSeparator)))
+        ''' <summary>The decimal separator the culture does not use, as a user picks it in an export (issue 82).</summary>
+        Private Shared ReadOnly Anderes As String = If(NumberFormatInfo.CurrentInfo.NumberDecimalSeparator = ",", ".", ",")
+
+        Private Shared Function Felder(zeile As String, Optional dezimaltrennzeichen As String = Nothing) As String()
+            Return zeile.Split(Global.NORROVIO.Lib.Csv.Dezimaltrennzeichen.GetCsvSeparator(CChar(If(dezimaltrennzeichen, NumberFormatInfo.CurrentInfo.NumberDecimalSeparator))))
         End Function
 
         <Fact>
@@ -103,17 +107,19 @@ Namespace Selection
                 ' The user picks ms for the time in the filter row's unit drop-down: the values follow.
                 Dim zeit = Alle(Feld(Of Control)(export, "LastRadGridView")).OfType(Of ComboBox)().First()
                 zeit.SelectedIndex = zeit.Items.IndexOf("ms")
+                ' The numbers follow the decimal separator the user picks (issue 82).
+                Feld(Of Telerik.WinControls.UI.RadDropDownList)(export, "DezimaltrennzeichenDropDown").SelectedValue = Anderes
                 Antworten()
                 Feld(Of Telerik.WinControls.UI.RadButton)(export, "ExportierenButton").PerformClick()
             End Using
 
             Dim zeilen = File.ReadAllLines(_datei)
             Assert.Equal(4, zeilen.Length)
-            Assert.Equal({"", "", "ms"}, Felder(zeilen(1)).Take(3))
+            Assert.Equal({"", "", "ms"}, Felder(zeilen(1), Anderes).Take(3))
             ' The process torque columns (additional data) carry their unit too.
-            Assert.Equal("Nm", Felder(zeilen(1))(10))
-            Assert.Equal(2000, CDbl(Felder(zeilen(2))(2)), 3)
-            Assert.Equal(8, CDbl(Felder(zeilen(3))(11)), 3)
+            Assert.Equal("Nm", Felder(zeilen(1), Anderes)(10))
+            Assert.Equal("2000" & Anderes & "000", Felder(zeilen(2), Anderes)(2))
+            Assert.Equal("8" & Anderes & "000", Felder(zeilen(3), Anderes)(11))
         End Sub
 
         <Fact>
@@ -155,8 +161,10 @@ Namespace Selection
             Feld(Of ToolStripButton)(grafik, "tsbExport").PerformClick()
 
             Dim zeilen = File.ReadAllLines(_datei)
-            Assert.Equal({"", "s"}, Felder(zeilen(1)).Take(2))
-            Assert.All(Felder(zeilen(1)).Skip(2), Sub(einheit) Assert.NotEmpty(einheit))
+            Assert.Equal({"", "s"}, Felder(zeilen(1), Anderes).Take(2))
+            Assert.All(Felder(zeilen(1), Anderes).Skip(2), Sub(einheit) Assert.NotEmpty(einheit))
+            ' The time of the first row in the decimal separator the user picked (issue 82).
+            Assert.Equal("0" & Anderes & "000", Felder(zeilen(2), Anderes)(1))
             ' One row per time step over the 3 s cycle.
             Assert.True(zeilen.Length > 100)
         End Sub

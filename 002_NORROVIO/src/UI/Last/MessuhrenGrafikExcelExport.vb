@@ -259,12 +259,11 @@ Public Class MessuhrenGrafikExcelExport
             For Each column As GridViewDataColumn In LastRadGridView.Columns
                 Dim value As String = Nova.Tools.N2Str(row.Cells(column.FieldName).Value)
                 Dim valueDouble As Double = 0
-                ' Every cell that parses as a number is rewritten with three decimals and
-                ' grouping, using the current culture. For example, 1234.5 becomes "1,234.500"
-                ' under en-US and "1.234,500" under de-DE. The dropdown does not change these
-                ' marks here.
+                ' Every cell that parses as a number is rewritten with three decimals, no
+                ' grouping and the decimal separator chosen in the dropdown. For example, 1234.5
+                ' becomes "1234.500" with a point chosen and "1234,500" with a comma.
                 If Double.TryParse(value, valueDouble) Then
-                    value = Format(CDbl(value), "#,##0.000")
+                    value = CDbl(value).ToString("#0.000", New Globalization.NumberFormatInfo With {.NumberDecimalSeparator = CStr(DezimaltrennzeichenDropDown.SelectedValue)})
                 End If
                 rowText &= value
                 If column IsNot LastRadGridView.Columns.Last Then rowText &= separator

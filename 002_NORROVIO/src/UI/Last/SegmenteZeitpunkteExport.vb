@@ -429,13 +429,13 @@ Public Class SegmenteZeitpunkteExport
             zeileText = ""
 
             For Each col In LastRadGridView.Columns
-                ' Numbers are written with three decimals in the current culture. For example,
-                ' 1.23456 becomes "1.235", or "1,235" under a German culture. Values that do not
-                ' parse, such as POS or Bezeichnung, are written unchanged.
+                ' Numbers are written with three decimals and the chosen decimal separator. For
+                ' example, 1.23456 becomes "1.235", or "1,235" with a comma chosen. Values that do
+                ' not parse, such as POS or Bezeichnung, are written unchanged.
                 Dim number = Nova.Tools.N2Str(row.Cells(col.FieldName).Value)
                 Dim value As Double = 0
                 If Double.TryParse(number, value) Then
-                    number = Format(CDbl(number), "#0.000")
+                    number = ReplaceDezimalSeparator(Format(CDbl(number), "#0.000"))
                 End If
 
                 zeileText &= number
