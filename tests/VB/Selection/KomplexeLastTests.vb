@@ -218,6 +218,16 @@ Namespace Selection
             Assert.Equal(2, last.ZeitIntervalle.Count)
         End Sub
 
+        ''' <summary>
+        ''' Issue 82: a 4 s profile that turns forward and back every 0.1 s in its second two-second
+        ''' window, at a travel of 300 throughout, is reversing: that window counts as much as the first.
+        ''' </summary>
+        <Fact>
+        Public Sub Reversierbetrieb_ImZweitenZweiSekundenFenster_WirdErkannt()
+            Dim punkte = Enumerable.Range(0, 41).Select(Function(i) New ZeitPunktDataStructure With {.t = i / 10, .s = 300, .n = If(i < 20, 100, If(i Mod 2 = 0, 100, -100))}).ToArray()
+            Assert.True(CBool(Aufruf(_manager.ApplikationsManager.LastfallHandler, "IstReservierbetrieb", New AppLast With {.ZeitPunkteData = punkte})))
+        End Sub
+
     End Class
 
 End Namespace

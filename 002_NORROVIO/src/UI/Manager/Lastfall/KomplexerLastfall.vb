@@ -114,6 +114,7 @@ Namespace UI.Manager.Lastfall
 
             For Each _interval As ZeitPunktDataStructure() In ZeitInZweierIntervalleAufgeteilt
                 Dim _zaehlerTwoSecoundsIntervall As Integer = 0  'für richtigen Ansatz auf 0 zurücksetzen bei jedem zweisekunden intervall!
+                zaehlerGesamtPunkte = 0
                 For Each _zeitpunkt As ZeitPunktDataStructure In _interval
                     zaehlerGesamtPunkte = zaehlerGesamtPunkte + 1
 
