@@ -51,6 +51,13 @@ Namespace Selection
             Feld(Of Telerik.WinControls.UI.RadButton)(form, knopf).PerformClick()
         End Sub
 
+        ''' <summary>The complex load control of the design switched to another application.</summary>
+        Private Function Lastdefinition(applikation As Applikation) As Global.NORROVIO.UI.Last.Controls.KomplexeLastdefinition
+            _manager.ApplikationWechseln(applikation)
+            _manager.LastfallWechseln(Lastfall.KomplexeLast)
+            Return Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").OfType(Of Global.NORROVIO.UI.Last.Controls.KomplexeLastdefinition)().Single()
+        End Function
+
         ''' <summary>Two segments named as the program names new ones, the second with a process torque.</summary>
         Private Function Segmente() As KomplexeLastFall
             Dim last = _definition.KomplexeLast
@@ -104,6 +111,26 @@ Namespace Selection
             Modal(Sub() Aufruf(_definition, "mnuLoeschen_Click", Nothing, EventArgs.Empty), Sub(f) f.DialogResult = DialogResult.Yes)
             Assert.Equal(2, last.ZeitIntervalle.Count)
             Assert.Equal(2, grid.Rows.Count)
+        End Sub
+
+        ''' <summary>
+        ''' Issue 82: in a travel drive's segment and move dialogs, the row with the centripetal force button (Fz) asks the
+        ''' mass row and the dialog once each, though another row follows it.
+        ''' </summary>
+        <Fact>
+        Public Sub Fahrantrieb_IntervallDialog_FragtJedenZentripetalkraftLieferantenEinmal()
+            Dim control = Lastdefinition(Applikation.Fahrantrieb)
+            Dim apps = Global.NORROVIO.Extensions.LastControlExtensions.GetNorrovioApps(control)
+            For Each typ In {ZeitintervallTyp.Segment, ZeitintervallTyp.Bewegung}
+                Using dialog As New LastSegment(typ, False, False, Global.NORROVIO.Extensions.LastControlExtensions.GetDriveControlEntity(control)) With {
+                    .NorrovioApps = apps, .EinzelSegment = control.KomplexeLast.AddNewSegment(apps, "Fz", Nothing),
+                    .Bewegung = control.KomplexeLast.AddNewBewegung(apps, "Fz", Nothing), .ChartSettings = control.KomplexeLast.ChartSettings}
+                    dialog.Show()
+                    Dim segment = typ = ZeitintervallTyp.Segment
+                    Dim fz = Feld(Of Control)(dialog, If(segment, "ZusaetzlicheDaten1TableLayoutPanel", "ZusaetzlicheDaten2TableLayoutPanel")).Controls(If(segment, "SZDR2", "BZDR2"))
+                    Assert.Equal(2, Feld(Of [Delegate])(fz, "ZentripetalkraftDatenBenoetigtEvent").GetInvocationList().Length)
+                End Using
+            Next
         End Sub
 
         ''' <summary>

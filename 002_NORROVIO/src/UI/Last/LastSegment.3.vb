@@ -388,15 +388,15 @@ Namespace UI.Last
                     If dataDefault.ZentripetalkraftRechnerDatenBereitstellen Then
                         _zentripetalkraftEventEmpfaengerSegment.Add(segmentZusatzDatenRow)
                     End If
+                Next
 
-                    ' Connects each sender row's ZentripetalkraftDatenBenoetigt to every receiver
-                    ' row and to the form's own handler.
-                    For Each senderRow In _zentripetalkraftEventSenderSegment
-                        For Each empfaengerRow In _zentripetalkraftEventEmpfaengerSegment
-                            AddHandler senderRow.ZentripetalkraftDatenBenoetigt, AddressOf empfaengerRow.ZentripetalkraftDatenVervollstaendigen
-                        Next
-                        AddHandler senderRow.ZentripetalkraftDatenBenoetigt, AddressOf ZentripetalkraftDatenVervollstaendigen
+                ' Connects each sender row's ZentripetalkraftDatenBenoetigt to every receiver
+                ' row and to the form's own handler.
+                For Each senderRow In _zentripetalkraftEventSenderSegment
+                    For Each empfaengerRow In _zentripetalkraftEventEmpfaengerSegment
+                        AddHandler senderRow.ZentripetalkraftDatenBenoetigt, AddressOf empfaengerRow.ZentripetalkraftDatenVervollstaendigen
                     Next
+                    AddHandler senderRow.ZentripetalkraftDatenBenoetigt, AddressOf ZentripetalkraftDatenVervollstaendigen
                 Next
                 ' One AutoSize row style is added after all rows have been created.
                 ZusaetzlicheDaten1TableLayoutPanel.RowStyles.Add(New RowStyle(SizeType.AutoSize))
@@ -424,13 +424,13 @@ Namespace UI.Last
                     If dataDefault.ZentripetalkraftRechnerDatenBereitstellen Then
                         _zentripetalkraftEventEmpfaengerBewegung.Add(zusatzdatenRow)
                     End If
+                Next
 
-                    For Each senderRow In _zentripetalkraftEventSenderBewegung
-                        For Each empfaengerRow In _zentripetalkraftEventEmpfaengerBewegung
-                            AddHandler senderRow.ZentripetalkraftDatenBenoetigt, AddressOf empfaengerRow.ZentripetalkraftDatenVervollstaendigen
-                        Next
-                        AddHandler senderRow.ZentripetalkraftDatenBenoetigt, AddressOf ZentripetalkraftDatenVervollstaendigen
+                For Each senderRow In _zentripetalkraftEventSenderBewegung
+                    For Each empfaengerRow In _zentripetalkraftEventEmpfaengerBewegung
+                        AddHandler senderRow.ZentripetalkraftDatenBenoetigt, AddressOf empfaengerRow.ZentripetalkraftDatenVervollstaendigen
                     Next
+                    AddHandler senderRow.ZentripetalkraftDatenBenoetigt, AddressOf ZentripetalkraftDatenVervollstaendigen
                 Next
                 ZusaetzlicheDaten2TableLayoutPanel.RowStyles.Add(New RowStyle(SizeType.AutoSize))
             End If
