@@ -114,6 +114,42 @@ Namespace Selection
         End Sub
 
         ''' <summary>
+        ''' Issue 82: a rack and pinion's move with absolute jerk opens with absolute jerk selected and is taken on
+        ''' OK, though its unused end percentage lies outside 0 to 100; after the additional-data chart (two
+        ''' quantities) its chart shows its four curves again. A move with a start percentage of 150 is refused.
+        ''' </summary>
+        <Fact>
+        Public Sub BewegungMitRuck_OeffnetMitSeinerEingabeartUndZeigtAlleKurven()
+            Dim control = Lastdefinition(Applikation.RitzelZahnstange)
+            Dim apps = Global.NORROVIO.Extensions.LastControlExtensions.GetNorrovioApps(control)
+            Dim hub = control.KomplexeLast.AddNewBewegung(apps, "Hub", Nothing)
+            hub.InputType = ZeitWegGeschwEingabetyp.ZeitWeg : hub.Zeit = 3 : hub.Weg = 200 : hub.Pause = 0.5
+            hub.BeschlRegel = Beschleunigungsregel.Manuell : hub.AnfangsBeschleinigung = 100 : hub.EndBeschleinigung = 100
+            hub.MitRuck = True : hub.AnfangsRuckInputType = RuckEingabetyp.Absolut : hub.EndRuckInputType = RuckEingabetyp.Absolut
+            hub.AnfangsRuck = 1000 : hub.EndRuck = 1000 : hub.EndSKurveProz = 150 : hub.Calculate()
+            Dim oeffnen = Function() New LastSegment(ZeitintervallTyp.Bewegung, False, False, Global.NORROVIO.Extensions.LastControlExtensions.GetDriveControlEntity(control)) With {
+                .NorrovioApps = apps, .Bewegung = hub, .ChartSettings = control.KomplexeLast.ChartSettings}
+            Using dialog = oeffnen()
+                dialog.Show()
+                Assert.True(Feld(Of RadioButton)(dialog, "RuckAbsolutBewegungRadioButton").Checked)
+                Dim seiten = Feld(Of Telerik.WinControls.UI.RadPageView)(dialog, "LastSegmentRadPageView")
+                seiten.SelectedPage = Feld(Of Telerik.WinControls.UI.RadPageViewPage)(dialog, "fraBewZD")
+                seiten.SelectedPage = Feld(Of Telerik.WinControls.UI.RadPageViewPage)(dialog, "BewegungsprofilRadPageViewPage")
+                Dim chart = Feld(Of XYChartNet.XYChartNETCtl)(dialog, "XYChart")
+                Assert.Equal({True, True, True, True}, Enumerable.Range(0, 4).Select(Function(i) chart.Profile(i).Visible))
+                Klicken(dialog, "UebernehmenButton")
+                Assert.Equal(DialogResult.OK, dialog.DialogResult)
+            End Using
+
+            hub.AnfangsRuckInputType = RuckEingabetyp.Prozentual : hub.EndRuckInputType = RuckEingabetyp.Prozentual : hub.AnfangsSKurveProz = 150 : hub.EndSKurveProz = 20
+            Using dialog = oeffnen()
+                dialog.Show()
+                Klicken(dialog, "UebernehmenButton")
+                Assert.NotEqual(DialogResult.OK, dialog.DialogResult)
+            End Using
+        End Sub
+
+        ''' <summary>
         ''' Issue 82: in a travel drive's segment and move dialogs, the row with the centripetal force button (Fz) asks the
         ''' mass row and the dialog once each, though another row follows it.
         ''' </summary>

@@ -203,9 +203,9 @@ Partial Class LastSegment
 		ZeitintervallNameTextBox.Text = Bewegung.Beschreibung
 
 		If Bewegung.AnfangsRuckInputType = RuckEingabetyp.Prozentual Then
-			SegmentRuckProzentual_TechnischerWert.RadioButtonChecked = True
+			RuckProzentualBewegungRadioButton.Checked = True
 		Else
-			SegmentRuckAbsolut_TechnischerWert.RadioButtonChecked = True
+			RuckAbsolutBewegungRadioButton.Checked = True
 		End If
 
 		ZeitBewegung_TechnischerWert.KalkWert = Bewegung.Zeit

@@ -112,7 +112,7 @@ Partial Public Class LastSegment
 
         If RuckBewegungCheckBox.Checked Then
             Dim ruckProzError As Boolean = False
-            If SegmentRuckProzentual_TechnischerWert.RadioButtonChecked Then
+            If RuckProzentualBewegungRadioButton.Checked Then
                 ' Converted to the percent unit before the check, so 0 to 100 refers to percent
                 ' whatever unit the field displays.
                 Dim ruckProzent As Double = Einheitensystem.Instance.Umrechnen(RuckStartProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
@@ -122,9 +122,9 @@ Partial Public Class LastSegment
                     ruckProzError = True
                 End If
             End If
-            ' The end ruck is checked only if the start ruck passed, so the range message appears
-            ' at most once.
-            If Not ruckProzError Then
+            ' The end ruck is checked only in percent mode and if the start ruck passed, so the
+            ' range message appears at most once.
+            If RuckProzentualBewegungRadioButton.Checked And Not ruckProzError Then
                 Dim ruckProzent As Double = Einheitensystem.Instance.Umrechnen(RuckEndeProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
                 If ruckProzent < 0 Or ruckProzent > 100 Then
                     If Len(sStatus) > 0 Then sStatus = sStatus & vbNewLine

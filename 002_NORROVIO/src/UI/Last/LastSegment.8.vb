@@ -245,6 +245,7 @@ Partial Public Class LastSegment
                 .LineColor = _chartSettings.LineColor(1)
                 .LineWidth = _chartSettings.LineWidth(1)
                 .MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.MarkerNone
+                .Visible = True
             End With
             With .Profile(1)
                 .XScale = 0
@@ -253,6 +254,7 @@ Partial Public Class LastSegment
                 .LineColor = _chartSettings.LineColor(2)
                 .LineWidth = _chartSettings.LineWidth(2)
                 .MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.MarkerNone
+                .Visible = True
             End With
             With .Profile(2)
                 .XScale = 0
@@ -261,6 +263,7 @@ Partial Public Class LastSegment
                 .LineColor = _chartSettings.LineColor(3)
                 .LineWidth = _chartSettings.LineWidth(3)
                 .MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.MarkerNone
+                .Visible = True
             End With
             With .Profile(3)
                 .XScale = 0
@@ -269,6 +272,7 @@ Partial Public Class LastSegment
                 .LineColor = _chartSettings.LineColor(4)
                 .LineWidth = _chartSettings.LineWidth(4)
                 .MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.MarkerNone
+                .Visible = True
             End With
 
             ' Only axes 0 and 1 are reset here. ReScaleBewegungXyChart sets all four.
