@@ -114,7 +114,7 @@ Namespace Selection
         End Sub
 
         ''' <summary>
-        ''' Issue 82: a rack and pinion's move with absolute jerk opens with absolute jerk selected and is taken on
+        ''' Issue 82: a rack and pinion's move with absolute jerk (rule 1/3) opens with absolute jerk and its rule selected and is taken on
         ''' OK, though its unused end percentage lies outside 0 to 100; after the additional-data chart (two
         ''' quantities) its chart shows its four curves again. A move with a start percentage of 150 is refused.
         ''' </summary>
@@ -124,7 +124,7 @@ Namespace Selection
             Dim apps = Global.NORROVIO.Extensions.LastControlExtensions.GetNorrovioApps(control)
             Dim hub = control.KomplexeLast.AddNewBewegung(apps, "Hub", Nothing)
             hub.InputType = ZeitWegGeschwEingabetyp.ZeitWeg : hub.Zeit = 3 : hub.Weg = 200 : hub.Pause = 0.5
-            hub.BeschlRegel = Beschleunigungsregel.Manuell : hub.AnfangsBeschleinigung = 100 : hub.EndBeschleinigung = 100
+            hub.MitBeschlRegel = True : hub.BeschlRegel = Beschleunigungsregel.Regel_1_3
             hub.MitRuck = True : hub.AnfangsRuckInputType = RuckEingabetyp.Absolut : hub.EndRuckInputType = RuckEingabetyp.Absolut
             hub.AnfangsRuck = 1000 : hub.EndRuck = 1000 : hub.EndSKurveProz = 150 : hub.Calculate()
             Dim oeffnen = Function() New LastSegment(ZeitintervallTyp.Bewegung, False, False, Global.NORROVIO.Extensions.LastControlExtensions.GetDriveControlEntity(control)) With {
@@ -132,6 +132,7 @@ Namespace Selection
             Using dialog = oeffnen()
                 dialog.Show()
                 Assert.True(Feld(Of RadioButton)(dialog, "RuckAbsolutBewegungRadioButton").Checked)
+                Assert.Equal(Beschleunigungsregel.Regel_1_3, DirectCast(Feld(Of Telerik.WinControls.UI.RadDropDownList)(dialog, "BeschleunigungsregelBewegungDropDown").SelectedValue, BeschlRegel).Typ)
                 Dim seiten = Feld(Of Telerik.WinControls.UI.RadPageView)(dialog, "LastSegmentRadPageView")
                 seiten.SelectedPage = Feld(Of Telerik.WinControls.UI.RadPageViewPage)(dialog, "fraBewZD")
                 seiten.SelectedPage = Feld(Of Telerik.WinControls.UI.RadPageViewPage)(dialog, "BewegungsprofilRadPageViewPage")

@@ -51,6 +51,7 @@ Public Class Bewegung
     End Function
 
     Public Shared Function GetBeschleunigungsregelNameSprachcode(ByVal typ As Beschleunigungsregel) As String
+        Return "norrovio_Beschleunigungsregel_" & typ.ToString()
     End Function
 
     Public Shared Function GetBeschleunigungsregelKurzerNameSprachcode(ByVal typ As Beschleunigungsregel) As String
