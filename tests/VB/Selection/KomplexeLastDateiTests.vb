@@ -82,6 +82,9 @@ Namespace Selection
         Public Sub Lpdx_ZweiBewegungenGespeichert_KommenInEinerNeuenLastZurueck()
             Definition(Sub(d)
                            Bewegung(d, 2, 90) : Bewegung(d, 3, 180)
+                           With d.KomplexeLast.ZeitIntervalle.Cast(Of Bewegung)().First()
+                               .AnfangsRuckInputType = RuckEingabetyp.Absolut : .EndRuckInputType = RuckEingabetyp.Absolut
+                           End With
                            Feld(Of ToolStripButton)(d, "tsbSave").PerformClick()
                        End Sub)
             ' A new load, as the control makes on the next read.
@@ -91,6 +94,8 @@ Namespace Selection
                            Feld(Of ToolStripButton)(d, "tsbOpen").PerformClick()
                        End Sub)
             Assert.Equal({(2.0, 90.0), (3.0, 180.0)}, _control.KomplexeLast.ZeitIntervalle.Cast(Of Bewegung)().Select(Function(b) (Math.Round(b.Zeit, 9), Math.Round(b.Weg, 9))))
+            ' The first move's absolute jerk input comes back, the second keeps percent.
+            Assert.Equal({RuckEingabetyp.Absolut, RuckEingabetyp.Prozentual}, _control.KomplexeLast.ZeitIntervalle.Cast(Of Bewegung)().Select(Function(b) b.AnfangsRuckInputType).ToArray())
         End Sub
 
         ''' <summary>
