@@ -114,9 +114,9 @@ Namespace Selection
         End Sub
 
         ''' <summary>
-        ''' Issue 82: a rack and pinion's move with absolute jerk (rule 1/3) opens with absolute jerk and its rule selected and is taken on
-        ''' OK, though its unused end percentage lies outside 0 to 100; after the additional-data chart (two
-        ''' quantities) its chart shows its four curves again. A move with a start percentage of 150 is refused.
+        ''' Issue 82: a rack and pinion's move with absolute jerk and rule 1/3 opens with both selected and is
+        ''' taken on OK, though its unused end percentage lies outside 0 to 100; after the additional-data chart
+        ''' (two quantities) its chart shows its four curves again. A move with a start percentage of 150 is refused.
         ''' </summary>
         <Fact>
         Public Sub BewegungMitRuck_OeffnetMitSeinerEingabeartUndZeigtAlleKurven()
