@@ -391,9 +391,10 @@ Public Class UserDirectoryAccess
 
   Private Sub Initialize(ByVal pSid As SecurityIdentifier)
     ' mACL is Nothing when the directory does not exist, so this must only run after the Exists
-    ' check in the constructors.
+    ' check in the constructors. An inherit-only rule applies only to the children, not to this
+    ' directory; CREATOR OWNER has only such rules, which give what the creator of a child gets.
     For Each objRule As FileSystemAccessRule In mACL
-      If pSid.Equals(objRule.IdentityReference) Then
+      If pSid.Equals(objRule.IdentityReference) AndAlso (pSid.IsWellKnown(WellKnownSidType.CreatorOwnerSid) OrElse (objRule.PropagationFlags And PropagationFlags.InheritOnly) = 0) Then
         Initialize(objRule)
       End If
     Next

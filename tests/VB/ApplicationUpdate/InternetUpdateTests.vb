@@ -1,4 +1,6 @@
 Imports System.Net
+Imports System.Security.AccessControl
+Imports System.Security.Principal
 Imports Nova.ApplicationUpdate
 
 Namespace ApplicationUpdate
@@ -59,6 +61,18 @@ Namespace ApplicationUpdate
                 Dim up As New InternetUpdate(GetType(Context).Assembly, True)
                 up.Context.ApplicationDirectory = scene.AppDir
                 Assert.False(up.UpdatesPossible)
+
+                ' Of a folder's rules (Windows ACLs, which Mono does not read) one for its children only grants nothing on the folder itself.
+                Dim access As New UserDirectoryAccess(New IO.DirectoryInfo(IO.Path.Combine(scene.AppDir, "missing")))
+                Dim sid As New SecurityIdentifier("S-1-5-32-545")
+                Dim acl As New AuthorizationRuleCollection()
+                acl.AddRule(New FileSystemAccessRule(sid, FileSystemRights.Modify, InheritanceFlags.ContainerInherit, PropagationFlags.InheritOnly, AccessControlType.Allow))
+                acl.AddRule(New FileSystemAccessRule(sid, FileSystemRights.Write, AccessControlType.Allow))
+                Dim flags = System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance
+                GetType(UserDirectoryAccess).GetField("mACL", flags).SetValue(access, acl)
+                GetType(UserDirectoryAccess).GetMethod("Initialize", flags, Nothing, {GetType(SecurityIdentifier)}, Nothing).Invoke(access, {sid})
+                Assert.True(access.CanWrite)
+                Assert.False(access.CanModify)
             End Using
         End Sub
 
