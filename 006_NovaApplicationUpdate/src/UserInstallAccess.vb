@@ -27,9 +27,9 @@ Public Class UserInstallAccess
             xDiO = GetTopDirectory(xDiO)
 			If Not xDiO Is Nothing Then
 				mUserAccess = New UserDirectoryAccess(xDiO)
-				' A missing target only has to be creatable, so directory creation on the ancestor
-				' is enough here.
-				mbAllowInstall = mUserAccess.CanCreateDirectories
+				' The ancestor must let the user create the target and write its files; where it only
+				' lets them create directories, the rights of the creator owner decide below.
+				mbAllowInstall = mUserAccess.CanCreateDirectories And mUserAccess.CanCreateFiles And mUserAccess.CanWrite
 				mbAllowUninstall = mUserAccess.CanDelete And mUserAccess.CanDeleteSubdirectoriesAndFiles
 				If (Not mbAllowInstall) AndAlso mUserAccess.CanCreateDirectories Then
 					xOwnerSID = New System.Security.Principal.SecurityIdentifier(Principal.WellKnownSidType.CreatorOwnerSid, Nothing)
