@@ -24,11 +24,12 @@ Namespace Wizard
         Public Sub GoToStep(ByVal pintStep As Integer)
             Cursor.Current = Cursors.WaitCursor
             Dim aoblaStepLast As WizardStep = Me.CurrentStep
-            Me.mintStep = pintStep
-            Dim aoblaStepCurrent As WizardStep = Me.CurrentStep
+            ' The step number changes only once the step exists, so a failed move keeps the current step.
+            Dim aoblaStepCurrent As WizardStep = If(pintStep = 0, Nothing, Me.mSteps(pintStep - 1))
             If aoblaStepCurrent Is Nothing Then
-                Throw New NotSupportedException("Den Schritt mit der Nummer [" & mintStep & "] existiert nicht!")
+                Throw New NotSupportedException("Den Schritt mit der Nummer [" & pintStep & "] existiert nicht!")
             Else
+                Me.mintStep = pintStep
                 If aoblaStepLast IsNot Nothing Then
                     aoblaStepLast.Deactivate()
                     ' The next window takes the previous one's position, so the wizard seems to

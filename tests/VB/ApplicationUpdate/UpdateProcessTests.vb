@@ -30,6 +30,24 @@ Namespace ApplicationUpdate
             End Using
         End Sub
 
+        <Fact>
+        Public Sub WizardKeepsItsStepWhenAMoveFails()
+            Dim windows = {New Form(), New Form()}
+            Dim wiz As New Wizard.Wizard()
+            For Each w In windows
+                wiz.Steps.Add(New Wizard.WizardStep(w))
+            Next
+            wiz.GoFirst()
+            wiz.GoNext()
+            Assert.Throws(Of ArgumentOutOfRangeException)(Sub() wiz.GoNext())
+            Assert.Equal(2, wiz.CurrentStepIndex)
+            wiz.GoPrevious()
+            Assert.True(windows(0).Visible)
+            Assert.False(windows(1).Visible)
+            ' Hidden, not closed: a step window's Dispose ends the application.
+            windows(0).Hide()
+        End Sub
+
         ''' <summary>Runs the wizard from step 3 to step 4 on a window thread of its own, as the updater does.</summary>
         Public NotInheritable Class WizardRunner
             Inherits MarshalByRefObject
