@@ -33,7 +33,7 @@ Public Class Tools
     ''' be presized, e.g. with Space.
     ''' </summary>
     Private Declare Function GetPrivateProfileString Lib "KERNEL32.DLL" Alias "GetPrivateProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Int32, ByVal lpFileName As String) As Int32
-    Private Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lplFilename As String) As Long
+    Private Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lplFilename As String) As Int32
 
 #End Region
 
@@ -1058,7 +1058,8 @@ Public Class Tools
     End Function
 
     Public Shared Sub WriteIniFile(ByVal pstrIniFile As String, ByVal pstrSection As String, ByVal pstrKey As String, ByVal pstrValue As String)
-        WritePrivateProfileString(pstrSection, pstrKey, pstrValue, pstrIniFile)
+        ' Only a failed write (a zero result) reads the last error; after a success it may be stale.
+        If WritePrivateProfileString(pstrSection, pstrKey, pstrValue, pstrIniFile) <> 0 Then Return
         Dim lintLastError As Integer = GetLastError()
         Select Case lintLastError
             ' Codes 0 and 126 are accepted. Any other code becomes a Win32Exception whose
