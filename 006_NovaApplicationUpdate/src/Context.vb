@@ -842,7 +842,7 @@ Public Class Context
         End If
 
         ' Wenn das Update-Verzeichnis nicht existiert.
-        CheckDirectory(listInvalidParameters, HOMEDIRECTORY, ApplicationDirectory)
+        CheckDirectory(listInvalidParameters, HOMEDIRECTORY, UpdateDirectory)
 
         ' Wenn die Adresse der aktualisierten Informationen nicht angegeben ist.
         If String.IsNullOrEmpty(Url) Then

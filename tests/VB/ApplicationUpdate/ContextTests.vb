@@ -34,12 +34,16 @@ Namespace ApplicationUpdate
         <Fact>
         Public Sub CheckParametersNamesWhatIsMissing()
             Dim missing = Context.FromString("LCID='1033'").CheckParameters()
-            Assert.Equal({"APP", "HOMEDIRECTORY", "ADDRESS"}, missing.Select(Function(p) p.ParameterKey).ToArray())
+            ' The update folder defaults to the updater's own folder, which exists.
+            Assert.Equal({"APP", "ADDRESS"}, missing.Select(Function(p) p.ParameterKey).ToArray())
             Assert.All(missing, Sub(p) Assert.Equal(InvalidParameter.InvalidParameterReason.ParameterExists, p.Reason))
 
             Dim noFolder = Context.FromString("APP='/nonexistent/006/app.exe' ADDRESS='http://127.0.0.1:9/u.aspx?app=x'").CheckParameters()
             Assert.Contains(noFolder, Function(p) p.ParameterKey = "APP" AndAlso p.Reason = InvalidParameter.InvalidParameterReason.DirExists)
             Assert.Contains("Directory does not exist.", noFolder.GetResult())
+
+            Dim noUpdateFolder = Context.FromString($"APP='{IO.Path.Combine(IO.Path.GetTempPath(), "app.exe")}' HOMEDIRECTORY='/nonexistent/006/upd' ADDRESS='http://127.0.0.1:9/u.aspx?app=x'").CheckParameters()
+            Assert.Contains(noUpdateFolder, Function(p) p.ParameterKey = "HOMEDIRECTORY" AndAlso p.Reason = InvalidParameter.InvalidParameterReason.DirExists)
         End Sub
 
     End Class
