@@ -118,14 +118,14 @@ Namespace Customization
                         LocalFileName = Tools.AddDirSep(_location) & "Update." & Culture.Name.ToUpper & ".resx"
                         If IO.File.Exists(LocalFileName) Then
                             Tools.WriteLogInfo("Resdatei hinzufügen für: " & Culture.LCID.ToString & "  Datei: " & LocalFileName)
-                            _cultureFiles.Add(Culture.LCID, LocalFileName)
+                            _cultureFiles(Culture.LCID) = LocalFileName
                         Else
                             ' Überprüfen welche Kultur des Programm vorhanden ist.
                             ' Formatbeispiel: update.im.resx
                             LocalFileName = Tools.AddDirSep(_location) & "Update." & Culture.TwoLetterISOLanguageName.ToUpper & ".resx"
                             If File.Exists(LocalFileName) Then
                                 Tools.WriteLogInfo("Resdatei hinzufügen für: " & Culture.LCID.ToString & "  Datei: " & LocalFileName)
-                                _cultureFiles.Add(Culture.LCID, LocalFileName)
+                                _cultureFiles(Culture.LCID) = LocalFileName
                             Else
                                 ' Überprüfen ob eine Voreinstellung vorhanden ist.
                                 ' Formatbeispiel: update.resx
@@ -134,7 +134,7 @@ Namespace Customization
                                     ' The default file is entered under every culture's LCID, so
                                     ' when Update.resx exists, every installed culture, 1033
                                     ' included, finds a file.
-                                    _cultureFiles.Add(Culture.LCID, LocalFileName)
+                                    _cultureFiles(Culture.LCID) = LocalFileName
 
                                 End If
                             End If
