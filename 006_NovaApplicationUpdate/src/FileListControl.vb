@@ -27,6 +27,7 @@ Public Class FileListControl
                 Dim lItem As ListViewItem
 
                 Me.mFileList = Value
+                Me.ListView.Items.Clear()
 
                 For Each lFile In Me.mFileList
 

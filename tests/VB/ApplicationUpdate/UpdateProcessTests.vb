@@ -48,6 +48,17 @@ Namespace ApplicationUpdate
             windows(0).Hide()
         End Sub
 
+        <Fact>
+        Public Sub FileListControlShowsOnlyTheListLastSet()
+            Using ctl As New FileListControl()
+                Dim first = Model.FileList.FromString("a.txt;01.01.2020 10:00:00;1.0;10" & vbCr & "b.txt;01.01.2020 10:00:00;1.0;20")
+                ctl.FileList = first
+                ctl.FileList = Model.FileList.FromString("c.txt;02.01.2020 10:00:00;2.0;30")
+                Assert.Equal({"c.txt"}, ctl.ListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToArray())
+                Assert.Null(ctl(first(0)))
+            End Using
+        End Sub
+
         ''' <summary>Runs the wizard from step 3 to step 4 on a window thread of its own, as the updater does.</summary>
         Public NotInheritable Class WizardRunner
             Inherits MarshalByRefObject
