@@ -60,7 +60,7 @@ Public Class SelfCopy
 
 
             'Zusatzdateien einzeln kopieren
-            For Each strAddFile As String In Split(pstrAddFiles, ";")
+            For Each strAddFile As String In pstrAddFiles.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
 
                 System.IO.File.Copy(strQuellPfad & strAddFile,
                                     strZielPfad & strAddFile, True)

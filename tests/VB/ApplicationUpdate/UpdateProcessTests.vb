@@ -59,6 +59,26 @@ Namespace ApplicationUpdate
             End Using
         End Sub
 
+        <Fact>
+        Public Sub SelfCopyCopiesTheUpdaterAndTheListedFilesAndStartsTheCopy()
+            ' A name of its own gives the copy a folder of its own; the started copy is ended by its id.
+            Dim ctx = Context.FromString($"APP='/nonexistent/006/SelfCopy{Guid.NewGuid():N}.exe' LCID='1033'")
+            Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "Nova.ApplicationUpdate", "MivoTro.exe", (ctx.ApplicationName & "_" & ctx.Ver).Replace(".", "_"))
+            Try
+                Assert.True(SelfCopy.Execute(ctx, "MivoTro.exe.config;"))
+                Assert.True(IO.File.Exists(IO.Path.Combine(dir, "MivoTro.exe")))
+                Assert.True(IO.File.Exists(IO.Path.Combine(dir, "MivoTro.exe.config")))
+            Finally
+                For Each p In Process.GetProcesses()
+                    Try
+                        If IO.File.ReadAllText($"/proc/{p.Id}/cmdline").Contains(dir) Then p.Kill() : p.WaitForExit(5000)
+                    Catch ex As Exception When TypeOf ex Is IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException OrElse TypeOf ex Is InvalidOperationException
+                    End Try
+                Next
+                If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+            End Try
+        End Sub
+
         ''' <summary>Runs the wizard from step 3 to step 4 on a window thread of its own, as the updater does.</summary>
         Public NotInheritable Class WizardRunner
             Inherits MarshalByRefObject
