@@ -98,6 +98,25 @@ Namespace [Lib]
         End Sub
 
         <Fact>
+        Public Sub Importieren_JoinsALinearSegmentsEndSpeedToTheNextStartSpeed()
+            ' With an interpolated curve the first segment runs from 1 to 3, the speed the second one starts at.
+            Dim manager As New CsvImportManager(Lesen("t,v_a" & vbCrLf & "s,m/s" & vbCrLf & "1,1" & vbCrLf & "2,3" & vbCrLf))
+            manager.GetDataTableMitEinheit()
+            Dim einheiten = Repositories.Current.EinheitRepository
+            Dim spalten As New List(Of EinheitUndMaß) From {
+                New EinheitUndMaß(0, Maß.Zeit, einheiten.GetEinheit(Maß.Zeit, 1S), "t"),
+                New EinheitUndMaß(1, Maß.Geschwindigkeit, einheiten.GetEinheit(Maß.Geschwindigkeit, 1S), "v_a")}
+            Dim lastfall = NeuerLastfall()
+            lastfall.NORROVIOApps.CurrentAppDefaults.Bewegungstyp = BewegungsTyp.Linear
+
+            manager.Importieren(True, lastfall, Nothing, Nothing, Nothing, Nothing, Nothing, spalten, "Segment", False, 0, True)
+
+            Dim segmente = lastfall.ZeitIntervalle.Cast(Of EinzelSegment)().ToList()
+            Assert.NotEqual(segmente(0).StartGeschwindigkeit, segmente(0).EndGeschwindigkeit)
+            Assert.Equal(segmente(1).StartGeschwindigkeit, segmente(0).EndGeschwindigkeit)
+        End Sub
+
+        <Fact>
         Public Sub Importieren_RejectsAColumnNamedTwice()
             Dim manager As New CsvImportManager(Lesen("t,n_a,T_a" & vbCrLf & "s,Hz,Nm" & vbCrLf & "1,10,5" & vbCrLf))
             manager.GetDataTableMitEinheit()

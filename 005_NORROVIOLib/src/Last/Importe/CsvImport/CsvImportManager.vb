@@ -69,13 +69,14 @@ Namespace Last.Importe.CsvImport
                 Dim index = 0
 
                 For Each row As DataRow In dataTableMitEinheit.Table.Rows
-                    ' The last row has no successor and keeps its own end values. Only n and T are
-                    ' chained; v_e stays as read.
+                    ' The last row has no successor and keeps its own end values. n, v and T are
+                    ' chained.
                     If index + 1 = dataTableMitEinheit.Table.Rows.Count Then
                         Exit For
                     End If
 
                     row("n_e") = dataTableMitEinheit.Table.Rows(index + 1)("n_a")
+                    row("v_e") = dataTableMitEinheit.Table.Rows(index + 1)("v_a")
                     row("T_e") = dataTableMitEinheit.Table.Rows(index + 1)("T_a")
 
                     index += 1
