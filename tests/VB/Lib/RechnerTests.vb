@@ -56,6 +56,24 @@ Namespace [Lib]
             Assert.Equal(2, system.EinzelkoerperListe.Count)
         End Sub
 
+        ''' <summary>
+        ''' A steel frustum with equal diameters of 200 mm and height 100 mm is a cylinder: V = π · 0.1² · 0.1 = 0.0031416 m³,
+        ''' m = 24.6615 kg, J = m · 0.1² / 2 = 0.1233075 kgm² = 1233.075 kgcm².
+        ''' </summary>
+        <Fact>
+        Public Sub Gesamtsystem_TakesAFrustumWithEqualDiametersAsACylinder()
+            Dim zylinder As New Entities.EinzelKoerper With {
+                .Koerperform = Koerperform.Kegelstumpf, .Koerper = New Entities.Kegelstumpf With {.Hoehe = 100, .DurchmesserUnten = 200, .DurchmesserOben = 200},
+                .Material = MaterialProvider.Finde(Material.Stahl), .Anzahl = 1, .Vorzeichen = Vorzeichen.Positiv,
+                .RaeumlicheVerteilung = RaeumlicheVerteilung.AufEinemPunkt}
+            Dim entity As New Entities.Gesamtsystem With {.EinzelkoerperListe = New List(Of Entities.EinzelKoerper) From {zylinder}}
+
+            Dim system As New Gesamtsystem(entity)
+
+            Assert.Equal(24.6615, entity.Masse, 4)
+            Assert.Equal(1233.075, entity.Traegheit, 3)
+        End Sub
+
         <Fact>
         Public Sub Gesamtsystem_SubtractsANegativeBody()
             ' A body of 2 kg, J 0.01 minus a bore of 0.5 kg, J 0.001: 1.5 kg, J 0.009.

@@ -46,9 +46,10 @@ Namespace Rechner.Mtr.Entitaeten
       ' V = π/3 · h · (R² + R·r + r²).
       Me.Volumen = (Pi / 3 * Entity.Hoehe * (((Rlow) ^ 2) + (Rlow * Rup) + ((Rup) ^ 2)))
 
-      ' Equal radii make the quotient below 0/0, so that case is assigned 0 directly.
+      ' Equal radii make the quotient below 0/0, so that case takes the cylinder's R²/2, the
+      ' quotient's limit.
       If Rup = Rlow Then
-        Me.RadialFaktorFuerTraegheit = 0
+        Me.RadialFaktorFuerTraegheit = 0.5 * (Rlow) ^ 2
       Else
         ' Example: a cone with Rlow 1 and Rup 0 gives 0.3, i.e. 3/10 · R².
         Me.RadialFaktorFuerTraegheit = (3 / 10 * (((Rlow) ^ 5) - ((Rup) ^ 5)) / (((Rlow) ^ 3) - ((Rup) ^ 3)))
