@@ -60,7 +60,9 @@ Public Module RechnerLogikModul
         Dim minimalEntfernungVonAntriebsgeometrie As Double = getriebe.FensaniaGetriebe?.GetriebeAbtrieb?.Abtrieb_l3
         Dim maximalEntfernungVonAntriebsgeometrie As Double = getriebe.FensaniaGetriebe?.GetriebeAbtrieb?.Abtrieb_l4
 
-        If (maximalEntfernungVonAntriebsgeometrie - minimalEntfernungVonAntriebsgeometrie <= kraftangriffspunktInMillimeter) AndAlso
+        ' l3 is the distance to the shaft end and l4 the shaft length, so the shaft runs from
+        ' l3 - l4 to l3. Example: l3 28 and l4 20 accept 8 to 28 mm.
+        If (minimalEntfernungVonAntriebsgeometrie - maximalEntfernungVonAntriebsgeometrie <= kraftangriffspunktInMillimeter) AndAlso
                         (minimalEntfernungVonAntriebsgeometrie >= kraftangriffspunktInMillimeter) Then
             Return New CommentedValue(Of Boolean)(True)
         Else

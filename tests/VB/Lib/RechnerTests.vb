@@ -18,6 +18,16 @@ Namespace [Lib]
         End Sub
 
         <Fact>
+        Public Sub Kraftangriffspunkt_IsAcceptedOnlyOnTheGearboxShaft()
+            ' NP060-5-1A: l3 28 mm and l4 20 mm, so its shaft runs from 8 to 28 mm.
+            Dim getriebe = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.GetriebeRepository.GetGetriebe("NP060-5-1A")
+            getriebe.FensaniaGetriebe = New Global.NORROVIO.DriveControl.Regelstrecke.Getriebe.FensaniaGetriebe(getriebe)
+            Assert.True(RechnerLogikModul.VerleicheKraftangriffspunktMitGetriebe(getriebe, 18).Value)
+            Assert.False(RechnerLogikModul.VerleicheKraftangriffspunktMitGetriebe(getriebe, 4).Value)
+            Assert.False(RechnerLogikModul.VerleicheKraftangriffspunktMitGetriebe(getriebe, 30).Value)
+        End Sub
+
+        <Fact>
         Public Sub Teilkreis_FromTeethModuleAndHelixAngle()
             ' d = z · m / cos β: 20 · 2 mm / cos 20° = 40 / 0.9396926 mm = 42.5671 mm.
             Assert.Equal(42.5671, RechnerLogikModul.BerechneTeilkreisRechnerDurchmesser(20, 20, 2), 4)
