@@ -2,6 +2,7 @@ Imports NORROVIO.DriveControl
 Imports NORROVIO.DriveControl.Entities
 Imports NORROVIO.DriveControl.Repositories
 Imports NORROVIO.Lib.Filter
+Imports NORROVIO.Lib.Filter.Auswahl
 Imports NORROVIO.Lib.Filter.Getriebefilter
 Imports NORROVIO.Lib.Filter.Motorenfilter
 Imports NORROVIO.Lib.Filter.Rad
@@ -48,6 +49,20 @@ Namespace [Lib]
 
                 Assert.Equal({"BW90 K3"}, manager.VerfügbareMotoren.Select(Function(m) m.Bezeichnung))
             End Using
+        End Sub
+
+        <Fact>
+        Public Sub MotorenSchluesselfilter_ANewSpecialTypeBringsItsOwnVoltageAndMotor()
+            ' MA60 A2 entered at 230 V: after MA60 A1 at 400 V, choosing A2 moves to 230 V and to A2.
+            Dim motoren = Repositories.Current.MotorRepository.GetMotoren
+            Dim a2 = motoren.Single(Function(m) m.Bezeichnung = "MA60 A2")
+            a2.Spannung = 230
+            Dim filter As New MotorenSchluesselFilterManager(motoren, "Muster Antriebe", "MA", "MA60", "A1", New KeyValuePair(Of Double, String)(400, "AC"))
+
+            filter.SetAusgewählterSpezialtyp("A2")
+
+            Assert.Equal(New KeyValuePair(Of Double, String)(230, "AC"), filter.AusgewaehlteSpannung)
+            Assert.Same(a2, filter.GetAusgewählterMotor)
         End Sub
 
         <Fact>

@@ -299,6 +299,7 @@ Public Class MotorenSchluesselFilterManager
         _ausgewählterSpezialtyp = value
 
         Dim temp_ausgewählte_spannung As KeyValuePair(Of Double, String) = _ausgewaehlteSpannung
+        _ausgewaehlteSpannung = Nothing
         AktualisiereVerfügbareMotoren()
 
         ' A default pair (0.0, Nothing) counts as no voltage chosen and is replaced by the first
