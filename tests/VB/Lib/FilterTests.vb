@@ -1,5 +1,8 @@
+Imports NORROVIO.Calc.Core
 Imports NORROVIO.DriveControl
 Imports NORROVIO.DriveControl.Entities
+Imports NORROVIO.DriveControl.Regelstrecke
+Imports NORROVIO.DriveControl.Regelstrecke.Last.AppLast
 Imports NORROVIO.DriveControl.Repositories
 Imports NORROVIO.Lib.Filter
 Imports NORROVIO.Lib.Filter.Auswahl
@@ -63,6 +66,24 @@ Namespace [Lib]
 
             Assert.Equal(New KeyValuePair(Of Double, String)(230, "AC"), filter.AusgewaehlteSpannung)
             Assert.Same(a2, filter.GetAusgewählterMotor)
+        End Sub
+
+        <Fact>
+        Public Sub MotorenAuslastungsfilter_KeepsAllMotorsWhenTheCalculationHasNoResults()
+            Dim strecke As New Regelstrecke(New AppLast, New RegelstreckeVerbindungselemente, New Umgebungsbedingungen.Umgebungsbedingungen, Nothing, Nothing)
+            Dim berechnet As New KalkulationsKern(strecke, False)
+            berechnet.DoNewCalculation(False)
+            Using manager As New MotorenfilterManager(0)
+                manager.Auslastungsfilter.FilterAktiv = True
+                manager.Auslastungsfilter.Kalkulation = berechnet
+
+                ' A calculation without results, then none at all, after one with results.
+                manager.Auslastungsfilter.Kalkulation = New KalkulationsKern(strecke, False)
+                Assert.Equal(5, manager.Auslastungsfilter.VerfügbareMotoren.Count)
+                manager.Auslastungsfilter.Kalkulation = berechnet
+                manager.Auslastungsfilter.Kalkulation = Nothing
+                Assert.Equal(5, manager.Auslastungsfilter.VerfügbareMotoren.Count)
+            End Using
         End Sub
 
         <Fact>

@@ -144,12 +144,12 @@ Namespace Filter.Motorenfilter
         ''' Ist die Messuhr geändert worden? Vergleicht dafür die Schlüsselmesswerte.
         ''' </summary>
         Private Function IstMessuhrGeaendert(messuhrAlt As Messuhr, messuhrNeu As Messuhr) As Boolean
-            If Not messuhrAlt Is Nothing Then
+            If Not messuhrAlt Is Nothing AndAlso Not messuhrNeu Is Nothing Then
                 Dim altWerte = GetRelevanteMessuhrWerte(messuhrAlt)
                 Dim neuWerte = GetRelevanteMessuhrWerte(messuhrNeu)
                 Return Not altWerte.SequenceEqual(neuWerte)
             Else
-                Return True 'Es gibt ja noch keine Alte => Unterschied vorhanden => Neu berechnen. Kommt vor, wenn man eine ApplikationsPhase hinzufügt.
+                Return True 'Es gibt ja noch keine Alte (oder keine Neue) => Unterschied vorhanden => Neu berechnen. Kommt vor, wenn man eine ApplikationsPhase hinzufügt.
             End If
         End Function
 
