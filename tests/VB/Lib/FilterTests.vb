@@ -87,6 +87,22 @@ Namespace [Lib]
         End Sub
 
         <Fact>
+        Public Sub MotorenGeometrieabgleich_ChoosesTheMotorsThatFitTheGearboxMounting()
+            Dim getriebe = Repositories.Current.GetriebeRepository.GetGetriebe("NP060-5-1A")
+            Using manager As New MotorenfilterManager(0)
+                ' Shafts up to 14 mm and at least 20 mm long, centrings from 30 to 60 mm.
+                manager.Geometrieabgleich.FilterAktiv = True
+                manager.Geometrieabgleich.Getriebe = getriebe
+                Assert.Equal({"MA60 A1", "MA60 A2", "BW60 K1"}, manager.Geometrieabgleich.VerfügbareMotoren.Select(Function(m) m.Bezeichnung))
+
+                ' A gearbox stored without a bending limit fits no motor, as without any other limit.
+                getriebe.anbau_biege = Nothing
+                manager.Geometrieabgleich.Getriebe = getriebe
+                Assert.Empty(manager.Geometrieabgleich.VerfügbareMotoren)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub Ritzelfilter_ChoosesThePinionsOfTheGearboxInterface()
             Dim getriebe = Repositories.Current.GetriebeRepository.GetGetriebe("NP090-5-1B")
             Dim manager As New RitzelFilterManager(New RitzelFeldFilterFactory(Nothing, False))

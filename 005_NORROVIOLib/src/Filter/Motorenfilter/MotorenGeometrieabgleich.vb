@@ -139,8 +139,8 @@ Namespace Filter.Motorenfilter
                     passendeMotoren = passendeMotoren.Where(Function(m) getriebe30.anbau_zentrierd_max.HasValue AndAlso m.DZentrierbund <= getriebe30.anbau_zentrierd_max.Value)
                     ' Example: anbau_biege 50 gives 50 * 2000 / 9.81 ≈ 10193.7, so a motor passes
                     ' if its mass times housing length is at most that value.
-                    Dim fak = getriebe30.anbau_biege.Value * 2000 / 9.81
-                    motoren.AddRange(passendeMotoren.Where(Function(m) m.Masse * m.Motorgehäuselänge <= fak).ToList) 'Vergleich Motormasse*Motorgehäuselänge <= masse*abstand
+                    Dim fak = getriebe30.anbau_biege.GetValueOrDefault * 2000 / 9.81
+                    motoren.AddRange(passendeMotoren.Where(Function(m) getriebe30.anbau_biege.HasValue AndAlso m.Masse * m.Motorgehäuselänge <= fak).ToList) 'Vergleich Motormasse*Motorgehäuselänge <= masse*abstand
                 Next
                 ' Distinct removes motors that matched several variants. The order follows each
                 ' motor's first match.
