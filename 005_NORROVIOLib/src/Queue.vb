@@ -67,7 +67,7 @@ Public Class Queue(Of T)
   Public Function Dequeue() As T
     ' Last() throws on an empty list. The same holds for Peek.
     Dim result As T = _internalQueue.Last()
-    _internalQueue.Remove(result)
+    _internalQueue.RemoveAt(_internalQueue.Count - 1)
     Return result
   End Function
 

@@ -120,6 +120,14 @@ Namespace Program
             End Using
         End Sub
 
+        ''' <summary>The recent-files queue without rearranging keeps equal items; Dequeue takes the oldest at the end, also when a full queue evicts.</summary>
+        <Fact>
+        Public Sub Queue_WithEqualItems_DequeuesTheOldestAtTheEnd()
+            Dim queue As New Global.NORROVIO.Lib.Queue(Of String)({"a", "b", "a"}, 3)
+            queue.Enqueue("c")
+            Assert.Equal({"c", "a", "b"}, queue.ToArray())
+        End Sub
+
     End Class
 
 End Namespace
