@@ -51,6 +51,17 @@ Namespace [Lib]
                 manager.Spaltenfilter.FilterDescriptors = Spaltenfilter("AuslastungT1max", FilterOperator.IsGreaterThan, 10)
 
                 Assert.Equal({"BW90 K3"}, manager.VerfügbareMotoren.Select(Function(m) m.Bezeichnung))
+
+                ' Negated as a whole: NOT (Max_Drehmoment >= 1 AND Max_Drehmoment <= 10) drops BW60 K1.
+                Dim nichtZwischen = Telerik.WinControls.Data.CompositeFilterDescriptor.CreateDescriptor(Telerik.WinControls.Data.CompositeFilterDescriptor.DescriptorType.Between, "AuslastungT1max", 1, 10)
+                nichtZwischen.NotOperator = True
+                manager.Spaltenfilter.FilterDescriptors = New List(Of FilterDescriptor) From {FilterDescriptor.FromTelerik(nichtZwischen)}
+                Assert.Equal({"BW90 K3"}, manager.VerfügbareMotoren.Select(Function(m) m.Bezeichnung))
+                ' NOT (Max_Drehmoment < 1 OR Max_Drehmoment > 10) keeps only BW60 K1.
+                Dim nichtAusserhalb = Telerik.WinControls.Data.CompositeFilterDescriptor.CreateDescriptor(Telerik.WinControls.Data.CompositeFilterDescriptor.DescriptorType.NotBetween, "AuslastungT1max", 1, 10)
+                nichtAusserhalb.NotOperator = True
+                manager.Spaltenfilter.FilterDescriptors = New List(Of FilterDescriptor) From {FilterDescriptor.FromTelerik(nichtAusserhalb)}
+                Assert.Equal({"BW60 K1"}, manager.VerfügbareMotoren.Select(Function(m) m.Bezeichnung))
             End Using
         End Sub
 

@@ -258,9 +258,9 @@ Namespace Filter.Motorenfilter
 					If fdComp.FilterDescriptors.Count > 1 Then
 						Select Case fdComp.LogischerOperator
 							Case Telerik.WinControls.Data.FilterLogicalOperator.And
-								elemente = elemente.Where(Function(g) Not GetLinqCondition(fdComp.FilterDescriptors(0), g)() AndAlso GetLinqCondition(fdComp.FilterDescriptors(1), g)()).ToList()
+								elemente = elemente.Where(Function(g) Not GetLinqCondition(fdComp.FilterDescriptors(0), g)() OrElse Not GetLinqCondition(fdComp.FilterDescriptors(1), g)()).ToList()
 							Case Telerik.WinControls.Data.FilterLogicalOperator.Or
-								elemente = elemente.Where(Function(g) Not GetLinqCondition(fdComp.FilterDescriptors(0), g)() OrElse GetLinqCondition(fdComp.FilterDescriptors(1), g)()).ToList()
+								elemente = elemente.Where(Function(g) Not GetLinqCondition(fdComp.FilterDescriptors(0), g)() AndAlso Not GetLinqCondition(fdComp.FilterDescriptors(1), g)()).ToList()
 							Case Else
 								Throw New UnhandledEnumValueException(fdComp.LogischerOperator)
 						End Select
