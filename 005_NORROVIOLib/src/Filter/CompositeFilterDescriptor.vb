@@ -79,15 +79,16 @@ Namespace Filter
         End Function
 
         Public Overrides Function ToTelerik() As Telerik.WinControls.Data.FilterDescriptor
-            ' The child values are handed over in list order. The operators the control sets on
-            ' its new children are overwritten in the loop below.
-            Dim telerikDescriptor = Telerik.WinControls.Data.CompositeFilterDescriptor.CreateDescriptor(Telerik.WinControls.Data.CompositeFilterDescriptor.DescriptorType.Between, Feldname, FilterDescriptors.Select(Function(f) f.Wert).ToArray)
+            ' Each child converts itself, in list order, so every child keeps its field and value
+            ' and a nested composite keeps its children.
+            Dim telerikDescriptor As New Telerik.WinControls.Data.CompositeFilterDescriptor With {.PropertyName = Feldname}
+            telerikDescriptor.FilterDescriptors.AddRange(FilterDescriptors.Select(Function(f) f.ToTelerik()))
             telerikDescriptor.LogicalOperator = LogischerOperator
             telerikDescriptor.NotOperator = OperatorNegierung
             telerikDescriptor.IsFilterEditor = True
 
-            ' Operators are copied by position, so this list needs at least as many entries as the
-            ' control created children, in the same order.
+            ' Operators are copied by position; the children above were made from this list, in the
+            ' same order.
             Dim counter As Integer = 0
             For Each teledescriptor In telerikDescriptor.FilterDescriptors
                 teledescriptor.Operator = Me.FilterDescriptors(counter).FilterOperator

@@ -57,6 +57,11 @@ Namespace [Lib]
                 nichtZwischen.NotOperator = True
                 manager.Spaltenfilter.FilterDescriptors = New List(Of FilterDescriptor) From {FilterDescriptor.FromTelerik(nichtZwischen)}
                 Assert.Equal({"BW90 K3"}, manager.VerfügbareMotoren.Select(Function(m) m.Bezeichnung))
+
+                ' Written back to the grid, a composite keeps each child, also a nested composite.
+                Dim verschachtelt As New Telerik.WinControls.Data.CompositeFilterDescriptor With {.LogicalOperator = FilterLogicalOperator.Or}
+                verschachtelt.FilterDescriptors.AddRange({New Telerik.WinControls.Data.FilterDescriptor("AuslastungT1max", FilterOperator.IsEqualTo, 0), nichtZwischen})
+                Assert.Equal(verschachtelt.Expression, FilterDescriptor.FromTelerik(verschachtelt).ToTelerik().Expression)
                 ' NOT (Max_Drehmoment < 1 OR Max_Drehmoment > 10) keeps only BW60 K1.
                 Dim nichtAusserhalb = Telerik.WinControls.Data.CompositeFilterDescriptor.CreateDescriptor(Telerik.WinControls.Data.CompositeFilterDescriptor.DescriptorType.NotBetween, "AuslastungT1max", 1, 10)
                 nichtAusserhalb.NotOperator = True
