@@ -128,6 +128,16 @@ Namespace Program
             Assert.Equal({"c", "a", "b"}, queue.ToArray())
         End Sub
 
+        ''' <summary>The trace window's "copy all" on an empty log box, as after clearing the messages, copies nothing and throws nothing (issue 84).</summary>
+        <Fact>
+        Public Sub Tracing_AllesKopierenOnAnEmptyLog_Returns()
+            Tools.Programm.Starten()
+            Using f As New Global.NORROVIO.UI.Utilities.Tracing()
+                Assert.Equal("", Tools.Programm.Feld(Of RichTextBox)(f, "LogRichTextBox").Text)
+                GetType(Global.NORROVIO.UI.Utilities.Tracing).GetMethod("AllesKopierenContextMenuItem_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})
+            End Using
+        End Sub
+
     End Class
 
 End Namespace

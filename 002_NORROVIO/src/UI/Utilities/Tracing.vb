@@ -38,7 +38,9 @@ Public Class Tracing
     Private Sub AllesKopierenContextMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AllesKopierenContextMenuItem.Click
         Cursor.Current = Cursors.WaitCursor
 
-        Clipboard.SetText(LogRichTextBox.Text)
+        If Not String.IsNullOrEmpty(LogRichTextBox.Text) Then
+            Clipboard.SetText(LogRichTextBox.Text)
+        End If
     End Sub
 
 
