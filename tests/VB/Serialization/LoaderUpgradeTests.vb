@@ -42,7 +42,7 @@ Namespace Serialization
                 .AuswahlZeit = True, .AuswahlWeg = True, .Zusatzdaten = New List(Of V4.Regelstrecke.LastObjekte.KomplexeLast.Zusatzdaten),
                 .RuckProzentBeschleunigen = V4Wert(50), .RuckProzentBremsen = V4Wert(50), .RuckAbsolutBeschleunigen = V4Wert(0), .RuckAbsolutBremsen = V4Wert(0),
                 .MaxGeschwindigkeit = V4Wert(0.5), .Beschleunigen = V4Wert(1), .Bremsen = V4Wert(1), .Pause = V4Wert(0.2),
-                .Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2}
+                .Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2, .RuckEingabetyp = NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut}
             Dim last As New V4.Regelstrecke.LastObjekte.KomplexeLast.KomplexeLast
             last.Zeitintervalle.Add(bewegung)
             Dim xml = RegelstreckenLoaderTests.AlsXml(New V4.KomplexeLast.NORROVIOData(last))
@@ -55,6 +55,15 @@ Namespace Serialization
             Assert.True(intervall.AuswahlZeit AndAlso intervall.AuswahlWeg AndAlso Not intervall.AuswahlGeschwindigkeit)
             Assert.Equal(0.2, intervall.Pause.Wert)
             Assert.Equal(NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2, intervall.Beschleunigungsregel)
+
+            ' The V4 movement taken straight to the live model keeps its absolute jerk input, and is read back with it (issue 84).
+            Tools.Programm.Starten()
+            Dim apps As New NORROVIOApps(Applikation.RitzelZahnstange)
+            apps.CurrentAppDefaults.Bewegungstyp = BewegungsTyp.Linear
+            Dim lastfall = last.ToDriveControl(apps)
+            Dim lebend = Assert.IsType(Of NORROVIO.Load.Zeitverlauf.Bewegung)(Assert.Single(lastfall.ZeitIntervalle))
+            Assert.Equal({NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut, NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut}, {lebend.AnfangsRuckInputType, lebend.EndRuckInputType})
+            Assert.Equal(NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut, V4.Regelstrecke.LastObjekte.KomplexeLast.KomplexeLast.FromDriveControl(lastfall, apps).Zeitintervalle.Single().RuckEingabetyp)
         End Sub
 
         <Fact>

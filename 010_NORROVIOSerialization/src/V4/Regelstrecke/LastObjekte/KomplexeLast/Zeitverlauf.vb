@@ -224,6 +224,8 @@ Namespace V4.Regelstrecke.LastObjekte.KomplexeLast
                 .MaxGeschwindigkeit = eigeneBewegung.MaxGeschwindigkeit.ToDriveControl(bewegungstypMgr.GetMaßIDGeschwindigkeit()).GetKalkWert(),
                 .AnfangsBeschleinigung = eigeneBewegung.Beschleunigen.ToDriveControl(bewegungstypMgr.GetMaßIDBeschleunigung()).GetKalkWert(),
                 .EndBeschleinigung = eigeneBewegung.Bremsen.ToDriveControl(bewegungstypMgr.GetMaßIDBeschleunigung()).GetKalkWert(),
+                .AnfangsRuckInputType = eigeneBewegung.RuckEingabetyp,
+                .EndRuckInputType = eigeneBewegung.RuckEingabetyp,
                 .BeschlRegel = eigeneBewegung.Beschleunigungsregel,
                 .MitBeschlRegel = (eigeneBewegung.Beschleunigungsregel = DC.Beschleunigungsregel.Regel_1_2 OrElse
                                    eigeneBewegung.Beschleunigungsregel = DC.Beschleunigungsregel.Regel_1_3),
