@@ -64,6 +64,14 @@ Namespace Serialization
             Dim lebend = Assert.IsType(Of NORROVIO.Load.Zeitverlauf.Bewegung)(Assert.Single(lastfall.ZeitIntervalle))
             Assert.Equal({NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut, NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut}, {lebend.AnfangsRuckInputType, lebend.EndRuckInputType})
             Assert.Equal(NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut, V4.Regelstrecke.LastObjekte.KomplexeLast.KomplexeLast.FromDriveControl(lastfall, apps).Zeitintervalle.Single().RuckEingabetyp)
+            ' So do the 4.1 to 4.4 formats, saved from the live model and taken back to it.
+            For Each fall In {V4_1.Regelstrecke.LastObjekte.KomplexeLast.KomplexeLast.FromDriveControl(lastfall, apps).ToDriveControl(apps),
+                              NORROVIO.Serialization.V4_2.Regelstrecke.LastObjekte.KomplexeLast.KomplexeLast.FromDriveControl(lastfall, apps).ToDriveControl(apps),
+                              NORROVIO.Serialization.V4_3.Regelstrecke.LastObjekte.KomplexeLast.KomplexeLast.FromDriveControl(lastfall, apps).ToDriveControl(apps),
+                              NORROVIO.Serialization.V4_4.Regelstrecke.LastObjekte.KomplexeLast.KomplexeLast.FromDriveControl(lastfall, apps).ToDriveControl(apps)}
+                Dim b = Assert.IsType(Of NORROVIO.Load.Zeitverlauf.Bewegung)(Assert.Single(fall.ZeitIntervalle))
+                Assert.Equal({NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut, NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut}, {b.AnfangsRuckInputType, b.EndRuckInputType})
+            Next
         End Sub
 
         <Fact>

@@ -164,6 +164,8 @@ Namespace V4_1.Regelstrecke.LastObjekte.KomplexeLast
                 .MaxGeschwindigkeit = bewegungSerial.MaxGeschwindigkeit.ToDriveControl(bewegungsTyp.GetMaßIDGeschwindigkeit()).GetKalkWert(),
                 .AnfangsBeschleinigung = bewegungSerial.Beschleunigen.ToDriveControl(bewegungsTyp.GetMaßIDBeschleunigung()).GetKalkWert(),
                 .EndBeschleinigung = bewegungSerial.Bremsen.ToDriveControl(bewegungsTyp.GetMaßIDBeschleunigung()).GetKalkWert(),
+                .AnfangsRuckInputType = bewegungSerial.RuckEingabetyp,
+                .EndRuckInputType = bewegungSerial.RuckEingabetyp,
                 .BeschlRegel = bewegungSerial.Beschleunigungsregel,
                 .MitBeschlRegel = (bewegungSerial.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2 OrElse bewegungSerial.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_3),
                 .Pause = bewegungSerial.Pause.ToDriveControl(DriveControl.Einheiten.Maß.Zeit).GetKalkWert()

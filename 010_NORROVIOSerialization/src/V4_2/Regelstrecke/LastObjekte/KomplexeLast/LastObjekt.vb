@@ -305,6 +305,8 @@ Namespace V4_2.Regelstrecke.LastObjekte.KomplexeLast
                 .MaxGeschwindigkeit = neueBewegung.MaxGeschwindigkeit.ToDriveControl(typeManager.GetMaßIDGeschwindigkeit()).GetKalkWert(),
                 .AnfangsBeschleinigung = neueBewegung.Beschleunigen.ToDriveControl(typeManager.GetMaßIDBeschleunigung()).GetKalkWert(),
                 .EndBeschleinigung = neueBewegung.Bremsen.ToDriveControl(typeManager.GetMaßIDBeschleunigung()).GetKalkWert(),
+                .AnfangsRuckInputType = neueBewegung.RuckEingabetyp,
+                .EndRuckInputType = neueBewegung.RuckEingabetyp,
                 .BeschlRegel = neueBewegung.Beschleunigungsregel,
                 .MitBeschlRegel = neueBewegung.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2 OrElse neueBewegung.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_3,
                 .Pause = neueBewegung.Pause.ToDriveControl(Maß.Zeit).GetKalkWert()

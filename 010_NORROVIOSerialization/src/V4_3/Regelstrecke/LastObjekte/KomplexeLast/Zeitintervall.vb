@@ -307,6 +307,8 @@ Namespace V4_3.Regelstrecke.LastObjekte.KomplexeLast
                     .MaxGeschwindigkeit = zv.MaxGeschwindigkeit.ToDriveControl(bwt.GetMaßIDGeschwindigkeit()).GetKalkWert(),
                     .AnfangsBeschleinigung = zv.Beschleunigen.ToDriveControl(bwt.GetMaßIDBeschleunigung()).GetKalkWert(),
                     .EndBeschleinigung = zv.Bremsen.ToDriveControl(bwt.GetMaßIDBeschleunigung()).GetKalkWert(),
+                    .AnfangsRuckInputType = zv.RuckEingabetyp,
+                    .EndRuckInputType = zv.RuckEingabetyp,
                     .BeschlRegel = zv.Beschleunigungsregel,
                     .MitBeschlRegel = zv.Beschleunigungsregel = Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2 OrElse zv.Beschleunigungsregel = Load.Zeitverlauf.Beschleunigungsregel.Regel_1_3,
                     .Pause = zv.Pause.ToDriveControl(Maß.Zeit).GetKalkWert()

@@ -292,6 +292,8 @@ Public MustInherit Class Zeitintervall
         unRip.MaxGeschwindigkeit = ripped.MaxGeschwindigkeit.ToDriveControl(bwTypFac.GetMaßIDGeschwindigkeit).GetKalkWert
         unRip.AnfangsBeschleinigung = ripped.Beschleunigen.ToDriveControl(bwTypFac.GetMaßIDBeschleunigung).GetKalkWert
         unRip.EndBeschleinigung = ripped.Bremsen.ToDriveControl(bwTypFac.GetMaßIDBeschleunigung).GetKalkWert
+        unRip.AnfangsRuckInputType = ripped.RuckEingabetyp
+        unRip.EndRuckInputType = ripped.RuckEingabetyp
         unRip.BeschlRegel = ripped.Beschleunigungsregel
         ' True only for Regel_1_2 or Regel_1_3. Every other rule turns the acceleration rule off.
         unRip.MitBeschlRegel = ripped.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2 OrElse ripped.Beschleunigungsregel = NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_3
