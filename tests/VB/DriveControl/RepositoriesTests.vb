@@ -52,6 +52,10 @@ Namespace DriveControl
 
             Assert.NotEmpty(getriebe)
             Assert.Equal(GetriebeAbtriebswelle.B, Repositories.Current.GetriebeRepository.GetGetriebe("NP090-5-1B").OP_AbW)
+            Dim np090 = Repositories.Current.GetriebeRepository.GetGetriebe("NP090-5-1B")
+            np090.OP_Obf = "2"
+            np090.AktualisiereProduktschlüssel()
+            Assert.Equal(np090.Produktschluessel, New Global.NORROVIO.DriveControl.Regelstrecke.Getriebe.FensaniaGetriebe(np090).ProductKey())
             Assert.NotEmpty(Repositories.Current.MotorRepository.GetMotoren())
             Assert.NotNull(einheit)
         End Sub

@@ -36,7 +36,7 @@ Namespace Regelstrecke.Getriebe
             ' "000" pads to at least three digits, e.g. series "X", size 5, ratio 10 give
             ' "X005-010-". Larger values keep all their digits.
             Dim key As String = _getriebe.Serie & _getriebe.Baugroesse.ToString("000") & "-" & _getriebe.Uebersetzung.ToString("000") & "-"
-            key &= _getriebe.OP_Ver & _getriebe.OP_S & _getriebe.OP_AbF _
+            key &= _getriebe.OP_Ver & _getriebe.OP_S & _getriebe.OP_Obf _
                  & _getriebe.OP_AbW.ToStringFast() & _getriebe.OP_AbF _
                  & _getriebe.OP_AntrSys & _getriebe.OP_Spa & "-" & _getriebe.OP_An
 
