@@ -133,6 +133,9 @@ Namespace Selection
                 form.Show()
                 Assert.Equal(6, Feld(Of TechnischerWert)(form, "BTechnischerWert").KalkWert, 3)
             End Using
+            ' D3 set back to the catalogue value: the shaft computes as the catalogue shaft again.
+            welle.D3 = abtrieb.D3_OP8
+            Assert.Equal(0.0, welle.BerechneDeltaJ())
         End Sub
 
         <Fact>

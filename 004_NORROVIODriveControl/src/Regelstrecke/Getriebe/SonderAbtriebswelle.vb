@@ -11,7 +11,7 @@ Namespace Regelstrecke.Getriebe
     Public Class SonderAbtriebswelle
 
         Private ReadOnly _abtriebDB As Entities.GetriebeAbtrieb
-        Private ReadOnly _abtriebCalc As Entities.GetriebeAbtrieb
+        Private _abtriebCalc As Entities.GetriebeAbtrieb
         Private ReadOnly _option As String
         Private _aktiviert As Boolean
         Private _istSonderwelle As Boolean
@@ -421,6 +421,8 @@ Namespace Regelstrecke.Getriebe
                 BerechneKarbFaktoren()
                 BerechneKarbPositionen()
                 _optionDesc = " - OP8"
+            Else
+                _abtriebCalc = _abtriebDB.GetClone
             End If
         End Sub
 
