@@ -117,9 +117,8 @@ Public Class NORROVIOApps
 
     Public ReadOnly Property CurrentAppDefaults As NORROVIOApplicationDefaults
         Get
-            ' Reads the field directly. Without an earlier read of AppType, a value of 0 returns
-            ' slot 0 instead of Allgemein.
-            Return maApps(CInt(_apptype))
+            ' Reads through AppType, so a value of 0 returns the Allgemein slot.
+            Return maApps(CInt(AppType))
         End Get
     End Property
 #End Region
