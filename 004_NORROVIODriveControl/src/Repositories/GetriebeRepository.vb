@@ -611,6 +611,7 @@ Public Class GetriebeRepository
             Dim abtriebswellenAusführungen As New HashSet(Of GetriebeAbtriebswelle)
             Dim getriebetypen As New HashSet(Of Getriebetyp)
             Dim verdrehspielMin, verdrehspielMax, übersetzungMin, übersetzungMax As Double
+            If getriebeListe.Any() Then verdrehspielMin = Double.MaxValue : übersetzungMin = Double.MaxValue
             Dim schutzarten As New HashSet(Of GetriebeSchutzart)
             For Each g In getriebeListe
                 baureihen.Add(g.Serie)

@@ -51,6 +51,8 @@ Namespace DriveControl
             Dim einheit = Repositories.Current.EinheitRepository.GetEinheit(NORROVIO.DriveControl.Einheiten.Maß.Drehzahl, 5)
 
             Assert.NotEmpty(getriebe)
+            Assert.Equal(getriebe.Min(Function(g) g.Verdrehspiel), Repositories.Current.GetriebeRepository.GetGetriebeDetails().VerdrehspielMin)
+            Assert.Equal(getriebe.Min(Function(g) g.Uebersetzung), Repositories.Current.GetriebeRepository.GetGetriebeDetails().UebersetzungenMin)
             Assert.Equal(GetriebeAbtriebswelle.B, Repositories.Current.GetriebeRepository.GetGetriebe("NP090-5-1B").OP_AbW)
             Dim np090 = Repositories.Current.GetriebeRepository.GetGetriebe("NP090-5-1B")
             np090.OP_Obf = "2"
