@@ -60,6 +60,9 @@ Namespace Serialization
             Tools.Programm.Starten()
             Dim apps As New NORROVIOApps(Applikation.RitzelZahnstange)
             apps.CurrentAppDefaults.Bewegungstyp = BewegungsTyp.Linear
+            ' Opened as the program opens it, the movement without extra data reaches the live model with its jerk input.
+            Dim geoeffnet = Assert.IsType(Of NORROVIO.Load.Zeitverlauf.Bewegung)(Assert.Single(gelesen.KomplexeLast.ToDriveControl(apps).ZeitIntervalle))
+            Assert.Equal(NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut, geoeffnet.EndRuckInputType)
             Dim lastfall = last.ToDriveControl(apps)
             Dim lebend = Assert.IsType(Of NORROVIO.Load.Zeitverlauf.Bewegung)(Assert.Single(lastfall.ZeitIntervalle))
             Assert.Equal({NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut, NORROVIO.Load.Zeitverlauf.RuckEingabetyp.Absolut}, {lebend.AnfangsRuckInputType, lebend.EndRuckInputType})

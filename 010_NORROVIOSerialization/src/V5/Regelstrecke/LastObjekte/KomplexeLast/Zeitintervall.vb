@@ -25,7 +25,7 @@ Namespace V5.Regelstrecke.LastObjekte.KomplexeLast
         Public Property AuswahlGeschwindigkeit As Boolean
         Public Property MitRuck As Boolean
         Public Property RuckEingabetyp As RuckEingabetyp
-        Public Property Zusatzdaten As List(Of Zusatzdaten)
+        Public Property Zusatzdaten As New List(Of Zusatzdaten)
         Public Property Massentraegheitsrechner As MassentraegheitsRechner.GesamtSystem
 
         ''' <summary>
