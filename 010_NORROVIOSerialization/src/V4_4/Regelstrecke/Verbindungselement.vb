@@ -100,7 +100,7 @@ Namespace V4_4.Regelstrecke
 			lVerbindungselementDc.FT = lVerbindungselement.Trumkraft.ToDriveControl(Maß.Kraft).ToKalkWert().Wert
 			lVerbindungselementDc.Tr = lVerbindungselement.Reibmoment.ToDriveControl(Maß.Drehmoment).ToKalkWert().Wert
 			lVerbindungselementDc.ni = Einheitensystem.Instance.Umrechnen(lVerbindungselement.Wirkungsgrad.ToDriveControl(Maß.Wirkungsgrad), Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
-			lVerbindungselementDc.s2 = lVerbindungselement.Verdrehspiel.ToDriveControl(Maß.Winkel).ToKalkWert().Wert
+			lVerbindungselementDc.s2 = lVerbindungselement.Verdrehspiel.ToDriveControl(Maß.Verdrehspiel).ToKalkWert().Wert
 			lVerbindungselementDc.X2 = lVerbindungselement.AxialerLastangriffspunkt.ToDriveControl(Maß.Länge).ToKalkWert().Wert
 			' JM3 and JM4 are passed on only when present. Absent calculators stay Nothing.
 			lVerbindungselementDc.MassentraegheitGesamtsystemJM3 = lVerbindungselement.MassentraegheitGesamtsystemJM3?.InEntitaetLaden()
