@@ -106,6 +106,26 @@ Namespace Serialization
         End Sub
 
         <Fact>
+        Public Sub V4_1ToV4_4BeltStage_ReadsItsBacklashAsBacklash()
+            Tools.Programm.Starten()
+            Dim w = V4Wert(3)
+            Dim v4_1 = New V4.VerbindungselementTypen.Riemenstufe With {
+                .TeilkreisRiemenrad1 = w, .TeilkreisRiemenrad2 = w, .MassenträgheitRiemenrad1 = w, .MassenträgheitRiemenrad2 = w, .Torsionssteifigkeit = w,
+                .Wellenbelastung = w, .Trumkraft = w, .Reibmoment = w, .Wirkungsgrad = w, .Verdrehspiel = w, .AxialerLastangriffspunkt = w}.ToV4_1()
+            Dim v4_2 As New NORROVIO.Serialization.V4_2.Regelstrecke.VerbindungselementTypen.Riemenstufe
+            v4_2.FillFromPreviousVersion(v4_1)
+            Dim v4_3 As New NORROVIO.Serialization.V4_3.Regelstrecke.VerbindungselementTypen.Riemenstufe
+            v4_3.FillFromPreviousVersion(v4_2)
+            Dim v4_4 As New NORROVIO.Serialization.V4_4.Regelstrecke.VerbindungselementTypen.Riemenstufe
+            v4_4.FillFromPreviousVersion(v4_3)
+
+            ' Unit 1 of the backlash is arcmin, its calculation unit, as for the coupling and the gear stage (issue 86).
+            For Each stufe In {v4_1.ToDriveControl(), v4_2.ToDriveControl(), v4_3.ToDriveControl(), v4_4.ToDriveControl()}
+                Assert.Equal(3.0, DirectCast(stufe, NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe).s2, 6)
+            Next
+        End Sub
+
+        <Fact>
         Public Sub V3RsdFile_UpgradedToV5()
             Dim dynamik As New V3.AppLast.Dynamic_Antrieb_Abtrieb With {
                 .InputZeit = True, .InputGeschw = True, .Zeit = V3Wert(0.4), .Weg = V3Wert(0), .Geschwindigkeit = V3Wert(1500, 5), .Beschleunigung = V3Wert(0)}

@@ -101,7 +101,7 @@ Namespace V4_1.Regelstrecke
                 .FT = derNorrovio.Trumkraft.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Kraft).ToKalkWert().Wert,
                 .Tr = derNorrovio.Reibmoment.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Drehmoment).ToKalkWert().Wert,
                 .ni = NORROVIO.DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(derNorrovio.Wirkungsgrad.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Wirkungsgrad), NORROVIO.DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, NORROVIO.DriveControl.Einheiten.Maß.Wirkungsgrad).Wert,
-                .s2 = derNorrovio.Verdrehspiel.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Winkel).ToKalkWert().Wert,
+                .s2 = derNorrovio.Verdrehspiel.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Verdrehspiel).ToKalkWert().Wert,
                 .X2 = derNorrovio.AxialerLastangriffspunkt.ToDriveControl(NORROVIO.DriveControl.Einheiten.Maß.Länge).ToKalkWert().Wert
             }
         End Function

@@ -111,7 +111,7 @@ Namespace V4_2.Regelstrecke
                                                                   .FT = stufe.Trumkraft.ToDriveControl(Maß.Kraft).ToKalkWert.Wert,
                                                                   .Tr = stufe.Reibmoment.ToDriveControl(Maß.Drehmoment).ToKalkWert.Wert,
                                                                   .ni = Einheitensystem.Instance.Umrechnen(stufe.Wirkungsgrad.ToDriveControl(Maß.Wirkungsgrad), Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert,
-                                                                  .s2 = stufe.Verdrehspiel.ToDriveControl(Maß.Winkel).ToKalkWert.Wert,
+                                                                  .s2 = stufe.Verdrehspiel.ToDriveControl(Maß.Verdrehspiel).ToKalkWert.Wert,
                                                                   .X2 = stufe.AxialerLastangriffspunkt.ToDriveControl(Maß.Länge).ToKalkWert.Wert
                                                               }
             riemen.MassentraegheitGesamtsystemJM3 = stufe.MassentraegheitGesamtsystemJM3?.InEntitaetLaden()

@@ -113,7 +113,7 @@ Namespace V4_3.Regelstrecke
             result.Tr = self.Reibmoment.ToDriveControl(DriveControl.Einheiten.Maß.Drehmoment).GetKalkWert()
             ' As for the spur stage, ni is handed over in percent.
             result.ni = DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(self.Wirkungsgrad.ToDriveControl(DriveControl.Einheiten.Maß.Wirkungsgrad), DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, DriveControl.Einheiten.Maß.Wirkungsgrad).Wert
-            result.s2 = self.Verdrehspiel.ToDriveControl(DriveControl.Einheiten.Maß.Winkel).GetKalkWert()
+            result.s2 = self.Verdrehspiel.ToDriveControl(DriveControl.Einheiten.Maß.Verdrehspiel).GetKalkWert()
             result.X2 = self.AxialerLastangriffspunkt.ToDriveControl(DriveControl.Einheiten.Maß.Länge).GetKalkWert()
             result.MassentraegheitGesamtsystemJM3 = self.MassentraegheitGesamtsystemJM3?.InEntitaetLaden()
             result.MassentraegheitGesamtsystemJM4 = self.MassentraegheitGesamtsystemJM4?.InEntitaetLaden()
