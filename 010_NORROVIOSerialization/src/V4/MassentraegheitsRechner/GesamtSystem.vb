@@ -32,13 +32,14 @@ Namespace V4.MassentraegheitsRechner
 		End Function
 
 		''' <summary>
-		''' Returns a fresh entity with its own list. EinzelkoerperListe must not be Nothing here.
+		''' Returns a fresh entity with its own list, empty when EinzelkoerperListe is Nothing.
 		''' </summary>
 		Public Function InEntitaetLaden() As DriveControl.Rechner.Mtr.Entities.Gesamtsystem
 			Dim ergebnis As DriveControl.Rechner.Mtr.Entities.Gesamtsystem
 			ergebnis = New DriveControl.Rechner.Mtr.Entities.Gesamtsystem
 			ergebnis.AbweichenderStartpunkt = AbweichenderSchwerpunkt
 			ergebnis.EinzelkoerperListe = New List(Of DriveControl.Rechner.Mtr.Entities.EinzelKoerper)
+			If EinzelkoerperListe Is Nothing Then Return ergebnis
 			For Each ek In EinzelkoerperListe
 				ergebnis.EinzelkoerperListe.Add(ek.InEntitaetLaden)
 			Next

@@ -32,14 +32,15 @@ Namespace V4_1.MassentraegheitsRechner
         End Function
 
         ''' <summary>
-        ''' EinzelkoerperListe must be set. The parameterless constructor leaves it Nothing, and the
-        ''' loop would then throw.
+        ''' The parameterless constructor leaves EinzelkoerperListe Nothing; the entity then gets an
+        ''' empty list.
         ''' </summary>
         Public Function InEntitaetLaden() As DriveControl.Rechner.Mtr.Entities.Gesamtsystem
             Dim ergebnis = New DriveControl.Rechner.Mtr.Entities.Gesamtsystem With {
                 .AbweichenderStartpunkt = Me.AbweichenderSchwerpunkt
             }
             ergebnis.EinzelkoerperListe = New List(Of DriveControl.Rechner.Mtr.Entities.EinzelKoerper)
+            If EinzelkoerperListe Is Nothing Then Return ergebnis
             For Each koerper In EinzelkoerperListe
                 ergebnis.EinzelkoerperListe.Add(koerper.InEntitaetLaden())
             Next

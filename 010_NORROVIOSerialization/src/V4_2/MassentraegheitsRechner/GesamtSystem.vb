@@ -56,8 +56,8 @@ Namespace V4_2.MassentraegheitsRechner
 #End Region
 
         ''' <summary>
-        ''' Precondition: EinzelkoerperListe is set. A new GesamtSystem leaves it Nothing, and the
-        ''' loop would then throw.
+        ''' A new GesamtSystem leaves EinzelkoerperListe Nothing; the entity then gets an empty
+        ''' list.
         ''' </summary>
         Public Function InEntitaetLaden() As NORROVIO.DriveControl.Rechner.Mtr.Entities.Gesamtsystem
 
@@ -66,6 +66,7 @@ Namespace V4_2.MassentraegheitsRechner
             }
 
             Entitaet.EinzelkoerperListe = New List(Of DriveControl.Rechner.Mtr.Entities.EinzelKoerper)
+            If EinzelkoerperListe Is Nothing Then Return Entitaet
             For Each kerper In EinzelkoerperListe
                 Entitaet.EinzelkoerperListe.Add(kerper.InEntitaetLaden)
             Next

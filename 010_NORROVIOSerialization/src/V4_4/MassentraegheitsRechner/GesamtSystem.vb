@@ -52,8 +52,8 @@ Public Class GesamtSystem
     End Function
 
     ''' <summary>
-    ''' Expects EinzelkoerperListe to be set; the parameterless constructor leaves it Nothing.
-    ''' Bodies keep their order.
+    ''' The parameterless constructor leaves EinzelkoerperListe Nothing; the entity then gets an
+    ''' empty list. Bodies keep their order.
     ''' </summary>
     Public Function InEntitaetLaden() As DriveControl.Rechner.Mtr.Entities.Gesamtsystem
 
@@ -63,6 +63,7 @@ Public Class GesamtSystem
 
         _Gesamtsystem.EinzelkoerperListe = New List(Of DriveControl.Rechner.Mtr.Entities.EinzelKoerper)
 
+        If Me.EinzelkoerperListe Is Nothing Then Return _Gesamtsystem
         For Each _Einzelkoerper As Einzelkoerper In Me.EinzelkoerperListe
 
             _Gesamtsystem.EinzelkoerperListe.Add(_Einzelkoerper.InEntitaetLaden())
