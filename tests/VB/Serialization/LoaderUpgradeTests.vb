@@ -97,6 +97,12 @@ Namespace Serialization
             Assert.Equal(2, k.Anzahl)
             Dim quader = Assert.IsType(Of V5.MassentraegheitsRechner.Formen.Quader)(k.Koerper)
             Assert.Equal(0.1, quader.Hoehe)
+            ' A system without a body list, as a new file holds it, converts to an empty one in every format (issue 86).
+            For Each leer In {New V4.MassentraegheitsRechner.GesamtSystem().InEntitaetLaden(), New V4_1.MassentraegheitsRechner.GesamtSystem().InEntitaetLaden(),
+                              New NORROVIO.Serialization.V4_2.MassentraegheitsRechner.GesamtSystem().InEntitaetLaden(), New NORROVIO.Serialization.V4_3.MassentraegheitsRechner.GesamtSystem().InEntitaetLaden(),
+                              New NORROVIO.Serialization.V4_4.MassentraegheitsRechner.GesamtSystem().InEntitaetLaden()}
+                Assert.Empty(leer.EinzelkoerperListe)
+            Next
         End Sub
 
         <Fact>

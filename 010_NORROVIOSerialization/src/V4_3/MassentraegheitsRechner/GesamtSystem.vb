@@ -80,8 +80,9 @@ Namespace V4_3.MassentraegheitsRechner
 			}
 			gesamtSystem.EinzelkoerperListe = New List(Of DriveControl.Rechner.Mtr.Entities.EinzelKoerper)
 
-			' This relies on EinzelkoerperListe being set, as both AusEntitaetEinlesen and
-			' FillFromPreviousVersion do.
+			' A system without a body list, as the parameterless constructor leaves it, gives an
+			' empty list.
+			If Me.EinzelkoerperListe Is Nothing Then Return gesamtSystem
 			For Each ekorper In Me.EinzelkoerperListe
 				gesamtSystem.EinzelkoerperListe.Add(ekorper.InEntitaetLaden)
 			Next
