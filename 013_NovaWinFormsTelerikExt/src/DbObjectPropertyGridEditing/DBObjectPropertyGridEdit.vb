@@ -293,10 +293,10 @@ Public Class DBObjectPropertyGridEdit
 
     Private Function CheckData() As Boolean
         For Each radPropertyStoreItem As PropertyStoreItem In _radPropertyStore
-            ' Stops at the first column that does not allow DBNull and whose value is Nothing. The
-            ' message names that property.
+            ' Stops at the first column that does not allow DBNull and whose value is Nothing or
+            ' DBNull. The message names that property.
             If Not (Me._dbObject.Table.Columns(radPropertyStoreItem.PropertyName)).AllowDBNull AndAlso
-               (radPropertyStoreItem.Value Is Nothing) Then
+               (radPropertyStoreItem.Value Is Nothing OrElse IsDBNull(radPropertyStoreItem.Value)) Then
 
                 MsgBox(Me.GetTextResource("Must not be null:") & " " & radPropertyStoreItem.PropertyName)
                 Return False

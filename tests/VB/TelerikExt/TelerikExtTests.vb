@@ -118,6 +118,12 @@ Namespace TelerikExt
                 End Using
                 Assert.Equal("Mutter", StoredValue("Bezeichnung"))
                 Assert.True(editor.EditSaveRadButtonElement.Enabled)
+                ' An empty column as Telerik's store holds it: the row's DBNull.
+                Edit(editor, "Bezeichnung", DBNull.Value)
+                Using CloseNextMessageBox()
+                    editor.EditSaveRadButtonElement.PerformClick()
+                End Using
+                Assert.Equal("Mutter", StoredValue("Bezeichnung"))
 
                 Edit(editor, "Bezeichnung", "Mutter M8")
                 _factory.Executer("UPDATE Artikel SET Preis = 0.07 WHERE ArtikelID = 2").NonQuery()
