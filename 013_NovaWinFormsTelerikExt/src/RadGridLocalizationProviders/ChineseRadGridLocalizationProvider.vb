@@ -2,8 +2,8 @@ Imports Telerik.WinControls.UI.Localization
 
 Namespace RadGridLocalizationProviders
 	''' <summary>
-	''' Supplies every grid UI string from the fixed table below. No text comes from the base
-	''' provider.
+	''' Supplies the grid UI strings from the fixed table below. A key not listed gets the base
+	''' provider's text.
 	''' </summary>
 	Public Class ChineseRadGridLocalizationProvider
 		Inherits RadGridLocalizationProvider
@@ -202,10 +202,9 @@ Namespace RadGridLocalizationProviders
 					Return "在此处拖动一列，即可按该列分组。"
 				Case "ExpressionMenuItem"
 					Return "表达式"
-				' MyBase.GetLocalizedString is never called, so any key not listed here shows as
-				' blank text rather than the base provider's wording.
+				' Any key not listed here gets the base provider's wording.
 				Case Else
-					Return String.Empty
+					Return MyBase.GetLocalizedString(id)
 			End Select
 		End Function
 	End Class

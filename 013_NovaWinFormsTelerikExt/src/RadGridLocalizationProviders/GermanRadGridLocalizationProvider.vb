@@ -3,7 +3,8 @@ Imports Telerik.WinControls.UI.Localization
 Namespace RadGridLocalizationProviders
     ''' <summary>
     ''' Replaces the grid's built-in texts with German ones. Every text the grid asks for goes
-    ''' through the single override below, so a key that has no Case here shows as an empty string.
+    ''' through the single override below, so a key that has no Case here gets the base
+    ''' provider's text.
     ''' </summary>
     Public Class GermanRadGridLocalizationProvider
         Inherits RadGridLocalizationProvider
@@ -271,11 +272,10 @@ Namespace RadGridLocalizationProviders
                 Case "ExpressionFormCancelButton"
                     Return "Abbrechen"
 
-                ' Returns an empty string rather than calling MyBase.GetLocalizedString. Any key
-                ' not listed therefore appears blank instead of falling back to the built-in
-                ' English text. Supporting a new grid text means adding a Case above.
+                ' Any key not listed falls back to the built-in English text of
+                ' MyBase.GetLocalizedString. Supporting a new grid text means adding a Case above.
                 Case Else
-                    Return String.Empty
+                    Return MyBase.GetLocalizedString(id)
             End Select
         End Function
 

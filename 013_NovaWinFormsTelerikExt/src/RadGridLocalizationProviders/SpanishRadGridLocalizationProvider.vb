@@ -3,7 +3,7 @@ Imports Telerik.WinControls.UI.Localization
 Namespace RadGridLocalizationProviders
     ''' <summary>
     ''' Replaces the grid's built-in texts with Spanish ones, for the same keys as the German
-    ''' provider. A key that has no Case here shows as an empty string.
+    ''' provider. A key that has no Case here gets the base provider's text.
     ''' </summary>
     Public Class SpanishRadGridLocalizationProvider
         Inherits RadGridLocalizationProvider
@@ -239,7 +239,7 @@ Namespace RadGridLocalizationProviders
                 Case "ExpressionFormCancelButton"
                     Return "Cancelar"
                 Case Else
-                    Return String.Empty
+                    Return MyBase.GetLocalizedString(id)
             End Select
         End Function
 

@@ -142,10 +142,12 @@ Namespace TelerikExt
             LocalizationProvider(Of RadGridLocalizationProvider).CurrentProvider = New ItalianRadGridLocalizationProvider
             Assert.Equal("Contiene", LocalizationProvider(Of RadGridLocalizationProvider).CurrentProvider.GetLocalizedString(RadGridStringId.FilterFunctionContains))
             For Each provider As RadGridLocalizationProvider In {New GermanRadGridLocalizationProvider, New ItalianRadGridLocalizationProvider,
-                    New FrenchRadGridLocalizationProvider, New SpanishRadGridLocalizationProvider, New TurkishRadGridLocalizationProvider}
+                    New FrenchRadGridLocalizationProvider, New SpanishRadGridLocalizationProvider, New TurkishRadGridLocalizationProvider,
+                    New ChineseRadGridLocalizationProvider}
                 Assert.Contains("[{0}]", provider.GetLocalizedString("CustomFilterDialogCaption"))
                 Assert.NotEqual(RadGridStringId.CopyMenuItem, provider.GetLocalizedString(RadGridStringId.CopyMenuItem))
-                Assert.Equal("", provider.GetLocalizedString("UnknownKey"))
+                ' A key with no Case of its own gets the base provider's text.
+                Assert.Equal(New RadGridLocalizationProvider().GetLocalizedString("UnknownKey"), provider.GetLocalizedString("UnknownKey"))
             Next
             LocalizationProvider(Of RadGridLocalizationProvider).CurrentProvider = Nothing
         End Sub
