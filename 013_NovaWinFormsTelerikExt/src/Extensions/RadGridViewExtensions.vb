@@ -89,8 +89,12 @@ Public Module RadGridViewExtensions
         AddHandler grid.CellFormatting,
             Sub(s As Object, e As CellFormattingEventArgs)
                 ' This matches Column.Name, not FieldName, and the comparison is case-sensitive.
+                ' Cell elements are reused for other columns while scrolling, so a cell of another
+                ' column that still has this font gets it reset.
                 If columnNames.Contains(e.Column.Name) Then
                     e.CellElement.Font = monospaceFont
+                ElseIf e.CellElement.Font Is monospaceFont Then
+                    e.CellElement.ResetValue(VisualElement.FontProperty, ValueResetFlags.Local)
                 End If
 
             End Sub
