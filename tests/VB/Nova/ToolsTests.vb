@@ -45,6 +45,14 @@ Namespace Nova
         End Sub
 
         <Fact>
+        Public Sub SplitFormatEndsAtAnUnclosedPlaceholderWithFormat()
+            ' The doubled brace is escaped, so the placeholder runs to the end of the text.
+            Dim parts = Threading.Tasks.Task.Run(Function() Global.Nova.Extensions.StringFormat.Tools.SplitFormat("Wert {a:x}}").ToList())
+            Assert.True(parts.Wait(5000))
+            Assert.Equal({"Wert ", "a"}, parts.Result.Select(Function(p) If(TryCast(p, Global.Nova.Extensions.StringFormat.LiteralFormat)?.LiteralText, CType(p, Global.Nova.Extensions.StringFormat.FormatExpression).Expression)))
+        End Sub
+
+        <Fact>
         Public Sub MimeTypesComeFromTheListWithOptionalDefault()
             Dim list = Global.Nova.Tools.MIMETypeSourceID.NovaToolsList
             Assert.Equal("application/pdf", Global.Nova.Tools.GetMIMEType(".pdf", list, False))

@@ -253,6 +253,8 @@ Namespace Extensions.StringFormat
 
                         Exit Do
                     End If
+                    ' A valid one runs to the end of the string, so nothing follows it.
+                    previousIndex = format.Length - 1
                     Continue Do
                 End If
                 previousIndex = endOfExpressionIndex
