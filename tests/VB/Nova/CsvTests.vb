@@ -72,6 +72,14 @@ Namespace Nova
                 Assert.Equal({GetType(String), GetType(Double)}, result.Columns.Cast(Of DataColumn).Select(Function(c) c.DataType))
                 Assert.Equal(New Object() {"Nennstrom", 1.5}, Assert.Single(result.Rows.Cast(Of DataRow)).ItemArray)
             End Using
+            ' Without a header the first line is data, and its wider value types the column too.
+            Using reader As New StreamReader(New MemoryStream(Text.Encoding.UTF8.GetBytes("2,5;a" & vbCrLf & "3;b")))
+                Dim csv As New Reader(ReaderSchema.AutoDetect) With {.ColumnNamesInFirstLine = False}
+                csv.NumberFormat.NumberDecimalSeparator = ","
+                Dim result = csv.Import(reader)
+                Assert.False(csv.HasImportErrors)
+                Assert.Equal(New Object() {2.5, 3.0}, result.Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+            End Using
         End Sub
 
     End Class

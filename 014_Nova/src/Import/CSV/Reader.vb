@@ -513,8 +513,8 @@ Public Class Reader
     ''' <summary>
     ''' Builds the columns from the first line. For DetectSchema it then scans the following lines
     ''' to choose a type for each column. The stream is rewound on every return path. An empty file
-    ''' gives a table with no columns. Without a header, the first line only supplies the column
-    ''' count; its values do not affect the types.
+    ''' gives a table with no columns. Without a header, the first line supplies the column count
+    ''' and, being data, is typed like the lines after it.
     ''' </summary>
     Private Function GetSchema() As DataTable
 
@@ -571,7 +571,10 @@ Public Class Reader
                         If menSchema = ReaderSchema.AllString Then
                             datResult.Columns.Add("Column" & intColumn.ToString, GetType(String))
                         Else
-                            datResult.Columns.Add("Column" & intColumn.ToString, GetType(Int16))
+                            ' The first line is data here, so its values type the columns as the
+                            ' scan below does; an empty value keeps the Int16 placeholder.
+                            strValue = TrimValue(strValues(intColumn - 1))
+                            datResult.Columns.Add("Column" & intColumn.ToString, If(strValue.Length > 0, GetDataType(strValue), GetType(Int16)))
                         End If
 
                     Next
