@@ -32,6 +32,9 @@ Namespace Nova
                 Assert.Equal({GetType(String), GetType(Integer), GetType(Double)}, result.Columns.Cast(Of DataColumn).Select(Function(c) c.DataType))
                 Assert.Equal(New Object() {"Welle; lang", 3, 12.5}, result.Rows(0).ItemArray)
                 Assert.Equal(New Object() {"Lager", 10, DBNull.Value}, result.Rows(1).ItemArray)
+                ' A caption other than the column name heads the column; the values stay.
+                table.Columns("Menge").Caption = "Anzahl"
+                Assert.StartsWith("""Name"";""Anzahl"";""Preis""" & vbCrLf & """Welle; lang"";3;12.5", writer.ToCSV(table.DefaultView))
             Finally
                 IO.File.Delete(file)
             End Try

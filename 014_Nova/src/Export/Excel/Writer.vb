@@ -391,9 +391,9 @@ Namespace Export.Excel
                         Dim lColumnTranslation As ColumnTranslation = mColumnTranslations(lColumn.Caption)
                         ' Translate runs before Value2CSV, so the type of the translated value
                         ' decides the formatting.
-                        lstrContent.Append(Value2CSV(lColumnTranslation.Translate(lRow(lColumn.Caption))))
+                        lstrContent.Append(Value2CSV(lColumnTranslation.Translate(lRow(lColumn.ColumnName))))
                     Else
-                        lstrContent.Append(Value2CSV(lRow(lColumn.Caption)))
+                        lstrContent.Append(Value2CSV(lRow(lColumn.ColumnName)))
                     End If
                 Next
 
@@ -433,9 +433,9 @@ Namespace Export.Excel
                                 Dim lColumnTranslation As ColumnTranslation = mColumnTranslations(lColumn.Caption)
                                 ' Translated values go under the translated caption, which matches
                                 ' the column name GetCreateSQL declared.
-                                lrowNew(lColumnTranslation.Caption) = lColumnTranslation.Translate(lrowData(lColumn.Caption))
+                                lrowNew(lColumnTranslation.Caption) = lColumnTranslation.Translate(lrowData(lColumn.ColumnName))
                             Else
-                                lrowNew(lColumn.Caption) = lrowData(lColumn.Caption)
+                                lrowNew(lColumn.Caption) = lrowData(lColumn.ColumnName)
                             End If
                         Next
                         ' New rows are in Added state, so Update sends one INSERT for each.
