@@ -9,8 +9,8 @@ Namespace IP
 		Private mbEmpty As Boolean
 
 		''' <summary>
-		''' One entry per line, split on vbNewLine. An entry containing "-" becomes an IpRange, any
-		''' other an IpAddress. Empty text leaves the block without members.
+		''' One entry per line, split on vbNewLine; empty lines are skipped. An entry containing "-"
+		''' becomes an IpRange, any other an IpAddress. Empty text leaves the block without members.
 		''' </summary>
 		Public Sub New(ByVal pstrText As String)
 			Dim strEntry As String
@@ -20,7 +20,7 @@ Namespace IP
 			mbEmpty = pstrText.Length = 0
 
 			If Not mbEmpty Then
-				strEntrys = Split(pstrText, vbNewLine)
+				strEntrys = pstrText.Split(New String() {vbNewLine}, StringSplitOptions.RemoveEmptyEntries)
 				For inti = 0 To strEntrys.Length - 1
 					strEntry = strEntrys(inti)
 					If strEntry.IndexOf("-") > -1 Then

@@ -42,6 +42,8 @@ Namespace Nova
             Assert.False(block.Fits(Net.IPAddress.Parse("172.16.0.21")))
             Assert.Throws(Of FormatException)(Function() New IpRange("1.1.1.1-2.2.2.2-3.3.3.3"))
             Assert.Throws(Of FormatException)(Function() New IpPart(""))
+            ' A closing line break or an empty line adds no member.
+            Assert.Equal(2, New IpBlock("10.0.0.1" & vbCrLf & vbCrLf & "10.0.0.2" & vbCrLf).Members.Length)
         End Sub
 
         <Fact>
