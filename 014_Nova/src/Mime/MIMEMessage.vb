@@ -454,13 +454,14 @@ Public Class Document : Inherits Element
             objMatch = Nothing
             '---- If it is a not a mime message, no boundary is present, program correctly:
             If intPos = -1 Then
-                ' Without a quoted boundary, an artificial boundary line replaces the first blank
-                ' line, so the split below yields a header part and one body part. With no blank
-                ' line Fill returns and adds no members.
+                ' Without a quoted boundary, an artificial boundary line goes before the first
+                ' blank line and another closes the text, so the split below yields a header part
+                ' and one body part, whose text follows an empty line as in a multipart part. With
+                ' no blank line Fill returns and adds no members.
                 intPos = pstrContent.IndexOf(ControlChars.CrLf & ControlChars.CrLf)
                 If intPos > -1 Then
                     strWord = "-------ArtificialBoundary-------"
-                    pstrContent = pstrContent.Substring(0, intPos - 1) & ControlChars.CrLf & strWord & ControlChars.CrLf & pstrContent.Substring(intPos + 4)
+                    pstrContent = pstrContent.Substring(0, intPos) & ControlChars.CrLf & strWord & ControlChars.CrLf & pstrContent.Substring(intPos + 2) & ControlChars.CrLf & strWord
                 Else
                     Exit Sub
                 End If

@@ -64,6 +64,14 @@ Namespace Nova
             Assert.Throws(Of Exception)(Function() Global.Nova.Tools.GetMIMEType("pdf", CType(99, Global.Nova.Tools.MIMETypeSourceID), False))
         End Sub
 
+        <Fact>
+        Public Sub MimeDocumentKeepsHeaderAndBodyOfAPlainMessage()
+            Dim nachricht As New Global.Nova.Mime.Document
+            nachricht.Fill("MIME-Version: 1.0" & vbCrLf & "Subject: Hallo" & vbCrLf & vbCrLf & "Termin: heute")
+            Assert.Equal("Hallo", nachricht.Subject)
+            Assert.Equal("Termin: heute", CType(nachricht.Bodies.Cast(Of Object).Single(), Global.Nova.Mime.Element).Content)
+        End Sub
+
     End Class
 
 End Namespace
