@@ -562,11 +562,11 @@ Namespace NDM
                 ' Compares the current and the original version of each cell, and only differing
                 ' cells become entries. The row must hold both versions, as reading
                 ' DataRowVersion.Original on a row without one throws. Two DBNull values count as
-                ' equal and are skipped. The Caption, not the ColumnName, is stored as the name,
-                ' and Column.ToString looks up ColumnCaption by it.
+                ' equal and are skipped. The ColumnName is stored as the name, and
+                ' Column.ToString looks up ColumnCaption and the relation by it.
                 If Not pRow.Item(objColumn).Equals(pRow.Item(objColumn, DataRowVersion.Original)) Then
                     Columns.Add(New Column(objColumn.DataType, _
-                                           objColumn.Caption, _
+                                           objColumn.ColumnName, _
                                            pRow.Item(objColumn, DataRowVersion.Original), _
                                            pRow.Item(objColumn)))
                 End If

@@ -130,6 +130,18 @@ Namespace Database
             katalog.Connection.Close()
         End Sub
 
+        <Fact>
+        Public Sub ChangeLog_NamesAChangedColumnByItsColumnName()
+            Dim tabelle As New DataTable
+            tabelle.Columns.Add("Menge", GetType(Integer)).Caption = "Stückzahl"
+            tabelle.Rows.Add(3)
+            tabelle.AcceptChanges()
+            tabelle.Rows(0)("Menge") = 5
+
+            Dim protokoll As New Global.Nova.NDM.ChangeLog(tabelle.Rows(0))
+            Assert.Equal("Menge", protokoll.Columns.Single().Name)
+        End Sub
+
         Private Shared Sub Schreiben(datenStrom As FileStream, kopf As Byte())
             datenStrom.Position = 0
             datenStrom.Write(kopf, 0, kopf.Length)
