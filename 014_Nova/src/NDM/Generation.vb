@@ -314,14 +314,18 @@ Namespace NDM
 				transactionBegun = (Environment.Get.DataFactory.Transaction Is Nothing)
 				If transactionBegun Then Environment.Get.DataFactory.TransactionBegin()
 
+				' As in LogWithChanges, the generation gets the object's next number, after those of
+				' other action types; without the GenerationNr column no number is written.
+				Dim values As New Dictionary(Of String, Object) From {
+								 {"ModifiedUser", modifiedUser},
+								 {"ModifiedDate", modifiedDate},
+								 {"PubChecked", False}}
+				If Environment.GenerationNrColumnExists Then values.Add("GenerationNr", GetMaxGenerationNr(existingGeneration.ObjectGUID) + 1)
+
 				Dim query = New Query("ndmObjectGenerations").
 					Where("GenerationId", existingGeneration.GenerationID).
 					Where("ActionType", CByte(actionType)).
-					AsUpdate(New With {
-								 .ModifiedUser = modifiedUser,
-								 .ModifiedDate = modifiedDate,
-								 .GenerationNr = existingGeneration.GenerationNr + 1,
-								 .PubChecked = False})
+					AsUpdate(values)
 
 				Environment.Get.DataFactory.Executer(query, 30).NonQuery()
 
@@ -351,7 +355,7 @@ Namespace NDM
 				If transactionBegun Then Environment.Get.DataFactory.TransactionCommit()
 
 				If Environment.GenerationNrColumnExists Then
-					Return New Generation(existingGeneration.ObjectGUID, existingGeneration.GenerationNr.Value + 1)
+					Return New Generation(existingGeneration.ObjectGUID, CInt(values("GenerationNr")))
 				Else
 					Return New Generation(existingGeneration.GenerationID)
 				End If

@@ -1,6 +1,7 @@
 Imports System.Data.Common
 Imports System.IO
 Imports Nova.DBObject
+Imports Nova.NDM
 Imports Nova.Utility
 Imports SqlKata
 
@@ -140,6 +141,31 @@ Namespace Database
 
             Dim protokoll As New Global.Nova.NDM.ChangeLog(tabelle.Rows(0))
             Assert.Equal("Menge", protokoll.Columns.Single().Name)
+        End Sub
+
+        ''' <summary>
+        ''' Logging a generation again for its action type gives it the object's next number, after
+        ''' those of other types; without the GenerationNr column the row is still updated.
+        ''' </summary>
+        <Fact>
+        Public Sub Generation_LogsASingleGenerationPerActionTypeAsTheNewest()
+            Dim objekt = Guid.NewGuid()
+            Global.Nova.NDM.Environment.Get().DataFactory = _kunde
+            Try
+                _kunde.Executer("CREATE TABLE ndmObjectGenerations (GenerationID COUNTER PRIMARY KEY, ObjectGUID GUID, GenerationNr INTEGER, ModifiedUser TEXT, ModifiedDate DATETIME, ActionType BYTE, ChangeLog TEXT, PubChecked BIT)").NonQuery()
+                For Each art In {Generation.ActionTypeID.Insert, Generation.ActionTypeID.Update, Generation.ActionTypeID.Insert}
+                    Generation.LogSingleGenerationPerActionType(objekt, art, "Test", Date.Now)
+                Next
+                Assert.Equal({"Update", "Insert"}, Generation.GetGenerations(objekt).Select(Function(g) g.ActionType.ToString))
+                Assert.Equal(3, Generation.GetLastGeneration(objekt).GenerationNr)
+
+                _kunde.Executer("ALTER TABLE ndmObjectGenerations DROP COLUMN GenerationNr").NonQuery()
+                Global.Nova.NDM.Environment.GenerationNrColumnExists = False
+                Assert.Equal("Zweiter", Generation.LogSingleGenerationPerActionType(objekt, Generation.ActionTypeID.Update, "Zweiter", Date.Now).ModifiedUser)
+            Finally
+                Global.Nova.NDM.Environment.GenerationNrColumnExists = True
+                Global.Nova.NDM.Environment.Get().DataFactory = Nothing
+            End Try
         End Sub
 
         Private Shared Sub Schreiben(datenStrom As FileStream, kopf As Byte())
