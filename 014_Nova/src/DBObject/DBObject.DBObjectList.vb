@@ -84,7 +84,7 @@ Namespace DBObject
 
     ''' <summary>
     ''' Methods are Shadows, not Overrides: calls through a List(Of T) reference skip tracking and
-    ''' events. IList calls are routed through the private implementations.
+    ''' events. IList calls are routed through the tracking methods.
     ''' </summary>
     Public Overloads Sub Add(ByVal item As T)
       MyBase.Add(item)
@@ -113,7 +113,7 @@ Namespace DBObject
 
 #End Region
 
-    Public Shadows Sub Clear()
+    Public Shadows Sub Clear() Implements IList.Clear
       Dim itm As T
       ' Removed is raised before the base Clear runs, so handlers still see the items in the list.
       For Each itm In Me
@@ -169,7 +169,7 @@ Namespace DBObject
 
 #Region "RemoveAt"
 
-    Public Shadows Sub RemoveAt(ByVal index As Integer)
+    Public Shadows Sub RemoveAt(ByVal index As Integer) Implements IList.RemoveAt
       ' Element merken!
       Dim itm As T = Item(index)
       MyBase.RemoveAt(index)

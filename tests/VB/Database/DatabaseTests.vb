@@ -100,6 +100,17 @@ Namespace Database
             Assert.Throws(Of IdentityPKException)(Sub() motor.Update())
         End Sub
 
+        ''' <summary>Removals through the non-generic IList, as data binding makes them, are logged.</summary>
+        <Fact>
+        Public Sub DBObjectList_LogsRemovalsMadeThroughIList()
+            Dim liste As New DBObjectList(Of EigenerMotor) From {New EigenerMotor(_kunde), New EigenerMotor(_kunde)}
+            liste.AcceptChanges()
+            CType(liste, IList).RemoveAt(0)
+            CType(liste, IList).Clear()
+
+            Assert.Equal(2, liste.ItemStates.Where(Function(s) s.State = DBObjectList(Of EigenerMotor).StateID.Removed).Count())
+        End Sub
+
         ''' <summary>Nova's DB update process builds its log connection as an SqlConnection and refuses any other.</summary>
         <Fact>
         Public Sub DBUpdateProcess_RefusesAJetDataFactory()
