@@ -241,10 +241,13 @@ Namespace DOM
 
         ''' <summary>
         ''' Order matters. The wrapper is first placed right after Location among its siblings; then
-        ''' Location is detached and becomes the wrapper's last member.
+        ''' Location is detached and becomes the wrapper's last member. At the root, Insert keeps
+        ''' Location as the root and puts a copy of it right before the wrapper; that copy becomes
+        ''' Location and is wrapped.
         ''' </summary>
         Public Function Envelope(ByRef pEnvelope as IElement) as IElement
             Insert(pEnvelope, InsertPosition.after)
+            If pEnvelope.Parent Is mobjLocation Then mobjLocation = GetChildren.Item(GetChildren.IndexOf(pEnvelope) - 1)
             Cut()
             pEnvelope.Members.Add(mobjLocation)
             mobjLocation.Parent = pEnvelope

@@ -72,6 +72,35 @@ Namespace Nova
             Assert.Equal("Termin: heute", CType(nachricht.Bodies.Cast(Of Object).Single(), Global.Nova.Mime.Element).Content)
         End Sub
 
+        <Fact>
+        Public Sub DomEditorEnvelopesTheRootWithoutACycle()
+            Dim root As New Knoten With {.Value = "a"}
+            Dim editor As New Global.Nova.DOM.Editor With {.Location = root}
+            Dim huelle = editor.Envelope("h")
+
+            Assert.Null(root.Parent)
+            Assert.Same(huelle, root.Members(root.Members.Count - 1))
+            Assert.Same(huelle, editor.Location.Parent)
+            Assert.Equal("a", editor.Location.Value)
+        End Sub
+
+        <Serializable>
+        Private Class Knoten
+            Implements Global.Nova.DOM.IElement
+            Public Property Parent As Global.Nova.DOM.IElement Implements Global.Nova.DOM.IElement.Parent
+            Public Property Value As String Implements Global.Nova.DOM.IElement.Value
+            Public ReadOnly Property Key As String = "KNOTEN" Implements Global.Nova.DOM.IElement.Key
+            Public ReadOnly Property Members As New ArrayList Implements Global.Nova.DOM.IElement.Members
+            Public ReadOnly Property Attributes(name As String) As String Implements Global.Nova.DOM.IElement.Attributes
+                Get
+                    Return Value
+                End Get
+            End Property
+            Public Function [New]() As Global.Nova.DOM.IElement Implements Global.Nova.DOM.IElement.New
+                Return New Knoten
+            End Function
+        End Class
+
     End Class
 
 End Namespace
