@@ -111,13 +111,17 @@ Public Class Query
                             erfuellt = False
                         End If
                     Case "<"
-                        If value < item.Value Then
+                        If CStr(Val(value)) = value And CStr(Val(item.Value)) = item.Value Then
+                            erfuellt = Val(value) < Val(item.Value)
+                        ElseIf value < item.Value Then
                             erfuellt = True
                         Else
                             erfuellt = False
                         End If
                     Case ">"
-                        If value > item.Value Then
+                        If CStr(Val(value)) = value And CStr(Val(item.Value)) = item.Value Then
+                            erfuellt = Val(value) > Val(item.Value)
+                        ElseIf value > item.Value Then
                             erfuellt = True
                         Else
                             erfuellt = False

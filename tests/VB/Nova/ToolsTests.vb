@@ -84,6 +84,13 @@ Namespace Nova
             Assert.Equal("a", editor.Location.Value)
         End Sub
 
+        <Fact>
+        Public Sub DomQueryComparesNumbersAsNumbers()
+            Assert.True(New Global.Nova.DOM.Query With {.Location = New Knoten With {.Value = "100"}}.Fulfilled("AGE>30"))
+            Assert.False(New Global.Nova.DOM.Query With {.Location = New Knoten With {.Value = "9"}}.Fulfilled("AGE>30"))
+            Assert.True(New Global.Nova.DOM.Query With {.Location = New Knoten With {.Value = "9"}}.Fulfilled("AGE<30"))
+        End Sub
+
         <Serializable>
         Private Class Knoten
             Implements Global.Nova.DOM.IElement
