@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports System.Collections.Concurrent
 Imports System.Data.Common
 Imports Nova.DBCompatibility
 Imports Nova.Utility
@@ -192,15 +193,15 @@ Namespace DBObject
       End Get
     End Property
     ''' <summary>
-    ''' The first check runs without the lock. The check is repeated inside the lock so only one
-    ''' thread adds a given connection or table entry. Connection strings and table names are
-    ''' compared without regard to case.
+    ''' The first check runs without the lock, which the concurrent dictionaries allow. The check
+    ''' is repeated inside the lock so only one thread adds a given connection or table entry.
+    ''' Connection strings and table names are compared without regard to case.
     ''' </summary>
     Private Sub SetDataAdapterCommands(ByVal pDataFactory As DataFactory)
       If mbIsWeb Then
         Dim mCommandCache = GetCommandsWebCache()
 
-        Dim mTableCache As Dictionary(Of String, DBCommandCache)
+        Dim mTableCache As ConcurrentDictionary(Of String, DBCommandCache)
         If mCommandCache.ContainsKey(pDataFactory.Connection.ConnectionString) Then
           mTableCache = mCommandCache(pDataFactory.Connection.ConnectionString)
         Else
@@ -208,8 +209,8 @@ Namespace DBObject
             If mCommandCache.ContainsKey(pDataFactory.Connection.ConnectionString) Then
               mTableCache = mCommandCache(pDataFactory.Connection.ConnectionString)
             Else
-              mTableCache = New Dictionary(Of String, DBCommandCache)(StringComparer.OrdinalIgnoreCase)
-              mCommandCache.Add(pDataFactory.Connection.ConnectionString, mTableCache)
+              mTableCache = New ConcurrentDictionary(Of String, DBCommandCache)(StringComparer.OrdinalIgnoreCase)
+              mCommandCache.TryAdd(pDataFactory.Connection.ConnectionString, mTableCache)
             End If
           End SyncLock
         End If
@@ -230,7 +231,7 @@ Namespace DBObject
                   .UpdateCommand = DBCommand.FromCommand(cmdUpdate),
                   .DeleteCommand = DBCommand.FromCommand(cmdDelete)
               }
-              mTableCache.Add(mstrTableName, mCmdCache)
+              mTableCache.TryAdd(mstrTableName, mCmdCache)
             End If
           End SyncLock
         End If
@@ -344,7 +345,7 @@ Namespace DBObject
       If mbIsWeb Then
         Dim mTableSchemas = GetTableSchemasWebCache()
 
-        Dim mSchemas As Dictionary(Of String, DataTable)
+        Dim mSchemas As ConcurrentDictionary(Of String, DataTable)
         If mTableSchemas.ContainsKey(pDataFactory.Connection.ConnectionString) Then
           mSchemas = mTableSchemas(pDataFactory.Connection.ConnectionString)
         Else
@@ -352,8 +353,8 @@ Namespace DBObject
             If mTableSchemas.ContainsKey(pDataFactory.Connection.ConnectionString) Then
               mSchemas = mTableSchemas(pDataFactory.Connection.ConnectionString)
             Else
-              mSchemas = New Dictionary(Of String, DataTable)(StringComparer.OrdinalIgnoreCase)
-              mTableSchemas.Add(pDataFactory.Connection.ConnectionString, mSchemas)
+              mSchemas = New ConcurrentDictionary(Of String, DataTable)(StringComparer.OrdinalIgnoreCase)
+              mTableSchemas.TryAdd(pDataFactory.Connection.ConnectionString, mSchemas)
             End If
           End SyncLock
         End If
@@ -367,7 +368,7 @@ Namespace DBObject
               mSchema = mSchemas(mstrTableName)
             Else
               mSchema = GetSchema_Internal(pDataFactory)
-              mSchemas.Add(mstrTableName, mSchema)
+              mSchemas.TryAdd(mstrTableName, mSchema)
             End If
           End SyncLock
         End If
@@ -394,7 +395,7 @@ Namespace DBObject
       If mbIsWeb Then
         Dim mDefaultConstraints = GetDefaultConstraintsWebCache()
 
-        Dim mColumns As Dictionary(Of String, List(Of String))
+        Dim mColumns As ConcurrentDictionary(Of String, List(Of String))
         If mDefaultConstraints.ContainsKey(pDataFactory.Connection.ConnectionString) Then
           mColumns = mDefaultConstraints(pDataFactory.Connection.ConnectionString)
         Else
@@ -402,8 +403,8 @@ Namespace DBObject
             If mDefaultConstraints.ContainsKey(pDataFactory.Connection.ConnectionString) Then
               mColumns = mDefaultConstraints(pDataFactory.Connection.ConnectionString)
             Else
-              mColumns = New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
-              mDefaultConstraints.Add(pDataFactory.Connection.ConnectionString, mColumns)
+              mColumns = New ConcurrentDictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
+              mDefaultConstraints.TryAdd(pDataFactory.Connection.ConnectionString, mColumns)
             End If
           End SyncLock
         End If
@@ -417,7 +418,7 @@ Namespace DBObject
               mDefaultConstraintColumns = mColumns(mstrTableName)
             Else
               mDefaultConstraintColumns = GetDefaultConstraints_Internal(pDataFactory)
-              mColumns.Add(mstrTableName, mDefaultConstraintColumns)
+              mColumns.TryAdd(mstrTableName, mDefaultConstraintColumns)
             End If
           End SyncLock
         End If
@@ -478,14 +479,14 @@ Namespace DBObject
     ''' Creates the application-state dictionary on first use; later calls return the same instance.
     ''' The same double-checked pattern is used in GetTableSchemasWebCache and GetCommandsWebCache.
     ''' </summary>
-    Private Function GetDefaultConstraintsWebCache() As Dictionary(Of String, Dictionary(Of String, List(Of String)))
-      Dim mDefaultConstraints = CType(HttpContext.Current.Application(mstrDefaultConstraintsWebCacheKey), Dictionary(Of String, Dictionary(Of String, List(Of String))))
+    Private Function GetDefaultConstraintsWebCache() As ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, List(Of String)))
+      Dim mDefaultConstraints = CType(HttpContext.Current.Application(mstrDefaultConstraintsWebCacheKey), ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, List(Of String))))
 
       If mDefaultConstraints Is Nothing Then
         SyncLock mDefaultConstraints_WebCacheLock
-          mDefaultConstraints = CType(HttpContext.Current.Application(mstrDefaultConstraintsWebCacheKey), Dictionary(Of String, Dictionary(Of String, List(Of String))))
+          mDefaultConstraints = CType(HttpContext.Current.Application(mstrDefaultConstraintsWebCacheKey), ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, List(Of String))))
           If mDefaultConstraints Is Nothing Then
-            mDefaultConstraints = New Dictionary(Of String, Dictionary(Of String, List(Of String)))(StringComparer.OrdinalIgnoreCase)
+            mDefaultConstraints = New ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, List(Of String)))(StringComparer.OrdinalIgnoreCase)
             HttpContext.Current.Application.Add(mstrDefaultConstraintsWebCacheKey, mDefaultConstraints)
           End If
         End SyncLock
@@ -493,14 +494,14 @@ Namespace DBObject
 
       Return mDefaultConstraints
     End Function
-    Private Function GetTableSchemasWebCache() As Dictionary(Of String, Dictionary(Of String, DataTable))
-      Dim mTableSchemas = CType(HttpContext.Current.Application(mstrTableSchemasWebCacheKey), Dictionary(Of String, Dictionary(Of String, DataTable)))
+    Private Function GetTableSchemasWebCache() As ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, DataTable))
+      Dim mTableSchemas = CType(HttpContext.Current.Application(mstrTableSchemasWebCacheKey), ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, DataTable)))
 
       If mTableSchemas Is Nothing Then
         SyncLock mDefaultConstraints_WebCacheLock
-          mTableSchemas = CType(HttpContext.Current.Application(mstrTableSchemasWebCacheKey), Dictionary(Of String, Dictionary(Of String, DataTable)))
+          mTableSchemas = CType(HttpContext.Current.Application(mstrTableSchemasWebCacheKey), ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, DataTable)))
           If mTableSchemas Is Nothing Then
-            mTableSchemas = New Dictionary(Of String, Dictionary(Of String, DataTable))(StringComparer.OrdinalIgnoreCase)
+            mTableSchemas = New ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, DataTable))(StringComparer.OrdinalIgnoreCase)
             HttpContext.Current.Application.Add(mstrTableSchemasWebCacheKey, mTableSchemas)
           End If
         End SyncLock
@@ -508,14 +509,14 @@ Namespace DBObject
 
       Return mTableSchemas
     End Function
-    Private Function GetCommandsWebCache() As Dictionary(Of String, Dictionary(Of String, DBCommandCache))
-      Dim mCommands = CType(HttpContext.Current.Application(mstrCommandsWebCacheKey), Dictionary(Of String, Dictionary(Of String, DBCommandCache)))
+    Private Function GetCommandsWebCache() As ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, DBCommandCache))
+      Dim mCommands = CType(HttpContext.Current.Application(mstrCommandsWebCacheKey), ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, DBCommandCache)))
 
       If mCommands Is Nothing Then
         SyncLock mCommands_WebCacheLock
-          mCommands = CType(HttpContext.Current.Application(mstrCommandsWebCacheKey), Dictionary(Of String, Dictionary(Of String, DBCommandCache)))
+          mCommands = CType(HttpContext.Current.Application(mstrCommandsWebCacheKey), ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, DBCommandCache)))
           If mCommands Is Nothing Then
-            mCommands = New Dictionary(Of String, Dictionary(Of String, DBCommandCache))(StringComparer.OrdinalIgnoreCase)
+            mCommands = New ConcurrentDictionary(Of String, ConcurrentDictionary(Of String, DBCommandCache))(StringComparer.OrdinalIgnoreCase)
             HttpContext.Current.Application.Add(mstrCommandsWebCacheKey, mCommands)
           End If
         End SyncLock
