@@ -25,9 +25,9 @@ Public Class DataSetViewer
     End Sub
 
     Private Sub DataTablesRadDropDownList_DataBindingComplete(sender As Object, e As Telerik.WinControls.UI.ListBindingCompleteEventArgs) Handles DataTablesRadDropDownList.DataBindingComplete
-        If e.ListChangedType = System.ComponentModel.ListChangedType.Reset Then
+        If e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso DataTablesRadDropDownList.Items.Count > 0 Then
             ' Reset follows a new data source; selecting the first table shows rows without user
-            ' action.
+            ' action. A data set without tables leaves nothing to select.
             DataTablesRadDropDownList.SelectedIndex = 0
         End If
     End Sub
