@@ -24,6 +24,7 @@ Partial Public Class CollapsiblePanel
     Private _font As Font = New Font("Segoe UI", 8.25!)
     Private _foreColor As Color = Color.Black
     Private _themeName As String
+    Private _isExpanded As Boolean = True
 
 #End Region
 
@@ -87,9 +88,9 @@ Partial Public Class CollapsiblePanel
     <DefaultValue(True)>
     Public Property IsExpanded() As Boolean
         Get
-            ' There is no separate flag: the body's visibility is the expanded state, and Expand
-            ' and Collapse are the only places that change it.
-            Return PanelContainer.Visible
+            ' A flag of its own, not the body's visibility, which reads False while the form is
+            ' unshown; Expand and Collapse are the only places that change it.
+            Return _isExpanded
         End Get
         Set(value As Boolean)
             ' Setting the current value again returns early and raises no events.
@@ -193,6 +194,7 @@ Partial Public Class CollapsiblePanel
 
         ' show the panel container
         PanelContainer.Visible = True
+        _isExpanded = True
 
         ' restore the expanded height
         Height = ExpandedHeight
@@ -225,6 +227,7 @@ Partial Public Class CollapsiblePanel
 
         ' hide the panel container
         PanelContainer.Visible = False
+        _isExpanded = False
 
         ' resize
         Height = HeaderPanel.Height + HeaderPanel.Margin.Vertical

@@ -176,6 +176,20 @@ Namespace TelerikExt
             End Using
         End Sub
 
+        ''' <summary>A form that collapses its panel while it builds itself, before it is shown.</summary>
+        <Fact>
+        Public Sub CollapsiblePanelCollapsedBeforeItsFormIsShownStaysCollapsedAndExpandsToItsHeight()
+            Using form As New Form, panel As New CollapsiblePanel With {.Height = 150}
+                form.Controls.Add(panel)
+                panel.IsExpanded = False
+                form.Show()
+                Assert.False(panel.IsExpanded)
+                Assert.True(panel.Height < 40)
+                panel.IsExpanded = True
+                Assert.Equal(150, panel.Height)
+            End Using
+        End Sub
+
         ''' <summary>The start's "update available" box as MainForm builds it: OK and the "Update now" element made buttons in code.</summary>
         <Fact>
         Public Sub FormMessageShowsItsCodeMadeButtonsAndHandsOnTheirClicks()
