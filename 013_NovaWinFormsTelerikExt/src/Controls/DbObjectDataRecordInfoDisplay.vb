@@ -96,11 +96,11 @@ Public Class DbObjectDataRecordInfoDisplay
     Public Sub ReadData(recordInfo As DataRecordInfo)
         _dataRecordInfo = recordInfo
         ' A HandledByNdm of Nothing counts as tracked; only an explicit False shows the
-        ' placeholder. Only the four audit boxes are written on this path, and it returns before
-        ' the GUID box is set.
+        ' placeholder, in the GUID box too, so no earlier record's GUID stays; it returns before
+        ' the GUID box is set from the record.
         If _dataRecordInfo.HandledByNdm.HasValue AndAlso Not _dataRecordInfo.HandledByNdm.Value Then
             ' Record is not managed by NDM
-            For Each txb As RadTextBox In {ErstelltVonRadTextBox, ErstelltAmRadTextBox,
+            For Each txb As RadTextBox In {GuidRadTextBox, ErstelltVonRadTextBox, ErstelltAmRadTextBox,
                     GeaendertVonRadTextBox, GeaendertAmRadTextBox}
 
                 txb.Text = RecordNotHandledByNdmText

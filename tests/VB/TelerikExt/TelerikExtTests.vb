@@ -190,6 +190,16 @@ Namespace TelerikExt
             End Using
         End Sub
 
+        <Fact>
+        Public Sub RecordInfoDisplayShowsNoEarlierGuidForARecordNotHandledByNdm()
+            Using display As New DbObjectDataRecordInfoDisplay
+                Dim guidBox = display.Controls.Find("GuidRadTextBox", True).Single()
+                display.ReadData(New Global.Nova.NDM.DataRecordInfo With {.HandledByNdm = True, .ObjectGuid = Guid.NewGuid()})
+                display.ReadData(New Global.Nova.NDM.DataRecordInfo With {.HandledByNdm = False})
+                Assert.Equal(display.RecordNotHandledByNdmText, guidBox.Text)
+            End Using
+        End Sub
+
         ''' <summary>The start's "update available" box as MainForm builds it: OK and the "Update now" element made buttons in code.</summary>
         <Fact>
         Public Sub FormMessageShowsItsCodeMadeButtonsAndHandsOnTheirClicks()
