@@ -10,7 +10,7 @@ Imports NORROVIO.Tests.Tools.Programm
 Namespace Documents
 
     ''' <summary>
-    ''' The document jobs of a design (issue 18, item 2) after Main.Init(): the documentation through its
+    ''' The document jobs of a design after Main.Init(): the documentation through its
     ''' dialog, the print preview and the PDF export, the order request, the CAD request file and the JSON
     ''' export. The design is a control registered with the program's RegelstreckenManager, calculated
     ''' for a chosen motor and gearbox; the modal previews are handled from a timer inside their loop.
@@ -122,7 +122,7 @@ Namespace Documents
             Assert.Equal(dokument.PageCount, PdfSeiten(pdf))
         End Sub
 
-        ''' <summary>A belt stage between motor and gearbox prints each value in the configured unit it was converted into (issue 69).</summary>
+        ''' <summary>A belt stage between motor and gearbox prints each value in the configured unit it was converted into.</summary>
         <Fact>
         Public Sub Dokumentation_PrintsATransmissionElementsValuesWithTheirConfiguredUnits()
             _strecke.Verbindungselemente.MotorGetriebe = New Global.NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe With {.J1 = 3}
@@ -230,7 +230,7 @@ Namespace Documents
 
             Assert.Equal(dokument.PageCount, PdfSeiten(pdf))
 
-            ' "Use pinion" ticked with no pinion chosen: the pinion page keeps its labels, without values (issue 80).
+            ' "Use pinion" ticked with no pinion chosen: the pinion page keeps its labels, without values.
             _strecke.Calc.Regelstrecke.AppLast.RitzelKalkulation = Nothing
             Using form = Dokumentation()
                 Dim tabelle = CType(Rufe(form, "GetPrintDocument"), C1.C1Preview.C1PrintDocument).Body.Children.OfType(Of C1.C1Preview.RenderTable)().Single(Function(t) t.Cells(1, 0).Text = Global.NORROVIO.Main.gApp.Language.Text("Regelstrecke_Ritzel_RitzelTyp"))
@@ -238,7 +238,7 @@ Namespace Documents
             End Using
         End Sub
 
-        ''' <summary>A travel drive with "Use wheel" ticked and no wheel chosen documents its wheel page without values (issue 80).</summary>
+        ''' <summary>A travel drive with "Use wheel" ticked and no wheel chosen documents its wheel page without values.</summary>
         <Fact>
         Public Sub Dokumentation_OfATravelDriveWithoutAChosenWheel_PrintsTheWheelPageWithoutValues()
             _manager.ApplikationWechseln(Global.NORROVIO.DriveControl.Regelstrecke.Last.Einstellungen.Applikation.Fahrantrieb)
@@ -252,7 +252,7 @@ Namespace Documents
         End Sub
 
         ''' <summary>
-        ''' An angle gearbox's expert documentation (issue 80): the gearing table's WI row shows the angle stage, and each
+        ''' An angle gearbox's expert documentation: the gearing table's WI row shows the angle stage, and each
         ''' gauge's table fills its rows from the first one below its header.
         ''' </summary>
         <Fact>
@@ -299,13 +299,13 @@ Namespace Documents
             Using form = Bestellanfrage(New String("x"c, 201), "10")
                 Feld(Of Telerik.WinControls.UI.RadButton)(form, "OkRadButton").PerformClick()
                 Assert.Empty(form.Staffeln)
-                ' Issue 80: the dialog stays open with what was typed, so the remark can be shortened.
+                ' The dialog stays open with what was typed, so the remark can be shortened.
                 Assert.Equal(DialogResult.None, form.DialogResult)
                 Assert.DoesNotContain(System.Windows.Forms.Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is Global.Nova.UI.Printing.frmPreView)
             End Using
         End Sub
 
-        ''' <summary>Issue 80: a tier typed and deleted again leaves its box open for a new entry while the tier before it is filled.</summary>
+        ''' <summary>A tier typed and deleted again leaves its box open for a new entry while the tier before it is filled.</summary>
         <Fact>
         Public Sub Bestellanfrage_GeloeschteStaffel_BleibtEingebbar()
             Using form = Bestellanfrage("", "10", "50", "100")

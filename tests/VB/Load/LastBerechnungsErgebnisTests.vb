@@ -8,8 +8,7 @@ Namespace Load
 
     ''' <summary>
     ''' The load's result as LastfallManagerBase builds it: the pinion or wheel that the design's
-    ''' accessory wrote into the load's entity reaches the AppLast that the documentation prints
-    ''' (issue 45).
+    ''' accessory wrote into the load's entity reaches the AppLast that the documentation prints.
     ''' </summary>
     Public Class LastBerechnungsErgebnisTests
 

@@ -34,7 +34,7 @@ Namespace Program
             Assert.True(fehler.Count = 0, String.Join(vbNewLine, fehler))
         End Sub
 
-        ''' <summary>Label widths as the designer leaves them: set while the form is still hidden, or left at the declared default (issue 80).</summary>
+        ''' <summary>Label widths as the designer leaves them: set while the form is still hidden, or left at the declared default.</summary>
         <Fact>
         Public Sub LabelWidth_SetBeforeTheFormShowsOrLeftAtItsDefault_GivesTheDesignedLabelWidth()
             Tools.Programm.Starten()
@@ -49,7 +49,7 @@ Namespace Program
             End Using
         End Sub
 
-        ''' <summary>A printed Lambda bar (IstLambda) takes the Lambda colours: a Lambda above the yellow limit is red with white text at a load of 50 % (issue 80).</summary>
+        ''' <summary>A printed Lambda bar (IstLambda) takes the Lambda colours: a Lambda above the yellow limit is red with white text at a load of 50 %.</summary>
         <Fact>
         Public Sub DynamicProgressBar_IstLambda_ColoursByTheLambdaLimits()
             Tools.Programm.Starten()
@@ -60,7 +60,7 @@ Namespace Program
             End Using
         End Sub
 
-        ''' <summary>The calculator in a value box evaluates the typed text after the typing pause on the UI thread, as the timer's thread may touch no element (issue 80).</summary>
+        ''' <summary>The calculator in a value box evaluates the typed text after the typing pause on the UI thread, as the timer's thread may touch no element.</summary>
         <Fact>
         Public Sub CalculatorButton_AfterTheTypingPause_EvaluatesOnTheUiThread()
             Tools.Programm.Starten()
@@ -128,7 +128,7 @@ Namespace Program
             Assert.Equal({"c", "a", "b"}, queue.ToArray())
         End Sub
 
-        ''' <summary>The trace window's "copy all" on an empty log box, as after clearing the messages, copies nothing and throws nothing (issue 84).</summary>
+        ''' <summary>The trace window's "copy all" on an empty log box, as after clearing the messages, copies nothing and throws nothing.</summary>
         <Fact>
         Public Sub Tracing_AllesKopierenOnAnEmptyLog_Returns()
             Tools.Programm.Starten()

@@ -5,7 +5,7 @@ Imports NORROVIO.Tests.Tools.Programm
 Namespace Program
 
     ''' <summary>
-    ''' The main window once a calculation has filled its messages list with three rows (issue 27):
+    ''' The main window once a calculation has filled its messages list with three rows:
     ''' the next input change is calculated and shown, at each of three neighbouring window widths (Mono
     ''' rounds the list's filled columns past it at one width in three).
     ''' </summary>

@@ -9,7 +9,7 @@ Imports NORROVIO.Tests.Tools.Programm
 Namespace Selection
 
     ''' <summary>
-    ''' The complex load definition's export and files (issue 17, job 2) on the general load case of a
+    ''' The complex load definition's export and files on the general load case of a
     ''' design: the time points export, and .lpdx files saved and opened in the dialog that the load
     ''' control's button opens with the design's applications. Each modal dialog is answered from a
     ''' timer inside its modal loop (Tools.Programm.Modal); one without an answer fails the test.

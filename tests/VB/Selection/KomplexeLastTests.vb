@@ -11,7 +11,7 @@ Imports NORROVIO.Tests.Tools.Programm
 Namespace Selection
 
     ''' <summary>
-    ''' The complex load definition of a design (issue 17, job 2), opened on the load of a design's
+    ''' The complex load definition of a design, opened on the load of a design's
     ''' complex load case as its button opens it: segments and a move edited and deleted through the
     ''' dialog's own handlers (modal dialogs answered from a timer), its chart, and the segment CSV import.
     ''' </summary>
@@ -85,7 +85,7 @@ Namespace Selection
             _definition.Show()
             Dim grid = Feld(Of Telerik.WinControls.UI.RadGridView)(_definition, "LastRadGridView")
             Assert.Equal(6, grid.Rows.Count)
-            ' Issue 82: cells without a value (an unbound column) in the move's rows merge as empty.
+            ' Cells without a value (an unbound column) in the move's rows merge as empty.
             Dim leer As New Telerik.WinControls.UI.GridViewTextBoxColumn("Leer")
             grid.Columns.Add(leer)
             Aufruf(_definition, "MergeVertically", grid, {leer.Index})
@@ -114,7 +114,7 @@ Namespace Selection
         End Sub
 
         ''' <summary>
-        ''' Issue 82: a rack and pinion's move with absolute jerk and rule 1/3 opens with both selected and is
+        ''' A rack and pinion's move with absolute jerk and rule 1/3 opens with both selected and is
         ''' taken on OK, though its unused end percentage lies outside 0 to 100; after the additional-data chart
         ''' (two quantities) its chart shows its four curves again. A move with a start percentage of 150 is refused.
         ''' </summary>
@@ -151,7 +151,7 @@ Namespace Selection
         End Sub
 
         ''' <summary>
-        ''' Issue 82: in a travel drive's segment and move dialogs, the row with the centripetal force button (Fz) asks the
+        ''' In a travel drive's segment and move dialogs, the row with the centripetal force button (Fz) asks the
         ''' mass row and the dialog once each, though another row follows it.
         ''' </summary>
         <Fact>
@@ -171,7 +171,7 @@ Namespace Selection
         End Sub
 
         ''' <summary>
-        ''' Issue 80: with one additional quantity, the additional-data chart puts each interval after
+        ''' With one additional quantity, the additional-data chart puts each interval after
         ''' the one before it, as it does with two: 2 + 1 s of segments and a 3.5 s move end at 6.5 s.
         ''' </summary>
         <Fact>
@@ -195,7 +195,7 @@ Namespace Selection
         End Sub
 
         ''' <summary>
-        ''' Issue 29: the design's load button opens the definition with File > Import enabled, and a
+        ''' The design's load button opens the definition with File > Import enabled, and a
         ''' CSV file of two segments imported through it replaces the move.
         ''' </summary>
         <Fact>
@@ -222,7 +222,7 @@ Namespace Selection
         End Sub
 
         ''' <summary>
-        ''' Issue 39: a CSV file of five columns whose headers name no quantity gets five value and unit
+        ''' A CSV file of five columns whose headers name no quantity gets five value and unit
         ''' drop-downs side by side within the import dialog, each about as wide as its preview column,
         ''' and the value list of each offers every quantity to map its column by hand.
         ''' </summary>
@@ -248,7 +248,7 @@ Namespace Selection
         End Sub
 
         ''' <summary>
-        ''' Issue 82: the additional data dialog with a change, closed and kept open by Cancel to the save
+        ''' The additional data dialog with a change, closed and kept open by Cancel to the save
         ''' question, still hands an inertia calculator result to every interval.
         ''' </summary>
         <Fact>
@@ -283,7 +283,7 @@ Namespace Selection
         End Sub
 
         ''' <summary>
-        ''' Issue 82: a 4 s profile that turns forward and back every 0.1 s in its second two-second
+        ''' A 4 s profile that turns forward and back every 0.1 s in its second two-second
         ''' window, at a travel of 300 throughout, is reversing: that window counts as much as the first.
         ''' </summary>
         <Fact>

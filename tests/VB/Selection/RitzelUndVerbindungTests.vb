@@ -10,8 +10,7 @@ Imports NORROVIO.Tests.Tools.Programm
 Namespace Selection
 
     ''' <summary>
-    ''' The pinion choice, the transmission elements and the expert results of a design (issue 17,
-    ''' jobs 6 and 7): a design registered with the program's RegelstreckenManager, its pinion
+    ''' The pinion choice, the transmission elements and the expert results of a design: a design registered with the program's RegelstreckenManager, its pinion
     ''' selector and the dialogs its pictures and buttons open (answered from a timer).
     ''' </summary>
     Public Class RitzelUndVerbindungTests
@@ -121,7 +120,7 @@ Namespace Selection
 
         ''' <summary>
         ''' The pinion load filter dialog opens on the limits it is given, one check box off unlike the designer's, and
-        ''' Standard brings back the defaults (issue 82).
+        ''' Standard brings back the defaults.
         ''' </summary>
         <Fact>
         Public Sub Auslastungsfilter_OeffnenUndStandard_ZeigenDieGrenzenDesManagers()
@@ -152,7 +151,7 @@ Namespace Selection
                     Eingeben(Feld(Of Control)(stufe, "DM1_TechnischerWert"), "50")
                     Eingeben(Feld(Of Control)(stufe, "DM2_TechnischerWert"), "100")
                     Eingeben(Feld(Of Control)(stufe, "Eta_TechnischerWert"), "95")
-                    ' T_R is a torque and s a backlash (issue 72).
+                    ' T_R is a torque and s a backlash.
                     Eingeben(Feld(Of Control)(stufe, "TR_TechnischerWert"), "2")
                     Eingeben(Feld(Of Control)(stufe, "S_TechnischerWert"), "3")
                     Assert.Equal({"Nm", "arcmin"}, {Feld(Of TechnischerWert)(stufe, "TR_TechnischerWert").Einheit.Einheit, Feld(Of TechnischerWert)(stufe, "S_TechnischerWert").Einheit.Einheit})
@@ -166,8 +165,8 @@ Namespace Selection
         End Sub
 
         ''' <summary>
-        ''' A belt stage d_M1 50, d_M2 100 (i 2, η 95 %) between motor and gearbox (issue 34): the motor
-        ''' turns twice as fast and needs half the torque over η. Its backlash s 2 is held in arcmin, as the document reads it (issue 72).
+        ''' A belt stage d_M1 50, d_M2 100 (i 2, η 95 %) between motor and gearbox: the motor
+        ''' turns twice as fast and needs half the torque over η. Its backlash s 2 is held in arcmin, as the document reads it.
         ''' </summary>
         <Fact>
         Public Sub Verbindungselement_RiemenstufeZwischenMotorUndGetriebe_AendertDrehzahlUndMoment()
@@ -191,14 +190,14 @@ Namespace Selection
             Assert.Equal({2 * vorher(0), 2 * vorher(1)}, {werte.MaxAntriebsDrehzahl.Wert, werte.MittlereAntriebsDrehzahl.Wert})
             Assert.Equal(vorher(2) / 2 / 0.95, werte.MaxAntriebsdrehmoment.Wert, 3)
 
-            ' Undo reads the design back from its serialized state, s as the backlash it was written as (issue 75).
+            ' Undo reads the design back from its serialized state, s as the backlash it was written as.
             Eingeben(Feld(Of Control)(LastControl("Last"), "TP_TechnischerWert"), "60")
             _manager.Rueckgaengig()
             Assert.Equal(2.0, Assert.IsType(Of Riemenstufe)(_strecke.Verbindungselemente.MotorGetriebe).s2, 6)
         End Sub
 
         ''' <summary>
-        ''' The environment conditions reach the thermal check (issue 34): 40 °C instead of 20 °C ambient
+        ''' The environment conditions reach the thermal check: 40 °C instead of 20 °C ambient
         ''' leave 50 instead of 70 K up to the gearbox's 90 °C for the same heating, so the thermal
         ''' utilisation grows by 70/50.
         ''' </summary>
@@ -217,7 +216,7 @@ Namespace Selection
         End Sub
 
         ''' <summary>
-        ''' The environment dialog as the button shows it (issue 41): at least its designed size, Apply and
+        ''' The environment dialog as the button shows it: at least its designed size, Apply and
         ''' Cancel inside its client area; the altitude, held in m, shows 100 m by default and a typed 1000 m
         ''' is stored as 1000.
         ''' </summary>

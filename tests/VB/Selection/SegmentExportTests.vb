@@ -10,8 +10,8 @@ Imports NORROVIO.Tests.Tools.Programm
 Namespace Selection
 
     ''' <summary>
-    ''' The CSV export and import of a complex load's segments (issue 17, job 2) and the gauges' Excel
-    ''' export (job 7), on the load of a design's complex load case; file dialogs and boxes answered
+    ''' The CSV export and import of a complex load's segments and the gauges' Excel
+    ''' export, on the load of a design's complex load case; file dialogs and boxes answered
     ''' from a timer.
     ''' </summary>
     Public Class SegmentExportTests
@@ -92,7 +92,7 @@ Namespace Selection
             Return export
         End Function
 
-        ''' <summary>The decimal separator the culture does not use, as a user picks it in an export (issue 82).</summary>
+        ''' <summary>The decimal separator the culture does not use, as a user picks it in an export.</summary>
         Private Shared ReadOnly Anderes As String = If(NumberFormatInfo.CurrentInfo.NumberDecimalSeparator = ",", ".", ",")
 
         Private Shared Function Felder(zeile As String, Optional dezimaltrennzeichen As String = Nothing) As String()
@@ -107,7 +107,7 @@ Namespace Selection
                 ' The user picks ms for the time in the filter row's unit drop-down: the values follow.
                 Dim zeit = Alle(Feld(Of Control)(export, "LastRadGridView")).OfType(Of ComboBox)().First()
                 zeit.SelectedIndex = zeit.Items.IndexOf("ms")
-                ' The numbers follow the decimal separator the user picks (issue 82).
+                ' The numbers follow the decimal separator the user picks.
                 Feld(Of Telerik.WinControls.UI.RadDropDownList)(export, "DezimaltrennzeichenDropDown").SelectedValue = Anderes
                 Antworten()
                 Feld(Of Telerik.WinControls.UI.RadButton)(export, "ExportierenButton").PerformClick()
@@ -163,7 +163,7 @@ Namespace Selection
             Dim zeilen = File.ReadAllLines(_datei)
             Assert.Equal({"", "s"}, Felder(zeilen(1), Anderes).Take(2))
             Assert.All(Felder(zeilen(1), Anderes).Skip(2), Sub(einheit) Assert.NotEmpty(einheit))
-            ' The time of the first row in the decimal separator the user picked (issue 82).
+            ' The time of the first row in the decimal separator the user picked.
             Assert.Equal("0" & Anderes & "000", Felder(zeilen(2), Anderes)(1))
             ' One row per time step over the 3 s cycle.
             Assert.True(zeilen.Length > 100)

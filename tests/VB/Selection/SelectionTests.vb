@@ -7,7 +7,7 @@ Imports NORROVIO.Tests.Tools.Programm
 Namespace Selection
 
     ''' <summary>
-    ''' The selection and load jobs of a design tab (issue 17) after Main.Init(): a design control
+    ''' The selection and load jobs of a design tab after Main.Init(): a design control
     ''' registered with the program's RegelstreckenManager, and the dialogs its buttons open, driven
     ''' through their own handlers. Message boxes stay suppressed here (logged, answered OK).
     ''' </summary>
@@ -70,7 +70,7 @@ Namespace Selection
 
         ''' <summary>
         ''' A travel drive of 1000 kg at 100 1/min on NP060-5-1A: "Use wheel" takes the gearbox's wheel
-        ''' (Laufrad 125, μ_R 0.1) into the design, T = m·g·μ_R·d_r/2/n_r (issue 49).
+        ''' (Laufrad 125, μ_R 0.1) into the design, T = m·g·μ_R·d_r/2/n_r.
         ''' </summary>
         <Fact>
         Public Sub Fahrantrieb_RadVerwenden_RechnetMitDemRadDesGetriebes()
@@ -118,7 +118,7 @@ Namespace Selection
 
         ''' <summary>
         ''' The special output shaft dialog for an active special shaft of NP060-5-1A (type A) stored with D3 20 mm
-        ''' and no key width shows the width for D3, 6 mm (issue 82).
+        ''' and no key width shows the width for D3, 6 mm.
         ''' </summary>
         <Fact>
         Public Sub Getriebe_SonderabtriebswelleOhnePassfederbreite_ZeigtDieBreiteZuD3()
@@ -178,7 +178,7 @@ Namespace Selection
                 Klicken(filter, "ÜbernehmenButton")
                 Assert.All(_strecke.GetriebefilterManager.VerfügbareGetriebe, Sub(g) Assert.Equal("NP", g.Serie))
 
-                ' Issue 80: a thumb let go on an available backlash (6, 8, 10 arcmin) or ratio (5, 10, 25) keeps that value.
+                ' A thumb let go on an available backlash (6, 8, 10 arcmin) or ratio (5, 10, 25) keeps that value.
                 Dim loslassen = Sub(leiste As String, links As Boolean, wert As Single)
                                     Dim bereich = Feld(Of Telerik.WinControls.UI.RadTrackBar)(filter, leiste).Ranges(0)
                                     If links Then bereich.Start = wert Else bereich.End = wert
@@ -252,7 +252,7 @@ Namespace Selection
             Assert.Equal(motor.Nenndrehmoment, Feld(Of TechnischerWert)(_strecke, "TechnischeDatenMotor_TN").KalkWert, 3)
         End Sub
 
-        ''' <summary>Issue 80: a design file's own motor that the database does not hold yet is stored and taken as an available motor.</summary>
+        ''' <summary>A design file's own motor that the database does not hold yet is stored and taken as an available motor.</summary>
         <Fact>
         Public Sub EigenerMotor_AusDerDateiNochNichtInDerDatenbank_IstVerfuegbar()
             Dim motor As New Global.NORROVIO.DriveControl.Entities.Motor With {.Benutzer = True, .Hersteller = "Dateibau", .Baureihe = "DB", .GrundTyp = "DB70", .SpezialTyp = "S1", .Spannung = 400, .Spannungstyp = "AC", .Flanschtyp = "B5", .Nenndrehmoment = 2}
@@ -297,7 +297,7 @@ Namespace Selection
 
         ''' <summary>
         ''' A new motor as the table's New motor makes it, only its head data and a continuous-curve torque of 2 Nm
-        ''' filled in (issue 42): it is stored with flange B5, and the torque as 2 Nm, not converted as a temperature.
+        ''' filled in: it is stored with flange B5, and the torque as 2 Nm, not converted as a temperature.
         ''' </summary>
         <Fact>
         Public Sub EigenerMotor_NeuNurKopfdatenUndDauerkennlinie_WirdMitFlanschB5UndDrehmomentInNmGespeichert()
@@ -316,7 +316,7 @@ Namespace Selection
             Assert.Equal(2, motor.Cont_0T, 3)
         End Sub
 
-        ''' <summary>A stepper motor's T_Max and T_0 are torques (issue 72): typed in Nm, saved, and shown again in Nm.</summary>
+        ''' <summary>A stepper motor's T_Max and T_0 are torques: typed in Nm, saved, and shown again in Nm.</summary>
         <Fact>
         Public Sub EigenerSchrittmotor_TMaxUndT0_InNmGespeichertUndWiederGezeigt()
             Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository
@@ -341,7 +341,7 @@ Namespace Selection
 
         ''' <summary>
         ''' Save clicked with the mouse, as Mono delivers it (button down, button up), throws for a flange type the
-        ''' editor doesn't know; the button then holds no mouse capture, to which Mono sends every later click (issue 42).
+        ''' editor doesn't know; the button then holds no mouse capture, to which Mono sends every later click.
         ''' </summary>
         <Fact>
         Public Sub EigenerMotor_SpeichernWirft_DerKnopfBehaeltDieMausNicht()
@@ -384,7 +384,7 @@ Namespace Selection
             End Using
         End Sub
 
-        ''' <summary>A saved own motor's five installation altitudes (m) show again in the editor and survive a second Save (issue 46).</summary>
+        ''' <summary>A saved own motor's five installation altitudes (m) show again in the editor and survive a second Save.</summary>
         <Fact>
         Public Sub EigenerMotor_Aufstellhoehen_ZeigenSichWiederUndBleibenBeimZweitenSpeichern()
             Dim repository = Global.NORROVIO.DriveControl.Repositories.Repositories.Current.MotorRepository
@@ -459,7 +459,7 @@ Namespace Selection
             End Using
         End Sub
 
-        ''' <summary>The path s2 of the simple load case in the calculation units ° and mm: 100 1/min or 0.5 m/s over 1 s (issue 28).</summary>
+        ''' <summary>The path s2 of the simple load case in the calculation units ° and mm: 100 1/min or 0.5 m/s over 1 s.</summary>
         <Fact>
         Public Sub Dynamik_WegAusZeitUndGeschwindigkeit_InGradUndMillimeter()
             For Each fall In {(Applikation.Allgemein, 100.0, 600.0), (Applikation.RitzelZahnstange, 0.5, 500.0)}
@@ -471,7 +471,7 @@ Namespace Selection
             Next
         End Sub
 
-        ''' <summary>A typed s2 in ° and mm reaches the calculation: 600 ° over 1 s give 100 1/min, 1000 mm over 2 s 0.5 m/s (issue 40).</summary>
+        ''' <summary>A typed s2 in ° and mm reaches the calculation: 600 ° over 1 s give 100 1/min, 1000 mm over 2 s 0.5 m/s.</summary>
         <Fact>
         Public Sub Dynamik_GeschwindigkeitAusZeitUndWeg_InGradUndMillimeter()
             For Each fall In {(Applikation.Allgemein, "600", "1", 100.0), (Applikation.RitzelZahnstange, "1000", "2", 0.5)}
@@ -485,7 +485,7 @@ Namespace Selection
             Next
         End Sub
 
-        ''' <summary>The triangle move's α2 in rad/s²: 1 s and 100 1/min show 20.94, and typed back with t it gives 100 1/min again (issue 40).</summary>
+        ''' <summary>The triangle move's α2 in rad/s²: 1 s and 100 1/min show 20.94, and typed back with t it gives 100 1/min again.</summary>
         <Fact>
         Public Sub Dynamik_Dreieckbetrieb_Alpha2InRadProSekundeQuadrat()
             _manager.LastfallWechseln(Lastfall.Dreieckbetrieb)
@@ -510,7 +510,7 @@ Namespace Selection
             Assert.True(text.Right <= pfeile.Left, $"text {text.Bounds}, arrows {pfeile.Bounds}")
         End Sub
 
-        ''' <summary>ED typed below its minimum shows and calculates 1 %; an emptied box shows the value in use again (issue 47).</summary>
+        ''' <summary>ED typed below its minimum shows and calculates 1 %; an emptied box shows the value in use again.</summary>
         <Fact>
         Public Sub Einsatzdauer_ED_VerlassenZeigtDenGenutztenWert()
             Dim controls = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").Cast(Of Control)()
@@ -530,7 +530,7 @@ Namespace Selection
             Assert.Equal("60", tippen("").Item1)
         End Sub
 
-        ''' <summary>The travel drive's load compensation shows its m_C calculator button full-size right of its field, as designed (issue 48).</summary>
+        ''' <summary>The travel drive's load compensation shows its m_C calculator button full-size right of its field, as designed.</summary>
         <Fact>
         Public Sub Lastausgleich_RechnerknopfNebenSeinemFeld()
             _manager.ApplikationWechseln(Applikation.Fahrantrieb)
@@ -540,7 +540,7 @@ Namespace Selection
             Assert.True(wert.Right <= knopf.Left, $"field {wert.Bounds}, button {knopf.Bounds}")
         End Sub
 
-        ''' <summary>The dialog shows the model's default temperatures (kelvin) in °C (issue 28).</summary>
+        ''' <summary>The dialog shows the model's default temperatures (kelvin) in °C.</summary>
         <Fact>
         Public Sub Umgebung_Vorgaben_InGradCelsius()
             Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.bad = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}

@@ -56,7 +56,7 @@ Namespace Serialization
             Assert.Equal(0.2, intervall.Pause.Wert)
             Assert.Equal(NORROVIO.Load.Zeitverlauf.Beschleunigungsregel.Regel_1_2, intervall.Beschleunigungsregel)
 
-            ' The V4 movement taken straight to the live model keeps its absolute jerk input, and is read back with it (issue 84).
+            ' The V4 movement taken straight to the live model keeps its absolute jerk input, and is read back with it.
             Tools.Programm.Starten()
             Dim apps As New NORROVIOApps(Applikation.RitzelZahnstange)
             apps.CurrentAppDefaults.Bewegungstyp = BewegungsTyp.Linear
@@ -97,7 +97,7 @@ Namespace Serialization
             Assert.Equal(2, k.Anzahl)
             Dim quader = Assert.IsType(Of V5.MassentraegheitsRechner.Formen.Quader)(k.Koerper)
             Assert.Equal(0.1, quader.Hoehe)
-            ' A system without a body list, as a new file holds it, converts to an empty one in every format (issue 86).
+            ' A system without a body list, as a new file holds it, converts to an empty one in every format.
             For Each leer In {New V4.MassentraegheitsRechner.GesamtSystem().InEntitaetLaden(), New V4_1.MassentraegheitsRechner.GesamtSystem().InEntitaetLaden(),
                               New NORROVIO.Serialization.V4_2.MassentraegheitsRechner.GesamtSystem().InEntitaetLaden(), New NORROVIO.Serialization.V4_3.MassentraegheitsRechner.GesamtSystem().InEntitaetLaden(),
                               New NORROVIO.Serialization.V4_4.MassentraegheitsRechner.GesamtSystem().InEntitaetLaden()}

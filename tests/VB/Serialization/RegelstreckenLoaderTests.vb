@@ -119,7 +119,7 @@ Namespace Serialization
             Dim v4_4 As New NORROVIO.Serialization.V4_4.Regelstrecke.VerbindungselementTypen.Riemenstufe
             v4_4.FillFromPreviousVersion(v4_3)
 
-            ' Unit 1 of the backlash is arcmin, its calculation unit, as for the coupling and the gear stage (issue 86).
+            ' Unit 1 of the backlash is arcmin, its calculation unit, as for the coupling and the gear stage.
             For Each stufe In {v4_1.ToDriveControl(), v4_2.ToDriveControl(), v4_3.ToDriveControl(), v4_4.ToDriveControl()}
                 Assert.Equal(3.0, DirectCast(stufe, NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.Riemenstufe).s2, 6)
             Next

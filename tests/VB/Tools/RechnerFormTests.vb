@@ -31,7 +31,7 @@ Namespace Tools
             End Using
         End Sub
 
-        ''' <summary>The power calculator's last table row takes the height left over, so Calculate and Close show whole, in their designed order (issue 48).</summary>
+        ''' <summary>The power calculator's last table row takes the height left over, so Calculate and Close show whole, in their designed order.</summary>
         <Fact>
         Public Sub Leistungsrechner_ZeigtBerechnenUndSchliessenGanz()
             Starten()
@@ -58,7 +58,7 @@ Namespace Tools
         End Sub
 
         ''' <summary>
-        ''' Issue 82: in a movement row made constant after E2 was entered, the calculator's force goes to
+        ''' In a movement row made constant after E2 was entered, the calculator's force goes to
         ''' A1 and from there to every phase.
         ''' </summary>
         <Fact>
