@@ -5,7 +5,7 @@ Partial Class MainForm
     ''' Creates the main window: the ribbon with its tabs, groups and buttons, the application menu,
     ''' the dock with the document container and tab strip (holding the "+" tab), the desktop alert
     ''' and the update worker. The ribbon images are set here; texts and tool tips later by SetTranslations
-    ''' and InitRibbon* (MainForm.5.vb); the tool windows are added in MainForm.6.vb.
+    ''' and InitRibbon* (MainForm.AuslegungUndRibbon.vb); the tool windows are added in MainForm.ToolWindows.vb.
     ''' </summary>
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
