@@ -906,7 +906,7 @@ INSERT INTO [Motoranpassung_Quadratmaßgrenzen] ([Serie], [Baugroesse], [Stufen]
     ('NW', 90, 1, 120),
     ('NW', 90, 2, 120);
 
--- Ritzel: 004 Entities/Ritzel.vb, Repositories/RitzelRepository.vb; Ritzel_Typ as 002 DokumentationRegelstrecke.4.vb prints it (PK1, PM1, PM2)
+-- Ritzel: 004 Entities/Ritzel.vb, Repositories/RitzelRepository.vb; Ritzel_Typ as 002 DokumentationRegelstrecke.RitzelRadSonderwelle.vb prints it (PK1, PM1, PM2)
 CREATE TABLE [Ritzel] (
     [Ritzel_Typ] TEXT(10),
     [mn] TEXT(10),

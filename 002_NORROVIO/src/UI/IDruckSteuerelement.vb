@@ -4,7 +4,7 @@ Imports NORROVIO.UI.Drucken
 Namespace UI
     ''' <summary>
     ''' A control whose values go into the design documentation: a heading (its language code and
-    ''' header text) and the lines to print (DokumentationRegelstrecke.3.vb).
+    ''' header text) and the lines to print (DokumentationRegelstrecke.LastUndGetriebe.vb).
     ''' </summary>
     Public Interface IDruckSteuerelement
         Inherits IContainerInformation, IUcDisplayInfo
