@@ -1143,7 +1143,7 @@ INSERT INTO [Masse] ([MassID], [MassBezeichnung], [LanguageCode], [Physikalische
     (30, 'Dimensionslos', 'Mass_30', 6, 1, 1),
     (31, 'Schleifenindex', 'Mass_31', 21, 1, 1);
 
--- TabellenSpalten: 004 Entities/Tabellenspalte.vb; TabellenspaltenRepository (TabellenName Getriebe/Motoren/Ritzel/Rad, ORDER BY Seq); 002 MotorBearbeiten.7.vb (SpcCaption by TabellenName and FeldnameDB); the gearbox's Verdrehspiel is an angle in ′ (MassID 6, EinheitenID 7), as the design panel and the gearbox documentation read it
+-- TabellenSpalten: 004 Entities/Tabellenspalte.vb; TabellenspaltenRepository (TabellenName Getriebe/Motoren/Ritzel/Rad, ORDER BY Seq); 002 MotorBearbeiten.CheckDataAndCharts.vb (SpcCaption by TabellenName and FeldnameDB); the gearbox's Verdrehspiel is an angle in ′ (MassID 6, EinheitenID 7), as the design panel and the gearbox documentation read it
 CREATE TABLE [TabellenSpalten] (
     [TabellenName] TEXT(20),
     [FeldnameEntity] TEXT(50),
