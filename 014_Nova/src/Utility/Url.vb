@@ -259,7 +259,7 @@ Namespace Utility
     End Function
 
     Private Sub CheckAmpersands()
-      'URL's innerhalb eines HREFs sind 'XHTML-Encoded' #24524
+      'URL's innerhalb eines HREFs sind 'XHTML-Encoded'
       'Daher müssen die &amp;'s in &-Zeichen übersetzt werden
       Dim strNameKey As String
       Dim strValue As String
@@ -343,7 +343,7 @@ Namespace Utility
     End Property
 
     Public ReadOnly Property QueryXHTML() As String
-      '#24525 Query for XHTML in links
+      'Query for XHTML in links
       Get
         Dim strQuery As String = Query
         ' Existing "&amp;" is first reduced to "&" so nothing is escaped twice. "?a=1&b=2" becomes
