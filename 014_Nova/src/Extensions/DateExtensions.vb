@@ -106,7 +106,7 @@ Public Module DateExtensions
 
         ' ToOADate gives 0 whole days for a time-only value; OA day zero itself and any earlier
         ' date also floor to 0 or less and return false.
-        Return Math.Floor(CDbl(datum.ToOADate())) > 0
+        Return Math.Floor(datum.ToOADate()) > 0
 
     End Function
 
