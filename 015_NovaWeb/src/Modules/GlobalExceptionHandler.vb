@@ -158,7 +158,7 @@ Namespace Modules
                 Dim ex As Exception
                 ' GetBaseException gives the innermost exception, so the status-code filter and
                 ' the report see the original error rather than its wrapper.
-                ex = CType(mContext.Context.Error, Exception).GetBaseException
+                ex = mContext.Context.Error.GetBaseException
 
                 LogException(ex)
             End If
