@@ -28,8 +28,7 @@ Public Class DBMapping
 		If _dbMappingCache IsNot Nothing Then
 			Return _dbMappingCache.GetDbMapping(type)
 		Else
-			Dim mapping As DBMapping = CType(Attribute.GetCustomAttribute(type, GetType(DBMapping)), DBMapping)
-			Return mapping
+			Return CType(Attribute.GetCustomAttribute(type, GetType(DBMapping)), DBMapping)
 		End If
 	End Function
 

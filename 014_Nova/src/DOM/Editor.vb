@@ -53,12 +53,10 @@ Namespace DOM
             ' subtree must be serializable or Serialize throws.
             Dim objStream As New system.IO.MemoryStream
             Dim objFormatter as New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-            Dim objResult as IElement
             Try
                 objFormatter.Serialize(objStream, mobjLocation)
                 objStream.Position = 0
-                objResult = CType(objFormatter.Deserialize(objStream), IElement)
-                Return objResult
+                Return CType(objFormatter.Deserialize(objStream), IElement)
             Catch e as Exception
                 throw
             Finally

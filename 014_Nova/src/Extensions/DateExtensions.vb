@@ -37,11 +37,10 @@ Public Module DateExtensions
     ''' <param name="value">Extendee</param>
     ''' <returns>Erster Tag des Vormonates für eine Datumswert</returns>
     <Extension> Public Function GetFirstDayOfPreviousMonth(ByVal value As DateTime) As DateTime
-        Dim date1 As DateTime = value
         Dim tmp As New DateTime()
         ' AddMonths clamps the day to the target month's length, e.g. 31 March gives 28 or 29
         ' February; the next line then moves to day 1. The time of day is kept.
-        tmp = date1.AddMonths(-1)
+        tmp = value.AddMonths(-1)
         tmp = tmp.AddDays(-tmp.Day + 1)
         Return tmp
 
@@ -53,9 +52,8 @@ Public Module DateExtensions
     ''' <param name="value">Extendee</param>
     ''' <returns>Letzte Tag des Vormonates für eine Datumswert</returns>
     <Extension> Public Function GetLastDayOfPreviousMonth(ByVal value As DateTime) As DateTime
-        Dim date1 As DateTime = value
         Dim tmp As New DateTime()
-        tmp = date1.AddMonths(-1)
+        tmp = value.AddMonths(-1)
 
         ' Days left in the previous month, e.g. 15 March goes to 15 February and 13 or 14 days are
         ' added; 31 March goes to the clamped last day and adds 0. The time of day is kept.

@@ -291,8 +291,7 @@ Public Module StringExtensions
         Dim parts As String() = (From expression In StringFormat.Tools.SplitFormat(value)
                                   Select expression.Eval(source)).ToArray()
 
-        Dim result As String = String.Join("", parts)
-        Return result
+        Return String.Join("", parts)
 
     End Function
 
@@ -306,8 +305,7 @@ Public Module StringExtensions
         Dim parts As String() = (From expression In StringFormat.Tools.SplitFormat(value)
                                   Select expression.Eval(source)).ToArray()
 
-        Dim result As String = String.Join("", parts)
-        Return result
+        Return String.Join("", parts)
 
     End Function
 
