@@ -66,14 +66,14 @@ Public Class MemorySizeInfo
     Public Shared Function GetSizeInfo(ByVal plngBytes As Long, _
         ByVal penUnit As UnitID) As MemorySizeInfo
         Dim NewSizeInfo As New MemorySizeInfo()
-        Dim lngUnitFactor As Long = 1024
+        Dim lngUnitFactor As Long = UnitID.KB
         Select Case penUnit
             Case UnitID.BestFit
                 ' Divides by 1024 until the result is below 1024 or TB is reached. For example,
                 ' 5000000 bytes gives 4882.81 KB, then 4.77 MB.
                 While True
                     Dim NewSize As Decimal = Math.Round(plngBytes / lngUnitFactor, 2)
-                    If lngUnitFactor = CLng(1024) * 1024 * 1024 * 1024 OrElse _
+                    If lngUnitFactor = UnitID.TB OrElse _
                         NewSize < 1024 Then
                         Exit While
                     End If
