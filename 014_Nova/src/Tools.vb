@@ -1273,14 +1273,14 @@ Public Class Tools
         Dim strRet As String
         Dim strPatt As String
         Dim strRepl As String
-        Dim afic As String
+        Dim strPlaceholder As String
 
         strRet = pstrPath
         strPatt = "%"
         ' Placeholders are %NAME% tokens. Names containing characters other than word characters,
         ' "=", ":", "|", "&" or whitespace are not found and stay in the text.
-        For Each afic In Tools.GetPlaceholders(pstrPath, strPatt, strPatt)
-            Select Case afic.ToUpper()
+        For Each strPlaceholder In Tools.GetPlaceholders(pstrPath, strPatt, strPatt)
+            Select Case strPlaceholder.ToUpper()
                 Case "APP", "EXE"
                     strRepl = Tools.AddDirSep(pstrBaseDirectory)
                 Case "CULTURE"
@@ -1288,13 +1288,13 @@ Public Class Tools
                 Case "LCID"
                     strRepl = Threading.Thread.CurrentThread.CurrentUICulture.LCID.ToString()
                 Case Else
-                    strRepl = Environment.GetEnvironmentVariable(afic)
+                    strRepl = Environment.GetEnvironmentVariable(strPlaceholder)
             End Select
             If strRepl IsNot Nothing Then
                 ' A trailing separator is dropped from the replacement so that "%APP%\sub" does
                 ' not end up with a doubled separator.
                 If strRepl.EndsWith("/") Or strRepl.EndsWith("\") Then strRepl = strRepl.Substring(0, strRepl.Length - 1)
-                strRet = strRet.Replace(strPatt & afic & strPatt, strRepl)
+                strRet = strRet.Replace(strPatt & strPlaceholder & strPatt, strRepl)
             End If
         Next
         ' Path.Combine returns the second part unchanged when it is rooted, so a resolved absolute

@@ -47,12 +47,12 @@ Public Class MemorySizeInfo
             Next
             ' Parsed with the current culture. No leading digits leaves lstrInteger Nothing, which
             ' throws here and leads to False.
-            Dim IntegerSize As Decimal = Decimal.Parse(lstrInteger)
-            Dim intUnit As String = pstrSize.Substring(i).Trim()
-            Dim Unit As UnitID = CType(CLng([Enum].Parse(GetType(UnitID), intUnit, True)), UnitID)
+            Dim decSize As Decimal = Decimal.Parse(lstrInteger)
+            Dim strUnit As String = pstrSize.Substring(i).Trim()
+            Dim Unit As UnitID = CType(CLng([Enum].Parse(GetType(UnitID), strUnit, True)), UnitID)
 
-            pSizeInfo.InBytes = Convert.ToInt64(Math.Round(Unit * IntegerSize))
-            pSizeInfo.Size = IntegerSize
+            pSizeInfo.InBytes = Convert.ToInt64(Math.Round(Unit * decSize))
+            pSizeInfo.Size = decSize
             pSizeInfo.Unit = Unit
         Catch ex As Exception
             Return False

@@ -55,10 +55,10 @@ Namespace Utility
 				' Searches only the assembly that contains Reflector, so a type from any other
 				' assembly gives Nothing.
 				Dim assemblyModules() As [Module] = Assembly.GetExecutingAssembly.GetModules
-				For Each module1 As [Module] In assemblyModules
-					For Each type1 As Type In module1.GetTypes
-						If type1 Is mType Then
-							Return module1
+				For Each assemblyModule As [Module] In assemblyModules
+					For Each moduleType As Type In assemblyModule.GetTypes
+						If moduleType Is mType Then
+							Return assemblyModule
 						End If
 					Next
 				Next

@@ -8,19 +8,19 @@ Public Class UnsafeArithmeticHelper
     End Sub
 
     Public Shared Function LongToIntegerHigh(ByVal value As Long) As Integer
-        Dim caster As New Caster2()
+        Dim caster As New Caster()
         caster.LongValue = value
         Return caster.IntValueHigh
     End Function
 
     Public Shared Function LongToIntegerLow(ByVal value As Long) As Integer
-        Dim caster As New Caster2()
+        Dim caster As New Caster()
         caster.LongValue = value
         Return caster.IntValueLow
     End Function
 
     <StructLayout(LayoutKind.Explicit)> _
-    Private Structure Caster2
+    Private Structure Caster
 
         <FieldOffset(0)> _
         Public LongValue As Long

@@ -488,13 +488,13 @@ Namespace Utility.Anschrift
 
 		Protected Overridable Function GetStrasse() As String
 			Dim strBuffer As String = ""
-			Dim strBuffer2 As String = ""
+			Dim strStockwerkWohnung As String = ""
 
 			If Tools.N2Str(Strasse).Length > 0 Then strBuffer = strBuffer & Strasse
 			If Tools.N2Str(Hausnummer).Length > 0 Then strBuffer = strBuffer & " " & Hausnummer
-			If Tools.N2Str(Stockwerk).Length > 0 Then strBuffer2 = strBuffer2 & Stockwerk & " "
-			If Tools.N2Str(Wohnung).Length > 0 Then strBuffer2 = strBuffer2 & Wohnung
-			If strBuffer2.Length > 0 Then strBuffer = strBuffer & " // " & strBuffer2
+			If Tools.N2Str(Stockwerk).Length > 0 Then strStockwerkWohnung = strStockwerkWohnung & Stockwerk & " "
+			If Tools.N2Str(Wohnung).Length > 0 Then strStockwerkWohnung = strStockwerkWohnung & Wohnung
+			If strStockwerkWohnung.Length > 0 Then strBuffer = strBuffer & " // " & strStockwerkWohnung
 			If strBuffer.Length > 0 Then strBuffer = strBuffer & vbCrLf
 
 			Return strBuffer
