@@ -238,13 +238,13 @@ Public Class ImageHandler
                         SyncLock mImageScalingSyncObject
                             bIsTransparentGif = False
                             Using objScaledImage = GetSizedImage(objPhoto, objSize.Width, objSize.Height, bIsTransparentGif)
-                                Using objMemoryStream2 As New MemoryStream()
+                                Using objScaledImageStream As New MemoryStream()
                                     If bIsTransparentGif Then
-                                        objScaledImage.Save(objMemoryStream2, Drawing.Imaging.ImageFormat.Png)
+                                        objScaledImage.Save(objScaledImageStream, Drawing.Imaging.ImageFormat.Png)
                                     Else
-                                        objScaledImage.Save(objMemoryStream2, objPhoto.RawFormat)
+                                        objScaledImage.Save(objScaledImageStream, objPhoto.RawFormat)
                                     End If
-                                    e.FileByteArray = New CreateOrReMapFileByteArray(objMemoryStream2.ToArray, e.FileByteArray.FileExtension, e.FileByteArray.LastFileWriteTimeLocal)
+                                    e.FileByteArray = New CreateOrReMapFileByteArray(objScaledImageStream.ToArray, e.FileByteArray.FileExtension, e.FileByteArray.LastFileWriteTimeLocal)
                                 End Using
                             End Using
                         End SyncLock
