@@ -12,9 +12,9 @@ namespace PELNOVAN.Tools.Progress
             return new PercentageProgress(progress);
         }
 
-        public static IProgress<double> AsConditionalProgress(this IProgress<double> progress, Func<double, double, bool> thing = null)
+        public static IProgress<double> AsConditionalProgress(this IProgress<double> progress, Func<double, double, bool> compareFunction = null)
         {
-            return new ConditionalProgress<double>(progress, thing);
+            return new ConditionalProgress<double>(progress, compareFunction);
         }
 
         /// <summary>
