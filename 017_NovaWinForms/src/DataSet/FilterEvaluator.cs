@@ -42,11 +42,10 @@ namespace Nova.WinForms.DataSet
 		{
 			// Longest names are replaced first so a column like "Id" does not corrupt "OrderId"
 			// before it is replaced.
-			var expression = _columnVariableNames.OrderByDescending(kvp => kvp.Key.Length).Aggregate(Expression, (current, columnName) =>
+			return _columnVariableNames.OrderByDescending(kvp => kvp.Key.Length).Aggregate(Expression, (current, columnName) =>
 			current
 				.Replace($"{ColumnEscapePrefix}{columnName.Key}{ColumnEscapeSuffix}", columnName.Value)
 				.Replace(columnName.Key, columnName.Value));
-			return expression;
 		}
 
 		private string ProcessExpression(string expression)
