@@ -825,11 +825,9 @@ namespace Nova.WinForms.BindingSource
 
         protected void DefaultSetPocoObjectFromDbObject(TDbObject source, TPocoObject destination)
         {
-            var tPocoType = PocoObjectType;
-
             // The ID is set by name, separately from the matching properties, because the DBO's
             // key is ID and not the POCO name; a missing property is skipped.
-            tPocoType.GetProperty(PocoObjectIdPropertyName)?.SetValue(destination, source.ID);
+            PocoObjectType.GetProperty(PocoObjectIdPropertyName)?.SetValue(destination, source.ID);
 
             foreach (var (dboProperty, pocoProperty) in IntersectedProperties.Value)
             {
