@@ -94,10 +94,10 @@ namespace NORROVIO.Tests.PELNOVAN
             Assert.Equal("context: a=1; b=x; c=2;" + Environment.NewLine + "for: boom", a.ToString());
             Assert.Equal(new[] { cause }, a.EnumerateCauses());
 
-            var copy = a.cw();
+            var copy = a.Copy();
             Assert.NotSame(a, copy);
             Assert.Equal(a, copy);
-            Assert.Equal(cause, cause.cw());
+            Assert.Equal(cause, cause.Copy());
         }
 
         [Fact]

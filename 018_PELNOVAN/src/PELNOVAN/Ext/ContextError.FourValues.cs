@@ -109,9 +109,9 @@ public record ContextError<A, B, C, D> : ContextError, IEquatable<ContextError<A
      && EqualityComparer<D>.Default.Equals(ValueD, other.ValueD);
 
     /// <summary>
-    /// cw copies every member through the protected copy constructor.
+    /// Copy copies every member through the protected copy constructor.
     /// </summary>
-    public override Error cw() => new ContextError<A, B, C, D>(this);
+    public override Error Copy() => new ContextError<A, B, C, D>(this);
 
     protected ContextError(ContextError<A, B, C, D> original)
         : base((ContextError)original)

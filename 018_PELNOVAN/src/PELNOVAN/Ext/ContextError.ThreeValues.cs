@@ -93,13 +93,13 @@ public record ContextError<A, B, C> : ContextError, IEquatable<ContextError<A, B
      && EqualityComparer<C>.Default.Equals(ValueC, other.ValueC);
 
     /// <summary>
-    /// cw returns a new instance copied member by member; values are assigned, so reference-typed
+    /// Copy returns a new instance copied member by member; values are assigned, so reference-typed
     /// values are shared with the source.
     /// </summary>
-    public override Error cw() => new ContextError<A, B, C>(this);
+    public override Error Copy() => new ContextError<A, B, C>(this);
 
     /// <summary>
-    /// Copy constructor used by cw; the base part is copied first, then the three key/value pairs.
+    /// Copy constructor used by Copy; the base part is copied first, then the three key/value pairs.
     /// </summary>
     protected ContextError(ContextError<A, B, C> original)
         : base((ContextError)original)

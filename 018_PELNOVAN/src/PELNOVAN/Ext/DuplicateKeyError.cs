@@ -67,9 +67,9 @@ public record DuplicateKeyError<T, K> : Error, IEquatable<DuplicateKeyError<T, K
      && EqualityComparer<string>.Default.Equals(SourceName, other.SourceName);
 
     /// <summary>
-    /// cw copies the three members; Item and Key are assigned, not cloned.
+    /// Copy copies the three members; Item and Key are assigned, not cloned.
     /// </summary>
-    public override Error cw() => new DuplicateKeyError<T, K>(this);
+    public override Error Copy() => new DuplicateKeyError<T, K>(this);
 
     protected DuplicateKeyError(DuplicateKeyError<T, K> original)
         : base(original)

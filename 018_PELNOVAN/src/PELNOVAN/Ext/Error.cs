@@ -28,7 +28,7 @@ public abstract record Error : IEquatable<Error>
     /// </summary>
     public virtual IEnumerable<Error> EnumerateCauses() => [];
 
-    public virtual Error cw() => this with { };
+    public virtual Error Copy() => this with { };
 
     protected virtual Type EqualityContract => typeof(Error);
 
