@@ -98,7 +98,7 @@ public record ContextError<A, B, C, D> : ContextError, IEquatable<ContextError<A
     /// </summary>
     public virtual bool Equals(ContextError<A, B, C, D>? other) =>
         ReferenceEquals(this, other)
-     || base.Equals((ContextError?)other)
+     || base.Equals(other)
      && EqualityComparer<string>.Default.Equals(KeyA, other.KeyA)
      && EqualityComparer<A>.Default.Equals(ValueA, other.ValueA)
      && EqualityComparer<string>.Default.Equals(KeyB, other.KeyB)
@@ -114,7 +114,7 @@ public record ContextError<A, B, C, D> : ContextError, IEquatable<ContextError<A
     public override Error Copy() => new ContextError<A, B, C, D>(this);
 
     protected ContextError(ContextError<A, B, C, D> original)
-        : base((ContextError)original)
+        : base(original)
     {
         KeyA = original.KeyA;
         ValueA = original.ValueA;

@@ -84,7 +84,7 @@ public record ContextError<A, B, C> : ContextError, IEquatable<ContextError<A, B
 
     public virtual bool Equals(ContextError<A, B, C>? other) =>
         ReferenceEquals(this, other)
-     || base.Equals((ContextError?)other)
+     || base.Equals(other)
      && EqualityComparer<string>.Default.Equals(KeyA, other.KeyA)
      && EqualityComparer<A>.Default.Equals(ValueA, other.ValueA)
      && EqualityComparer<string>.Default.Equals(KeyB, other.KeyB)
@@ -102,7 +102,7 @@ public record ContextError<A, B, C> : ContextError, IEquatable<ContextError<A, B
     /// Copy constructor used by Copy; the base part is copied first, then the three key/value pairs.
     /// </summary>
     protected ContextError(ContextError<A, B, C> original)
-        : base((ContextError)original)
+        : base(original)
     {
         KeyA = original.KeyA;
         ValueA = original.ValueA;

@@ -61,7 +61,7 @@ public record DuplicateKeyError<T, K> : Error, IEquatable<DuplicateKeyError<T, K
 
     public virtual bool Equals(DuplicateKeyError<T, K>? other) =>
         ReferenceEquals(this, other)
-     || base.Equals((Error?)other)
+     || base.Equals(other)
      && EqualityComparer<T>.Default.Equals(Item, other.Item)
      && EqualityComparer<K>.Default.Equals(Key, other.Key)
      && EqualityComparer<string>.Default.Equals(SourceName, other.SourceName);
