@@ -20,13 +20,11 @@ Namespace Filter
 				Next
 				' Where is deferred, so the filters run when the result is enumerated, while the
 				' log lines above are written now. An entity must pass every filter.
-				Dim tmp1 = source.Where(Function(g)
-											Return feldFilters.All(Function(filter)
-																	   Return filter.ZulaessigkeitsFilter.Invoke(g)
-																   End Function)
-										End Function)
-
-				Return tmp1
+				Return source.Where(Function(g)
+										Return feldFilters.All(Function(filter)
+																   Return filter.ZulaessigkeitsFilter.Invoke(g)
+															   End Function)
+									End Function)
 			End If
 
 			' With no filters for the field, the source comes back unchanged.

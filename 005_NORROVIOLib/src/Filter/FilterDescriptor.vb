@@ -35,8 +35,7 @@ Namespace Filter
 		End Function
 
 		Public Overridable Function ToTelerik() As Telerik.WinControls.Data.FilterDescriptor
-			Dim tmp = New Telerik.WinControls.Data.FilterDescriptor(Feldname, FilterOperator, Wert) With {.IsFilterEditor = True}
-			Return tmp
+			Return New Telerik.WinControls.Data.FilterDescriptor(Feldname, FilterOperator, Wert) With {.IsFilterEditor = True}
 		End Function
 
 		Public Shared Function FromTelerik(filterDescriptor As Telerik.WinControls.Data.FilterDescriptor) As FilterDescriptor

@@ -23,8 +23,7 @@ Public Class RitzelFilterManager
             Dim rGeom = Geometrieabgleich.VerfuegbareRitzel
             ' A pinion is available only if all four filters keep it. Intersect keeps the product
             ' filter's order and drops duplicates, comparing by the entity's equality.
-            Dim ritzel = rProdukt.Intersect(rSpalten).Intersect(rGeom).Intersect(rAuslastung).ToList().AsReadOnly
-            Return ritzel
+            Return rProdukt.Intersect(rSpalten).Intersect(rGeom).Intersect(rAuslastung).ToList().AsReadOnly
         End Get
     End Property
 

@@ -356,8 +356,7 @@ Namespace Last.Importe.CsvImport
                 End If
             Next
 
-            Dim dataTableMitEinheitImport = New DataTableMitEinheit With {.Columns = columns.ToList(), .Table = table}
-            Return dataTableMitEinheitImport
+            Return New DataTableMitEinheit With {.Columns = columns.ToList(), .Table = table}
         End Function
 
         Private Sub ExportiereDatenZuSegmenten(
