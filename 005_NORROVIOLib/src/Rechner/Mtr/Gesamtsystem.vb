@@ -156,12 +156,12 @@ Namespace Rechner.Mtr
             Next
 
             For i = 0 To anzahlEinzelKoerper - 1
-                Dim lokerLokalerRadius As Double = EinzelkoerperListe(i).Entity.ErsatzRadius
+                Dim lokalerRadius As Double = EinzelkoerperListe(i).Entity.ErsatzRadius
 
                 ' Converts degrees to radians. Each body becomes a vector of its ErsatzRadius at
                 ' its angle.
-                xKomponente(i) = lokerLokalerRadius * Math.Cos(pi / 180 * aktWinkelIn360Grad(i))
-                yKomponente(i) = lokerLokalerRadius * Math.Sin(pi / 180 * aktWinkelIn360Grad(i))
+                xKomponente(i) = lokalerRadius * Math.Cos(pi / 180 * aktWinkelIn360Grad(i))
+                yKomponente(i) = lokalerRadius * Math.Sin(pi / 180 * aktWinkelIn360Grad(i))
             Next
 
             Dim lokaleMasse As Double
