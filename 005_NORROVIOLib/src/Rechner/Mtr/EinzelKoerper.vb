@@ -116,11 +116,11 @@ Namespace Rechner.Mtr
         ' The general shape takes mass and inertia as entered per body and adds the parallel-axis
         ' term m·a². Example: m 2, J 0.1, Anzahl 3, AchsenAbstand 0.5 gives Masse 6 and Traegheit
         ' 0.3 + 6·0.25 = 1.8.
-        Dim koerper2 = CType(Me.Koerper, AllgemeineKoerperForm)
-        masseEinzeln = koerper2.Entity.Masse
+        Dim allgemeineForm = CType(Me.Koerper, AllgemeineKoerperForm)
+        masseEinzeln = allgemeineForm.Entity.Masse
         BerechneErsatzRadiusUndWinkel(masseEinzeln)
         Me.Entity.Masse = masseEinzeln * Me.Entity.Anzahl
-        Me.Entity.Traegheit = koerper2.Entity.Traegheit * Me.Entity.Anzahl + Me.Entity.Masse * masse * (Me.Entity.AchsenAbstand * laenge) ^ 2 / traegheit
+        Me.Entity.Traegheit = allgemeineForm.Entity.Traegheit * Me.Entity.Anzahl + Me.Entity.Masse * masse * (Me.Entity.AchsenAbstand * laenge) ^ 2 / traegheit
       Else
         ' Example: Volumen 0.001 and Dichte 7850 give 7.85 per body. With RadialFaktor 0.01, a 0.2
         ' and Anzahl 2: Masse 15.7, Traegheit 15.7·(0.01 + 0.04) = 0.785.
