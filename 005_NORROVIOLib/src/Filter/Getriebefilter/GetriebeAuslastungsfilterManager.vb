@@ -139,24 +139,24 @@ Namespace Filter.Getriebefilter
 
             End If
 
-            Dim tempList = _alleGetriebe.AsEnumerable
+            Dim getriebe = _alleGetriebe.AsEnumerable
 
             If FilterArgs.AuslastungMaxAbtriebsdrehmomentAktiv Then
-                tempList = (From g In tempList
+                getriebe = (From g In getriebe
                             Where g.DrehmomentGetriebeErgebnis.A_TMax <= FilterArgs.AuslastungMaxAbtriebsdrehmoment / 100
                             ).ToArray
 
             End If
 
             If FilterArgs.AuslastungZyklusabtriebdrehmomentAktiv Then
-                tempList = (From g In tempList
+                getriebe = (From g In getriebe
                             Where g.DrehmomentGetriebeErgebnis.A_TZ <= FilterArgs.AuslastungZyklusabtriebdrehmoment / 100
                             ).ToArray
 
             End If
 
             If FilterArgs.AuslastungMaxAntriebsdrehzahlAktiv Then
-                tempList = (From g In tempList
+                getriebe = (From g In getriebe
                             Where g.DrehmomentGetriebeErgebnis.A_nMax <= FilterArgs.AuslastungMaxAntriebsdrehzahl / 100
                             ).ToArray
 
@@ -164,7 +164,7 @@ Namespace Filter.Getriebefilter
 
             ' A_Lh is compared without the /100 used by the filters above.
             If FilterArgs.AuslastungLebensdauerAktiv Then
-                tempList = (From g In tempList
+                getriebe = (From g In getriebe
                             Where g.DrehmomentGetriebeErgebnis.A_Lh <= FilterArgs.AuslastungLebensdauer
                             ).ToArray
 
@@ -173,40 +173,40 @@ Namespace Filter.Getriebefilter
             ' Materialized first so strength is computed only for gearboxes that passed the
             ' cheaper filters, and the same instances are filtered afterwards.
             If FilterArgs.WellensicherheitAktiv OrElse FilterArgs.PassfedersicherheitAktiv Then
-                tempList = tempList.ToArray
-                BerechneFestigkeitsdaten(tempList)
+                getriebe = getriebe.ToArray
+                BerechneFestigkeitsdaten(getriebe)
             End If
 
             ' These Where clauses stay lazy; they are evaluated at the next ToArray.
             If FilterArgs.WellensicherheitAktiv Then
-                tempList = From g In tempList
+                getriebe = From g In getriebe
                            Where g.Berechnungswerte.AbtWS >= FilterArgs.Wellensicherheit
 
             End If
 
             If FilterArgs.PassfedersicherheitAktiv Then
-                tempList = From g In tempList
+                getriebe = From g In getriebe
                            Where g.Berechnungswerte.AbtPFS >= FilterArgs.Passfedersicherheit
             End If
 
             If FilterArgs.ThermischeSicherheitAktiv Then
                 ' Forces the pending safety filters first, so thermal data is computed only for
                 ' survivors.
-                tempList = tempList.ToArray
-                BerechneThermikSicherheitsdaten(tempList)
-                tempList = From g In tempList
+                getriebe = getriebe.ToArray
+                BerechneThermikSicherheitsdaten(getriebe)
+                getriebe = From g In getriebe
                            Where g.Berechnungswerte.ThermikSicherheit >= FilterArgs.ThermischeSicherheit
             End If
 
             ' Skipped without a motor, where GetLambda would return 0 for every gearbox.
             If FilterArgs.MaxRegelkennzahlAktiv AndAlso Kalkulation.Regelstrecke.Motor IsNot Nothing Then
-                tempList = From g In tempList
+                getriebe = From g In getriebe
                            Where GetLambda(Kalkulation, g) < FilterArgs.MaxRegelkennzahl
                            Select g
             End If
 
             ' Evaluates the lazy lambda filter once per remaining gearbox.
-            _verfuegbareGetriebe = tempList.ToArray
+            _verfuegbareGetriebe = getriebe.ToArray
 
         End Sub
 
