@@ -35,7 +35,7 @@ Namespace Rechner.Mtr
       Get
         ' MaterialID 99 selects the entity's own AbweichendeDichte. The setter always writes
         ' AbweichendeDichte, so a set value is only read back while MaterialID is 99.
-        If Entity.Material.MaterialID = 99 Then
+        If Entity.Material.MaterialID = NORROVIO.DriveControl.Rechner.Mtr.Enums.Material.Sonstiges Then
           Return Entity.AbweichendeDichte
         Else
           Return Entity.Material.Dichte
