@@ -17,7 +17,7 @@ Namespace V4_3.Regelstrecke
         ''' Dimension used for every length conversion in this class. Writing and reading share this
         ''' constant, so a stored length and the model length refer to the same dimension.
         ''' </summary>
-        Private Const LängenMaß As NORROVIO.DriveControl.Einheiten.Maß = CType(15, NORROVIO.DriveControl.Einheiten.Maß)
+        Private Const LängenMaß As NORROVIO.DriveControl.Einheiten.Maß = NORROVIO.DriveControl.Einheiten.Maß.Länge
 
         ''' <summary>
         ''' Werte aus DriveControl konvertieren
