@@ -63,8 +63,7 @@ Namespace V4_2.Regelstrecke
         ''' </summary>
         Private Shared Function UmrechnenInMillimeter(quellWert As DriveControl.Einheiten.TechnischerWert) As DriveControl.Einheiten.TechnischerWert
             Dim millimeter = Einheitensystem.Instance.LaengeMM
-            Dim neueWert = Einheitensystem.Instance.Umrechnen(quellWert, millimeter, Maß.Länge)
-            Return neueWert
+            Return Einheitensystem.Instance.Umrechnen(quellWert, millimeter, Maß.Länge)
         End Function
 
         ''' <summary>

@@ -306,8 +306,7 @@ Namespace V4_3.Regelstrecke.EigeneMotoren
             ' equal keys, so the database must hold at most one motor per key. When nothing
             ' matches it yields Nothing, which ImportMotor takes to mean the motor is not yet
             ' present.
-            Dim motoren_WP_Konform = motoren.SingleOrDefault(Function(m) em.Equals(MotorKey.FromMotor(m)))
-            Return motoren_WP_Konform
+            Return motoren.SingleOrDefault(Function(m) em.Equals(MotorKey.FromMotor(m)))
         End Function
     End Class
 

@@ -320,8 +320,7 @@ Namespace V5.Regelstrecke.EigeneMotoren
             Dim key As New MotorKey(Me.Hersteller, Me.Baureihe, Me.GrundTyp, Me.SpezialTyp, Me.U, Me.Spannungstyp)
             ' SingleOrDefault throws InvalidOperationException when two or more stored motors
             ' produce an equal key, so that key must stay unique in the database.
-            Dim motor = motoren.SingleOrDefault(Function(m) key.Equals(MotorKey.FromMotor(m)))
-            Return motor
+            Return motoren.SingleOrDefault(Function(m) key.Equals(MotorKey.FromMotor(m)))
         End Function
 
         ''' <summary>
