@@ -12,7 +12,7 @@ Namespace V3.Regelstrecke.AppLast.Wickler
         Protected Overrides Sub AddApplikationLastobjekte(lastliste As List(Of V4.Regelstrecke.LastObjekt))
 
             ' Throws InvalidCastException if AppLastFall123 is not a winder load case.
-            Dim Last As clsAppWicklerFall123 = DirectCast(CObj(Me.AppLastFall123), clsAppWicklerFall123)
+            Dim Last As clsAppWicklerFall123 = DirectCast(Me.AppLastFall123, clsAppWicklerFall123)
             Dim lstobj As V4.Regelstrecke.LastObjekte.Wickler.Applikation = Me.AddLastObjekt(Of V4.Regelstrecke.LastObjekte.Wickler.Applikation)(lastliste)
 
             lstobj.Wickelart = Last.WickelArt
