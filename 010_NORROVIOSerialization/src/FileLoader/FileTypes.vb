@@ -132,8 +132,6 @@ Namespace FileLoader
         ''' </summary>
         Private Function CheckAndRepairRitzelXml(xml As String) As CommentedValue(Of Boolean)
             ' Correct Ritzel -> ZubehörCollection
-            ' Article: e_login 11258
-            ' Bug: 4095
             ' Test Links:
             '   - XML-Editor: V2014\EV Ritzel 1_XML.xml
             '   - XML-Editor: V2014\EV Ritzel 2_XML.xml
@@ -143,7 +141,7 @@ Namespace FileLoader
 
             If xml.Contains(".....") Then
 
-                ' Advanced patch V2 (Bug: 4591)
+                ' Restores the xmlns: prefix of the two namespace declarations.
                 xml = xml.Replace(
                     "<NORROVIOData xsi=""http://www.w3.org/2001/XMLSchema-instance"" xsd=""http://www.w3.org/2001/XMLSchema""",
                     "<NORROVIOData xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:xsd=""http://www.w3.org/2001/XMLSchema""")
