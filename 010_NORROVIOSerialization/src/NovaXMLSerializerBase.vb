@@ -116,9 +116,9 @@ Public MustInherit Class NovaXMLSerializerBase
                 Continue For
             ElseIf prop.PropertyType.IsGenericType = True Then
                 'Specific case for nullable structs
-                Dim test = Nullable.GetUnderlyingType(prop.PropertyType)
-                If test IsNot Nothing AndAlso test.IsEnum = True Then
-                    Yield test
+                Dim underlyingType = Nullable.GetUnderlyingType(prop.PropertyType)
+                If underlyingType IsNot Nothing AndAlso underlyingType.IsEnum = True Then
+                    Yield underlyingType
                     Continue For
                 End If
             End If
