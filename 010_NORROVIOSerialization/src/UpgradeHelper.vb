@@ -13,21 +13,21 @@ Public Module UpgradeHelper
         ' Names are matched case-insensitively, so ToDictionary throws ArgumentException if
         ' two properties of the current type differ only in case.
         Dim propDictCurrent = GetRelevantProperties(currentVersion.GetType()).ToDictionary(Function(prop) prop.Name, Function(prop) prop, StringComparer.OrdinalIgnoreCase)
-        Dim getValueV3 = Function(propertyInfo As PropertyInfo) propertyInfo.GetValue(previousVersion)
+        Dim getValuePrevious = Function(propertyInfo As PropertyInfo) propertyInfo.GetValue(previousVersion)
 
         ' Uses the runtime type of previousVersion, not T, so derived properties are copied
         ' even when T is Object.
-        For Each propV3 In GetRelevantProperties(previousVersion.GetType())
+        For Each propPrevious In GetRelevantProperties(previousVersion.GetType())
             Dim propCurrent As PropertyInfo = Nothing
 
             'Make sure that some kind of property with a matching name exists in the current version
-            If Not propDictCurrent.TryGetValue(propV3.Name, propCurrent) Then
+            If Not propDictCurrent.TryGetValue(propPrevious.Name, propCurrent) Then
                 Continue For
             End If
 
             'Handle the case that the current version property is an object of type IUpgradableEntity
             If GetType(IUpgradableEntity).IsAssignableFrom(propCurrent.PropertyType) Then
-                Dim newValue As IUpgradableEntity = GetDestinationInstance(propCurrent.PropertyType, propV3.PropertyType, getValueV3(propV3))
+                Dim newValue As IUpgradableEntity = GetDestinationInstance(propCurrent.PropertyType, propPrevious.PropertyType, getValuePrevious(propPrevious))
 
                 'Only overwrite the existing value if the upgrade returned a new instance
                 'This makes sure that we don't overwrite an object with Nothing
@@ -35,8 +35,8 @@ Public Module UpgradeHelper
                     propCurrent.SetValue(currentVersion, newValue)
                 End If
 
-            ElseIf IsSupportedList(propCurrent.PropertyType) AndAlso IsSupportedList(propV3.PropertyType) Then
-                Dim sourceList = CType(getValueV3(propV3), IList)
+            ElseIf IsSupportedList(propCurrent.PropertyType) AndAlso IsSupportedList(propPrevious.PropertyType) Then
+                Dim sourceList = CType(getValuePrevious(propPrevious), IList)
 
                 'Only handle non empty lists
                 If sourceList Is Nothing OrElse sourceList.Count = 0 Then
@@ -47,20 +47,20 @@ Public Module UpgradeHelper
                 ' other element types are left unchanged.
                 SetDestinationListInstance(sourceList, currentVersion, propCurrent)
 
-            ElseIf propCurrent.PropertyType Is propV3.PropertyType Then
-                propCurrent.SetValue(currentVersion, getValueV3(propV3))
+            ElseIf propCurrent.PropertyType Is propPrevious.PropertyType Then
+                propCurrent.SetValue(currentVersion, getValuePrevious(propPrevious))
 
             Else
                 'Only a non nullable value can be assigned to a nullable property of the same scalar type
-                Dim underlyingTypeV3 As Type = Nothing
-                Dim isNullableV3 As Boolean = TryGetNullableUnderlyingType(propV3.PropertyType, underlyingTypeV3)
+                Dim underlyingTypePrevious As Type = Nothing
+                Dim isNullablePrevious As Boolean = TryGetNullableUnderlyingType(propPrevious.PropertyType, underlyingTypePrevious)
                 Dim underlyingTypeCurrent As Type = Nothing
                 Dim isNullableCurrent As Boolean = TryGetNullableUnderlyingType(propCurrent.PropertyType, underlyingTypeCurrent)
 
                 ' Integer to Integer? is copied. Integer? to Integer, or any other type
                 ' mismatch, is skipped without error.
-                If Not isNullableV3 AndAlso isNullableCurrent AndAlso underlyingTypeCurrent Is propV3.PropertyType Then
-                    propCurrent.SetValue(currentVersion, getValueV3(propV3))
+                If Not isNullablePrevious AndAlso isNullableCurrent AndAlso underlyingTypeCurrent Is propPrevious.PropertyType Then
+                    propCurrent.SetValue(currentVersion, getValuePrevious(propPrevious))
                 End If
             End If
         Next
