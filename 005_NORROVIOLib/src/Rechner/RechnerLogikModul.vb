@@ -36,9 +36,7 @@ Public Module RechnerLogikModul
 
 		' No unit conversion happens here; the result has the unit of the inputs. 100 and 40 with
 		' halving give 120.
-		Dim kraftangriffspunktInMm As Double = ersteLaenge + (zweiteLaenge / zweiteLaengeFaktor)
-
-        Return kraftangriffspunktInMm
+		Return ersteLaenge + (zweiteLaenge / zweiteLaengeFaktor)
     End Function
 
     ''' <summary>
@@ -189,9 +187,7 @@ Public Module RechnerLogikModul
 
         ' Teeth times module (mm), over the cosine of the angle, divided by 1000 into metres and
         ' returned in the calculation unit of length. 20 teeth, module 2 and angle 0 give 0.04 m.
-        Dim teilDurchm As Double = ((zaehneZahl * zahnradModul) / (1000 * (Math.Cos(winkel * GradBogenlaengeFaktor)))) / KalkFaktor(Maß.Länge)
-
-        Return teilDurchm
+        Return ((zaehneZahl * zahnradModul) / (1000 * (Math.Cos(winkel * GradBogenlaengeFaktor)))) / KalkFaktor(Maß.Länge)
 
     End Function
 
@@ -208,9 +204,7 @@ Public Module RechnerLogikModul
     Public Function BerechneVerdrehspiel(ByVal bogenmass As Double, ByVal durchmesser As Double) As Double
         ' Returns the angle in arc minutes, which is BerechneBogenmass reversed and multiplied by
         ' 60. An arc of 0.8727 on diameter 100 gives about 60.
-        Dim verdrehspiel As Double = (bogenmass * 180 * 2 * Sechzig / (Math.PI * durchmesser))
-
-        Return verdrehspiel
+        Return (bogenmass * 180 * 2 * Sechzig / (Math.PI * durchmesser))
     End Function
 
     Public Function BerechneWinkelRechnerSiInEbenenWinkel(ByVal siWinkel As Double) As Int64()
