@@ -504,14 +504,14 @@ Namespace NORROVIO.Calc.Core
         ''' <summary>
         ''' Berechnung Teile der Spannung segmentweise in N/mm^2
         ''' </summary>
-        Private Function BerechneSpannung(biegemoment As Biegemoment, wert1 As Double, wert2 As Double, abtrieb As AbtriebArrayDIN, bezeichnung As String) As Spannung
-            ' wert1 Axialkraft (ruhend), wert2 Torsionsmoment; die Biegung läuft um (Amplitude).
+        Private Function BerechneSpannung(biegemoment As Biegemoment, axialkraft As Double, torsionsmoment As Double, abtrieb As AbtriebArrayDIN, bezeichnung As String) As Spannung
+            ' Die Axialkraft ruht; die Biegung läuft um (Amplitude).
             ' Die Torsion wechselt, wenn das Moment im Zyklus das Vorzeichen wechselt, sonst schwellt sie.
             Dim welle = m_Getriebe.GetriebeAbtrieb
             Dim s(3)() As Double
             For i = 1 To 3
                 Dim d = KerbDurchmesser(welle, i)
-                s(i) = Nennspannungen(wert1, {0, biegemoment.Mb1, biegemoment.Mb2, biegemoment.Mb3}(i), wert2, d(0), d(1))
+                s(i) = Nennspannungen(axialkraft, {0, biegemoment.Mb1, biegemoment.Mb2, biegemoment.Mb3}(i), torsionsmoment, d(0), d(1))
             Next
             Dim wechselnd = m_NWzyklus > 0
             Dim tauAm = Function(tau As Double) If(wechselnd, tau, tau / 2)
