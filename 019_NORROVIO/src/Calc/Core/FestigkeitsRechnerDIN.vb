@@ -534,12 +534,12 @@ Namespace NORROVIO.Calc.Core
         ''' Sicherheiten berechnen
         ''' </summary>
         ''' <summary>
-        ''' S = 1 / √((σzd/σzdG + σb/σbG)² + (τ/τG)²) für Spannungen wert1, wert3, wert5 gegen ihre
-        ''' Grenzen wert2, wert4, wert6 (DIN 743-1); ohne Spannung unendlich.
+        ''' S = 1 / √((σzd/σzdG + σb/σbG)² + (τ/τG)²) für die Spannungen sigmaZd, sigmaB, tau gegen
+        ''' ihre Grenzen sigmaZdGrenze, sigmaBGrenze, tauGrenze (DIN 743-1); ohne Spannung unendlich.
         ''' </summary>
-        Private Function BerechneSicherheit(wert1 As Double, wert2 As Double, wert3 As Double, wert4 As Double, wert5 As Double, wert6 As Double) As Double
+        Private Function BerechneSicherheit(sigmaZd As Double, sigmaZdGrenze As Double, sigmaB As Double, sigmaBGrenze As Double, tau As Double, tauGrenze As Double) As Double
             Dim anteil = Function(wert As Double, grenze As Double) If(wert = 0, 0, If(grenze > 0, wert / grenze, Double.PositiveInfinity))
-            Dim summe = Math.Sqrt((anteil(wert1, wert2) + anteil(wert3, wert4)) ^ 2 + anteil(wert5, wert6) ^ 2)
+            Dim summe = Math.Sqrt((anteil(sigmaZd, sigmaZdGrenze) + anteil(sigmaB, sigmaBGrenze)) ^ 2 + anteil(tau, tauGrenze) ^ 2)
             Return If(summe = 0, Double.PositiveInfinity, 1 / summe)
         End Function
 
