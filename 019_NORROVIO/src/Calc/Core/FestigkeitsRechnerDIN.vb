@@ -559,14 +559,14 @@ Namespace NORROVIO.Calc.Core
         End Function
 
         ''' <summary>
-        ''' Passfeder (DIN 6892): Flächenpressung p = 2T/(d·h·l) mit dem mittleren (wert1) und dem
-        ''' größten Moment (wert2) in Nm, d (wert3), tragender Höhe h (wert4) und Länge l (wert5) in
-        ''' mm; Sicherheit gegen die zulässige Pressung wert6.
+        ''' Passfeder (DIN 6892): Flächenpressung p = 2T/(d·h·l) mit dem mittleren und dem größten
+        ''' Moment in Nm, Durchmesser d, tragender Höhe h und Länge l in mm; Sicherheit gegen die
+        ''' zulässige Pressung.
         ''' </summary>
-        Private Function BerechnePassfeder(wert1 As Double, abtrieb As AbtriebArrayDIN, wert2 As Double, wert3 As Double, wert4 As Double, wert5 As Double, wert6 As Double, zyklen1 As Long, zyklen2 As Long) As Passfeder
-            Dim pressung = Function(t As Double) If(wert3 * wert4 * wert5 > 0, 2000 * Math.Abs(t) / (wert3 * wert4 * wert5), 0)
-            Dim sicherheit = Function(t As Double) If(pressung(t) > 0, wert6 / pressung(t), Double.PositiveInfinity)
-            Return New Passfeder With {.SP_m = sicherheit(wert1), .SP_max = sicherheit(wert2), .SW_m = pressung(wert1), .SW_max = pressung(wert2)}
+        Private Function BerechnePassfeder(mittleresMoment As Double, abtrieb As AbtriebArrayDIN, maxMoment As Double, durchmesser As Double, hoehe As Double, laenge As Double, zulaessigePressung As Double, zyklen1 As Long, zyklen2 As Long) As Passfeder
+            Dim pressung = Function(t As Double) If(durchmesser * hoehe * laenge > 0, 2000 * Math.Abs(t) / (durchmesser * hoehe * laenge), 0)
+            Dim sicherheit = Function(t As Double) If(pressung(t) > 0, zulaessigePressung / pressung(t), Double.PositiveInfinity)
+            Return New Passfeder With {.SP_m = sicherheit(mittleresMoment), .SP_max = sicherheit(maxMoment), .SW_m = pressung(mittleresMoment), .SW_max = pressung(maxMoment)}
         End Function
 
 #End Region
