@@ -589,15 +589,15 @@ Namespace NORROVIO.Calc.Core
         ''' Anstrengungen und 
         ''' realen Kerbwirkung
         ''' </summary>
-        Private Function BerechneBiegemoment(wert1 As Double, wert2 As Double, wert3 As Double, wert4 As Double, bezeichnung1 As String, bezeichnung2 As String, abtrieb As AbtriebArrayDIN) As Biegemoment
-            ' Querkraft wert1 mal Faktor wert4, Kraftangriff wert2 mm vor dem Flansch, Kerbe 1 bei
-            ' wert3, Kerben 2 und 3 bei k2_lk und k3_lk, Lager bei la und lb (mm hinter dem Flansch).
-            Dim fr = wert1 * wert4
-            Dim a = wert2 + abtrieb.la, b = wert2 + abtrieb.lb
+        Private Function BerechneBiegemoment(querkraft As Double, angriffspunkt As Double, k1_lk As Double, faktor As Double, bezeichnung1 As String, bezeichnung2 As String, abtrieb As AbtriebArrayDIN) As Biegemoment
+            ' Querkraft mal Faktor, Kraftangriff angriffspunkt mm vor dem Flansch, Kerbe 1 bei
+            ' k1_lk, Kerben 2 und 3 bei k2_lk und k3_lk, Lager bei la und lb (mm hinter dem Flansch).
+            Dim fr = querkraft * faktor
+            Dim a = angriffspunkt + abtrieb.la, b = angriffspunkt + abtrieb.lb
             Return New Biegemoment With {
-                .Mb1 = Biegemoment(fr, wert2 + wert3, a, b),
-                .Mb2 = Biegemoment(fr, wert2 + abtrieb.k2_lk, a, b),
-                .Mb3 = Biegemoment(fr, wert2 + abtrieb.k3_lk, a, b)}
+                .Mb1 = Biegemoment(fr, angriffspunkt + k1_lk, a, b),
+                .Mb2 = Biegemoment(fr, angriffspunkt + abtrieb.k2_lk, a, b),
+                .Mb3 = Biegemoment(fr, angriffspunkt + abtrieb.k3_lk, a, b)}
         End Function
 
         ''' <summary>
