@@ -78,7 +78,7 @@ Namespace Regelstrecke.Messuhren
                     ' Curves with ParameterID 16 are listed only when the application is
                     ' Applikation.RitzelZahnstange. The same rule is applied again to the saved
                     ' selections below.
-                    If CInt(drMessuhrenKurven("ParameterID")) <> 16 OrElse applikation = Last.Einstellungen.Applikation.RitzelZahnstange Then
+                    If CInt(drMessuhrenKurven("ParameterID")) <> Messuhrparameter.Vorschubkraft OrElse applikation = Last.Einstellungen.Applikation.RitzelZahnstange Then
                         Dim profile As New KurvenProfilType(CInt(drMessuhrenKurven("KurvenID")),
                                                         CInt(drMessuhrenKurven("MUOID")),
                                                         CInt(drMessuhrenKurven("Index")),
@@ -107,7 +107,7 @@ Namespace Regelstrecke.Messuhren
                 ' ParameterID 16 row still sets its flag to True.
                 _messuhrOrtSettings(MessuhrGrafikAufrufsortID).ProfilEnabled(index) = True
 
-                If CInt(drMessuhrenSettings("ParameterID")) <> 16 OrElse applikation = Last.Einstellungen.Applikation.RitzelZahnstange Then
+                If CInt(drMessuhrenSettings("ParameterID")) <> Messuhrparameter.Vorschubkraft OrElse applikation = Last.Einstellungen.Applikation.RitzelZahnstange Then
                     _messuhrOrtSettings(MessuhrGrafikAufrufsortID).ProfilType(index).ProfilID = CInt(drMessuhrenSettings("KurvenID"))
                     _messuhrOrtSettings(MessuhrGrafikAufrufsortID).ProfilType(index).MessuhrNr = CInt(drMessuhrenSettings("MUOID"))
                     _messuhrOrtSettings(MessuhrGrafikAufrufsortID).ProfilType(index).MessuhrType_Integer = CInt(drMessuhrenSettings("MUType"))
