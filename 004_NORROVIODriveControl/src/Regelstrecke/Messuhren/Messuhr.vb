@@ -172,7 +172,6 @@ Namespace Regelstrecke.Messuhren
                 ' Wert is taken to be stored in the calculation unit of its Maß. It is wrapped as
                 ' such and then converted to the unit returned by GetEinheit(16, 5).
                 Dim EinheitsLessWert As Double
-                Dim WertKalkEinheit As Double
 
                 'Umrechnung in die technische Zwischeneinheit
                 EinheitsLessWert = _Nmax.Wert
@@ -182,8 +181,7 @@ Namespace Regelstrecke.Messuhren
                 Dim gesuchteEinheit As Entities.Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16S, 5S)
                 ' The conversion is always done as Drehzahl, which matches the MassID set for
                 ' _Nmax in the constructor.
-                WertKalkEinheit = Einheiten.Einheitensystem.Instance.Umrechnen(wert, gesuchteEinheit, Einheiten.Maß.Drehzahl).Wert
-                Return WertKalkEinheit
+                Return Einheiten.Einheitensystem.Instance.Umrechnen(wert, gesuchteEinheit, Einheiten.Maß.Drehzahl).Wert
             End Get
         End Property
 
@@ -201,7 +199,6 @@ Namespace Regelstrecke.Messuhren
         Public ReadOnly Property NmInUmdrehungenProMinute As Double
             Get
                 Dim EinheitsLessWert As Double
-                Dim WertKalkEinheit As Double
 
                 'Umrechnung in die technische Zwischeneinheit
                 EinheitsLessWert = _Nm.Wert
@@ -209,8 +206,7 @@ Namespace Regelstrecke.Messuhren
                 Dim wert As New Einheiten.TechnischerWert(EinheitsLessWert, kalkEinheit, _Nm.MassID)
                 'Jetzt muss noch in die richtigen Einheit Umgerechnet werden
                 Dim gesuchteEinheit As Entities.Einheit = Repositories.Repositories.Current.EinheitRepository.GetEinheit(16S, 5S)
-                WertKalkEinheit = Einheiten.Einheitensystem.Instance.Umrechnen(wert, gesuchteEinheit, Einheiten.Maß.Drehzahl).Wert
-                Return WertKalkEinheit
+                Return Einheiten.Einheitensystem.Instance.Umrechnen(wert, gesuchteEinheit, Einheiten.Maß.Drehzahl).Wert
             End Get
         End Property
 
