@@ -188,7 +188,7 @@ Public Class GetriebeVerluste
     ''' </summary>
     Private Function funcTvInterpolationKleineDrehzahlen(n1 As Double, t2 As Double, n1_grenz_inpol As Double, stufenID As Byte, start As Boolean) As Double
 
-        Dim TV_1 As Double, TV_2 As Double, TV_3 As Double, tv_inpol As Double
+        Dim TV_1 As Double, TV_2 As Double, TV_3 As Double
 
         'Hier beziehen wir uns auf den Zahlenwert, der schon bei der Bestimmung der Stufe ermittelt worden ist
         TV_1 = funcTvModell(n1_grenz_inpol, t2, stufenID, start)
@@ -196,8 +196,7 @@ Public Class GetriebeVerluste
         TV_3 = (TV_2 - TV_1) / (100)
         Dim cc As Double = (TV_3 * n1_grenz_inpol - TV_1) / n1_grenz_inpol ^ 2 'Koeffizient des quadratischen Ansatz
         Dim bb As Double = TV_3 - 2 * cc * n1_grenz_inpol ' Koeffizient des linearen Ansatz
-        tv_inpol = cc * n1 ^ 2 + bb * n1 ' quadratisches Polynom
-        Return tv_inpol
+        Return cc * n1 ^ 2 + bb * n1 ' quadratisches Polynom
     End Function
 
     Public Function funcVerlustmoment(ByVal n1 As Double, ByVal T2 As Double, ByVal Start As Boolean) As Double
