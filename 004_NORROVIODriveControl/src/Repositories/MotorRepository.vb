@@ -319,8 +319,8 @@ Namespace Repositories
             If motor.Motortyp = 0 Then
                 motor.Datenqualität_NORROVIO = True
                 motor.Datenqualität_PDM = True
-                motor.Motortyp = 1
-                motor.Motorauslegung = 1
+                motor.Motortyp = Motortyp.Servomotor
+                motor.Motorauslegung = Motorauslegung.Nenndatenauslegung
             End If
         End Sub
 
