@@ -96,14 +96,14 @@ Public MustInherit Class Base
         SetShellLinkLocations(LinksOnAllUsers)
 
         'Zuerst mal löschen, falls die Links vorher schon installiert wurden:
-        Dim delDir As DirectoryInfo = New FileInfo(DirectCast(Me.Items.Links("link_program"), SetupLink).FullName).Directory
+        Dim delDir As DirectoryInfo = New FileInfo(Me.Items.Links("link_program").FullName).Directory
         If delDir.Exists Then
             delDir.Delete(True)
         End If
         delDir = Nothing
 
         ' The desktop link is installed only when LinksOnDesktop is set.
-        DirectCast(Me.Items.Links("link_desktop"), SetupLink).Install = LinksOnDesktop
+        Me.Items.Links("link_desktop").Install = LinksOnDesktop
 
         MyBase.InstallLinks()
     End Sub
@@ -113,7 +113,7 @@ Public MustInherit Class Base
         ' User settings are removed only when RemoveSettings was set.
         If (mbRemoveSettings = True) Then UnInstallSettings()
 
-        Dim linkDesktop As SetupLink = DirectCast(Me.Items.Links("link_desktop"), SetupLink)
+        Dim linkDesktop As SetupLink = Me.Items.Links("link_desktop")
         Dim shortCut As IWshRuntimeLibrary.IWshShortcut
         Dim WSHShell As IWshRuntimeLibrary.IWshShell3 = New IWshShell_ClassClass()
         Dim Prop As Object = "AllUsersDesktop"
