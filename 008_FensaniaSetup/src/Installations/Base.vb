@@ -155,10 +155,10 @@ Public MustInherit Class Base
 
         Try
             Dim oSubKeyCR As RegistryKey
-            Dim kU As RegistryKey = Registry.ClassesRoot
+            Dim classesRoot As RegistryKey = Registry.ClassesRoot
 
             'SubKey mit Programmname erstellen
-            oSubKeyCR = kU.CreateSubKey(ProgID)
+            oSubKeyCR = classesRoot.CreateSubKey(ProgID)
 
             'Programmname als SubKey-Value eintragen
             oSubKeyCR.SetValue("", ProgramName)
@@ -170,7 +170,7 @@ Public MustInherit Class Base
             oSubKeyCR.CreateSubKey("DefaultIcon").SetValue("", ProgramPath & IconName & ",0")
 
             'Dokumenttyp als Schlüssel anlegen und auf das jeweilige Programm verlinken
-            kU.CreateSubKey(DocType).SetValue("", ProgID)
+            classesRoot.CreateSubKey(DocType).SetValue("", ProgID)
 
         Catch ex As Exception
 
