@@ -159,10 +159,10 @@ Public Class Tools
     End Function
     Public Shared Function N2Dbl(ByVal Value As Object) As Double
         If IsDBNull(Value) Then
-            Return CType(0.0, Double)
+            Return 0.0
         Else
             ' Val parses with "." as decimal sign, so "1,5" gives 1.
-            Return CType(Val(Value), Double)
+            Return Val(Value)
         End If
     End Function
     Public Shared Function N2Dec(ByVal Value As Object) As Decimal
