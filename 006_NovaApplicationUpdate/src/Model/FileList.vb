@@ -166,8 +166,7 @@ Namespace Model
 		Private Shared Function GetDownloadURL(ByVal pFile As File, ByVal pContext As Context) As Uri
 			Dim lstrFilename As String = pFile.Name + ".download"
             Dim lstrQuery As String = pContext.Url.ToString + "&FNAME=" + lstrFilename
-			Dim lUrl As New Uri(lstrQuery)
-			Return lUrl
+			Return New Uri(lstrQuery)
 		End Function
 
 
