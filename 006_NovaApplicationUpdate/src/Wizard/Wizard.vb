@@ -23,21 +23,21 @@ Namespace Wizard
         ''' </summary>
         Public Sub GoToStep(ByVal pintStep As Integer)
             Cursor.Current = Cursors.WaitCursor
-            Dim aoblaStepLast As WizardStep = Me.CurrentStep
+            Dim previousStep As WizardStep = Me.CurrentStep
             ' The step number changes only once the step exists, so a failed move keeps the current step.
-            Dim aoblaStepCurrent As WizardStep = If(pintStep = 0, Nothing, Me.mSteps(pintStep - 1))
-            If aoblaStepCurrent Is Nothing Then
+            Dim nextStep As WizardStep = If(pintStep = 0, Nothing, Me.mSteps(pintStep - 1))
+            If nextStep Is Nothing Then
                 Throw New NotSupportedException("Den Schritt mit der Nummer [" & pintStep & "] existiert nicht!")
             Else
                 Me.mintStep = pintStep
-                If aoblaStepLast IsNot Nothing Then
-                    aoblaStepLast.Deactivate()
+                If previousStep IsNot Nothing Then
+                    previousStep.Deactivate()
                     ' The next window takes the previous one's position, so the wizard seems to
                     ' stay in place. The previous window is only hidden, so going back can show it
                     ' again.
-                    aoblaStepCurrent.Location = aoblaStepLast.Location
+                    nextStep.Location = previousStep.Location
                 End If
-                aoblaStepCurrent.Activate()
+                nextStep.Activate()
             End If
         End Sub
 
