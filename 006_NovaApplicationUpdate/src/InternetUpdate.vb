@@ -69,8 +69,8 @@ Public Class InternetUpdate
 	''' <value>TRUE/FALSE</value>
 	Public ReadOnly Property UpdatesPossible() As Boolean
 		Get
-			Dim lcShAcInInst As New UserInstallAccess(mContext.ApplicationDirectory)
-			Return lcShAcInInst.CanInstall
+			Dim lUserInstallAccess As New UserInstallAccess(mContext.ApplicationDirectory)
+			Return lUserInstallAccess.CanInstall
 		End Get
 	End Property
 
