@@ -892,7 +892,7 @@ Public Class Tools
     Private Const SHGFI_LARGEICON As Integer = 0
 #End Region
 #Region "Win32-Api"
-    Private Declare Function SHGetFileInfo Lib "shell32.dll" Alias "SHGetFileInfo" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As ShellFileInfoType, ByVal ByValcbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
+    Private Declare Function SHGetFileInfo Lib "shell32.dll" Alias "SHGetFileInfo" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As ShellFileInfoType, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
     Private Declare Function DestroyIcon Lib "user32.dll" Alias "DestroyIcon" (ByVal hIcon As IntPtr) As Long
 #End Region
 #Region "Methods"
