@@ -440,9 +440,9 @@ Public Class Reflector
   End Function
 
   Public Shared Function IsTempAssembly(ByVal pAssembly As Assembly) As Boolean
-    Dim xak As AssemblyName = pAssembly.GetName
+    Dim xAssemblyName As AssemblyName = pAssembly.GetName
     Dim xZero As New Version(0, 0, 0, 0)
-    Return xak.Version.Equals(xZero)
+    Return xAssemblyName.Version.Equals(xZero)
   End Function
 
   ''' <summary>
