@@ -785,7 +785,7 @@ Public Class Tools
 
     Public Shared Function Text2HTML(ByVal strText As String) As String
         Dim strRet As String = ""
-        Dim Space() As String
+        Dim paragraphs() As String
         Dim index As Integer
         Dim ulStarted As Boolean
         ' 1. Textkontrolle auf li-Tags 
@@ -795,20 +795,20 @@ Public Class Tools
         End If
 
         'Parsen des Strings und P-Tag auffüllen
-        Space = Split(strText, Chr(13) & Chr(10) & Chr(13) & Chr(10))
-        For index = 0 To UBound(Space)
-            If Left(LTrim(Space(index)), 1) = "-" Then
+        paragraphs = Split(strText, Chr(13) & Chr(10) & Chr(13) & Chr(10))
+        For index = 0 To UBound(paragraphs)
+            If Left(LTrim(paragraphs(index)), 1) = "-" Then
                 If Not ulStarted Then
                     ulStarted = True
                     strRet &= "<ul>"
                 End If
-                strRet &= "<li>" & Mid(LTrim(Space(index)), 2) & "</li>"
+                strRet &= "<li>" & Mid(LTrim(paragraphs(index)), 2) & "</li>"
             Else
                 If ulStarted Then
                     ulStarted = False
                     strRet &= "</ul>"
                 End If
-                strRet &= "<p>" & Space(index) & "</p>"
+                strRet &= "<p>" & paragraphs(index) & "</p>"
             End If
         Next
         ' Remaining single line breaks inside paragraphs become <br/>.
