@@ -173,7 +173,7 @@ Namespace Printing
 
          ' The whole block is the public part plus the driver part. For example, dmSize 220 and
          ' dmDriverExtra 1000 give 1220 bytes.
-         mintDevModeSize = CType(lDevMode.dmSize + lDevMode.dmDriverExtra, Short)
+         mintDevModeSize = lDevMode.dmSize + lDevMode.dmDriverExtra
          ReDim mbytDevMode(mintDevModeSize)
          Marshal.Copy(nDevMode, mbytDevMode, 0, mintDevModeSize)
 
@@ -185,7 +185,7 @@ Namespace Printing
          Marshal.PtrToStructure(nDevNames, lDevNames)
 
          ' Only the fixed struct size is kept, not the real length of the name strings.
-         mintDevNamesSize = CType(Marshal.SizeOf(lDevNames), Integer)
+         mintDevNamesSize = Marshal.SizeOf(lDevNames)
          ReDim mbytDevNames(mintDevNamesSize)
          Marshal.Copy(nDevNames, mbytDevNames, 0, mintDevNamesSize)
          GlobalUnlock(nDevNames)
