@@ -39,7 +39,7 @@ Public Module C1TrueDBGridExtensions
     <Runtime.CompilerServices.Extension()> Public Function GetSorts(ByVal pGrid As C1.Win.C1TrueDBGrid.C1TrueDBGrid) As Dictionary(Of Integer, SortDirEnum)
         Dim retval = New Dictionary(Of Integer, SortDirEnum)
         For Each gridCol As C1DataColumn In pGrid.Columns
-            If gridCol.SortDirection <> 0 Then ' Enum 0 -> None
+            If gridCol.SortDirection <> SortDirEnum.None Then ' Enum 0 -> None
                 retval.Add(pGrid.Columns.IndexOf(gridCol), gridCol.SortDirection)
             End If
         Next
