@@ -419,11 +419,10 @@ Public Class DBObjectPropertyGridEdit
         Me.NavigationPreviousRadButtonElement.Enabled = False
         Me.NavigationNextRadButtonElement.Enabled = False
 
-        Const condition = True
         ' Select Case True takes the first case that holds. With Count 3: Position 0 enables Next
         ' only, Position 2 enables Previous only, Position 1 enables both. With Count 1 both stay
         ' disabled.
-        Select Case condition
+        Select Case True
             Case Me.DbObjectBindingSource.Position = 0
                 If (Me.DbObjectBindingSource.Count > 1) Then
                     Me.NavigationNextRadButtonElement.Enabled = True
@@ -506,8 +505,7 @@ Public Class DBObjectPropertyGridEdit
         End If
         ' Reverts pending row state without rereading, because ReadData runs after the move.
         Call Me.Rueckgaengig(False)
-        Const condition = True
-        Select Case condition
+        Select Case True
             Case (sender Is Me.NavigationPreviousRadButtonElement)
                 Me.DbObjectBindingSource.MovePrevious()
             Case (sender Is Me.NavigationNextRadButtonElement)
