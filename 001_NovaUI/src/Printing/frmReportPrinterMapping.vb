@@ -17,7 +17,7 @@ Public Class frmReportPrinterMapping
     ''' Printers and trays are always read from this computer; only the report query uses this name.
     ''' </summary>
     Private mstrMachineName As String = Environment.MachineName
-    Private mFacotry As Utility.DataFactory
+    Private mFactory As Utility.DataFactory
     Private WithEvents mdtReports As DataTable
     Private mDruckerSchaechte As Hashtable
 #End Region
@@ -40,10 +40,10 @@ Public Class frmReportPrinterMapping
 
     Public Property Factory() As DataFactory
         Get
-            Return mFacotry
+            Return mFactory
         End Get
         Set(ByVal pdcfDataFactory As DataFactory)
-            mFacotry = pdcfDataFactory
+            mFactory = pdcfDataFactory
             ' Factory must be set before Load, because Load binds the grid to mdtReports.
             mdtReports = GetReports()
             mDruckerSchaechte = GetDruckerSchaechte()
@@ -151,7 +151,7 @@ Public Class frmReportPrinterMapping
         Dim strSelect As String
 
         strSelect = "SELECT * FROM ReportPrinterMapping WHERE ComputerName = @ComputerName ORDER BY Report"
-        Return mFacotry.GetDataTable(strSelect, "@ComputerName", mstrMachineName)
+        Return mFactory.GetDataTable(strSelect, "@ComputerName", mstrMachineName)
     End Function
 
     ''' <summary>
@@ -261,7 +261,7 @@ Public Class frmReportPrinterMapping
     End Function
 
     Private Sub WriteData()
-        mFacotry.Update("SELECT * FROM ReportPrinterMapping", mdtReports)
+        mFactory.Update("SELECT * FROM ReportPrinterMapping", mdtReports)
         cmdUebernehmen.Enabled = False
     End Sub
 #End Region
