@@ -219,8 +219,8 @@ Namespace Printing
 
          Dim lDevMode As New DEVMODE_TYPE
          Dim lDevNames As New DEVNAMES_TYPE
-         Dim n As IntPtr
-         Dim m As IntPtr
+         Dim nDevNames As IntPtr
+         Dim nDevMode As IntPtr
 
          ' Starts from a fresh PrinterSettings and overwrites its device data with the stored
          ' bytes.
@@ -229,22 +229,22 @@ Namespace Printing
          ' Zero-initialized movable block of the stored size. If locking fails, the copy is
          ' skipped and the default settings remain.
          Dim m_hsDevMode As IntPtr = GlobalAlloc(GMEM_MOVEABLE Or GMEM_ZEROINIT, mintDevModeSize)
-         m = GlobalLock(m_hsDevMode)
+         nDevMode = GlobalLock(m_hsDevMode)
 
-         If (m <> IntPtr.Zero) Then
-            Marshal.Copy(mbytDevMode, 0, m, mintDevModeSize)
+         If (nDevMode <> IntPtr.Zero) Then
+            Marshal.Copy(mbytDevMode, 0, nDevMode, mintDevModeSize)
             mPrinterSettings.SetHdevmode(m_hsDevMode)
-            Marshal.PtrToStructure(m, lDevMode)
+            Marshal.PtrToStructure(nDevMode, lDevMode)
          End If
          GlobalUnlock(m_hsDevMode)
          GlobalFree(m_hsDevMode)
 
          Dim m_hsDevNames As IntPtr = GlobalAlloc(GMEM_MOVEABLE Or GMEM_ZEROINIT, mintDevNamesSize)
-         n = GlobalLock(m_hsDevNames)
-         If (n <> IntPtr.Zero) Then
-            Marshal.Copy(mbytDevNames, 0, n, mintDevNamesSize)
+         nDevNames = GlobalLock(m_hsDevNames)
+         If (nDevNames <> IntPtr.Zero) Then
+            Marshal.Copy(mbytDevNames, 0, nDevNames, mintDevNamesSize)
             mPrinterSettings.SetHdevnames(m_hsDevNames)
-            Marshal.PtrToStructure(n, lDevNames)
+            Marshal.PtrToStructure(nDevNames, lDevNames)
          End If
          GlobalUnlock(m_hsDevNames)
          GlobalFree(m_hsDevNames)
