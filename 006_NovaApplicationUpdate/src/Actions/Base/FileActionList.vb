@@ -85,15 +85,15 @@ Public Class FileActionList
   End Sub
 
   Private Function GetTotalPercentage() As Integer
-    Dim large As FileAction
+    Dim action As FileAction
     Dim numerator As Double
     Dim denominator As Double
-    For Each large In Me
-      denominator += large.File.Size
+    For Each action In Me
+      denominator += action.File.Size
       ' Weighted by size: sizes 300 and 100 at 100% and 0% give 300 / 400 = 75. When every size is
       ' zero the result is 0, even after all actions finish.
-      numerator += ((large.File.Size / 100) * large.Percentage)
-    Next large
+      numerator += ((action.File.Size / 100) * action.Percentage)
+    Next action
     If (denominator = 0) Then
       Return 0
     Else
