@@ -16,13 +16,13 @@ Public Class PrintDocument
             ' A FromPage of zero means no range was chosen, so the whole document prints;
             ' ignoreOutputRange also forces a full print.
             If printerSettings.FromPage > 0 AndAlso Not ignoreOutputRange Then
-                document.Print(printerSettings, New OutputRange(CInt(printerSettings.FromPage), CInt(printerSettings.ToPage)))
+                document.Print(printerSettings, New OutputRange(printerSettings.FromPage, printerSettings.ToPage))
             Else
                 document.Print(printerSettings)
             End If
         Else
             If printerSettings.FromPage > 0 AndAlso Not ignoreOutputRange Then
-                printProvider.PrintDocument(printerSettings, New OutputRange(CInt(printerSettings.FromPage), CInt(printerSettings.ToPage)))
+                printProvider.PrintDocument(printerSettings, New OutputRange(printerSettings.FromPage, printerSettings.ToPage))
             Else
                 printProvider.PrintDocument(printerSettings)
             End If
