@@ -114,7 +114,7 @@ Public Class CadDatenForm
 
         Me.Text = gApp.Language.Text("norrovio_CADAusgabe")
         FormateGroupBox.Text = gApp.Language.Text("norrovio_fraCADFormate")
-        '#4459 set Langugae for 2D and 3D Cad formats 
+        'set Langugae for 2D and 3D Cad formats 
         ZweiDGroupBox.Text = gApp.Language.Text("norrovio_CAD2DFormate")
         DreiDGroupBox.Text = gApp.Language.Text("norrovio_CAD3DFormate")
         HinweiseGroupBox.Text = gApp.Language.Text("norrovio_fraHinweise")

@@ -413,7 +413,6 @@ Namespace UI.Controls
                         RefreshFavoritGetriebeAuswahl()
                     End If
 
-                    'Fehler 14811 und 14819                                           
                     'Bei neuem Öffnen der Getriebedatenbanktabelle soll nach Nutzerverweigerung die Ursprungsberechnung durchgeführt werden
                     Calc.DrehmomentRechner.Getriebe = Getriebe?.FensaniaGetriebe
                     ' Order matters: dynamic factor first, then read gearbox data, then gearbox

@@ -61,7 +61,7 @@ Public Class Vorzugsoptionenfilter
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub UebernehmenButton_Click(sender As Object, e As System.EventArgs) Handles UebernehmenButton.Click
-        Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor                  'ADirRef 17855 (7842)
+        Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
 
         FilterManager.StandardgetriebeFilter.FilterArgs = GetFilterArgs()
 
@@ -77,7 +77,7 @@ Public Class Vorzugsoptionenfilter
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub AbbrechenButton_Click(sender As Object, e As System.EventArgs) Handles AbbrechenButton.Click
-        Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor                  'ADirRef 17855 (7842)
+        Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
         DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
@@ -87,8 +87,8 @@ Public Class Vorzugsoptionenfilter
         SchmierungCheckBox.CheckStateChanged,
         AbtriebswelleRadCheckBox.CheckStateChanged,
         SpannsystemRadCheckBox.CheckStateChanged,
-        AusfuehrungAntriebRadCheckBox.CheckStateChanged                                  'ADirRef 17855 Ticket# 20200930 131
-        Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor                  'ADirRef 17855 (7842)
+        AusfuehrungAntriebRadCheckBox.CheckStateChanged
+        Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
         ' While the checkboxes are being set from the start arguments, this flag is set, so those
         ' programmatic changes never push a filter or recount. Only user clicks go past this
         ' point.
@@ -104,7 +104,7 @@ Public Class Vorzugsoptionenfilter
     End Sub
 
     Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles Me.Load
-        Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor                  'ADirRef 17855 (7842)
+        Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
         SetTranslations()
         SetControls()
 
@@ -115,8 +115,8 @@ Public Class Vorzugsoptionenfilter
     ''' arguments captured at construction are written back, whether it ends through AbbrechenButton
     ''' (its designer DialogResult is Cancel) or the title bar's close box (under Mono still None here).
     ''' </summary>
-    Private Sub Me_FormClosing(ByVal sender As Object, ByVal e As Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing        'ADirRef 17855 Ticket# 20200930 131
-        Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor                  'ADirRef 17855 (7842)
+    Private Sub Me_FormClosing(ByVal sender As Object, ByVal e As Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
         ' cancel ?
         If DialogResult <> Windows.Forms.DialogResult.OK Then
             ' reset to original settings
@@ -153,7 +153,7 @@ Public Class Vorzugsoptionenfilter
 
         ' The count label is placed 3 px right of the translated caption, so it must run after the
         ' caption text is set. With the designer size: 8 + 174 + 3 = 185.
-        Dim x = ZutreffendeGetriebeLabel.Location.X + ZutreffendeGetriebeLabel.Width + 3      'ADirRef 17855 Ticket# 20200930 131
+        Dim x = ZutreffendeGetriebeLabel.Location.X + ZutreffendeGetriebeLabel.Width + 3
         AnzahlGetriebeLabel.Location = New System.Drawing.Point(x, ZutreffendeGetriebeLabel.Location.Y)
 
     End Sub

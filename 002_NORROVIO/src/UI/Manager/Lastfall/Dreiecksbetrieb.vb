@@ -79,7 +79,7 @@ Namespace UI.Manager.Lastfall
                         dreieckBewegung.BeschlRegel = Beschleunigungsregel.Regel_1_2
                         ' The peak is reached at t/2 under constant acceleration. Example: alpha2
                         ' = 10, t = 4 gives 20.
-                        dreieckBewegung.MaxGeschwindigkeit = dynamikBerechnungsTyp.alpha2 * dynamikBerechnungsTyp.t / 2 '#1889
+                        dreieckBewegung.MaxGeschwindigkeit = dynamikBerechnungsTyp.alpha2 * dynamikBerechnungsTyp.t / 2
                     End If
                 Case Dynamikauswahl.n2_a2
                     If Not (dynamikBerechnungsTyp.n2 = 0 Or dynamikBerechnungsTyp.alpha2 = 0) Then
