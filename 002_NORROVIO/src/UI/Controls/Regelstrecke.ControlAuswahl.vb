@@ -125,7 +125,7 @@ Partial Public Class Regelstrecke
         ' An empty voltage selection becomes the default pair (0, Nothing) instead of failing the
         ' cast.
         Dim spannung As KeyValuePair(Of Double, String) = If(spannungPair Is Nothing, Nothing, DirectCast(spannungPair, KeyValuePair(Of Double, String)))
-        _motorenSchluesselFilter = New [Lib].Filter.Auswahl.MotorenSchluesselFilterManager(MotorenfilterManager.VerfügbareMotoren, DirectCast(neueHersteller, String), DirectCast(neueBaureihe, String), DirectCast(neueGrundtyp, String), DirectCast(neueSpezialtyp, String), spannung)
+        _motorenSchluesselFilter = New [Lib].Filter.Auswahl.MotorenSchluesselFilterManager(MotorenfilterManager.VerfügbareMotoren, neueHersteller, neueBaureihe, neueGrundtyp, neueSpezialtyp, spannung)
     End Sub
 
     ''' <summary>

@@ -94,7 +94,7 @@ Namespace UI.Drucken
                 ' half the diameter. For example, T = 10 and d0 = 0.04 give 2·10 / 0.04 = 500. The
                 ' torque comes from Messuhren(1), the second measuring point, not from Messuhr0,
                 ' so that list needs at least two entries here.
-                messung = Messuhr0.GetRitzelMessuhr0d0(2 * CDbl(_kalkulationsKern.Ergebnisse.Messuhren(1).Tmax.Wert) / _kalkulationsKern.Regelstrecke.AppLast.RitzelZahnstanged0)
+                messung = Messuhr0.GetRitzelMessuhr0d0(2 * _kalkulationsKern.Ergebnisse.Messuhren(1).Tmax.Wert / _kalkulationsKern.Regelstrecke.AppLast.RitzelZahnstanged0)
                 FillMessuhr(table, tableRowIndex, messung, DriveControl.Einheiten.Maß.Kraft, "")
             End If
 

@@ -167,7 +167,7 @@ Partial Class LastSegment
 			ProfiltypSegmentDropDown.SetNullableValue(Of Zeitverlauf.Profiltyp)(eingelesenerProfiltyp)
 		End If
 
-		SegmentRuckCheckBox.Checked = CBool(EinzelSegment.MitRuck)
+		SegmentRuckCheckBox.Checked = EinzelSegment.MitRuck
 
 		If EinzelSegment.RuckInputType = RuckEingabetyp.Prozentual Then
 			SegmentRuckProzentual_TechnischerWert.RadioButtonChecked = True
@@ -226,7 +226,7 @@ Partial Class LastSegment
 
 		BeschleunigungsregelBewegungDropDown.SetNullableValue(Of Zeitverlauf.BeschlRegel)(New Zeitverlauf.BeschlRegel With {.Name = Main.gApp.Language.Text(Bewegung.GetBeschleunigungsregelNameSprachcode(_bewBeschlRegel)), .Typ = _bewBeschlRegel})
 
-		RuckBewegungCheckBox.Checked = CBool(Bewegung.MitRuck)
+		RuckBewegungCheckBox.Checked = Bewegung.MitRuck
 		BeschleunigungBewegungAbsolut_TechnischerWert.KalkWert = Bewegung.AnfangsBeschleinigung * BeschlFaktor
 		BremsenBewegungAbsolut_TechnischerWert.KalkWert = Bewegung.EndBeschleinigung * BeschlFaktor
 

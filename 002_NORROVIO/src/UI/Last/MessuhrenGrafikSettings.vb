@@ -144,7 +144,7 @@ Public Class MessuhrenGrafikSettings
                 .ProfilType(i) = DirectCast(DirectCast(TableLayoutPanel3.Controls("cboProfil" & i), ComboBox).SelectedItem, KurvenProfilType)
                 .LineColor(i) = CType(TableLayoutPanel3.Controls("cmdColor" & i), Button).BackColor
                 ' This is the reverse of ReadData. For example, index 0 stores width 1.
-                .LineWidth(i) = CInt(DirectCast(TableLayoutPanel3.Controls("cboLineWidth" & i), ComboBox).SelectedIndex + 1)
+                .LineWidth(i) = DirectCast(TableLayoutPanel3.Controls("cboLineWidth" & i), ComboBox).SelectedIndex + 1
             Next
         End With
         With _chartSettings

@@ -117,7 +117,7 @@ Namespace UI.Motor.EigeneMotoren
         Private Sub MotorBearbeiten_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
             If _changed Then
 
-                Dim result As MsgBoxResult = MessageBoxManager.Show(CStr(Main.gApp.Language.Text("norrovio_FrageDateiSpeichern")), MsgBoxStyle.Question Or MsgBoxStyle.YesNoCancel, "NORROVIO")
+                Dim result As MsgBoxResult = MessageBoxManager.Show(Main.gApp.Language.Text("norrovio_FrageDateiSpeichern"), MsgBoxStyle.Question Or MsgBoxStyle.YesNoCancel, "NORROVIO")
                 ' The wait cursor is set after the message box so the save or close work that
                 ' follows shows it.
                 Cursor.Current = Cursors.WaitCursor

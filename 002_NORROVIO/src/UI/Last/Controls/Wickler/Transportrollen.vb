@@ -133,7 +133,7 @@ Namespace UI.Last.Controls.Wickler
           Case Applikation.Kontaktwickler
             ' Any winding type other than Band or Spule throws an exception, so a new type must
             ' get its own images here.
-            Select Case DirectCast(CType(Me, ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler)).GetDriveControlEntity().WickelArt, NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt)
+            Select Case CType(Me, ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler)).GetDriveControlEntity().WickelArt
               Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.DT_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Durchmesser_Transportrollen)
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.JT_TechnischerWert, My.Resources.Res_ScreenTips.Kontaktwickler_Band_Massentraegheit_Transportrollen)
@@ -145,7 +145,7 @@ Namespace UI.Last.Controls.Wickler
             End Select
 
           Case Applikation.Zentrumswickler
-            Select Case DirectCast(CType(Me, ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler)).GetDriveControlEntity().WickelArt, NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt)
+            Select Case CType(Me, ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler)).GetDriveControlEntity().WickelArt
               Case NORROVIO.DriveControl.Regelstrecke.Last.Wickler.Wickler.eWickelArt.eBand
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.DT_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Durchmesser_Transportrollen)
                 Me.ScreenTipExtender1.SetScreenTipImage(Me.JT_TechnischerWert, My.Resources.Res_ScreenTips.Zentrumswickler_Band_Massentraegheit_Transportrollen)
