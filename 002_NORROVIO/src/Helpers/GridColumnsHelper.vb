@@ -139,7 +139,7 @@ Namespace Helpers
 
 			' A MassID of 0 means the column has no unit. Otherwise a header reads like "Caption
 			' Techn [unit]".
-			If spalte.MassID <> 0 Then
+			If spalte.MassID <> DriveControl.Einheiten.Maß.Undefiniert Then
 				Dim einheit = DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheit(spalte.MassID, spalte.EinheitenID)
 				sp = String.Format("{0} [{1}]", sp, einheit.Einheit)
 			End If

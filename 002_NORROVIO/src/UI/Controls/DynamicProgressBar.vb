@@ -242,7 +242,7 @@ Public Class DynamicProgressBar
         If _isInDesignMode Then Exit Sub
 
         ' MassID 0 means no measure, so no unit is shown.
-        If MassID = 0 Then
+        If MassID = Einheiten.Maß.Undefiniert Then
             Einheit = ""
             Exit Sub
         End If

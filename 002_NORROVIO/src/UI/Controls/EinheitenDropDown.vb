@@ -63,7 +63,7 @@ Public Class EinheitenDropDown
             If _isInDesignMode Then Exit Property
 
             ' With 0 the standard units are not looked up.
-            If Me.MassID <> 0 Then
+            If Me.MassID <> DriveControl.Einheiten.Maß.Undefiniert Then
 
                 Dim mass = Repositories.Repositories.Current.EinheitRepository.GetMaß(Me.MassID)
 
@@ -130,7 +130,7 @@ Public Class EinheitenDropDown
 
         Dim einheitenListe As List(Of Einheit)
         ' With no measure, the units of all measures are listed.
-        If Me._massID = 0 Then
+        If Me._massID = DriveControl.Einheiten.Maß.Undefiniert Then
             einheitenListe = Repositories.Repositories.Current.EinheitRepository.GetEinheiten()
         Else
             einheitenListe = Repositories.Repositories.Current.EinheitRepository.GetEinheiten(Me._massID)

@@ -121,7 +121,7 @@ Namespace UI.Drucken
                 ' Kennzeichen
                 .Cells(row, 1).RenderObject = GetFormattedParagraph(messung.Kurzzeichen)
                 ' Wert
-                If maßId = 0 Then
+                If maßId = DriveControl.Einheiten.Maß.Undefiniert Then
                     ' A Maß of 0 prints the raw value without conversion. In that case no unit is
                     ' derived, and a unit appears only if the caller passes one.
                     .Cells(row, 2).Text = DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(messung.Wert)

@@ -72,7 +72,7 @@ Public Class Umgebungsbedingungen
     ''' happens while ThetaU's MassID is still 0.
     ''' </summary>
     Private Sub ThetaS_TechnischerWert_CheckedChanged(sender As Object, e As CheckChangeEventArgs) Handles ThetaS_TechnischerWert.CheckedChanged
-        If ThetaU_TechnischerWert.MassID <> 0 Then
+        If ThetaU_TechnischerWert.MassID <> Maß.Undefiniert Then
             ThetaS_TechnischerWert.ReadOnly = ThetaS_TechnischerWert.Checked
             If ThetaS_TechnischerWert.Checked Then
                 ThetaS_TechnischerWert.KalkWert = ThetaU_TechnischerWert.KalkWert

@@ -35,7 +35,7 @@ Public Class EinheitenRechner
     ''' </summary>
     Private Sub BerechneZielgroesseKalkWert()
         Dim massID As Maß = GetMassIdMitFallbackAufEinheit()
-        If Not massID = CType(0, Maß) Then
+        If Not massID = Maß.Undefiniert Then
             Dim tw As New NORROVIO.DriveControl.Einheiten.TechnischerWert(AusgangsgroesseTechnischerWertTextBox.Wert(), AusgangsgroesseEinheitenDropDown.Einheit, massID)
             ZielgroesseTechnischerWert.KalkWert = tw.GetKalkWert()
         End If
@@ -83,7 +83,7 @@ Public Class EinheitenRechner
         ' -1 is the "all" entry and maps to Maß 0, which means no group is chosen.
         If phgID = -1 Then
             'Alle Einheiten (auch die mit der TechnischenEinheit 0/Keine)
-            Return CType(0, Maß)
+            Return Maß.Undefiniert
         Else
             Return EinheitenSystem.Instance.GetErstbestesMassZuPhysikalischerGroesse(phgID).MassID
         End If
@@ -92,7 +92,7 @@ Public Class EinheitenRechner
     ''' <summary>Liefert das Maß aus der MassRadDropDownList; ist dort keines gewählt, das Maß zur Einheit der Ausgangsgröße.</summary>
     Private Function GetMassIdMitFallbackAufEinheit() As Maß
         Dim massID As Maß = GetMassIdFromMassCombo()
-        If Not massID = CType(0, Maß) Then
+        If Not massID = Maß.Undefiniert Then
             Return massID
         Else
             Dim einheit As Entities.Einheit = AusgangsgroesseEinheitenDropDown.Einheit
@@ -112,7 +112,7 @@ Public Class EinheitenRechner
         'Stellt sicher, dass die Einheit der Zielgröße auch von der Masseange der Ausgangsgröße abhängig ist.
         Dim massID As Maß = GetMassIdMitFallbackAufEinheit()
         ' With Maß 0 the target keeps its previous MassID.
-        If Not massID = CType(0, Maß) Then
+        If Not massID = Maß.Undefiniert Then
             ZielgroesseTechnischerWert.MassID = massID
         End If
         BerechneZielgroesseKalkWert()
@@ -132,7 +132,7 @@ Public Class EinheitenRechner
             AusgangsgroesseEinheitenDropDown.MassID = massID
             ' With "all" the previous unit is kept; otherwise the configured unit of the group is
             ' selected.
-            If massID = CType(0, Maß) Then
+            If massID = Maß.Undefiniert Then
                 AusgangsgroesseEinheitenDropDown.Einheit = aktuelleEinheit
             Else
                 AusgangsgroesseEinheitenDropDown.Einheit = Tools.GetKonfigurationseinheit(massID)

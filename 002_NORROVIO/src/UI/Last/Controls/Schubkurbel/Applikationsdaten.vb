@@ -163,7 +163,7 @@ Public Class Applikationsdaten
             ' The friction coefficient has no unit, so a fresh value with Maß 0 is built on every
             ' call. Only its Wert is used when filling, saving and printing. The designer limits
             ' the field to 0 through 1.
-            Return New NORROVIO.DriveControl.Einheiten.TechnischerWert(MiTextBox.Wert, Nothing, CType(0, NORROVIO.DriveControl.Einheiten.Maß))
+            Return New NORROVIO.DriveControl.Einheiten.TechnischerWert(MiTextBox.Wert, Nothing, NORROVIO.DriveControl.Einheiten.Maß.Undefiniert)
         End Get
     End Property
     <ComponentModel.ReadOnly(True)>
