@@ -73,7 +73,7 @@ Namespace UI.Grid.TechnischerWert
                 _changeIntern = False
 
                 If Column.MitLeererEinheit Then
-                    _dropDown.SelectedValue = CShort(4433)
+                    _dropDown.SelectedValue = EinheitRepository.LeereEinheitenID
                 Else
                     _dropDown.SelectedValue = Tools.GetKonfigurationseinheit(_massID).EinheitenID
                 End If
