@@ -674,7 +674,7 @@ Public Sub RefreshDataView()
                     ' Für Scalenbeschriftung
                     If currentMessuhrSettings.ProfilType(i).ParameterID = Regelstrecke.Messuhren.Messuhrparameter.Nennkenlinie Then
                         ' Motortyp 2 uses the Schritt label, every other value the Servo label.
-                        If _calc.Regelstrecke.Motor.Motortyp = 2 Then
+                        If _calc.Regelstrecke.Motor.Motortyp = NORROVIO.DriveControl.Motortyp.Schrittmotor Then
                             sprachcodeLegende = "Motor_Nennkennlinie_Schritt_short"
                         Else
                             sprachcodeLegende = "Motor_Nennkennlinie_Servo_short"
@@ -877,7 +877,7 @@ Public Sub RefreshDataView()
     ''' </summary>
     Private Function IstMotorGrafik() As Boolean?
         'Grafik soll an Motor angezeigt werden
-        Return If(_messuhrenChartSettings.CurrentMessuhrOrt = Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.Motor, _calc.Regelstrecke.Motor?.Motorauslegung = 2, False)
+        Return If(_messuhrenChartSettings.CurrentMessuhrOrt = Regelstrecke.Messuhren.MessuhrGrafikAufrufsort.Motor, _calc.Regelstrecke.Motor?.Motorauslegung = NORROVIO.DriveControl.Motorauslegung.Kennlinienauslegung, False)
     End Function
 
     Private Function IstGetriebeGrafik() As Boolean

@@ -248,9 +248,9 @@ Partial Public Class MotorBearbeiten
 		' Stored codes are 2 for curve-based design and 1 for rated-data design. If neither button
 		' is checked, the save stops with an exception instead of writing a default.
 		If KennlinienauslegungRadioButton.IsChecked Then
-			Me.Motor.Motorauslegung = CShort(2)
+			Me.Motor.Motorauslegung = NORROVIO.DriveControl.Motorauslegung.Kennlinienauslegung
 		ElseIf NenndatenauslegungRadRadioButton.IsChecked Then
-			Me.Motor.Motorauslegung = CShort(1)
+			Me.Motor.Motorauslegung = NORROVIO.DriveControl.Motorauslegung.Nenndatenauslegung
 		Else
 			Throw New UnknownControlStateException($"Unknown control state at '{"Motorauslegung"}'")
 		End If

@@ -158,9 +158,9 @@ Partial Public Class MotorBearbeiten
     ''' </summary>
     Private Sub ReadMotorart()
         Select Case Motor?.Motorauslegung
-            Case 1
+            Case NORROVIO.DriveControl.Motorauslegung.Nenndatenauslegung
                 NenndatenauslegungRadRadioButton.IsChecked = True
-            Case 2
+            Case NORROVIO.DriveControl.Motorauslegung.Kennlinienauslegung
                 KennlinienauslegungRadioButton.IsChecked = True
             Case Else
                 KennlinienauslegungRadioButton.IsChecked = True 'HACK: Permanente Motorauswahl auf Kennfeldauslegung stellen.
