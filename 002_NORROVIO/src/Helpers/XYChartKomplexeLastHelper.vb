@@ -535,7 +535,7 @@ Public Class XYChartKomplexeLastHelper
             End If
 
             ' Einheiten holen
-            If norrovioApps.CurrentAppDefaults.Bewegungstyp = 0 Then
+            If norrovioApps.CurrentAppDefaults.Bewegungstyp = BewegungsTyp.Rotation Then
                 einheit(1) = Einheiten.Maß.Winkel
                 einheit(2) = Einheiten.Maß.Drehzahl
                 einheit(3) = Einheiten.Maß.Winkelbeschleunigung
@@ -771,7 +771,7 @@ Public Class XYChartKomplexeLastHelper
         Dim faktor(4) As Double
 
         'Einheiten holen
-        If norrovioApps.CurrentAppDefaults.Bewegungstyp = 0 Then
+        If norrovioApps.CurrentAppDefaults.Bewegungstyp = BewegungsTyp.Rotation Then
             einheit(1) = Einheiten.Maß.Winkel
             einheit(2) = Einheiten.Maß.Drehzahl
             einheit(3) = Einheiten.Maß.Winkelbeschleunigung

@@ -147,8 +147,8 @@ Public Class DokumentationRegelstreckeForm : Inherits Common.NorrovioForm
         MotorRadCheckBox.Checked = Not KalkulationsKern.Regelstrecke.Motor Is Nothing
 
         ' This only ever clears the box. Otherwise it keeps its default, which is checked.
-        If KalkulationsKern.Regelstrecke.VerbindungsElementMotorGetriebe.Typ = 0 AndAlso
-           KalkulationsKern.Regelstrecke.VerbindungsElementGetriebeLast.Typ = 0 AndAlso
+        If KalkulationsKern.Regelstrecke.VerbindungsElementMotorGetriebe.Typ = Regelstrecke.Verbindungselemente.VerbindungselementTyp.DurchgehendeWelle AndAlso
+           KalkulationsKern.Regelstrecke.VerbindungsElementGetriebeLast.Typ = Regelstrecke.Verbindungselemente.VerbindungselementTyp.DurchgehendeWelle AndAlso
            Not IstWertVorhanden(Verbindungselemente.MotorGetriebe) AndAlso
            Not IstWertVorhanden(Verbindungselemente.MotorGetriebe) Then
             ÜbertragungselementeRadCheckBox.Checked = False

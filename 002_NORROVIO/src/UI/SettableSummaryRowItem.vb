@@ -5,7 +5,7 @@ Public Class SettableSummaryRowItem
     Inherits GridViewSummaryItem
 
     Public Sub New(ByVal name As String, ByVal wert As Object)
-        MyBase.New(name, "{0}", CType(6, GridAggregateFunction))
+        MyBase.New(name, "{0}", GridAggregateFunction.First)
         Me.Wert = wert
     End Sub
 

@@ -427,7 +427,7 @@ Partial Public Class DokumentationRegelstrecke
       .Style.Padding.Top = 2
       ' The page break follows the hint when the print type is the enum value 0 or when
       ' _printRitzel or _printRad is set.
-      If _druckType = 0 OrElse _printRitzel OrElse _printRad Then
+      If _druckType = DruckType.DokumentationRegelStrecke OrElse _printRitzel OrElse _printRad Then
         .BreakAfter = BreakEnum.Page
       End If
     End With
