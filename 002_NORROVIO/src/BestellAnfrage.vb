@@ -13,8 +13,7 @@ Public Class BestellAnfrage
     Private ReadOnly _sonderAbtriebswelle As DriveControl.Regelstrecke.Getriebe.SonderAbtriebswelle
 
     Public Shared Function GetGetriebeBezeichnung(produktschluessel As String) As String
-        Dim getriebeBez As String = gApp.Language.Text("NORROVIO_PlanetenGetriebe", False) & " " & produktschluessel
-        Return getriebeBez
+        Return gApp.Language.Text("NORROVIO_PlanetenGetriebe", False) & " " & produktschluessel
     End Function
 
     Public Sub New(motor As Motor, getriebe As Getriebe, produktschluessel As String, sonderAbtriebswelle As DriveControl.Regelstrecke.Getriebe.SonderAbtriebswelle)

@@ -217,8 +217,7 @@ Namespace Configuration
 				Dim st As String = GetSetting("AnzeigeRitzelspalten")
 				If String.IsNullOrEmpty(st) Then
 					Dim standardspalten As List(Of Tabellenspalte) = GridColumnsHelper.GetStandardRitzelspalten()
-					Dim fieldNames As String() = standardspalten.Select(Function(col) col.FeldnameDB).ToArray
-					Return fieldNames
+					Return standardspalten.Select(Function(col) col.FeldnameDB).ToArray
 				Else
 					' Reverses the join done in the setter.
 					erg = st.Split(CChar(";"))
@@ -237,8 +236,7 @@ Namespace Configuration
 				Dim st As String = GetSetting("AnzeigeGetriebespalten")
 				If String.IsNullOrEmpty(st) Then
 					Dim standardspalten As List(Of Tabellenspalte) = GridColumnsHelper.GetStandardGetriebespalten()
-					Dim fieldNames As String() = standardspalten.Select(Function(col) col.FeldnameDB).ToArray
-					Return fieldNames
+					Return standardspalten.Select(Function(col) col.FeldnameDB).ToArray
 				Else
 					erg = st.Split(CChar(";"))
 					Return (erg)
@@ -254,8 +252,7 @@ Namespace Configuration
 				Dim st As String = GetSetting("AnzeigeMotorspalten")
 				If String.IsNullOrEmpty(st) Then
 					Dim standardspalten As List(Of Tabellenspalte) = GridColumnsHelper.GetStandardMotorspalten()
-					Dim fieldNames As String() = standardspalten.Select(Function(col) col.FeldnameDB).ToArray
-					Return fieldNames
+					Return standardspalten.Select(Function(col) col.FeldnameDB).ToArray
 				Else
 					erg = st.Split(CChar(";"))
 					Return (erg)

@@ -33,8 +33,7 @@ Namespace UI.Last
                 End If
                 ' CrLf must be replaced before a lone Lf, or a Cr would remain. "Last" & CrLf &
                 ' "[kN/m]" gives "Last [kN/m]", but a bare Lf is dropped without a space.
-                Dim s As String = Me.HeaderText.Replace(ControlChars.CrLf, " ").Replace(ControlChars.Lf, "")
-                Return s
+                Return Me.HeaderText.Replace(ControlChars.CrLf, " ").Replace(ControlChars.Lf, "")
             End Get
         End Property
     End Class

@@ -84,7 +84,6 @@ Public Class Tracing
     ' Die müssen wir erst mal online hier mit rein kopieren. Wir können ja NLog.Targets.ITargetWithFileName nicht reflektieren
     Private Shared Function GetCurrentLogFileName() As String
 
-        Dim strTmp As String
         Dim target As Target = LogManager.Configuration.FindTargetByName(TargetName)
         ' Wrapper targets are unwrapped until the inner target is reached, which must be a
         ' FileTarget or the cast below throws.
@@ -94,8 +93,7 @@ Public Class Tracing
         Dim target2 As FileTarget = CType(target, FileTarget)
         ' The file name is rendered with the current time stamp, so a date-based name gives the
         ' current file.
-        strTmp = target2.FileName.Render(New LogEventInfo() With {.TimeStamp = DateTime.Now})
-        Return strTmp
+        Return target2.FileName.Render(New LogEventInfo() With {.TimeStamp = DateTime.Now})
     End Function
 
     Private Shared Function ReadAllLines(filePath As String) As List(Of String)

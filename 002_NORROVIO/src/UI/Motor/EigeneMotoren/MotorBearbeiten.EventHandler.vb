@@ -431,8 +431,7 @@ Namespace UI.Motor.EigeneMotoren
         ''' Only servo motors have a rated curve chart, so no type switch is needed here.
         ''' </summary>
         Public Function GetNennkennfeldServomotorXyChartBitmap() As Bitmap
-            Dim image As Bitmap = GetDrawToBitmapImage(NennkennfeldServomotorXyChartNETCtl)
-            Return image
+            Return GetDrawToBitmapImage(NennkennfeldServomotorXyChartNETCtl)
         End Function
 
         ''' <summary>
