@@ -115,20 +115,20 @@ Partial Public Class Regelstrecke
 
             ' For index 5 the lines for i, T_m1 and λ_max are left out. An index outside 1..5
             ' builds a text but sets no tooltip.
-            For Each msg2 In Calc.Ergebnisse.Messuhren
-                Dim i As Integer = msg2.MessuhrIndex
+            For Each messuhr In Calc.Ergebnisse.Messuhren
+                Dim i As Integer = messuhr.MessuhrIndex
                 msg = Main.gApp.Language.Text($"NORROVIO_Grafik_Messuhr{i}") & ControlChars.CrLf + ControlChars.CrLf
-                msg &= MessuhrItem("J_max ", msg2.J)
-                If i < 5 Then msg &= MessuhrItem("i          ", msg2.I)
-                msg &= MessuhrItem("n_max", msg2.Nmax)
+                msg &= MessuhrItem("J_max ", messuhr.J)
+                If i < 5 Then msg &= MessuhrItem("i          ", messuhr.I)
+                msg &= MessuhrItem("n_max", messuhr.Nmax)
 
-                msg &= MessuhrItem("n_m    ", msg2.Nm)
-                msg &= MessuhrItem("T_max", msg2.Tmax)
-                If i < 5 Then msg &= MessuhrItem("T_m1  ", msg2.Tm1)
-                msg &= MessuhrItem("T_m2  ", msg2.Tm2)
-                msg &= MessuhrItem("P_max", msg2.Pmax)
-                msg &= MessuhrItem("P_m1  ", msg2.Pm1)
-                If i < 5 Then msg &= MessuhrItem("λ_max", msg2.Lambda)
+                msg &= MessuhrItem("n_m    ", messuhr.Nm)
+                msg &= MessuhrItem("T_max", messuhr.Tmax)
+                If i < 5 Then msg &= MessuhrItem("T_m1  ", messuhr.Tm1)
+                msg &= MessuhrItem("T_m2  ", messuhr.Tm2)
+                msg &= MessuhrItem("P_max", messuhr.Pmax)
+                msg &= MessuhrItem("P_m1  ", messuhr.Pm1)
+                If i < 5 Then msg &= MessuhrItem("λ_max", messuhr.Lambda)
 
                 Select Case i
                     Case 1
@@ -594,10 +594,10 @@ Partial Public Class Regelstrecke
         End Using
 
         ''''''Bewegungstyp
-        Dim sprache0 = Main.gApp.Language.Text("Regelstrecke_Applikationsdaten")
-        Dim sprache1 = Main.gApp.Language.Text("Regelstrecke_Last")
-        Dim sprache2 = Main.gApp.Language.Text("Regelstrecke_Lastausgleich")
-        LastLabel.Text = sprache1
+        Dim applikationsdatenText = Main.gApp.Language.Text("Regelstrecke_Applikationsdaten")
+        Dim lastText = Main.gApp.Language.Text("Regelstrecke_Last")
+        Dim lastausgleichText = Main.gApp.Language.Text("Regelstrecke_Lastausgleich")
+        LastLabel.Text = lastText
 
         ''''''Verbindungselemente
         _tooltip.SetToolTip(VerbindungselementMotorGetriebePictureBox, Main.gApp.Language.Text("NORROVIO_VerbindungselementAendern"))

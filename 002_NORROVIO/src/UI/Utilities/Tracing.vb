@@ -90,10 +90,10 @@ Public Class Tracing
         Do While TypeOf (target) Is WrapperTargetBase
             target = CType(target, WrapperTargetBase).WrappedTarget
         Loop
-        Dim target2 As FileTarget = CType(target, FileTarget)
+        Dim fileTarget As FileTarget = CType(target, FileTarget)
         ' The file name is rendered with the current time stamp, so a date-based name gives the
         ' current file.
-        Return target2.FileName.Render(New LogEventInfo() With {.TimeStamp = DateTime.Now})
+        Return fileTarget.FileName.Render(New LogEventInfo() With {.TimeStamp = DateTime.Now})
     End Function
 
     Private Shared Function ReadAllLines(filePath As String) As List(Of String)

@@ -256,10 +256,10 @@ Public Class Einsatzdauer
 
         Dim dict As New Dictionary(Of NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey, IEnumerable(Of IHighlightErgebnisHover))
 
-        Dim ef1 = New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittlereAxialkraft")
+        Dim mittlereAxialkraftKey = New NORROVIO.DriveControl.Entities.KalkulationsErgebnisKey(NORROVIO.DriveControl.Entities.KalkulationsErgebnisItemGruppe.Applikation, "MittlereAxialkraft")
         ' Calculation results under the "MittlereAxialkraft" key are highlighted on the operating
         ' hours box.
-        dict.Add(ef1, {Me.tB_TechnischerWert})
+        dict.Add(mittlereAxialkraftKey, {Me.tB_TechnischerWert})
 
         Return dict
 

@@ -229,11 +229,11 @@ Public Class Last
             Dim druckElemente As New List(Of DruckElement)
             'ZU DRUCKENDE WERTE BESCHAFFEN           
             'Kalk Wert 1
-            Dim wert1 As DriveControl.Einheiten.TechnischerWert = TP_TechnischerWert.bac.ToAnzeigeWert
-            Dim wert2 As DriveControl.Einheiten.TechnischerWert = JL_TechnischerWert.bac.ToAnzeigeWert
+            Dim prozessmoment As DriveControl.Einheiten.TechnischerWert = TP_TechnischerWert.bac.ToAnzeigeWert
+            Dim massentraegheit As DriveControl.Einheiten.TechnischerWert = JL_TechnischerWert.bac.ToAnzeigeWert
             'NEUES DRUCKELEMENT AN LISTE ANHÄNGEN    
-            druckElemente.Add(New DruckElement("norrovio_Prozessmoment", "T<sub>P</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(wert1.Wert), wert1.Einheit.Einheit))
-            druckElemente.Add(New DruckElement("norrovio_lblMassentraegheitLast", "J<sub>L</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(wert2.Wert), wert2.Einheit.Einheit))
+            druckElemente.Add(New DruckElement("norrovio_Prozessmoment", "T<sub>P</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(prozessmoment.Wert), prozessmoment.Einheit.Einheit))
+            druckElemente.Add(New DruckElement("norrovio_lblMassentraegheitLast", "J<sub>L</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(massentraegheit.Wert), massentraegheit.Einheit.Einheit))
             Return druckElemente
         End Get
     End Property
