@@ -8,7 +8,7 @@ Public Class Anwendungsfaktor
     Private ReadOnly _anwendungsfaktoren(,) As Double = New Double(6, 6) {}
 
     Private _Anwendungsfaktor As Double
-    Public Property bae() As Double
+    Public Property Anwendungsfaktor() As Double
         Get
             Return _Anwendungsfaktor
         End Get
@@ -82,7 +82,7 @@ Public Class Anwendungsfaktor
             ' the array index.
             Dim val As Double = _anwendungsfaktoren(CInt(x), CInt(y))
             AnwendungsfaktorTextBox.Text = DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(val)
-            bae = val
+            Anwendungsfaktor = val
             ÜbernehmenButton.Enabled = True
         Else
             AnwendungsfaktorTextBox.Text = Nothing

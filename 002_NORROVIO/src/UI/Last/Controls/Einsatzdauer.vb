@@ -480,7 +480,7 @@ Public Class Einsatzdauer
 
             ' On any result other than OK, the factor stays unchanged.
             If result = DialogResult.OK Then
-                KATextBox.Wert = neueZahlDlg.bae
+                KATextBox.Wert = neueZahlDlg.Anwendungsfaktor
                 RaiseEvent ValueChanged(Me, LastControlValueChangedEventArgs.Empty)
             End If
         End Using
