@@ -543,7 +543,7 @@ Namespace Selection
         ''' <summary>The dialog shows the model's default temperatures (kelvin) in °C.</summary>
         <Fact>
         Public Sub Umgebung_Vorgaben_InGradCelsius()
-            Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.bad = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}
+            Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.Umgebungsbedingungen = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}
                 form.Show()
                 Dim felder = {"ThetaGU_TechnischerWert", "ThetaU_TechnischerWert"}.Select(Function(n) Feld(Of TechnischerWert)(form, n)).ToArray()
                 Assert.Equal({90.0, 20.0}, felder.Select(Function(f) Math.Round(f.Wert, 3)))
@@ -557,7 +557,7 @@ Namespace Selection
         ''' </summary>
         <Fact>
         Public Sub Umgebung_NurThetaSZeigtEineCheckBox()
-            Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.bad = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}
+            Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.Umgebungsbedingungen = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}
                 form.Show()
                 Dim boxen = {"ThetaGU", "ThetaU", "ThetaS", "H"}.Select(Function(n) Feld(Of Telerik.WinControls.UI.RadCheckBox)(Feld(Of Control)(form, n & "_TechnischerWert"), If(n = "ThetaS", "CheckBox", "LayoutCheckBox"))).ToArray()
                 Assert.Equal({False, False, True, False}, boxen.Select(AddressOf Gezeichnet))
@@ -576,7 +576,7 @@ Namespace Selection
 
         <Fact>
         Public Sub Umgebung_TemperaturAusserhalbDerGrenzen_WirdBegrenztUebernommen()
-            Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.bad = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}
+            Using form As New Global.NORROVIO.UI.Getriebe.Umgebungsbedingungen With {.Umgebungsbedingungen = New Global.NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen, .Kalkulation = _strecke.Calc}
                 form.Show()
                 ' In K or in °C, both inputs lie beyond the limits -40 °C and 60 °C.
                 Dim temperatur = Feld(Of TechnischerWert)(form, "ThetaU_TechnischerWert")
@@ -585,7 +585,7 @@ Namespace Selection
                 Eingeben(temperatur, "500")
                 Assert.Equal(333.15, temperatur.KalkWert, 2)
                 Klicken(form, "ÜbernehmenButton")
-                Assert.Equal(333.15, form.bad.TemperaturUmgebung, 2)
+                Assert.Equal(333.15, form.Umgebungsbedingungen.TemperaturUmgebung, 2)
             End Using
         End Sub
 

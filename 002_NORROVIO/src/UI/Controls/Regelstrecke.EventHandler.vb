@@ -504,13 +504,13 @@ Namespace UI.Controls
             Using umgebungsDialog As New Umgebungsbedingungen
                 ' The dialog is handed the current conditions. Only OK writes its result back, so
                 ' Cancel leaves _umgebungsbedingungen as it was.
-                umgebungsDialog.bad = _umgebungsbedingungen
+                umgebungsDialog.Umgebungsbedingungen = _umgebungsbedingungen
                 umgebungsDialog.Kalkulation = Calc
                 'zeigt als Parent die aktuelle Form
                 If umgebungsDialog.ShowDialog(Me) = DialogResult.OK Then
                     Cursor.Current = Cursors.WaitCursor
                     'Benutzeränderungen übernehmen
-                    _umgebungsbedingungen = umgebungsDialog.bad
+                    _umgebungsbedingungen = umgebungsDialog.Umgebungsbedingungen
                     ' The specific event is raised before the general ValueChanged.
                     RaiseEvent UmgebungsbedingungenChanged(Me, New UmgebungsbedingungenChangedEventArgs(_umgebungsbedingungen))
                     'Um die legacy-Events noch zu beachten

@@ -28,7 +28,7 @@ Public Class Umgebungsbedingungen
 
     Private _changeIntern As Boolean
 
-    Public Property bad As NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen
+    Public Property Umgebungsbedingungen As NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen
     Public Property Kalkulation As Calc.Core.KalkulationsKern
 
     Public Sub New()
@@ -109,9 +109,9 @@ Public Class Umgebungsbedingungen
                 testBedingung.GetriebeStarttemperatur = Kalkulation.Regelstrecke.Umgebung.GetriebeStarttemperatur
                 testBedingung.TemperaturUmgebung = Kalkulation.Regelstrecke.Umgebung.TemperaturUmgebung
             End If
-            ' bad and the calculation's Umgebung are replaced on every pass, before and whether or
+            ' Umgebungsbedingungen and the calculation's Umgebung are replaced on every pass, before and whether or
             ' not the dialog is accepted.
-            bad = testBedingung
+            Umgebungsbedingungen = testBedingung
             Kalkulation.Regelstrecke.Umgebung = testBedingung
             Kalkulation.Regelstrecke.Getriebe.ReadUmgebungsDefinitionen(testBedingung)
             Kalkulation.DoNewCalculation(False)
@@ -129,7 +129,7 @@ Public Class Umgebungsbedingungen
 
         Next
         ' Shows the last assumed temperature, not the last expected result.
-        ThetaGU_TechnischerWert.KalkWert = bad.TemperaturGetriebe
+        ThetaGU_TechnischerWert.KalkWert = Umgebungsbedingungen.TemperaturGetriebe
 
     End Sub
 
@@ -155,31 +155,31 @@ Public Class Umgebungsbedingungen
     End Sub
 
     ''' <summary>
-    ''' bad must be assigned before the form loads.
+    ''' Umgebungsbedingungen must be assigned before the form loads.
     ''' </summary>
     Private Sub ReadData()
 
-        If bad Is Nothing Then
+        If Umgebungsbedingungen Is Nothing Then
             Throw New InvalidOperationException("Es wurden keine Umgebungsbedingungen zugewiesen.")
         End If
-        ThetaGU_TechnischerWert.KalkWert = bad.TemperaturGetriebe
-        ThetaU_TechnischerWert.KalkWert = bad.TemperaturUmgebung
-        ThetaS_TechnischerWert.KalkWert = bad.GetriebeStarttemperatur
+        ThetaGU_TechnischerWert.KalkWert = Umgebungsbedingungen.TemperaturGetriebe
+        ThetaU_TechnischerWert.KalkWert = Umgebungsbedingungen.TemperaturUmgebung
+        ThetaS_TechnischerWert.KalkWert = Umgebungsbedingungen.GetriebeStarttemperatur
         ' Start temperature counts as "same as ambient" only on exact equality.
-        ThetaS_TechnischerWert.Checked = bad.TemperaturUmgebung.Equals(bad.GetriebeStarttemperatur)
-        H_TechnischerWert.Wert(Einheitensystem.Instance.LaengeM) = bad.Aufstellhöhe
+        ThetaS_TechnischerWert.Checked = Umgebungsbedingungen.TemperaturUmgebung.Equals(Umgebungsbedingungen.GetriebeStarttemperatur)
+        H_TechnischerWert.Wert(Einheitensystem.Instance.LaengeM) = Umgebungsbedingungen.Aufstellhöhe
 
     End Sub
 
     Private Sub WriteData()
         EndEdit()
-        ' A new instance is built, so the object first assigned to bad is not modified.
+        ' A new instance is built, so the object first assigned to Umgebungsbedingungen is not modified.
         Dim testBedingung As New NORROVIO.DriveControl.Regelstrecke.Umgebungsbedingungen.Umgebungsbedingungen
         testBedingung.TemperaturGetriebe = ThetaGU_TechnischerWert.KalkWert
         testBedingung.TemperaturUmgebung = ThetaU_TechnischerWert.KalkWert
         testBedingung.GetriebeStarttemperatur = ThetaS_TechnischerWert.KalkWert
         testBedingung.Aufstellhöhe = Einheitensystem.Instance.Umrechnen(H_TechnischerWert.bac, Einheitensystem.Instance.LaengeM, Maß.Länge).Wert
-        bad = testBedingung
+        Umgebungsbedingungen = testBedingung
     End Sub
 
 End Class
