@@ -36,7 +36,7 @@ Namespace Program
                 Eingeben(Feld(Of Control)(last, "TP_TechnischerWert"), "50")
                 Assert.Equal(3, Feld(Of Global.NORROVIO.UI.Controls.MeldungenGridView)(f, "MeldungenGridView").RowCount)
                 Eingeben(Feld(Of Control)(last, "TP_TechnischerWert"), "5")
-                Assert.Equal(5, ergebnis.bab.Wert, 3)
+                Assert.Equal(5, ergebnis.Ergebnis.Wert, 3)
             Next
         End Sub
 

@@ -248,7 +248,7 @@ Namespace Selection
                 experten.GetType().GetMethod("ErgebnisItemInfoButton_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(experten, {Feld(Of Object)(experten, "L10AbtriebswelleAErgebnisItem"), EventArgs.Empty})
 
                 Using lagerdaten = System.Windows.Forms.Application.OpenForms.OfType(Of Global.NORROVIO.UI.LagerDaten)().Single()
-                    Dim zeilen = Feld(Of Control)(lagerdaten, "TableLayoutPanel1").Controls.OfType(Of ErgebnisItem)().Select(Function(i) i.bab).ToArray()
+                    Dim zeilen = Feld(Of Control)(lagerdaten, "TableLayoutPanel1").Controls.OfType(Of ErgebnisItem)().Select(Function(i) i.Ergebnis).ToArray()
                     Assert.Equal({"LagerA_MittlereDrehzahl", "LagerA_MittlereRadialkraft", "LagerA_MittlereAxialkraft", "LagerA_S0"}, zeilen.Select(Function(z) z.Key.Name))
                     Dim radialkraft = _strecke.Calc.Ergebnisse.Werte.L10AbtriebswelleA_MittlereRadialkraft.Wert
                     Assert.True(radialkraft > 0)

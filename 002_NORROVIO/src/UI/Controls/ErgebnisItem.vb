@@ -19,7 +19,7 @@ Public Class ErgebnisItem
         Dim result = New ErgebnisItem With {.ErgebnisItemGruppe = ergebnis.Key.Gruppe, .Text = ergebnis.Kurzzeichen}
 
         result.Init(ergebnis.Key.Name)
-        result.bab = ergebnis
+        result.Ergebnis = ergebnis
 
         Return result
 
@@ -66,7 +66,7 @@ Public Class ErgebnisItem
     ''' </summary>
     <Browsable(False)>
     <[ReadOnly](True)>
-    Public Property bab As KalkulationsErgebnis
+    Public Property Ergebnis As KalkulationsErgebnis
         Get
             ' There is no backing field here; the result is stored only in
             ' ProgressBar.ErgebnisItem.

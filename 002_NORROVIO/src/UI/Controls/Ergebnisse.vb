@@ -271,7 +271,7 @@ Public Class Ergebnisse
                     ' Ergebnisse must be unique. If Ergebnisse is Nothing, every row gets Nothing
                     ' and is cleared rather than left with a stale value.
                     Dim gefundenesErgebnis As KalkulationsErgebnis = .Ergebnisse?.SingleOrDefault(Function(ergebnis) ergebnis.Key.Equals(ergebnisKey))
-                    ergebnisItemControl.bab = gefundenesErgebnis
+                    ergebnisItemControl.Ergebnis = gefundenesErgebnis
 
                     ' This runs after Ergebnis is assigned, because the comparison reads the row's
                     ' new value.
@@ -333,7 +333,7 @@ Public Class Ergebnisse
         ' to Compare, with Nothing as the expected value.
         Dim expectedErgebnis As KalkulationsErgebnis = sender.Expected.SingleOrDefault(Function(expectedItem) expectedItem.Key.Equals(ergebnisKey))
 
-        ergebnisItemControl.ComparisonResult = ErgebnisseComparer.Compare(Nothing, Nothing, expectedErgebnis, ergebnisItemControl.bab)
+        ergebnisItemControl.ComparisonResult = ErgebnisseComparer.Compare(Nothing, Nothing, expectedErgebnis, ergebnisItemControl.Ergebnis)
 
     End Sub
 

@@ -152,9 +152,9 @@ Partial Public Class ExpertenErgebnisItem
     End Sub
 
     Public Sub UpdateInfoButtonVisibility()
-        ' Visible only when enabled and either in the designer or when ErgebnisItem.bab is set;
+        ' Visible only when enabled and either in the designer or when ErgebnisItem.Ergebnis is set;
         ' otherwise the button element stays hidden.
-        InfoRadButton.ButtonElement.Visibility = If(InfoButtonEnabled AndAlso (Me.IsDesignTime(DesignMode) OrElse ErgebnisItem.bab IsNot Nothing),
+        InfoRadButton.ButtonElement.Visibility = If(InfoButtonEnabled AndAlso (Me.IsDesignTime(DesignMode) OrElse ErgebnisItem.Ergebnis IsNot Nothing),
                                                    Telerik.WinControls.ElementVisibility.Visible,
                                                    Telerik.WinControls.ElementVisibility.Hidden)
     End Sub
