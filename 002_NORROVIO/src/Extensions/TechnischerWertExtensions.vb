@@ -14,7 +14,7 @@ Public Module TechnischerWertExtensions
 	<Extension>
 	Sub InitialisiereLeerUndMitStandardEinheit(extendee As NORROVIO.UI.Controls.TechnischerWert, massId As NORROVIO.DriveControl.Einheiten.Maß)
 		' Starts the control at 0 in the configured unit of massId.
-		extendee.bac = New NORROVIO.DriveControl.Einheiten.TechnischerWert(0, Tools.GetKonfigurationseinheit(massId), massId)
+		extendee.TechnischerWert = New NORROVIO.DriveControl.Einheiten.TechnischerWert(0, Tools.GetKonfigurationseinheit(massId), massId)
 	End Sub
 
 	<Extension>

@@ -98,7 +98,7 @@ Namespace Program
                     c.DefaultEinheitenID = CType(2, Short?) : c.MassID = Global.NORROVIO.DriveControl.Einheiten.Maß.Temperatur
                     c.Maximum = 333.15 : c.Minimum = 233.15
                     Dim wert As New Global.NORROVIO.DriveControl.Einheiten.TechnischerWert(300, kelvin, Global.NORROVIO.DriveControl.Einheiten.Maß.Temperatur)
-                    If TypeOf c Is Global.NORROVIO.UI.Controls.TechnischerWert Then c.bac = wert Else c.TechnischerWert = wert
+                    c.TechnischerWert = wert
                     Dim box = Tools.Programm.Feld(Of Global.NORROVIO.UI.Controls.TechnischerWertTextBox)(c, "WertTextBox")
                     Assert.Equal(300.0, box.Wert)
                     Assert.Equal(333.15, box.Maximum.Value, 6)

@@ -204,7 +204,7 @@ Partial Public Class TechnischerWert
             Wert(_standardEinheitMetrisch) = value
         End Set
         Get
-            Return bac.Wert
+            Return TechnischerWert.Wert
         End Get
     End Property
 
@@ -212,12 +212,12 @@ Partial Public Class TechnischerWert
     Public WriteOnly Property Wert(ByVal wertEinheit As Einheit) As Double
         Set(value As Double)
             ' Nothing is stored while MassID is None or at design time. The value is converted
-            ' into the selected unit and goes through bac, which updates the display.
+            ' into the selected unit and goes through TechnischerWert, which updates the display.
             If _massID = Einheiten.Maß.Undefiniert OrElse _isInDesignMode Then
                 Exit Property
             End If
             Dim techWert As New DriveControl.Einheiten.TechnischerWert(value, wertEinheit, _massID)
-            bac = Einheiten.Einheitensystem.Instance.Umrechnen(techWert, Einheit, _massID)
+            TechnischerWert = Einheiten.Einheitensystem.Instance.Umrechnen(techWert, Einheit, _massID)
         End Set
     End Property
 
@@ -290,7 +290,7 @@ Partial Public Class TechnischerWert
 
     <Global.System.ComponentModel.ReadOnly(True)>
     <Global.System.ComponentModel.Browsable(False)>
-    Public Property bac() As DriveControl.Einheiten.TechnischerWert
+    Public Property TechnischerWert() As DriveControl.Einheiten.TechnischerWert
         Get
             Return _technischerWert
         End Get
@@ -310,7 +310,7 @@ Partial Public Class TechnischerWert
         Get
             ' Read and written in the calculation unit of MassID, independent of the unit shown.
             Dim kalkEinheit As Einheit = Repositories.Current.EinheitRepository.GetKalkEinheit(MassID)
-            Return bac.GetKalkWert(kalkEinheit)
+            Return TechnischerWert.GetKalkWert(kalkEinheit)
         End Get
         Set(value As Double)
             If _isInDesignMode Then
@@ -414,7 +414,7 @@ Partial Public Class TechnischerWert
         _changeIntern = False
         ' The flag is cleared before the events are raised, so handlers that set values or units
         ' get normal processing.
-        RaiseEvent EinheitChanged(Me, New TechnischerWertEinheitChangedEventArgs(bac))
+        RaiseEvent EinheitChanged(Me, New TechnischerWertEinheitChangedEventArgs(TechnischerWert))
 
         ' When nothing is converted, listeners get a ValueChanged carrying the typed number paired
         ' with the newly selected unit.
@@ -508,14 +508,14 @@ Partial Public Class TechnischerWert
     Private Sub SetTechnischerWertMitStandardEinheit()
         Dim wert As Double
         ' Without a value yet, 0 is used, or 0.1 if zero is not allowed.
-        If bac Is Nothing Then
+        If TechnischerWert Is Nothing Then
             If AllowZero Then
                 wert = 0
             Else
                 wert = 0.1
             End If
         Else
-            wert = bac.Wert
+            wert = TechnischerWert.Wert
         End If
 
         SetStandardeinheit(wert)
@@ -525,9 +525,9 @@ Partial Public Class TechnischerWert
         ' DefaultEinheitenID takes precedence over the user's configured unit.
         If DefaultEinheitenID IsNot Nothing Then
             Dim massInstance As Entities.Maß = Repositories.Current.EinheitRepository.GetMaß(MassID)
-            bac = New Einheiten.TechnischerWert(wert, Repositories.Current.EinheitRepository.GetEinheit(massInstance, DefaultEinheitenID.Value), MassID)
+            TechnischerWert = New Einheiten.TechnischerWert(wert, Repositories.Current.EinheitRepository.GetEinheit(massInstance, DefaultEinheitenID.Value), MassID)
         Else
-            bac = New Einheiten.TechnischerWert(wert, Tools.GetKonfigurationseinheit(MassID), MassID)
+            TechnischerWert = New Einheiten.TechnischerWert(wert, Tools.GetKonfigurationseinheit(MassID), MassID)
         End If
     End Sub
 

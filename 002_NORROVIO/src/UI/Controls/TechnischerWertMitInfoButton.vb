@@ -50,7 +50,7 @@ Public Class TechnischerWertMitInfoButton
 
   Public ReadOnly Property TechnischerWert As Einheiten.TechnischerWert
     Get
-      Return TechnischerWertControl.bac
+      Return TechnischerWertControl.TechnischerWert
     End Get
   End Property
 

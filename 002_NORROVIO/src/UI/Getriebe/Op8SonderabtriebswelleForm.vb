@@ -235,14 +235,14 @@ Public Class Op8SonderabtriebswelleForm
     ''' </summary>
     Private Sub WriteData()
 
-        Sonderwelle.L3 = Einheitensystem.Instance.Umrechnen(L3TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
-        Sonderwelle.L4 = Einheitensystem.Instance.Umrechnen(L4TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
-        Sonderwelle.L5 = Einheitensystem.Instance.Umrechnen(L5TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
-        Sonderwelle.L6 = Einheitensystem.Instance.Umrechnen(L6TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
-        Sonderwelle.D3 = Einheitensystem.Instance.Umrechnen(D3TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
-        Sonderwelle.D4 = Einheitensystem.Instance.Umrechnen(D4TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
-        Sonderwelle.R = Einheitensystem.Instance.Umrechnen(RTechnischerWert.bac, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
-        Sonderwelle.B = Einheitensystem.Instance.Umrechnen(BTechnischerWert.bac, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
+        Sonderwelle.L3 = Einheitensystem.Instance.Umrechnen(L3TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
+        Sonderwelle.L4 = Einheitensystem.Instance.Umrechnen(L4TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
+        Sonderwelle.L5 = Einheitensystem.Instance.Umrechnen(L5TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
+        Sonderwelle.L6 = Einheitensystem.Instance.Umrechnen(L6TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
+        Sonderwelle.D3 = Einheitensystem.Instance.Umrechnen(D3TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
+        Sonderwelle.D4 = Einheitensystem.Instance.Umrechnen(D4TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
+        Sonderwelle.R = Einheitensystem.Instance.Umrechnen(RTechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
+        Sonderwelle.B = Einheitensystem.Instance.Umrechnen(BTechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
         Sonderwelle.Aktiv = CType(WellenauswahlRadDropDownList.SelectedValue, Boolean)
         Sonderwelle.Werkstoff = WerkstoffDropDown.SelectedValue
 
@@ -254,12 +254,12 @@ Public Class Op8SonderabtriebswelleForm
     ''' </summary>
     Private Function CheckData() As Boolean
 
-        Dim L4 = Einheitensystem.Instance.Umrechnen(L4TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
-        Dim L5 = Einheitensystem.Instance.Umrechnen(L5TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
-        Dim L6 = Einheitensystem.Instance.Umrechnen(L6TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
-        Dim D3 = Einheitensystem.Instance.Umrechnen(D3TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
-        Dim D4 = Einheitensystem.Instance.Umrechnen(D4TechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
-        Dim R = Einheitensystem.Instance.Umrechnen(RTechnischerWert.bac, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
+        Dim L4 = Einheitensystem.Instance.Umrechnen(L4TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
+        Dim L5 = Einheitensystem.Instance.Umrechnen(L5TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
+        Dim L6 = Einheitensystem.Instance.Umrechnen(L6TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
+        Dim D3 = Einheitensystem.Instance.Umrechnen(D3TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
+        Dim D4 = Einheitensystem.Instance.Umrechnen(D4TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
+        Dim R = Einheitensystem.Instance.Umrechnen(RTechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeMM, Maß.Länge).Wert
 
         If L4 < 1 Or L4 > 1000 Then
             MessageBoxManager.Show("1000 ≥ L4 ≥ 1", MsgBoxStyle.Exclamation, "NORROVIO")
@@ -334,7 +334,7 @@ Public Class Op8SonderabtriebswelleForm
 
         'Passfederbreite nur bei Typ A berechnen, nicht bei Typ E!
         If _Sonderwelle.OP = "A" Then
-            passfederBreite_mm = GetPassfederBreiteFromD3(Einheitensystem.Instance.Umrechnen(D3TechnischerWert.bac, längeneinheit, _längenMaß).Wert)
+            passfederBreite_mm = GetPassfederBreiteFromD3(Einheitensystem.Instance.Umrechnen(D3TechnischerWert.TechnischerWert, längeneinheit, _längenMaß).Wert)
         Else
             passfederBreite_mm = 0.0
         End If
@@ -351,7 +351,7 @@ Public Class Op8SonderabtriebswelleForm
         'L3 = L3_alt - L4_alt + L4
         Dim L3_alt = Sonderwelle.AbtriebL3
         Dim L4_alt = Sonderwelle.AbtriebL4
-        Dim L4TWert As TechnischerWert = L4TechnischerWert.bac
+        Dim L4TWert As TechnischerWert = L4TechnischerWert.TechnischerWert
         Dim L4 = Einheitensystem.Instance.Umrechnen(L4TWert, Einheitensystem.Instance.LaengeMM, _längenMaß).Wert
 
         Dim varL3 = L3_alt - L4_alt + L4

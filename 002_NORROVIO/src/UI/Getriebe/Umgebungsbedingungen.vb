@@ -100,7 +100,7 @@ Public Class Umgebungsbedingungen
             ' wrote into Umgebung.
             If i = 1 Then
                 testBedingung.TemperaturGetriebe = Thetag
-                testBedingung.Aufstellhöhe = Einheitensystem.Instance.Umrechnen(H_TechnischerWert.bac, Einheitensystem.Instance.LaengeM, Maß.Länge).Wert
+                testBedingung.Aufstellhöhe = Einheitensystem.Instance.Umrechnen(H_TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeM, Maß.Länge).Wert
                 testBedingung.GetriebeStarttemperatur = ThetaS_TechnischerWert.KalkWert
                 testBedingung.TemperaturUmgebung = ThetaU_TechnischerWert.KalkWert
             Else
@@ -178,7 +178,7 @@ Public Class Umgebungsbedingungen
         testBedingung.TemperaturGetriebe = ThetaGU_TechnischerWert.KalkWert
         testBedingung.TemperaturUmgebung = ThetaU_TechnischerWert.KalkWert
         testBedingung.GetriebeStarttemperatur = ThetaS_TechnischerWert.KalkWert
-        testBedingung.Aufstellhöhe = Einheitensystem.Instance.Umrechnen(H_TechnischerWert.bac, Einheitensystem.Instance.LaengeM, Maß.Länge).Wert
+        testBedingung.Aufstellhöhe = Einheitensystem.Instance.Umrechnen(H_TechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeM, Maß.Länge).Wert
         Umgebungsbedingungen = testBedingung
     End Sub
 

@@ -37,27 +37,27 @@ Partial Public Class LastSegment
                 sStatus = Main.gApp.Language.Text("norrovio_Status_Zu_weing_Param", "Aufgabe nicht lösbar! Zu wenig Eingangsinformationen.")
 
             Case LinearInputType.VandT, LinearInputType.SandT
-                If ZeitBewegung_TechnischerWert.bac.Wert.Equals(0) Then
+                If ZeitBewegung_TechnischerWert.TechnischerWert.Wert.Equals(0) Then
                     sStatus = Main.gApp.Language.Text("norrovio_Status_Zeit_gr_Null", "Zeit darf nicht gleich 0 sein!")
                 End If
                 If (_linearInputType = LinearInputType.SandT) Then
                     If _posInfosZeigen Then
                         ' A path beyond the absolute maximum is a status error. A path within it
                         ' can still produce only the softer end-position warning.
-                        If (Math.Abs(WegBewegung_TechnischerWert.bac.GetKalkWert) > PosCheckTool.GetAbsoluteMaxWegWert) Then
+                        If (Math.Abs(WegBewegung_TechnischerWert.TechnischerWert.GetKalkWert) > PosCheckTool.GetAbsoluteMaxWegWert) Then
                             ' Messages are collected into one status text, separated by new lines.
                             If Len(sStatus) > 0 Then sStatus = sStatus & vbNewLine
                             sStatus = sStatus & Main.gApp.Language.Text("norrovio_Status_AbsMaxWegUeber", "Der Weg der Bewegung ist nicht zulässig!")
                         Else
-                            SetEndPositionWarnung(WegBewegung_TechnischerWert.bac.GetKalkWert)
+                            SetEndPositionWarnung(WegBewegung_TechnischerWert.TechnischerWert.GetKalkWert)
                         End If
                     End If
                     ' For TVV the zero-acceleration rule applies only when the absolute
                     ' acceleration input is selected. TWV below applies it whenever no
                     ' acceleration rule is set.
                     If (GetBewegungsBeschleunigungsregel() = Beschleunigungsregel.Manuell) And BeschleunigungBewegungAbsolutRadioButton.Checked Then
-                        If Not BeschleunigungBewegungAbsolut_TechnischerWert.bac.Wert.Equals(0) Then
-                            If Not BremsenBewegungAbsolut_TechnischerWert.bac.Wert.Equals(0) Then
+                        If Not BeschleunigungBewegungAbsolut_TechnischerWert.TechnischerWert.Wert.Equals(0) Then
+                            If Not BremsenBewegungAbsolut_TechnischerWert.TechnischerWert.Wert.Equals(0) Then
                                 ' Both accelerations are non-zero, so leaving the Select here
                                 ' skips the zero-acceleration message. Nothing else in this case
                                 ' follows.
@@ -71,35 +71,35 @@ Partial Public Class LastSegment
                 End If
 
             Case LinearInputType.VandS
-                If WegBewegung_TechnischerWert.bac.Wert.Equals(0) Then
+                If WegBewegung_TechnischerWert.TechnischerWert.Wert.Equals(0) Then
                     sStatus = Main.gApp.Language.Text("norrovio_Status_Weg_gr_Null", "Weg darf nicht gleich 0 sein")
                 End If
                 If _posInfosZeigen Then
-                    If (Math.Abs(WegBewegung_TechnischerWert.bac.GetKalkWert) > PosCheckTool.GetAbsoluteMaxWegWert) Then
+                    If (Math.Abs(WegBewegung_TechnischerWert.TechnischerWert.GetKalkWert) > PosCheckTool.GetAbsoluteMaxWegWert) Then
                         If Len(sStatus) > 0 Then sStatus = sStatus & vbNewLine
                         sStatus = sStatus & Main.gApp.Language.Text("norrovio_Status_AbsMaxWegUeber", "Der Weg der Bewegung ist nicht zulässig!")
                     Else
-                        SetEndPositionWarnung(WegBewegung_TechnischerWert.bac.GetKalkWert)
+                        SetEndPositionWarnung(WegBewegung_TechnischerWert.TechnischerWert.GetKalkWert)
                     End If
                 End If
                 ' Math.Sign gives -1, 0 or 1, so a difference above 1 means one speed is positive
                 ' and the other negative. For example, Sign(5) - Sign(-3) = 2 is rejected, while a
                 ' zero against either sign gives 1 and is accepted.
-                If (Math.Abs(Math.Sign(GeschwindkeitStartBewegung_TechnischerWert.bac.Wert) - Math.Sign(GeschwindigkeitEndeBewegung_TechnischerWert.bac.Wert)) > 1 _
-                Or Math.Abs(Math.Sign(GeschwindkeitStartBewegung_TechnischerWert.bac.Wert) - Math.Sign(GeschwindigkeitMaxBewegung_TechnischerWert.bac.Wert)) > 1 _
-                Or Math.Abs(Math.Sign(GeschwindigkeitMaxBewegung_TechnischerWert.bac.Wert) - Math.Sign(GeschwindigkeitEndeBewegung_TechnischerWert.bac.Wert)) > 1) Then
+                If (Math.Abs(Math.Sign(GeschwindkeitStartBewegung_TechnischerWert.TechnischerWert.Wert) - Math.Sign(GeschwindigkeitEndeBewegung_TechnischerWert.TechnischerWert.Wert)) > 1 _
+                Or Math.Abs(Math.Sign(GeschwindkeitStartBewegung_TechnischerWert.TechnischerWert.Wert) - Math.Sign(GeschwindigkeitMaxBewegung_TechnischerWert.TechnischerWert.Wert)) > 1 _
+                Or Math.Abs(Math.Sign(GeschwindigkeitMaxBewegung_TechnischerWert.TechnischerWert.Wert) - Math.Sign(GeschwindigkeitEndeBewegung_TechnischerWert.TechnischerWert.Wert)) > 1) Then
                     If Len(sStatus) > 0 Then sStatus = sStatus & vbNewLine
                     sStatus = sStatus & Main.gApp.Language.Text("norrovio_Status_Geschw_gl_Richtung", "Geschwindigkeiten müssen gleiche Richtung haben!")
-                ElseIf GeschwindigkeitMaxBewegung_TechnischerWert.bac.Wert.Equals(0) Then
+                ElseIf GeschwindigkeitMaxBewegung_TechnischerWert.TechnischerWert.Wert.Equals(0) Then
                     If Len(sStatus) > 0 Then sStatus = sStatus & vbNewLine
                     sStatus = sStatus & Main.gApp.Language.Text("norrovio_Status_GeschwMax_gr_Null", "Die maximale Geschwindigkeit darf nicht 0 sein!")
-                ElseIf Math.Sign(WegBewegung_TechnischerWert.bac.Wert) <> Math.Sign(GeschwindigkeitMaxBewegung_TechnischerWert.bac.Wert) Then
+                ElseIf Math.Sign(WegBewegung_TechnischerWert.TechnischerWert.Wert) <> Math.Sign(GeschwindigkeitMaxBewegung_TechnischerWert.TechnischerWert.Wert) Then
                     If Len(sStatus) > 0 Then sStatus = sStatus & vbNewLine
                     sStatus = sStatus & Main.gApp.Language.Text("norrovio_Status_WegGeschw_gl_Richtung", "Weg und Geschwindigkeiten müssen gleiche Richtung haben!")
                 End If
                 If (GetBewegungsBeschleunigungsregel() = Beschleunigungsregel.Manuell) Then
-                    If Not BeschleunigungBewegungAbsolut_TechnischerWert.bac.Wert.Equals(0) Then
-                        If Not BremsenBewegungAbsolut_TechnischerWert.bac.Wert.Equals(0) Then
+                    If Not BeschleunigungBewegungAbsolut_TechnischerWert.TechnischerWert.Wert.Equals(0) Then
+                        If Not BremsenBewegungAbsolut_TechnischerWert.TechnischerWert.Wert.Equals(0) Then
                             Exit Select
                         End If
                     End If
@@ -115,7 +115,7 @@ Partial Public Class LastSegment
             If RuckProzentualBewegungRadioButton.Checked Then
                 ' Converted to the percent unit before the check, so 0 to 100 refers to percent
                 ' whatever unit the field displays.
-                Dim ruckProzent As Double = Einheitensystem.Instance.Umrechnen(RuckStartProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
+                Dim ruckProzent As Double = Einheitensystem.Instance.Umrechnen(RuckStartProzentual_TechnischerWert.TechnischerWert, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
                 If ruckProzent < 0 Or ruckProzent > 100 Then
                     If Len(sStatus) > 0 Then sStatus = sStatus & vbNewLine
                     sStatus = sStatus & Main.gApp.Language.Text("norrovio_Status_ProzRuck_zw_NullHundert", "Der prozentuale Ruck muss zwischen 0 und 100 liegen!")
@@ -125,7 +125,7 @@ Partial Public Class LastSegment
             ' The end ruck is checked only in percent mode and if the start ruck passed, so the
             ' range message appears at most once.
             If RuckProzentualBewegungRadioButton.Checked And Not ruckProzError Then
-                Dim ruckProzent As Double = Einheitensystem.Instance.Umrechnen(RuckEndeProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
+                Dim ruckProzent As Double = Einheitensystem.Instance.Umrechnen(RuckEndeProzentual_TechnischerWert.TechnischerWert, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
                 If ruckProzent < 0 Or ruckProzent > 100 Then
                     If Len(sStatus) > 0 Then sStatus = sStatus & vbNewLine
                     sStatus = sStatus & Main.gApp.Language.Text("norrovio_Status_ProzRuck_zw_NullHundert", "Der prozentuale Ruck muss zwischen 0 und 100 liegen!")
@@ -308,8 +308,8 @@ Partial Public Class LastSegment
                 Bewegung.EndBeschleinigung = BremsenBewegungAbsolut_TechnischerWert.KalkWert / BeschlFaktor
                 ' The percentages are converted with the same unit as in the status check, so the
                 ' stored value matches the checked 0 to 100 range.
-                Bewegung.AnfangsSKurveProz = Einheitensystem.Instance.Umrechnen(RuckStartProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
-                Bewegung.EndSKurveProz = Einheitensystem.Instance.Umrechnen(RuckEndeProzentual_TechnischerWert.bac, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
+                Bewegung.AnfangsSKurveProz = Einheitensystem.Instance.Umrechnen(RuckStartProzentual_TechnischerWert.TechnischerWert, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
+                Bewegung.EndSKurveProz = Einheitensystem.Instance.Umrechnen(RuckEndeProzentual_TechnischerWert.TechnischerWert, Einheitensystem.Instance.WirkungsgradProzent, Maß.Wirkungsgrad).Wert
                 Bewegung.AnfangsRuck = RuckStartAbsolut_TechnischerWert.KalkWert
                 Bewegung.EndRuck = RuckEndeAbsolut_TechnischerWert.KalkWert
                 Bewegung.Pause = KonstanteGeschwindigkeitBewegung_TechnischerWert.KalkWert

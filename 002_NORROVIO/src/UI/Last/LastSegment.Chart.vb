@@ -78,9 +78,9 @@ Partial Public Class LastSegment
             Dim prof = .Profile(0)
             prof.XScale = 0
             prof.YScale = 0
-            ' Labels built here from bac.Einheit are replaced in ReScaleSegmentXyChart by labels
+            ' Labels built here from TechnischerWert.Einheit are replaced in ReScaleSegmentXyChart by labels
             ' using the fields' Einheit.
-            prof.Label = Main.gApp.Language.Text("Maß_Weg", False) & " (" & SegmentWeg_TechnischerWert.bac.Einheit.Einheit & ")"
+            prof.Label = Main.gApp.Language.Text("Maß_Weg", False) & " (" & SegmentWeg_TechnischerWert.TechnischerWert.Einheit.Einheit & ")"
             prof.LineColor = _chartSettings.LineColor(1)
             prof.LineWidth = _chartSettings.LineWidth(1)
             prof.MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.MarkerNone
@@ -89,7 +89,7 @@ Partial Public Class LastSegment
             prof = .Profile(1)
             prof.XScale = 0
             prof.YScale = 1
-            prof.Label = Main.gApp.Language.Text("norrovio_Geschw_Short", False) & " (" & SegmentStartGeschwindigkeit_TechnischerWert.bac.Einheit.Einheit & ")"
+            prof.Label = Main.gApp.Language.Text("norrovio_Geschw_Short", False) & " (" & SegmentStartGeschwindigkeit_TechnischerWert.TechnischerWert.Einheit.Einheit & ")"
             prof.LineColor = _chartSettings.LineColor(2)
             prof.LineWidth = _chartSettings.LineWidth(2)
             prof.MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.MarkerNone
@@ -98,7 +98,7 @@ Partial Public Class LastSegment
             prof = .Profile(2)
             prof.XScale = 0
             prof.YScale = 2
-            prof.Label = Main.gApp.Language.Text("norrovio_lblBeschl_Short", False) & " (" & SegmentBeschlMax_TechnischerWert.bac.Einheit.Einheit & ")"
+            prof.Label = Main.gApp.Language.Text("norrovio_lblBeschl_Short", False) & " (" & SegmentBeschlMax_TechnischerWert.TechnischerWert.Einheit.Einheit & ")"
             prof.LineColor = _chartSettings.LineColor(3)
             prof.LineWidth = _chartSettings.LineWidth(3)
             prof.MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.MarkerNone
@@ -241,7 +241,7 @@ Partial Public Class LastSegment
                 .YScale = 0
                 ' These labels hold only the unit. ReScaleBewegungXyChart replaces them with name
                 ' plus unit.
-                .Label = WegBewegung_TechnischerWert.bac.Einheit.Einheit
+                .Label = WegBewegung_TechnischerWert.TechnischerWert.Einheit.Einheit
                 .LineColor = _chartSettings.LineColor(1)
                 .LineWidth = _chartSettings.LineWidth(1)
                 .MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.MarkerNone
@@ -250,7 +250,7 @@ Partial Public Class LastSegment
             With .Profile(1)
                 .XScale = 0
                 .YScale = 1
-                .Label = GeschwindkeitStartBewegung_TechnischerWert.bac.Einheit.Einheit
+                .Label = GeschwindkeitStartBewegung_TechnischerWert.TechnischerWert.Einheit.Einheit
                 .LineColor = _chartSettings.LineColor(2)
                 .LineWidth = _chartSettings.LineWidth(2)
                 .MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.MarkerNone
@@ -259,7 +259,7 @@ Partial Public Class LastSegment
             With .Profile(2)
                 .XScale = 0
                 .YScale = 2
-                .Label = BeschleunigungBewegungAbsolut_TechnischerWert.bac.Einheit.Einheit
+                .Label = BeschleunigungBewegungAbsolut_TechnischerWert.TechnischerWert.Einheit.Einheit
                 .LineColor = _chartSettings.LineColor(3)
                 .LineWidth = _chartSettings.LineWidth(3)
                 .MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.MarkerNone
@@ -268,7 +268,7 @@ Partial Public Class LastSegment
             With .Profile(3)
                 .XScale = 0
                 .YScale = 3
-                .Label = RuckStartAbsolut_TechnischerWert.bac.Einheit.Einheit
+                .Label = RuckStartAbsolut_TechnischerWert.TechnischerWert.Einheit.Einheit
                 .LineColor = _chartSettings.LineColor(4)
                 .LineWidth = _chartSettings.LineWidth(4)
                 .MarkerOption = XYChartNet.XYChartNETCtl.LineOptions.MarkerNone

@@ -413,7 +413,7 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 	''' shown in the same unit.
 	''' </summary>
 	Private Sub SetSchubkurbelPosInfosPanel()
-		Dim massId As Maß = WegBewegung_TechnischerWert.bac.MassID
+		Dim massId As Maß = WegBewegung_TechnischerWert.TechnischerWert.MassID
 		SchubkurbelPosMax_TechnischerWert.Init(massId, "", 0, True)
 		SchubkurbelPosMin_TechnischerWert.Init(massId, "", 0, True)
 		SchubkurbelAusgangsposition_TechnischerWert.Init(massId, "", 0, True)
@@ -447,7 +447,7 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 			_warnungWrongStartPos = ""
 			' The direction follows the sign of the current distance. A distance of zero selects
 			' the positive direction.
-			If WegBewegung_TechnischerWert.bac.GetKalkWert() >= 0 Then
+			If WegBewegung_TechnischerWert.TechnischerWert.GetKalkWert() >= 0 Then
 				SchubkurbelBewegungsrichtungPositivRadioButton.Checked = True
 			Else
 				SchubkurbelBewegungsrichtungNegativRadioButton.Checked = True

@@ -108,10 +108,10 @@ Partial Public Class LastSegment
     Private Sub LastSegmentRadPageView_SelectedPageChanged(sender As Object, e As EventArgs) Handles LastSegmentRadPageView.SelectedPageChanged
         Select Case ZeitintervallTyp
             Case DriveControl.Regelstrecke.Last.Einstellungen.ZeitintervallTyp.Segment
-                ' No chart is drawn while the distance control of the current mode has no bac.
-                If SegmentWeg_TechnischerWert.bac Is Nothing Then Exit Sub
+                ' No chart is drawn while the distance control of the current mode has no TechnischerWert.
+                If SegmentWeg_TechnischerWert.TechnischerWert Is Nothing Then Exit Sub
             Case DriveControl.Regelstrecke.Last.Einstellungen.ZeitintervallTyp.Bewegung
-                If WegBewegung_TechnischerWert.bac Is Nothing Then Exit Sub
+                If WegBewegung_TechnischerWert.TechnischerWert Is Nothing Then Exit Sub
             Case Else
                 ' Only Einzelsegment and Bewegung are supported.
                 Throw New NVT.UnhandledEnumValueException(ZeitintervallTyp)

@@ -206,11 +206,11 @@ Public Class MessuhrenGrafikExcelExport
     Private Sub ValidiereZeitintervall()
         Dim maxPunkteanzahl As Integer = 1000
         Dim gesamtzeit As Double = Me.KalkulationsKern.Regelstrecke.AppLast.GesamtZeit
-        Dim zeitintervall As Double = Zeitintervall_TechnischerWert.bac.Wert
+        Dim zeitintervall As Double = Zeitintervall_TechnischerWert.TechnischerWert.Wert
         ' Caps the table at 1000 rows by widening the interval. For example, a total time of 5000
         ' with an interval of 1 gives 5000 points, so the interval becomes 5000 / 1000 = 5.
         If CLng(gesamtzeit / zeitintervall) > maxPunkteanzahl Then
-            Zeitintervall_TechnischerWert.bac.Wert = gesamtzeit / maxPunkteanzahl
+            Zeitintervall_TechnischerWert.TechnischerWert.Wert = gesamtzeit / maxPunkteanzahl
         End If
 
     End Sub
@@ -289,7 +289,7 @@ Public Class MessuhrenGrafikExcelExport
 
     Private Function GetDataTable() As DataTable
         '1. Zeitintervall tw
-        Dim zeitintervall As Double = Zeitintervall_TechnischerWert.bac.GetKalkWert
+        Dim zeitintervall As Double = Zeitintervall_TechnischerWert.TechnischerWert.GetKalkWert
 
         '2. Parameter tw
         Dim kurvenProfilNames = GetCaptions()

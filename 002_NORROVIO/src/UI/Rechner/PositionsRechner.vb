@@ -41,7 +41,7 @@ Public Class PositionsRechner
         ' lengths passed to the calculation always match.
         Dim laengenEinheit As DriveControl.Entities.Einheit = DriveControl.Repositories.Repositories.Current.EinheitRepository.GetEinheiten(Me.DurchmesserTechnischerWert.MassID).First(Function(e) e.EinheitenID = 3)
 
-        Dim inputAchsDurchmesser As Double = Me.DurchmesserTechnischerWert.bac.GetKalkWert(laengenEinheit)
+        Dim inputAchsDurchmesser As Double = Me.DurchmesserTechnischerWert.TechnischerWert.GetKalkWert(laengenEinheit)
 
         ' The first checked radio decides which value is the input. If neither is checked, an
         ' exception is thrown and nothing is computed.

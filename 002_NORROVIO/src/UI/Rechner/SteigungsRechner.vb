@@ -31,7 +31,7 @@ Public Class SteigungsRechner
         ' measure has no such unit, and likewise for ID 2 below.
         Dim st_einheit As Einheit = Repositories.Current.EinheitRepository.GetEinheiten(SteigungTechnischerWert.MassID).First(Function(e) e.EinheitenID = 3)
         Dim winkel_einheit As Einheit = Repositories.Current.EinheitRepository.GetEinheiten(WinkelTechnischerWert.MassID).First(Function(e) e.EinheitenID = 2)
-        WinkelTechnischerWert.Wert(winkel_einheit) = RechnerLogikModul.BerechneWinkelAusSteigung(Me.SteigungTechnischerWert.bac.GetKalkWert(st_einheit))
+        WinkelTechnischerWert.Wert(winkel_einheit) = RechnerLogikModul.BerechneWinkelAusSteigung(Me.SteigungTechnischerWert.TechnischerWert.GetKalkWert(st_einheit))
         ' A zero or negative angle keeps Apply disabled.
         UebernehmenRadButton.Enabled = (WinkelTechnischerWert.KalkWert > 0)
     End Sub

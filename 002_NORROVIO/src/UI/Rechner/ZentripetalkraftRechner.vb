@@ -52,7 +52,7 @@ Public Class ZentripetalkraftRechner
         Cursor.Current = Cursors.WaitCursor
         ' The radius is the only editable input, so this is the only place the force is
         ' recomputed. Vehicle mass comes first and load mass second in the mass array.
-        ZentripetalkraftTechnischerWert.KalkWert = RechnerLogikModul.BerechneZentripetalkraft(GeschwindigkeitTechnischerWert.KalkWert, Einheitensystem.Instance.Umrechnen(KurvenradiusTechnischerWert.bac, Einheitensystem.Instance.LaengeM, Maß.Länge).Wert, {MasseFahrzeugTechnischerWert.KalkWert, MasseLastTechnischerWert.KalkWert})
+        ZentripetalkraftTechnischerWert.KalkWert = RechnerLogikModul.BerechneZentripetalkraft(GeschwindigkeitTechnischerWert.KalkWert, Einheitensystem.Instance.Umrechnen(KurvenradiusTechnischerWert.TechnischerWert, Einheitensystem.Instance.LaengeM, Maß.Länge).Wert, {MasseFahrzeugTechnischerWert.KalkWert, MasseLastTechnischerWert.KalkWert})
     End Sub
 
     Private Sub ZentripetalkraftRechner_Load(sender As Object, e As EventArgs) Handles MyBase.Load

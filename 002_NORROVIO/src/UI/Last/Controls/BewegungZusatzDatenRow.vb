@@ -561,24 +561,24 @@ Namespace UI.Last.Controls
 
         ''' <summary>
         ''' E4's unit is read once up front and applied to all fields, matching
-        ''' twcDataE4_EinheitChanged. The bac of A1 is copied to the other seven.
+        ''' twcDataE4_EinheitChanged. The TechnischerWert of A1 is copied to the other seven.
         ''' </summary>
         Private Sub SetConstData()
             Dim einheit As DriveControl.Entities.Einheit = twcDataE4.Einheit
-            twcDataA2.bac = twcDataA1.bac
+            twcDataA2.TechnischerWert = twcDataA1.TechnischerWert
             twcDataA2.Einheit = einheit
-            twcDataA3.bac = twcDataA1.bac
+            twcDataA3.TechnischerWert = twcDataA1.TechnischerWert
             twcDataA3.Einheit = einheit
-            twcDataA4.bac = twcDataA1.bac
+            twcDataA4.TechnischerWert = twcDataA1.TechnischerWert
             twcDataA4.Einheit = einheit
 
-            twcDataE1.bac = twcDataA1.bac
+            twcDataE1.TechnischerWert = twcDataA1.TechnischerWert
             twcDataE1.Einheit = einheit
-            twcDataE2.bac = twcDataA1.bac
+            twcDataE2.TechnischerWert = twcDataA1.TechnischerWert
             twcDataE2.Einheit = einheit
-            twcDataE3.bac = twcDataA1.bac
+            twcDataE3.TechnischerWert = twcDataA1.TechnischerWert
             twcDataE3.Einheit = einheit
-            twcDataE4.bac = twcDataA1.bac
+            twcDataE4.TechnischerWert = twcDataA1.TechnischerWert
             twcDataE4.Einheit = einheit
         End Sub
 #End Region

@@ -118,19 +118,19 @@ Public Class SegmentZusatzDatenRow
 
     Public Property StartDataValue As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return TWC_Start.bac
+            Return TWC_Start.TechnischerWert
         End Get
         Set(value As NORROVIO.DriveControl.Einheiten.TechnischerWert)
-            TWC_Start.bac = value
+            TWC_Start.TechnischerWert = value
         End Set
     End Property
 
     Public Property EndDataValue As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return TWC_Ende.bac
+            Return TWC_Ende.TechnischerWert
         End Get
         Set(value As NORROVIO.DriveControl.Einheiten.TechnischerWert)
-            TWC_Ende.bac = value
+            TWC_Ende.TechnischerWert = value
         End Set
     End Property
 
@@ -403,7 +403,7 @@ Public Class SegmentZusatzDatenRow
     ''' </summary>
     Private Sub SetConstData()
         TWC_Start.Einheit = TWC_Ende.Einheit
-        TWC_Ende.bac = TWC_Start.bac
+        TWC_Ende.TechnischerWert = TWC_Start.TechnischerWert
         TWC_Ende.Einheit = TWC_Start.Einheit
     End Sub
 

@@ -95,7 +95,7 @@ Partial Public Class MotorBearbeiten
 
 		' A voltage type must be selected, because SelectedValue is converted without a Nothing
 		' check. This runs before the identity fields are checked.
-		Return (Nennspannung:=Servomotor_U_TechnischerWert.bac.Wert, Spannungstyp:=SpannungstypServomotorRadDropDownList.SelectedValue.ToString())
+		Return (Nennspannung:=Servomotor_U_TechnischerWert.TechnischerWert.Wert, Spannungstyp:=SpannungstypServomotorRadDropDownList.SelectedValue.ToString())
 	End Function
 
 	Private Function CheckSchrittmotor(ByVal checkNennDaten As Boolean, ByVal checkNennkennfeld As Boolean, ByVal checkMaximalkennfeld As Boolean) As (Nennspannung As Double, Spannungstyp As String)
@@ -106,7 +106,7 @@ Partial Public Class MotorBearbeiten
 		SetTabPageImage(StartStoppKennfeldSchrittmotorTabPage, checkNennkennfeld)
 		SetTabPageImage(MaximalkennfeldSchrittmotorTabPage, checkMaximalkennfeld)
 
-		Return (Nennspannung:=Schrittmotor_U_TechnischerWert.bac.Wert, Spannungstyp:=SpannungstypSchrittmotorRadDropDownList.SelectedValue.ToString())
+		Return (Nennspannung:=Schrittmotor_U_TechnischerWert.TechnischerWert.Wert, Spannungstyp:=SpannungstypSchrittmotorRadDropDownList.SelectedValue.ToString())
 	End Function
 
 	''' <summary>

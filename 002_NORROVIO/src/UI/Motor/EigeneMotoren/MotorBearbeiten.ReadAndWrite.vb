@@ -175,11 +175,11 @@ Partial Public Class MotorBearbeiten
 		' keep them. The string must match the property spelling, not the control name.
 		' The altitude fields have no Maß, so KalkWert would store nothing there: the stored metres
 		' go in as the field's number, which is how WriteAufstellhoehe reads them back.
-		Aufstellhoehe_0_TechnischerWert.bac = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_0, Aufstellhoehe_0_TechnischerWert.bac.Einheit, Einheiten.Maß.Undefiniert)
-		Aufstellhoehe_1_TechnischerWert.bac = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_1, Aufstellhoehe_1_TechnischerWert.bac.Einheit, Einheiten.Maß.Undefiniert)
-		Aufstellhoehe_2_TechnischerWert.bac = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_2, Aufstellhoehe_2_TechnischerWert.bac.Einheit, Einheiten.Maß.Undefiniert)
-		Aufstellhoehe_3_TechnischerWert.bac = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_3, Aufstellhoehe_3_TechnischerWert.bac.Einheit, Einheiten.Maß.Undefiniert)
-		Aufstellhoehe_4_TechnischerWert.bac = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_4, Aufstellhoehe_4_TechnischerWert.bac.Einheit, Einheiten.Maß.Undefiniert)
+		Aufstellhoehe_0_TechnischerWert.TechnischerWert = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_0, Aufstellhoehe_0_TechnischerWert.TechnischerWert.Einheit, Einheiten.Maß.Undefiniert)
+		Aufstellhoehe_1_TechnischerWert.TechnischerWert = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_1, Aufstellhoehe_1_TechnischerWert.TechnischerWert.Einheit, Einheiten.Maß.Undefiniert)
+		Aufstellhoehe_2_TechnischerWert.TechnischerWert = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_2, Aufstellhoehe_2_TechnischerWert.TechnischerWert.Einheit, Einheiten.Maß.Undefiniert)
+		Aufstellhoehe_3_TechnischerWert.TechnischerWert = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_3, Aufstellhoehe_3_TechnischerWert.TechnischerWert.Einheit, Einheiten.Maß.Undefiniert)
+		Aufstellhoehe_4_TechnischerWert.TechnischerWert = New Einheiten.TechnischerWert(Me.Motor.Aufstellhöhe_4, Aufstellhoehe_4_TechnischerWert.TechnischerWert.Einheit, Einheiten.Maß.Undefiniert)
 
 		AufstellhoeheLastfaktor_0_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.AufstellhöheLastfaktor_0, "AufstellhöheLastfaktor_0")
 		AufstellhoeheLastfaktor_1_TechnischerWert.KalkWert = Tabellenspalte.GetMotorKalkWert(Me.Motor.AufstellhöheLastfaktor_1, "AufstellhöheLastfaktor_1")
@@ -265,7 +265,7 @@ Partial Public Class MotorBearbeiten
 		' are overwritten, not kept. The radio button is read on each call, so all fields of one
 		' save follow the same choice.
 		If KennlinienauslegungRadioButton.IsChecked Then
-			result = Tools.ToMotorWert(technischerWert.bac, feldname)
+			result = Tools.ToMotorWert(technischerWert.TechnischerWert, feldname)
 		Else
 			result = 0.0
 		End If
@@ -279,37 +279,37 @@ Partial Public Class MotorBearbeiten
 		' where the servo branch writes Stillstandsdrehmoment.
 		Select Case _motorTyp
 			Case Motortyp.Servomotor
-				Me.Motor.Nenndrehmoment = Tools.ToMotorWert(Servomotor_TNenn_TechnischerWert.bac, "Nenndrehmoment") 'Nenndrehmoment
-				Me.Motor.Nenndrehzahl = Tools.ToMotorWert(Servomotor_nNenn_TechnischerWert.bac, "Nenndrehzahl") 'Nenndrehzahl nNenn
-				Me.Motor.Max_Drehmoment = Tools.ToMotorWert(Servomotor_TMax_TechnischerWert.bac, "Max_Drehmoment") 'Maximalmoment TMax
-				Me.Motor.Max_Drehzahl = Tools.ToMotorWert(Servomotor_nMax_TechnischerWert.bac, "Max_Drehzahl") ' Maximaldrehzahl nMax
-				Me.Motor.Stillstandsdrehmoment = Tools.ToMotorWert(Servomotor_T0_TechnischerWert.bac, "Stillstandsdrehmoment") 'Stillstandsdrehmoment T0
-				Me.Motor.Massenträgheitsmoment = Tools.ToMotorWert(Servomotor_J_TechnischerWert.bac, "Massenträgheitsmoment") ' Massenträgheitsmoment J
-				Me.Motor.Masse = Tools.ToMotorWert(Servomotor_m_TechnischerWert.bac, "Masse") ' Masse m
-				Me.Motor.Leistung = Tools.ToMotorWert(Servomotor_P_TechnischerWert.bac, "Leistung") ' Leistung P
-				Me.Motor.Spannung = Tools.ToMotorWert(Servomotor_U_TechnischerWert.bac, "Spannung") ' Spannung U
+				Me.Motor.Nenndrehmoment = Tools.ToMotorWert(Servomotor_TNenn_TechnischerWert.TechnischerWert, "Nenndrehmoment") 'Nenndrehmoment
+				Me.Motor.Nenndrehzahl = Tools.ToMotorWert(Servomotor_nNenn_TechnischerWert.TechnischerWert, "Nenndrehzahl") 'Nenndrehzahl nNenn
+				Me.Motor.Max_Drehmoment = Tools.ToMotorWert(Servomotor_TMax_TechnischerWert.TechnischerWert, "Max_Drehmoment") 'Maximalmoment TMax
+				Me.Motor.Max_Drehzahl = Tools.ToMotorWert(Servomotor_nMax_TechnischerWert.TechnischerWert, "Max_Drehzahl") ' Maximaldrehzahl nMax
+				Me.Motor.Stillstandsdrehmoment = Tools.ToMotorWert(Servomotor_T0_TechnischerWert.TechnischerWert, "Stillstandsdrehmoment") 'Stillstandsdrehmoment T0
+				Me.Motor.Massenträgheitsmoment = Tools.ToMotorWert(Servomotor_J_TechnischerWert.TechnischerWert, "Massenträgheitsmoment") ' Massenträgheitsmoment J
+				Me.Motor.Masse = Tools.ToMotorWert(Servomotor_m_TechnischerWert.TechnischerWert, "Masse") ' Masse m
+				Me.Motor.Leistung = Tools.ToMotorWert(Servomotor_P_TechnischerWert.TechnischerWert, "Leistung") ' Leistung P
+				Me.Motor.Spannung = Tools.ToMotorWert(Servomotor_U_TechnischerWert.TechnischerWert, "Spannung") ' Spannung U
 				' SelectedValue is converted without a Nothing check, so a voltage type must be
 				' selected before this runs.
 				Me.Motor.Spannungstyp = SpannungstypServomotorRadDropDownList.SelectedValue.ToString() ' Spannungstyp  String "AC" oder "DC"
-				Me.Motor.Nennstrom = Tools.ToMotorWert(Servomotor_LN_TechnischerWert.bac, "Nennstrom") ' Nennstrom LN
-				Me.Motor.Drehmomentkonstante = Tools.ToMotorWert(Servomotor_kT_TechnischerWert.bac, "Drehmomentkonstante") ' Drehmomentkonstante kT
-				Me.Motor.Max_Strom = Tools.ToMotorWert(Servomotor_LMax_TechnischerWert.bac, "Max_Strom") ' Maximalstrom LMax
-				Me.Motor.Zeitkonstante = Tools.ToMotorWert(Servomotor_tM_TechnischerWert.bac, "Zeitkonstante") ' Zeitkonstante tM
-				Me.Motor.Stillstandsstrom = Tools.ToMotorWert(Servomotor_L0_TechnischerWert.bac, "Stillstandsstrom") ' Stillstandsstrom L0
+				Me.Motor.Nennstrom = Tools.ToMotorWert(Servomotor_LN_TechnischerWert.TechnischerWert, "Nennstrom") ' Nennstrom LN
+				Me.Motor.Drehmomentkonstante = Tools.ToMotorWert(Servomotor_kT_TechnischerWert.TechnischerWert, "Drehmomentkonstante") ' Drehmomentkonstante kT
+				Me.Motor.Max_Strom = Tools.ToMotorWert(Servomotor_LMax_TechnischerWert.TechnischerWert, "Max_Strom") ' Maximalstrom LMax
+				Me.Motor.Zeitkonstante = Tools.ToMotorWert(Servomotor_tM_TechnischerWert.TechnischerWert, "Zeitkonstante") ' Zeitkonstante tM
+				Me.Motor.Stillstandsstrom = Tools.ToMotorWert(Servomotor_L0_TechnischerWert.TechnischerWert, "Stillstandsstrom") ' Stillstandsstrom L0
 			Case Motortyp.Schrittmotor
 				' Stepper motors store nine rated values. Nenndrehmoment, Nenndrehzahl,
 				' Stillstandsdrehmoment, Drehmomentkonstante, Max_Strom, Zeitkonstante and
 				' Stillstandsstrom are not touched for them.
-				Me.Motor.Spannung = Tools.ToMotorWert(Schrittmotor_U_TechnischerWert.bac, "Spannung") ' Spannung U
+				Me.Motor.Spannung = Tools.ToMotorWert(Schrittmotor_U_TechnischerWert.TechnischerWert, "Spannung") ' Spannung U
 				' Same selection requirement as for servo motors.
 				Me.Motor.Spannungstyp = SpannungstypSchrittmotorRadDropDownList.SelectedValue.ToString  ' Spannungstyp  String "AC" oder "DC"
-				Me.Motor.Leistung = Tools.ToMotorWert(Schrittmotor_P_TechnischerWert.bac, "Leistung") ' Leistung P
-				Me.Motor.Max_Drehmoment = Tools.ToMotorWert(Schrittmotor_TMax_TechnischerWert.bac, "Max_Drehmoment") 'Maximalmoment TMax
-				Me.Motor.Haltemoment = Tools.ToMotorWert(Schrittmotor_T0_TechnischerWert.bac, "Haltemoment") 'Haltemoment T0
-				Me.Motor.Max_Drehzahl = Tools.ToMotorWert(Schrittmotor_nMax_TechnischerWert.bac, "Max_Drehzahl") ' Maximaldrehzahl nMax
-				Me.Motor.Massenträgheitsmoment = Tools.ToMotorWert(Schrittmotor_J_TechnischerWert.bac, "Massenträgheitsmoment") ' Massenträgheitsmoment J
-				Me.Motor.Masse = Tools.ToMotorWert(Schrittmotor_m_TechnischerWert.bac, "Masse") ' Masse m
-				Me.Motor.Nennstrom = Tools.ToMotorWert(Schrittmotor_LN_TechnischerWert.bac, "Nennstrom") ' Nennstrom LN
+				Me.Motor.Leistung = Tools.ToMotorWert(Schrittmotor_P_TechnischerWert.TechnischerWert, "Leistung") ' Leistung P
+				Me.Motor.Max_Drehmoment = Tools.ToMotorWert(Schrittmotor_TMax_TechnischerWert.TechnischerWert, "Max_Drehmoment") 'Maximalmoment TMax
+				Me.Motor.Haltemoment = Tools.ToMotorWert(Schrittmotor_T0_TechnischerWert.TechnischerWert, "Haltemoment") 'Haltemoment T0
+				Me.Motor.Max_Drehzahl = Tools.ToMotorWert(Schrittmotor_nMax_TechnischerWert.TechnischerWert, "Max_Drehzahl") ' Maximaldrehzahl nMax
+				Me.Motor.Massenträgheitsmoment = Tools.ToMotorWert(Schrittmotor_J_TechnischerWert.TechnischerWert, "Massenträgheitsmoment") ' Massenträgheitsmoment J
+				Me.Motor.Masse = Tools.ToMotorWert(Schrittmotor_m_TechnischerWert.TechnischerWert, "Masse") ' Masse m
+				Me.Motor.Nennstrom = Tools.ToMotorWert(Schrittmotor_LN_TechnischerWert.TechnischerWert, "Nennstrom") ' Nennstrom LN
 			Case Else
 				Throw New UnhandledEnumValueException(_motorTyp)
 		End Select

@@ -314,7 +314,7 @@ Partial Public Class Riemenstufe
         Get
             ' The field value is returned in percent, the unit the clamp and the defaults use.
             Return Einheiten.Einheitensystem.Instance _
-                .Umrechnen(Eta_TechnischerWert.bac,
+                .Umrechnen(Eta_TechnischerWert.TechnischerWert,
                            Einheiten.Einheitensystem.Instance.WirkungsgradProzent,
                            Einheiten.Maß.Wirkungsgrad) _
                 .Wert

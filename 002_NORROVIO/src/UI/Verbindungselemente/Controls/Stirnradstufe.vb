@@ -216,7 +216,7 @@ Public Class Stirnradstufe
   ''' </summary>
   Public Property EtaProzent As Double
     Get
-      Dim etaUmgerechnet = DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(Eta_TechnischerWert.bac, DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, DriveControl.Einheiten.Maß.Wirkungsgrad)
+      Dim etaUmgerechnet = DriveControl.Einheiten.Einheitensystem.Instance.Umrechnen(Eta_TechnischerWert.TechnischerWert, DriveControl.Einheiten.Einheitensystem.Instance.WirkungsgradProzent, DriveControl.Einheiten.Maß.Wirkungsgrad)
       Return etaUmgerechnet.Wert
     End Get
     Set(value As Double)

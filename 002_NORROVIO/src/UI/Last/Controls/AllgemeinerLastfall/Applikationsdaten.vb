@@ -41,7 +41,7 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
         <ComponentModel.ReadOnly(True)>
         Public ReadOnly Property A As DriveControl.Einheiten.TechnischerWert
             Get
-                Return A_TechnischerWert.bac
+                Return A_TechnischerWert.TechnischerWert
             End Get
         End Property
 
@@ -49,7 +49,7 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
         <ComponentModel.ReadOnly(True)>
         Public ReadOnly Property R As DriveControl.Einheiten.TechnischerWert
             Get
-                Return R_TechnischerWert.bac
+                Return R_TechnischerWert.TechnischerWert
             End Get
         End Property
 
@@ -57,7 +57,7 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
         <ComponentModel.ReadOnly(True)>
         Public ReadOnly Property Torsionssteifigkeit As DriveControl.Einheiten.TechnischerWert
             Get
-                Return Torsionssteifigkeit_TechnischerWert.bac
+                Return Torsionssteifigkeit_TechnischerWert.TechnischerWert
             End Get
         End Property
 
@@ -241,9 +241,9 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
 
             ' Must mirror GetLast: A is loaded from the radial point and R from the axial point.
             ' Swapping either side exchanges the two values after a save and reload.
-            A_TechnischerWert.bac = applikationsLast.RadialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
-            R_TechnischerWert.bac = applikationsLast.AxialerLastangriffspunkt.ToDriveControl(R_TechnischerWert.MassID)
-            Torsionssteifigkeit_TechnischerWert.bac = applikationsLast.Torsionssteifigkeit.ToDriveControl(Torsionssteifigkeit_TechnischerWert.MassID)
+            A_TechnischerWert.TechnischerWert = applikationsLast.RadialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
+            R_TechnischerWert.TechnischerWert = applikationsLast.AxialerLastangriffspunkt.ToDriveControl(R_TechnischerWert.MassID)
+            Torsionssteifigkeit_TechnischerWert.TechnischerWert = applikationsLast.Torsionssteifigkeit.ToDriveControl(Torsionssteifigkeit_TechnischerWert.MassID)
 
         End Sub
 
@@ -265,9 +265,9 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
             Get
                 Dim result As New List(Of DruckElement)
 
-                Dim radialerLastangriffspunkt As DriveControl.Einheiten.TechnischerWert = R_TechnischerWert.bac.ToAnzeigeWert()
-                Dim axialerLastangriffspunkt As DriveControl.Einheiten.TechnischerWert = A_TechnischerWert.bac.ToAnzeigeWert()
-                Dim torsionssteifigkeitAnzeige As DriveControl.Einheiten.TechnischerWert = Torsionssteifigkeit_TechnischerWert.bac.ToAnzeigeWert()
+                Dim radialerLastangriffspunkt As DriveControl.Einheiten.TechnischerWert = R_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+                Dim axialerLastangriffspunkt As DriveControl.Einheiten.TechnischerWert = A_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+                Dim torsionssteifigkeitAnzeige As DriveControl.Einheiten.TechnischerWert = Torsionssteifigkeit_TechnischerWert.TechnischerWert.ToAnzeigeWert()
 
                 ' The language codes and labels match the screen tip codes and Bezeichnung of the
                 ' fields, so printouts use the same names as the panel.

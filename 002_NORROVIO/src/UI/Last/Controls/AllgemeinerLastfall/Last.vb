@@ -98,10 +98,10 @@ Partial Public Class Last
         ' and Nothing fails at the first property read below.
         Dim l = CType(lastEntity, NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.AllgemeineLast.Last)
 
-        Me.TP_TechnischerWert.bac = l.Prozessmoment.ToDriveControl(Me.TP_TechnischerWert.MassID)
-        Me.J2_TechnischerWert.bac = l.MassenträgheitGesamtsystem.ToDriveControl(Me.J2_TechnischerWert.MassID)
-        Me.FR_TechnischerWert.bac = l.Radialkraft.ToDriveControl(FR_TechnischerWert.MassID)
-        Me.FA_TechnischerWert.bac = l.Axialkraft.ToDriveControl(Me.FA_TechnischerWert.MassID)
+        Me.TP_TechnischerWert.TechnischerWert = l.Prozessmoment.ToDriveControl(Me.TP_TechnischerWert.MassID)
+        Me.J2_TechnischerWert.TechnischerWert = l.MassenträgheitGesamtsystem.ToDriveControl(Me.J2_TechnischerWert.MassID)
+        Me.FR_TechnischerWert.TechnischerWert = l.Radialkraft.ToDriveControl(FR_TechnischerWert.MassID)
+        Me.FA_TechnischerWert.TechnischerWert = l.Axialkraft.ToDriveControl(Me.FA_TechnischerWert.MassID)
 
         ' Saved data without calculator content passes Nothing to the constructor. After this line
         ' the field is never Nothing, and Berechne brings the loaded system up to date.
@@ -133,10 +133,10 @@ Partial Public Class Last
 
             ' Converted to display values so the printout shows each value in its displayed unit.
             ' The symbols below match the field labels.
-            Dim TP = Me.TP_TechnischerWert.bac.ToAnzeigeWert
-            Dim J2 = Me.J2_TechnischerWert.bac.ToAnzeigeWert
-            Dim FR = Me.FR_TechnischerWert.bac.ToAnzeigeWert
-            Dim FA = Me.FA_TechnischerWert.bac.ToAnzeigeWert
+            Dim TP = Me.TP_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim J2 = Me.J2_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim FR = Me.FR_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim FA = Me.FA_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
             druckObjekteListe.Add(New Drucken.DruckElement("norrovio_Prozessmoment", "T", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(TP.Wert), TP.Einheit.Einheit))
             druckObjekteListe.Add(New Drucken.DruckElement("norrovio_lblMassentraegheit", "J", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(J2.Wert), J2.Einheit.Einheit))
@@ -178,46 +178,46 @@ Partial Public Class Last
 
 
     ''' <summary>
-    ''' Radialkraft bezzogen auf bac
+    ''' Radialkraft bezzogen auf TechnischerWert
     ''' </summary>
     <Browsable(False)>
     <[ReadOnly](True)>
     Public ReadOnly Property FR As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.FR_TechnischerWert.bac
+            Return Me.FR_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     ''' <summary>
-    ''' Axialkraft bezzogen auf bac
+    ''' Axialkraft bezzogen auf TechnischerWert
     ''' </summary>
     <Browsable(False)>
     <[ReadOnly](True)>
     Public ReadOnly Property FA As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.FA_TechnischerWert.bac
+            Return Me.FA_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     ''' <summary>
-    ''' Prozessmoment bezzogen auf bac
+    ''' Prozessmoment bezzogen auf TechnischerWert
     ''' </summary>
     <Browsable(False)>
     <[ReadOnly](True)>
     Public ReadOnly Property TP As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.TP_TechnischerWert.bac
+            Return Me.TP_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     ''' <summary>
-    ''' Massenträgheitsmoment bezzogen auf bac
+    ''' Massenträgheitsmoment bezzogen auf TechnischerWert
     ''' </summary>
     <Browsable(False)>
     <[ReadOnly](True)>
     Public ReadOnly Property J2 As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.J2_TechnischerWert.bac
+            Return Me.J2_TechnischerWert.TechnischerWert
         End Get
     End Property
 

@@ -49,35 +49,35 @@ Public Class Applikationsdaten
     <Browsable(False), [ReadOnly](True)>
     Public ReadOnly Property A As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.A_TechnischerWert.bac
+            Return Me.A_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     <Browsable(False), [ReadOnly](True)>
     Public ReadOnly Property Alpha As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.Alpha_TechnischerWert.bac
+            Return Me.Alpha_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     <Browsable(False), [ReadOnly](True)>
     Public ReadOnly Property Phi As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.Phi_TechnischerWert.bac
+            Return Me.Phi_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     <Browsable(False), [ReadOnly](True)>
     Public ReadOnly Property Eta As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.Eta_TechnischerWert.bac
+            Return Me.Eta_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     <Browsable(False), [ReadOnly](True)>
     Public ReadOnly Property Torsionssteifigkeit As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.Torsionssteifigkeit_TechnischerWert.bac
+            Return Me.Torsionssteifigkeit_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -176,7 +176,7 @@ Public Class Applikationsdaten
     Public Property AKalkWert As Double Implements IKraftangriffspunktSupport.AKalkWert
         Get
             ' Value in calculation units, independent of the unit chosen in the dropdown.
-            Return Me.A_TechnischerWert.bac.GetKalkWert()
+            Return Me.A_TechnischerWert.TechnischerWert.GetKalkWert()
         End Get
         Set
             Me.A_TechnischerWert.KalkWert = Value
@@ -271,11 +271,11 @@ Public Class Applikationsdaten
 
         ' Each stored value is converted with the field's own MassID and replaces the field value
         ' directly; SetDefaults is not applied here.
-        Me.A_TechnischerWert.bac = drehtisch.AxialerLastangriffspunkt.ToDriveControl(Me.A_TechnischerWert.MassID)
-        Me.Alpha_TechnischerWert.bac = drehtisch.Neigung.ToDriveControl(Me.Alpha_TechnischerWert.MassID)
-        Me.Phi_TechnischerWert.bac = drehtisch.Startwinkel.ToDriveControl(Me.Phi_TechnischerWert.MassID)
-        Me.Eta_TechnischerWert.bac = drehtisch.Wirkungsgrad.ToDriveControl(Me.Eta_TechnischerWert.MassID)
-        Me.Torsionssteifigkeit_TechnischerWert.bac = drehtisch.Torsionssteifigkeit.ToDriveControl(Me.Torsionssteifigkeit_TechnischerWert.MassID)
+        Me.A_TechnischerWert.TechnischerWert = drehtisch.AxialerLastangriffspunkt.ToDriveControl(Me.A_TechnischerWert.MassID)
+        Me.Alpha_TechnischerWert.TechnischerWert = drehtisch.Neigung.ToDriveControl(Me.Alpha_TechnischerWert.MassID)
+        Me.Phi_TechnischerWert.TechnischerWert = drehtisch.Startwinkel.ToDriveControl(Me.Phi_TechnischerWert.MassID)
+        Me.Eta_TechnischerWert.TechnischerWert = drehtisch.Wirkungsgrad.ToDriveControl(Me.Eta_TechnischerWert.MassID)
+        Me.Torsionssteifigkeit_TechnischerWert.TechnischerWert = drehtisch.Torsionssteifigkeit.ToDriveControl(Me.Torsionssteifigkeit_TechnischerWert.MassID)
 
     End Sub
 
@@ -301,11 +301,11 @@ Public Class Applikationsdaten
 
             ' Print rows use display values and units; text codes and symbols match the screen-tip
             ' codes and labels of the fields.
-            Dim aAnzeige = Me.A_TechnischerWert.bac.ToAnzeigeWert
-            Dim alphaAnzeige = Me.Alpha_TechnischerWert.bac.ToAnzeigeWert
-            Dim phiAnzeige = Me.Phi_TechnischerWert.bac.ToAnzeigeWert
-            Dim etaAnzeige = Me.Eta_TechnischerWert.bac.ToAnzeigeWert
-            Dim c = Me.Torsionssteifigkeit_TechnischerWert.bac.ToAnzeigeWert
+            Dim aAnzeige = Me.A_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim alphaAnzeige = Me.Alpha_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim phiAnzeige = Me.Phi_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim etaAnzeige = Me.Eta_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim c = Me.Torsionssteifigkeit_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
             druckObj.Add(New DruckElement("norrovio_lblALN_x2", "A", ZahlenformatManager.Instance.GetZahlFormatiert(aAnzeige.Wert), aAnzeige.Einheit.Einheit))
             druckObj.Add(New DruckElement("norrovio_Walpha", "α", ZahlenformatManager.Instance.GetZahlFormatiert(alphaAnzeige.Wert), alphaAnzeige.Einheit.Einheit))

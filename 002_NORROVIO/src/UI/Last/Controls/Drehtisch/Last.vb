@@ -45,7 +45,7 @@ Partial Public Class Last
     <ComponentModel.ReadOnly(True)>
     Public ReadOnly Property Tp As DriveControl.Einheiten.TechnischerWert
         Get
-            Return TP_TechnischerWert.bac
+            Return TP_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -53,7 +53,7 @@ Partial Public Class Last
     <ComponentModel.ReadOnly(True)>
     Public ReadOnly Property J2 As DriveControl.Einheiten.TechnischerWert
         Get
-            Return J2_TechnischerWert.bac
+            Return J2_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -61,7 +61,7 @@ Partial Public Class Last
     <ComponentModel.ReadOnly(True)>
     Public ReadOnly Property mexz As DriveControl.Einheiten.TechnischerWert
         Get
-            Return mexz_TechnischerWert.bac
+            Return mexz_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -69,7 +69,7 @@ Partial Public Class Last
     <ComponentModel.ReadOnly(True)>
     Public ReadOnly Property Rer As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Rer_TechnischerWert.bac
+            Return Rer_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -195,10 +195,10 @@ Partial Public Class Last
 
         ' Each value is converted into its own field's dimension, so a saved value always lands in
         ' a field of the matching quantity.
-        TP_TechnischerWert.bac = ds.Prozessmoment.ToDriveControl(TP_TechnischerWert.MassID)
-        J2_TechnischerWert.bac = ds.MassenträgheitGesamtsystem.ToDriveControl(J2_TechnischerWert.MassID)
-        mexz_TechnischerWert.bac = ds.ExzentrischeMasse.ToDriveControl(mexz_TechnischerWert.MassID)
-        Rer_TechnischerWert.bac = ds.Ersatzradius.ToDriveControl(Rer_TechnischerWert.MassID)
+        TP_TechnischerWert.TechnischerWert = ds.Prozessmoment.ToDriveControl(TP_TechnischerWert.MassID)
+        J2_TechnischerWert.TechnischerWert = ds.MassenträgheitGesamtsystem.ToDriveControl(J2_TechnischerWert.MassID)
+        mexz_TechnischerWert.TechnischerWert = ds.ExzentrischeMasse.ToDriveControl(mexz_TechnischerWert.MassID)
+        Rer_TechnischerWert.TechnischerWert = ds.Ersatzradius.ToDriveControl(Rer_TechnischerWert.MassID)
         ' A new Gesamtsystem is always created, even when the saved data has none and Nothing is
         ' passed in. After SetLast the field is therefore never Nothing.
         _massenTraegheitGesamtsystem = New Gesamtsystem(ds.MassentraegheitGesamtsystem?.InEntitaetLaden)
@@ -231,10 +231,10 @@ Partial Public Class Last
 
             ' Converting to the display value first makes the printed number and unit match what
             ' the field shows.
-            Dim tpWert = TP_TechnischerWert.bac.ToAnzeigeWert()
-            Dim j2Wert = J2_TechnischerWert.bac.ToAnzeigeWert()
-            Dim mexzWert = mexz_TechnischerWert.bac.ToAnzeigeWert()
-            Dim rerWert = Rer_TechnischerWert.bac.ToAnzeigeWert()
+            Dim tpWert = TP_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim j2Wert = J2_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim mexzWert = mexz_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim rerWert = Rer_TechnischerWert.TechnischerWert.ToAnzeigeWert()
 
             ' Report rows keep the on-screen order: torque, inertia, mass, radius.
             lst.Add(New NORROVIO.UI.Drucken.DruckElement("norrovio_Prozessmoment", "T<sub>P</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(tpWert.Wert), tpWert.Einheit.Einheit))

@@ -94,7 +94,7 @@ Public Class Applikationsdaten
     <[ReadOnly](True)>
     Public ReadOnly Property Dr As DriveControl.Einheiten.TechnischerWert
         Get
-            Return DR_TechnischerWert.bac
+            Return DR_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -103,7 +103,7 @@ Public Class Applikationsdaten
     <[ReadOnly](True)>
     Public ReadOnly Property Jr As DriveControl.Einheiten.TechnischerWert
         Get
-            Return JR_TechnischerWert.bac
+            Return JR_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -121,7 +121,7 @@ Public Class Applikationsdaten
     <[ReadOnly](True)>
     Public ReadOnly Property Drg As DriveControl.Einheiten.TechnischerWert
         Get
-            Return DRG_TechnischerWert.bac
+            Return DRG_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -130,7 +130,7 @@ Public Class Applikationsdaten
     <[ReadOnly](True)>
     Public ReadOnly Property Jrg As DriveControl.Einheiten.TechnischerWert
         Get
-            Return JRG_TechnischerWert.bac
+            Return JRG_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -139,7 +139,7 @@ Public Class Applikationsdaten
     <[ReadOnly](True)>
     Public ReadOnly Property Mf As DriveControl.Einheiten.TechnischerWert
         Get
-            Return MF_TechnischerWert.bac
+            Return MF_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -148,7 +148,7 @@ Public Class Applikationsdaten
     <[ReadOnly](True)>
     Public ReadOnly Property MiR As DriveControl.Einheiten.TechnischerWert
         Get
-            Return MIR_TechnischerWert.bac
+            Return MIR_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -157,7 +157,7 @@ Public Class Applikationsdaten
     <[ReadOnly](True)>
     Public ReadOnly Property Cr As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Cr_TechnischerWert.bac
+            Return Cr_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -166,7 +166,7 @@ Public Class Applikationsdaten
     <[ReadOnly](True)>
     Public ReadOnly Property Eta As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Eta_TechnischerWert.bac
+            Return Eta_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -186,7 +186,7 @@ Public Class Applikationsdaten
     <[ReadOnly](True)>
     Public ReadOnly Property Ff As DriveControl.Einheiten.TechnischerWert
         Get
-            Return FF_TechnischerWert.bac
+            Return FF_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -195,7 +195,7 @@ Public Class Applikationsdaten
     <[ReadOnly](True)>
     Public ReadOnly Property Linearsteifigkeit As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Linearsteifigkeit_TechnischerWert.bac
+            Return Linearsteifigkeit_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -436,7 +436,7 @@ Public Class Applikationsdaten
     <[ReadOnly](True)>
     Public Property AKalkWert As Double Implements IKraftangriffspunktSupport.AKalkWert
         Get
-            Return A_TechnischerWert.bac.GetKalkWert()
+            Return A_TechnischerWert.TechnischerWert.GetKalkWert()
         End Get
         Set(value As Double)
             A_TechnischerWert.KalkWert = value
@@ -573,7 +573,7 @@ Public Class Applikationsdaten
     ''' </summary>
     Public Function GetLast() As Serialization.V5.Regelstrecke.LastObjekt Implements ILastControl.GetLast
         Dim last As New Serialization.V5.Regelstrecke.LastObjekte.Fahrantrieb.Applikation()
-        last.RadialerLastangriffspunkt = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(A_TechnischerWert.bac)
+        last.RadialerLastangriffspunkt = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(A_TechnischerWert.TechnischerWert)
         last.AnzahlAntriebsraeder = Nr
         last.DurchmesserAntriebsraeder = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(Dr)
         last.MassentraegheitAntriebsraeder = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(Jr)
@@ -598,22 +598,22 @@ Public Class Applikationsdaten
         ' lastEntity must be a Fahrantrieb.Applikation; any other type fails with an
         ' InvalidCastException here.
         Dim last As Serialization.V5.Regelstrecke.LastObjekte.Fahrantrieb.Applikation = lastEntity
-        A_TechnischerWert.bac = last.RadialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
+        A_TechnischerWert.TechnischerWert = last.RadialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
         NR_UpDownListMitLabel.SelectedValue = last.AnzahlAntriebsraeder
-        DR_TechnischerWert.bac = last.DurchmesserAntriebsraeder.ToDriveControl(DR_TechnischerWert.MassID)
-        JR_TechnischerWert.bac = last.MassentraegheitAntriebsraeder.ToDriveControl(JR_TechnischerWert.MassID)
+        DR_TechnischerWert.TechnischerWert = last.DurchmesserAntriebsraeder.ToDriveControl(DR_TechnischerWert.MassID)
+        JR_TechnischerWert.TechnischerWert = last.MassentraegheitAntriebsraeder.ToDriveControl(JR_TechnischerWert.MassID)
         NRG_UpDownListMitLabel.SelectedValue = last.AnzahlGetriebeneRaeder
-        DRG_TechnischerWert.bac = last.DurchmesserGetriebeneRaeder.ToDriveControl(DRG_TechnischerWert.MassID)
-        JRG_TechnischerWert.bac = last.MassentraegheitGetriebeneRaeder.ToDriveControl(JRG_TechnischerWert.MassID)
-        MF_TechnischerWert.bac = last.MasseFahrzeugInklRaeder.ToDriveControl(MF_TechnischerWert.MassID)
-        MIR_TechnischerWert.bac = last.HaftreibungAmRad.ToDriveControl(MIR_TechnischerWert.MassID)
-        Cr_TechnischerWert.bac = last.Rollwiederstand.ToDriveControl(Cr_TechnischerWert.MassID)
-        Eta_TechnischerWert.bac = last.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
+        DRG_TechnischerWert.TechnischerWert = last.DurchmesserGetriebeneRaeder.ToDriveControl(DRG_TechnischerWert.MassID)
+        JRG_TechnischerWert.TechnischerWert = last.MassentraegheitGetriebeneRaeder.ToDriveControl(JRG_TechnischerWert.MassID)
+        MF_TechnischerWert.TechnischerWert = last.MasseFahrzeugInklRaeder.ToDriveControl(MF_TechnischerWert.MassID)
+        MIR_TechnischerWert.TechnischerWert = last.HaftreibungAmRad.ToDriveControl(MIR_TechnischerWert.MassID)
+        Cr_TechnischerWert.TechnischerWert = last.Rollwiederstand.ToDriveControl(Cr_TechnischerWert.MassID)
+        Eta_TechnischerWert.TechnischerWert = last.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
         ' Setting the type raises its handler, which enables or disables F_f before the contact
         ' force is loaded.
         Typ_UpDownListMitLabel.SelectedValue = CInt(last.TypDesAntriebes)
-        FF_TechnischerWert.bac = last.Anpresskraft.ToDriveControl(FF_TechnischerWert.MassID)
-        Linearsteifigkeit_TechnischerWert.bac = last.Linearsteifigkeit.ToDriveControl(Linearsteifigkeit_TechnischerWert.MassID)
+        FF_TechnischerWert.TechnischerWert = last.Anpresskraft.ToDriveControl(FF_TechnischerWert.MassID)
+        Linearsteifigkeit_TechnischerWert.TechnischerWert = last.Linearsteifigkeit.ToDriveControl(Linearsteifigkeit_TechnischerWert.MassID)
         ' A Gesamtsystem is always created, even when the file holds none, so after loading these
         ' fields are never Nothing.
         _massenTraegheitGesamtsystemJr = New [Lib].Rechner.Mtr.Gesamtsystem(last.MassentraegheitGesamtsystemJR?.InEntitaetLaden())
@@ -640,19 +640,19 @@ Public Class Applikationsdaten
 
             ' Values are converted to their display units before printing, so the printout matches
             ' the units shown on screen.
-            Dim aWert As DriveControl.Einheiten.TechnischerWert = A_TechnischerWert.bac.ToAnzeigeWert()
+            Dim aWert As DriveControl.Einheiten.TechnischerWert = A_TechnischerWert.TechnischerWert.ToAnzeigeWert()
             Dim AnzahlAntriebsrad As Object = NR_UpDownListMitLabel.SelectedValue
-            Dim drWert As DriveControl.Einheiten.TechnischerWert = DR_TechnischerWert.bac.ToAnzeigeWert()
-            Dim jrWert As DriveControl.Einheiten.TechnischerWert = JR_TechnischerWert.bac.ToAnzeigeWert()
+            Dim drWert As DriveControl.Einheiten.TechnischerWert = DR_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim jrWert As DriveControl.Einheiten.TechnischerWert = JR_TechnischerWert.TechnischerWert.ToAnzeigeWert()
             Dim AnzahlGetriebeneRaeder As Object = NRG_UpDownListMitLabel.SelectedValue
-            Dim drgWert As DriveControl.Einheiten.TechnischerWert = DRG_TechnischerWert.bac.ToAnzeigeWert()
-            Dim jrgWert As DriveControl.Einheiten.TechnischerWert = JRG_TechnischerWert.bac.ToAnzeigeWert()
-            Dim mfWert As DriveControl.Einheiten.TechnischerWert = MF_TechnischerWert.bac.ToAnzeigeWert()
-            Dim mirWert As DriveControl.Einheiten.TechnischerWert = MIR_TechnischerWert.bac.ToAnzeigeWert()
-            Dim crWert As DriveControl.Einheiten.TechnischerWert = Cr_TechnischerWert.bac.ToAnzeigeWert()
-            Dim etaWert As DriveControl.Einheiten.TechnischerWert = Eta_TechnischerWert.bac.ToAnzeigeWert()
-            Dim ffWert As DriveControl.Einheiten.TechnischerWert = FF_TechnischerWert.bac.ToAnzeigeWert()
-            Dim linearsteifigkeitWert As DriveControl.Einheiten.TechnischerWert = Linearsteifigkeit_TechnischerWert.bac.ToAnzeigeWert()
+            Dim drgWert As DriveControl.Einheiten.TechnischerWert = DRG_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim jrgWert As DriveControl.Einheiten.TechnischerWert = JRG_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim mfWert As DriveControl.Einheiten.TechnischerWert = MF_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim mirWert As DriveControl.Einheiten.TechnischerWert = MIR_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim crWert As DriveControl.Einheiten.TechnischerWert = Cr_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim etaWert As DriveControl.Einheiten.TechnischerWert = Eta_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim ffWert As DriveControl.Einheiten.TechnischerWert = FF_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim linearsteifigkeitWert As DriveControl.Einheiten.TechnischerWert = Linearsteifigkeit_TechnischerWert.TechnischerWert.ToAnzeigeWert()
 
             'A
             printList.Add(New DruckElement("norrovio_lblALN_x2", "A", ZahlenformatManager.Instance.GetZahlFormatiert(aWert.Wert), aWert.Einheit.Einheit))

@@ -49,28 +49,28 @@ Public Class Last
     <Browsable(False), [ReadOnly](True)>
     Public ReadOnly Property Alpha As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return Alpha_TechnischerWert.bac
+            Return Alpha_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     <Browsable(False), [ReadOnly](True)>
     Public ReadOnly Property M As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return M_TechnischerWert.bac
+            Return M_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     <Browsable(False), [ReadOnly](True)>
     Public ReadOnly Property Fp As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return FP_TechnischerWert.bac
+            Return FP_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     <Browsable(False), [ReadOnly](True)>
     Public ReadOnly Property Fz As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return FZ_TechnischerWert.bac
+            Return FZ_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -208,14 +208,14 @@ Public Class Last
     Public Sub SetLast(lastEntity As LastObjekt, norrovioApps As NORROVIOApps) Implements ILastControl.SetLast
         ' The load object must be a travel-drive load, or the cast throws InvalidCastException.
         Dim fahrantriebLast = CType(lastEntity, NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.Fahrantrieb.Last)
-        Me.M_TechnischerWert.bac = fahrantriebLast.Masse.ToDriveControl(Me.M_TechnischerWert.MassID)
-        Me.FP_TechnischerWert.bac = fahrantriebLast.ZusätzlicheProzesskraft.ToDriveControl(Me.FP_TechnischerWert.MassID)
-        Me.FZ_TechnischerWert.bac = fahrantriebLast.Zentripetalkraft.ToDriveControl(Me.FZ_TechnischerWert.MassID)
+        Me.M_TechnischerWert.TechnischerWert = fahrantriebLast.Masse.ToDriveControl(Me.M_TechnischerWert.MassID)
+        Me.FP_TechnischerWert.TechnischerWert = fahrantriebLast.ZusätzlicheProzesskraft.ToDriveControl(Me.FP_TechnischerWert.MassID)
+        Me.FZ_TechnischerWert.TechnischerWert = fahrantriebLast.Zentripetalkraft.ToDriveControl(Me.FZ_TechnischerWert.MassID)
 
         ' A saved load without an incline leaves alpha at its current value instead of resetting
         ' it.
         If fahrantriebLast.Neigung IsNot Nothing Then
-            Me.Alpha_TechnischerWert.bac = fahrantriebLast.Neigung.ToDriveControl(Me.Alpha_TechnischerWert.MassID)
+            Me.Alpha_TechnischerWert.TechnischerWert = fahrantriebLast.Neigung.ToDriveControl(Me.Alpha_TechnischerWert.MassID)
         End If
 
         ' A new overall system is always created, even when the saved load holds none.
@@ -245,10 +245,10 @@ Public Class Last
 
             ' Uses the display values, so the printout shows each number in the unit selected in
             ' its field.
-            Dim M = Me.M_TechnischerWert.bac.ToAnzeigeWert
-            Dim Fp = Me.FP_TechnischerWert.bac.ToAnzeigeWert
-            Dim Fz = Me.FZ_TechnischerWert.bac.ToAnzeigeWert
-            Dim Alpha = Me.Alpha_TechnischerWert.bac.ToAnzeigeWert
+            Dim M = Me.M_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim Fp = Me.FP_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim Fz = Me.FZ_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim Alpha = Me.Alpha_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
 
             druckElemente.Add(New UI.Drucken.DruckElement("Maß_Masse", "m", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(M.Wert), M.Einheit.Einheit))

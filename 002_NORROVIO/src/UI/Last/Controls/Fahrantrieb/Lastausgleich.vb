@@ -43,7 +43,7 @@ Public Class Lastausgleich
     <[ReadOnly](True)>
     Public ReadOnly Property Mc As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.MC_TechnischerWert.bac
+            Return Me.MC_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -147,7 +147,7 @@ Public Class Lastausgleich
         ' CType throws InvalidCastException for any other LastObjekt type, so callers must pass
         ' the Lastausgleich object that belongs to LastTyp.ALA.
         Dim alaEntity = CType(lastEntity, NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.Fahrantrieb.Lastausgleich)
-        Me.MC_TechnischerWert.bac = alaEntity.Ausgleichsmasse.ToDriveControl(Me.MC_TechnischerWert.MassID)
+        Me.MC_TechnischerWert.TechnischerWert = alaEntity.Ausgleichsmasse.ToDriveControl(Me.MC_TechnischerWert.MassID)
         ' A new Gesamtsystem is built on every load. When the saved project has no calculator
         ' state, the null-conditional passes Nothing to the constructor instead of throwing here.
         Me._massenTraegheitGesamtsystem = New NORROVIO.Lib.Rechner.Mtr.Gesamtsystem(alaEntity.MassentraegheitGesamtsystem?.InEntitaetLaden())
@@ -180,7 +180,7 @@ Public Class Lastausgleich
 
             ' The report prints the value in its display unit, formatted by the shared number
             ' formatter. Its text code matches the field's screen tip.
-            molWert = Me.MC_TechnischerWert.bac.ToAnzeigeWert()
+            molWert = Me.MC_TechnischerWert.TechnischerWert.ToAnzeigeWert()
             dElements.Add(New DruckElement("norrovio_RZS_cm", "m<sub>C</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(molWert.Wert), molWert.Einheit.Einheit))
 
             Return dElements

@@ -83,55 +83,55 @@ Namespace UI.Last.Controls.Förderband
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property d As TechnischerWert
             Get
-                Return D_TechnischerWert.bac
+                Return D_TechnischerWert.TechnischerWert
             End Get
         End Property
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property JT As TechnischerWert
             Get
-                Return JT_TechnischerWert.bac
+                Return JT_TechnischerWert.TechnischerWert
             End Get
         End Property
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property JA As TechnischerWert
             Get
-                Return JA_TechnischerWert.bac
+                Return JA_TechnischerWert.TechnischerWert
             End Get
         End Property
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property FV As TechnischerWert
             Get
-                Return FV_TechnischerWert.bac
+                Return FV_TechnischerWert.TechnischerWert
             End Get
         End Property
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property Alpha As TechnischerWert
             Get
-                Return Alpha_TechnischerWert.bac
+                Return Alpha_TechnischerWert.TechnischerWert
             End Get
         End Property
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property MB As TechnischerWert
             Get
-                Return MB_TechnischerWert.bac
+                Return MB_TechnischerWert.TechnischerWert
             End Get
         End Property
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property DS As TechnischerWert
             Get
-                Return DS_TechnischerWert.bac
+                Return DS_TechnischerWert.TechnischerWert
             End Get
         End Property
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property JS As TechnischerWert
             Get
-                Return JS_TechnischerWert.bac
+                Return JS_TechnischerWert.TechnischerWert
             End Get
         End Property
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property Gamma As TechnischerWert
             Get
-                Return Gamma_TechnischerWert.bac
+                Return Gamma_TechnischerWert.TechnischerWert
             End Get
         End Property
         <Browsable(False), [ReadOnly](True)>
@@ -145,13 +145,13 @@ Namespace UI.Last.Controls.Förderband
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property Eta As TechnischerWert
             Get
-                Return Eta_TechnischerWert.bac
+                Return Eta_TechnischerWert.TechnischerWert
             End Get
         End Property
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property Linearsteifigkeit As TechnischerWert
             Get
-                Return Linearsteifigkeit_TechnischerWert.bac
+                Return Linearsteifigkeit_TechnischerWert.TechnischerWert
             End Get
         End Property
 
@@ -328,7 +328,7 @@ Namespace UI.Last.Controls.Förderband
         <Browsable(False), [ReadOnly](True)>
         Public Property AKalkWert() As Double Implements IKraftangriffspunktSupport.AKalkWert
             Get
-                Return Me.A_TechnischerWert.bac.GetKalkWert
+                Return Me.A_TechnischerWert.TechnischerWert.GetKalkWert
             End Get
             Set(value As Double)
                 Me.A_TechnischerWert.KalkWert = value
@@ -443,7 +443,7 @@ Namespace UI.Last.Controls.Förderband
         Public Function GetLast() As Serialization.V5.Regelstrecke.LastObjekt Implements ILastControl.GetLast
             Dim lastEntity As New V5.Regelstrecke.LastObjekte.Förderband.Applikation()
             lastEntity.Riementyp = RiementypControl.AusgewählterRiementyp
-            lastEntity.AxialerLastangriffspunkt = V5.Regelstrecke.TechnischerWert.FromDriveControl(A_TechnischerWert.bac)
+            lastEntity.AxialerLastangriffspunkt = V5.Regelstrecke.TechnischerWert.FromDriveControl(A_TechnischerWert.TechnischerWert)
             lastEntity.DurchmesserTrommel = V5.Regelstrecke.TechnischerWert.FromDriveControl(d)
             lastEntity.MassenträgheitTrommel = V5.Regelstrecke.TechnischerWert.FromDriveControl(JT)
             lastEntity.MassenträgheitAnbauteile = V5.Regelstrecke.TechnischerWert.FromDriveControl(JA)
@@ -475,26 +475,26 @@ Namespace UI.Last.Controls.Förderband
             ' Throws InvalidCastException if the object is not a conveyor-belt Applikation.
             Dim baseLastEntity = DirectCast(lastEntity, V5.Regelstrecke.LastObjekte.Förderband.Applikation)
             RiementypControl.AusgewählterRiementyp = baseLastEntity.Riementyp
-            A_TechnischerWert.bac = baseLastEntity.AxialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
-            D_TechnischerWert.bac = baseLastEntity.DurchmesserTrommel.ToDriveControl(D_TechnischerWert.MassID)
-            JT_TechnischerWert.bac = baseLastEntity.MassenträgheitTrommel.ToDriveControl(JT_TechnischerWert.MassID)
-            JA_TechnischerWert.bac = baseLastEntity.MassenträgheitAnbauteile.ToDriveControl(JA_TechnischerWert.MassID)
-            FV_TechnischerWert.bac = baseLastEntity.Vorspannkraft.ToDriveControl(FV_TechnischerWert.MassID)
-            Alpha_TechnischerWert.bac = baseLastEntity.Neigung.ToDriveControl(Alpha_TechnischerWert.MassID)
-            MB_TechnischerWert.bac = baseLastEntity.MasseBand.ToDriveControl(MB_TechnischerWert.MassID)
-            DS_TechnischerWert.bac = baseLastEntity.DurchmesserSpannrolle.ToDriveControl(DS_TechnischerWert.MassID)
-            JS_TechnischerWert.bac = baseLastEntity.MassenträgheitSpannrolle.ToDriveControl(JS_TechnischerWert.MassID)
-            Linearsteifigkeit_TechnischerWert.bac = baseLastEntity.Linearsteifigkeit.ToDriveControl(Linearsteifigkeit_TechnischerWert.MassID)
+            A_TechnischerWert.TechnischerWert = baseLastEntity.AxialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
+            D_TechnischerWert.TechnischerWert = baseLastEntity.DurchmesserTrommel.ToDriveControl(D_TechnischerWert.MassID)
+            JT_TechnischerWert.TechnischerWert = baseLastEntity.MassenträgheitTrommel.ToDriveControl(JT_TechnischerWert.MassID)
+            JA_TechnischerWert.TechnischerWert = baseLastEntity.MassenträgheitAnbauteile.ToDriveControl(JA_TechnischerWert.MassID)
+            FV_TechnischerWert.TechnischerWert = baseLastEntity.Vorspannkraft.ToDriveControl(FV_TechnischerWert.MassID)
+            Alpha_TechnischerWert.TechnischerWert = baseLastEntity.Neigung.ToDriveControl(Alpha_TechnischerWert.MassID)
+            MB_TechnischerWert.TechnischerWert = baseLastEntity.MasseBand.ToDriveControl(MB_TechnischerWert.MassID)
+            DS_TechnischerWert.TechnischerWert = baseLastEntity.DurchmesserSpannrolle.ToDriveControl(DS_TechnischerWert.MassID)
+            JS_TechnischerWert.TechnischerWert = baseLastEntity.MassenträgheitSpannrolle.ToDriveControl(JS_TechnischerWert.MassID)
+            Linearsteifigkeit_TechnischerWert.TechnischerWert = baseLastEntity.Linearsteifigkeit.ToDriveControl(Linearsteifigkeit_TechnischerWert.MassID)
 
             ' Must run before Gamma and µ are assigned below. It writes the standard gamma and a µ
             ' value, which would otherwise replace the loaded ones.
             SetRiemenOptions()
-            Gamma_TechnischerWert.bac = baseLastEntity.Rillenwinkel.ToDriveControl(Gamma_TechnischerWert.MassID)
+            Gamma_TechnischerWert.TechnischerWert = baseLastEntity.Rillenwinkel.ToDriveControl(Gamma_TechnischerWert.MassID)
             Mi_TechnischerWertTextBox.Wert = baseLastEntity.Reibung.Wert
             ' Kept in step directly here so SetRiemenOptions later restores the loaded friction,
             ' without relying on the field's ValueChanged handler.
             Me._reibwert = Mi_TechnischerWertTextBox.Wert
-            Eta_TechnischerWert.bac = baseLastEntity.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
+            Eta_TechnischerWert.TechnischerWert = baseLastEntity.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
 
             ' A new Gesamtsystem is always built, with Nothing when the file holds none. After
             ' loading, these fields are therefore never Nothing.
@@ -525,20 +525,20 @@ Namespace UI.Last.Controls.Förderband
             Get
                 Dim druckObjekteListe As New List(Of DruckElement)
 
-                Dim A = A_TechnischerWert.bac.ToAnzeigeWert
-                Dim DTrommel = D_TechnischerWert.bac.ToAnzeigeWert
-                Dim JT = JT_TechnischerWert.bac.ToAnzeigeWert
-                Dim JA = JA_TechnischerWert.bac.ToAnzeigeWert
-                Dim FV = FV_TechnischerWert.bac.ToAnzeigeWert
-                Dim Alpha = Alpha_TechnischerWert.bac.ToAnzeigeWert
-                Dim MB = MB_TechnischerWert.bac.ToAnzeigeWert
-                Dim DS = DS_TechnischerWert.bac.ToAnzeigeWert
-                Dim JS = JS_TechnischerWert.bac.ToAnzeigeWert
-                Dim Gamma = Gamma_TechnischerWert.bac.ToAnzeigeWert
+                Dim A = A_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim DTrommel = D_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim JT = JT_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim JA = JA_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim FV = FV_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim Alpha = Alpha_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim MB = MB_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim DS = DS_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim JS = JS_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim Gamma = Gamma_TechnischerWert.TechnischerWert.ToAnzeigeWert
                 Dim Mi = Me.Mi.Wert
-                Dim Eta = Eta_TechnischerWert.bac.ToAnzeigeWert
+                Dim Eta = Eta_TechnischerWert.TechnischerWert.ToAnzeigeWert
                 Dim Riementyp As String = ""
-                Dim Linearsteifigkeit = Linearsteifigkeit_TechnischerWert.bac.ToAnzeigeWert
+                Dim Linearsteifigkeit = Linearsteifigkeit_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
                 ' The belt type text is taken from the screen tip codes of the radio buttons, so
                 ' the printout uses the same wording as the panel. A new Riementyp value needs its

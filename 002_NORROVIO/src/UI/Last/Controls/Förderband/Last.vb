@@ -31,14 +31,14 @@ Public Class Last
     <ComponentModel.Browsable(False), ComponentModel.ReadOnly(True)>
     Public ReadOnly Property M As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return M_TechnischerWert.bac
+            Return M_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     <ComponentModel.Browsable(False), ComponentModel.ReadOnly(True)>
     Public ReadOnly Property FP As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return FP_TechnischerWert.bac
+            Return FP_TechnischerWert.TechnischerWert
         End Get
     End Property
 #End Region
@@ -161,8 +161,8 @@ Public Class Last
 
         ' Stored values are converted to each control's MassID, which is Masse for m and Kraft for
         ' FP.
-        Me.M_TechnischerWert.bac = lastObjekt.Masse.ToDriveControl(Me.M_TechnischerWert.MassID)
-        Me.FP_TechnischerWert.bac = lastObjekt.ZusätzlicheProzesskraft.ToDriveControl(Me.FP_TechnischerWert.MassID)
+        Me.M_TechnischerWert.TechnischerWert = lastObjekt.Masse.ToDriveControl(Me.M_TechnischerWert.MassID)
+        Me.FP_TechnischerWert.TechnischerWert = lastObjekt.ZusätzlicheProzesskraft.ToDriveControl(Me.FP_TechnischerWert.MassID)
 
         ' A Gesamtsystem is always created here, even when the saved file has none, so the field
         ' is not Nothing after SetLast.
@@ -190,8 +190,8 @@ Public Class Last
         Get
             Dim liste = New List(Of UI.Drucken.DruckElement)()
             ' Printed in display units, formatted by the shared number formatter.
-            Dim mAnzeige = Me.M_TechnischerWert.bac.ToAnzeigeWert
-            Dim fpAnzeige = Me.FP_TechnischerWert.bac.ToAnzeigeWert
+            Dim mAnzeige = Me.M_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim fpAnzeige = Me.FP_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
             liste.Add(New UI.Drucken.DruckElement("Maß_Masse", "m", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(mAnzeige.Wert), mAnzeige.Einheit.Einheit))
             liste.Add(New UI.Drucken.DruckElement("norrovio_Prozessmoment", "F<sub>P</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(fpAnzeige.Wert), fpAnzeige.Einheit.Einheit))

@@ -29,7 +29,7 @@ Public Class Lastausgleich
     Public ReadOnly Property MC() As DriveControl.Einheiten.TechnischerWert
 
         Get
-            Return MC_TechnischerWert.bac
+            Return MC_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -194,7 +194,7 @@ Public Class Lastausgleich
         ' Lastausgleich object.
         Dim l = CType(lastEntity, Serialization.V5.Regelstrecke.LastObjekte.Förderband.Lastausgleich)
         ' The stored value is converted with the field's MassID, so it is read back as a mass.
-        MC_TechnischerWert.bac = l.Ausgleichsmasse.ToDriveControl(MC_TechnischerWert.MassID)
+        MC_TechnischerWert.TechnischerWert = l.Ausgleichsmasse.ToDriveControl(MC_TechnischerWert.MassID)
         ' A new Gesamtsystem is built even when the stored one is missing, so after SetLast the
         ' field is never Nothing.
         Me._massenTraegheitGesamtsystem = New [Lib].Rechner.Mtr.Gesamtsystem(l.MassentraegheitGesamtsystem?.InEntitaetLaden)
@@ -228,7 +228,7 @@ Public Class Lastausgleich
 
             ' The print uses the displayed value and unit. The text code and label match the
             ' screen tip code and Bezeichnung set in the designer.
-            Dim tw = MC_TechnischerWert.bac.ToAnzeigeWert()
+            Dim tw = MC_TechnischerWert.TechnischerWert.ToAnzeigeWert()
             result.Add(New DruckElement("norrovio_RZS_cm", "m<sub>C</sub>",
                                         DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(tw.Wert),
                                         tw.Einheit.Einheit))

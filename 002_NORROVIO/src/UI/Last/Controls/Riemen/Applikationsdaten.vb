@@ -121,7 +121,7 @@ Public Class Applikationsdaten
     <ReadOnlyAttribute(True)>
     Public ReadOnly Property D1 As Einheiten.TechnischerWert
         Get
-            Return D1_TechnischerWert.bac
+            Return D1_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -129,7 +129,7 @@ Public Class Applikationsdaten
     <ReadOnlyAttribute(True)>
     Public ReadOnly Property D2 As Einheiten.TechnischerWert
         Get
-            Return D2_TechnischerWert.bac
+            Return D2_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -137,7 +137,7 @@ Public Class Applikationsdaten
     <ReadOnlyAttribute(True)>
     Public ReadOnly Property J1 As Einheiten.TechnischerWert
         Get
-            Return J1_TechnischerWert.bac
+            Return J1_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -145,7 +145,7 @@ Public Class Applikationsdaten
     <ReadOnlyAttribute(True)>
     Public ReadOnly Property J2 As Einheiten.TechnischerWert
         Get
-            Return J2_TechnischerWert.bac
+            Return J2_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -153,7 +153,7 @@ Public Class Applikationsdaten
     <ReadOnlyAttribute(True)>
     Public ReadOnly Property FV As Einheiten.TechnischerWert
         Get
-            Return FV_TechnischerWert.bac
+            Return FV_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -161,7 +161,7 @@ Public Class Applikationsdaten
     <ReadOnlyAttribute(True)>
     Public ReadOnly Property MR As Einheiten.TechnischerWert
         Get
-            Return MR_TechnischerWert.bac
+            Return MR_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -169,7 +169,7 @@ Public Class Applikationsdaten
     <ReadOnlyAttribute(True)>
     Public ReadOnly Property DS As Einheiten.TechnischerWert
         Get
-            Return DS_TechnischerWert.bac
+            Return DS_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -177,7 +177,7 @@ Public Class Applikationsdaten
     <ReadOnlyAttribute(True)>
     Public ReadOnly Property JS As Einheiten.TechnischerWert
         Get
-            Return JS_TechnischerWert.bac
+            Return JS_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -185,7 +185,7 @@ Public Class Applikationsdaten
     <ReadOnlyAttribute(True)>
     Public ReadOnly Property Gamma As Einheiten.TechnischerWert
         Get
-            Return Gamma_TechnischerWert.bac
+            Return Gamma_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -203,7 +203,7 @@ Public Class Applikationsdaten
     <ReadOnlyAttribute(True)>
     Public ReadOnly Property Eta As Einheiten.TechnischerWert
         Get
-            Return Eta_TechnischerWert.bac
+            Return Eta_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -211,7 +211,7 @@ Public Class Applikationsdaten
     <ReadOnlyAttribute(True)>
     Public ReadOnly Property Torsionssteifigkeit As Einheiten.TechnischerWert
         Get
-            Return Torsionssteifigkeit_TechnischerWert.bac
+            Return Torsionssteifigkeit_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -477,7 +477,7 @@ Public Class Applikationsdaten
     Public Property AKalkWert As Double Implements IKraftangriffspunktSupport.AKalkWert
         Get
             ' FillDriveControlEntityInstance reads A through this property.
-            Return A_TechnischerWert.bac.GetKalkWert
+            Return A_TechnischerWert.TechnischerWert.GetKalkWert
         End Get
         Set(value As Double)
             A_TechnischerWert.KalkWert = value
@@ -594,7 +594,7 @@ Public Class Applikationsdaten
         Dim lastEntity As New Serialization.V5.Regelstrecke.LastObjekte.Riemen.Applikation
 
         lastEntity.Riementyp = RiementypControl.AusgewählterRiementyp
-        lastEntity.AxialerLastangriffspunkt = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(A_TechnischerWert.bac)
+        lastEntity.AxialerLastangriffspunkt = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(A_TechnischerWert.TechnischerWert)
         lastEntity.DurchmesserScheibe1 = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(D1)
         lastEntity.DurchmesserScheibe2 = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(D2)
         lastEntity.MassenträgheitScheibe1 = Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(J1)
@@ -624,27 +624,27 @@ Public Class Applikationsdaten
 
         ' Each stored value is converted with the MassID of its own field, so it is read as that
         ' field's quantity.
-        A_TechnischerWert.bac = riemenLastEntity.AxialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
-        D1_TechnischerWert.bac = riemenLastEntity.DurchmesserScheibe1.ToDriveControl(D1_TechnischerWert.MassID)
-        D2_TechnischerWert.bac = riemenLastEntity.DurchmesserScheibe2.ToDriveControl(D2_TechnischerWert.MassID)
-        J1_TechnischerWert.bac = riemenLastEntity.MassenträgheitScheibe1.ToDriveControl(J1_TechnischerWert.MassID)
-        J2_TechnischerWert.bac = riemenLastEntity.MassenträgheitScheibe2.ToDriveControl(J2_TechnischerWert.MassID)
-        FV_TechnischerWert.bac = riemenLastEntity.Vorspannkraft.ToDriveControl(FV_TechnischerWert.MassID)
-        MR_TechnischerWert.bac = riemenLastEntity.MasseRiemen.ToDriveControl(MR_TechnischerWert.MassID)
-        DS_TechnischerWert.bac = riemenLastEntity.DurchmesserSpannrolle.ToDriveControl(DS_TechnischerWert.MassID)
-        JS_TechnischerWert.bac = riemenLastEntity.MassenträgheitSpannrolle.ToDriveControl(JS_TechnischerWert.MassID)
-        Torsionssteifigkeit_TechnischerWert.bac = riemenLastEntity.Torsionssteifigkeit.ToDriveControl(Torsionssteifigkeit_TechnischerWert.MassID)
+        A_TechnischerWert.TechnischerWert = riemenLastEntity.AxialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
+        D1_TechnischerWert.TechnischerWert = riemenLastEntity.DurchmesserScheibe1.ToDriveControl(D1_TechnischerWert.MassID)
+        D2_TechnischerWert.TechnischerWert = riemenLastEntity.DurchmesserScheibe2.ToDriveControl(D2_TechnischerWert.MassID)
+        J1_TechnischerWert.TechnischerWert = riemenLastEntity.MassenträgheitScheibe1.ToDriveControl(J1_TechnischerWert.MassID)
+        J2_TechnischerWert.TechnischerWert = riemenLastEntity.MassenträgheitScheibe2.ToDriveControl(J2_TechnischerWert.MassID)
+        FV_TechnischerWert.TechnischerWert = riemenLastEntity.Vorspannkraft.ToDriveControl(FV_TechnischerWert.MassID)
+        MR_TechnischerWert.TechnischerWert = riemenLastEntity.MasseRiemen.ToDriveControl(MR_TechnischerWert.MassID)
+        DS_TechnischerWert.TechnischerWert = riemenLastEntity.DurchmesserSpannrolle.ToDriveControl(DS_TechnischerWert.MassID)
+        JS_TechnischerWert.TechnischerWert = riemenLastEntity.MassenträgheitSpannrolle.ToDriveControl(JS_TechnischerWert.MassID)
+        Torsionssteifigkeit_TechnischerWert.TechnischerWert = riemenLastEntity.Torsionssteifigkeit.ToDriveControl(Torsionssteifigkeit_TechnischerWert.MassID)
 
         'Element aktivieren oder deaktivieren
         SetRiemenOptions()
         ' The groove angle has to be loaded after SetRiemenOptions, because SetRiemenOptions
         ' resets it to the belt type's default and would overwrite the saved value.
-        Gamma_TechnischerWert.bac = riemenLastEntity.Rillenwinkel.ToDriveControl(Gamma_TechnischerWert.MassID)
+        Gamma_TechnischerWert.TechnischerWert = riemenLastEntity.Rillenwinkel.ToDriveControl(Gamma_TechnischerWert.MassID)
         ' The saved friction coefficient replaces the value SetRiemenOptions just wrote, including
         ' the forced 1 for toothed belts, and _reibwert is synced to it.
         Mi_TechnischerWertTextBox.Wert = riemenLastEntity.Reibung.Wert
         _reibwert = Mi_TechnischerWertTextBox.Wert
-        Eta_TechnischerWert.bac = riemenLastEntity.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
+        Eta_TechnischerWert.TechnischerWert = riemenLastEntity.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
 
         ' A Gesamtsystem is created even when the file holds none; the constructor then receives
         ' Nothing.
@@ -674,20 +674,20 @@ Public Class Applikationsdaten
         Get
             Dim druckliste As New List(Of Drucken.DruckElement)
 
-            Dim a As Einheiten.TechnischerWert = A_TechnischerWert.bac.ToAnzeigeWert
-            Dim d1Anzeige As Einheiten.TechnischerWert = D1_TechnischerWert.bac.ToAnzeigeWert
-            Dim d2Anzeige As Einheiten.TechnischerWert = D2_TechnischerWert.bac.ToAnzeigeWert
-            Dim j1Anzeige As Einheiten.TechnischerWert = J1_TechnischerWert.bac.ToAnzeigeWert
-            Dim j2Anzeige As Einheiten.TechnischerWert = J2_TechnischerWert.bac.ToAnzeigeWert
-            Dim fvAnzeige As Einheiten.TechnischerWert = FV_TechnischerWert.bac.ToAnzeigeWert
-            Dim mrAnzeige As Einheiten.TechnischerWert = MR_TechnischerWert.bac.ToAnzeigeWert
-            Dim dsAnzeige As Einheiten.TechnischerWert = DS_TechnischerWert.bac.ToAnzeigeWert
-            Dim jsAnzeige As Einheiten.TechnischerWert = JS_TechnischerWert.bac.ToAnzeigeWert
-            Dim gammaAnzeige As Einheiten.TechnischerWert = Gamma_TechnischerWert.bac.ToAnzeigeWert
+            Dim a As Einheiten.TechnischerWert = A_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim d1Anzeige As Einheiten.TechnischerWert = D1_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim d2Anzeige As Einheiten.TechnischerWert = D2_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim j1Anzeige As Einheiten.TechnischerWert = J1_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim j2Anzeige As Einheiten.TechnischerWert = J2_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim fvAnzeige As Einheiten.TechnischerWert = FV_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim mrAnzeige As Einheiten.TechnischerWert = MR_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim dsAnzeige As Einheiten.TechnischerWert = DS_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim jsAnzeige As Einheiten.TechnischerWert = JS_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim gammaAnzeige As Einheiten.TechnischerWert = Gamma_TechnischerWert.TechnischerWert.ToAnzeigeWert
             Dim miWert As Double = Mi.Wert
-            Dim etaAnzeige As Einheiten.TechnischerWert = Eta_TechnischerWert.bac.ToAnzeigeWert
+            Dim etaAnzeige As Einheiten.TechnischerWert = Eta_TechnischerWert.TechnischerWert.ToAnzeigeWert
             Dim RiementypText As String = ""
-            Dim torsionssteifigkeitAnzeige As Einheiten.TechnischerWert = Torsionssteifigkeit_TechnischerWert.bac.ToAnzeigeWert
+            Dim torsionssteifigkeitAnzeige As Einheiten.TechnischerWert = Torsionssteifigkeit_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
             ' An unlisted belt type throws, so every new Riementyp needs a case here. The text
             ' comes from the matching radio button's screen tip code, so the printout uses the

@@ -52,7 +52,7 @@ Public Class Last
     <ComponentModel.ReadOnly(True)>
     Public ReadOnly Property TP As DriveControl.Einheiten.TechnischerWert
         Get
-            Return TP_TechnischerWert.bac
+            Return TP_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -67,7 +67,7 @@ Public Class Last
     <ComponentModel.ReadOnly(True)>
     Public ReadOnly Property JL As DriveControl.Einheiten.TechnischerWert
         Get
-            Return JL_TechnischerWert.bac
+            Return JL_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -184,8 +184,8 @@ Public Class Last
 
         ' The field's own MassID is used so the restored value keeps its quantity, torque here and
         ' inertia below.
-        TP_TechnischerWert.bac = riemenLast.Prozessmoment.ToDriveControl(TP_TechnischerWert.MassID)
-        JL_TechnischerWert.bac = riemenLast.MassenträgheitLast.ToDriveControl(JL_TechnischerWert.MassID)
+        TP_TechnischerWert.TechnischerWert = riemenLast.Prozessmoment.ToDriveControl(TP_TechnischerWert.MassID)
+        JL_TechnischerWert.TechnischerWert = riemenLast.MassenträgheitLast.ToDriveControl(JL_TechnischerWert.MassID)
 
         ' This field is never Nothing after loading; if the project holds no calculator data, the
         ' constructor receives Nothing as its entity.
@@ -229,8 +229,8 @@ Public Class Last
             Dim druckElemente As New List(Of DruckElement)
             'ZU DRUCKENDE WERTE BESCHAFFEN           
             'Kalk Wert 1
-            Dim prozessmoment As DriveControl.Einheiten.TechnischerWert = TP_TechnischerWert.bac.ToAnzeigeWert
-            Dim massentraegheit As DriveControl.Einheiten.TechnischerWert = JL_TechnischerWert.bac.ToAnzeigeWert
+            Dim prozessmoment As DriveControl.Einheiten.TechnischerWert = TP_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim massentraegheit As DriveControl.Einheiten.TechnischerWert = JL_TechnischerWert.TechnischerWert.ToAnzeigeWert
             'NEUES DRUCKELEMENT AN LISTE ANHÄNGEN    
             druckElemente.Add(New DruckElement("norrovio_Prozessmoment", "T<sub>P</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(prozessmoment.Wert), prozessmoment.Einheit.Einheit))
             druckElemente.Add(New DruckElement("norrovio_lblMassentraegheitLast", "J<sub>L</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(massentraegheit.Wert), massentraegheit.Einheit.Einheit))

@@ -59,28 +59,28 @@ Namespace UI.Last.Controls.RitzelZahnstange
 		<System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
 		Public ReadOnly Property D As NORROVIO.DriveControl.Einheiten.TechnischerWert
 			Get
-				Return D_TechnischerWert.bac
+				Return D_TechnischerWert.TechnischerWert
 			End Get
 		End Property
 
 		<System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
 		Public ReadOnly Property JR As NORROVIO.DriveControl.Einheiten.TechnischerWert
 			Get
-				Return JR_TechnischerWert.bac
+				Return JR_TechnischerWert.TechnischerWert
 			End Get
 		End Property
 
 		<System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
 		Public ReadOnly Property Beta As NORROVIO.DriveControl.Einheiten.TechnischerWert
 			Get
-				Return Beta_TechnischerWert.bac
+				Return Beta_TechnischerWert.TechnischerWert
 			End Get
 		End Property
 
 		<System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
 		Public ReadOnly Property Alpha As NORROVIO.DriveControl.Einheiten.TechnischerWert
 			Get
-				Return Alpha_TechnischerWert.bac
+				Return Alpha_TechnischerWert.TechnischerWert
 			End Get
 		End Property
 
@@ -94,14 +94,14 @@ Namespace UI.Last.Controls.RitzelZahnstange
 		<System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
 		Public ReadOnly Property Eta As NORROVIO.DriveControl.Einheiten.TechnischerWert
 			Get
-				Return Eta_TechnischerWert.bac
+				Return Eta_TechnischerWert.TechnischerWert
 			End Get
 		End Property
 
 		<System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
 		Public ReadOnly Property Linearsteifigkeit As NORROVIO.DriveControl.Einheiten.TechnischerWert
 			Get
-				Return Linearsteifigkeit_TechnischerWert.bac
+				Return Linearsteifigkeit_TechnischerWert.TechnischerWert
 			End Get
 		End Property
 
@@ -300,8 +300,8 @@ Namespace UI.Last.Controls.RitzelZahnstange
 		<System.ComponentModel.ReadOnly(True)>
 		Public Property AKalkWert As Double Implements IKraftangriffspunktSupport.AKalkWert
 			Get
-				' Reads through bac, while the setter writes KalkWert.
-				Return A_TechnischerWert.bac.GetKalkWert()
+				' Reads through TechnischerWert, while the setter writes KalkWert.
+				Return A_TechnischerWert.TechnischerWert.GetKalkWert()
 			End Get
 			Set(value As Double)
 				A_TechnischerWert.KalkWert = value
@@ -411,7 +411,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
 
 		Public Function GetLast() As LastObjekt Implements ILastControl.GetLast
 			Dim last = New NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.RitzelZahnstange.Applikation
-			last.AxialerLastangriffspunkt = V5.Regelstrecke.TechnischerWert.FromDriveControl(A_TechnischerWert.bac)
+			last.AxialerLastangriffspunkt = V5.Regelstrecke.TechnischerWert.FromDriveControl(A_TechnischerWert.TechnischerWert)
 			last.Teilkreisdurchmesser = V5.Regelstrecke.TechnischerWert.FromDriveControl(D)
 			last.MassenträgheitRitzel = V5.Regelstrecke.TechnischerWert.FromDriveControl(JR)
 			last.SchrägungswinkelRitzel = V5.Regelstrecke.TechnischerWert.FromDriveControl(Beta)
@@ -430,15 +430,15 @@ Namespace UI.Last.Controls.RitzelZahnstange
 			' Applikation.
 			Dim last = DirectCast(lastEntity, NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.RitzelZahnstange.Applikation)
 			' Each value is restored with the Maß of its own field.
-			A_TechnischerWert.bac = last.AxialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
-			D_TechnischerWert.bac = last.Teilkreisdurchmesser.ToDriveControl(D_TechnischerWert.MassID)
-			JR_TechnischerWert.bac = last.MassenträgheitRitzel.ToDriveControl(JR_TechnischerWert.MassID)
-			Beta_TechnischerWert.bac = last.SchrägungswinkelRitzel.ToDriveControl(Beta_TechnischerWert.MassID)
-			Alpha_TechnischerWert.bac = last.Neigung.ToDriveControl(Alpha_TechnischerWert.MassID)
+			A_TechnischerWert.TechnischerWert = last.AxialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
+			D_TechnischerWert.TechnischerWert = last.Teilkreisdurchmesser.ToDriveControl(D_TechnischerWert.MassID)
+			JR_TechnischerWert.TechnischerWert = last.MassenträgheitRitzel.ToDriveControl(JR_TechnischerWert.MassID)
+			Beta_TechnischerWert.TechnischerWert = last.SchrägungswinkelRitzel.ToDriveControl(Beta_TechnischerWert.MassID)
+			Alpha_TechnischerWert.TechnischerWert = last.Neigung.ToDriveControl(Alpha_TechnischerWert.MassID)
 			' Only the number is taken for µ, matching how Mi writes it.
 			Mi_TechnischerWertTextBox.Wert = last.Reibung.Wert
-			Eta_TechnischerWert.bac = last.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
-			Linearsteifigkeit_TechnischerWert.bac = last.Linearsteifigkeit.ToDriveControl(Linearsteifigkeit_TechnischerWert.MassID)
+			Eta_TechnischerWert.TechnischerWert = last.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
+			Linearsteifigkeit_TechnischerWert.TechnischerWert = last.Linearsteifigkeit.ToDriveControl(Linearsteifigkeit_TechnischerWert.MassID)
 
 			' A new Gesamtsystem is always created, even from a Nothing entity, so after loading
 			' the field is never Nothing.
@@ -464,14 +464,14 @@ Namespace UI.Last.Controls.RitzelZahnstange
 
 				' The values are converted to the unit currently shown before formatting, so the
 				' printout matches the screen.
-				Dim aTW = A_TechnischerWert.bac.ToAnzeigeWert
-				Dim dTW = D_TechnischerWert.bac.ToAnzeigeWert
-				Dim jrTW = JR_TechnischerWert.bac.ToAnzeigeWert
-				Dim betaTW = Beta_TechnischerWert.bac.ToAnzeigeWert
-				Dim alphaTW = Alpha_TechnischerWert.bac.ToAnzeigeWert
+				Dim aTW = A_TechnischerWert.TechnischerWert.ToAnzeigeWert
+				Dim dTW = D_TechnischerWert.TechnischerWert.ToAnzeigeWert
+				Dim jrTW = JR_TechnischerWert.TechnischerWert.ToAnzeigeWert
+				Dim betaTW = Beta_TechnischerWert.TechnischerWert.ToAnzeigeWert
+				Dim alphaTW = Alpha_TechnischerWert.TechnischerWert.ToAnzeigeWert
 				Dim miW = Mi.Wert
-				Dim etaTW = Eta_TechnischerWert.bac.ToAnzeigeWert
-				Dim collinearsteifigkeitTW = Linearsteifigkeit_TechnischerWert.bac.ToAnzeigeWert
+				Dim etaTW = Eta_TechnischerWert.TechnischerWert.ToAnzeigeWert
+				Dim collinearsteifigkeitTW = Linearsteifigkeit_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
 				l.Add(
 				New DruckElement(

@@ -49,7 +49,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
         <System.ComponentModel.ReadOnly(True)>
         Public ReadOnly Property M As NORROVIO.DriveControl.Einheiten.TechnischerWert
             Get
-                Return M_TechnischerWert.bac
+                Return M_TechnischerWert.TechnischerWert
             End Get
         End Property
 
@@ -57,7 +57,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
         <System.ComponentModel.ReadOnly(True)>
         Public ReadOnly Property FP As NORROVIO.DriveControl.Einheiten.TechnischerWert
             Get
-                Return FP_TechnischerWert.bac
+                Return FP_TechnischerWert.TechnischerWert
             End Get
         End Property
         ''' <summary>
@@ -195,8 +195,8 @@ Namespace UI.Last.Controls.RitzelZahnstange
 
             ' Each value is converted using the field's own MassID, so the mass and the process
             ' force land in their own measure.
-            Me.M_TechnischerWert.bac = RitzelZahnstangeEntity.MasseLast.ToDriveControl(Me.M_TechnischerWert.MassID)
-            Me.FP_TechnischerWert.bac = RitzelZahnstangeEntity.ZusätzlicheProzesskraft.ToDriveControl(Me.FP_TechnischerWert.MassID)
+            Me.M_TechnischerWert.TechnischerWert = RitzelZahnstangeEntity.MasseLast.ToDriveControl(Me.M_TechnischerWert.MassID)
+            Me.FP_TechnischerWert.TechnischerWert = RitzelZahnstangeEntity.ZusätzlicheProzesskraft.ToDriveControl(Me.FP_TechnischerWert.MassID)
             ' If the saved load has no inertia system, Nothing reaches the Gesamtsystem
             ' constructor instead of the step being skipped. So after SetLast the field always
             ' holds an object.
@@ -228,8 +228,8 @@ Namespace UI.Last.Controls.RitzelZahnstange
 
                 ' The report uses the display value with its own unit, so the printed number and
                 ' unit match what the user sees.
-                Dim mWert As DriveControl.Einheiten.TechnischerWert = M_TechnischerWert.bac.ToAnzeigeWert()
-                Dim fpWert As DriveControl.Einheiten.TechnischerWert = FP_TechnischerWert.bac.ToAnzeigeWert()
+                Dim mWert As DriveControl.Einheiten.TechnischerWert = M_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+                Dim fpWert As DriveControl.Einheiten.TechnischerWert = FP_TechnischerWert.TechnischerWert.ToAnzeigeWert()
 
                 druckElemente.Add(New DruckElement("norrovio_TTLastmasse", "m", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(mWert.Wert), mWert.Einheit.Einheit))
                 druckElemente.Add(New DruckElement("norrovio_RZS_Fp", "F<sub>P</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(fpWert.Wert), fpWert.Einheit.Einheit))

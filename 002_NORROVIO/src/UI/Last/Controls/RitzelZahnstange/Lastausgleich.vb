@@ -49,14 +49,14 @@ Partial Public Class Lastausgleich
     <System.ComponentModel.ReadOnly(True), System.ComponentModel.Browsable(False)>
     Public ReadOnly Property MC As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return MC_TechnischerWert.bac
+            Return MC_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     <System.ComponentModel.ReadOnly(True), System.ComponentModel.Browsable(False)>
     Public ReadOnly Property FC As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return FC_TechnischerWert.bac
+            Return FC_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -168,8 +168,8 @@ Partial Public Class Lastausgleich
         Dim entity = DirectCast(lastEntity, NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.RitzelZahnstange.Lastausgleich)
         ' Each value is converted with its field's own MassID, so the mass stays a Masse and the
         ' force stays a Kraft.
-        Me.MC_TechnischerWert.bac = entity.Ausgleichsmasse.ToDriveControl(Me.MC_TechnischerWert.MassID)
-        Me.FC_TechnischerWert.bac = entity.Ausgleichskraft.ToDriveControl(Me.FC_TechnischerWert.MassID)
+        Me.MC_TechnischerWert.TechnischerWert = entity.Ausgleichsmasse.ToDriveControl(Me.MC_TechnischerWert.MassID)
+        Me.FC_TechnischerWert.TechnischerWert = entity.Ausgleichskraft.ToDriveControl(Me.FC_TechnischerWert.MassID)
         ' SetLast always leaves this field non-null: when the saved object has no calculator
         ' system, a Gesamtsystem is still constructed from Nothing.
         _massenTraegheitGesamtsystem = New Gesamtsystem(entity.MassentraegheitGesamtsystem?.InEntitaetLaden())
@@ -192,8 +192,8 @@ Partial Public Class Lastausgleich
         Get
             Dim result = New List(Of NORROVIO.UI.Drucken.DruckElement)
 
-            Dim mcAnzeige = Me.MC_TechnischerWert.bac.ToAnzeigeWert()
-            Dim fcAnzeige = Me.FC_TechnischerWert.bac.ToAnzeigeWert()
+            Dim mcAnzeige = Me.MC_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim fcAnzeige = Me.FC_TechnischerWert.TechnischerWert.ToAnzeigeWert()
 
             ' Codes and labels match the screen tips and Bezeichnung set in the designer; keep
             ' them in step. Values print in the unit currently shown.

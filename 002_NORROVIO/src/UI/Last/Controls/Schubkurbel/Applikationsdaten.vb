@@ -66,28 +66,27 @@ Public Class Applikationsdaten
     <System.ComponentModel.Browsable(False)>
     Public ReadOnly Property LK As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return LK_TechnischerWert.bac
+            Return LK_TechnischerWert.TechnischerWert
         End Get
     End Property
     <ComponentModel.ReadOnly(True)>
     <System.ComponentModel.Browsable(False)>
     Public ReadOnly Property MK As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return MK_TechnischerWert.bac
+            Return MK_TechnischerWert.TechnischerWert
         End Get
     End Property
     <ComponentModel.ReadOnly(True)>
     <System.ComponentModel.Browsable(False)>
     Public ReadOnly Property JK As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return JK_TechnischerWert.bac
+            Return JK_TechnischerWert.TechnischerWert
         End Get
     End Property
     <ComponentModel.ReadOnly(True)>
     <System.ComponentModel.Browsable(False)>
     Public ReadOnly Property SK As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            ' The checkbox field exposes its value through TechnischerWert rather than bac.
             Return SK_TechnischerWert.TechnischerWert
         End Get
     End Property
@@ -102,21 +101,21 @@ Public Class Applikationsdaten
     <System.ComponentModel.Browsable(False)>
     Public ReadOnly Property LS As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return LS_TechnischerWert.bac
+            Return LS_TechnischerWert.TechnischerWert
         End Get
     End Property
     <ComponentModel.ReadOnly(True)>
     <System.ComponentModel.Browsable(False)>
     Public ReadOnly Property MS As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return MS_TechnischerWert.bac
+            Return MS_TechnischerWert.TechnischerWert
         End Get
     End Property
     <ComponentModel.ReadOnly(True)>
     <System.ComponentModel.Browsable(False)>
     Public ReadOnly Property JS As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return JS_TechnischerWert.bac
+            Return JS_TechnischerWert.TechnischerWert
         End Get
     End Property
     <ComponentModel.ReadOnly(True)>
@@ -138,14 +137,14 @@ Public Class Applikationsdaten
     <System.ComponentModel.Browsable(False)>
     Public ReadOnly Property Alpha As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return Alpha_TechnischerWert.bac
+            Return Alpha_TechnischerWert.TechnischerWert
         End Get
     End Property
     <ComponentModel.ReadOnly(True)>
     <System.ComponentModel.Browsable(False)>
     Public ReadOnly Property X As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return X_TechnischerWert.bac
+            Return X_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -153,7 +152,7 @@ Public Class Applikationsdaten
     <System.ComponentModel.Browsable(False)>
     Public ReadOnly Property Eta As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return Eta_TechnischerWert.bac
+            Return Eta_TechnischerWert.TechnischerWert
         End Get
     End Property
     <ComponentModel.ReadOnly(True)>
@@ -170,7 +169,7 @@ Public Class Applikationsdaten
     <System.ComponentModel.Browsable(False)>
     Public ReadOnly Property Torsionssteifigkeit As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return Torsionssteifigkeit_TechnischerWert.bac
+            Return Torsionssteifigkeit_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -357,7 +356,7 @@ Public Class Applikationsdaten
     <System.ComponentModel.Browsable(False)>
     Public Property AKalkWert As Double Implements IKraftangriffspunktSupport.AKalkWert
         Get
-            Return A_TechnischerWert.bac.GetKalkWert()
+            Return A_TechnischerWert.TechnischerWert.GetKalkWert()
         End Get
         Set(value As Double)
             A_TechnischerWert.KalkWert = value
@@ -495,7 +494,7 @@ Public Class Applikationsdaten
     Public Function GetLast() As NORROVIO.Serialization.V5.Regelstrecke.LastObjekt Implements ILastControl.GetLast
         Dim l As New NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.Schubkurbel.Applikation
 
-        l.AxialerLastangriffspunkt = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(A_TechnischerWert.bac)
+        l.AxialerLastangriffspunkt = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(A_TechnischerWert.TechnischerWert)
         l.LängeKurbel = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(Me.LK)
         l.MasseKurbel = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(Me.MK)
         l.MassenträgheitKurbel = NORROVIO.Serialization.V5.Regelstrecke.TechnischerWert.FromDriveControl(Me.JK)
@@ -529,10 +528,10 @@ Public Class Applikationsdaten
 
         ' Each value is converted with the field's own MassID, so the stored value matches the
         ' dimension of the field it is loaded into.
-        A_TechnischerWert.bac = l.AxialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
-        LK_TechnischerWert.bac = l.LängeKurbel.ToDriveControl(LK_TechnischerWert.MassID)
-        MK_TechnischerWert.bac = l.MasseKurbel.ToDriveControl(MK_TechnischerWert.MassID)
-        JK_TechnischerWert.bac = l.MassenträgheitKurbel.ToDriveControl(JK_TechnischerWert.MassID)
+        A_TechnischerWert.TechnischerWert = l.AxialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
+        LK_TechnischerWert.TechnischerWert = l.LängeKurbel.ToDriveControl(LK_TechnischerWert.MassID)
+        MK_TechnischerWert.TechnischerWert = l.MasseKurbel.ToDriveControl(MK_TechnischerWert.MassID)
+        JK_TechnischerWert.TechnischerWert = l.MassenträgheitKurbel.ToDriveControl(JK_TechnischerWert.MassID)
         ' Checked is set after the value on purpose. If the box ends up ticked, CheckedChanged
         ' recomputes SK as LK/2 and overwrites the loaded SK. That is why LK must already be
         ' loaded at this point. SetLast does not set _changeIntern, so the handlers run and raise
@@ -540,18 +539,18 @@ Public Class Applikationsdaten
         SK_TechnischerWert.TechnischerWert = l.SchwerpunktKurbel.ToDriveControl(SK_TechnischerWert.MassID)
         SK_TechnischerWert.Checked = l.SchwerpunktKurbel.Checked
 
-        LS_TechnischerWert.bac = l.LängeSchubstange.ToDriveControl(LS_TechnischerWert.MassID)
-        MS_TechnischerWert.bac = l.MasseSchubstange.ToDriveControl(MS_TechnischerWert.MassID)
-        JS_TechnischerWert.bac = l.MassenträgheitSchubstange.ToDriveControl(JS_TechnischerWert.MassID)
+        LS_TechnischerWert.TechnischerWert = l.LängeSchubstange.ToDriveControl(LS_TechnischerWert.MassID)
+        MS_TechnischerWert.TechnischerWert = l.MasseSchubstange.ToDriveControl(MS_TechnischerWert.MassID)
+        JS_TechnischerWert.TechnischerWert = l.MassenträgheitSchubstange.ToDriveControl(JS_TechnischerWert.MassID)
         ' The same ordering rule applies here. LS is loaded first, so a ticked box derives SS from
         ' the loaded LS, not from the previous one.
         SS_TechnischerWert.TechnischerWert = l.SchwerpunktSchubstange.ToDriveControl(SS_TechnischerWert.MassID)
         SS_TechnischerWert.Checked = l.SchwerpunktSchubstange.Checked
 
-        Alpha_TechnischerWert.bac = l.Neigung.ToDriveControl(Alpha_TechnischerWert.MassID)
-        X_TechnischerWert.bac = l.Offset.ToDriveControl(X_TechnischerWert.MassID)
-        Eta_TechnischerWert.bac = l.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
-        Torsionssteifigkeit_TechnischerWert.bac = l.Torsionssteifigkeit.ToDriveControl(Torsionssteifigkeit_TechnischerWert.MassID)
+        Alpha_TechnischerWert.TechnischerWert = l.Neigung.ToDriveControl(Alpha_TechnischerWert.MassID)
+        X_TechnischerWert.TechnischerWert = l.Offset.ToDriveControl(X_TechnischerWert.MassID)
+        Eta_TechnischerWert.TechnischerWert = l.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
+        Torsionssteifigkeit_TechnischerWert.TechnischerWert = l.Torsionssteifigkeit.ToDriveControl(Torsionssteifigkeit_TechnischerWert.MassID)
 
         ' Only the number is taken from the file. The stored unit of Reibung is ignored, matching
         ' how Mi is built.
@@ -585,19 +584,19 @@ Public Class Applikationsdaten
         Get
             Dim druckElemente As New List(Of NORROVIO.UI.Drucken.DruckElement)
 
-            Dim AAnzeigeWert = A_TechnischerWert.bac.ToAnzeigeWert()
-            Dim LKAnzeigeWert = LK_TechnischerWert.bac.ToAnzeigeWert()
-            Dim MKAnzeigeWert = MK_TechnischerWert.bac.ToAnzeigeWert()
-            Dim JKAnzeigeWert = JK_TechnischerWert.bac.ToAnzeigeWert()
+            Dim AAnzeigeWert = A_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim LKAnzeigeWert = LK_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim MKAnzeigeWert = MK_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim JKAnzeigeWert = JK_TechnischerWert.TechnischerWert.ToAnzeigeWert()
             Dim SKAnzeigeWert = SK_TechnischerWert.TechnischerWert.ToAnzeigeWert()
-            Dim LSAnzeigeWert = LS_TechnischerWert.bac.ToAnzeigeWert()
-            Dim MSAnzeigeWert = MS_TechnischerWert.bac.ToAnzeigeWert()
-            Dim JSAnzeigeWert = JS_TechnischerWert.bac.ToAnzeigeWert()
+            Dim LSAnzeigeWert = LS_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim MSAnzeigeWert = MS_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim JSAnzeigeWert = JS_TechnischerWert.TechnischerWert.ToAnzeigeWert()
             Dim SSAnzeigeWert = SS_TechnischerWert.TechnischerWert.ToAnzeigeWert()
-            Dim AlphaAnzeigeWert = Alpha_TechnischerWert.bac.ToAnzeigeWert()
-            Dim XAnzeigeWert = X_TechnischerWert.bac.ToAnzeigeWert()
-            Dim EtaAnzeigeWert = Eta_TechnischerWert.bac.ToAnzeigeWert()
-            Dim cAnzeigeWert = Torsionssteifigkeit_TechnischerWert.bac.ToAnzeigeWert()
+            Dim AlphaAnzeigeWert = Alpha_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim XAnzeigeWert = X_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim EtaAnzeigeWert = Eta_TechnischerWert.TechnischerWert.ToAnzeigeWert()
+            Dim cAnzeigeWert = Torsionssteifigkeit_TechnischerWert.TechnischerWert.ToAnzeigeWert()
 
             druckElemente.Add(New UI.Drucken.DruckElement("norrovio_lblALN_x2",
                                                                   "A",

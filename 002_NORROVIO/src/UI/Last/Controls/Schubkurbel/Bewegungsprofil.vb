@@ -71,7 +71,7 @@ Namespace UI.Last.Controls.Schubkurbel
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property AlphaS As Einheiten.TechnischerWert
             Get
-                Return Me.AlphaS_TechnischerWert.bac
+                Return Me.AlphaS_TechnischerWert.TechnischerWert
             End Get
         End Property
 
@@ -85,7 +85,7 @@ Namespace UI.Last.Controls.Schubkurbel
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property Sl As Einheiten.TechnischerWert
             Get
-                Return Me.SL_TechnischerWert.bac
+                Return Me.SL_TechnischerWert.TechnischerWert
             End Get
         End Property
 
@@ -98,7 +98,7 @@ Namespace UI.Last.Controls.Schubkurbel
 
         Public ReadOnly Property PosMin As Einheiten.TechnischerWert
             Get
-                Return Me.PosMin_TechnischerWert.bac
+                Return Me.PosMin_TechnischerWert.TechnischerWert
             End Get
         End Property
 
@@ -112,7 +112,7 @@ Namespace UI.Last.Controls.Schubkurbel
         <Browsable(False), [ReadOnly](True)>
         Public ReadOnly Property PosMax As Einheiten.TechnischerWert
             Get
-                Return Me.PosMax_TechnischerWert.bac
+                Return Me.PosMax_TechnischerWert.TechnischerWert
             End Get
         End Property
 
@@ -351,10 +351,10 @@ Namespace UI.Last.Controls.Schubkurbel
 
             ' Each stored value is converted with the field's own MassID, so the field keeps its
             ' quantity.
-            Me.AlphaS_TechnischerWert.bac = customLast.StartwinkelKurbel.ToDriveControl(Me.AlphaS_TechnischerWert.MassID)
-            Me.SL_TechnischerWert.bac = customLast.StartpositionLast.ToDriveControl(Me.SL_TechnischerWert.MassID)
-            Me.PosMin_TechnischerWert.bac = customLast.MinimalePosition.ToDriveControl(Me.PosMin_TechnischerWert.MassID)
-            Me.PosMax_TechnischerWert.bac = customLast.MaximalePosition.ToDriveControl(Me.PosMax_TechnischerWert.MassID)
+            Me.AlphaS_TechnischerWert.TechnischerWert = customLast.StartwinkelKurbel.ToDriveControl(Me.AlphaS_TechnischerWert.MassID)
+            Me.SL_TechnischerWert.TechnischerWert = customLast.StartpositionLast.ToDriveControl(Me.SL_TechnischerWert.MassID)
+            Me.PosMin_TechnischerWert.TechnischerWert = customLast.MinimalePosition.ToDriveControl(Me.PosMin_TechnischerWert.MassID)
+            Me.PosMax_TechnischerWert.TechnischerWert = customLast.MaximalePosition.ToDriveControl(Me.PosMax_TechnischerWert.MassID)
 
         End Sub
 
@@ -382,10 +382,10 @@ Namespace UI.Last.Controls.Schubkurbel
 
                 ' The report lists the values as displayed, in the unit chosen in each field, not
                 ' the calculation values.
-                Dim alphaSkurbelWert = Me.AlphaS_TechnischerWert.bac.ToAnzeigeWert
-                Dim slWert = Me.SL_TechnischerWert.bac.ToAnzeigeWert
-                Dim posMinWert = Me.PosMin_TechnischerWert.bac.ToAnzeigeWert
-                Dim posMaxWert = Me.PosMax_TechnischerWert.bac.ToAnzeigeWert
+                Dim alphaSkurbelWert = Me.AlphaS_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim slWert = Me.SL_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim posMinWert = Me.PosMin_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim posMaxWert = Me.PosMax_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
                 erg.Add(New DruckElement("norrovio_SK_StartWinkel", "α<sub>S</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(alphaSkurbelWert.Wert), alphaSkurbelWert.Einheit.Einheit))
                 erg.Add(New DruckElement("norrovio_lblLinearStartPos", "S<sub>L</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(slWert.Wert), slWert.Einheit.Einheit))

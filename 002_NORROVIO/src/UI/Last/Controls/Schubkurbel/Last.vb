@@ -50,7 +50,7 @@ Public Class Last
     <ComponentModel.Browsable(False)>
     Public ReadOnly Property M As DriveControl.Einheiten.TechnischerWert
         Get
-            Return M_TechnischerWert.bac
+            Return M_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -62,7 +62,7 @@ Public Class Last
     <ComponentModel.Browsable(False)>
     Public ReadOnly Property FS As DriveControl.Einheiten.TechnischerWert
         Get
-            Return FS_TechnischerWert.bac
+            Return FS_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -166,8 +166,8 @@ Public Class Last
 		' pass the Schubkurbel load that GetLast produces.
 		Dim lastObjekt = DirectCast(lastEntity, Serialization.V5.Regelstrecke.LastObjekte.Schubkurbel.Last)
 		' The stored values are converted using each field's own MassID (mass here, force below).
-		Me.M_TechnischerWert.bac = lastObjekt.MasseLast.ToDriveControl(Me.M_TechnischerWert.MassID)
-		Me.FS_TechnischerWert.bac = lastObjekt.Schubkraft.ToDriveControl(Me.FS_TechnischerWert.MassID)
+		Me.M_TechnischerWert.TechnischerWert = lastObjekt.MasseLast.ToDriveControl(Me.M_TechnischerWert.MassID)
+		Me.FS_TechnischerWert.TechnischerWert = lastObjekt.Schubkraft.ToDriveControl(Me.FS_TechnischerWert.MassID)
 
 		' Runs even when no inertia data was saved: the constructor then gets Nothing, but the
 		' field still ends up holding an object, so the next GetLast passes its Entity on.
@@ -194,8 +194,8 @@ Public Class Last
 		Get
 			Dim result As New List(Of DruckElement)
 			' Printing uses the display value and its unit, not the calculation value.
-			Dim M_An = Me.M_TechnischerWert.bac.ToAnzeigeWert
-			Dim FS_An = Me.FS_TechnischerWert.bac.ToAnzeigeWert
+			Dim M_An = Me.M_TechnischerWert.TechnischerWert.ToAnzeigeWert
+			Dim FS_An = Me.FS_TechnischerWert.TechnischerWert.ToAnzeigeWert
 			' The text codes and labels match the screen tips and the Bezeichnung values set in
 			' the designer; keep them in step when changing either.
 			result.Add(New DruckElement("norrovio_TTLastmasse", "m", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(M_An.Wert), M_An.Einheit.Einheit))

@@ -42,28 +42,28 @@ Public Class Lastausgleich
     <ComponentModel.[ReadOnly](True)>
     Public ReadOnly Property MA() As DriveControl.Einheiten.TechnischerWert
         Get
-            Return MA_TechnischerWert.bac
+            Return MA_TechnischerWert.TechnischerWert
         End Get
     End Property
     <ComponentModel.Browsable(False)>
     <ComponentModel.[ReadOnly](True)>
     Public ReadOnly Property JA() As DriveControl.Einheiten.TechnischerWert
         Get
-            Return JA_TechnischerWert.bac
+            Return JA_TechnischerWert.TechnischerWert
         End Get
     End Property
     <ComponentModel.Browsable(False)>
     <ComponentModel.[ReadOnly](True)>
     Public ReadOnly Property LA() As DriveControl.Einheiten.TechnischerWert
         Get
-            Return LA_TechnischerWert.bac
+            Return LA_TechnischerWert.TechnischerWert
         End Get
     End Property
     <ComponentModel.Browsable(False)>
     <ComponentModel.[ReadOnly](True)>
     Public ReadOnly Property DA() As DriveControl.Einheiten.TechnischerWert
         Get
-            Return DA_TechnischerWert.bac
+            Return DA_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -162,10 +162,10 @@ Public Class Lastausgleich
         ' This is an implicit narrowing cast. The caller must pass a Schubkurbel Lastausgleich, or
         ' the assignment throws InvalidCastException.
         Dim lastausgleichObjekt As LastObjekte.Schubkurbel.Lastausgleich = lastEntity
-        MA_TechnischerWert.bac = lastausgleichObjekt.AusgleichsmasseKurbel.ToDriveControl(MA_TechnischerWert.MassID)
-        JA_TechnischerWert.bac = lastausgleichObjekt.MassenträgheitAusgleichsmasse.ToDriveControl(JA_TechnischerWert.MassID)
-        LA_TechnischerWert.bac = lastausgleichObjekt.AbstandAusgleichsmasseKurbeldrehpunkt.ToDriveControl(LA_TechnischerWert.MassID)
-        DA_TechnischerWert.bac = lastausgleichObjekt.WinkelAusgleichsmasseKurbel.ToDriveControl(DA_TechnischerWert.MassID)
+        MA_TechnischerWert.TechnischerWert = lastausgleichObjekt.AusgleichsmasseKurbel.ToDriveControl(MA_TechnischerWert.MassID)
+        JA_TechnischerWert.TechnischerWert = lastausgleichObjekt.MassenträgheitAusgleichsmasse.ToDriveControl(JA_TechnischerWert.MassID)
+        LA_TechnischerWert.TechnischerWert = lastausgleichObjekt.AbstandAusgleichsmasseKurbeldrehpunkt.ToDriveControl(LA_TechnischerWert.MassID)
+        DA_TechnischerWert.TechnischerWert = lastausgleichObjekt.WinkelAusgleichsmasseKurbel.ToDriveControl(DA_TechnischerWert.MassID)
 
         ' The constructor always runs, even when the saved load has no inertia-calculator system
         ' (the ?. then passes Nothing). So after SetLast the field is never Nothing. Before the
@@ -193,10 +193,10 @@ Public Class Lastausgleich
 
             ' Printing uses each value in the unit currently shown, so the printout matches the
             ' screen rather than the internal units.
-            Dim maAnzeige = MA_TechnischerWert.bac.ToAnzeigeWert
-            Dim jaAnzeige = JA_TechnischerWert.bac.ToAnzeigeWert
-            Dim laAnzeige = LA_TechnischerWert.bac.ToAnzeigeWert
-            Dim daAnzeige = DA_TechnischerWert.bac.ToAnzeigeWert
+            Dim maAnzeige = MA_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim jaAnzeige = JA_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim laAnzeige = LA_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim daAnzeige = DA_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
             ' The text codes and symbols are the same as the screen-tip codes and labels in the
             ' designer, so printed rows read like the panel. The order sets the printed row order.

@@ -44,14 +44,14 @@ Namespace UI.Last.Controls.Spindel
     <System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
     Public ReadOnly Property P As NORROVIO.DriveControl.Einheiten.TechnischerWert
       Get
-        Return P_TechnischerWert.bac
+        Return P_TechnischerWert.TechnischerWert
       End Get
     End Property
 
     <System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
     Public ReadOnly Property D As NORROVIO.DriveControl.Einheiten.TechnischerWert
       Get
-        Return D_TechnischerWert.bac
+        Return D_TechnischerWert.TechnischerWert
       End Get
     End Property
 
@@ -62,7 +62,7 @@ Namespace UI.Last.Controls.Spindel
     <System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
     Public ReadOnly Property JS As NORROVIO.DriveControl.Einheiten.TechnischerWert
       Get
-        Return JS_TechnischerWert.bac
+        Return JS_TechnischerWert.TechnischerWert
       End Get
     End Property
 
@@ -78,21 +78,21 @@ Namespace UI.Last.Controls.Spindel
     <System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
     Public ReadOnly Property Alpha As NORROVIO.DriveControl.Einheiten.TechnischerWert
       Get
-        Return Alpha_TechnischerWert.bac
+        Return Alpha_TechnischerWert.TechnischerWert
       End Get
     End Property
 
     <System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
     Public ReadOnly Property MT As NORROVIO.DriveControl.Einheiten.TechnischerWert
       Get
-        Return MT_TechnischerWert.bac
+        Return MT_TechnischerWert.TechnischerWert
       End Get
     End Property
 
     <System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
     Public ReadOnly Property MC As NORROVIO.DriveControl.Einheiten.TechnischerWert
       Get
-        Return MC_TechnischerWert.bac
+        Return MC_TechnischerWert.TechnischerWert
       End Get
     End Property
 
@@ -107,21 +107,21 @@ Namespace UI.Last.Controls.Spindel
     <System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
     Public ReadOnly Property Eta As NORROVIO.DriveControl.Einheiten.TechnischerWert
       Get
-        Return Eta_TechnischerWert.bac
+        Return Eta_TechnischerWert.TechnischerWert
       End Get
     End Property
 
     <System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
     Public ReadOnly Property Mr() As NORROVIO.DriveControl.Einheiten.TechnischerWert
       Get
-        Return Mr_TechnischerWert.bac
+        Return Mr_TechnischerWert.TechnischerWert
       End Get
     End Property
 
     <System.ComponentModel.Browsable(False), System.ComponentModel.ReadOnly(True)>
     Public ReadOnly Property Linearsteifigkeit As NORROVIO.DriveControl.Einheiten.TechnischerWert
       Get
-        Return Linearsteifigkeit_TechnischerWert.bac
+        Return Linearsteifigkeit_TechnischerWert.TechnischerWert
       End Get
     End Property
 
@@ -370,19 +370,19 @@ Namespace UI.Last.Controls.Spindel
     Public Sub SetLast(ByVal lastEntity As NORROVIO.Serialization.V5.Regelstrecke.LastObjekt, ByVal norrovioApps As NORROVIOApps) Implements ILastControl.SetLast
       ' DirectCast throws InvalidCastException unless the object is a Spindel Applikation.
       Dim applikationsDaten As NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.Spindel.Applikation = DirectCast(lastEntity, NORROVIO.Serialization.V5.Regelstrecke.LastObjekte.Spindel.Applikation)
-      P_TechnischerWert.bac = applikationsDaten.Gewindesteigung.ToDriveControl(P_TechnischerWert.MassID)
-      D_TechnischerWert.bac = applikationsDaten.Durchmesser.ToDriveControl(D_TechnischerWert.MassID)
-      JS_TechnischerWert.bac = applikationsDaten.Massenträgheit.ToDriveControl(JS_TechnischerWert.MassID)
+      P_TechnischerWert.TechnischerWert = applikationsDaten.Gewindesteigung.ToDriveControl(P_TechnischerWert.MassID)
+      D_TechnischerWert.TechnischerWert = applikationsDaten.Durchmesser.ToDriveControl(D_TechnischerWert.MassID)
+      JS_TechnischerWert.TechnischerWert = applikationsDaten.Massenträgheit.ToDriveControl(JS_TechnischerWert.MassID)
       ' The coefficients are set from the bare Wert, because these fields have no unit to convert
       ' into.
       MiS_TechnischerWertTextBox.Wert = applikationsDaten.ReibkoeffizientSpindelUmlaufmutter.Wert
-      Alpha_TechnischerWert.bac = applikationsDaten.Neigung.ToDriveControl(Alpha_TechnischerWert.MassID)
-      MT_TechnischerWert.bac = applikationsDaten.MasseTisch.ToDriveControl(MT_TechnischerWert.MassID)
-      MC_TechnischerWert.bac = applikationsDaten.Ausgleichsmasse.ToDriveControl(MC_TechnischerWert.MassID)
+      Alpha_TechnischerWert.TechnischerWert = applikationsDaten.Neigung.ToDriveControl(Alpha_TechnischerWert.MassID)
+      MT_TechnischerWert.TechnischerWert = applikationsDaten.MasseTisch.ToDriveControl(MT_TechnischerWert.MassID)
+      MC_TechnischerWert.TechnischerWert = applikationsDaten.Ausgleichsmasse.ToDriveControl(MC_TechnischerWert.MassID)
       MiT_TechnischerWertTextBox.Wert = applikationsDaten.Reibkoeffizient.Wert
-      Eta_TechnischerWert.bac = applikationsDaten.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
-      Mr_TechnischerWert.bac = applikationsDaten.Reibmoment.ToDriveControl(Mr_TechnischerWert.MassID)
-      Linearsteifigkeit_TechnischerWert.bac = applikationsDaten.Linearsteifigkeit.ToDriveControl(Linearsteifigkeit_TechnischerWert.MassID)
+      Eta_TechnischerWert.TechnischerWert = applikationsDaten.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
+      Mr_TechnischerWert.TechnischerWert = applikationsDaten.Reibmoment.ToDriveControl(Mr_TechnischerWert.MassID)
+      Linearsteifigkeit_TechnischerWert.TechnischerWert = applikationsDaten.Linearsteifigkeit.ToDriveControl(Linearsteifigkeit_TechnischerWert.MassID)
       ' A Gesamtsystem is always created, even when the saved one is missing. In that case the
       ' constructor receives Nothing.
       _massenTraegheitGesamtsystemJS = New [Lib].Rechner.Mtr.Gesamtsystem(applikationsDaten.MassentraegheitGesamtsystemJS?.InEntitaetLaden)
@@ -416,19 +416,19 @@ Namespace UI.Last.Controls.Spindel
       Get
         Dim retVal As New List(Of DruckElement)
 
-        Dim P As NORROVIO.DriveControl.Einheiten.TechnischerWert = P_TechnischerWert.bac.ToAnzeigeWert
-        Dim D As NORROVIO.DriveControl.Einheiten.TechnischerWert = D_TechnischerWert.bac.ToAnzeigeWert
-        Dim JS As NORROVIO.DriveControl.Einheiten.TechnischerWert = JS_TechnischerWert.bac.ToAnzeigeWert
+        Dim P As NORROVIO.DriveControl.Einheiten.TechnischerWert = P_TechnischerWert.TechnischerWert.ToAnzeigeWert
+        Dim D As NORROVIO.DriveControl.Einheiten.TechnischerWert = D_TechnischerWert.TechnischerWert.ToAnzeigeWert
+        Dim JS As NORROVIO.DriveControl.Einheiten.TechnischerWert = JS_TechnischerWert.TechnischerWert.ToAnzeigeWert
         ' The local variable hides the property of the same name, so Me. is needed to read the
         ' property.
         Dim MiS As Double = Me.MiS.Wert
-        Dim neigung As NORROVIO.DriveControl.Einheiten.TechnischerWert = Alpha_TechnischerWert.bac.ToAnzeigeWert
-        Dim MT As NORROVIO.DriveControl.Einheiten.TechnischerWert = MT_TechnischerWert.bac.ToAnzeigeWert
-        Dim MC As NORROVIO.DriveControl.Einheiten.TechnischerWert = MC_TechnischerWert.bac.ToAnzeigeWert
+        Dim neigung As NORROVIO.DriveControl.Einheiten.TechnischerWert = Alpha_TechnischerWert.TechnischerWert.ToAnzeigeWert
+        Dim MT As NORROVIO.DriveControl.Einheiten.TechnischerWert = MT_TechnischerWert.TechnischerWert.ToAnzeigeWert
+        Dim MC As NORROVIO.DriveControl.Einheiten.TechnischerWert = MC_TechnischerWert.TechnischerWert.ToAnzeigeWert
         Dim MiT As Double = Me.MiT.Wert
-        Dim Mr As NORROVIO.DriveControl.Einheiten.TechnischerWert = Mr_TechnischerWert.bac.ToAnzeigeWert
-        Dim Eta As NORROVIO.DriveControl.Einheiten.TechnischerWert = Eta_TechnischerWert.bac.ToAnzeigeWert
-        Dim Ld As NORROVIO.DriveControl.Einheiten.TechnischerWert = Linearsteifigkeit_TechnischerWert.bac.ToAnzeigeWert
+        Dim Mr As NORROVIO.DriveControl.Einheiten.TechnischerWert = Mr_TechnischerWert.TechnischerWert.ToAnzeigeWert
+        Dim Eta As NORROVIO.DriveControl.Einheiten.TechnischerWert = Eta_TechnischerWert.TechnischerWert.ToAnzeigeWert
+        Dim Ld As NORROVIO.DriveControl.Einheiten.TechnischerWert = Linearsteifigkeit_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
         retVal.Add(New DruckElement("norrovio_lblGewPSpindel", "P", ZahlenformatManager.Instance.GetZahlFormatiert(P.Wert), P.Einheit.Einheit))
         retVal.Add(New DruckElement("norrovio_lblDurchmesserSpindel", "d", ZahlenformatManager.Instance.GetZahlFormatiert(D.Wert), D.Einheit.Einheit))

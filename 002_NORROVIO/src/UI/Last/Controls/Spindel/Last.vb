@@ -41,7 +41,7 @@ Public Class Last
     <ComponentModel.ReadOnly(True)>
     Public ReadOnly Property FP As DriveControl.Einheiten.TechnischerWert
         Get
-            Return FP_TechnischerWert.bac
+            Return FP_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -49,7 +49,7 @@ Public Class Last
     <ComponentModel.ReadOnly(True)>
     Public ReadOnly Property M As DriveControl.Einheiten.TechnischerWert
         Get
-            Return M_TechnischerWert.bac
+            Return M_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -127,8 +127,8 @@ Public Class Last
 
         ' Reading with the control's own MassID keeps force and mass in the quantity each field
         ' expects.
-        FP_TechnischerWert.bac = spindelLast.ZusätzlicheProzesskraft.ToDriveControl(FP_TechnischerWert.MassID)
-        M_TechnischerWert.bac = spindelLast.MasseLast.ToDriveControl(M_TechnischerWert.MassID)
+        FP_TechnischerWert.TechnischerWert = spindelLast.ZusätzlicheProzesskraft.ToDriveControl(FP_TechnischerWert.MassID)
+        M_TechnischerWert.TechnischerWert = spindelLast.MasseLast.ToDriveControl(M_TechnischerWert.MassID)
 
         ' Temporär hinzugefügt - Wird bereits bei Berechnung gespeichert
         _massenTraegheitGesamtsystem = New [Lib].Rechner.Mtr.Gesamtsystem(spindelLast.MassentraegheitGesamtsystem?.InEntitaetLaden())
@@ -173,8 +173,8 @@ Public Class Last
             Dim drucken As New List(Of DruckElement)
             ' Printed values use each field's display unit. Text codes and labels match the screen
             ' tips set for the fields.
-            Dim fpWert = FP_TechnischerWert.bac.ToAnzeigeWert
-            Dim mWert = M_TechnischerWert.bac.ToAnzeigeWert
+            Dim fpWert = FP_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim mWert = M_TechnischerWert.TechnischerWert.ToAnzeigeWert
             drucken.Add(New DruckElement("norrovio_RZS_Fp", "F<sub>P</sub>", ZahlenformatManager.Instance.GetZahlFormatiert(fpWert.Wert), fpWert.Einheit.Einheit))
             drucken.Add(New DruckElement("norrovio_TTLastmasse", "m", ZahlenformatManager.Instance.GetZahlFormatiert(mWert.Wert), mWert.Einheit.Einheit))
 

@@ -40,19 +40,19 @@ Public Class Antriebswalze
 	''' </summary>
 	<Browsable(False), [ReadOnly](True)> Public ReadOnly Property DA As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return DA_TechnischerWert.bac
+            Return DA_TechnischerWert.TechnischerWert
         End Get
     End Property
 
 	<Browsable(False), [ReadOnly](True)> Public ReadOnly Property JA As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return JA_TechnischerWert.bac
+            Return JA_TechnischerWert.TechnischerWert
         End Get
     End Property
 
 	<Browsable(False), [ReadOnly](True)> Public ReadOnly Property MA As NORROVIO.DriveControl.Einheiten.TechnischerWert
         Get
-            Return MA_TechnischerWert.bac
+            Return MA_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -193,9 +193,9 @@ Public Class Antriebswalze
 	Public Sub SetLast(lastEntity As LastObjekt, norrovioApps As DriveControl.Regelstrecke.Last.Einstellungen.NORROVIOApps) Implements ILastControl.SetLast
         ' The caller must pass a LastObjekt that converts to an Antriebswalze.
         Dim typedEntity = lastEntity.ConvertTo(Of LastObjekte.Wickler.Antriebswalze)
-		DA_TechnischerWert.bac = typedEntity.Durchmesser.ToDriveControl(DA_TechnischerWert.MassID)
-		JA_TechnischerWert.bac = typedEntity.Massenträgheit.ToDriveControl(JA_TechnischerWert.MassID)
-        MA_TechnischerWert.bac = typedEntity.Masse.ToDriveControl(MA_TechnischerWert.MassID)
+		DA_TechnischerWert.TechnischerWert = typedEntity.Durchmesser.ToDriveControl(DA_TechnischerWert.MassID)
+		JA_TechnischerWert.TechnischerWert = typedEntity.Massenträgheit.ToDriveControl(JA_TechnischerWert.MassID)
+        MA_TechnischerWert.TechnischerWert = typedEntity.Masse.ToDriveControl(MA_TechnischerWert.MassID)
 
         ' Always builds a new system, even when the saved data holds none. After loading, this
         ' field is never Nothing.
@@ -221,9 +221,9 @@ Public Class Antriebswalze
 
             ' Values are printed in their display units through the shared number format. Text
             ' codes and labels match the ones set on the fields in the designer.
-            Dim DATW = DA_TechnischerWert.bac.ToAnzeigeWert
-            Dim JATW = JA_TechnischerWert.bac.ToAnzeigeWert
-            Dim MATW = MA_TechnischerWert.bac.ToAnzeigeWert
+            Dim DATW = DA_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim JATW = JA_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim MATW = MA_TechnischerWert.TechnischerWert.ToAnzeigeWert
             _druckElemente.Add(New Drucken.DruckElement("norrovio_lblWDa", "D<sub>A</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(DATW.Wert), DATW.Einheit.Einheit))
             _druckElemente.Add(New Drucken.DruckElement("norrovio_lblWJa", "J<sub>A</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(JATW.Wert), JATW.Einheit.Einheit))
             _druckElemente.Add(New Drucken.DruckElement("norrovio_lblWMa", "m<sub>A</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(MATW.Wert), MATW.Einheit.Einheit))

@@ -110,43 +110,43 @@ Namespace UI.Last.Controls.Wickler
 
         Public ReadOnly Property DWK() As DriveControl.Einheiten.TechnischerWert
             Get
-                Return DWK_TechnischerWert.bac
+                Return DWK_TechnischerWert.TechnischerWert
             End Get
         End Property
 
         Public ReadOnly Property DS() As DriveControl.Einheiten.TechnischerWert
             Get
-                Return DS_TechnischerWert.bac
+                Return DS_TechnischerWert.TechnischerWert
             End Get
         End Property
 
         Public ReadOnly Property JWK() As DriveControl.Einheiten.TechnischerWert
             Get
-                Return JWK_TechnischerWert.bac
+                Return JWK_TechnischerWert.TechnischerWert
             End Get
         End Property
 
         Public ReadOnly Property MWK() As DriveControl.Einheiten.TechnischerWert
             Get
-                Return MWK_TechnischerWert.bac
+                Return MWK_TechnischerWert.TechnischerWert
             End Get
         End Property
 
         Public ReadOnly Property Alpha() As DriveControl.Einheiten.TechnischerWert
             Get
-                Return Alpha_TechnischerWert.bac
+                Return Alpha_TechnischerWert.TechnischerWert
             End Get
         End Property
 
         Public ReadOnly Property Eta() As DriveControl.Einheiten.TechnischerWert
             Get
-                Return Eta_TechnischerWert.bac
+                Return Eta_TechnischerWert.TechnischerWert
             End Get
         End Property
 
         Public ReadOnly Property Torsionssteifigkeit() As DriveControl.Einheiten.TechnischerWert
             Get
-                Return Torsionssteifigkeit_TechnischerWert.bac
+                Return Torsionssteifigkeit_TechnischerWert.TechnischerWert
             End Get
         End Property
 
@@ -401,7 +401,7 @@ Namespace UI.Last.Controls.Wickler
         Public Property AKalkWert As Double Implements IKraftangriffspunktSupport.AKalkWert
             Get
                 ' Calculation value, not the displayed value in the chosen unit.
-                Return A_TechnischerWert.bac.GetKalkWert
+                Return A_TechnischerWert.TechnischerWert.GetKalkWert
             End Get
             Set(value As Double)
                 A_TechnischerWert.KalkWert = value
@@ -431,7 +431,7 @@ Namespace UI.Last.Controls.Wickler
             driveControlEntityInstance.WickelArt = Me.Wickelart
             driveControlEntityInstance.Richtung = Me.Richtung
             driveControlEntityInstance.Bewegung = Me.Bewegung
-            ' A goes through AKalkWert, which reads the same field as A_TechnischerWert.bac.
+            ' A goes through AKalkWert, which reads the same field as A_TechnischerWert.TechnischerWert.
             driveControlEntityInstance.A = Me.AKalkWert
             driveControlEntityInstance.Dwk = Me.DWK.GetKalkWert()
             driveControlEntityInstance.Ds = Me.DS.GetKalkWert()
@@ -475,7 +475,7 @@ Namespace UI.Last.Controls.Wickler
             lastEntity.Bewegung = Bewegung
             ' A is stored as AxialerLastangriffspunkt. SetLast reads the same property, so both
             ' sides must change together.
-            lastEntity.AxialerLastangriffspunkt = TechnischerWert.FromDriveControl(A_TechnischerWert.bac)
+            lastEntity.AxialerLastangriffspunkt = TechnischerWert.FromDriveControl(A_TechnischerWert.TechnischerWert)
             lastEntity.Kerndurchmesser = TechnischerWert.FromDriveControl(DWK)
             lastEntity.Startdurchmesser = TechnischerWert.FromDriveControl(DS)
             lastEntity.MassenträgheitWickelkern = TechnischerWert.FromDriveControl(JWK)
@@ -500,14 +500,14 @@ Namespace UI.Last.Controls.Wickler
             Bewegung = lastObj.Bewegung
             ' Each value is converted with the field's own MassID, so stored values land in the
             ' dimension the field expects.
-            A_TechnischerWert.bac = lastObj.AxialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
-            DWK_TechnischerWert.bac = lastObj.Kerndurchmesser.ToDriveControl(DWK_TechnischerWert.MassID)
-            DS_TechnischerWert.bac = lastObj.Startdurchmesser.ToDriveControl(DS_TechnischerWert.MassID)
-            JWK_TechnischerWert.bac = lastObj.MassenträgheitWickelkern.ToDriveControl(JWK_TechnischerWert.MassID)
-            MWK_TechnischerWert.bac = lastObj.MasseWickelkern.ToDriveControl(MWK_TechnischerWert.MassID)
-            Alpha_TechnischerWert.bac = lastObj.Neigung.ToDriveControl(Alpha_TechnischerWert.MassID)
-            Eta_TechnischerWert.bac = lastObj.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
-            Torsionssteifigkeit_TechnischerWert.bac = lastObj.Torsionssteifigkeit.ToDriveControl(Torsionssteifigkeit_TechnischerWert.MassID)
+            A_TechnischerWert.TechnischerWert = lastObj.AxialerLastangriffspunkt.ToDriveControl(A_TechnischerWert.MassID)
+            DWK_TechnischerWert.TechnischerWert = lastObj.Kerndurchmesser.ToDriveControl(DWK_TechnischerWert.MassID)
+            DS_TechnischerWert.TechnischerWert = lastObj.Startdurchmesser.ToDriveControl(DS_TechnischerWert.MassID)
+            JWK_TechnischerWert.TechnischerWert = lastObj.MassenträgheitWickelkern.ToDriveControl(JWK_TechnischerWert.MassID)
+            MWK_TechnischerWert.TechnischerWert = lastObj.MasseWickelkern.ToDriveControl(MWK_TechnischerWert.MassID)
+            Alpha_TechnischerWert.TechnischerWert = lastObj.Neigung.ToDriveControl(Alpha_TechnischerWert.MassID)
+            Eta_TechnischerWert.TechnischerWert = lastObj.Wirkungsgrad.ToDriveControl(Eta_TechnischerWert.MassID)
+            Torsionssteifigkeit_TechnischerWert.TechnischerWert = lastObj.Torsionssteifigkeit.ToDriveControl(Torsionssteifigkeit_TechnischerWert.MassID)
 
             ' A new Gesamtsystem is always created, even when the saved object has none and
             ' Nothing is passed. After loading, the field is therefore never Nothing.
@@ -540,14 +540,14 @@ Namespace UI.Last.Controls.Wickler
 
                 ' Print output uses display values in the unit chosen on screen, not the
                 ' calculation values used by FillDriveControlEntityInstance.
-                Dim aAnzeigeWert = A_TechnischerWert.bac.ToAnzeigeWert
-                Dim dwkAnzeigeWert = DWK_TechnischerWert.bac.ToAnzeigeWert
-                Dim dsAnzeigeWert = DS_TechnischerWert.bac.ToAnzeigeWert
-                Dim jwkAnzeigeWert = JWK_TechnischerWert.bac.ToAnzeigeWert
-                Dim mwkAnzeigeWert = MWK_TechnischerWert.bac.ToAnzeigeWert
-                Dim alphaAnzeigeWert = Alpha_TechnischerWert.bac.ToAnzeigeWert
-                Dim etaAnzeigeWert = Eta_TechnischerWert.bac.ToAnzeigeWert
-                Dim torsionAnzeigeWert = Torsionssteifigkeit_TechnischerWert.bac.ToAnzeigeWert
+                Dim aAnzeigeWert = A_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim dwkAnzeigeWert = DWK_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim dsAnzeigeWert = DS_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim jwkAnzeigeWert = JWK_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim mwkAnzeigeWert = MWK_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim alphaAnzeigeWert = Alpha_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim etaAnzeigeWert = Eta_TechnischerWert.TechnischerWert.ToAnzeigeWert
+                Dim torsionAnzeigeWert = Torsionssteifigkeit_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
                 ' Language codes and symbols mirror the on-screen fields, so the printout reads
                 ' like the panel.

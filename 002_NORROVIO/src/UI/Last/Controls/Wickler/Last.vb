@@ -68,13 +68,13 @@ Public Class Last
     ''' <value>Die Standardwerte der Last</value>
     Public ReadOnly Property FZ As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Fz_TechnischerWert.bac
+            Return Fz_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     Public ReadOnly Property FS As DriveControl.Einheiten.TechnischerWert
         Get
-            Return FS_TechnischerWert.bac
+            Return FS_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -212,8 +212,8 @@ Public Class Last
 
         ' Each value is converted with its own input's MassID, so the restored value takes the
         ' measure the designer set for that control.
-        Fz_TechnischerWert.bac = lastEntityWickler.Zugkraft.ToDriveControl(Fz_TechnischerWert.MassID)
-        FS_TechnischerWert.bac = lastEntityWickler.ZugkraftreduzierungTransportrollen.ToDriveControl(FS_TechnischerWert.MassID)
+        Fz_TechnischerWert.TechnischerWert = lastEntityWickler.Zugkraft.ToDriveControl(Fz_TechnischerWert.MassID)
+        FS_TechnischerWert.TechnischerWert = lastEntityWickler.ZugkraftreduzierungTransportrollen.ToDriveControl(FS_TechnischerWert.MassID)
 
     End Sub
 
@@ -243,10 +243,10 @@ Public Class Last
     Public ReadOnly Property DruckObjekte As List(Of DruckElement) Implements IDruckSteuerelement.DruckObjekte
         Get
             'Standardwerte der Last in anzeigeeinheiten umrechnen
-            Dim fzAnzeige As DriveControl.Einheiten.TechnischerWert = Fz_TechnischerWert.bac.ToAnzeigeWert
+            Dim fzAnzeige As DriveControl.Einheiten.TechnischerWert = Fz_TechnischerWert.TechnischerWert.ToAnzeigeWert
             ' Printing uses the values converted to display units, so the printout shows the unit
             ' that is currently displayed.
-            Dim fsAnzeige As DriveControl.Einheiten.TechnischerWert = FS_TechnischerWert.bac.ToAnzeigeWert
+            Dim fsAnzeige As DriveControl.Einheiten.TechnischerWert = FS_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
             Dim druckObjekts As New List(Of DruckElement)
 

@@ -26,18 +26,18 @@ Public Class Material
 
     Public ReadOnly Property B As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.B_TechnischerWert.bac
+            Return Me.B_TechnischerWert.TechnischerWert
         End Get
     End Property
     Public ReadOnly Property S As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.S_TechnischerWert.bac
+            Return Me.S_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     Public ReadOnly Property Roh As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.Roh_TechnischerWert.bac
+            Return Me.Roh_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -182,9 +182,9 @@ Public Class Material
         With material
             ' Each value is converted with the quantity of its target control (Länge for b and s,
             ' Dichte for ρ). Swapping the targets would mismatch the units.
-            Me.B_TechnischerWert.bac = .Bahnbreite.ToDriveControl(Me.B_TechnischerWert.MassID)
-            Me.S_TechnischerWert.bac = .Materialdicke.ToDriveControl(Me.S_TechnischerWert.MassID)
-            Me.Roh_TechnischerWert.bac = .Materialdichte.ToDriveControl(Me.Roh_TechnischerWert.MassID)
+            Me.B_TechnischerWert.TechnischerWert = .Bahnbreite.ToDriveControl(Me.B_TechnischerWert.MassID)
+            Me.S_TechnischerWert.TechnischerWert = .Materialdicke.ToDriveControl(Me.S_TechnischerWert.MassID)
+            Me.Roh_TechnischerWert.TechnischerWert = .Materialdichte.ToDriveControl(Me.Roh_TechnischerWert.MassID)
         End With
     End Sub
 
@@ -212,9 +212,9 @@ Public Class Material
 
             ' Printed values use display units, unlike FillDriveControlEntityInstance, which uses
             ' calculation units.
-            Dim anzeigewertB = Me.B_TechnischerWert.bac.ToAnzeigeWert
-            Dim anzeigewertS = Me.S_TechnischerWert.bac.ToAnzeigeWert
-            Dim anzeigewertRoh = Me.Roh_TechnischerWert.bac.ToAnzeigeWert
+            Dim anzeigewertB = Me.B_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim anzeigewertS = Me.S_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim anzeigewertRoh = Me.Roh_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
             ' Language codes and symbols repeat the screen tip codes and Bezeichnung set in the
             ' designer. Keep both places in step.

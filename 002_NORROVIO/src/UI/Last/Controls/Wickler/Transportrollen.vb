@@ -51,13 +51,13 @@ Namespace UI.Last.Controls.Wickler
 
     Public ReadOnly Property DT As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.DT_TechnischerWert.bac
+            Return Me.DT_TechnischerWert.TechnischerWert
         End Get
     End Property
 
     Public ReadOnly Property JT As DriveControl.Einheiten.TechnischerWert
         Get
-            Return Me.JT_TechnischerWert.bac
+            Return Me.JT_TechnischerWert.TechnischerWert
         End Get
     End Property
 
@@ -243,8 +243,8 @@ Namespace UI.Last.Controls.Wickler
     Public Sub SetLast(lastEntity As LastObjekt, norrovioApps As NORROVIOApps) Implements ILastControl.SetLast
         ' CType throws an InvalidCastException if lastEntity is any other load object type.
         Dim l As Serialization.V5.Regelstrecke.LastObjekte.Wickler.Transportrollen = CType(lastEntity, Serialization.V5.Regelstrecke.LastObjekte.Wickler.Transportrollen)
-        Me.DT_TechnischerWert.bac = l.Durchmesser.ToDriveControl(DT_TechnischerWert.MassID)
-        Me.JT_TechnischerWert.bac = l.Massenträgheit.ToDriveControl(JT_TechnischerWert.MassID)
+        Me.DT_TechnischerWert.TechnischerWert = l.Durchmesser.ToDriveControl(DT_TechnischerWert.MassID)
+        Me.JT_TechnischerWert.TechnischerWert = l.Massenträgheit.ToDriveControl(JT_TechnischerWert.MassID)
         ' CInt rounds the stored double to the nearest integer, with halves going to the even
         ' number. Only values 0 to 9 match an entry of the list bound in the constructor.
         Me.NTDropDown.SelectedValue = CInt(l.AnzahlTransportrollen.Wert)
@@ -264,8 +264,8 @@ Namespace UI.Last.Controls.Wickler
             Dim result As New List(Of Drucken.DruckElement)
             ' The printout uses display values in the display unit chosen by the user, while
             ' GetLast saves the values behind the controls.
-            Dim dtAnzeige As DriveControl.Einheiten.TechnischerWert = Me.DT_TechnischerWert.bac.ToAnzeigeWert
-            Dim jtAnzeige As DriveControl.Einheiten.TechnischerWert = Me.JT_TechnischerWert.bac.ToAnzeigeWert
+            Dim dtAnzeige As DriveControl.Einheiten.TechnischerWert = Me.DT_TechnischerWert.TechnischerWert.ToAnzeigeWert
+            Dim jtAnzeige As DriveControl.Einheiten.TechnischerWert = Me.JT_TechnischerWert.TechnischerWert.ToAnzeigeWert
 
 
             result.Add(New Drucken.DruckElement("norrovio_lblWDtr", "D<sub>T</sub>", DriveControl.ZahlenformatManager.Instance.GetZahlFormatiert(dtAnzeige.Wert), dtAnzeige.Einheit.Einheit))
