@@ -366,12 +366,12 @@ Public Class Einsatzdauer
     Private Sub SetDefaults() Implements NORROVIO.UI.Controls.IContainerInformation.SetDefaults
         tB_TechnischerWert.ResetValue()
         ' The default of 20000 is created in the box's current unit and measure.
-        tB_TechnischerWert.TechnischerWert = New NORROVIO.DriveControl.Einheiten.TechnischerWert(20000, tB_TechnischerWert.Einheit, tB_TechnischerWert.MassID)
-        NZTextBox.Wert = 1000
+        tB_TechnischerWert.TechnischerWert = New NORROVIO.DriveControl.Einheiten.TechnischerWert(NORROVIO.Lib.Standardwerte.Betriebsdauer, tB_TechnischerWert.Einheit, tB_TechnischerWert.MassID)
+        NZTextBox.Wert = NORROVIO.Lib.Standardwerte.AnzahlZyklen
         ' The default duty cycle is 100 %, and the default application factor is 1.
-        EinschaltdauerSpinEditor.Value = 100
+        EinschaltdauerSpinEditor.Value = NORROVIO.Lib.Standardwerte.Einschaltdauer
 
-        KATextBox.Wert = 1
+        KATextBox.Wert = NORROVIO.Lib.Standardwerte.KA
     End Sub
 
     ''' <summary>

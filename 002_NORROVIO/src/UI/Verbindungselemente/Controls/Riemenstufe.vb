@@ -407,9 +407,9 @@ Partial Public Class Riemenstufe
     ''' replaced. The diameters become 0.1 m (100 mm) and the efficiency 100 %.
     ''' </summary>
     Private Sub SetStandardwerte()
-        DM1          = 0.1
-        DM2          = 0.1
-        EtaProzent = 100
+        DM1          = NORROVIO.Lib.Standardwerte.Dm1
+        DM2          = NORROVIO.Lib.Standardwerte.Dm2
+        EtaProzent = NORROVIO.Lib.Standardwerte.Eta
     End Sub
 
     ''' <summary>

@@ -280,9 +280,9 @@ Public Class Stirnradstufe
 
   Private Sub SetStandardwerte()
     ' Defaults are in calculation units. The diameter fields reject zero, so they start at 0.1.
-    DM1 = 0.1
-    DM2 = 0.1
-    EtaProzent = 100
+    DM1 = NORROVIO.Lib.Standardwerte.Dm1
+    DM2 = NORROVIO.Lib.Standardwerte.Dm2
+    EtaProzent = NORROVIO.Lib.Standardwerte.Eta
   End Sub
 
 #End Region 'Methoden

@@ -247,8 +247,8 @@ Public Class Applikationsdaten
     Private Sub SetDefaults() Implements IContainerInformation.SetDefaults
         ' Efficiency 1 is the upper bound of the 0 to 1 range set in the designer. Both defaults
         ' are written in calculation units.
-        Me.Eta_TechnischerWert.KalkWert = 1
-        Me.Torsionssteifigkeit_TechnischerWert.KalkWert = 3437746.77
+        Me.Eta_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Wirkungsgrad
+        Me.Torsionssteifigkeit_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Torsionssteifigkeit
     End Sub
 
     Public Function GetLast() As Serialization.V5.Regelstrecke.LastObjekt Implements ILastControl(Of NORROVIO.DriveControl.Regelstrecke.Last.Drehtisch.Drehtisch).GetLast

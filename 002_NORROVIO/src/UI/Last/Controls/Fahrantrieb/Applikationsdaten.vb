@@ -399,7 +399,7 @@ Public Class Applikationsdaten
                 If keepIdentity Then
                     ' If the old type is not offered in the new list, type 1 is used, the same as
                     ' in SetDefaults.
-                    If Not Typ_UpDownListMitLabel.DropDownList.Items.Any(Function(i) selectedType.Equals(i.Value)) Then selectedType = 1
+                    If Not Typ_UpDownListMitLabel.DropDownList.Items.Any(Function(i) selectedType.Equals(i.Value)) Then selectedType = NORROVIO.Lib.Standardwerte.FahrantriebTyp
                     Typ_UpDownListMitLabel.SelectedValue = selectedType
                 End If
             End Using
@@ -556,15 +556,15 @@ Public Class Applikationsdaten
     ''' 0.02, η 1 (the allowed maximum) and type 1.
     ''' </summary>
     Private Sub SetDefaults() Implements IContainerInformation.SetDefaults 'Werte für Neuanlage
-        NR_UpDownListMitLabel.SelectedValue = 2
-        NRG_UpDownListMitLabel.SelectedValue = 2
-        DR_TechnischerWert.KalkWert = 0.1
-        DRG_TechnischerWert.KalkWert = 0.1
-        MIR_TechnischerWert.Wert = 0.5
-        Cr_TechnischerWert.Wert = 0.02
-        Eta_TechnischerWert.KalkWert = 1
-        Typ_UpDownListMitLabel.SelectedValue = 1
-        Linearsteifigkeit_TechnischerWert.KalkWert = 1.0E+10
+        NR_UpDownListMitLabel.SelectedValue = NORROVIO.Lib.Standardwerte.Nr
+        NRG_UpDownListMitLabel.SelectedValue = NORROVIO.Lib.Standardwerte.Nrg
+        DR_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Dr
+        DRG_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Drg
+        MIR_TechnischerWert.Wert = NORROVIO.Lib.Standardwerte.MiR
+        Cr_TechnischerWert.Wert = NORROVIO.Lib.Standardwerte.Cr
+        Eta_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.FahrantriebEta
+        Typ_UpDownListMitLabel.SelectedValue = NORROVIO.Lib.Standardwerte.FahrantriebTyp
+        Linearsteifigkeit_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Linearsteifigkeit
     End Sub
 
     ''' <summary>

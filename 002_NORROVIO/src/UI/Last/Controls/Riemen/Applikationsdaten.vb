@@ -55,7 +55,7 @@ Public Class Applikationsdaten
             twc.KalkWert = 0
             twc.Maximum = 89
             twc.Minimum = 1
-            twc.KalkWert = 32
+            twc.KalkWert = NORROVIO.Lib.Standardwerte.Gamma
         Else
             ' Werte updaten
             twc.KalkWert = 0
@@ -540,12 +540,12 @@ Public Class Applikationsdaten
     ''' angle gets the range of the smooth belt (-1..1, value 0).
     ''' </summary>
     Private Sub SetDefaults() Implements NORROVIO.UI.Controls.IContainerInformation.SetDefaults
-        Eta_TechnischerWert.KalkWert = 1
-        D1_TechnischerWert.KalkWert = 0.1
-        D2_TechnischerWert.KalkWert = 0.1
-        DS_TechnischerWert.KalkWert = 0.1
-        Mi_TechnischerWertTextBox.Wert = 0.5
-        Torsionssteifigkeit_TechnischerWert.KalkWert = 3437746.77
+        Eta_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Wirkungsgrad
+        D1_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.DurchmesserScheiben
+        D2_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.DurchmesserScheiben
+        DS_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.DurchmesserSpannrolle
+        Mi_TechnischerWertTextBox.Wert = NORROVIO.Lib.Standardwerte.MiRiemen
+        Torsionssteifigkeit_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Torsionssteifigkeit
         RiementypControl.AusgewählterRiementyp = DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.GlatterRiemen
         SetStandardGammaWert(Gamma_TechnischerWert, IstKeilriemen)
     End Sub

@@ -381,10 +381,10 @@ Namespace UI.Last.Controls.RitzelZahnstange
 		''' 10000000000.0 are calculation values, not display values.
 		''' </summary>
 		Private Sub SetDefaults() Implements NORROVIO.UI.Controls.IContainerInformation.SetDefaults
-			Eta_TechnischerWert.KalkWert = 1.0
-			D_TechnischerWert.KalkWert = 0.1
-			Mi_TechnischerWertTextBox.Wert = 0
-			Linearsteifigkeit_TechnischerWert.KalkWert = 10000000000.0
+			Eta_TechnischerWert.KalkWert = Standardwerte.Wirkungsgrad
+			D_TechnischerWert.KalkWert = Standardwerte.Teilkreisdurchmesser
+			Mi_TechnischerWertTextBox.Wert = Standardwerte.MiRitzelZahnstange
+			Linearsteifigkeit_TechnischerWert.KalkWert = Standardwerte.Linearsteifigkeit
 		End Sub
 
 		''' <summary>

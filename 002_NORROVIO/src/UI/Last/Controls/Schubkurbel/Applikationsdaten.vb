@@ -444,23 +444,23 @@ Public Class Applikationsdaten
         Dim oldChangeIntern = _changeIntern
         _changeIntern = True
         Try
-            LK_TechnischerWert.KalkWert = 0.1
-            LS_TechnischerWert.KalkWert = 0.2
+            LK_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.LängeKurbel
+            LS_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.LängeSchubstange
             ' The 0.05 written here is overwritten right away by LK/2. With LK = 0.1 that gives
             ' 0.05 again, so the defaults stay consistent.
-            SK_TechnischerWert.KalkWert = 0.05
+            SK_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.SchwerpunktKurbel
             ' While _changeIntern is True, the CheckedChanged handler returns early.
             ' SetSkTechnischerWert is therefore called explicitly on the next line to make SK
             ' read-only and derive it from LK.
             SK_TechnischerWert.Checked = True
             SetSkTechnischerWert()
             ' With LS = 0.2, the derived SS is 0.2 / 2 = 0.1, which is the same value.
-            SS_TechnischerWert.KalkWert = 0.1
+            SS_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.SchwerpunktSchubstange
             SS_TechnischerWert.Checked = True
             SetSsTechnischerWert()
-            Eta_TechnischerWert.KalkWert = 1
-            MiTextBox.Wert = 0
-            Torsionssteifigkeit_TechnischerWert.KalkWert = 3437746.77
+            Eta_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Wirkungsgrad
+            MiTextBox.Wert = NORROVIO.Lib.Standardwerte.MiSchubkurbel
+            Torsionssteifigkeit_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Torsionssteifigkeit
         Finally
             _changeIntern = oldChangeIntern
         End Try

@@ -308,7 +308,7 @@ Namespace UI.Last.Controls.Schubkurbel
         Private Sub SetDefaults() Implements IContainerInformation.SetDefaults
             Me.BewegungSwitch.Value = False
             Me.PositionSwitch.Value = False
-            Me.SL_TechnischerWert.KalkWert = 0.3
+            Me.SL_TechnischerWert.KalkWert = Standardwerte.StartpositionLast
         End Sub
 
         Public Sub Reset() Implements ILastControl.Reset

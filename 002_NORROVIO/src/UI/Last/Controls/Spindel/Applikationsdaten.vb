@@ -292,11 +292,11 @@ Namespace UI.Last.Controls.Spindel
     ''' its Minimum of 0 permits.
     ''' </summary>
     Private Sub SetDefaults() Implements IContainerInformation.SetDefaults
-      Eta_TechnischerWert.KalkWert = 1
-      P_TechnischerWert.KalkWert = 0.001
-      MiS_TechnischerWertTextBox.Wert = 0.1
-      MiT_TechnischerWertTextBox.Wert = 0
-      Linearsteifigkeit_TechnischerWert.KalkWert = 1.0E+10
+      Eta_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Wirkungsgrad
+      P_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Gewindesteigung
+      MiS_TechnischerWertTextBox.Wert = NORROVIO.Lib.Standardwerte.MiS_Spindel
+      MiT_TechnischerWertTextBox.Wert = NORROVIO.Lib.Standardwerte.MiT_Spindel
+      Linearsteifigkeit_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Linearsteifigkeit
     End Sub
 
     ''' <summary>

@@ -163,7 +163,7 @@ Public Class Antriebswalze
 
 	Private Sub SetDefaults() Implements IContainerInformation.SetDefaults
 		' Only the diameter gets a default. Inertia and mass keep their reset values.
-		DA_TechnischerWert.KalkWert = 0.1
+		DA_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.DurchmesserAntriebswalze
     End Sub
 
     ''' <summary>

@@ -447,11 +447,11 @@ Namespace UI.Last.Controls.Wickler
         ''' are not set here and keep their reset values.
         ''' </summary>
         Private Sub SetDefaults() Implements NORROVIO.UI.Controls.IContainerInformation.SetDefaults
-            DWK_TechnischerWert.KalkWert = 0.1
-            DS_TechnischerWert.KalkWert = 0.1
+            DWK_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Kerndurchmesser
+            DS_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Startdurchmesser
             ' 1 is the upper bound allowed by the efficiency field's Maximum.
-            Eta_TechnischerWert.KalkWert = 1
-            Torsionssteifigkeit_TechnischerWert.KalkWert = 3.43774677E+06
+            Eta_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Wirkungsgrad
+            Torsionssteifigkeit_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Torsionssteifigkeit
         End Sub
 
         Public Sub Reset() Implements ILastControl.Reset

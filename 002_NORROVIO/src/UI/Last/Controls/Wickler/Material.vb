@@ -148,8 +148,8 @@ Public Class Material
     Private Sub SetDefaults() Implements NORROVIO.UI.Controls.IContainerInformation.SetDefaults
         ' Roh gets no default. B and S both have AllowZero False, so they are given nonzero
         ' starting values in calculation units.
-        Me.B_TechnischerWert.KalkWert = 0.1
-        Me.S_TechnischerWert.KalkWert = 0.001
+        Me.B_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Bahnbreite
+        Me.S_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Materialdicke
     End Sub
 
     Public Sub Reset() Implements ILastControl.Reset

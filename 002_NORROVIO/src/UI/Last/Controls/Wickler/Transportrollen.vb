@@ -210,7 +210,7 @@ Namespace UI.Last.Controls.Wickler
     Private Sub SetDefaults() Implements NORROVIO.UI.Controls.IContainerInformation.SetDefaults
         ' D_T must not be zero (AllowZero = False), so the default is 0.1 in calculation units
         ' rather than zero.
-        Me.DT_TechnischerWert.KalkWert = 0.1
+        Me.DT_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.DurchmesserTransportRollen
     End Sub
 
 #End Region
