@@ -60,7 +60,7 @@ Namespace UI.Controls
             End If
 
             Using doc As New DokumentationRegelstrecke("", "", "", True, False, False, False, False,
-                                                       anzahlSegmente <= 60, False, NORROVIOApps, Calc, printableControls, komplexeLast, False,
+                                                       anzahlSegmente <= DriveControl.Constants.KomplexeLastAnzahlSegmentThreshold, False, NORROVIOApps, Calc, printableControls, komplexeLast, False,
                                                            DokumentationRegelstrecke.DruckType.DokumentationLast, LetzteKalkulation.MeldungenErmitteln, Me)
 
                 Dim titel As String
