@@ -478,7 +478,7 @@ Namespace Configuration
 				Dim st As String = GetSetting(Key)
 				If String.IsNullOrEmpty(st) Then
 					' Empty text gives the enum member with value 0.
-					erg = CType(0, Benutzerversion)
+					erg = NORROVIO.DriveControl.Entities.Benutzerversion.Kunde
 				Else
 					Dim dbUserVersion As Integer = CInt(st)
 					erg = CType(dbUserVersion, Benutzerversion)
