@@ -306,7 +306,7 @@ Partial Public Class Regelstrecke
             GeometriedatenGewindeLabelTextBoxControl.Text = Motor.GewindeMotormontageText
 
             Select Case Motor.Motortyp
-                Case 2   '2:Schrittmotor
+                Case NORROVIO.DriveControl.Motortyp.Schrittmotor   '2:Schrittmotor
                     ' Only stepper motors show the step count panel. For every other type the step
                     ' count selection is cleared.
                     SchrittmotorRadCollapsiblePanel.Visible = True
