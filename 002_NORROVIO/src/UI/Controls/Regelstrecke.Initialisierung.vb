@@ -436,12 +436,12 @@ Partial Public Class Regelstrecke
     ''' </summary>
     Private Function GetMessuhrPictureBox(messuhr As MessuhrGrafikAufrufsort?) As NorrovioPictureBox
         Select Case messuhr
-            Case 0 : Return Messuhr0
-            Case 1 : Return Messuhr1
-            Case 2 : Return Messuhr2
-            Case 3 : Return Messuhr3
-            Case 4 : Return Messuhr4
-            Case 5 : Return Messuhr5
+            Case MessuhrGrafikAufrufsort.Messuhr0 : Return Messuhr0
+            Case MessuhrGrafikAufrufsort.Messuhr1 : Return Messuhr1
+            Case MessuhrGrafikAufrufsort.Messuhr2 : Return Messuhr2
+            Case MessuhrGrafikAufrufsort.Messuhr3 : Return Messuhr3
+            Case MessuhrGrafikAufrufsort.Messuhr4 : Return Messuhr4
+            Case MessuhrGrafikAufrufsort.Messuhr5 : Return Messuhr5
             Case Else : Return Nothing
         End Select
     End Function
