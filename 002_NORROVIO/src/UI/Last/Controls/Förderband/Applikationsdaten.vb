@@ -410,11 +410,11 @@ Namespace UI.Last.Controls.Förderband
 #Region "Interface IContainerInformation"
         Private Sub SetDefaults() Implements NORROVIO.UI.Controls.IContainerInformation.SetDefaults
             ' Defaults: η = 1, d = 0.1, µ = 0.5, smooth belt, stiffness 1.0E+10.
-            Eta_TechnischerWert.KalkWert = 1
-            D_TechnischerWert.KalkWert = 0.1
-            Mi_TechnischerWertTextBox.Wert = 0.5
+            Eta_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Wirkungsgrad
+            D_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.DurchmesserTrommel
+            Mi_TechnischerWertTextBox.Wert = NORROVIO.Lib.Standardwerte.MiFörderband
             RiementypControl.AusgewählterRiementyp = DriveControl.Regelstrecke.Last.Einstellungen.Riementyp.GlatterRiemen
-            Linearsteifigkeit_TechnischerWert.KalkWert = 1.0E+10
+            Linearsteifigkeit_TechnischerWert.KalkWert = NORROVIO.Lib.Standardwerte.Linearsteifigkeit
             ' Runs after the belt type is set, because the standard gamma depends on it; for the
             ' smooth belt, IstKeilriemen is False.
             Riemen.Applikationsdaten.SetStandardGammaWert(Gamma_TechnischerWert, IstKeilriemen)
