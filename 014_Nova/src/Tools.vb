@@ -81,7 +81,7 @@ Public Class Tools
             ByVal pszPath As String,
             ByVal dwFileAttributes As Integer,
             ByRef psfi As ShellFileInfoType,
-            ByVal ByValcbFileInfo As Integer,
+            ByVal cbFileInfo As Integer,
             ByVal uFlags As Integer
             ) As IntPtr
 
