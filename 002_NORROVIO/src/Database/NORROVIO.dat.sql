@@ -889,7 +889,7 @@ INSERT INTO [Motoranpassung_Flansche] ([Identnummer], [Flanschreihe], [D30], [OP
     (200102, 'AF60', 14.0, 'D14', 40.0, 63.0, 'B14', 'M5', 10.0, 3.5, 23.0, 22.0, 60.0, 75.0, 0.25, 0),
     (200201, 'AF90', 19.0, 'D19', 80.0, 100.0, 'B5', 'M6', 12.0, 4.0, 40.0, 30.0, 90.0, 115.0, 0.6, 1);
 
--- Motoranpassung_Quadratmaßgrenzen: 004 Entities/MotoranpassungQuadratma_grenze.vb
+-- Motoranpassung_Quadratmaßgrenzen: 004 Entities/MotoranpassungQuadratmaßgrenze.vb
 CREATE TABLE [Motoranpassung_Quadratmaßgrenzen] (
     [Serie] TEXT(10),
     [Baugroesse] LONG,
