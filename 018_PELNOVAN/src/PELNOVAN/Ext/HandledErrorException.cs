@@ -8,7 +8,7 @@ namespace PELNOVAN.Ext;
 [Serializable]
 public sealed class HandledErrorException : HandledException
 {
-    Error ef;
+    Error _error;
 
     /// <summary>
     /// Initializes a new instance of the HandledErrorException class with the NV.Ext.Error.
@@ -17,13 +17,13 @@ public sealed class HandledErrorException : HandledException
     public HandledErrorException(Error error) : base(string.Empty, null)
     {
         // The base message is empty; Message is built from the Error on demand instead.
-        ef = error;
+        _error = error;
     }
 
     /// <summary>
     /// Gets The NV.Ext.Error associated with this HandledErrorException
     /// </summary>
-    public Error Error => ef;
+    public Error Error => _error;
 
 
     string? _message;
@@ -31,5 +31,5 @@ public sealed class HandledErrorException : HandledException
     /// <summary>
     /// Computed once and cached; later changes to the Error's text are not reflected.
     /// </summary>
-    public override string Message => _message ??= ef.ToString();
+    public override string Message => _message ??= _error.ToString();
 }
