@@ -242,7 +242,12 @@ namespace PELNOVAN.Tools.GlobalDelegate
 
             protected virtual IEnumerable<EventListener> GetEffectiveListeners(Type argsType)
             {
-                return this.GetEffectiveArgsTypes(argsType).SelectMany(type => this._registeredListeners[type]);
+                lock (Lock)
+                {
+                    return this.GetEffectiveArgsTypes(argsType)
+                        .SelectMany(type => this._registeredListeners.TryGetValue(type, out var listeners) ? listeners : Enumerable.Empty<EventListener>())
+                        .ToArray();
+                }
             }
 
             protected virtual IEnumerable<Type> GetEffectiveArgsTypes(Type argsType)
