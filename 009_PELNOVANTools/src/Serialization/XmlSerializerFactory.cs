@@ -88,16 +88,21 @@ namespace PELNOVAN.Tools.Serialization
 
         /// <summary>
         /// Walks the types the serializer would touch and yields every enum type found, including
-        /// those inside Nullable&lt;T&gt;. A type that refers to itself, directly or indirectly,
-        /// recurses without end.
+        /// those inside Nullable&lt;T&gt;. Each type is walked once, so a type that refers to
+        /// itself, directly or indirectly, is not walked again.
         /// </summary>
         private static IEnumerable<Type> GetRelevantEnumTypesInternal(Type type)
         {
-            if(!IsXmlIgnored(type))
+            return GetRelevantEnumTypesInternal(type, new HashSet<Type>());
+        }
+
+        private static IEnumerable<Type> GetRelevantEnumTypesInternal(Type type, HashSet<Type> visited)
+        {
+            if(visited.Add(type) && !IsXmlIgnored(type))
             {
                 foreach(Type includedType in GetXmlIncludedTypes(type))
                 {
-                    foreach(Type enumType in GetRelevantEnumTypesInternal(includedType))
+                    foreach(Type enumType in GetRelevantEnumTypesInternal(includedType, visited))
                     {
                         yield return enumType;
                     }
@@ -132,7 +137,7 @@ namespace PELNOVAN.Tools.Serialization
 
                     // Recurses into complex property types. For collections, this scans the
                     // collection type's own properties, not its element type.
-                    foreach(Type enumType in GetRelevantEnumTypesInternal(propertyInfo.PropertyType))
+                    foreach(Type enumType in GetRelevantEnumTypesInternal(propertyInfo.PropertyType, visited))
                     {
                         yield return enumType;
                     }
