@@ -485,7 +485,7 @@ namespace Nova.WinForms.BindingSource
             // if it is a new row (ID equals NewPocoObjectId), so a freshly inserted row picks up
             // its generated ID. SingleOrDefault throws if two visible POCOs share the ID.
             var po = _items.SingleOrDefault(poco => GetPocoObjectIdByPropertyName(poco) == dbo.ID) ??
-                     (GetPocoObjectIdByPropertyName(CurrentPoco) == NewPocoObjectId ? CurrentPoco : null);
+                     (CurrentPoco != null && GetPocoObjectIdByPropertyName(CurrentPoco) == NewPocoObjectId ? CurrentPoco : null);
 
             if (po == null)
             {
@@ -721,9 +721,10 @@ namespace Nova.WinForms.BindingSource
 
         public override void Clear()
         {
-            // Raises no ListChanged or CollectionChanged of its own, unlike Add.
+            // Raises a Reset ListChanged; CollectionChanged comes from the visible list itself.
             _items.Clear();
             _itemsSource.Clear();
+            OnListChanged(new ListChangedEventArgs(ListChangedType.Reset, -1));
         }
 
         public bool Contains(TPocoObject item)
