@@ -26,12 +26,12 @@ namespace Nova.WinForms.DataSet
 			// spaces around each key keep "<" from matching inside "<=".
 			_sequentialRelationalOperators = new Dictionary<string, Func<object, object, bool>>
 			{
-				{ " <> ", (a, b) => !Equals(a, b) },
-				{ " != ", (a, b) => !Equals(a, b) },
+				{ " <> ", (a, b) => !AreEqual(a, b) },
+				{ " != ", (a, b) => !AreEqual(a, b) },
 				{ " <= ", (a, b) => Compare(a, b, true, false) },
 				{ " >= ", (a, b) => Compare(a, b, false, false) },
-				{ " == ", Equals },
-				{ " = ", Equals },
+				{ " == ", AreEqual },
+				{ " = ", AreEqual },
 				{ " < ", (a, b) => Compare(a, b, true, true) },
 				{ " > ", (a, b) => Compare(a, b, false, true) },
 			};
@@ -156,6 +156,11 @@ namespace Nova.WinForms.DataSet
 				return GetIsNullOperator(expression);
 			}
 
+			if (expression.Contains(" IS NOT NULL"))
+			{
+				return HandleNegation(GetIsNullOperator(expression.Replace(" IS NOT NULL", " IS NULL")), true);
+			}
+
 			return TransformRelationalOperator(expression);
 		}
 
@@ -267,9 +272,10 @@ namespace Nova.WinForms.DataSet
 				return false;
 			}
 
-			// Values of different runtime types usually make CompareTo throw ArgumentException;
-			// both sides are turned into double when they look numeric to reduce this.
-			int comparison = x.CompareTo(y);
+			// Values of different runtime types are aligned first, falling back to their invariant
+			// text, so CompareTo always gets matching types.
+			AlignValues(ref a, ref b);
+			int comparison = ((IComparable)a).CompareTo(b);
 
 			if (smaller)
 			{
@@ -281,6 +287,31 @@ namespace Nova.WinForms.DataSet
 			return sharp ?
 				comparison > 0 :
 				comparison >= 0;
+		}
+
+		private bool AreEqual(object a, object b)
+		{
+			AlignValues(ref a, ref b);
+			return Equals(a, b);
+		}
+
+		private void AlignValues(ref object a, ref object b)
+		{
+			if (a is DateTime && b is string date &&
+				DateTime.TryParse(date, CultureInfo.InvariantCulture, DateTimeStyles.None, out DateTime dateValue))
+			{
+				b = dateValue;
+			}
+			else if (a is bool && b is string flag && bool.TryParse(flag, out bool boolValue))
+			{
+				b = boolValue;
+			}
+
+			if (a != null && b != null && a.GetType() != b.GetType())
+			{
+				a = TransformToString(a);
+				b = TransformToString(b);
+			}
 		}
 
 		private object TransformObjectValue(object value)
