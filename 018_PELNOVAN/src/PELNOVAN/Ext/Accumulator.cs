@@ -17,14 +17,14 @@ public struct Accumulator<T>
 
     public int Length { readonly get; private set; }
 
-    public readonly int Capacity => _inner.Length;
+    public readonly int Capacity => _inner?.Length ?? 0;
 
     public T[] Take()
     {
         // Trims to the exact count, e.g. five items in capacity eight yield a five-element array;
         // the builder then starts empty again.
         if (Capacity != Length) Array.Resize(ref _inner, Length);
-        var t = _inner;
+        var t = _inner ?? Array.Empty<T>();
         _inner = [];
         Length = 0;
         return t;
