@@ -77,11 +77,12 @@ public static class GlobalReporting
     /// <typeparam name="T"></typeparam>
     public static Outcome<T, HandledException> Collect<T>(Func<T> func)
     {
-        // Replaces any outer scope's bag, and the finally below sets null rather than restoring
-        // it, so nested Collect calls leave the outer scope without collection.
+        // Installs a fresh bag for this scope; the finally below restores the outer scope's bag,
+        // so nested Collect calls leave the outer scope collecting as before.
+        var previous = ErrorCollection.Value;
         ErrorCollection.Value = new ConcurrentBag<HandledException>();
 
-        using (Prelude.Defer(() => ErrorCollection.Value = null))
+        using (Prelude.Defer(() => ErrorCollection.Value = previous))
         {
             // Errors reported while func runs end up in the bag; if func throws, nothing is
             // returned and the scope is still cleared.
