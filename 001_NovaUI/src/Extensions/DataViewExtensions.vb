@@ -24,17 +24,19 @@ Public Module DataViewExtensions
         For Each sort As String In filterOrder
             'Sort String examples:
             '[Artikelnummer] asc, [Artikelbenennung 1] DESC, [Artikelbenennung 2] desc
-            If sort.Contains("DESC") Then
-                strdirection = "DESC"
+            Dim item As String = sort.Trim()
+            If item.EndsWith(" DESC", StringComparison.Ordinal) Then
+                strdirection = " DESC"
                 sortdirection = C1.Win.C1TrueDBGrid.SortDirEnum.Descending
             Else
                 'Standardmässig ist Sorting in C1DBGrid ASC
-                strdirection = "ASC"
+                strdirection = " ASC"
                 sortdirection = C1.Win.C1TrueDBGrid.SortDirEnum.Ascending
             End If
 
             ' Keys keep their square brackets, which the string-keyed SetSorts accepts.
-            retval.Add(sort.Replace(strdirection, "").Trim(), sortdirection)
+            If item.EndsWith(strdirection, StringComparison.Ordinal) Then item = item.Substring(0, item.Length - strdirection.Length)
+            retval.Add(item.Trim(), sortdirection)
         Next
 
         Return retval
