@@ -226,6 +226,8 @@ Partial Public Class frmPreView
 			Cursor.Current = Cursors.WaitCursor
 
 			If (mDocumentCollection.Count > 0) Then
+				Dim savedPrinter As System.Drawing.Printing.PrinterSettings = mPrinter
+				Dim savedCopies As Short = If(mPrinter Is Nothing, 1S, mPrinter.Copies)
 				For Each doc As PrintDocument In mDocumentCollection
 
 					' Until the user picks a printer, each mapped document prints with its own
@@ -239,6 +241,8 @@ Partial Public Class frmPreView
 					mPrinter.Copies = doc.Copies
 					Printing.PrintDocument.Print(mPrinter, doc.Document, True)
 				Next
+				mPrinter = savedPrinter
+				If mPrinter IsNot Nothing Then mPrinter.Copies = savedCopies
 				' Raised once for the whole batch, not per document.
 				RaiseEvent DokumentPrinted(Me, New EventArgs())
 			Else
@@ -417,11 +421,12 @@ Partial Public Class frmPreView
 			Next
 
 			' IndexOf is zero-based, so the third of five documents shows "Dokumente 3/5".
-			dropDown.Text = "Dokumente " & (mDocumentCollection.IndexOf(DirectCast(item.Tag, PrintDocument)) + 1) & "/" & mDocumentCollection.Count
+			Dim dropDownText As String = "Dokumente " & (mDocumentCollection.IndexOf(DirectCast(item.Tag, PrintDocument)) + 1) & "/" & mDocumentCollection.Count
 			item.Checked = True
 			' Assigning Document rebuilds the whole toolbar, so dropDown and item belong to a
 			' disposed strip after this line.
 			Me.Document = DirectCast(item.Tag, PrintDocument).Document
+			mcmdDokumente.Text = dropDownText
 			' Set after the switch so the selection changes below don't re-enter the list view
 			' handler.
 			mbChangeIntern = True
@@ -500,7 +505,7 @@ Partial Public Class frmPreView
 		For Each item As ToolStripItem In toolStrip.Items
 			If ItemHasDropdown(item) Then TranslateDropDownItems(item)
 
-			TranslateItem(item)
+			If item.Name <> DruckerAuswaehlenControlName Then TranslateItem(item)
 		Next
 	End Sub
 
