@@ -178,8 +178,8 @@ Namespace DBUpdate
             DataFactory.Executer(sqlBenutzer).NonQuery()
 
             ' Motoren_Benutzer is dropped only after the copy succeeded. If the copy failed, only
-            ' the new table is dropped and the old data stays as it was. Update returns normally
-            ' in both branches, so Run records 1.02 either way.
+            ' the new table is dropped and the old data stays as it was. The copy error is then
+            ' rethrown, so Run does not record 1.02 and the update is tried again.
             If UebernehmeDaten() Then
                 LoescheAlteTabelle()
                 RenameNewTable()
@@ -190,7 +190,7 @@ Namespace DBUpdate
 
         ''' <summary>
         ''' Returns True at once for an empty old table, and the new table stays empty. Any
-        ''' exception during the copy is caught and turned into False.
+        ''' exception during the copy drops the new table and is rethrown.
         ''' </summary>
         Private Function UebernehmeDaten() As Boolean
             Try
@@ -210,7 +210,7 @@ Namespace DBUpdate
                     For Each kvp In importData
                         ' This flag is stored inverted: an old value of True becomes False.
                         ' Field(Of Boolean) throws on DBNull, and that exception ends the copy
-                        ' with False.
+                        ' and is rethrown.
                         If kvp.Key = "Abgekündigt" Then
                             newRow.SetField(kvp.Key, Not oldRow.Field(Of Boolean)(kvp.Value))
                         Else
@@ -229,7 +229,8 @@ Namespace DBUpdate
 
                 Return True
             Catch ex As Exception
-                Return False
+                LoescheNeueTabelle()
+                Throw
             End Try
         End Function
 
