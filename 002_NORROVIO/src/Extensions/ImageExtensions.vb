@@ -11,7 +11,9 @@ Namespace Extensions
 			MagickNativeLoader.Load()
 			Dim magickImage As New MagickImage
 			' Reads from a new Bitmap copy, so the source image is not changed.
-			magickImage.Read(New Bitmap(image))
+			Using bitmap As New Bitmap(image)
+				magickImage.Read(bitmap)
+			End Using
 
 			Return magickImage
 		End Function
