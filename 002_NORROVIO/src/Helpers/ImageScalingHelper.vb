@@ -47,8 +47,8 @@ Namespace Helpers
         ''' --------------------------------------------------------------------------------
         Public Shared Sub Unregister(parent As Control)
             For Each pictureBox In FindControls(Of NorrovioPictureBox)(parent)
-                RemoveHandler pictureBox.ImageChanged, AddressOf PictureBox_ImageChanged
                 DownScalePictureBoxImage(pictureBox)
+                RemoveHandler pictureBox.ImageChanged, AddressOf PictureBox_ImageChanged
             Next
         End Sub
 
