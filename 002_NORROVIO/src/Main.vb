@@ -54,7 +54,10 @@ Public Module Main
             DesktopAlertManager.Instance.SetActiveScreen(gApp.Environment.Config.ZuletztVerwendeterMonitor)
 
 
-            CheckCustomerMdb()
+            Dim customerMdbUpdatedOK = CheckCustomerMdb()
+            If Not customerMdbUpdatedOK.Value Then
+                Throw New InvalidOperationException(customerMdbUpdatedOK.Comment)
+            End If
             CheckNorrovioDbs()
             gApp.Init()
             ConnectToDatabase()
@@ -263,12 +266,12 @@ Public Module Main
             ' while this stream still holds it.
             Using fileStream = New IO.FileStream(dbFile, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
                 fileStream.Read(Database, 0, 159)
-                ' If loading fails with the header as read, the header is transformed, written
+                ' If opening fails with the header as read, the header is transformed, written
                 ' back and loading is tried once more. A second failure leaves this method with
                 ' the exception.
                 Try
                     LadeDaten()
-                Catch e As Exception
+                Catch e As Exception When gApp.DataFactory.Connection.State <> System.Data.ConnectionState.Open
                     Database = Calc.Core.LagerLebensdauerRechner.Encrypt(Database, "<DATABASE_HEADER_KEY>")
                     fileStream.Position = 0
                     fileStream.Write(Database, 0, 159)
