@@ -169,7 +169,7 @@ Partial Class BestellAnfrageForm
         'AbbrechenButton
         '
         Me.AbbrechenButton.Anchor = System.Windows.Forms.AnchorStyles.Right
-        Me.AbbrechenButton.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.AbbrechenButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.AbbrechenButton.Location = New System.Drawing.Point(405, 3)
         Me.AbbrechenButton.Name = "AbbrechenButton"
         Me.AbbrechenButton.Size = New System.Drawing.Size(100, 25)
