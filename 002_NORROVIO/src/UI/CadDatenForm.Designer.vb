@@ -386,7 +386,7 @@ Partial Class CadDatenForm
         '
         'OrdnerAuswahlButton
         '
-        Me.OrdnerAuswahlButton.DisplayStyle = Telerik.WinControls.DisplayStyle.Text
+        Me.OrdnerAuswahlButton.DisplayStyle = Telerik.WinControls.DisplayStyle.Image
         Me.OrdnerAuswahlButton.Image = My.Resources.Oeffnen
         Me.OrdnerAuswahlButton.Location = New System.Drawing.Point(469, 26)
         Me.OrdnerAuswahlButton.Name = "OrdnerAuswahlButton"
