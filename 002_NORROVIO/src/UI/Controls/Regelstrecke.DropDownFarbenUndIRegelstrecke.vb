@@ -169,7 +169,7 @@ Partial Public Class Regelstrecke
             If dropDownControl Is MotorSpezialtypDropDown AndAlso MotorGrundtypDropDown.ForeColor = NORROVIOColors.NichtVerfuegbarForeColor Then
                 dropDownControl.DataSource = Nothing
             End If
-            If dropDownControl Is MotorSpannungUpDownDropDown AndAlso MotorSpannungUpDownDropDown.ForeColor = NORROVIOColors.NichtVerfuegbarForeColor Then
+            If dropDownControl Is MotorSpannungUpDownDropDown AndAlso MotorSpezialtypDropDown.ForeColor = NORROVIOColors.NichtVerfuegbarForeColor Then
                 dropDownControl.DataSource = Nothing
             End If
         End If
@@ -227,7 +227,7 @@ Partial Public Class Regelstrecke
         End If
 
         'Adapter- und Schrumpfplatten prüfen
-        If Not AdapterplattenAnbaubarkeitPruefen(True) Then
+        If Not AdapterplattenAnbaubarkeitPruefen(False) Then
             Return New CommentedValue(Of Boolean)(False, Main.gApp.Language.Text("norrovio_Motor_nicht_anbaubar"))
         End If
 
