@@ -150,7 +150,7 @@ Public Class DokumentationRegelstreckeForm : Inherits Common.NorrovioForm
         If KalkulationsKern.Regelstrecke.VerbindungsElementMotorGetriebe.Typ = Regelstrecke.Verbindungselemente.VerbindungselementTyp.DurchgehendeWelle AndAlso
            KalkulationsKern.Regelstrecke.VerbindungsElementGetriebeLast.Typ = Regelstrecke.Verbindungselemente.VerbindungselementTyp.DurchgehendeWelle AndAlso
            Not IstWertVorhanden(Verbindungselemente.MotorGetriebe) AndAlso
-           Not IstWertVorhanden(Verbindungselemente.MotorGetriebe) Then
+           Not IstWertVorhanden(Verbindungselemente.GetriebeLast) Then
             ÜbertragungselementeRadCheckBox.Checked = False
         End If
 
