@@ -393,7 +393,7 @@ EndFunc:
             image = New RenderImage()
             With image
                 .Image = komplexeLastImage
-                .Style.Padding.Top = 1
+                .Style.Padding.Top = paddingTop
             End With
 
             ' Outside load-only reports, the chart ends its page and the following pages use a
