@@ -59,6 +59,7 @@ Namespace UI.Drucken
 
       Me.PrintKomplexeLastImage(_bitmap, 1, True, 3)
 
+      chartcontrol.Dispose()
       chartcontrol = New XYChartNETCtl()
       SetDefaultXyChartSettings(chartcontrol)
 
@@ -72,6 +73,7 @@ Namespace UI.Drucken
       XYChartKomplexeLastHelper.DrawSegmentXyChart(_komplexeLast, _norrovioApps, GraphTyp.Zusatzdaten, chartcontrol, True)
       XYChartKomplexeLastHelper.ReScaleXYChart(_komplexeLast, _norrovioApps, GraphTyp.Zusatzdaten, chartcontrol)
       chartcontrol.DrawToBitmap(_bitmap, r)
+      chartcontrol.Dispose()
       Me.PrintKomplexeLastImage(_bitmap, 2, False, 8)
 
       If Me._printDatentabelleZyklus = True Then
