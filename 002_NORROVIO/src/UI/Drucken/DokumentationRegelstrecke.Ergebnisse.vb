@@ -310,6 +310,7 @@ Namespace UI.Drucken
             messuhrenGrafik.XyChartMU.DrawToBitmap(grafik, bereich)
             messuhrenGrafik.RefreshDataView()
             messuhrenGrafik.XyChartMU.DrawToBitmap(grafik, bereich)
+            messuhrenGrafik.Dispose()
             Return grafik
         End Function
 
