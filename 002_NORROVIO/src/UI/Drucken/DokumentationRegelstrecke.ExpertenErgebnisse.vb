@@ -220,7 +220,6 @@ Namespace UI.Drucken
             FillErgebnis(table, Increment(i), GetFormattedParagraph("T<sub>A, m2</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresDrehmoment2?.ToDriveControl(), Maß.Drehmoment, "")
             FillErgebnis(table, Increment(i), GetFormattedParagraph("T<sub>2, m3</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresAbtriebsdrehmoment3?.ToDriveControl(), Maß.Drehmoment, "")
             FillErgebnis(table, Increment(i), GetFormattedParagraph("T<sub>2, m33</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresAbtriebsdrehmoment33?.ToDriveControl(), Maß.Drehmoment, "")
-            FillErgebnis(table, Increment(i), GetFormattedParagraph("T<sub>2, m33</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresAbtriebsdrehmoment33?.ToDriveControl(), Maß.Drehmoment, "")
             FillErgebnis(table, Increment(i), GetFormattedParagraph("T<sub>2, m7</sub>"), _kalkulationsKern.Ergebnisse.Werte.MittleresAbtriebsdrehmoment7?.ToDriveControl(), Maß.Drehmoment, "")
             ' Load cycles per cycle are unitless and go through Maß.WertOhneEinheit. The natural
             ' frequency uses Maß.Frequenz.
