@@ -224,6 +224,7 @@ Namespace UI.Drucken
             ' is passed to DrawToBitmap.
             Dim bild As New Bitmap(progressBar.Width + 1, progressBar.Height + 1)
             progressBar.DrawToBitmap(bild, New Rectangle(0, 0, bild.Width, bild.Height))
+            progressBar.Dispose()
             Return bild
         End Function
 
