@@ -18,22 +18,29 @@ Public Class RegelstreckenImageHelper
     Public Function GetRegelstreckenImage(ByVal control As Control) As Image
         ' Transparent canvas, 900 by 95 pixels. Pixels placed past these bounds are cut off.
         MagickNativeLoader.Load()
-        Dim bild As New MagickImage(MagickColors.Transparent, 900, 95)
-        ' The base goes down first because each Over composite paints on top of what is already
-        ' there, so every part and gauge covers the base.
-        bild.Composite(My.Resources.Res_Dokumentation.RegelstreckeBasis___Kopie.ToMagickImage(), 0, 0, CompositeOperator.Over)
-        ' Slots run left to right at fixed x offsets with y always 0. The motor spans 57 to 209
-        ' (152 pixels), and a coupling spans 209 to 281 (72 pixels).
-        bild.Composite(GetMotorImage.ToMagickImage(), 57, 0, CompositeOperator.Over)
-        bild.Composite(GetVerbindungsElementMotorGetriebeImage.ToMagickImage(), 209, 0, CompositeOperator.Over)
-        bild.Composite(GetGetriebeImage.ToMagickImage(), 281, 0, CompositeOperator.Over)
-        bild.Composite(GetVerbindungsElementGetriebeLastImage.ToMagickImage(), 434, 0, CompositeOperator.Over)
-        bild.Composite(GetLastImage.ToMagickImage(), 506, 0, CompositeOperator.Over)
-        ' Gauges are drawn last so they sit above the parts.
-        MessuhrenHinzufuegen(bild)
+        Using bild As New MagickImage(MagickColors.Transparent, 900, 95)
+            ' The base goes down first because each Over composite paints on top of what is already
+            ' there, so every part and gauge covers the base.
+            Einfuegen(bild, My.Resources.Res_Dokumentation.RegelstreckeBasis___Kopie, 0, 0)
+            ' Slots run left to right at fixed x offsets with y always 0. The motor spans 57 to 209
+            ' (152 pixels), and a coupling spans 209 to 281 (72 pixels).
+            Einfuegen(bild, GetMotorImage, 57, 0)
+            Einfuegen(bild, GetVerbindungsElementMotorGetriebeImage, 209, 0)
+            Einfuegen(bild, GetGetriebeImage, 281, 0)
+            Einfuegen(bild, GetVerbindungsElementGetriebeLastImage, 434, 0)
+            Einfuegen(bild, GetLastImage, 506, 0)
+            ' Gauges are drawn last so they sit above the parts.
+            MessuhrenHinzufuegen(bild)
 
-        Return bild.ToBitmap
+            Return bild.ToBitmap
+        End Using
     End Function
+
+    Private Shared Sub Einfuegen(ByVal bild As MagickImage, ByVal teil As Image, ByVal x As Integer, ByVal y As Integer)
+        Using teilBild = teil.ToMagickImage()
+            bild.Composite(teilBild, x, y, CompositeOperator.Over)
+        End Using
+    End Sub
 
     Private Function GetMotorImage() As Image
         ' If no picture is chosen, the default resource is drawn instead, so the slot never stays
@@ -80,12 +87,12 @@ Public Class RegelstreckenImageHelper
     Private Sub MessuhrenHinzufuegen(ByVal bild As MagickImage)
         ' Gauges are numbered right to left, from 0 at x 620 to 5 at x 15. Each flag is
         ' independent, so any combination is allowed.
-        If Messuhr0ImageVisible Then bild.Composite(My.Resources.Res_Dokumentation.Messuhr_0.ToMagickImage(), 620, 0, CompositeOperator.Over)
-        If Messuhr1ImageVisible Then bild.Composite(My.Resources.Res_Dokumentation.Messuhr_1.ToMagickImage(), 470, 0, CompositeOperator.Over)
-        If Messuhr2ImageVisible Then bild.Composite(My.Resources.Res_Dokumentation.Messuhr_2.ToMagickImage(), 396, 0, CompositeOperator.Over)
-        If Messuhr3ImageVisible Then bild.Composite(My.Resources.Res_Dokumentation.Messuhr_3.ToMagickImage(), 244, 0, CompositeOperator.Over)
-        If Messuhr4ImageVisible Then bild.Composite(My.Resources.Res_Dokumentation.Messuhr_4.ToMagickImage(), 167, 0, CompositeOperator.Over)
-        If Messuhr5ImageVisible Then bild.Composite(My.Resources.Res_Dokumentation.Messuhr_5.ToMagickImage(), 15, 0, CompositeOperator.Over)
+        If Messuhr0ImageVisible Then Einfuegen(bild, My.Resources.Res_Dokumentation.Messuhr_0, 620, 0)
+        If Messuhr1ImageVisible Then Einfuegen(bild, My.Resources.Res_Dokumentation.Messuhr_1, 470, 0)
+        If Messuhr2ImageVisible Then Einfuegen(bild, My.Resources.Res_Dokumentation.Messuhr_2, 396, 0)
+        If Messuhr3ImageVisible Then Einfuegen(bild, My.Resources.Res_Dokumentation.Messuhr_3, 244, 0)
+        If Messuhr4ImageVisible Then Einfuegen(bild, My.Resources.Res_Dokumentation.Messuhr_4, 167, 0)
+        If Messuhr5ImageVisible Then Einfuegen(bild, My.Resources.Res_Dokumentation.Messuhr_5, 15, 0)
     End Sub
 End Class
 End Namespace
