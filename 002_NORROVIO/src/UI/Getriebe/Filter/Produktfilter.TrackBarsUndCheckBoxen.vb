@@ -125,6 +125,7 @@ Partial Public Class Produktfilter
             CType(e.TickElement, SeparatorElement).Line2.BackColor = _trackBarFarbeNichtVerfügar
         Else
             CType(e.TickElement, SeparatorElement).Line1.BackColor = _trackBarFarbeVerfügbar
+            CType(e.TickElement, SeparatorElement).Line2.BackColor = _trackBarFarbeVerfügbar
         End If
     End Sub
 End Class
