@@ -23,6 +23,12 @@ Public Class Vorzugsoptionenfilter
     Private ReadOnly _startFilterArgs As VorzugsoptionenfilterArgs
 
     ''' <summary>
+    ''' Der Aktiv-Zustand des Filters beim Start. Wird beim Abbruch zusammen mit den Argumenten zurückgesetzt
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private ReadOnly _startFilterAktiv As Boolean
+
+    ''' <summary>
     ''' Wenn _changeIntern = True, dann wurden die Änderungen in den Dialogen durch eine programmseitig ausgelöste Aktion hervorgerufen und wird 
     ''' nicht weiterverarbeitet. Änderungen die durch die eigentlichen Eingabefelder verursacht werden sollen durch Setzen des Wertes auf false ignoriert werden, 
     ''' da ansonsten eine Fehlfunktion entsteht.
@@ -44,6 +50,7 @@ Public Class Vorzugsoptionenfilter
 
         ' Add any initialization after the InitializeComponent() call.
         _startFilterArgs = filterManager.StandardgetriebeFilter.FilterArgs
+        _startFilterAktiv = filterManager.StandardgetriebeFilter.FilterAktiv
     End Sub
 
     ''' <summary>
@@ -101,6 +108,7 @@ Public Class Vorzugsoptionenfilter
         ' current culture's separator, e.g. 12345 shows as "12,345" under an English culture and 0
         ' shows as "0".
         AnzahlGetriebeLabel.Text = FilterManager.VerfügbareGetriebe.Count.ToString(AnzahlGetriebeNumberFormat)
+        UebernehmenButton.Enabled = FilterManager.StandardgetriebeFilter.VerfuegbareGetriebe.Count > 0
     End Sub
 
     Private Sub Me_Load(sender As Object, e As System.EventArgs) Handles Me.Load
@@ -121,6 +129,7 @@ Public Class Vorzugsoptionenfilter
         If DialogResult <> Windows.Forms.DialogResult.OK Then
             ' reset to original settings
             FilterManager.StandardgetriebeFilter.FilterArgs = _startFilterArgs
+            FilterManager.StandardgetriebeFilter.FilterAktiv = _startFilterAktiv
         End If
     End Sub
 
@@ -181,7 +190,7 @@ Public Class Vorzugsoptionenfilter
     Private Sub OnFilterChange()
         FilterManager.StandardgetriebeFilter.FilterArgs = GetFilterArgs()
         ' The filter is switched on by any change, even when every box ends up cleared. Cancel
-        ' restores only FilterArgs.
+        ' restores FilterArgs and FilterAktiv.
         FilterManager.StandardgetriebeFilter.FilterAktiv = True
     End Sub
 
@@ -201,8 +210,8 @@ Public Class Vorzugsoptionenfilter
             SpannsystemRadCheckBox.Checked = _startFilterArgs.Spannsystem
             AusfuehrungAntriebRadCheckBox.Checked = _startFilterArgs.AusfuehrungAntrieb
 
-            ' This is evaluated only once, when the dialog loads. FilterChanged does not re-check
-            ' it, so the button keeps this state while boxes are toggled.
+            ' This is evaluated when the dialog loads. FilterChanged re-checks it whenever a box
+            ' is toggled.
             UebernehmenButton.Enabled = FilterManager.StandardgetriebeFilter.VerfuegbareGetriebe.Count > 0
         End Using
     End Sub
