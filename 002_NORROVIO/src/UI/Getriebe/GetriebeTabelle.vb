@@ -111,8 +111,8 @@ Public Class GetriebeTabelle
                 Cursor.Current = Cursors.WaitCursor
                 SetFilter()
             End If
-            ' This holds only the outcome of the most recent product filter dialog.
-            _favoritGetriebeChanged = produktFilter.FavoritGetriebeChanged
+            ' This stays True once any product filter dialog changed the favourites.
+            _favoritGetriebeChanged = _favoritGetriebeChanged OrElse produktFilter.FavoritGetriebeChanged
         End Using
     End Sub
 
@@ -436,8 +436,8 @@ Public Class GetriebeTabelle
 
                 SetFooter()
                 ' A filter on a progress bar column does not rebuild the data source, while a
-                ' filter on any other column does. CurrentColumn must be set when this runs.
-                If Not GetriebeRadGridView.CurrentColumn.GetType() Is GetType(Grid.ProgressBar.ProgressBarColumn) Then
+                ' filter on any other column does. Without a current column the data source is rebuilt.
+                If GetriebeRadGridView.CurrentColumn Is Nothing OrElse Not GetriebeRadGridView.CurrentColumn.GetType() Is GetType(Grid.ProgressBar.ProgressBarColumn) Then
                     SetFilter()
                 End If
 
@@ -580,17 +580,17 @@ Public Class GetriebeTabelle
     End Function
 
     ''' <summary>
-    ''' Must run after BerechneVerfuegbareGetriebeDrehmoment. On a cache miss it takes the minimum
-    ''' of the gearing life already in the result and the bearing life, so with 20000 h gearing and
-    ''' 15000 h bearing life the row shows 15000 h.
+    ''' Must run after BerechneVerfuegbareGetriebeDrehmoment. It takes the minimum of the gearing
+    ''' life already in the result and the bearing life, so with 20000 h gearing and 15000 h bearing
+    ''' life the row shows 15000 h. Only the bearing life is cached by the bearing key.
     ''' </summary>
     Private Sub BerechneVerfuegbareGetriebeLebensdauer(verfuegbareGetriebe As IReadOnlyCollection(Of Entities.Getriebe))
         For Each getriebe As Entities.Getriebe In verfuegbareGetriebe
             Dim berechnetesLagerGetriebe As Models.BerechnetesLagerGetriebe = GetriebeZuBerechnetemLagerGetriebe(getriebe.FensaniaGetriebe)
             Dim berechneteLebensdauer As Tuple(Of Double, Double)
             If _berechneteLagerGetriebeLebensdauer.TryGetValue(berechnetesLagerGetriebe, berechneteLebensdauer) Then
-                getriebe.DrehmomentGetriebeErgebnis.Lebensdauer = berechneteLebensdauer.Item1
-                getriebe.DrehmomentGetriebeErgebnis.A_Lh = berechneteLebensdauer.Item2
+                getriebe.DrehmomentGetriebeErgebnis.Lebensdauer = Math.Min(getriebe.DrehmomentGetriebeErgebnis.Lebensdauer, berechneteLebensdauer.Item1)
+                getriebe.DrehmomentGetriebeErgebnis.A_Lh = Core.KalkulationsKern.GetAuslastungProzentGerundet(_kalkulation.GetLebensdauerAuslastung(getriebe.DrehmomentGetriebeErgebnis.Lebensdauer, _kalkulation.Regelstrecke.AppLast.Betriebsdauer).ToZeroIfInfinityOrNaN())
             Else
                 ' The calculator on _kalkulation is shared between all gearboxes, so its values
                 ' are reset before the next gearbox is assigned.
@@ -600,7 +600,7 @@ Public Class GetriebeTabelle
 
                 getriebe.DrehmomentGetriebeErgebnis.Lebensdauer = Math.Min(getriebe.DrehmomentGetriebeErgebnis.Lebensdauer, _kalkulation.GetriebeLebensdauer)
                 getriebe.DrehmomentGetriebeErgebnis.A_Lh = Core.KalkulationsKern.GetAuslastungProzentGerundet(_kalkulation.GetLebensdauerAuslastung(getriebe.DrehmomentGetriebeErgebnis.Lebensdauer, _kalkulation.Regelstrecke.AppLast.Betriebsdauer).ToZeroIfInfinityOrNaN())
-                _berechneteLagerGetriebeLebensdauer.Add(berechnetesLagerGetriebe, Tuple.Create(getriebe.DrehmomentGetriebeErgebnis.Lebensdauer, getriebe.DrehmomentGetriebeErgebnis.A_Lh))
+                _berechneteLagerGetriebeLebensdauer.Add(berechnetesLagerGetriebe, Tuple.Create(_kalkulation.GetriebeLebensdauer, getriebe.DrehmomentGetriebeErgebnis.A_Lh))
             End If
         Next
     End Sub
