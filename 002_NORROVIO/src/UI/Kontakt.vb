@@ -17,6 +17,7 @@ Public Class Kontakt
 #Region " Properties "
 
     Private _linkBesucht As Boolean
+    Private _eigeneSchrift As Font
 
 #End Region
 
@@ -26,7 +27,10 @@ Public Class Kontakt
 
         ' Underline replaces Bold rather than adding to it, so the hovered link is drawn at normal
         ' weight.
-        EMailLabel.Font = New Font(EMailLabel.Font.FontFamily, EMailLabel.Font.Size, FontStyle.Underline)
+        Dim neueSchrift As New Font(EMailLabel.Font.FontFamily, EMailLabel.Font.Size, FontStyle.Underline)
+        EMailLabel.Font = neueSchrift
+        _eigeneSchrift?.Dispose()
+        _eigeneSchrift = neueSchrift
         EMailLabel.ForeColor = Color.Black
         EMailLabel.Cursor = Cursors.Hand
     End Sub
@@ -35,7 +39,10 @@ Public Class Kontakt
 
         ' Restores the designer look of the link: bold in colour 25, 114, 131. Keep both in step
         ' with the designer.
-        EMailLabel.Font = New Font(EMailLabel.Font.FontFamily, EMailLabel.Font.Size, FontStyle.Bold)
+        Dim neueSchrift As New Font(EMailLabel.Font.FontFamily, EMailLabel.Font.Size, FontStyle.Bold)
+        EMailLabel.Font = neueSchrift
+        _eigeneSchrift?.Dispose()
+        _eigeneSchrift = neueSchrift
         EMailLabel.ForeColor = Color.FromArgb(25, 114, 131)
         EMailLabel.Cursor = Cursors.Default
     End Sub
