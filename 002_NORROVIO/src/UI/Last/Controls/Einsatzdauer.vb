@@ -338,7 +338,7 @@ Public Class Einsatzdauer
 
         ' Values above Long.MaxValue are stored as Long.MaxValue instead of being converted
         ' directly from the Double.
-        If NZ.Wert > Long.MaxValue Then
+        If NZ.Wert >= Long.MaxValue Then
             driveControlEntityInstance.AnzahlZyklen = Long.MaxValue
         Else
             driveControlEntityInstance.AnzahlZyklen = NZ.Wert
