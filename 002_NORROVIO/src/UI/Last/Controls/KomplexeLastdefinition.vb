@@ -199,6 +199,14 @@ Namespace UI.Last.Controls
                 Return _letzteKalkulation
             End Get
             Set(Value As RegelstreckeKalkuliertEventArgs)
+                'Zusatzdaten zur Last speichern wenn eine Bewegungstyp Umschaltung stattfinden
+                ' Both helpers run before the value is stored: they compare the new motion type with
+                ' the previous calculation's and save the load in that calculation's units.
+                Dim neueNORROVIOApps = Value.LastBerechnungsErgebnis.NorrovioApps
+                BewegungstypabhängigeWerteSpeichern(neueNORROVIOApps.CurrentAppDefaults.Bewegungstyp)
+                'UnterApp's wechseln
+                BewegungstypUmschalten(neueNORROVIOApps.CurrentAppDefaults.Bewegungstyp, neueNORROVIOApps)
+
                 ' Store the value first, because the Schubkurbel branch below reads it back
                 ' through LetzteKalkulation.
                 _letzteKalkulation = Value
@@ -210,10 +218,6 @@ Namespace UI.Last.Controls
                     Me.PositionCheckingTool = New LastPositionChecking(schubkurbelDaten.Posmin, schubkurbelDaten.Posmax, schubkurbelDaten.SL)
                 End If
 
-                'Zusatzdaten zur Last speichern wenn eine Bewegungstyp Umschaltung stattfinden
-                BewegungstypabhängigeWerteSpeichern(Me.GetNorrovioApps.CurrentAppDefaults.Bewegungstyp)
-                'UnterApp's wechseln
-                BewegungstypUmschalten(Me.GetNorrovioApps.CurrentAppDefaults.Bewegungstyp, Me.GetNorrovioApps)
                 ApplikationUmschalten(Me.GetNorrovioApps)
 
                 ' This compares against the NORROVIOApps the load was last bound to, so the assignment
