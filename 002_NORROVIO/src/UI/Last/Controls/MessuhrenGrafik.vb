@@ -411,9 +411,9 @@ Public Sub RefreshDataView()
 
         XyChartMU.LogEvent.DisplayErrorMsg = False
 
-        If Not tsbCrosshair.Checked Then tsbCrosshair.Checked = True
         If (Not tsbCrosshair.Checked) And (Not tsbDeltaCross.Checked) Then
             ' Wenn keines der beiden Fadenkreuze aktiviert ist; Fadenkreuz einstellen
+            tsbCrosshair.Checked = True
             XyChartMU.SetCrosshairsMode(True)
             XyChartMU.SetCrosshairsPosition(0, 0, 0, 0)
         ElseIf tsbCrosshair.Checked Then
@@ -558,7 +558,7 @@ Public Sub RefreshDataView()
                     ' above.
                     Dim ySkalenOhneNP As Integer = 0
                     For i As Integer = 1 To 6
-                        If .YAxis(i).Scale.Visible Then ySkalenOhneNP += 1
+                        If .YAxis(i - 1).Scale.Visible Then ySkalenOhneNP += 1
                     Next
 
                     ' With exactly four visible axes each stack takes two scales, and the grid
@@ -616,7 +616,7 @@ Public Sub RefreshDataView()
 
                     Dim ySkalenOhneNP As Integer = 0
                     For i As Integer = 1 To 6
-                        If .YAxis(i).Scale.Visible Then ySkalenOhneNP += 1
+                        If .YAxis(i - 1).Scale.Visible Then ySkalenOhneNP += 1
                     Next
 
                     ' For a gearbox map with five visible axes, the first stack takes three scales
@@ -725,7 +725,7 @@ Public Sub RefreshDataView()
                         tscale.ScaleMode = XYChartNet.XYChartNETCtl.ScaleModes.MANUAL
                         tscale.ScaleManualMax = _calc.MotorRechner.MaxKurve.T.Max + _calc.MotorRechner.MaxKurve.T.Max * 0.1
                     End If
-                    If _calc.m_TMmax(5) > _calc.MotorRechner.MaxKurve.T.Max Then
+                    If _calc.MotorRechner.MaxKurve IsNot Nothing AndAlso _calc.m_TMmax(5) > _calc.MotorRechner.MaxKurve.T.Max Then
                         tscale.ScaleMode = XYChartNet.XYChartNETCtl.ScaleModes.MANUAL
                         tscale.ScaleManualMax = 1.1 * _calc.m_TMmax(5)
                     End If
@@ -847,7 +847,7 @@ Public Sub RefreshDataView()
         Dim result As Double = _calc.DrehmomentRechner.DrehmomentGetriebe.Stufen.Values.Max(Function(s) s.Woehlerlinie.Datenpunkte.Keys.Max)
         Dim suchlast As Double = 0
         If _calc.DrehmomentRechner.DrehmomentGetriebe.Stufen.Values.Any(Function(s) s.Auslastungskollektiv.Any) Then
-            suchlast = _calc.DrehmomentRechner.DrehmomentGetriebe.Stufen.Values.Max(Function(s) s.Auslastungskollektiv.Max(Function(a) a.SumLW))
+            suchlast = _calc.DrehmomentRechner.DrehmomentGetriebe.Stufen.Values.Where(Function(s) s.Auslastungskollektiv.Any).Max(Function(s) s.Auslastungskollektiv.Max(Function(a) a.SumLW))
         End If
 
         Return Math.Max(result, suchlast)
@@ -864,7 +864,7 @@ Public Sub RefreshDataView()
         Dim maxWoehlerLinienKennwert As Double = _calc.DrehmomentRechner.DrehmomentGetriebe.Stufen.Values.Max(Function(s) s.Woehlerlinie.Datenpunkte.Values.Max)
         Dim maxSuchlastKennwert As Double = 0.0
         If _calc.DrehmomentRechner.DrehmomentGetriebe.Stufen.Values.Any(Function(s) s.Auslastungskollektiv.Any) Then
-            maxSuchlastKennwert = _calc.DrehmomentRechner.DrehmomentGetriebe.Stufen.Values.Max(Function(s) s.Auslastungskollektiv.Max(Function(a) a.T))
+            maxSuchlastKennwert = _calc.DrehmomentRechner.DrehmomentGetriebe.Stufen.Values.Where(Function(s) s.Auslastungskollektiv.Any).Max(Function(s) s.Auslastungskollektiv.Max(Function(a) a.T))
         End If
 
         Return Math.Max(maxWoehlerLinienKennwert, maxSuchlastKennwert)
