@@ -140,7 +140,7 @@ Public Class SegmentZusatzDatenRow
     ''' 
     ''' </summary>
     ''' <value>True, wenn negative Werte erlaubt sein sollen</value>
-    <ComponentModel.Browsable(True), ComponentModel.DefaultValue(True)> Public Property AllowMinusSign As Boolean
+    <ComponentModel.Browsable(True), ComponentModel.DefaultValue(False)> Public Property AllowMinusSign As Boolean
         Get
             Return _allowMinusSign
         End Get
