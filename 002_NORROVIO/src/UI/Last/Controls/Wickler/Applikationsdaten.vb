@@ -181,7 +181,7 @@ Namespace UI.Last.Controls.Wickler
             Cursor.Current = Cursors.WaitCursor
 
             ' The calculator gets Nothing as gearbox when no calculation has been assigned yet.
-            Using radialerKraftAngriffspunktRechner As New Rechner.KraftangriffspunktRechner(Me.LetzteKalkulation?.Regelstrecke.Getriebe)
+            Using radialerKraftAngriffspunktRechner As New Rechner.KraftangriffspunktRechner(Me.LetzteKalkulation?.Regelstrecke?.Getriebe)
                 If radialerKraftAngriffspunktRechner.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     ' It is set again after the dialog closes, because the dialog's message loop
                     ' resets Cursor.Current.
