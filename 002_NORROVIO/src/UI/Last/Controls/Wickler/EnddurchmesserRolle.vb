@@ -219,6 +219,7 @@ Partial Public Class EnddurchmesserRolle
         Set(Value As Manager.RegelstreckeKalkuliertEventArgs)
             _letzteKalkulation = Value
             Dim lastProfiler = CType(LetzteKalkulation?.LastBerechnungsErgebnis.BasicAppLast, NORROVIO.Load.LastProfiler.NORROVIOWickler)
+            If lastProfiler Is Nothing Then Return
             ' N takes the standard unit of Maß.Anzahl here, but the N setter keeps only the
             ' number.
             Me.N = New DriveControl.Einheiten.TechnischerWert(lastProfiler.AnzahlLastZyklen, Einheiten.Einheitensystem.GetStandardEinheit(Einheiten.Maß.Anzahl), Einheiten.Maß.Anzahl)
