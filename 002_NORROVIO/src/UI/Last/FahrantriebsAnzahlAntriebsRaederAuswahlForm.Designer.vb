@@ -492,7 +492,7 @@ Partial Class FahrantriebsAnzahlAntriebsRaederAuswahlForm
         'AbbrechenButton
         '
         Me.AbbrechenButton.Anchor = System.Windows.Forms.AnchorStyles.Right
-        Me.AbbrechenButton.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.AbbrechenButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.AbbrechenButton.Location = New System.Drawing.Point(257, 12)
         Me.AbbrechenButton.Name = "AbbrechenButton"
         Me.ScreenTipExtender.SetScreenTipFallbackText(Me.AbbrechenButton, Nothing)
