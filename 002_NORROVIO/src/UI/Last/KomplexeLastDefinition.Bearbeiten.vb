@@ -303,6 +303,13 @@ Namespace UI.Last
                 End If
             Next
 
+            ' The pasted objects now belong to the profile. The mapping gets separate copies for
+            ' the next paste.
+            Dim kopie = Clone()
+            For Each key In _zeitIntervallMapping.Keys.ToList()
+                _zeitIntervallMapping(key) = kopie.ZeitIntervalle(KomplexeLast.ZeitIntervalle.IndexOf(_zeitIntervallMapping(key)))
+            Next
+
             RefreshDataView()
         End Sub
 
