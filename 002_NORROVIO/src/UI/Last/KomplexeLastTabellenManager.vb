@@ -285,6 +285,9 @@ Public Class KomplexeLastTabellenManager
             zeitsegmentTabellenRow("T") = zeitsegmentTabellenRow.Field(Of Double?)("T") _
                 .GetValueOrDefault().ToTechnischerWert(Maß.Zeit).ToAnzeigeWert().Wert
 
+            zeitsegmentTabellenRow("Tf") = zeitsegmentTabellenRow.Field(Of Double?)("Tf") _
+                .GetValueOrDefault().ToTechnischerWert(Maß.Zeit).ToAnzeigeWert().Wert
+
             ' The Maß used for each column must match the one BewegungstypManager gives the
             ' header, or header unit and value disagree.
             If _norrovioApps.CurrentAppDefaults.Bewegungstyp = BewegungsTyp.Rotation Then
