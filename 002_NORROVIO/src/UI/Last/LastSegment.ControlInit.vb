@@ -238,7 +238,7 @@ Partial Public Class LastSegment : Inherits Common.NorrovioForm
 			End If
 		Else
 			SegmentRuckAbsolut_TechnischerWert.RadioButtonChecked = False
-			SegmentRuckAbsolut_TechnischerWert.RadioButtonChecked = False
+			SegmentRuckProzentual_TechnischerWert.RadioButtonChecked = False
 			SegmentRuckProzentual_TechnischerWert.ReadOnly = True
 			SegmentRuckAbsolut_TechnischerWert.ReadOnly = True
 			SegmentRuckProzentual_TechnischerWert.Enabled = False
