@@ -267,7 +267,7 @@ Public Class SegmenteZeitpunkteImportIndividuell
         Return Not werteUndEinheitenDropDownControls.Any(
             Function(f)
                 Return Not String.IsNullOrEmpty(getDropDownList(f).Text) _
-                    AndAlso Not CType(getDropDownList(f).DataSource, DataTable).AsEnumerable().Any(Function(r) r.Field(Of String)("Wert").Contains(getDropDownList(f).Text))
+                    AndAlso Not CType(getDropDownList(f).DataSource, DataTable).AsEnumerable().Any(Function(r) String.Equals(r.Field(Of String)("Wert"), getDropDownList(f).Text))
             End Function
         )
     End Function
@@ -336,11 +336,12 @@ Public Class SegmenteZeitpunkteImportIndividuell
 
         Dim parent = WertUndEinheitenFlowLayoutPanel
         'Remove
-        For Each c As Control In parent.FindAllControls(Of WertUndEinheitDropDown)(True).ToArray
-            RemoveHandler c.TextChanged, AddressOf RadDropDownListsValueChanged
+        For Each c As WertUndEinheitDropDown In parent.FindAllControls(Of WertUndEinheitDropDown)(True).ToArray
+            RemoveHandler c.ValueChanged, AddressOf RadDropDownListsValueChanged
             ' The old dropdowns are removed first so that FindAllControls only sees the ones for
             ' the current columns.
             parent.Controls.Remove(c)
+            c.Dispose()
         Next
         For Each c As GridViewDataColumn In LastRadGridView.Columns
             AddDropDown(c.Index, parent)
