@@ -400,10 +400,11 @@ Namespace UI
                 End If
 
                 Invoke(Sub()
-                           Dim w = New FormMessage(gApp.Language.Text("NORROVIO_Msg_UpdateVerfuegbar_Titel"), msg, Nothing, False, msgSize)
-                           w.AddCustomButton(cmdUpdatesDurchführen, 1)
+                           Using w = New FormMessage(gApp.Language.Text("NORROVIO_Msg_UpdateVerfuegbar_Titel"), msg, Nothing, False, msgSize)
+                               w.AddCustomButton(cmdUpdatesDurchführen, 1)
 
-                           w.ShowDialog(Me)
+                               w.ShowDialog(Me)
+                           End Using
                        End Sub)
             End If
         End Sub
