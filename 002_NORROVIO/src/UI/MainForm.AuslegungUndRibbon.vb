@@ -244,9 +244,10 @@ Partial Public Class MainForm
             Finally
 
                 ' This also runs when the dialog is cancelled, because Exit Sub inside Try still
-                ' passes through Finally. Unlike the single-design path, there is no check against
-                ' MaximaleAnzahlRegelstrecken here.
+                ' passes through Finally. At MaximaleAnzahlRegelstrecken the new-design buttons go
+                ' off again, while saving and the other design buttons stay on.
                 Me.SetRegelstreckeButtons(True)
+                If GetAnzahlOffeneRegelstrecken() >= MaximaleAnzahlRegelstrecken Then SetNeueAuslegungButtons(False)
             End Try
         End Using
     End Sub
