@@ -341,6 +341,11 @@ Namespace UI
         Private Sub RegelstreckeDokumentierenButton_Click(sender As Object, e As EventArgs) Handles RegelstreckeDokumentierenButton.Click
             Cursor.Current = Cursors.WaitCursor
 
+            If Me._regelstreckenManager.AktuelleRegelstrecke.LetzteKalkulation Is Nothing Then
+                MsgBox("Es wurde noch keine Kalkulation durchgeführt")
+                Return
+            End If
+
             ' Printable controls are collected before the dialog is created.
             Dim drucksteuerelemente = Me._regelstreckenManager.AktuelleRegelstrecke.GetPrintableControls
             Using dokumentation As New DokumentationRegelstreckeForm
