@@ -43,7 +43,6 @@ Public Class OverlayManager
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        RemoveHandler BaseSplashManager.FormShown, AddressOf BaseSplashManager_FormShown
         ' The screen is Nothing when no overlay was shown.
         _overlayScreen?.Close()
     End Sub
