@@ -66,13 +66,15 @@ Public Class RegelstreckeKalkuliertEventArgs
     End Function
 
     ''' <summary>
-    ''' The messages come lazily in this order: Regelstrecke, then core, then load result. Each
-    ''' source must be set when the enumeration reaches it.
+    ''' The messages come lazily in this order: Regelstrecke, then core, then load result. The
+    ''' Regelstrecke may be missing; the other sources must be set when the enumeration reaches them.
     ''' </summary>
     Public Iterator Function MeldungenErmitteln() As IEnumerable(Of DriveControl.Regelstrecke.Meldungen.Meldung) Implements DriveControl.IMeldungenProvider.MeldungenErmitteln
-        For Each meldung In Regelstrecke.MeldungenErmitteln()
-            Yield meldung
-        Next
+        If Regelstrecke IsNot Nothing Then
+            For Each meldung In Regelstrecke.MeldungenErmitteln()
+                Yield meldung
+            Next
+        End If
 
         For Each meldung In KalkulationsKern.MeldungenErmitteln()
             Yield meldung
