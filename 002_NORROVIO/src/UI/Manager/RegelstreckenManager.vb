@@ -581,7 +581,7 @@ Namespace UI.Manager
         ''' one is calculated first.
         ''' </summary>
         Private Function RegelstreckenTestSerialisieren() As Dictionary(Of IRegelstrecke, Serialization.V5.RegelstreckenTest.RegelstreckenTest)
-            BerechneNichtBerechneteRegelstrecken(True)
+            BerechneNichtBerechneteRegelstrecken(False)
             Return _registrierteRegelstrecken.AsParallel().ToDictionary(Function(element) element.Key, Function(element) RegelstreckeSerialisieren(Of Serialization.V5.RegelstreckenTest.RegelstreckenTest)(element.Key, element.Value, GetSerialisierungsErgebnisse(element.Key)))
         End Function
 
@@ -678,7 +678,9 @@ Namespace UI.Manager
         ''' recalculates.
         ''' </summary>
         Private Sub ApplikationsManagerAktualisierenUndInitialisieren(neueApplikation As DriveControl.Regelstrecke.Last.Einstellungen.Applikation, neuerLastfall As DriveControl.Regelstrecke.Last.Einstellungen.Lastfall, Optional changeManagerEntfernen As Boolean = True)
-            ApplikationsManagerWechseln(neueApplikation, changeManagerEntfernen).Init(neuerLastfall, _language, AktuelleRegelstrecke.Guid, AktuelleRegelstrecke.Getriebe, AktuelleRegelstrecke.Umgebungsbedingungen, AktuelleRegelstrecke.Motor)
+            Using New BooleanTempValue(_changeIntern, Sub(c) _changeIntern = c)
+                ApplikationsManagerWechseln(neueApplikation, changeManagerEntfernen).Init(neuerLastfall, _language, AktuelleRegelstrecke.Guid, AktuelleRegelstrecke.Getriebe, AktuelleRegelstrecke.Umgebungsbedingungen, AktuelleRegelstrecke.Motor)
+            End Using
             SetOberflaeche(AktuelleRegelstrecke)
             BerechneRegelstrecke(AktuelleRegelstrecke, True)
         End Sub
