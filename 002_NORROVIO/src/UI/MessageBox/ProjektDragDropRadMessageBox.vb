@@ -10,9 +10,10 @@ Public Class ProjektDragDropRadMessageBox : Inherits NorrovioForm
   ''' whichever button was used.
   ''' </summary>
   Public Shared Function ShowMessageBox(owner As IWin32Window) As ProjektDragDropMessageBoxResult
-    Dim iMessageBox As New ProjektDragDropRadMessageBox()
-    iMessageBox.ShowDialog(owner)
-    Return iMessageBox.MessageBoxResult
+    Using iMessageBox As New ProjektDragDropRadMessageBox()
+      iMessageBox.ShowDialog(owner)
+      Return iMessageBox.MessageBoxResult
+    End Using
   End Function
 
   Private Sub New()
