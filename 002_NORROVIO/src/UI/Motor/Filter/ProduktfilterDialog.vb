@@ -154,6 +154,7 @@ Namespace UI.Motor.Filter
                 ' Runs after SetControls, so the saved favourites override the manufacturer states
                 ' taken from the current filter.
                 GespeicherteHerstellerAuswahlErmitteln()
+                SetControls()
                 SetFavoritenButtonHintergrundFarbe()
             Finally
                 _ChangeIntern = vIntern
