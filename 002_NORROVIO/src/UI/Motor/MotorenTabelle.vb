@@ -262,8 +262,8 @@ Public Class MotorenTabelle
                 Cursor.Current = Cursors.WaitCursor
                 SetFilter()
             End If
-            ' Only the result of the most recently opened product filter dialog is kept.
-            _favoritMotorenChanged = produktfilter.FavoritMotorenChanged
+            ' Favourite changes from any product filter dialog opened here are kept.
+            _favoritMotorenChanged = _favoritMotorenChanged OrElse produktfilter.FavoritMotorenChanged
         End Using
     End Sub
 
@@ -315,8 +315,10 @@ Public Class MotorenTabelle
                 GeometrieabgleichToggleButton.Image = My.Resources.Res_Tabellenforms.Geometrieabgleich_inaktiv
             End If
             FilterManager.Geometrieabgleich.FilterAktiv = GeometrieabgleichToggleButton.IsToggled
-            SetFilter()
-            _filterChanged = True
+            If Not _changeIntern Then
+                SetFilter()
+                _filterChanged = True
+            End If
         End If
     End Sub
 
@@ -459,9 +461,8 @@ Public Class MotorenTabelle
         If Main.gApp.IstNORROVIO45 Then
             MotorenRadGridView.FilterDescriptors.Clear()
         End If
-        ' While _changeIntern is set, the product and load filter toggles only swap their images
-        ' and do not filter on each change. The Geometrieabgleich handler does not check the flag,
-        ' so it still calls SetFilter when its state changes. One SetFilter after
+        ' While _changeIntern is set, the filter toggles only swap their images
+        ' and do not filter on each change. One SetFilter after
         ' FilterManager.Reset then shows the reset state.
         _changeIntern = True
         ProduktfilterToggleButton.IsToggled = False
@@ -808,9 +809,15 @@ Public Class MotorenTabelle
     End Sub
 
     Private Sub SetNewColumns()
-        MotorenRadGridView.Columns.Clear()
-        GridColumnsHelper.SetGridColumns(MotorenRadGridView, Repositories.Repositories.Current.TabellenspaltenRepository.GetAnzeigbareTabellenSpaltenMotor())
-        SetMotorentabelleSpaltenFilterUndSortDescriptor()
+        Dim changeInternOriginal As Boolean = _changeIntern
+        _changeIntern = True
+        Try
+            MotorenRadGridView.Columns.Clear()
+            GridColumnsHelper.SetGridColumns(MotorenRadGridView, Repositories.Repositories.Current.TabellenspaltenRepository.GetAnzeigbareTabellenSpaltenMotor())
+            SetMotorentabelleSpaltenFilterUndSortDescriptor()
+        Finally
+            _changeIntern = changeInternOriginal
+        End Try
     End Sub
 
     ''' <summary>
