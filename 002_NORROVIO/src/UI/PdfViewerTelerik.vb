@@ -119,7 +119,7 @@ Public Class PdfViewerTelerik
     ''' and NavigateToCurrentPage turns it back on only in notification mode.
     ''' </summary>
     Private Sub PDFViewer_DocumentLoaded() Handles PDFViewer.DocumentLoaded
-        Me.PDFViewer.FitFullPage = False
+        If Not (Me._meldungsmodus AndAlso Me.SeitenZahl.HasValue) Then Me.PDFViewer.FitFullPage = False
     End Sub
 
     ''' <summary>
@@ -150,6 +150,7 @@ Public Class PdfViewerTelerik
             gApp.Environment.Config.ReleaseinformationenAnzeigen = False
             gApp.Environment.Config.Save()
         End If
+        Me.SeitenZahl = Me.PDFViewer.PdfViewerElement.CurrentPage.PageNo
         Me.Hide()
     End Sub
 
