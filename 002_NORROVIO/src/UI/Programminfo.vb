@@ -230,6 +230,9 @@ Public Class Programminfo
 
     Private Sub ExecuteUpdateBackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles ExecuteUpdateBackgroundWorker.RunWorkerCompleted
         ' Reached only when no install took place; a new search refreshes the state.
+        If e.Error IsNot Nothing Then
+            System.Windows.Forms.MessageBox.Show(Me, e.Error.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
         SearchUpdatesBackgroundWorker.RunWorkerAsync()
         Cursor = Cursors.Default
 
