@@ -141,9 +141,10 @@ Public Class KraftangriffspunktRechner
 
         Cursor.Current = Cursors.WaitCursor
 
-        ' If either input is zero, the calculation is skipped and the previous result and button
-        ' state are kept.
+        ' If either input is zero, the calculation is skipped and the apply button is disabled,
+        ' since the previous result no longer matches the inputs.
         If Abstand_m_TechnischerWert.Wert = 0 OrElse Wellenlaenge_L4_TechnischerWert.Wert = 0 Then
+            UebernehmenRadButton.Enabled = False
             Exit Sub
         End If
 
