@@ -62,7 +62,7 @@ Public Class WinkelRechner
 #Region " Private Methods "
 
     Private Sub SetDefaultButtonText()
-        If WinkelTechnischerWert.KalkWert >= 0 Then
+        If WinkelTechnischerWert.KalkWert > 0 OrElse (WinkelTechnischerWert.KalkWert = 0 AndAlso Not LinkssteigendRadioButton.IsChecked) Then
             DefaultRadButton.Text = "19° 31' 42"""
         Else
             DefaultRadButton.Text = "-19° 31' 42"""
