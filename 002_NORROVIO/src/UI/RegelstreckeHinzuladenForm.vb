@@ -139,6 +139,7 @@ Namespace UI
             ImportierbareRegelstreckenRadCheckedListBox.DisplayMember = "Titel"
             ImportierbareRegelstreckenRadCheckedListBox.ValueMember = "Regelstrecke"
             ImportierbareRegelstreckenRadCheckedListBox.CheckedMember = "CheckState"
+            SetEnabledState()
 
         End Sub
 
