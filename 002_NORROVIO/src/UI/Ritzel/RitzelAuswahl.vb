@@ -643,9 +643,12 @@ Public Class RitzelAuswahl
             End If
 
             ' A pinion outside the available set only rebuilds the key filter from its type,
-            ' module, tooth count and angle. The dropdowns are left as they are.
+            ' module, tooth count and angle, and stays the selected pinion. The dropdowns are left
+            ' as they are: they offer only available values, and the filter's setters fall back
+            ' to those, or throw where there are none.
             If Not RitzelfilterManager.VerfuegbareRitzel.Contains(zuSetzendesRitzel) Then
                 RitzelSchluesselFilter = _ritzelSchluesselFilterFactory.Create(RitzelfilterManager.VerfuegbareRitzel, RitzelSchluesselFilter.RitzelVerwenden, zuSetzendesRitzel.Ritzel_Typ, zuSetzendesRitzel.Modul, zuSetzendesRitzel.Zaehnezahl, zuSetzendesRitzel.Schraegungswinkel)
+                RitzelSchluesselFilter.AusgewaehltesRitzel = zuSetzendesRitzel
                 Return
             End If
 
@@ -776,12 +779,12 @@ Public Class RitzelAuswahl
 
         End If
 
-        ' Listeners receive ValueChanged before SetRitzelAndControlsEnabled applies the
-        ' prioritized pinion and enables the controls.
-        RaiseEvent ValueChanged(Me, New EventArgs)
-
         SetRitzelTabelleButtonHintergrund()
         SetRitzelAndControlsEnabled()
+
+        ' Listeners receive ValueChanged after SetRitzelAndControlsEnabled applies the
+        ' prioritized pinion and enables the controls.
+        RaiseEvent ValueChanged(Me, New EventArgs)
 
     End Sub
 
