@@ -74,6 +74,7 @@ Namespace UI.UnitTesting
         End Sub
 
         Private Sub Ueberschreiben()
+            If Me._testFileValidator Is Nothing OrElse Me.TestFileRadGridView.DataSource Is Nothing Then Exit Sub
             ' Groups by the full file path and keeps only files with at least one checked row. All
             ' Actual tests of such a file are passed, not only the checked ones. Distinct drops
             ' repeats, so three rows of one file sharing two tests pass two.
