@@ -225,7 +225,7 @@ Partial Class Riemenstufe
         CType(Me.BerechneDM4Button.GetChildAt(0), Telerik.WinControls.UI.RadButtonItem).Image = My.Resources.Res_Rechner.TeilungsRechner
         CType(Me.BerechneDM4Button.GetChildAt(0).GetChildAt(1).GetChildAt(0), Telerik.WinControls.Primitives.ImagePrimitive).ImageLayout = System.Windows.Forms.ImageLayout.Zoom
         CType(Me.BerechneDM4Button.GetChildAt(0).GetChildAt(1).GetChildAt(0), Telerik.WinControls.Primitives.ImagePrimitive).ImageScaling = Telerik.WinControls.Enumerations.ImageScaling.SizeToFit
-        Me.BerechneDM4Button.GetChildAt(0).GetChildAt(1).GetChildAt(0).MinSize = New System.Drawing.Size(16, 16)
+        Me.BerechneDM4Button.GetChildAt(0).GetChildAt(1).GetChildAt(0).MaxSize = New System.Drawing.Size(16, 16)
         CType(Me.BerechneDM4Button.GetChildAt(0), Telerik.WinControls.UI.RadButtonItem).ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         '
         'BerchneDM3Button
