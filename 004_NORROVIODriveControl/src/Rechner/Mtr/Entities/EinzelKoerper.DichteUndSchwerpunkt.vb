@@ -2,7 +2,7 @@ Namespace Rechner.Mtr.Entities
     ''' <summary>
     ''' One body within a Gesamtsystem; Form holds its shape and dimensions.
     ''' </summary>
-    Public Class EinzelKoerper
+    Partial Public Class EinzelKoerper
 
         Public Property Volumenstrom As Double
         Public Property Dichte As Double
