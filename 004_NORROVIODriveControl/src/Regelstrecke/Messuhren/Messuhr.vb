@@ -619,7 +619,7 @@ Namespace Regelstrecke.Messuhren
             End Set
         End Property
 
-        Public Sub CopyTo(ByVal  clsChartSettings As NORROVIO.DriveControl.Regelstrecke.Messuhren.MessUhrChartSettings)
+        Public Sub CopyTo(ByRef  clsChartSettings As NORROVIO.DriveControl.Regelstrecke.Messuhren.MessUhrChartSettings)
             If (clsChartSettings Is Nothing) Then
                 clsChartSettings = New NORROVIO.DriveControl.Regelstrecke.Messuhren.MessUhrChartSettings
             End If
