@@ -13,27 +13,28 @@ Public Class FileTypeAssociationHelper
             dateiendung = String.Format(".{0}", dateiendung)
         End If
 
-        Dim k As RegistryKey = Registry.CurrentUser.OpenSubKey(ClassesSubKey & "\" & dateiendung)
+        Using k As RegistryKey = Registry.CurrentUser.OpenSubKey(ClassesSubKey & "\" & dateiendung)
 
-        If k Is Nothing OrElse k.GetValue(Nothing) Is Nothing Then
-            Return String.Empty
-        End If
+            If k Is Nothing OrElse k.GetValue(Nothing) Is Nothing Then
+                Return String.Empty
+            End If
 
-        Dim o As Object = Registry.GetValue(FullClassesSubKey & "\" & k.GetValue(Nothing).ToString() & "\shell\open\command", Nothing, Nothing)
-        If o Is Nothing Then
-            Return String.Empty
-        End If
+            Dim o As Object = Registry.GetValue(FullClassesSubKey & "\" & k.GetValue(Nothing).ToString() & "\shell\open\command", Nothing, Nothing)
+            If o Is Nothing Then
+                Return String.Empty
+            End If
 
-        Dim s As String = o.ToString()
-        ' A quoted command yields the text between its first two quotes, so "tool.exe" "%1" gives
-        ' tool.exe. Otherwise the result is everything up to and including the first .exe.
-        If s.StartsWith("""") Then
-            s = s.Substring(1, s.IndexOf("""", 1) - 1)
-        Else
-            s = s.Substring(0, s.IndexOf(".exe", StringComparison.OrdinalIgnoreCase) + 4)
-        End If
+            Dim s As String = o.ToString()
+            ' A quoted command yields the text between its first two quotes, so "tool.exe" "%1" gives
+            ' tool.exe. Otherwise the result is everything up to and including the first .exe, if any.
+            If s.StartsWith("""") Then
+                s = s.Substring(1, s.IndexOf("""", 1) - 1)
+            ElseIf s.IndexOf(".exe", StringComparison.OrdinalIgnoreCase) >= 0 Then
+                s = s.Substring(0, s.IndexOf(".exe", StringComparison.OrdinalIgnoreCase) + 4)
+            End If
 
-        Return s
+            Return s
+        End Using
     End Function
 
     Public Shared Sub CreateAssociation(ByVal anwendungsname As String, ByVal friendlyTypeName As String, ByVal anwendungspfad As String, ByVal dateiendung As String)
@@ -57,16 +58,18 @@ Public Class FileTypeAssociationHelper
             dateiendung = String.Format(".{0}", dateiendung)
         End If
 
-        Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey(ClassesSubKey & "\" & dateiendung, True)
-        ' If the extension key is missing, this comparison gives Nothing, which If treats as
-        ' False.
-        If key?.ValueCount > 0 Then
-            Dim s As String = key.GetValue(Nothing).ToString
+        Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(ClassesSubKey & "\" & dateiendung, True)
+            ' If the extension key is missing, this comparison gives Nothing, which If treats as
+            ' False.
+            If key?.ValueCount > 0 Then
+                Dim s As String = key.GetValue(Nothing)?.ToString
 
-            Dim subKey As RegistryKey = Registry.CurrentUser.OpenSubKey(ClassesSubKey, True)
+                Using subKey As RegistryKey = Registry.CurrentUser.OpenSubKey(ClassesSubKey, True)
 
-            subKey.DeleteSubKeyTree(s)
-            subKey.DeleteSubKeyTree(dateiendung)
-        End If
+                    If Not String.IsNullOrEmpty(s) Then subKey.DeleteSubKeyTree(s, False)
+                    subKey.DeleteSubKeyTree(dateiendung)
+                End Using
+            End If
+        End Using
     End Sub
 End Class
