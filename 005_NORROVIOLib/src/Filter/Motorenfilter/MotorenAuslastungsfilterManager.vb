@@ -109,7 +109,7 @@ Namespace Filter.Motorenfilter
             End Get
             Set(ByVal value As Boolean)
                 _filterAktiv = value
-                If _filterAktiv Then MotorenEinschränken()
+                If _filterAktiv Then MotorNeuBerechnenWennMessuhrGeaendert(Nothing, _kalkulation?.Ergebnisse?.Messuhren(4))
 
             End Set
         End Property
