@@ -167,8 +167,8 @@ Namespace Filter.Motorenfilter
         Public Sub AuslastungsfilterMotorenNeuBerechnen()
             ' The order matters: the restriction reads the load values that the recalculation
             ' writes onto the motors.
-            _auslastungsfilter.MotorenNeuBerechnen()
-            _auslastungsfilter.MotorenEinschränken()
+            Auslastungsfilter.MotorenNeuBerechnen()
+            Auslastungsfilter.MotorenEinschränken()
         End Sub
 
         ''' <summary>
