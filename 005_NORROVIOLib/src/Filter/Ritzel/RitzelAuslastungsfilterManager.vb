@@ -77,10 +77,11 @@ Public Class RitzelAuslastungsfilterManager
     End Property
 
     Private Sub RitzelEinschraenken()
-        ' All pinions are kept when there is no calculation, no application is defined, or the
-        ' filter is off.
+        ' All pinions are kept when there is no calculation, no application is defined, no
+        ' pinion is preselected, or the filter is off.
         If Kalkulation Is Nothing OrElse
            Not Kalkulation.ApplikationDefiniert OrElse
+           FilterArgs.VorselektiertesRitzel Is Nothing OrElse
            Not FilterAktiv Then
             _verfuegbareRitzel = _alleRitzel.AsReadOnly
             Return
