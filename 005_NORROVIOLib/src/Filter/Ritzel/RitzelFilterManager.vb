@@ -92,9 +92,9 @@ Public Class RitzelFilterManager
     ''' </summary>
     Public Sub ResetFilterManager()
         _produktfilter = Nothing
-        ' This reads the field directly, so Spaltenfilter must have been accessed before this
-        ' call.
-        _spaltenfilter = New RitzelSpaltenfilterManager(Repositories.Repositories.Current.RitzelRepository.GetRitzelzahnstangenListe, _spaltenfilter.FilterDescriptors, _spaltenfilter.SortDescriptors)
+        ' This reads the descriptors through the Spaltenfilter property, which builds the filter
+        ' first if it has not been accessed yet.
+        _spaltenfilter = New RitzelSpaltenfilterManager(Repositories.Repositories.Current.RitzelRepository.GetRitzelzahnstangenListeMitSchnittstellen, Spaltenfilter.FilterDescriptors, Spaltenfilter.SortDescriptors)
         _auslastungsfilter = Nothing
         _geometrieabgleich = Nothing
     End Sub
