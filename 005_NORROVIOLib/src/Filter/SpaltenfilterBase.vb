@@ -57,10 +57,10 @@ Public MustInherit Class SpaltenfilterBase
                 Return Function() ReflectionHelper.GetPropertyValue(Of Double)(obj, propertyName) <= CDbl(filterDescriptor.Wert)
 
             Case FilterOperator.IsEqualTo
-                Return Function() ReflectionHelper.GetPropertyValue(obj, propertyName).Equals(CTypeDynamic(filterDescriptor.Wert, ReflectionHelper.GetPropertyType(obj, propertyName)))
+                Return Function() Object.Equals(ReflectionHelper.GetPropertyValue(obj, propertyName), CTypeDynamic(filterDescriptor.Wert, ReflectionHelper.GetPropertyType(obj, propertyName)))
 
             Case FilterOperator.IsNotEqualTo
-                Return Function() Not ReflectionHelper.GetPropertyValue(obj, propertyName).Equals(CTypeDynamic(filterDescriptor.Wert, ReflectionHelper.GetPropertyType(obj, propertyName)))
+                Return Function() Not Object.Equals(ReflectionHelper.GetPropertyValue(obj, propertyName), CTypeDynamic(filterDescriptor.Wert, ReflectionHelper.GetPropertyType(obj, propertyName)))
 
             Case FilterOperator.IsGreaterThanOrEqualTo
                 Return Function() ReflectionHelper.GetPropertyValue(Of Double)(obj, propertyName) >= CDbl(filterDescriptor.Wert)
@@ -87,10 +87,10 @@ Public MustInherit Class SpaltenfilterBase
                 Return Function() ReflectionHelper.GetPropertyValue(obj, propertyName) IsNot Nothing
 
             Case FilterOperator.IsContainedIn
-                Return Function() Nova.Tools.N2Str(filterDescriptor.Wert).Contains(ReflectionHelper.GetPropertyValue(Of String)(obj, propertyName), StringComparison.OrdinalIgnoreCase)
+                Return Function() ReflectionHelper.GetPropertyValue(Of String)(obj, propertyName) IsNot Nothing AndAlso Nova.Tools.N2Str(filterDescriptor.Wert).Contains(ReflectionHelper.GetPropertyValue(Of String)(obj, propertyName), StringComparison.OrdinalIgnoreCase)
 
             Case FilterOperator.IsNotContainedIn
-                Return Function() Not Nova.Tools.N2Str(filterDescriptor.Wert).Contains(ReflectionHelper.GetPropertyValue(Of String)(obj, propertyName), StringComparison.OrdinalIgnoreCase)
+                Return Function() Not (ReflectionHelper.GetPropertyValue(Of String)(obj, propertyName) IsNot Nothing AndAlso Nova.Tools.N2Str(filterDescriptor.Wert).Contains(ReflectionHelper.GetPropertyValue(Of String)(obj, propertyName), StringComparison.OrdinalIgnoreCase))
 
             Case Else
                 Throw New UnhandledEnumValueException(filterDescriptor.FilterOperator)
