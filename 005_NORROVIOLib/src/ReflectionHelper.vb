@@ -16,9 +16,15 @@ Public Class ReflectionHelper
         For Each str As String In s
             ' The lookup is case-sensitive and finds public properties only; an unknown
             ' segment gives Nothing, and the next call then throws.
-            result = obj.GetType().GetProperty(str)
-            ' The value is read even at the last segment, so every getter on the path runs.
-            t = result.GetValue(obj)
+            If obj IsNot Nothing Then
+                result = obj.GetType().GetProperty(str)
+                ' The value is read even at the last segment, so every getter on the path runs
+                ' until a segment holds no value; after that the declared types are followed.
+                t = result.GetValue(obj)
+            Else
+                result = result.PropertyType.GetProperty(str)
+                t = Nothing
+            End If
             obj = t
         Next str
 
