@@ -64,6 +64,9 @@ Namespace Actions
             End Sub)
         End If
 
+        If Not mWebClient Is Nothing Then
+          mWebClient.Dispose()
+        End If
         mWebClient = New WebClient
         mWebClient.Credentials = Application.Current.Context.Credentials
         mWebClient.Proxy = Application.Current.Context.Proxy
@@ -98,6 +101,19 @@ Namespace Actions
 
     Private Sub mWebClient_DownloadFileCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs) Handles mWebClient.DownloadFileCompleted
       If Not e.Error Is Nothing Then
+        Dim webEx = TryCast(e.Error, WebException)
+        Dim httpResponse As HttpWebResponse = Nothing
+        If webEx IsNot Nothing Then
+          httpResponse = TryCast(webEx.Response, HttpWebResponse)
+        End If
+        If httpResponse IsNot Nothing _
+          AndAlso httpResponse.StatusCode = HttpStatusCode.Unauthorized _
+          AndAlso Application.Current.Context.Proxy IsNot Nothing _
+          AndAlso mWebClient.Credentials IsNot Application.Current.Context.Proxy.Credentials Then
+          mWebClient.Credentials = Application.Current.Context.Proxy.Credentials
+          mWebClient.DownloadFileAsync(File.Url, File.TemporaryCopyName)
+          Return
+        End If
         Throw e.Error
       End If
 
