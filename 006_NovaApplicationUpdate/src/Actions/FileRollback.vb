@@ -7,7 +7,7 @@ Namespace Actions
 
     Public Overrides Sub Execute()
       'Wiederherstellen
-      If System.IO.File.Exists(File.FullName) Then
+      If System.IO.File.Exists(File.SecurityCopyName) Then
         'Falls noch eine Sicherheitskopie am Platz liegt
         If System.IO.File.Exists(File.FullName) Then
           System.IO.File.SetAttributes(File.FullName, IO.FileAttributes.Normal)
