@@ -5,7 +5,7 @@ Namespace Actions
   Public Class WriteLogFile
 
     Public Function SaveTextToFile(ByVal strData As String,
-       ByVal fullPath As String, Optional ByVal errInfo As String = "") As Boolean
+       ByVal fullPath As String, Optional ByRef errInfo As String = "") As Boolean
       Dim bAns As Boolean = False
       Try
         Using sw As New StreamWriter(fullPath)
