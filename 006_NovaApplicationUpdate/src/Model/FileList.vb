@@ -185,7 +185,7 @@ Namespace Model
             If pstrResponse.Length > 0 Then
                 For Each lFileString As String In pstrResponse.Split(vbCr.ToCharArray)
                     If lFileString.StartsWith(vbLf) Then lFileString = lFileString.Substring(1)
-                    lFileList.Add(File.FromString(lFileString))
+                    If lFileString.Length > 0 Then lFileList.Add(File.FromString(lFileString))
                 Next
             End If
 
