@@ -17,15 +17,15 @@ Namespace Utility
     ''' </list>
     ''' </remarks>
     <Serializable(), _
-     AttributeUsage(AttributeTargets.All), _
+     AttributeUsage(AttributeTargets.All, AllowMultiple:=True), _
      CodeRevision(2005, 11, 21, "jdoe", "Erstellt in NOVA.Tools", 1), _
      CodeDescription(2005, 11, 21, "jdoe", "Code-Revisions-Attribut (für Änderungshistorie)") _
     > Public NotInheritable Class CodeRevisionAttribute
         Inherits System.Attribute
 
         ''' <summary>
-        ''' AttributeUsage leaves AllowMultiple at its default of False. A construct can therefore
-        ''' carry at most one revision mark, and a second one is a compile error. Inherited defaults
+        ''' AttributeUsage sets AllowMultiple to True. A construct can therefore
+        ''' carry several revision marks, one per change in its history. Inherited defaults
         ''' to True.
         ''' </summary>
         Private mstrAuthor As String
@@ -116,8 +116,8 @@ Namespace Utility
         ''' Ermittelt alle CodeRevisionAttribute Attribute, die auf das Konstrukt pType gesetzt sind.
         ''' </summary>
         Public Shared Function [Get](ByVal pType As Type) As CodeRevisionAttribute()
-            ' Passing False ignores marks on base classes despite the Inherited default. Only one
-            ' mark is allowed per construct, so the array holds zero or one element.
+            ' Passing False ignores marks on base classes despite the Inherited default. Several
+            ' marks are allowed per construct, so the array may hold any number of elements.
             Return DirectCast(pType.GetCustomAttributes(GetType(CodeRevisionAttribute), False),  _
                               CodeRevisionAttribute())
         End Function
