@@ -189,6 +189,7 @@ Namespace Utility
             ' GetResponse throws WebException for an unreachable host or an error status, and that
             ' exception reaches the caller.
             objHttpWebResponse = DirectCast(objHttpWebRequest.GetResponse, HttpWebResponse)
+            objHttpWebResponse.Close()
             objHttpWebRequest = Nothing
         End Sub
 
@@ -214,6 +215,7 @@ Namespace Utility
             Finally
                 ' PrintDocument.Print runs all pages before returning, so the reader can be
                 ' dropped here even when printing throws.
+                RemoveHandler pDoc.PrintPage, AddressOf Me.pd_PrintPage
                 mPrintStream = Nothing
             End Try
         End Sub
@@ -493,7 +495,7 @@ Namespace Utility
             Dim objSizeNeeded As SizeF
             sng_pos_y = ev.MarginBounds.Top
             Dim objFont As New Font("Arial", 10)
-            Do While sng_pos_y < ev.MarginBounds.Height
+            Do While sng_pos_y < ev.MarginBounds.Bottom
                 strLine = mPrintStream.ReadLine
                 If strLine Is Nothing Then Exit Do
                 If strLine.Length = 0 Then
@@ -526,6 +528,7 @@ Namespace Utility
                     sng_pos_y = sng_pos_y + objSizeNeeded.Height
                 End If
             Loop
+            objFont.Dispose()
             ' A Nothing line means the text is exhausted. Otherwise the page filled up and
             ' printing continues on a new page.
             If strLine Is Nothing Then
