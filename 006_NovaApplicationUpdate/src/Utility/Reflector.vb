@@ -435,7 +435,7 @@ Public Class Reflector
   ''' </summary>
   Public Shared Function CallingMethod() As MethodBase
     Dim xTrace As New StackTrace(False)
-    If xTrace.FrameCount < 2 Then Return Nothing
+    If xTrace.FrameCount < 3 Then Return Nothing
     Return xTrace.GetFrame(2).GetMethod
   End Function
 
