@@ -10,9 +10,11 @@ Namespace Wizard
 
         Public Sub Dispose() Implements IDisposable.Dispose
             If Me.mWindow IsNot Nothing Then
-                ' Only a visible window is closed; a hidden one is just released.
+                ' Only a visible window is closed; a hidden one is unhooked first, then disposed.
                 If Me.mWindow.Visible Then Me.mWindow.Close()
+                Dim lWindow As Windows.Forms.Form = Me.mWindow
                 Me.mWindow = Nothing
+                lWindow.Dispose()
             End If
             GC.SuppressFinalize(Me)
         End Sub
