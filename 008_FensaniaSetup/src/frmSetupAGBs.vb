@@ -36,11 +36,16 @@ Public Class frmSetupAGBs
         cmdNext.Enabled = optAccept.Checked
     End Sub
 
+    Private mbAuswahlInitialisiert As Boolean = False
+
     Private Sub frmSetupAGBs_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         optAccept.Focus()
-        ' Activated runs each time the form becomes active, so acceptance is reset to decline
-        ' whenever the user returns to this page.
-        optNotAccept.Checked = True
-        optAccept.Checked = False
+        ' Activated runs each time the form becomes active, so the choice is set to decline
+        ' only on the first activation and kept afterwards.
+        If Not mbAuswahlInitialisiert Then
+            mbAuswahlInitialisiert = True
+            optNotAccept.Checked = True
+            optAccept.Checked = False
+        End If
     End Sub
 End Class
