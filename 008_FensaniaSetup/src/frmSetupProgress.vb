@@ -11,6 +11,7 @@ Public Class frmSetupProgress
 
     Private mbSuccessFull As Boolean
     Private mbCompleted As Boolean
+    Private mbExtractFailed As Boolean
 
     ''' <summary>
     ''' Load the translations into the individual fields.
@@ -40,6 +41,7 @@ Public Class frmSetupProgress
             'Kopien aus Archive extrahieren
             mbSuccessFull = False
             mbCompleted = False
+            mbExtractFailed = False
             Extract()
 
             ' The bar is set to full without a file name, which clears the file labels.
@@ -49,6 +51,7 @@ Public Class frmSetupProgress
 
             ' The exception is shown and not rethrown, so DoWork still writes the install type and
             ' RunWorkerCompleted follows normally.
+            mbExtractFailed = True
             MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         End Try
@@ -167,8 +170,8 @@ Public Class frmSetupProgress
     ''' <remarks></remarks>
     Private Sub BackgroundWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker.RunWorkerCompleted
 
-        ' Success is decided only by IsCancelled.
-        If Not gInstallation.IsCancelled Then
+        ' Success is decided by IsCancelled and by whether the extraction failed.
+        If Not gInstallation.IsCancelled AndAlso Not mbExtractFailed Then
             mbSuccessFull = True
         Else
             MsgBox(WizardApplication.Resources().GetString("frmSetupProgress_NotSuccessful"), Microsoft.VisualBasic.MsgBoxStyle.Exclamation)
