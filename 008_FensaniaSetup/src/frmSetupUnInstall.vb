@@ -28,8 +28,9 @@ Partial Public Class frmSetupUnInstall
             BackgroundWorker.ReportProgress(100)
 
         Catch ex As Exception
-            ' Every exception ends here, so RunWorkerCompleted always gets e.Error as Nothing.
+            ' Every exception is shown here and rethrown, so RunWorkerCompleted gets it in e.Error.
             MsgBox(ex.ToString, MsgBoxStyle.Critical)
+            Throw
         End Try
     End Sub
 
@@ -96,14 +97,16 @@ Partial Public Class frmSetupUnInstall
     Private Sub BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker.RunWorkerCompleted
         Me.Cursor = Cursors.WaitCursor
         Me.cmdComplete.Enabled = True
-        MsgBox(WizardApplication.Resources.GetString("frmSetupUnInstall_Success"))
+        If e.Error Is Nothing AndAlso Not Main.gInstallation.IsCancelled Then
+            MsgBox(WizardApplication.Resources.GetString("frmSetupUnInstall_Success"))
+        End If
         Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub mInstallation_Exception(ByVal sender As Object, ByVal e As Nova.Setup.Events.SetupExceptionEventArgs) Handles mInstallation.Exception
         ' Raised during UnInstall, so this box is shown from the worker thread. Ignore leaves both
         ' Cancel and Retry False.
-        Select Case MsgBox(e.Exception.Message, MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Critical Or MsgBoxStyle.Question)
+        Select Case MsgBox(e.Exception.Message, MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Critical)
             Case MsgBoxResult.Abort
                 e.Cancel = True
             Case MsgBoxResult.Retry
