@@ -93,7 +93,16 @@ Public MustInherit Class NovaXMLSerializerBase
     ''' <param name="type">Type to search for enums</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Shared Iterator Function GetAllXMLRelevantPropertyEnumTypes(type As Type) As IEnumerable(Of Type)
+    Private Shared Function GetAllXMLRelevantPropertyEnumTypes(type As Type) As IEnumerable(Of Type)
+        Return GetAllXMLRelevantPropertyEnumTypes(type, New HashSet(Of Type)())
+    End Function
+
+    Private Shared Iterator Function GetAllXMLRelevantPropertyEnumTypes(type As Type, visited As HashSet(Of Type)) As IEnumerable(Of Type)
+        'Each type is searched only once
+        If Not visited.Add(type) Then
+            Exit Function
+        End If
+
         For Each prop In type.GetProperties()
             'Skip simple properties
             If IsSimple(prop.PropertyType) Then
@@ -126,7 +135,7 @@ Public MustInherit Class NovaXMLSerializerBase
             'Not a direct Enum and not a nullable enum, try to add child enum types
             For Each enumType As Type In GetTypeWithXMLIncludedTypes(prop.PropertyType)
                 'Recursively call for all included types
-                For Each childEnumType As Type In GetAllXMLRelevantPropertyEnumTypes(enumType)
+                For Each childEnumType As Type In GetAllXMLRelevantPropertyEnumTypes(enumType, visited)
                     Yield childEnumType
                 Next
 
