@@ -51,9 +51,12 @@ Namespace Parameters
                 AddHandler wrkExpression.EvaluateParameter, wrkParameterHandler
                 AddHandler wrkExpression.EvaluateFunction, wrkFunctionHandler
 
-                ' Every result becomes a Double, so a True comparison gives -1 and non-numeric
-                ' text throws.
-                _wrkResult = CDbl(wrkExpression.Evaluate)
+                ' Numeric results become a Double, so a True comparison gives -1. No value or a
+                ' non-numeric value leaves the result unset.
+                Dim wrkRaw As Object = wrkExpression.Evaluate
+                If wrkRaw IsNot Nothing AndAlso IsNumeric(wrkRaw) Then
+                    _wrkResult = CDbl(wrkRaw)
+                End If
             Finally
                 RemoveHandler wrkExpression.EvaluateParameter, wrkParameterHandler
                 RemoveHandler wrkExpression.EvaluateFunction, wrkFunctionHandler
