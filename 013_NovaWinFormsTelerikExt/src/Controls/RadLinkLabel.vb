@@ -22,6 +22,7 @@ Public Class RadLinkLabel
 #Region "Members"
     Private _Link As String
     Private _VisitedColor As Color
+    Private _HoverFont As System.Drawing.Font
 #End Region
 
 #Region "Properties"
@@ -94,14 +95,21 @@ Public Class RadLinkLabel
     Protected Overrides Sub OnMouseEnter(e As EventArgs)
         MyBase.OnMouseEnter(e)
         ' This replaces the whole font style with Underline. OnMouseLeave sets it back to Regular.
-        MyBase.Font = New System.Drawing.Font(MyBase.Font, FontStyle.Underline)
+        Me.ReplaceHoverFont(FontStyle.Underline)
         MyBase.Cursor = Cursors.Hand
     End Sub
 
     Protected Overrides Sub OnMouseLeave(e As EventArgs)
         MyBase.OnMouseLeave(e)
-        MyBase.Font = New System.Drawing.Font(MyBase.Font, FontStyle.Regular)
+        Me.ReplaceHoverFont(FontStyle.Regular)
         MyBase.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub ReplaceHoverFont(ByVal style As FontStyle)
+        Dim oldFont As System.Drawing.Font = Me._HoverFont
+        Me._HoverFont = New System.Drawing.Font(MyBase.Font, style)
+        MyBase.Font = Me._HoverFont
+        If oldFont IsNot Nothing Then oldFont.Dispose()
     End Sub
 
     Protected Overrides Sub OnToolTipTextNeeded(ByVal sender As Object, ByVal e As Telerik.WinControls.ToolTipTextNeededEventArgs)
