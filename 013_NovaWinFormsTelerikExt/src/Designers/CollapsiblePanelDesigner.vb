@@ -29,7 +29,15 @@ Public Class CollapsiblePanelDesigner
     End Sub
     Public Overrides Sub InitializeNewComponent(defaultValues As IDictionary)
         MyBase.InitializeNewComponent(defaultValues)
+        RemoveHandler _selectionService.SelectionChanged, AddressOf SelectionService_SelectionChanged
         AddHandler _selectionService.SelectionChanged, AddressOf SelectionService_SelectionChanged
+    End Sub
+
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing AndAlso _selectionService IsNot Nothing Then
+            RemoveHandler _selectionService.SelectionChanged, AddressOf SelectionService_SelectionChanged
+        End If
+        MyBase.Dispose(disposing)
     End Sub
 
     ''' <summary>
