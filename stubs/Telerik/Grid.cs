@@ -333,8 +333,6 @@ namespace Telerik.WinControls.UI
         public GridViewMultiComboBoxColumn(string fieldName) : base(fieldName) { }
         public GridViewMultiComboBoxColumn(string uniqueName, string fieldName) : base(uniqueName, fieldName) { }
 
-        /// <summary>The template that the column's drop-down grid uses; its descriptors filter the drop-down rows.</summary>
-        public new GridViewTemplate OwnerTemplate { get; } = new GridViewTemplate();
         public bool AutoSizeDropDownToBestFit { get; set; }
     }
 
@@ -751,6 +749,7 @@ namespace Telerik.WinControls.UI
 
         internal RadGridView Owner { get; set; }
         internal bool Syncing { get; set; }
+        public MasterGridViewTemplate MasterTemplate { get { return Owner?.MasterTemplate; } }
         internal IList BoundList { get; private set; }
 
         public GridViewInfo ViewInfo { get; private set; }
@@ -960,7 +959,10 @@ namespace Telerik.WinControls.UI
         }
     }
 
-    public class MasterGridViewTemplate : GridViewTemplate { }
+    public class MasterGridViewTemplate : GridViewTemplate
+    {
+        public new RadGridView Owner { get { return base.Owner; } internal set { base.Owner = value; } }
+    }
 
     #endregion
 
@@ -1362,6 +1364,7 @@ namespace Telerik.WinControls.UI
             _grid.CellMouseClick += OnCellMouseClick;
             _grid.CellMouseDoubleClick += (s, e) => { if (e.RowIndex >= 0) CellDoubleClick?.Invoke(this, new GridViewCellEventArgs(RowAt(e.RowIndex), ColumnAt(e.ColumnIndex), null)); };
             _grid.CellBeginEdit += OnCellBeginEdit;
+            _grid.EditingControlShowing += (s, e) => CellEditorInitialized?.Invoke(this, new GridViewCellEventArgs(RowAt(_grid.CurrentCell.RowIndex), ColumnAt(_grid.CurrentCell.ColumnIndex), null));
             _grid.CellEndEdit += (s, e) => CellEndEdit?.Invoke(this, new GridViewCellEventArgs(RowAt(e.RowIndex), ColumnAt(e.ColumnIndex), null));
             _grid.ColumnWidthChanged += (s, e) => { if (!_syncing && e.Column.Tag is GridViewColumn c) c.Width = e.Column.Width; };
             _grid.KeyDown += (s, e) => OnKeyDown(e);
@@ -1393,6 +1396,7 @@ namespace Telerik.WinControls.UI
         public event GridViewCellEventHandler CellDoubleClick;
         public event GridViewCellEventHandler CellEndEdit;
         public event GridViewCellCancelEventHandler CellBeginEdit;
+        public event GridViewCellEventHandler CellEditorInitialized;
         public event CurrentRowChangedEventHandler CurrentRowChanged;
         public event CurrentRowChangingEventHandler CurrentRowChanging;
         public event EventHandler SelectionChanged;

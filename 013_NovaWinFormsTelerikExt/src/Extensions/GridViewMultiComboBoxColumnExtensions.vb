@@ -21,7 +21,16 @@ Public Module GridViewMultiComboBoxColumnExtensions
             .Operator = FilterOperator.StartsWith
         }
 
-        multiComboBoxColumn.OwnerTemplate.FilterDescriptors.Add(filterDescriptor)
+        AddHandler multiComboBoxColumn.OwnerTemplate.MasterTemplate.Owner.CellEditorInitialized,
+            Sub(sender As Object, e As GridViewCellEventArgs)
+                If e.Column IsNot multiComboBoxColumn Then Return
+                Dim editor = TryCast(e.ActiveEditor, RadMultiColumnComboBoxElement)
+                If editor Is Nothing Then Return
+                editor.AutoFilter = True
+                If Not editor.EditorControl.MasterTemplate.FilterDescriptors.Contains(filterDescriptor) Then
+                    editor.EditorControl.MasterTemplate.FilterDescriptors.Add(filterDescriptor)
+                End If
+            End Sub
     End Sub
 End Module
 End Namespace
