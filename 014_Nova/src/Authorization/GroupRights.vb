@@ -17,6 +17,7 @@ Public Class GroupRights
     Private _groupRightsDictionary As Dictionary(Of String, RightSet)
     Private _groupID As Integer
     Private _authorizationSection As AuthorizationSection
+    Private _loadIncomplete As Boolean
 
 #End Region
 #Region "methods"
@@ -50,10 +51,11 @@ Public Class GroupRights
             Dim groupRightsTable As String
             Dim rightsTable As String
 
-            ' Rights are reloaded only when the ID changes. The field starts at 0, so assigning 0
-            ' to a new instance loads nothing, and Rights stays Nothing until a different ID is
-            ' set.
-            If Me._groupID <> value Then
+            ' Rights are reloaded only when the ID changes or an earlier load did not finish. The
+            ' field starts at 0, so assigning 0 to a new instance loads nothing, and Rights stays
+            ' Nothing until a different ID is set.
+            If Me._groupID <> value OrElse Me._loadIncomplete Then
+                Me._loadIncomplete = True
                 Me._groupRightsDictionary = New Dictionary(Of String, RightSet)
                 Me._groupID = value
                 groupRightsTable = Me._authorizationSection.TableNames.GroupRights
@@ -77,6 +79,7 @@ Public Class GroupRights
                     ' collide and Add throws.
                     Me._groupRightsDictionary.Add(CType(row.Item("RightName"), String).Trim, New RightSet(CType(row.Item("Allowed"), Boolean), CType(row.Item("Denied"), Boolean)))
                 Next
+                Me._loadIncomplete = False
             End If
         End Set
     End Property
