@@ -14,6 +14,7 @@ Public Class UserRights
     Private _userID As Integer
     Private _userRightDictionary As Dictionary(Of String, RightSet)
     Private _authorizationSection As AuthorizationSection
+    Private _loadIncomplete As Boolean
 #End Region
 #Region "methods"
 
@@ -36,9 +37,10 @@ Public Class UserRights
             Dim sSQL As String
             Dim userRightsTable As String
             Dim rightsTable As String
-            ' As for groups, only a changed ID reloads, and the initial 0 loads nothing. Members
-            ' is cleared so the group list is read again for the new user.
-            If Me._userID <> value Then
+            ' As for groups, only a changed ID or an unfinished earlier load reloads, and the initial 0
+            ' loads nothing. Members is cleared so the group list is read again for the new user.
+            If Me._userID <> value OrElse Me._loadIncomplete Then
+                Me._loadIncomplete = True
                 Me._userRightDictionary = New Dictionary(Of String, RightSet)
                 Me._userID = value
                 Me._members = Nothing
@@ -58,6 +60,7 @@ Public Class UserRights
                     ' Keys are trimmed, so a duplicate after trimming makes Add throw.
                     Me._userRightDictionary.Add(CType(row.Item("RightName"), String).Trim, New RightSet(CType(row.Item("Allowed"), Boolean), CType(row.Item("Denied"), Boolean)))
                 Next
+                Me._loadIncomplete = False
             End If
         End Set
     End Property
