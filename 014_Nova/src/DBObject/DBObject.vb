@@ -1191,7 +1191,12 @@ Namespace DBObject
         Protected Overridable Sub InnerDelete()
             ' The row is marked deleted first, so the adapter issues a DELETE for it.
             mRow.Delete()
-            DataAdapter.Update(Row.Table.DataSet)
+            Dim adapter As IDbDataAdapter = Me.DataAdapter
+            Try
+                adapter.Update(Row.Table.DataSet)
+            Finally
+                DataFactory.Dispose(adapter)
+            End Try
         End Sub
 
         Protected Overridable Sub InnerDelete(ByVal pDeleteContext As IDeleteContext)
