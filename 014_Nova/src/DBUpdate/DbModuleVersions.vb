@@ -70,7 +70,7 @@ Public Class DbModuleVersions
         As KeyValuePair(Of String, Double) In _
             _dbModuleVersions
 
-        If kvp.Key = modulName Then
+        If String.Equals(kvp.Key, modulName, StringComparison.OrdinalIgnoreCase) Then
           _dbModuleVersions.Remove(modulName)
           _dbModuleVersions.Add(modulName, value)
           Exit For
