@@ -34,7 +34,7 @@ Public MustInherit Class Process
 
 #Region "ctor"
 	Public Sub New(ByVal pConnectionString As ConnectionString, ByVal pParameter As Dictionary(Of String, String))
-		Me.New(GetOpenedFactory(pConnectionString), pParameter)
+		Me.New(GetOpenedFactory(pConnectionString), pParameter, True)
 	End Sub
 
 	''' <summary>
@@ -46,6 +46,11 @@ Public MustInherit Class Process
 	''' Es wird der TransactionMode TransactionModeID.AllTasks benutzt
 	''' </remarks>
 	Public Sub New(ByVal dataFactory As DataFactory, ByVal parameter As Dictionary(Of String, String))
+		Me.New(dataFactory, parameter, False)
+	End Sub
+
+	Private Sub New(ByVal dataFactory As DataFactory, ByVal parameter As Dictionary(Of String, String), ByVal ownsFactory As Boolean)
+		Try
 		' Only SqlClient is accepted because the log connection is built by cloning the connection
 		' as an SqlConnection through ICloneable.
 		If dataFactory.IsSqlClient = False Then
@@ -68,6 +73,10 @@ Public MustInherit Class Process
 		Me.AddSystemUpdates()
 
 		Me.SetDBTasks()
+		Catch ex As Exception When ownsFactory
+			Tools.TerminateConnection(dataFactory.Connection)
+			Throw
+		End Try
 	End Sub
 #End Region
 
@@ -226,7 +235,7 @@ Public MustInherit Class Process
 						' task counts as failed.
 						If args.Successful = False Then
 							If args.Exception IsNot Nothing Then
-								Throw New Exception("Update: " & Task.ToString & " nicht erfolgreich." & vbNewLine & args.Exception)
+								Throw New Exception("Update: " & Task.ToString & " nicht erfolgreich." & vbNewLine & args.Exception.ToString)
 							Else
 								Throw New Exception("Das Update [" & Task.ToString & "] war nicht erfolgreich." & vbNewLine & "Kein Fehlerbeschreibung vorhanden. (args.Successful = true vergessen?)")
 							End If
