@@ -166,10 +166,12 @@ Namespace Language
 				Return mCulture
 			End Get
 			Set(ByVal Value As Globalization.CultureInfo)
-				' Sets the name directly, not through Name, so the column name and the cached
-				' command stay as they were.
+				' Sets the name directly, not through Name, and resets the column name and the
+				' cached command to match it.
 				mCulture = Value
 				mstrName = mCulture.Name
+				mstrColumnName = mstrName.Replace("-", "_")
+				mcmdLanguage = Nothing
 			End Set
 		End Property
 
