@@ -27,11 +27,11 @@ Public Class Contact
 
             '---- Extract the 'display name' if any:
             Dim intPos As Integer = pstrContact.IndexOf("<")
-            ' A display name is taken only when < is not the first character. The character just
-            ' before < is dropped and quotes are removed, and an @ in the display name is skipped
+            ' A display name is taken only when < is not the first character. Surrounding
+            ' spaces and quotes are removed, and an @ in the display name is skipped
             ' because the address is read after <.
             If intPos > 0 Then
-                mstrAlias = pstrContact.Substring(0, intPos - 1).Trim
+                mstrAlias = pstrContact.Substring(0, intPos).Trim
                 mstrAlias = mstrAlias.Replace("""", "")
             End If
 
