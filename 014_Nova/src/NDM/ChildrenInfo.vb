@@ -307,7 +307,7 @@ Namespace NDM
 
 				objAttribute = pDocument.CreateAttribute("modifieddate")
 				' Must stay in step with the ParseExact format in FromXML.
-				objAttribute.Value = ModifiedDate.ToString("dd.MM.yyyy HH:mm:ss")
+				objAttribute.Value = ModifiedDate.ToString("dd.MM.yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
 				objElement.Attributes.Append(objAttribute)
 
 				' The attribute is written only in client dependent systems with at least one
