@@ -194,14 +194,17 @@ Public Class Environment
         Else
             ' Double-checked locking. The first caller's DataFactory loads the cache for everyone,
             ' so it must be set before the first lookup.
-            If _ndmObjectTables Is Nothing Then
+            Dim tables = _ndmObjectTables
+            If tables Is Nothing Then
                 SyncLock Lock
-                    If _ndmObjectTables Is Nothing Then
-                        _ndmObjectTables = GetNdmObjectTables(DataFactory)
+                    tables = _ndmObjectTables
+                    If tables Is Nothing Then
+                        tables = GetNdmObjectTables(DataFactory)
+                        _ndmObjectTables = tables
                     End If
                 End SyncLock
             End If
-            Return _ndmObjectTables
+            Return tables
         End If
     End Function
 End Class
