@@ -183,6 +183,8 @@ Public Class [Object]
 
         DataFactory.AddParameter(Com, "@GUID", mGUID)
         Com.ExecuteNonQuery()
+        mstrChildrenInfo = If(pprop.Children.Count > 0, SW.ToString, Nothing)
+        mChildrenInfo = Nothing
 
       Catch ex As Exception
         Throw
