@@ -18,7 +18,8 @@ Public Class Calculator
     If currentStep > totalSteps Then Throw New ArgumentException("The current step is larger than allowed.", NameOf(currentStep))
 
     ' The result is truncated, so 1 of 3 gives 33. A totalSteps of 0 passes the checks only with
-    ' currentStep 0, and the Decimal division then throws DivideByZeroException.
+    ' currentStep 0, and then gives 0.
+    If totalSteps = 0 Then Return 0
     Return CInt(Math.Truncate((currentStep * 100) / totalSteps))
   End Function
 
