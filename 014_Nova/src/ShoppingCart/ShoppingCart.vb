@@ -131,6 +131,12 @@ Public Class ShoppingCart(Of T As Position)
         For Each lobjPosition In Positions
             lobjPosition.Delete()
         Next
+        Dim lobjState As DBObjectList(Of T).ItemState
+        For Each lobjState In mPositions.ItemStates
+            If lobjState.State = DBObjectList(Of T).StateID.Removed Then
+                lobjState.Item.Delete()
+            End If
+        Next
         MyBase.InnerDelete()
     End Sub
 
