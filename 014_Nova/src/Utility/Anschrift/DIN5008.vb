@@ -74,7 +74,7 @@ Namespace Utility.Anschrift
 				Return mstrZusatzVermerk
 			End Get
 			Set(ByVal Value As String)
-				If IsValid(Value, 3) = False Then Throw New InvalidOperationException("In ZusatzVermerk sind maximal drei Zeilen erlaubt.")
+				If IsValid(Value, 2) = False Then Throw New InvalidOperationException("In ZusatzVermerk sind maximal drei Zeilen erlaubt.")
 				mstrZusatzVermerk = Value
 			End Set
 		End Property
@@ -305,7 +305,7 @@ Namespace Utility.Anschrift
 
 			If Auslandsanschrift AndAlso Not String.IsNullOrEmpty(Land) Then pieces.Add(Land)
 
-			Return String.Join(pstrTrenner, pieces)
+			Return String.Join(pstrTrenner, pieces.Where(Function(p) Not String.IsNullOrEmpty(p)))
 		End Function
 
 		''' <summary>
@@ -516,7 +516,7 @@ Namespace Utility.Anschrift
 				End If
 			End If
 			If Auslandsanschrift Then
-				If Tools.N2Str(strBuffer.Length).Length > 0 Then strBuffer = strBuffer & vbCrLf
+				If strBuffer.Length > 0 Then strBuffer = strBuffer & vbCrLf
 				strBuffer = strBuffer & Land
 			End If
 
