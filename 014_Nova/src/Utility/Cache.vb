@@ -180,7 +180,7 @@ Namespace Utility
 		End Sub
 
 		Public Overloads Function Add(ByVal pDependency As Dependency) As Integer
-			MyBase.Add(pDependency)
+			Return MyBase.Add(pDependency)
 		End Function
 
 		Public Overloads Sub Insert(ByVal index As Integer, ByVal pDependency As Dependency)
