@@ -127,6 +127,7 @@ Namespace Utility.CheckSum
 		Public Property SaltedCheckSum As Boolean Implements ICheckSum.SaltedCheckSum
 			Set(value As Boolean)
 				mbSalted = value
+				mbIsValid = Nothing
 			End Set
 			Get
 				Return mbSalted
