@@ -82,7 +82,7 @@ Namespace Utility
   ''' Code-Revisions-Attribut (Für Änderungshistorie) 
   ''' </summary>
   '''--------------------------------------------------------------------------------------------------------------------
-  <System.Serializable(), AttributeUsage(AttributeTargets.All)> <CodeDescription(2005, 11, 21, "devuser", "Code-Revisions-Attribut (für Änderungshistorie)")> <CodeRevision(2005, 11, 21, "devuser", "Erstellt in NOVA.Tools", 1)> Public NotInheritable Class CodeRevisionAttribute
+  <System.Serializable(), AttributeUsage(AttributeTargets.All, AllowMultiple:=True)> <CodeDescription(2005, 11, 21, "devuser", "Code-Revisions-Attribut (für Änderungshistorie)")> <CodeRevision(2005, 11, 21, "devuser", "Erstellt in NOVA.Tools", 1)> Public NotInheritable Class CodeRevisionAttribute
     Inherits Attribute
 
     Private mstrAuthor As String
@@ -100,7 +100,7 @@ Namespace Utility
 
     Public Shared Function [Get](ByVal pType As Type) As CodeRevisionAttribute()
       ' Inherit is False here as well, so revisions declared on base classes are not returned.
-      ' Without AllowMultiple in its AttributeUsage, a target can carry only one CodeRevision.
+      ' AllowMultiple in its AttributeUsage lets a target carry several CodeRevision entries.
       Return CType(pType.GetCustomAttributes(GetType(CodeRevisionAttribute), False), CodeRevisionAttribute())
     End Function
 
