@@ -84,7 +84,7 @@ Namespace Utility
       Dim strSQL As String = "SELECT CountryListID, [" & strColumn & "] as Country FROM " & mstrTableName
       ' Visible is a bit column, so any non-zero value counts as shown.
       If mbShowInvisibleCountries = False Then strSQL &= " WHERE Visible <> 0 "
-      strSQL &= "ORDER BY [" & strColumn & "]"
+      strSQL &= " ORDER BY [" & strColumn & "]"
       Dim dtblCountrylist As DataTable = mFactory.GetDataTable(strSQL)
 
       If mbAddNotSpecifiedRow Then
@@ -120,7 +120,7 @@ Namespace Utility
         ' Several cultures share one region, e.g. en-US and es-US both give US, so codes are
         ' collected only once.
         For Each objCulture In CultureInfo.GetCultures(CultureTypes.SpecificCultures)
-          objCountry = New RegionInfo(objCulture.LCID)
+          objCountry = New RegionInfo(objCulture.Name)
           If objInstalledCultures.Contains(objCountry.TwoLetterISORegionName) = False Then
             objInstalledCultures.Add(objCountry.TwoLetterISORegionName)
 
