@@ -1503,7 +1503,7 @@ Namespace Utility
             ' Counting through a cursor lets the statement keep an ORDER BY, which SQL Server
             ' rejects inside a derived table. The cursor name is fixed, so two of these cannot run
             ' at the same time in one session.
-            pstrCmd = "DECLARE temp_cur CURSOR FOR" & vbCrLf & pstrSQL & vbCrLf & vbCrLf & "OPEN temp_cur" & vbCrLf & "SELECT @@CURSOR_ROWS" & vbCrLf & "CLOSE temp_cur" & vbCrLf & "DEALLOCATE temp_cur"
+            pstrCmd = "DECLARE temp_cur CURSOR STATIC FOR" & vbCrLf & pstrSQL & vbCrLf & vbCrLf & "OPEN temp_cur" & vbCrLf & "SELECT @@CURSOR_ROWS" & vbCrLf & "CLOSE temp_cur" & vbCrLf & "DEALLOCATE temp_cur"
          End If
          Return Executer(pstrCmd).ToInteger
       End Function
