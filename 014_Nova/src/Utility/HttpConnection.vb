@@ -210,11 +210,11 @@ Public Class HttpConnection
     ''' Url is looked up conditionally.
     ''' </summary>
     Public Sub CopyTo(ByVal pCopyTo As Object)
-        ' The Url is parsed before the Enabled check, so an empty or malformed Url throws here
-        ' instead of returning.
-        Dim KnoConURI As New Uri(Url)
+        ' The Url is parsed after the Enabled check, so an empty Url returns and a malformed Url
+        ' throws here.
         Dim Proxy As WebProxy
         If Enabled = False Then Return
+        Dim KnoConURI As New Uri(Url)
         Dim pi As PropertyInfo
         pi = pCopyTo.GetType().GetProperty("Url")
         If pi Is Nothing = False Then
@@ -223,8 +223,8 @@ Public Class HttpConnection
         pi = pCopyTo.GetType().GetProperty("Timeout")
         pi.SetValue(pCopyTo, TimeOut * 1000, Nothing)
         ' (x Or flag) = x is true when the flag bit is already set. Standard (19) carries Basic
-        ' and Ntlm, so server credentials are set. Digest or Negotiate alone sets none.
-        If Authentification = (Authentification Or HttpConnection.AuthentificationUsageID.Basic) Or Authentification = (Authentification Or HttpConnection.AuthentificationUsageID.Ntlm) Then
+        ' and Ntlm, so server credentials are set. Digest or Negotiate alone sets them as well.
+        If Authentification = (Authentification Or HttpConnection.AuthentificationUsageID.Basic) Or Authentification = (Authentification Or HttpConnection.AuthentificationUsageID.Ntlm) Or Authentification = (Authentification Or HttpConnection.AuthentificationUsageID.Digest) Or Authentification = (Authentification Or HttpConnection.AuthentificationUsageID.Negotiate) Then
             Dim ServerCredential As New NetworkCredential
             ServerCredential.UserName = AuthentificationUser
             ServerCredential.Password = AuthentificationPassword
@@ -242,9 +242,11 @@ Public Class HttpConnection
                 Proxy = System.Net.WebProxy.GetDefaultProxy
             Case ProxyUsageID.Dynamic
                 Proxy = New WebProxy
-                ' The address is assigned only when the Url is not bypassed.
-                If Proxy.IsBypassed(KnoConURI) = False Then
-                    Proxy.Address = Proxy.GetProxy(KnoConURI)
+                ' The address comes from the system's proxy settings and is assigned only when the
+                ' Url is not bypassed.
+                Dim SystemProxy As WebProxy = System.Net.WebProxy.GetDefaultProxy
+                If SystemProxy.IsBypassed(KnoConURI) = False Then
+                    Proxy.Address = SystemProxy.GetProxy(KnoConURI)
                 End If
             Case ProxyUsageID.Custom
                 ' Proxy host and port come from ProxyServer and ProxyPort.
