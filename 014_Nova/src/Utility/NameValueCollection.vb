@@ -121,7 +121,7 @@ Public Class NameValueCollection
                     End If
                 Else
                     'kein equal im suchstring
-                    If lstrPart.Length = 0 Then Exit For
+                    If lstrPart.Length = 0 Then Continue For
                     lstrKey = lstrPart
                     lstrValue = ""
                 End If
