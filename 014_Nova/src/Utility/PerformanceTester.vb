@@ -11,6 +11,7 @@ Namespace Utility
 
         Public Sub Start()
             mlngTicksStart = Date.Now.Ticks
+            mlngTicksEnd = 0
         End Sub
 
         Public Sub [Stop]()
