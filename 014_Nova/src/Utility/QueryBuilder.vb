@@ -268,7 +268,7 @@ Namespace Utility
             ' nothing. Equals is type-sensitive, so an Integer 1 and a Long 1 count as different
             ' and throw. Names are compared case-sensitively.
             If _parameters.ContainsKey(parameterName) Then
-                If _parameters(parameterName).Equals(parameterValue) = False Then
+                If Object.Equals(_parameters(parameterName), parameterValue) = False Then
                     Throw New ParameterAlreadyExistsException(parameterName, parameterValue)
                 End If
             Else
@@ -298,7 +298,7 @@ Namespace Utility
             Public Overrides ReadOnly Property Message As String
                 Get
                     Return "Der Parameter [" & _parameterName & "] existiert bereits mit einem anderen Parameterwert." _
-                           & "Daher kann der Parameter mit dem neuen Wert [" & _parmaeterValue.ToString() & "] nicht hinzugefügt werden."
+                           & "Daher kann der Parameter mit dem neuen Wert [" & If(_parmaeterValue Is Nothing, "", _parmaeterValue.ToString()) & "] nicht hinzugefügt werden."
                 End Get
             End Property
         End Class
