@@ -378,7 +378,7 @@ Namespace Utility
 		Public Shared Function CallingMethod() As MethodBase
 			' Frame 2 is the caller of the method that calls CallingMethod.
 			Dim oStackTrace As StackTrace = New StackTrace(False)
-			If oStackTrace.FrameCount < 2 Then
+			If oStackTrace.FrameCount < 3 Then
 				Return Nothing
 			Else
 				Return oStackTrace.GetFrame(2).GetMethod
