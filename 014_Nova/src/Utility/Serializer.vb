@@ -280,7 +280,7 @@ Public Class Serializer
     ''' </history>
     ''' -----------------------------------------------------------------------------
     Public Shared Function ObjectFromStream(ByVal pStream As Stream, Optional ByVal pState As System.Runtime.Serialization.StreamingContextStates = StreamingContextStates.All) As Object
-        Return Deserialize(pStream)
+        Return Deserialize(pStream, pState)
     End Function
     ''' -----------------------------------------------------------------------------
     ''' <summary>
