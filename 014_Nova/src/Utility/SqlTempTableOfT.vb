@@ -52,7 +52,7 @@ Namespace Utility
                 Dim [property] = properties.SingleOrDefault(Function(pi) String.Equals(definition.ColumnName, pi.Name, StringComparison.OrdinalIgnoreCase))
                 If [property] IsNot Nothing Then
                     ' ReSharper disable once AssignNullToNotNullAttribute
-                    rValue.Columns.Add(definition.ColumnName, [property].PropertyType)
+                    rValue.Columns.Add(definition.ColumnName, If(Nullable.GetUnderlyingType([property].PropertyType), [property].PropertyType))
                 End If
             Next
 
