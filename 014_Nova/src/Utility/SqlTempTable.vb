@@ -125,10 +125,11 @@ Namespace Utility
         ' ReSharper disable once VirtualMemberNeverOverridden.Global
         Protected Overridable Sub InsertTempTableData()
             Using tempTableDataTable = GetTempTableDataTable()
-                Dim specializedBulkCopy As New SqlBulkCopy(CType(DataFactory.Connection, SqlConnection), SqlBulkCopyOptions.Default, CType(DataFactory.Transaction, SqlTransaction)) With {
+                Using specializedBulkCopy As New SqlBulkCopy(CType(DataFactory.Connection, SqlConnection), SqlBulkCopyOptions.Default, CType(DataFactory.Transaction, SqlTransaction)) With {
                     .DestinationTableName = TempTableName
                 }
-                specializedBulkCopy.WriteToServer(tempTableDataTable)
+                    specializedBulkCopy.WriteToServer(tempTableDataTable)
+                End Using
             End Using
         End Sub
 
