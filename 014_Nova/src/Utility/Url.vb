@@ -224,11 +224,12 @@ Namespace Utility
         ' The comparison ignores case. An absolute href counts as internal when it starts with the
         ' neutral address and contains the script name after position 0.
         pstrHref = pstrHref.ToUpper
-        If New Uri(pstrHref).IsAbsoluteUri Then
+        Dim strScript As String = Tools.N2Str(mstrScript).ToUpper
+        If New Uri(pstrHref, UriKind.RelativeOrAbsolute).IsAbsoluteUri Then
           bolReturn = pstrHref.IndexOf(mstrNeutral.ToUpper) = 0
-          bolReturn = bolReturn And (pstrHref.IndexOf(mstrScript.ToUpper) > 0)
+          bolReturn = bolReturn And (strScript.Length = 0 OrElse pstrHref.IndexOf(strScript) > 0)
         Else
-          bolReturn = pstrHref.IndexOf(mstrScript.ToUpper) = 0
+          bolReturn = pstrHref.IndexOf(strScript) = 0
         End If
         Return bolReturn
       End Get
@@ -429,6 +430,8 @@ Namespace Utility
 
         ' virtualization active? 
         bolIsActive = System.IO.File.Exists(GetMyApplicationVirtualStorePath() & filename)
+
+        System.IO.File.Delete(mstrApplicationPath & filename)
 
       Catch exNotAllowed As UnauthorizedAccessException
         ' ignorieren
