@@ -33,7 +33,7 @@ Namespace Controls
 
       ' Read-only rendering bypasses the base class, so only id and CssClass are written, without
       ' value, name or style attributes.
-      If Me.ReadOnly Then
+      If Me.ReadOnly AndAlso Me.Visible Then
         Me.RenderBeginTag(writer)
         Me.RenderContents(writer)
         Me.RenderEndTag(writer)
