@@ -69,7 +69,7 @@ Public Class FrameworkVersion
   Private Shared Function GetIsFullProfile() As Boolean
 
     ' Full counts only when the key exists and its Install value reads as "1".
-    Dim rv4full As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\NET Framework Setup\NDP\v4\Full")
+    Using rv4full As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\NET Framework Setup\NDP\v4\Full")
     Dim strInstall As String = Nothing
     If rv4full IsNot Nothing Then strInstall = CType(rv4full.GetValue("Install"), String)
     If rv4full Is Nothing OrElse strInstall Is Nothing OrElse strInstall <> "1" Then
@@ -77,6 +77,7 @@ Public Class FrameworkVersion
     Else
       Return True
     End If
+    End Using
 
   End Function
 
@@ -107,7 +108,7 @@ Public Class FrameworkVersion
       Case Else : Throw New Exception("Unbekannte FrameworkVersionID [" & Nova.Tools.GetEnumValueName(penFrameworkVersionID) & "]")
     End Select
 
-    Dim RV As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(strVersionKeyPath)
+    Using RV As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(strVersionKeyPath)
     Dim strVersion As String
     Dim vVersion As Version
     If RV Is Nothing Then
@@ -124,6 +125,7 @@ Public Class FrameworkVersion
         Return Nothing
       End If
     End If
+    End Using
   End Function
 
 
@@ -243,7 +245,7 @@ Public Class FrameworkVersion
         Return Nothing
     End Select
 
-    Dim RV As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(strVersionKeyPath)
+    Using RV As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(strVersionKeyPath)
     Dim strServicePack As String
     Dim intServicePack As Integer
     If RV Is Nothing Then
@@ -263,6 +265,7 @@ Public Class FrameworkVersion
         Return Nothing
       End If
     End If
+    End Using
 
 
   End Function
