@@ -1,3 +1,4 @@
+Imports System.Collections
 Imports System.Runtime.Remoting.Contexts
 Imports System.Web
 
@@ -182,14 +183,12 @@ Namespace Language.V2
         ' through ResetCache.
         If Not UseHttpContextIfAvailable OrElse HttpContext.Current Is Nothing Then
           'Asynchron thread safe cache
-          If Not mdictCache.ContainsKey(pstrTwoLetterISOLanguageName) Then
-            SyncLock Me
-              If Not mdictCache.ContainsKey(pstrTwoLetterISOLanguageName) Then
-                mdictCache.Add(pstrTwoLetterISOLanguageName, GetCache(pstrTwoLetterISOLanguageName))
-              End If
-            End SyncLock
-          End If
-          Return mdictCache.Item(pstrTwoLetterISOLanguageName)
+          SyncLock Me
+            If Not mdictCache.ContainsKey(pstrTwoLetterISOLanguageName) Then
+              mdictCache.Add(pstrTwoLetterISOLanguageName, GetCache(pstrTwoLetterISOLanguageName))
+            End If
+            Return mdictCache.Item(pstrTwoLetterISOLanguageName)
+          End SyncLock
         Else
           If HttpContext.Current.Cache(strContextKey) Is Nothing Then
             SyncLock Me
@@ -379,12 +378,27 @@ Namespace Language.V2
         strContextKey = mkPrefix & "_" & mSetting.Name & ".cache_" & str
 
         If Not UseHttpContextIfAvailable OrElse HttpContext.Current Is Nothing Then
-          ' Outside the web this clears every language at once, while the web branch only removes
-          ' the languages in the current list.
-          mdictCache.Clear()
+          ' Outside the web this clears every language at once, while the web branch removes
+          ' the languages in the current list and then every other cached language of this setting.
+          SyncLock Me
+            mdictCache.Clear()
+          End SyncLock
         Else
           HttpContext.Current.Cache.Remove(strContextKey)
         End If
+      Next
+      If UseHttpContextIfAvailable AndAlso HttpContext.Current IsNot Nothing Then RemoveAllCachedLanguages()
+    End Sub
+
+    Private Sub RemoveAllCachedLanguages()
+      Dim strPrefix As String = mkPrefix & "_" & mSetting.Name & ".cache_"
+      Dim lstKeys As New List(Of String)
+      For Each entry As DictionaryEntry In HttpContext.Current.Cache
+        Dim strKey As String = TryCast(entry.Key, String)
+        If strKey IsNot Nothing AndAlso strKey.StartsWith(strPrefix, StringComparison.Ordinal) Then lstKeys.Add(strKey)
+      Next
+      For Each strKey As String In lstKeys
+        HttpContext.Current.Cache.Remove(strKey)
       Next
     End Sub
 
