@@ -49,7 +49,7 @@ Namespace Modules
                 For Each key In pExcpetion.Data.Keys
                     content.Append(key.ToString)
                     content.Append(": ")
-                    content.AppendLine(pExcpetion.Data(key).ToString)
+                    content.AppendLine(Convert.ToString(pExcpetion.Data(key)))
                 Next
             End If
 
@@ -142,6 +142,8 @@ Namespace Modules
                     If Not asm.IsDynamic Then
                         content.Append(", ")
                         content.AppendLine(asm.CodeBase)
+                    Else
+                        content.AppendLine()
                     End If
                 Next
             End If
