@@ -402,7 +402,7 @@ Namespace Provider
 
             Using cmd As IDbCommand = GetGetPasswortCommand(username)
                 Using cmd.Connection
-                    Dim dbPassword As String = CStr(cmd.ExecuteScalar())
+                    Dim dbPassword As String = Convert.ToString(cmd.ExecuteScalar())
                     If String.IsNullOrEmpty(dbPassword) Then
                         Return False
                     End If
@@ -481,9 +481,9 @@ Namespace Provider
                     strEMail = rowUser("EMail").ToString
                 End If
 
-                Return New MembershipUser(Membership.Provider.Name, pstrUserName, _
+                Return New MembershipUser(Me.Name, pstrUserName, _
                                           keyProviderUser, strEMail, Nothing, _
-                                          Nothing, True, Not pbUserIsOnline, _
+                                          Nothing, True, False, _
                                           Date.MinValue, Date.MinValue, Date.MinValue, Date.MinValue, Date.MinValue)
             End Using
         End Function
