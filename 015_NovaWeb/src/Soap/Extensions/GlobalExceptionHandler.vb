@@ -56,7 +56,7 @@ Namespace Soap.Extensions
 		End Sub
 
 		Protected Overridable Sub SendExceptionEMail(ByVal pException As Exception)
-			Dim eMail As System.Net.Mail.MailMessage, smtp As System.Net.Mail.SmtpClient
+			Dim eMail As System.Net.Mail.MailMessage = Nothing, smtp As System.Net.Mail.SmtpClient = Nothing
 
 			Try
 				eMail = New System.Net.Mail.MailMessage
@@ -71,9 +71,16 @@ Namespace Soap.Extensions
 				End With
 				smtp = New System.Net.Mail.SmtpClient(mSection.EMailSmtpServer)
 				smtp.Send(eMail)
+				eMail.Dispose()
 				eMail = Nothing
 			Catch ex As Exception
+				If (mSection.PublishMedia And Nova.Web.Modules.PublishMediaID.EventLog) <> Nova.Web.Modules.PublishMediaID.EventLog Then
+					PublishInToEventlog(pException)
+				End If
 				PublishInToEventlog(ex)
+			Finally
+				If eMail IsNot Nothing Then eMail.Dispose()
+				If smtp IsNot Nothing Then smtp.Dispose()
 			End Try
 		End Sub
 
