@@ -80,7 +80,7 @@ Namespace UI.Last.Controls.AllgemeinerLastfall
             Cursor.Current = Cursors.WaitCursor
 
             ' Before any calculation has been stored, the dialog receives Nothing as its gearbox.
-            Using kaRechner As New Rechner.KraftangriffspunktRechner(LetzteKalkulation?.Regelstrecke.Getriebe)
+            Using kaRechner As New Rechner.KraftangriffspunktRechner(LetzteKalkulation?.Regelstrecke?.Getriebe)
 
                 If kaRechner.ShowDialog() = DialogResult.OK Then
 

@@ -246,7 +246,7 @@ Partial Public Class Last
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
         ' With no calculation done yet, LetzteKalkulation is Nothing and the dialog gets Nothing
         ' instead of a gearbox.
-        Using Rechner As New UI.Rechner.KraftzerlegungsRechner(Me.LetzteKalkulation?.Regelstrecke.Getriebe)
+        Using Rechner As New UI.Rechner.KraftzerlegungsRechner(Me.LetzteKalkulation?.Regelstrecke?.Getriebe)
 
             If Rechner.ShowDialog(Me) = DialogResult.OK Then
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor

@@ -95,7 +95,7 @@ Public Class Applikationsdaten
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
         ' Before any calculation LetzteKalkulation is Nothing, so the calculator is opened with
         ' Nothing as gearbox.
-        Using kalkulatorForm = New KraftangriffspunktRechner(Me.LetzteKalkulation?.Regelstrecke.Getriebe)
+        Using kalkulatorForm = New KraftangriffspunktRechner(Me.LetzteKalkulation?.Regelstrecke?.Getriebe)
             If kalkulatorForm.ShowDialog = DialogResult.OK Then
                 Me.A_TechnischerWert.KalkWert = kalkulatorForm.KraftAngriffsPunkt
 

@@ -311,7 +311,7 @@ Public Class Applikationsdaten
     Private Sub OpenKraftAngriffspunktRechner(tw As TechnischerWert)
         ' Before the first calculation LetzteKalkulation is Nothing, and the calculator then
         ' receives Nothing as gearbox.
-        Using rechner As New Rechner.KraftangriffspunktRechner(Me.LetzteKalkulation?.Regelstrecke.Getriebe)
+        Using rechner As New Rechner.KraftangriffspunktRechner(Me.LetzteKalkulation?.Regelstrecke?.Getriebe)
             If rechner.ShowDialog(Me) = DialogResult.OK Then
                 Cursor.Current = Cursors.WaitCursor
                 tw.KalkWert = rechner.KraftAngriffsPunkt

@@ -161,7 +161,7 @@ Namespace UI.Last.Controls.Förderband
             Cursor.Current = Cursors.WaitCursor
             ' ?. short-circuits the whole chain, so the calculator receives Nothing as long as no
             ' calculation has been done yet.
-            Using rechner As New KraftangriffspunktRechner(LetzteKalkulation?.Regelstrecke.Getriebe)
+            Using rechner As New KraftangriffspunktRechner(LetzteKalkulation?.Regelstrecke?.Getriebe)
                 If rechner.ShowDialog(Me) = DialogResult.OK Then
                     Cursor.Current = Cursors.WaitCursor
                     Me.A_TechnischerWert.KalkWert = rechner.KraftAngriffsPunkt

@@ -225,7 +225,7 @@ Public Class Applikationsdaten
 
         ' Before the first calculation LetzteKalkulation is Nothing, and the calculator then
         ' receives Nothing as the drive train.
-        Using dialog As New UI.Rechner.KraftangriffspunktRechner(LetzteKalkulation?.Regelstrecke.Getriebe)
+        Using dialog As New UI.Rechner.KraftangriffspunktRechner(LetzteKalkulation?.Regelstrecke?.Getriebe)
 
             If dialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
                 ' Showing the modal dialog resets Cursor.Current, so the wait cursor is set again

@@ -108,7 +108,7 @@ Namespace UI.Last.Controls.RitzelZahnstange
 		Private Sub BerechneAButton_Click(sender As System.Object, e As System.EventArgs) Handles BerechneAButton.Click
 			System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 			' Before any calculation exists, the calculator receives Nothing for the gear.
-			Using r = New KraftangriffspunktRechner(LetzteKalkulation?.Regelstrecke.Getriebe)
+			Using r = New KraftangriffspunktRechner(LetzteKalkulation?.Regelstrecke?.Getriebe)
 				If r.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
 					' The wait cursor set before the modal dialog does not survive it, so it is
 					' set again for the field update.
