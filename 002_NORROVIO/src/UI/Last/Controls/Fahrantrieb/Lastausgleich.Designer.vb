@@ -39,7 +39,7 @@ Partial Class Lastausgleich
         Me.TableLayoutPanel1.ColumnCount = 2
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel1.Controls.Add(Me.BerechneMButton, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.BerechneMButton, 1, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.MC_TechnischerWert, 0, 0)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
