@@ -194,6 +194,19 @@ Namespace Selection
             Assert.Equal(6.5, tabelle(11, 0), 6)
         End Sub
 
+        ''' <summary>A segment copied once and pasted twice gives two intervals of their own.</summary>
+        <Fact>
+        Public Sub SegmentKopiert_ZweimalEingefuegt_SindZweiIntervalle()
+            Dim last = Segmente()
+            _definition.Show()
+            Feld(Of Telerik.WinControls.UI.RadGridView)(_definition, "LastRadGridView").Rows(1).IsCurrent = True
+            Aufruf(_definition, "mnuKopieren_Click", Nothing, EventArgs.Empty)
+            Aufruf(_definition, "mnuAnfEinfuegen_Click", Nothing, EventArgs.Empty)
+            Aufruf(_definition, "mnuAnfEinfuegen_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(4, last.ZeitIntervalle.Count)
+            Assert.NotSame(last.ZeitIntervalle(2), last.ZeitIntervalle(3))
+        End Sub
+
         ''' <summary>
         ''' The design's load button opens the definition with File > Import enabled, and a
         ''' CSV file of two segments imported through it replaces the move.
