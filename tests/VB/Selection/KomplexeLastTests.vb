@@ -208,6 +208,25 @@ Namespace Selection
         End Sub
 
         ''' <summary>
+        ''' With the time shown in ms, the segment table gives the running end time in ms too:
+        ''' segments of 2 and 1 s end at 2000 and 3000 ms.
+        ''' </summary>
+        <Fact>
+        Public Sub SegmentTabelle_ZeitInMs_FortlaufendeZeitInMs()
+            Dim config = Global.NORROVIO.Main.gApp.Environment.Config
+            Dim einheiten = config.Benutzereinheiten
+            Dim ms = New Dictionary(Of Global.NORROVIO.DriveControl.Einheiten.Maß, Short)(einheiten)
+            ms(Global.NORROVIO.DriveControl.Einheiten.Maß.Zeit) = 2
+            config.Benutzereinheiten = ms
+            Try
+                Dim tabelle = New KomplexeLastTabellenManager(Segmente(), _apps).UpdateDataSet()
+                Assert.Equal({2000.0, 3000.0}, tabelle.Rows.Cast(Of System.Data.DataRow)().Select(Function(r) Math.Round(CDbl(r("Tf")), 6)))
+            Finally
+                config.Benutzereinheiten = einheiten
+            End Try
+        End Sub
+
+        ''' <summary>
         ''' The design's load button opens the definition with File > Import enabled, and a
         ''' CSV file of two segments imported through it replaces the move.
         ''' </summary>
