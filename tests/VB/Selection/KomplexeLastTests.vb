@@ -151,6 +151,25 @@ Namespace Selection
         End Sub
 
         ''' <summary>
+        ''' A centre winder's complex load keeps a version per motion type: a segment ending at
+        ''' 100 m/s, changed to 50 after switching to rotation, ends at 100 m/s again after switching back.
+        ''' </summary>
+        <Fact>
+        Public Sub Zentrumswickler_BewegungstypZurueck_StelltDieLastDesTypsWiederHer()
+            Dim control = Lastdefinition(Applikation.Zentrumswickler)
+            Dim daten = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").OfType(Of Global.NORROVIO.UI.Last.Controls.Wickler.Applikationsdaten)().Single()
+            daten.Bewegung = BewegungsTyp.Linear
+            Dim apps = Global.NORROVIO.Extensions.LastControlExtensions.GetNorrovioApps(control)
+            Dim anfahren = control.KomplexeLast.AddNewSegment(apps, "Anfahren", Nothing)
+            anfahren.Zeit = 2 : anfahren.EndGeschwindigkeit = 100 : anfahren.Calculate()
+
+            daten.Bewegung = BewegungsTyp.Rotation
+            control.KomplexeLast.ZeitIntervalle(0).EndGeschwindigkeit = 50
+            daten.Bewegung = BewegungsTyp.Linear
+            Assert.Equal(100, control.KomplexeLast.ZeitIntervalle(0).EndGeschwindigkeit, 6)
+        End Sub
+
+        ''' <summary>
         ''' In a travel drive's segment and move dialogs, the row with the centripetal force button (Fz) asks the
         ''' mass row and the dialog once each, though another row follows it.
         ''' </summary>
