@@ -530,6 +530,16 @@ Namespace Selection
             Assert.Equal("60", tippen("").Item1)
         End Sub
 
+        ''' <summary>A cycle count typed at the box's maximum goes into the calculation as Long.MaxValue cycles.</summary>
+        <Fact>
+        Public Sub Einsatzdauer_ZyklenzahlAmMaximum_WirdUebernommen()
+            Dim einsatz = Feld(Of IEnumerable(Of Object))(_manager.ApplikationsManager, "LastControls").OfType(Of Global.NORROVIO.UI.Last.Controls.Einsatzdauer)().Single()
+            Eingeben(Feld(Of Control)(einsatz, "NZTextBox"), Long.MaxValue.ToString())
+            Dim daten As New Global.NORROVIO.DriveControl.Regelstrecke.Last.AppLast.Betriebsdaten
+            einsatz.FillDriveControlEntityInstance(daten)
+            Assert.Equal(Long.MaxValue, daten.AnzahlZyklen)
+        End Sub
+
         ''' <summary>The travel drive's load compensation shows its m_C calculator button full-size right of its field, as designed.</summary>
         <Fact>
         Public Sub Lastausgleich_RechnerknopfNebenSeinemFeld()
