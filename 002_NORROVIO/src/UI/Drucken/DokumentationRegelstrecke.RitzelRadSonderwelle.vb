@@ -58,11 +58,12 @@ Partial Public Class DokumentationRegelstrecke
                     Throw New Exception($"Unhandled Ritzel Typ: {_regelstrecke.AppLast.RitzelKalkulation.Ritzel.Ritzel_Typ}")
             End Select
 
-            Dim bildMagick As MagickImage = bild.ToMagickImage
-            ' Bild verkleinern
-            bildMagick.Scale(210UI, 131UI)
-            Dim renderbild As New RenderImage(bildMagick.ToBitmap())
-            Body.Children.Add(renderbild)
+            Using bildMagick As MagickImage = bild.ToMagickImage
+                ' Bild verkleinern
+                bildMagick.Scale(210UI, 131UI)
+                Dim renderbild As New RenderImage(bildMagick.ToBitmap())
+                Body.Children.Add(renderbild)
+            End Using
         End If
 
         overview = New RenderText()
