@@ -434,12 +434,13 @@ Namespace UI.Drucken
             ' Scale.
             If image.Width < width AndAlso image.Height < height Then Return image
 
-            Dim magickImage As ImageMagick.MagickImage = image.ToMagickImage()
+            Using magickImage As ImageMagick.MagickImage = image.ToMagickImage()
 
-            ' Fits the image into the width × height box. For example, 120×50 becomes 113×47.
-            magickImage.Scale(CUInt(width), CUInt(height))
+                ' Fits the image into the width × height box. For example, 120×50 becomes 113×47.
+                magickImage.Scale(CUInt(width), CUInt(height))
 
-            Return magickImage.ToBitmap()
+                Return magickImage.ToBitmap()
+            End Using
         End Function
 
         ''' <summary>
