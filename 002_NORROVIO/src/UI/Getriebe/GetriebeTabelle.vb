@@ -664,10 +664,16 @@ Public Class GetriebeTabelle
 
     Private Sub SetNewColumns()
         ' The designer columns are dropped here, and from now on only the repository defines the
-        ' columns.
-        GetriebeRadGridView.Columns.Clear()
-        NORROVIO.Helpers.GridColumnsHelper.SetGridColumns(GetriebeRadGridView, Repositories.Repositories.Current.TabellenspaltenRepository.GetAnzeigbareTabellenSpaltenGetriebe())
-        SetGetriebetabelleSpaltenFilterUndSortDescriptors()
+        ' columns. _changeIntern keeps the grid's FilterChanged from storing the cleared filters.
+        Dim intern As Boolean = _changeIntern
+        _changeIntern = True
+        Try
+            GetriebeRadGridView.Columns.Clear()
+            NORROVIO.Helpers.GridColumnsHelper.SetGridColumns(GetriebeRadGridView, Repositories.Repositories.Current.TabellenspaltenRepository.GetAnzeigbareTabellenSpaltenGetriebe())
+            SetGetriebetabelleSpaltenFilterUndSortDescriptors()
+        Finally
+            _changeIntern = intern
+        End Try
     End Sub
 
     Private Sub SetColumns()
