@@ -230,6 +230,26 @@ Namespace Selection
             End Using
         End Sub
 
+        ''' <summary>The gearbox table's column filter on the size, as a filter row edit stores it.</summary>
+        Private Shared Sub BaugroesseUeber(manager As Global.NORROVIO.Lib.Filter.Getriebefilter.GetriebefilterManager, baugroesse As Integer)
+            manager.Spaltenfilter.FilterDescriptors = New List(Of Global.NORROVIO.Lib.Filter.FilterDescriptor) From {
+                Global.NORROVIO.Lib.Filter.FilterDescriptor.FromTelerik(New Telerik.WinControls.Data.FilterDescriptor("Baugroesse", Telerik.WinControls.Data.FilterOperator.IsGreaterThan, baugroesse))}
+        End Sub
+
+        <Fact>
+        Public Sub Getriebe_Tabelle_SpaltenfilterZuruecksetzen_OhneZeilen_ZeigtAlleWieder()
+            ' No gearbox is that large, so the table has no rows and no current cell.
+            BaugroesseUeber(_strecke.GetriebefilterManager, 10000)
+            Using tabelle As New Global.NORROVIO.UI.Getriebe.GetriebeTabelle(Nothing, _strecke.GetriebefilterManager, _strecke.Calc, True, 0)
+                tabelle.Show()
+                Dim grid = Feld(Of Telerik.WinControls.UI.RadGridView)(tabelle, "GetriebeRadGridView")
+                Assert.Empty(grid.Rows)
+                Klicken(tabelle, "SpaltenfilterZuruecksetzenButton")
+                Assert.Empty(_strecke.GetriebefilterManager.Spaltenfilter.FilterDescriptors)
+                Assert.NotEmpty(grid.Rows)
+            End Using
+        End Sub
+
         <Fact>
         Public Sub Motor_Produktfilter_NachHersteller_OhneHerstellerIstNichtsZuUebernehmen_UndDieWahlRechnetNeu()
             Dim manager As New Global.NORROVIO.Lib.Filter.Motorenfilter.MotorenfilterManager(1)
