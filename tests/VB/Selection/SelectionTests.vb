@@ -237,6 +237,17 @@ Namespace Selection
         End Sub
 
         <Fact>
+        Public Sub Getriebe_Tabelle_StandardSpaltenreihenfolge_BehaeltDieSpaltenfilter()
+            BaugroesseUeber(_strecke.GetriebefilterManager, 60)
+            Using tabelle As New Global.NORROVIO.UI.Getriebe.GetriebeTabelle(Nothing, _strecke.GetriebefilterManager, _strecke.Calc, True, 0)
+                tabelle.Show()
+                Klicken(tabelle, "StandardSpaltenreihenfolgeButton")
+                Assert.Single(_strecke.GetriebefilterManager.Spaltenfilter.FilterDescriptors)
+                Assert.Single(Feld(Of Telerik.WinControls.UI.RadGridView)(tabelle, "GetriebeRadGridView").FilterDescriptors)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub Getriebe_Tabelle_SpaltenfilterZuruecksetzen_OhneZeilen_ZeigtAlleWieder()
             ' No gearbox is that large, so the table has no rows and no current cell.
             BaugroesseUeber(_strecke.GetriebefilterManager, 10000)
