@@ -475,6 +475,21 @@ Namespace Selection
         End Sub
 
         <Fact>
+        Public Sub Motor_Tabelle_StandardSpaltenreihenfolge_BehaeltDieSpaltenfilter()
+            Dim manager As New Global.NORROVIO.Lib.Filter.Motorenfilter.MotorenfilterManager(1)
+            manager.Spaltenfilter.FilterDescriptors = New List(Of Global.NORROVIO.Lib.Filter.FilterDescriptor) From {
+                Global.NORROVIO.Lib.Filter.FilterDescriptor.FromTelerik(New Telerik.WinControls.Data.FilterDescriptor("Hersteller", Telerik.WinControls.Data.FilterOperator.IsEqualTo, "Muster Antriebe"))}
+            ' Unsorted: the standard sort names entity fields, which the rebuilt grid's custom sort cannot find.
+            manager.Spaltenfilter.SortDescriptors = New List(Of Global.NORROVIO.Lib.Filter.SortDescriptor)
+            Using tabelle As New Global.NORROVIO.UI.Motor.MotorenTabelle(Nothing, manager, Nothing, True)
+                tabelle.Show()
+                Klicken(tabelle, "StandardSpaltenreihenfolgeButton")
+                Assert.Single(manager.Spaltenfilter.FilterDescriptors)
+                Assert.All(manager.VerfügbareMotoren, Sub(m) Assert.Equal("Muster Antriebe", m.Hersteller))
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub Verbindungselement_ZahnradUndRiemen_WirkungsgradUeber100WirdBegrenzt()
             Using form As New Global.NORROVIO.UI.Verbindungselemente.VerbindungselementFenster(Getriebe("NP090-5-1B")) With {.Verbindungselement = _strecke.Verbindungselemente.MotorGetriebe}
                 form.Show()
