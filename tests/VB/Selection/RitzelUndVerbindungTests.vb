@@ -95,6 +95,18 @@ Namespace Selection
             Assert.Equal(1000 * 53.052 / 2000, _strecke.Calc.Ergebnisse.Werte.MaxDrehmoment.Wert, 3)
         End Sub
 
+        ''' <summary>A design's pinion that the gearbox does not offer (PM1 of module 3, for NP090-A) is still loaded as the chosen pinion.</summary>
+        <Fact>
+        Public Sub Ritzel_AusDerDateiNichtVerfuegbar_BleibtGewaehlt()
+            RitzelVerwenden("1000", "NP060-5-1A")
+            Assert.DoesNotContain(Ritzelauswahl.RitzelfilterManager.VerfuegbareRitzel, Function(r) r.Modul = 3)
+
+            Ritzelauswahl.SetZubehoer(New Global.NORROVIO.Serialization.V5.Regelstrecke.Zubehoer.RitzelZahnstange.RitzelAuswahl With {.Ritzel = "3", .Schnittstelle_Getriebe = "NP090-A"})
+
+            Assert.Equal("PM1", Ritzelauswahl.Ritzel?.Ritzel_Typ)
+            Assert.Equal(3.0, Ritzelauswahl.Ritzel.Modul)
+        End Sub
+
         <Fact>
         Public Sub RitzelTabelle_AuslastungsfilterOhneZeile_NichtsZuUebernehmen_ZuruecksetzenZeigtAlle()
             RitzelVerwenden("20000")
