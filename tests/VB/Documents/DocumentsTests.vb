@@ -146,6 +146,18 @@ Namespace Documents
             Assert.True(ohneMotor < mitMotor, $"{ohneMotor} pages without, {mitMotor} with a motor")
         End Sub
 
+        ''' <summary>Through-shafts on both sides: only the one between gearbox and load has values, and the transmission elements are printed by default.</summary>
+        <Fact>
+        Public Sub Dokumentation_WaehltDieUebertragungselementeVor_WennNurDieWelleZurLastWerteHat()
+            _strecke.Verbindungselemente.MotorGetriebe = New Global.NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.DurchgehendeWelle With {.C = 0}
+            _strecke.Verbindungselemente.GetriebeLast = New Global.NORROVIO.DriveControl.Regelstrecke.Verbindungselemente.DurchgehendeWelle
+            _manager.NeuBerechnen(False)
+
+            Using form = Dokumentation()
+                Assert.True(Feld(Of Telerik.WinControls.UI.RadCheckBox)(form, "ÜbertragungselementeRadCheckBox").Checked)
+            End Using
+        End Sub
+
         ''' <summary>The design picture's PDF buttons show their one preview window again and again: each time its own strip
         ''' (print, create PDF) is the first row and the preview's strips (page view, navigation, zoom, text) the second,
         ''' side by side, all inside the tool strip panel.</summary>
