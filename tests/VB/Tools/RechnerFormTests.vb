@@ -103,6 +103,23 @@ Namespace Tools
             End Using
         End Sub
 
+        <Fact>
+        Public Sub Kraftangriffspunktrechner_EineEingabeAufNull_LaesstNichtsZuUebernehmen()
+            Starten()
+            Using f As New KraftangriffspunktRechner(Nothing)
+                f.Show()
+                Eingeben(Feld(Of TechnischerWert)(f, "Abstand_m_TechnischerWert"), "100")
+                Eingeben(Feld(Of TechnischerWert)(f, "Wellenlaenge_L4_TechnischerWert"), "40")
+                ' m + L4 / 2 = 100 + 20 = 120 mm.
+                Assert.Equal(120.0, f.KraftAngriffsPunkt, 4)
+                Assert.True(Feld(Of Telerik.WinControls.UI.RadButton)(f, "UebernehmenRadButton").Enabled)
+
+                ' The old point no longer fits the inputs, so it cannot be applied.
+                Eingeben(Feld(Of TechnischerWert)(f, "Abstand_m_TechnischerWert"), "0")
+                Assert.False(Feld(Of Telerik.WinControls.UI.RadButton)(f, "UebernehmenRadButton").Enabled)
+            End Using
+        End Sub
+
         ''' <summary>A system of one body given by its mass (400 kg) and inertia (20 kgcm²), as a load panel keeps it.</summary>
         Private Shared Function EinKoerper() As Global.NORROVIO.Lib.Rechner.Mtr.Gesamtsystem
             Dim system As New Global.NORROVIO.Lib.Rechner.Mtr.Gesamtsystem(Nothing)
