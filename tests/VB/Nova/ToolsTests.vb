@@ -47,6 +47,12 @@ Namespace Nova
         End Sub
 
         <Fact>
+        Public Sub UrlIsInternalTakesRelativeLinksAndFolderAddresses()
+            Assert.True(New Global.Nova.Utility.Url("http://host/app/de/index.aspx").IsInternal("index.aspx?cmd=neu"))
+            Assert.True(New Global.Nova.Utility.Url("http://host/app/de/").IsInternal("http://host/app/en/index.aspx"))
+        End Sub
+
+        <Fact>
         Public Sub SplitFormatEndsAtAnUnclosedPlaceholderWithFormat()
             ' The doubled brace is escaped, so the placeholder runs to the end of the text.
             Dim parts = Threading.Tasks.Task.Run(Function() Global.Nova.Extensions.StringFormat.Tools.SplitFormat("Wert {a:x}}").ToList())
