@@ -53,6 +53,11 @@ Namespace Nova
         End Sub
 
         <Fact>
+        Public Sub NameValueCollectionKeepsEntriesAfterAnEmptyPart()
+            Assert.Equal("2", New Global.Nova.Utility.NameValueCollection("a=1&&b=2").Get("b"))
+        End Sub
+
+        <Fact>
         Public Sub SplitFormatEndsAtAnUnclosedPlaceholderWithFormat()
             ' The doubled brace is escaped, so the placeholder runs to the end of the text.
             Dim parts = Threading.Tasks.Task.Run(Function() Global.Nova.Extensions.StringFormat.Tools.SplitFormat("Wert {a:x}}").ToList())
