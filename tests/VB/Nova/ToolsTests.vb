@@ -58,6 +58,14 @@ Namespace Nova
         End Sub
 
         <Fact>
+        Public Sub HttpConnectionSkipsAnEmptyUrlAndSendsDigestCredentials()
+            Call New Global.Nova.Utility.HttpConnection().CopyTo(New Object)
+            Dim digest As New Global.Nova.Utility.HttpConnection With {.Url = "http://127.0.0.1/", .AuthentificationUser = "anna",
+                .Authentification = Global.Nova.Utility.HttpConnection.AuthentificationUsageID.Digest}
+            Assert.Equal("anna", CType(digest.GetRequest().Credentials, Net.NetworkCredential).UserName)
+        End Sub
+
+        <Fact>
         Public Sub SplitFormatEndsAtAnUnclosedPlaceholderWithFormat()
             ' The doubled brace is escaped, so the placeholder runs to the end of the text.
             Dim parts = Threading.Tasks.Task.Run(Function() Global.Nova.Extensions.StringFormat.Tools.SplitFormat("Wert {a:x}}").ToList())
