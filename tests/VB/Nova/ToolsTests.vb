@@ -66,6 +66,16 @@ Namespace Nova
         End Sub
 
         <Fact>
+        Public Sub QueryBuilderComparesNothingAsAParameterValue()
+            Dim abfrage As New Global.Nova.Utility.QueryBuilder
+            abfrage.AddParameter("@a", Nothing)
+            abfrage.AddParameter("@a", Nothing)
+            abfrage.AddParameter("@b", 1)
+            Dim fehler = Assert.Throws(Of Global.Nova.Utility.QueryBuilder.ParameterAlreadyExistsException)(Sub() abfrage.AddParameter("@b", Nothing))
+            Assert.Contains("[@b]", fehler.Message)
+        End Sub
+
+        <Fact>
         Public Sub SplitFormatEndsAtAnUnclosedPlaceholderWithFormat()
             ' The doubled brace is escaped, so the placeholder runs to the end of the text.
             Dim parts = Threading.Tasks.Task.Run(Function() Global.Nova.Extensions.StringFormat.Tools.SplitFormat("Wert {a:x}}").ToList())
