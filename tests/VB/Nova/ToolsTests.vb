@@ -76,6 +76,11 @@ Namespace Nova
         End Sub
 
         <Fact>
+        Public Sub ProgressStepWithoutStepsReportsZero()
+            Assert.Equal(0, New Global.Nova.Progress.ProgressStep().GetProgressInPercentage())
+        End Sub
+
+        <Fact>
         Public Sub SplitFormatEndsAtAnUnclosedPlaceholderWithFormat()
             ' The doubled brace is escaped, so the placeholder runs to the end of the text.
             Dim parts = Threading.Tasks.Task.Run(Function() Global.Nova.Extensions.StringFormat.Tools.SplitFormat("Wert {a:x}}").ToList())
