@@ -81,6 +81,13 @@ Namespace Nova
         End Sub
 
         <Fact>
+        Public Sub Din5008LeavesOutMissingAddressPieces()
+            Assert.Equal("Muster GmbH, Bonn", New Global.Nova.Utility.Anschrift.DIN5008 With {.Firma1 = "Muster GmbH", .Ort = "Bonn"}.GetAbsenderZeile())
+            Dim ausland As New Global.Nova.Utility.Anschrift.DIN5008 With {.Nachname = "Dupont", .Strasse = "Rue Haute", .Hausnummer = "1", .Auslandsanschrift = True, .Land = "Frankreich"}
+            Assert.Equal("Dupont" & vbCrLf & "Rue Haute 1" & vbCrLf & "FRANKREICH", ausland.GetAdresse())
+        End Sub
+
+        <Fact>
         Public Sub SplitFormatEndsAtAnUnclosedPlaceholderWithFormat()
             ' The doubled brace is escaped, so the placeholder runs to the end of the text.
             Dim parts = Threading.Tasks.Task.Run(Function() Global.Nova.Extensions.StringFormat.Tools.SplitFormat("Wert {a:x}}").ToList())
