@@ -114,6 +114,11 @@ Namespace Nova
         End Sub
 
         <Fact>
+        Public Sub MimeContactKeepsTheWholeDisplayName()
+            Assert.Equal("Max Muster", New Global.Nova.Mime.Contact("Max Muster<max@example.org>").Alias)
+        End Sub
+
+        <Fact>
         Public Sub DomEditorEnvelopesTheRootWithoutACycle()
             Dim root As New Knoten With {.Value = "a"}
             Dim editor As New Global.Nova.DOM.Editor With {.Location = root}
