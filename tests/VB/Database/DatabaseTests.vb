@@ -118,6 +118,32 @@ Namespace Database
         End Sub
 
         ''' <summary>
+        ''' Rights whose load stopped at an unknown right are loaded again when the same ID is set
+        ''' again, and a group set back to its earlier ID gets that group's rights.
+        ''' </summary>
+        <Fact>
+        Public Sub Rights_ReloadAfterALoadThatStoppedAtAnUnknownRight()
+            _kunde.Executer("CREATE TABLE Rights (RightName TEXT, Description TEXT)").NonQuery()
+            _kunde.Executer("INSERT INTO Rights VALUES ('Lesen', 'Lesen')").NonQuery()
+            For Each tabelle In {"UserRights", "GroupRights"}
+                _kunde.Executer($"CREATE TABLE {tabelle} ({tabelle.Replace("Rights", "ID")} INTEGER, RightName TEXT, Allowed BIT, Denied BIT)").NonQuery()
+                _kunde.Executer($"INSERT INTO {tabelle} VALUES (5, 'Lesen', 1, 0)").NonQuery()
+                _kunde.Executer($"INSERT INTO {tabelle} VALUES (7, 'Fehlt', 1, 0)").NonQuery()
+            Next
+            Dim benutzer As New Global.Nova.Authorization.UserRights(_kunde) With {.ID = 5}
+            Dim gruppe As New Global.Nova.Authorization.GroupRights(_kunde) With {.ID = 5}
+
+            For Each versuch In {1, 2}
+                Assert.Throws(Of Exception)(Sub() benutzer.ID = 7)
+                Assert.Throws(Of Exception)(Sub() gruppe.ID = 7)
+            Next
+            benutzer.ID = 5
+            gruppe.ID = 5
+            Assert.True(benutzer.Effective("Lesen"))
+            Assert.True(gruppe.Effective("Lesen"))
+        End Sub
+
+        ''' <summary>
         ''' As 002 Main.ConnectToDatabase: the open fails while the first 159 bytes are scrambled,
         ''' succeeds on the restored ones, and the open connection keeps working after the header
         ''' is scrambled again.
