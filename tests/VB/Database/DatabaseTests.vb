@@ -143,6 +143,15 @@ Namespace Database
             Assert.True(gruppe.Effective("Lesen"))
         End Sub
 
+        ''' <summary>With invisible countries shown, the list is read without the WHERE clause.</summary>
+        <Fact>
+        Public Sub CountryList_ShowsInvisibleCountries()
+            _kunde.Executer("CREATE TABLE CountryList (CountryListID TEXT PRIMARY KEY, de TEXT, Visible BIT)").NonQuery()
+            _kunde.Executer("INSERT INTO CountryList VALUES ('FR', 'Frankreich', 0)").NonQuery()
+            Dim laender As New CountryList With {.Connection = _kunde.Connection, .ShowInvisibleCountries = True}
+            Assert.Equal("Frankreich", laender.GetCountryList("de").Rows(0)("Country"))
+        End Sub
+
         ''' <summary>
         ''' As 002 Main.ConnectToDatabase: the open fails while the first 159 bytes are scrambled,
         ''' succeeds on the restored ones, and the open connection keeps working after the header
