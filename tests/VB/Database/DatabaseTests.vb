@@ -111,6 +111,28 @@ Namespace Database
             Assert.Equal(2, liste.ItemStates.Where(Function(s) s.State = DBObjectList(Of EigenerMotor).StateID.Removed).Count())
         End Sub
 
+        ''' <summary>A cart line taken off the list before the cart is deleted is deleted with it.</summary>
+        <Fact>
+        Public Sub ShoppingCart_DeletesALineTakenOffItsList()
+            DBApplication.Get().DataFactory("shoppingcart") = _kunde
+            Try
+                _kunde.Executer("CREATE TABLE ShoppingCart (ShoppingCartID COUNTER PRIMARY KEY, CreatedDate DATETIME, OrderDate DATETIME)").NonQuery()
+                _kunde.Executer("CREATE TABLE ShoppingCartPositions (ShoppingCartPositionID COUNTER PRIMARY KEY, ShoppingCartID INTEGER, [Position] INTEGER, OrderCode TEXT, Description TEXT, Quantity DOUBLE, UnitPrice DOUBLE, TotalPrice DOUBLE)").NonQuery()
+                Dim korb As New Global.Nova.ShoppingCart.ShoppingCart(Of Global.Nova.ShoppingCart.Position)
+                korb.NewRow()
+                korb.NewPosition("A", "Ritzel", 1)
+                korb.NewPosition("B", "Motor", 2)
+                korb.Update()
+
+                Dim geladen As New Global.Nova.ShoppingCart.ShoppingCart(Of Global.Nova.ShoppingCart.Position) With {.ID = korb.ID}
+                geladen.Positions.Remove(geladen.Positions.Item(0))
+                geladen.Delete()
+                Assert.Equal(0, _kunde.Executer("SELECT COUNT(*) FROM ShoppingCartPositions").ToInteger)
+            Finally
+                DBApplication.Get().DataFactory("shoppingcart") = Nothing
+            End Try
+        End Sub
+
         ''' <summary>Nova's DB update process builds its log connection as an SqlConnection and refuses any other.</summary>
         <Fact>
         Public Sub DBUpdateProcess_RefusesAJetDataFactory()
