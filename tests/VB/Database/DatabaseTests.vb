@@ -211,6 +211,23 @@ Namespace Database
             Assert.Equal("Menge", protokoll.Columns.Single().Name)
         End Sub
 
+        ''' <summary>A child's change time is read back as written, whatever calendar the culture uses.</summary>
+        <Fact>
+        Public Sub ChildrenInfo_KeepsTheChangeTimeUnderAThaiCulture()
+            Dim zeit As New Date(2024, 5, 6, 7, 8, 9)
+            Dim kultur = Threading.Thread.CurrentThread.CurrentCulture
+            Dim xml As String
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("th-TH")
+            Try
+                Dim info As New ChildrenInfo
+                info.Children.Add(New ChildrenInfo.Child("Motoren_Benutzer", Guid.NewGuid(), Generation.ActionTypeID.Update, "Eigen", "Test", zeit))
+                xml = info.GetDocument().OuterXml
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = kultur
+            End Try
+            Assert.Equal(zeit, ChildrenInfo.FromXML(xml).Children.Single().ModifiedDate)
+        End Sub
+
         ''' <summary>
         ''' Logging a generation again for its action type gives it the object's next number, after
         ''' those of other types; without the GenerationNr column the row is still updated.
