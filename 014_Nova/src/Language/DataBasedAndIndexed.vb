@@ -18,6 +18,7 @@ Namespace Language
 		End Sub
 
 		Private mLanguageHashTable As Hashtable
+		Private mstrLanguageHashTableName As String
 
 		Default Public Overloads Overrides ReadOnly Property Exists(ByVal pstrTextName As String) As Boolean
 			Get
@@ -54,10 +55,10 @@ Namespace Language
 
 		Public Property LanguageHashTable() As Hashtable
 			Get
-				' Loaded on first use and kept until Nothing is assigned. LOWER is used for SQL
-				' Server, LCASE otherwise. The column is Name as given, without the "_"
+				' Loaded on first use and kept until Nothing is assigned or Name changes. LOWER is
+				' used for SQL Server, LCASE otherwise. The column is Name as given, without the "_"
 				' replacement the base class applies.
-				If mLanguageHashTable Is Nothing Then
+				If mLanguageHashTable Is Nothing OrElse mstrLanguageHashTableName <> MyBase.Name Then
 
 					Dim strSQL As String
 					If Me.Factory.IsSqlServer Then
@@ -66,6 +67,7 @@ Namespace Language
 						strSQL = "SELECT LCASE([" & MyBase.PrimaryKey & "]), [" & MyBase.Name & "] FROM " & MyBase.TableName
 					End If
 					mLanguageHashTable = Me.Factory.Executer(strSQL).ExecuteHashTable(Nothing, False)
+					mstrLanguageHashTableName = MyBase.Name
 
 				End If
 
@@ -73,6 +75,7 @@ Namespace Language
 			End Get
 			Set(ByVal Value As Hashtable)
 				mLanguageHashTable = Value
+				mstrLanguageHashTableName = MyBase.Name
 			End Set
 		End Property
 
