@@ -243,6 +243,22 @@ Namespace Calc
         End Sub
 
         ''' <summary>
+        ''' 005's motor utilisation filter, switched on after the calculation changed while it was
+        ''' off, rates the motors on the current calculation: at Tp 60 only MA90 B1 (98 %) and BW90
+        ''' K3 (77 %) stay within their maximum torque, while at the first calculation (Tp 1) all five do.
+        ''' </summary>
+        <Fact>
+        Public Sub MotorenAuslastungsfilter_SwitchedOnRatesTheMotorsOnTheCurrentCalculation()
+            Dim args As New Global.NORROVIO.Lib.Filter.Motorenfilter.MotorenAuslastungsfilterArgs With {.AuslastungMaxDrehmomentAktiv = True, .AuslastungMaxDrehmoment = 100}
+            Using filter As New Global.NORROVIO.Lib.Filter.Motorenfilter.MotorenAuslastungsfilterManager(Repositories.Current.MotorRepository.GetMotoren(), args, Rechne(1), 0)
+                filter.Kalkulation = Rechne(60)
+                filter.FilterAktiv = True
+
+                Assert.Equal({"MA90 B1", "BW90 K3"}, filter.VerfügbareMotoren.Select(Function(m) m.Bezeichnung))
+            End Using
+        End Sub
+
+        ''' <summary>
         ''' Motor BW60 K1 (0.32 kgcm²) and a through shaft of 3 kgcm² between motor and gearbox: the
         ''' gearbox filter's λ counts the shaft in kgcm² as the calculation does (3/0.32 more, not 30000/0.32).
         ''' </summary>
