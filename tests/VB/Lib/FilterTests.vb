@@ -144,6 +144,19 @@ Namespace [Lib]
         End Sub
 
         <Fact>
+        Public Sub Spaltenfilter_TakesAMissingThreadAsNeitherEqualNorContained()
+            ' An own motor with a B5 flange whose thread was never entered has no thread text.
+            Dim eigen As New Motor With {.Bezeichnung = "Eigen", .Flanschtyp = "B5"}
+            Dim motoren = Repositories.Current.MotorRepository.GetMotoren().Concat({eigen}).ToList().AsReadOnly()
+            Using filter As New MotorenSpaltenfilterManager(motoren, Spaltenfilter("Gewindegroesse", FilterOperator.IsNotEqualTo, "M5"), Nothing)
+                Assert.Equal({"Eigen"}, filter.VerfügbareMotoren.Select(Function(m) m.Bezeichnung))
+
+                filter.FilterDescriptors = Spaltenfilter("Gewindegroesse", FilterOperator.IsContainedIn, "M5 M6")
+                Assert.Equal(5, filter.VerfügbareMotoren.Count)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub Spaltenfilter_RejectsTheLikeOperator()
             Using manager As New GetriebefilterManager(0, False)
                 Dim ex = Assert.Throws(Of InvalidOperationException)(Sub() manager.Spaltenfilter.FilterDescriptors = Spaltenfilter("Serie", FilterOperator.IsLike, "N%"))
