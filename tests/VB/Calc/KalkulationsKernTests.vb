@@ -259,6 +259,21 @@ Namespace Calc
         End Sub
 
         ''' <summary>
+        ''' The pinion load filter, switched on while no pinion is preselected, keeps every pinion:
+        ''' it has no pitch diameter to scale the torque by.
+        ''' </summary>
+        <Fact>
+        Public Sub RitzelAuslastungsfilter_KeepsAllPinionsWithoutAPreselectedPinion()
+            Dim ritzel = Repositories.Current.RitzelRepository.GetRitzelzahnstangenListe()
+            Dim args As New Global.NORROVIO.Lib.Filter.Ritzel.RitzelAuslastungsfilterArgs With {.AuslastungDrehmomentRitzelAktiv = True, .AuslastungDrehmomentRitzel = 100}
+            Dim filter As New Global.NORROVIO.Lib.Filter.Ritzel.RitzelAuslastungsfilterManager(ritzel, args, Rechne(20))
+
+            filter.FilterAktiv = True
+
+            Assert.Equal(ritzel.Count, filter.VerfuegbareRitzel.Count)
+        End Sub
+
+        ''' <summary>
         ''' Motor BW60 K1 (0.32 kgcm²) and a through shaft of 3 kgcm² between motor and gearbox: the
         ''' gearbox filter's λ counts the shaft in kgcm² as the calculation does (3/0.32 more, not 30000/0.32).
         ''' </summary>
