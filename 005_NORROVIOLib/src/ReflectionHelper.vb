@@ -58,11 +58,12 @@ Public Class ReflectionHelper
         Dim t As Object
         Dim s() As String = propertyName.Split(New Char() {"."c}) 'für propertyName="Material.AppMaterial.Rohdichte"
 
-        ' A Nothing value before the last segment makes the next GetType call throw.
+        ' A segment that holds no value ends the path, so the result is then Nothing.
         For Each str As String In s
             result = obj.GetType().GetProperty(str)
             t = result.GetValue(obj, BindingFlags.GetProperty, Nothing, Nothing, Nothing)
             obj = t
+            If obj Is Nothing Then Exit For
         Next str
 
         Return obj
