@@ -193,7 +193,7 @@ Public Class frmSetupProgress
     Private Sub mInstallation_Exception(ByVal sender As Object, ByVal e As SetupExceptionEventArgs) Handles mInstallation.Exception
         ' Abort sets Cancel and Retry sets Retry. Ignore leaves both unset, so the installation
         ' goes on.
-        Select Case MsgBox(e.Exception.Message, MsgBoxStyle.Critical Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question)
+        Select Case MsgBox(e.Exception.Message, MsgBoxStyle.Critical Or MsgBoxStyle.AbortRetryIgnore)
             Case MsgBoxResult.Abort
                 e.Cancel = True
             Case MsgBoxResult.Retry
