@@ -199,7 +199,8 @@ Namespace Modules
 
         ''' <summary>
         ''' Any failure while building or sending the mail is written to the event log instead. That
-        ''' entry describes the mail failure, not pException.
+        ''' entry describes the mail failure; pException goes there first unless the event log is a
+        ''' medium of its own and has it already.
         ''' </summary>
         Protected Overridable Sub SendExceptionEMail(pException As Exception)
             Try
@@ -241,6 +242,9 @@ Namespace Modules
                 End Using
                 eMailMsg.Dispose()
             Catch ex As Exception
+                If (mSection.PublishMedia And PublishMediaID.EventLog) <> PublishMediaID.EventLog Then
+                    PublishInToEventlog(pException)
+                End If
                 PublishInToEventlog(ex)
             End Try
         End Sub
