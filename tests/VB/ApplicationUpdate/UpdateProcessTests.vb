@@ -60,6 +60,12 @@ Namespace ApplicationUpdate
         End Sub
 
         <Fact>
+        Public Sub FileListSkipsTheEmptyLineAfterTheLastLineBreak()
+            Dim list = Model.FileList.FromString("a.txt;01.01.2020 10:00:00;1.0;10" & vbCrLf)
+            Assert.Equal({"a.txt"}, list.Select(Function(f) f.Name).ToArray())
+        End Sub
+
+        <Fact>
         Public Sub SelfCopyCopiesTheUpdaterAndTheListedFilesAndStartsTheCopy()
             ' A name of its own gives the copy a folder of its own; the started copy is ended by its id.
             Dim ctx = Context.FromString($"APP='/nonexistent/006/SelfCopy{Guid.NewGuid():N}.exe' LCID='1033'")
