@@ -30,6 +30,19 @@ Namespace ApplicationUpdate
             End Try
         End Sub
 
+        <Fact>
+        Public Sub PrintingTwiceWithOneDocumentGivesTheSamePages()
+            Dim handler As New ExceptionHandler(New InvalidOperationException(String.Join(vbCrLf, Enumerable.Range(1, 150).Select(Function(i) "Zeile " & i))))
+            Using doc As New Drawing.Printing.PrintDocument()
+                Dim preview As New Drawing.Printing.PreviewPrintController()
+                doc.PrintController = preview
+                handler.Print(doc)
+                Dim first = preview.GetPreviewPageInfo().Length
+                handler.Print(doc)
+                Assert.Equal(first, preview.GetPreviewPageInfo().Length)
+            End Using
+        End Sub
+
     End Class
 
 End Namespace
