@@ -24,6 +24,11 @@ Namespace NovaWeb
         End Sub
 
         <Fact>
+        Public Sub LanguageInARequestReadsATextChangedInAnUnlistedLanguage()
+            Assert.Equal(("Example", "Sample"), _web.Remote.LanguageTextAfterUpdate("Page.Title", "Sample"))
+        End Sub
+
+        <Fact>
         Public Sub MembershipProviderValidatesHashedPassword()
             Assert.True(_web.Remote.ValidateUser("demo@example.org", "demo!pass1"))
             Assert.False(_web.Remote.ValidateUser("demo@example.org", "wrong!pass1"))

@@ -31,6 +31,22 @@ Namespace NovaWeb
             Return lng.Text(key, defaultText)
         End Function
 
+        ''' <summary>In one request: reads the key in English, changes its English text while only German is listed, reads it in English again; gives both texts read.</summary>
+        Public Function LanguageTextAfterUpdate(key As String, newText As String) As (String, String)
+            HttpContext.Current = New HttpContext(New TestRequest("Default.aspx", "", Nothing))
+            Try
+                Dim lng = Language.Create(New Setting With {.ConnectionString = ConnectionString, .Name = "SPCweb", .AutoAddMissingSPC = False, .CachingEnabled = True, .TableName = "Translations", .PrimaryField = "LanguageCode"})
+                lng.TwoLetterIsoLanguageNames = {"en"}
+                Dim before = lng.Text(key)
+                lng.TwoLetterIsoLanguageNames = {"de"}
+                lng.UpdateLngCode(key, newText, "en")
+                lng.TwoLetterIsoLanguageNames = {"en"}
+                Return (before, lng.Text(key))
+            Finally
+                HttpContext.Current = Nothing
+            End Try
+        End Function
+
         Public Function ValidateUser(user As String, password As String) As Boolean
             Return Membership.Provider.ValidateUser(user, password)
         End Function
