@@ -36,6 +36,15 @@ Namespace NovaWeb
         End Sub
 
         <Fact>
+        Public Sub MembershipProviderRefusesUserWithoutPassword()
+            Dim df As New Global.Nova.Utility.DataFactory("Provider=Mono.Data.Sqlite;Data Source=" & Path.Combine(_web.Root, "App_Data", "NovaWeb.db"))
+            df.Connection.Open()
+            df.Executer("INSERT INTO Benutzer (Email) VALUES (@Email)", "@Email", "nopass@example.org").NonQuery()
+            df.Connection.Close()
+            Assert.False(_web.Remote.ValidateUser("nopass@example.org", "demo!pass1"))
+        End Sub
+
+        <Fact>
         Public Sub FileHandlerSendsCacheHeadersAnd304OnMatchingETag()
             Dim first = _web.Remote.Request("file", "files/readme.txt", "", Nothing)
             Assert.Equal("200", first(0))
