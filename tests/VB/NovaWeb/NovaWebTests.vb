@@ -90,5 +90,12 @@ Namespace NovaWeb
             Dim log = _web.Remote.ReportError("Testfehler 4711", Path.Combine(_web.Root, "eventlog"))
             Assert.Contains("Testfehler 4711", log)
         End Sub
+
+        <Fact>
+        Public Sub ExceptionReportListsADataEntryWithoutValue()
+            Dim ex As New InvalidOperationException("Testfehler")
+            ex.Data("Auftrag") = Nothing
+            Assert.Contains("Auftrag: ", Global.Nova.Web.Modules.GlobalExceptionHandler.WebException2String(ex, Nothing))
+        End Sub
     End Class
 End Namespace
