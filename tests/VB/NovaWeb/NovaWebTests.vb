@@ -97,5 +97,15 @@ Namespace NovaWeb
             ex.Data("Auftrag") = Nothing
             Assert.Contains("Auftrag: ", Global.Nova.Web.Modules.GlobalExceptionHandler.WebException2String(ex, Nothing))
         End Sub
+
+        <Fact>
+        Public Sub HiddenReadOnlyTextboxRendersNothing()
+            Dim box As New Global.Nova.Web.Controls.Textbox With {.ReadOnly = True, .Text = "geheim", .Visible = False}
+            Using sw As New StringWriter, writer As New Web.UI.HtmlTextWriter(sw)
+                box.RenderControl(writer)
+                writer.Flush()
+                Assert.Equal("", sw.ToString())
+            End Using
+        End Sub
     End Class
 End Namespace
