@@ -70,6 +70,10 @@ namespace Nova.WinForms.DataSet
 			{
 				expression = TransformIsNullOperator(expression);
 			}
+			if (expression.Contains(" IS NOT NULL"))
+			{
+				expression = ConditionalNegation(TransformIsNullOperator(expression.Replace(" IS NOT NULL", " IS NULL")), true);
+			}
 
 			// Single quotes become double quotes for the expression engine's string literals.
 			return expression.Trim().Replace('\'', '\"');
