@@ -12,14 +12,15 @@ namespace NORROVIO.Tests.NovaWinForms
             public string Name { get; set; }
             public double Power { get; set; }
             public int Group { get; set; }
+            public DateTime Built { get; set; }
         }
 
         private static readonly Item[] Items =
         {
-            new Item { Name = "Getriebe A", Power = 1.5, Group = 2 },
-            new Item { Name = "Motor B", Power = 3, Group = 1 },
-            new Item { Name = "Motor C", Power = 0.75, Group = 2 },
-            new Item { Name = null, Power = 2, Group = 1 },
+            new Item { Name = "Getriebe A", Power = 1.5, Group = 2, Built = new DateTime(2023, 5, 1) },
+            new Item { Name = "Motor B", Power = 3, Group = 1, Built = new DateTime(2024, 2, 1) },
+            new Item { Name = "Motor C", Power = 0.75, Group = 2, Built = new DateTime(2024, 7, 1) },
+            new Item { Name = null, Power = 2, Group = 1, Built = new DateTime(2022, 1, 1) },
         };
 
         [Theory]
@@ -28,6 +29,9 @@ namespace NORROVIO.Tests.NovaWinForms
         [InlineData("[Group] IN (2, 3) AND [Name] NOT LIKE '%C'", "Getriebe A")]
         [InlineData("[Name] IS NULL", "")]
         [InlineData("[Name] NOT IS NULL AND [Power] <> 3", "Getriebe A|Motor C")]
+        [InlineData("[Name] IS NOT NULL AND [Power] < 2", "Getriebe A|Motor C")]
+        [InlineData("[Built] >= '2024-01-01'", "Motor B|Motor C")]
+        [InlineData("[Built] = '2023-05-01'", "Getriebe A")]
         [InlineData("", "Getriebe A|Motor B|Motor C|")]
         public void CollectionFilterKeepsTheMatchingItems(string expression, string expected)
         {
