@@ -62,6 +62,7 @@ namespace NORROVIO.Tests.NovaWinForms
         [InlineData("[Name] LIKE '%motor%' AND [Power] > 2", "Elektromotor", 1.5, false)]
         [InlineData("[Name] IN ('Getriebe', 'Motor') OR [Power] = 0", "motor", 1.0, true)]
         [InlineData("[Name] IS NULL", null, 1.0, true)]
+        [InlineData("[Name] IS NOT NULL", "Motor", 1.0, true)]
         [InlineData("[Unknown] > 1", "Motor", 1.0, false)]
         public void FilterEvaluatesARowThroughTheExpressionEngine(string expression, string name, double power, bool expected)
         {
