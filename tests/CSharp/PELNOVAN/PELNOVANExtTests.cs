@@ -126,5 +126,17 @@ namespace NORROVIO.Tests.PELNOVAN
             var thrown = Assert.Throws<HandledErrorException>(() => GlobalReporting.Report(new StringError("loose", None)));
             Assert.Equal("loose", thrown.Message);
         }
+
+        [Fact]
+        public void NestedCollectLeavesTheOuterScopeCollecting()
+        {
+            var outer = GlobalReporting.Collect(() =>
+            {
+                var inner = GlobalReporting.Collect(() => GlobalReporting.Report(new StringError("inner", None)));
+                Assert.Equal("inner", Assert.Single(inner).Message);
+                GlobalReporting.Report(new StringError("outer", None));
+            });
+            Assert.Equal("outer", Assert.Single(outer).Message);
+        }
     }
 }
