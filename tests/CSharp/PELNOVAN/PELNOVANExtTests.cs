@@ -66,6 +66,15 @@ namespace NORROVIO.Tests.PELNOVAN
         }
 
         [Fact]
+        public void DefaultAccumulatorTakesWhatIsAdded()
+        {
+            var items = new Accumulator<int>[1];
+            items[0].Add(5);
+            Assert.Equal(new[] { 5 }, items[0].Take());
+            Assert.Empty(default(Accumulator<int>).Take());
+        }
+
+        [Fact]
         public void OutcomeCollectsErrorsOfAllSteps()
         {
             var outcome = Fail(1, new[] { "a" }).AndThen(x => Fail(x + 1, new[] { "b", "c" }));
