@@ -18,6 +18,12 @@ namespace NORROVIO.Tests.PELNOVANTools
         public Gear? Gear { get; set; }
     }
 
+    public class Node
+    {
+        public Drive Kind { get; set; }
+        public Node? Parent { get; set; }
+    }
+
     public class XmlSerializerTests
     {
         [Fact]
@@ -39,6 +45,15 @@ namespace NORROVIO.Tests.PELNOVANTools
             Assert.Contains("<Kind>1</Kind>", xml);
             var back = serializer.Deserialize(xml);
             Assert.Equal((Drive.Dc, (Drive?)Drive.Ac, Drive.Ac), (back.Kind, back.Spare, back.Gear!.Kind));
+        }
+
+        [Fact]
+        public void FactoryTakesATypeThatRefersToItself()
+        {
+            var serializer = new XmlSerializerFactory().Create<Node>(new XmlSerializerOptions { EnumAsString = true });
+            var xml = serializer.Serialize(new Node { Kind = Drive.Dc, Parent = new Node { Kind = Drive.Ac } });
+            Assert.Contains("<Kind>2</Kind>", xml);
+            Assert.Contains("<Kind>1</Kind>", xml);
         }
     }
 }
