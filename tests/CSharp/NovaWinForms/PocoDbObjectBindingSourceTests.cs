@@ -105,6 +105,28 @@ namespace NORROVIO.Tests.NovaWinForms
         }
 
         [Fact]
+        public void ARecordNotShownIsNotTakenWhileNothingIsSelected()
+        {
+            var source = NewSource(out _);
+            source.PreserveCurrentOnFilter = false;
+            source.Filter = "[Name] LIKE 'Kupplung%'";
+
+            Assert.False(source.UpdatePocoObject(new Motor(new DBObjectArgs(Factory)) { ID = 1 }));
+        }
+
+        [Fact]
+        public void ClearTellsTheBoundControlsToReset()
+        {
+            var source = NewSource(out _);
+            var changes = new System.Collections.Generic.List<ListChangedType>();
+            source.ListChanged += (s, e) => changes.Add(e.ListChangedType);
+
+            source.Clear();
+
+            Assert.Equal(ListChangedType.Reset, Assert.Single(changes));
+        }
+
+        [Fact]
         public void OnlyPocosOfItsTypeAreAccepted()
         {
             var source = NewSource(out _);
