@@ -29,6 +29,15 @@ Namespace NovaUI
         End Sub
 
         <Fact>
+        Public Sub SortItemsKeepAColumnNameHoldingDesc()
+            Dim table As New Data.DataTable
+            table.Columns.Add("DESCRIPTION")
+            Dim view = table.DefaultView
+            view.Sort = "[DESCRIPTION]"
+            Assert.Equal(SortDirEnum.Ascending, view.GetSortItems()("[DESCRIPTION]"))
+        End Sub
+
+        <Fact>
         Public Sub DateTextBoxTakesADateAndRejectsANonDate()
             Dim culture = Threading.Thread.CurrentThread.CurrentCulture
             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
