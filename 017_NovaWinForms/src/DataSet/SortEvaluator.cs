@@ -28,12 +28,12 @@ namespace Nova.WinForms.DataSet
 			expression = expression.Trim();
 			if (expression.EndsWith(" DESC"))
 			{
-				expression = expression.Replace(" DESC", "").Trim();
+				expression = expression.Substring(0, expression.Length - " DESC".Length).Trim();
 				return false;
 			}
 			if (expression.EndsWith(" ASC"))
 			{
-				expression = expression.Replace(" ASC", "").Trim();
+				expression = expression.Substring(0, expression.Length - " ASC".Length).Trim();
 			}
 			return true;
 		}
