@@ -6,6 +6,7 @@ Imports Nova.DBObject
 Imports Nova.Utility
 Imports Nova.WinForms.TelerikExt.Controls
 Imports Nova.WinForms.TelerikExt.DbObjectPropertyGridEditing
+Imports Nova.WinForms.TelerikExt.Extensions
 Imports Nova.WinForms.TelerikExt.RadGridLocalizationProviders
 Imports Telerik.WinControls.Localization
 Imports Telerik.WinControls.UI
@@ -150,6 +151,16 @@ Namespace TelerikExt
                 Assert.Equal(New RadGridLocalizationProvider().GetLocalizedString("UnknownKey"), provider.GetLocalizedString("UnknownKey"))
             Next
             LocalizationProvider(Of RadGridLocalizationProvider).CurrentProvider = Nothing
+        End Sub
+
+        <Fact>
+        Public Sub ComboColumnAutoCompleteLeavesTheGridUnfiltered()
+            Using grid As New RadGridView
+                Dim column As New GridViewMultiComboBoxColumn("Artikel") With {.DisplayMember = "Bezeichnung"}
+                grid.Columns.Add(column)
+                column.SetDefaultAutoCompleteMode()
+                Assert.Equal(0, grid.MasterTemplate.FilterDescriptors.Count)
+            End Using
         End Sub
 
         <Fact>
