@@ -175,6 +175,24 @@ Namespace Database
         End Sub
 
         ''' <summary>
+        ''' 002's update step 1.02 on an older customer database whose own motor has no availability
+        ''' flag: the copy fails, so the step is not recorded and the old table stays.
+        ''' </summary>
+        <Fact>
+        Public Sub Update102_WhoseCopyFails_IsNotRecordedAndKeepsTheOldTable()
+            Dim alteSpalten = Global.NORROVIO.DBUpdate.Helper.MotorenBenutzer2ImportHelper.GetDataFromCsv().Values.Distinct()
+            _kunde.Executer("DROP TABLE Motoren_Benutzer").NonQuery()
+            _kunde.Executer($"CREATE TABLE Motoren_Benutzer ({String.Join(", ", alteSpalten.Select(Function(s) $"[{s}] " & If(s = "MotorenNr", "INTEGER", "VARCHAR(50)")))})").NonQuery()
+            _kunde.Executer("INSERT INTO Motoren_Benutzer (MotorenNr) VALUES (1)").NonQuery()
+            _kunde.Executer("UPDATE DBParameter SET Version = 1.01").NonQuery()
+
+            Assert.Throws(Of InvalidCastException)(Sub() Call New Global.NORROVIO.DBUpdate.Update_1_02_Motoren_BenutzerErweitern(_kunde).Run())
+
+            Assert.Equal(1.01, _kunde.Executer("SELECT Version FROM DBParameter").ToDouble())
+            Assert.Equal(1, _kunde.GetDataTable("SELECT * FROM Motoren_Benutzer").Rows.Count)
+        End Sub
+
+        ''' <summary>
         ''' As 002 Main.ConnectToDatabase: the open fails while the first 159 bytes are scrambled,
         ''' succeeds on the restored ones, and the open connection keeps working after the header
         ''' is scrambled again.
