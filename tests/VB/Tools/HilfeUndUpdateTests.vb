@@ -119,6 +119,22 @@ Namespace Tools
             End Try
         End Sub
 
+        <Fact>
+        Public Sub UnitTesting_WithAMissingFolder_SavesWithoutAnException()
+            Starten()
+            Dim config = Global.NORROVIO.Main.gApp.Environment.Config
+            Dim vorher = config.RegelstreckenErgebnisUnitTestPfad
+            config.RegelstreckenErgebnisUnitTestPfad = Path.Combine(Path.GetTempPath(), "fehlt018_" & Guid.NewGuid().ToString("N"))
+            Try
+                Using f As New Global.NORROVIO.UI.UnitTesting.UnitTesting()
+                    f.Show()
+                    Feld(Of CommandBarButton)(f, "SpeichernUndAktualisierenCommandBarButton").PerformClick()
+                End Using
+            Finally
+                config.RegelstreckenErgebnisUnitTestPfad = vorher
+            End Try
+        End Sub
+
     End Class
 
 End Namespace
