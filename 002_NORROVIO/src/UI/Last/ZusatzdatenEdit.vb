@@ -174,7 +174,7 @@ Public Class ZusatzdatenEdit
 
         Dim abstand = 35
         Dim links = 10
-        Dim rojey = 20
+        Dim oben = 20
 
         Dim i = 0
 
@@ -195,7 +195,7 @@ Public Class ZusatzdatenEdit
 
                 ChangeMonitorExtender.SetObserve(newRow, True)
                 ' Rows are stacked 35 apart from 20, so the third row (i = 2) sits at Top 90.
-                Dim newtop = rojey + (i * abstand)
+                Dim newtop = oben + (i * abstand)
                 .Top = newtop
 
             End With
