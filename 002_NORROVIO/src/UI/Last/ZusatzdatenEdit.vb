@@ -195,8 +195,7 @@ Public Class ZusatzdatenEdit
 
                 ChangeMonitorExtender.SetObserve(newRow, True)
                 ' Rows are stacked 35 apart from 20, so the third row (i = 2) sits at Top 90.
-                Dim newtop = oben + (i * abstand)
-                .Top = newtop
+                .Top = oben + (i * abstand)
 
             End With
             i += 1
