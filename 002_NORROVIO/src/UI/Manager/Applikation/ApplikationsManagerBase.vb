@@ -678,10 +678,10 @@ Namespace UI.Manager.Applikation
         Private Function GetNORROVIOApps() As NORROVIOApps
             ' A new instance is built on each call, tagged with the current load case. The
             ' application defaults are then overwritten with this manager's motion type.
-            Dim norrovioAppliended = New NORROVIOApps(Applikation) With {.BetriebsTyp = AktuellerLastfall}
-            norrovioAppliended(Applikation) = GetNORROVIOApplicationDefaults()
-            norrovioAppliended(Applikation).Bewegungstyp = GetBewegungsTyp()
-            Return norrovioAppliended
+            Dim norrovioApps = New NORROVIOApps(Applikation) With {.BetriebsTyp = AktuellerLastfall}
+            norrovioApps(Applikation) = GetNORROVIOApplicationDefaults()
+            norrovioApps(Applikation).Bewegungstyp = GetBewegungsTyp()
+            Return norrovioApps
         End Function
 
         Protected Sub LastfaelleAktualisieren()
