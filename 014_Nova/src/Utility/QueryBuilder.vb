@@ -284,12 +284,12 @@ Namespace Utility
             Inherits Exception
 
             Private ReadOnly _parameterName As String
-            Private ReadOnly _parmaeterValue As Object
+            Private ReadOnly _parameterValue As Object
 
             Public Sub New(parameterName As String, parameterValue As Object)
                 MyBase.New
                 _parameterName = parameterName
-                _parmaeterValue = parameterValue
+                _parameterValue = parameterValue
             End Sub
 
             ''' <summary>
@@ -298,7 +298,7 @@ Namespace Utility
             Public Overrides ReadOnly Property Message As String
                 Get
                     Return "Der Parameter [" & _parameterName & "] existiert bereits mit einem anderen Parameterwert." _
-                           & "Daher kann der Parameter mit dem neuen Wert [" & If(_parmaeterValue Is Nothing, "", _parmaeterValue.ToString()) & "] nicht hinzugefügt werden."
+                           & "Daher kann der Parameter mit dem neuen Wert [" & If(_parameterValue Is Nothing, "", _parameterValue.ToString()) & "] nicht hinzugefügt werden."
                 End Get
             End Property
         End Class
