@@ -254,7 +254,7 @@ Namespace Utility.Anschrift
 			Dim s As String = ""
 			Dim i As Integer
 
-			For i = 1 To 2 - GetAnzahlZeichen(ZusatzVermerk)
+			For i = 1 To 2 - GetAnzahlCrLf(ZusatzVermerk)
 				s = s & vbCrLf
 			Next
 			s = s & ZusatzVermerk
@@ -394,11 +394,11 @@ Namespace Utility.Anschrift
 			If pstrText Is Nothing OrElse pstrText.Length = 0 Then
 				Return True
 			Else
-				Return GetAnzahlZeichen(pstrText) <= pintAnzahlCrLf
+				Return GetAnzahlCrLf(pstrText) <= pintAnzahlCrLf
 			End If
 		End Function
 
-		Private Function GetAnzahlZeichen(ByVal pstrText As String) As Integer
+		Private Function GetAnzahlCrLf(ByVal pstrText As String) As Integer
 			Dim iStart As Integer
 			Dim iLen As Integer
 
