@@ -28,12 +28,12 @@ Public Class Position
         End Get
     End Property
 
-    Public ReadOnly Property le() As Integer
+    Public ReadOnly Property Position() As Integer
         Get
             If Not Exists Then
                 Return Nothing
             End If
-            le = N2Int(Row("Position"))
+            Position = N2Int(Row("Position"))
         End Get
     End Property
 
