@@ -204,7 +204,7 @@ Namespace Filter.Getriebefilter
                 ' are kept.
                 gefiltert = From g In _alleGetriebe
                             Where _args.Baureihen.Contains(g.Serie) AndAlso
-                            _args.AbtriebswellenAusführungen.Contains(g.OP_AbW) AndAlso 'NORROVIO-516
+                            _args.AbtriebswellenAusführungen.Contains(g.OP_AbW) AndAlso
                              _args.Getriebetypen.Contains(g.Getriebetyp) AndAlso
                              GetriebeIstInAktuellemLifecycleFilter(g) AndAlso
                              g.Verdrehspiel >= _args.VerdrehspielMin AndAlso g.Verdrehspiel <= _args.VerdrehspielMax AndAlso
