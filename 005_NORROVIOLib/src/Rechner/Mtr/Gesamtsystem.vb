@@ -135,8 +135,6 @@ Namespace Rechner.Mtr
         ''' Vorbedingung ist, dass die als zusammengefasst deklarierten Einzelkoerper einen gemeinsamen Mittelpunkt haben
         ''' </remarks>
         Private Sub BerechneErsatzRadiusUndWinkel(ByVal gesamtMasse As Double)
-            Dim pi As Double = Math.PI
-
             Dim anzahlEinzelKoerper As Int32 = EinzelkoerperListe.Count
             ' VB array bounds are upper indices, so these arrays hold one slot more than there are
             ' bodies. The last slot stays unused.
@@ -160,8 +158,8 @@ Namespace Rechner.Mtr
 
                 ' Converts degrees to radians. Each body becomes a vector of its ErsatzRadius at
                 ' its angle.
-                xKomponente(i) = lokalerRadius * Math.Cos(pi / 180 * aktWinkelIn360Grad(i))
-                yKomponente(i) = lokalerRadius * Math.Sin(pi / 180 * aktWinkelIn360Grad(i))
+                xKomponente(i) = lokalerRadius * Math.Cos(Math.PI / 180 * aktWinkelIn360Grad(i))
+                yKomponente(i) = lokalerRadius * Math.Sin(Math.PI / 180 * aktWinkelIn360Grad(i))
             Next
 
             Dim lokaleMasse As Double
