@@ -80,7 +80,7 @@ Public Class frmSetupProgress
     End Sub
 
     Private Sub frmSetupProgress_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
-        Static blnResistry As Boolean
+        Static blnWorkerStarted As Boolean
 
         Me.Cursor = Cursors.Default
 
@@ -90,8 +90,8 @@ Public Class frmSetupProgress
 
         ' Activated fires again when the user comes back from a later step. The Static flag keeps
         ' the worker from being started a second time.
-        If blnResistry = False Then           'Activated wird mehrfach aufgerufen (nach Rückkehrt um nächsten Schritt und wieder zurück)
-            blnResistry = True
+        If blnWorkerStarted = False Then           'Activated wird mehrfach aufgerufen (nach Rückkehrt um nächsten Schritt und wieder zurück)
+            blnWorkerStarted = True
             BackgroundWorker.RunWorkerAsync()        'Ermöglicht eine ASynchrone Ausführung damit das Form reagieren kann
         End If
 
