@@ -265,8 +265,8 @@ namespace Nova.WinForms.DataSet
 
 		private bool Compare(object a, object b, bool smaller, bool sharp)
 		{
-			if (!(a is IComparable x) ||
-				!(b is IComparable y))
+			if (!(a is IComparable) ||
+				!(b is IComparable))
 			{
 				// Anything not IComparable, including null, fails every ordering comparison.
 				return false;
