@@ -492,7 +492,7 @@ Namespace UI
                     End If
 
                     ' Single throws unless the window holds exactly one Regelstrecke control.
-                    Dim c = CType(e.NewWindow.Controls.OfType(Of Controls.Regelstrecke).Single, Controls.Regelstrecke)
+                    Dim c = e.NewWindow.Controls.OfType(Of Controls.Regelstrecke).Single
 
                     ' Handlers are detached before the control is deregistered and disposed.
                     RemoveHandler c.MessuhrOeffnen, AddressOf MessuhrOeffnen

@@ -456,7 +456,7 @@ Namespace UI
 
             Dim filterArgs As MotorenProduktfilterArgs = MotorenProduktfilterManager.GetNurEigeneMotorenEinstellungen()
 
-            Dim filterManager As New MotorenfilterManager(CDbl(Main.gApp.Environment.Config.LambdaWertGelb))
+            Dim filterManager As New MotorenfilterManager(Main.gApp.Environment.Config.LambdaWertGelb)
             filterManager.Produktfilter.FilterArgs = filterArgs
 
             Using tabelle As New MotorenTabelle(nothing, filterManager, nothing, true)

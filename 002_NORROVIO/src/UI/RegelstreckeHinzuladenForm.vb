@@ -110,7 +110,7 @@ Namespace UI
                 Dim norrovioDataFromFile = NORROVIO.Serialization.FileLoader.RegelstreckenTestLoader.Instance.FromXml(IO.Path.GetFileNameWithoutExtension(datei), content)
 
                 For Each regelstreckeTest In norrovioDataFromFile.Regelstrecken
-                    loadedRegelstrecken.Add(CType(regelstreckeTest, Serialization.V5.Regelstrecke.Regelstrecke))
+                    loadedRegelstrecken.Add(regelstreckeTest)
                 Next
 
             Else

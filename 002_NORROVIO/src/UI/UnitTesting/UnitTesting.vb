@@ -121,7 +121,7 @@ Namespace UI.UnitTesting
             Using folderBrowserDialog As New FolderBrowserDialog()
                 folderBrowserDialog.SelectedPath = Me.PfadRadTextBox.Text
 
-                If folderBrowserDialog.ShowDialog(CType(Me, IWin32Window)) = System.Windows.Forms.DialogResult.OK Then
+                If folderBrowserDialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                     Dim pfad As String = folderBrowserDialog.SelectedPath
 
