@@ -476,7 +476,7 @@ Partial Public Class MainForm
         WiederherstellenButton = CreateRibbonButton(My.Resources.Res_Ribbon.Regelstrecke_Wiederherstellen)
         Dim fensaniaLogo = New NorrovioPictureBoxElement With {
             .Alignment = Drawing.ContentAlignment.MiddleCenter,
-            .Margin = New Padding(MaximaleAnzahlRegelstrecken, 0, 50, 0),
+            .Margin = New Padding(10, 0, 50, 0),
             .SvgImage = My.Resources.Resources.FensaniaSvg
         }
         Dim norroVioVersion = New NorrovioPictureBoxElement With {

@@ -338,7 +338,7 @@ Namespace UI
                 WindowState = FormWindowState.Maximized
 
                 If Not NORROVIO.DriveControl.Repositories.Repositories.Current.GetriebeRepository.FensaniaGetriebeLaden Then
-                    ZeigeDesktopHinweis("Kommandozeilenparameter verwendet", "Der Modus 'NoFensaniaGetriebe' wurde aktiviert. In diesem Modus startet die Anwendung schneller, es sind jedoch keine Berechnungen verfügbar und der Auslastungsfilter ist deaktiviert.", Nothing, MaximaleAnzahlRegelstrecken, New Size(300, 105))
+                    ZeigeDesktopHinweis("Kommandozeilenparameter verwendet", "Der Modus 'NoFensaniaGetriebe' wurde aktiviert. In diesem Modus startet die Anwendung schneller, es sind jedoch keine Berechnungen verfügbar und der Auslastungsfilter ist deaktiviert.", Nothing, 10, New Size(300, 105))
                 End If
 
                 ' RunWorkerAsync throws if the worker is still busy, so it is started once here.
