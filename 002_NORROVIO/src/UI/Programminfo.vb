@@ -91,10 +91,10 @@ Public Class Programminfo
     Private Sub DetailsLabel_Click(sender As Object, e As EventArgs) Handles DetailsLabel.Click
         Cursor.Current = Cursors.WaitCursor
 
-        Dim fehlermeldung As String = (407).ToString()
+        Dim proxyAnmeldungErforderlich As String = CInt(Net.HttpStatusCode.ProxyAuthenticationRequired).ToString()
 
         ' The second argument is true only when the message text contains "407".
-        Using details As New Meldungsdetails(_verbindungsfehler.Message, _verbindungsfehler.Message.Contains(fehlermeldung))
+        Using details As New Meldungsdetails(_verbindungsfehler.Message, _verbindungsfehler.Message.Contains(proxyAnmeldungErforderlich))
             If details.ShowDialog(Me) = DialogResult.OK Then
                 SearchUpdatesBackgroundWorker.RunWorkerAsync()
             End If
