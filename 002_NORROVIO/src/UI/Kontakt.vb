@@ -43,7 +43,7 @@ Public Class Kontakt
         EMailLabel.Font = neueSchrift
         _eigeneSchrift?.Dispose()
         _eigeneSchrift = neueSchrift
-        EMailLabel.ForeColor = Color.FromArgb(25, 114, 131)
+        EMailLabel.ForeColor = [Lib].Color.NORROVIOColors.FensaniaGruen
         EMailLabel.Cursor = Cursors.Default
     End Sub
 
