@@ -665,15 +665,11 @@ Public Class GetriebeTabelle
     Private Sub SetNewColumns()
         ' The designer columns are dropped here, and from now on only the repository defines the
         ' columns. _changeIntern keeps the grid's FilterChanged from storing the cleared filters.
-        Dim intern As Boolean = _changeIntern
-        _changeIntern = True
-        Try
+        Using New PELNOVAN.Tools.BooleanTempValue(_changeIntern, Sub(c) _changeIntern = c)
             GetriebeRadGridView.Columns.Clear()
             NORROVIO.Helpers.GridColumnsHelper.SetGridColumns(GetriebeRadGridView, Repositories.Repositories.Current.TabellenspaltenRepository.GetAnzeigbareTabellenSpaltenGetriebe())
             SetGetriebetabelleSpaltenFilterUndSortDescriptors()
-        Finally
-            _changeIntern = intern
-        End Try
+        End Using
     End Sub
 
     Private Sub SetColumns()

@@ -809,15 +809,11 @@ Public Class MotorenTabelle
     End Sub
 
     Private Sub SetNewColumns()
-        Dim changeInternOriginal As Boolean = _changeIntern
-        _changeIntern = True
-        Try
+        Using New PELNOVAN.Tools.BooleanTempValue(_changeIntern, Sub(c) _changeIntern = c)
             MotorenRadGridView.Columns.Clear()
             GridColumnsHelper.SetGridColumns(MotorenRadGridView, Repositories.Repositories.Current.TabellenspaltenRepository.GetAnzeigbareTabellenSpaltenMotor())
             SetMotorentabelleSpaltenFilterUndSortDescriptor()
-        Finally
-            _changeIntern = changeInternOriginal
-        End Try
+        End Using
     End Sub
 
     ''' <summary>
